@@ -1,0 +1,437 @@
+Imports System
+Imports Com.Alvozo.AccesoDatos
+Imports Com.Alvozo.LogicaNegocio
+
+Namespace ConfiguracionElementoSGR
+
+    ''' <summary>
+    ''' Data access for loss ranges and threat-study impact criteria. Read methods fetch their own
+    ''' IDataBase from the locator. GuardarRangoPerdida and EliminarRangoPerdida take the caller's
+    ''' instead, so they run on the connection the caller supplies.
+    ''' </summary>
+    Public Class DaoRangoPerdida
+        Implements Com.Alvozo.AccesoDatos.ConfiguracionElementoSGR.IDaoRangoPerdida
+
+        'Fecha: 25 - febrero - 2008
+        'Descripcion: Consulta los rango de perdida por empresa
+
+
+        Public Function ConsultarRangoPerdidasPoridEmpresa(ByVal idEmpresa As Integer, ByVal idTipoImpacto As Integer) As Com.Alvozo.LogicaNegocio.DsRangoPerdida Implements Com.Alvozo.AccesoDatos.ConfiguracionElementoSGR.IDaoRangoPerdida.ConsultarRangoPerdidasPoridEmpresa
+            Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(AccesoDatos.LocalizadorAccesoDatos.DataBase), AccesoDatos.IDataBase)
+
+            ' Ranges come back only when three things hold. The company has an ImpactoEmpresa row
+            ' for the range's impact, that impact belongs to the company's current idMetodo, and a
+            ' DescripcionModificada exists for it. Ranges that fail any of these are left out
+            ' without notice. The WHERE test on TipoImpacto.idTipoImpacto also drops rows the LEFT
+            ' JOIN would have kept with no type.
+            Dim strSQL As String = "SELECT Empresa.nombreEmpresa, RangoPerdidaEmpresa.descripcion AS Criterio, " & _
+                                   "MetodoEvaluacion.nombreMetodo, RangoPerdidaEmpresa.idRango, " & _
+                                   "RangoPerdidaEmpresa.valorInicial, RangoPerdidaEmpresa.valorFinal, " & _
+                                   "RangoPerdidaEmpresa.puntoMedio, DescripcionModificada.texto, " & _
+                                   "Impacto.valorImpacto, TipoImpacto.idTipoImpacto, TipoImpacto.descripcion " & _
+                                   "FROM Empresa INNER JOIN RangoPerdidaEmpresa " & _
+                                   "ON RangoPerdidaEmpresa.idEmpresa = Empresa.idEmpresa INNER JOIN ImpactoEmpresa " & _
+                                   "ON ImpactoEmpresa.idEmpresa = Empresa.idEmpresa " & _
+                                   "AND ImpactoEmpresa.idImpacto = RangoPerdidaEmpresa.idImpacto INNER JOIN Impacto " & _
+                                   "ON Impacto.idImpacto = ImpactoEmpresa.idImpacto " & _
+                                   "AND Impacto.idMetodo = Empresa.idMetodo INNER JOIN MetodoEvaluacion " & _
+                                   "ON MetodoEvaluacion.idMetodo = Empresa.idMetodo INNER JOIN DescripcionModificada " & _
+                                   "ON ImpactoEmpresa.idDescripcion = DescripcionModificada.idDescripcion " & _
+                                   "LEFT JOIN TipoImpacto ON TipoImpacto.idTipoImpacto = RangoPerdidaEmpresa.idTipoImpacto " & _
+                                   "WHERE RangoPerdidaEmpresa.idEmpresa = @idEmpresa " & _
+                                   "AND TipoImpacto.idTipoImpacto = @idTipoImpacto "
+
+            Dim rangoPerdida As Com.Alvozo.LogicaNegocio.DsRangoPerdida = New Com.Alvozo.LogicaNegocio.DsRangoPerdida
+            Dim ds As DataSet = New DataSet
+            Dim params(1) As CmdParameter
+            params(0) = New CmdParameter("@idEmpresa", idEmpresa)
+            params(1) = New CmdParameter("@idTipoImpacto", idTipoImpacto)
+
+            db.ExecuteQuery(ds, strSQL, CommandType.Text, params)
+
+            rangoPerdida.TblRangoPerdida.Merge(ds.Tables(0))
+
+
+            Return rangoPerdida
+        End Function
+
+        ''' <summary>
+        ''' Only row 0 of TblRangoPerdida is read: other rows are ignored and an empty table throws.
+        ''' A null or non-positive idRango means a new range, and anything above zero means an
+        ''' update of that id.
+        ''' </summary>
+        Public Function GuardarRangoPerdida(ByVal rangoPerdida As Com.Alvozo.LogicaNegocio.DsRangoPerdida, ByVal db As Com.Alvozo.AccesoDatos.IDataBase) As Integer Implements Com.Alvozo.AccesoDatos.ConfiguracionElementoSGR.IDaoRangoPerdida.GuardarRangoPerdida
+            If Not rangoPerdida.TblRangoPerdida(0).IsidRangoNull Then
+                If rangoPerdida.TblRangoPerdida(0).idRango > 0 Then
+                    Return ActualizarRangoPerdida(rangoPerdida, db)
+                Else
+                    Return InsertarRangoPerdida(rangoPerdida, db)
+                End If
+            Else
+                Return InsertarRangoPerdida(rangoPerdida, db)
+            End If
+        End Function
+        Private Function InsertarRangoPerdida(ByVal rangoPerdida As Com.Alvozo.LogicaNegocio.DsRangoPerdida, ByVal db As AccesoDatos.IDataBase) As Integer
+            Dim idRango As Integer
+            Dim params(4) As CmdParameter
+            ' SCOPE_IDENTITY returns the key generated by this INSERT in the same scope, so an
+            ' insert made by a trigger on another table does not replace it. idImpacto,
+            ' idTipoImpacto and seleccion are not supplied here, so the new row gets whatever the
+            ' table provides for them.
+            Dim strSQL As String = "INSERT INTO RangoPerdidaEmpresa (idEmpresa, descripcion, valorInicial, valorFinal, puntoMedio) VALUES (@idEmpresa, @descripcion," & vbTab & _
+                                   "@valorInicial, @valorFinal, @puntoMedio); SELECT SCOPE_IDENTITY(); "
+
+            params(0) = New CmdParameter("@idEmpresa", rangoPerdida.TblRangoPerdida(0).idEmpresa)
+            params(1) = New CmdParameter("@valorInicial", rangoPerdida.TblRangoPerdida(0).valorInicial)
+            params(2) = New CmdParameter("@valorFinal", rangoPerdida.TblRangoPerdida(0).valorFinal)
+            params(3) = New CmdParameter("@puntoMedio", rangoPerdida.TblRangoPerdida(0).puntoMedio)
+            params(4) = New CmdParameter("@descripcion", rangoPerdida.TblRangoPerdida(0).descripcion)
+            idRango = db.ExecuteScalar(strSQL, CommandType.Text, params)
+            ' Writes the new key back into row 0, so a later save of the same dataset takes the
+            ' update path.
+            rangoPerdida.TblRangoPerdida(0).idRango = idRango
+            Return idRango
+        End Function
+
+        Private Function ActualizarRangoPerdida(ByVal rangoPerdida As Com.Alvozo.LogicaNegocio.DsRangoPerdida, ByVal db As Com.Alvozo.AccesoDatos.IDataBase) As Integer
+            Dim params(5) As CmdParameter
+
+            ' idImpacto, idTipoImpacto and seleccion are left as they are. The method returns the
+            ' incoming idRango even when no row matches.
+            Dim strSQL As String = "UPDATE RangoPerdidaEmpresa SET descripcion = @descripcion, idEmpresa = @idEmpresa, valorInicial = @valorInicial," & _
+                                   " valorFinal = @valorFinal, puntoMedio = @puntoMedio WHERE idRango = @idRango"
+            params(0) = New CmdParameter("@idRango", rangoPerdida.TblRangoPerdida(0).idRango)
+            params(1) = New CmdParameter("@idEmpresa", rangoPerdida.TblRangoPerdida(0).idEmpresa)
+            params(2) = New CmdParameter("@valorInicial", rangoPerdida.TblRangoPerdida(0).valorInicial)
+            params(3) = New CmdParameter("@valorFinal", rangoPerdida.TblRangoPerdida(0).valorFinal)
+            params(4) = New CmdParameter("@puntoMedio", rangoPerdida.TblRangoPerdida(0).puntoMedio)
+            params(5) = New CmdParameter("@descripcion", rangoPerdida.TblRangoPerdida(0).descripcion)
+            db.ExecuteCommand(strSQL, CommandType.Text, params)
+
+            Return rangoPerdida.TblRangoPerdida(0).idRango
+        End Function
+
+        ''' <summary>
+        ''' Matches valorInicial and valorFinal exactly, and only among ranges tied to an impact of
+        ''' the company's current method. Other ranges with the same bounds are not found. The table
+        ''' is empty when nothing matches.
+        ''' </summary>
+        Public Function ConsultarRangoPerdidasPoridEmpresaAndvalorInicialAndvalorFinal(ByVal idEmpresa As Integer, ByVal valorInicial As Decimal, ByVal valorFinal As Decimal) As Com.Alvozo.LogicaNegocio.DsRangoPerdida Implements Com.Alvozo.AccesoDatos.ConfiguracionElementoSGR.IDaoRangoPerdida.ConsultarRangoPerdidasPoridEmpresaAndvalorInicialAndvalorFinal
+            Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(AccesoDatos.LocalizadorAccesoDatos.DataBase), AccesoDatos.IDataBase)
+
+            Dim strSQL As String = "SELECT  rp.idRango, rp.idEmpresa, rp.valorInicial, rp.valorFinal FROM " & _
+            "RangoPerdidaEmpresa rp, ImpactoEmpresa ie, Empresa e, Impacto i " & _
+            "WHERE rp.idEmpresa = @idEmpresa AND rp.idEmpresa = e.idEmpresa AND rp.valorInicial = @valorInicial" & _
+            " AND rp.valorFinal = @valorFinal AND i.idMetodo = e.idMetodo" & _
+            " AND rp.idImpacto = ie.idImpacto AND ie.idEmpresa = e.idEmpresa" & _
+            " AND ie.idImpacto = i.idImpacto"
+            Dim rangoPerdida As Com.Alvozo.LogicaNegocio.DsRangoPerdida = New Com.Alvozo.LogicaNegocio.DsRangoPerdida
+            Dim ds As DataSet = New DataSet
+            Dim params(2) As CmdParameter
+            params(0) = New CmdParameter("@idEmpresa", idEmpresa)
+            params(1) = New CmdParameter("@valorInicial", valorInicial)
+            params(2) = New CmdParameter("@valorFinal", valorFinal)
+            db.ExecuteQuery(ds, strSQL, CommandType.Text, params)
+            rangoPerdida.TblRangoPerdida.Merge(ds.Tables(0))
+            Return rangoPerdida
+        End Function
+
+        ''' <summary>
+        ''' Unlike the other reads, this one does not join Empresa. The range is returned even if
+        ''' its impact belongs to a method other than the company's current one. It still needs an
+        ''' ImpactoEmpresa row and a DescripcionModificada.
+        ''' </summary>
+        Public Function ConsultarRangoPerdidasPoridRango(ByVal idRango As Integer) As Com.Alvozo.LogicaNegocio.DsRangoPerdida Implements Com.Alvozo.AccesoDatos.ConfiguracionElementoSGR.IDaoRangoPerdida.ConsultarRangoPerdidasPoridRango
+            Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(AccesoDatos.LocalizadorAccesoDatos.DataBase), AccesoDatos.IDataBase)
+
+            Dim strSQL As String = "SELECT rp.idRango, rp.descripcion, rp.valorInicial, rp.valorFinal, rp.puntoMedio," & _
+            "d.texto, rp.idImpacto, i.valorImpacto FROM RangoPerdidaEmpresa rp,ImpactoEmpresa ie," & _
+            "DescripcionModificada d , Impacto i " & _
+            "WHERE (rp.idRango = @idRango) AND ie.idImpacto = rp.idImpacto" & _
+            " AND d.idDescripcion = ie.idDescripcion AND ie.idEmpresa = rp.idEmpresa " & _
+            "AND ie.idImpacto = i.idImpacto "
+            Dim rangoPerdida As Com.Alvozo.LogicaNegocio.DsRangoPerdida = New Com.Alvozo.LogicaNegocio.DsRangoPerdida
+            Dim ds As DataSet = New DataSet
+            Dim params(0) As CmdParameter
+            params(0) = New CmdParameter("@idRango", idRango)
+            db.ExecuteQuery(ds, strSQL, CommandType.Text, params)
+            rangoPerdida.TblRangoPerdida.Merge(ds.Tables(0))
+            Return rangoPerdida
+        End Function
+
+        ''' <summary>
+        ''' Uses the caller's db, as GuardarRangoPerdida does, so the delete runs on the connection
+        ''' the caller supplies. It does not look at EstudioAmenaza;
+        ''' ContarRangoPerdidaEnEstudioAmenaza gives the number of studies pointing at the range.
+        ''' </summary>
+        Public Sub EliminarRangoPerdida(ByVal id As Integer, ByVal db As Com.Alvozo.AccesoDatos.IDataBase) Implements Com.Alvozo.AccesoDatos.ConfiguracionElementoSGR.IDaoRangoPerdida.EliminarRangoPerdida
+            Dim params(0) As CmdParameter
+            Dim strSQL As String = "DELETE FROM RangoPerdidaEmpresa WHERE idRango = @idRango"
+            params(0) = New CmdParameter("@idRango", id)
+            db.ExecuteCommand(strSQL, CommandType.Text, params)
+        End Sub
+
+        ''' <summary>
+        ''' Counts the EstudioAmenaza rows that reference the range; zero means none do.
+        ''' </summary>
+        Public Function ContarRangoPerdidaEnEstudioAmenaza(ByVal id As Integer) As Integer Implements Com.Alvozo.AccesoDatos.ConfiguracionElementoSGR.IDaoRangoPerdida.ContarRangoPerdidaEnEstudioAmenaza
+            Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(AccesoDatos.LocalizadorAccesoDatos.DataBase), AccesoDatos.IDataBase)
+            Dim params(0) As CmdParameter
+            Dim strSQL As String = "SELECT COUNT(*) FROM EstudioAmenaza WHERE idRango = @idRango"
+            params(0) = New CmdParameter("@idRango", id)
+            Return CType(db.ExecuteScalar(strSQL, CommandType.Text, params), Integer)
+        End Function
+
+
+        ''' <summary>
+        ''' Type 1 is fixed here and also in AgregaTipoImpacto, RangoMayorImpacto and
+        ''' ImpactoEconomicoSeleccionado. Changing it in one place only would make them disagree.
+        ''' </summary>
+        Public Function ConsultarRangoPerdidasPoridEmpresaAndNivelRiesgo(ByVal idEmpresa As Integer) As Com.Alvozo.LogicaNegocio.DsRangoPerdidaEstudio Implements Com.Alvozo.AccesoDatos.ConfiguracionElementoSGR.IDaoRangoPerdida.ConsultarRangoPerdidasPoridEmpresaAndNivelRiesgo
+            Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(AccesoDatos.LocalizadorAccesoDatos.DataBase), AccesoDatos.IDataBase)
+
+            Dim strSQL As String = "select rpe.idRango, rpe.valorInicial, rpe.valorFinal from ImpactoEmpresa ie, " & _
+            "Impacto i, Empresa e, RangoPerdidaEmpresa rpe where(i.idImpacto = ie.idImpacto) " & _
+            "and ie.idEmpresa = e.idEmpresa and i.idMetodo = e.idMetodo and rpe.idImpacto = i.idImpacto and rpe.idEmpresa = ie.idEmpresa and e.idEmpresa = @idEmpresa and rpe.idTipoImpacto = 1 "
+            Dim rangoPerdida As Com.Alvozo.LogicaNegocio.DsRangoPerdidaEstudio = New Com.Alvozo.LogicaNegocio.DsRangoPerdidaEstudio
+            Dim ds As DataSet = New DataSet
+            Dim params(0) As CmdParameter
+            params(0) = New CmdParameter("@idEmpresa", idEmpresa)
+            db.ExecuteQuery(ds, strSQL, CommandType.Text, params)
+            rangoPerdida.TblRangoPerdidaEstudio.Merge(ds.Tables(0))
+            Return rangoPerdida
+        End Function
+
+
+        ''' <summary>
+        ''' Copies every type-1 range of the company whose impact belongs to the company's current
+        ''' method into a new row. Each new row keeps idEmpresa and idImpacto and gets the given
+        ''' type and description, zero values and seleccion 0. Example: five such type-1 ranges give
+        ''' five new rows. With no type-1 ranges nothing is inserted, and nothing here stops a
+        ''' second call for the same type from adding a second set.
+        ''' </summary>
+        Public Sub AgregaTipoImpacto(ByVal idEmpresa As Integer, ByVal descripcion As String, ByVal idTipoImpacto As Integer) Implements Com.Alvozo.AccesoDatos.ConfiguracionElementoSGR.IDaoRangoPerdida.AgregaTipoImpacto
+            Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(AccesoDatos.LocalizadorAccesoDatos.DataBase), AccesoDatos.IDataBase)
+
+            Dim strSQL As String = "INSERT INTO RangoPerdidaEmpresa (idEmpresa, idImpacto, valorInicial, valorFinal, " & _
+        "puntoMedio, descripcion, idTipoImpacto, seleccion) " & _
+            "SELECT RangoPerdidaEmpresa.idEmpresa, RangoPerdidaEmpresa.idImpacto, " & _
+                   "0, 0, 0, @descripcion, @idTipoImpacto, 0 " & _
+            "FROM Empresa INNER JOIN RangoPerdidaEmpresa " & _
+            "ON RangoPerdidaEmpresa.idEmpresa = Empresa.idEmpresa " & _
+                "INNER JOIN ImpactoEmpresa ON ImpactoEmpresa.idEmpresa = Empresa.idEmpresa " & _
+                    "AND ImpactoEmpresa.idImpacto = RangoPerdidaEmpresa.idImpacto " & _
+                "INNER JOIN Impacto ON Impacto.idImpacto = ImpactoEmpresa.idImpacto " & _
+                    "AND Impacto.idMetodo = Empresa.idMetodo " & _
+                "INNER JOIN MetodoEvaluacion ON MetodoEvaluacion.idMetodo = Empresa.idMetodo " & _
+            "WHERE RangoPerdidaEmpresa.idEmpresa = @idEmpresa " & _
+                "AND RangoPerdidaEmpresa.idTipoImpacto = 1 "
+
+
+            Dim params(2) As CmdParameter
+
+            params(0) = New CmdParameter("@idEmpresa", idEmpresa)
+            params(1) = New CmdParameter("@descripcion", descripcion)
+            params(2) = New CmdParameter("@idTipoImpacto", idTipoImpacto)
+
+            Dim result As Integer = db.ExecuteScalar(strSQL, CommandType.Text, params)
+
+        End Sub
+
+        ''' <summary>
+        ''' A type is listed only if at least one of its ranges sits on an impact of the company's
+        ''' current method. DISTINCT leaves one row per type.
+        ''' </summary>
+        Public Function ConsultarTipoImpacto(ByVal idEmpresa As Integer) As DataSet Implements Com.Alvozo.AccesoDatos.ConfiguracionElementoSGR.IDaoRangoPerdida.ConsultarTipoImpacto
+            Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(AccesoDatos.LocalizadorAccesoDatos.DataBase), AccesoDatos.IDataBase)
+
+            Dim strSQL As String = "SELECT DISTINCT RangoPerdidaEmpresa.idTipoImpacto " & _
+        "FROM Empresa INNER JOIN RangoPerdidaEmpresa " & _
+                    "ON RangoPerdidaEmpresa.idEmpresa = Empresa.idEmpresa " & _
+                    "INNER JOIN ImpactoEmpresa ON ImpactoEmpresa.idEmpresa = Empresa.idEmpresa " & _
+                    "AND ImpactoEmpresa.idImpacto = RangoPerdidaEmpresa.idImpacto " & _
+                    "INNER JOIN Impacto ON Impacto.idImpacto = ImpactoEmpresa.idImpacto " & _
+                    "AND Impacto.idMetodo = Empresa.idMetodo " & _
+                    "INNER JOIN MetodoEvaluacion ON MetodoEvaluacion.idMetodo = Empresa.idMetodo " & _
+        "WHERE RangoPerdidaEmpresa.idEmpresa = @idEmpresa "
+
+            Dim ds As New DataSet
+            Dim params(0) As CmdParameter
+
+            params(0) = New CmdParameter("@idEmpresa", idEmpresa)
+            db.ExecuteQuery(ds, strSQL, CommandType.Text, params)
+
+
+            Return (ds)
+        End Function
+
+        ''' <summary>
+        ''' Pairs each selected range (seleccion = 1) that has a criterion for this study and moment
+        ''' with the selected type-1 range that has the same valorImpacto, returned as RangoElegido.
+        ''' Rows are sorted by valorImpacto descending, so the first row holds the highest impact. A
+        ''' criterion range with no type-1 match at its value is dropped, and one with two matches
+        ''' appears twice. Example: criteria on range 10 (valorImpacto 3) and range 22 (valorImpacto
+        ''' 5), with type-1 ranges 4 at 3 and 7 at 5, give rows (22, 5, RangoElegido 7) and then
+        ''' (10, 3, RangoElegido 4).
+        ''' </summary>
+        Public Function RangoMayorImpacto(ByVal idEmpresa As Integer, ByVal idEstudioAmenaza As Integer, ByVal momento As String) As DataSet Implements Com.Alvozo.AccesoDatos.ConfiguracionElementoSGR.IDaoRangoPerdida.RangoMayorImpacto
+            Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(AccesoDatos.LocalizadorAccesoDatos.DataBase), AccesoDatos.IDataBase)
+
+            Dim strSQL As String = "SELECT RangoPerdidaEmpresa.idRango, RangoPerdidaEmpresa.idTipoImpacto, " & _
+        "Impacto.valorImpacto, RangoMayor.idRango AS RangoElegido " & _
+"FROM RangoPerdidaEmpresa INNER JOIN CriterioImpactoEstudioAmenaza " & _
+        "ON CriterioImpactoEstudioAmenaza.idRango = RangoPerdidaEmpresa.idRango " & _
+        "INNER JOIN Empresa ON Empresa.idEmpresa = RangoPerdidaEmpresa.idEmpresa " & _
+        "INNER JOIN Impacto ON Impacto.idImpacto = RangoPerdidaEmpresa.idImpacto " & _
+        "AND Impacto.idMetodo = Empresa.idMetodo INNER JOIN ImpactoEmpresa " & _
+        "ON ImpactoEmpresa.idImpacto = Impacto.idImpacto AND ImpactoEmpresa.idEmpresa = Empresa.idEmpresa " & _
+        "INNER JOIN (SELECT RangoPerdidaEmpresa.idRango, Impacto.valorImpacto " & _
+                    "FROM RangoPerdidaEmpresa INNER JOIN Empresa " & _
+                    "ON Empresa.idEmpresa = RangoPerdidaEmpresa.idEmpresa " & _
+                    "INNER JOIN Impacto ON Impacto.idImpacto = RangoPerdidaEmpresa.idImpacto " & _
+                    "AND Impacto.idMetodo = Empresa.idMetodo INNER JOIN ImpactoEmpresa " & _
+                    "ON ImpactoEmpresa.idImpacto = Impacto.idImpacto AND ImpactoEmpresa.idEmpresa = Empresa.idEmpresa " & _
+                    "WHERE RangoPerdidaEmpresa.idEmpresa = @idEmpresa " & _
+                    "AND RangoPerdidaEmpresa.idTipoImpacto = 1 AND RangoPerdidaEmpresa.seleccion = 1) " & _
+        "AS RangoMayor ON RangoMayor.valorImpacto = Impacto.valorImpacto " & _
+"WHERE RangoPerdidaEmpresa.idEmpresa = @idEmpresa " & _
+        "AND CriterioImpactoEstudioAmenaza.momento = @momento AND RangoPerdidaEmpresa.seleccion = 1 " & _
+        "AND CriterioImpactoEstudioAmenaza.idEstudioAmenaza = @idEstudioAmenaza " & _
+        "ORDER BY valorImpacto DESC "
+
+            Dim params(2) As CmdParameter
+            params(0) = New CmdParameter("@idEmpresa", idEmpresa)
+            params(1) = New CmdParameter("@idEstudioAmenaza", idEstudioAmenaza)
+            params(2) = New CmdParameter("@momento", momento)
+            Dim ds As New DataSet
+
+            db.ExecuteQuery(ds, strSQL, CommandType.Text, params)
+
+            Return ds
+        End Function
+
+
+        ''' <summary>
+        ''' Removes only criteria whose range has the given impact type, so choices for other types
+        ''' in the same study and moment are kept. With no As clause, the value from ExecuteNonQuery
+        ''' is returned as Object.
+        ''' </summary>
+        Public Function BorrarCriterioImpactoAmenzaEstudio(ByVal idTipoImpacto As Integer, ByVal idEstudioAmenaza As Integer, ByVal momento As String)
+            Dim db As IDataBase = CType(LocalizadorServicios.ObtenerServicio(AccesoDatos.LocalizadorAccesoDatos.DataBase), AccesoDatos.IDataBase)
+
+            Dim strSQL As String = "DELETE CriterioImpactoEstudioAmenaza " & _
+                                   "FROM CriterioImpactoEstudioAmenaza INNER JOIN RangoPerdidaEmpresa " & _
+                                   "ON CriterioImpactoEstudioAmenaza.idRango = RangoPerdidaEmpresa.idRango " & _
+                                   "WHERE idEstudioAmenaza = @idEstudioAmenaza " & _
+                                   "AND RangoPerdidaEmpresa.idTipoImpacto = @idTipoImpacto " & _
+                                   "AND CriterioImpactoEstudioAmenaza.momento = @momento"
+
+            Dim params(2) As CmdParameter
+
+            params(0) = New CmdParameter("@idTipoImpacto", idTipoImpacto)
+            params(1) = New CmdParameter("@idEstudioAmenaza", idEstudioAmenaza)
+            params(2) = New CmdParameter("@momento", momento)
+
+            Dim exito As Integer = db.ExecuteNonQuery(strSQL, CommandType.Text, params)
+
+            Return exito
+        End Function
+
+        ''' <summary>
+        ''' Nothing in this statement checks for an existing row with the same idRango, study and
+        ''' moment.
+        ''' </summary>
+        Public Function InsertarCriterioImpactoAmenazaEstudio(ByVal idRango As Integer, ByVal idEstudioAmenaza As Integer, ByVal momento As String, ByVal impacto As Integer, ByVal idRangoElegido As Integer) As Integer Implements Com.Alvozo.AccesoDatos.ConfiguracionElementoSGR.IDaoRangoPerdida.InsertarCriterioImpactoAmenazaEstudio
+            Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(AccesoDatos.LocalizadorAccesoDatos.DataBase), AccesoDatos.IDataBase)
+
+            Dim strSQL As String = "INSERT INTO CriterioImpactoEstudioAmenaza (idRango, idEstudioAmenaza, momento, valorImpacto, idRangoElegido) " & _
+                                   "VALUES (@idRango, @idEstudioAmenaza, @momento, @valorImpacto, @idRangoElegido) "
+            Dim params(4) As CmdParameter
+
+            params(0) = New CmdParameter("@idRango", idRango)
+            params(1) = New CmdParameter("@idEstudioAmenaza", idEstudioAmenaza)
+            params(2) = New CmdParameter("@momento", momento)
+            params(3) = New CmdParameter("@valorImpacto", impacto)
+            params(4) = New CmdParameter("@IdRangoElegido", idRangoElegido)
+
+            Dim exito As Integer = db.ExecuteNonQuery(strSQL, CommandType.Text, params)
+
+            Return (exito)
+        End Function
+
+        ''' <summary>
+        ''' Changes every criterion row matching idRango, study and moment. When none match nothing
+        ''' is written, and because the result is discarded the caller cannot tell.
+        ''' </summary>
+        Public Sub ActualizarRangoSeleccionado(ByVal idEstudioAmenaza As Integer, ByVal idRango As Integer, ByVal idRangoElegido As Integer, ByVal valorImpacto As Integer, ByVal momento As String) Implements Com.Alvozo.AccesoDatos.ConfiguracionElementoSGR.IDaoRangoPerdida.ActualizarRangoSeleccionado
+            Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(AccesoDatos.LocalizadorAccesoDatos.DataBase), AccesoDatos.IDataBase)
+
+            Dim strSQL As String = "UPDATE CriterioImpactoEstudioAmenaza " & _
+                                   "SET idRangoElegido = @idRangoElegido, " & _
+                                   "valorImpacto = @valorImpacto " & _
+                                   "WHERE idRango = @idRango " & _
+                                   "AND idEstudioAmenaza = @idEstudioAmenaza " & _
+                                   "AND momento = @momento"
+
+            Dim params(4) As CmdParameter
+
+            params(0) = New CmdParameter("@idEstudioAmenaza", idEstudioAmenaza)
+            params(1) = New CmdParameter("@idRango", idRango)
+            params(2) = New CmdParameter("@valorImpacto", valorImpacto)
+            params(3) = New CmdParameter("@idRangoElegido", idRangoElegido)
+            params(4) = New CmdParameter("@momento", momento)
+
+            Dim exito As Integer = db.ExecuteNonQuery(strSQL, CommandType.Text, params)
+        End Sub
+
+        ''' <summary>
+        ''' Returns the range and type of every criterion recorded for the study and moment. No
+        ''' company filter is applied.
+        ''' </summary>
+        Public Function ConsultarRangoEnCriterioImpacto(ByVal idEstudioAmenaza As Integer, ByVal momento As String) As DataSet Implements Com.Alvozo.AccesoDatos.ConfiguracionElementoSGR.IDaoRangoPerdida.ConsultarRangoEnCriterioImpacto
+            Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(AccesoDatos.LocalizadorAccesoDatos.DataBase), AccesoDatos.IDataBase)
+
+            Dim strSQL As String = "SELECT RangoPerdidaEmpresa.idRango, RangoPerdidaEmpresa.idTipoImpacto " & _
+                                   "FROM RangoPerdidaEmpresa INNER JOIN CriterioImpactoEstudioAmenaza " & _
+                                   "ON RangoPerdidaEmpresa.idRango = CriterioImpactoEstudioAmenaza.idRango " & _
+                                   "WHERE idEstudioAmenaza = @idEstudioAmenaza " & _
+                                   "AND momento = @momento "
+
+            Dim params(1) As CmdParameter
+
+            params(0) = New CmdParameter("@idEstudioAmenaza", idEstudioAmenaza)
+            params(1) = New CmdParameter("@momento", momento)
+            Dim ds As New DataSet
+
+            db.ExecuteQuery(ds, strSQL, CommandType.Text, params)
+
+            Return (ds)
+        End Function
+
+        ''' <summary>
+        ''' The moment is fixed to 'A' and the type to 1. There is no ORDER BY, so when several
+        ''' criteria match, which idRango comes back is up to the server.
+        ''' </summary>
+        Public Function ImpactoEconomicoSeleccionado(ByVal idEmpresa As Integer, ByVal idEstudioAmenaza As Integer) As Integer
+            Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(AccesoDatos.LocalizadorAccesoDatos.DataBase), AccesoDatos.IDataBase)
+
+            Dim strSQL As String = "SELECT RangoPerdidaEmpresa.idRango " & _
+                                    "FROM RangoPerdidaEmpresa INNER JOIN TipoImpacto " & _
+                                    "ON TipoImpacto.idTipoImpacto = RangoPerdidaEmpresa.idTipoImpacto " & _
+                                    "INNER JOIN CriterioImpactoEstudioAmenaza " & _
+                                    "ON CriterioImpactoEstudioAmenaza.idRango = RangoPerdidaEmpresa.idRango " & _
+                                    "WHERE RangoPerdidaEmpresa.IdEmpresa = @idEmpresa " & _
+                                    "AND TipoImpacto.idTipoImpacto = 1 " & _
+                                    "AND CriterioImpactoEstudioAmenaza.idEstudioAmenaza = @idEstudioAmenaza " & _
+                                    "AND CriterioImpactoEstudioAmenaza.momento = 'A' "
+
+            Dim params(1) As CmdParameter
+            params(0) = New CmdParameter("@idEmpresa", idEmpresa)
+            params(1) = New CmdParameter("@idEstudioAmenaza", idEstudioAmenaza)
+            Dim idRango As Integer = db.ExecuteScalar(strSQL, CommandType.Text, params)
+
+            Return idRango
+        End Function
+
+    End Class
+End Namespace

@@ -1,0 +1,168 @@
+Option Strict On
+Option Explicit On
+
+
+Partial Public Class ConsolidadoRIPorCategoria
+
+    '''<summary>
+    '''lblIdEmpresa control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents lblIdEmpresa As Global.System.Web.UI.WebControls.Label
+
+    '''<summary>
+    '''lblIdTipoProceso control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents lblIdTipoProceso As Global.System.Web.UI.WebControls.Label
+
+    '''<summary>
+    '''lblRutaGeneral control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents lblRutaGeneral As Global.System.Web.UI.WebControls.Label
+
+    '''<summary>
+    '''lblRutaTipoProceso control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents lblRutaTipoProceso As Global.System.Web.UI.WebControls.Label
+
+    '''<summary>
+    '''lblEmpresa control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents lblEmpresa As Global.System.Web.UI.WebControls.Label
+
+    '''<summary>
+    '''lblNombreEmpresa control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents lblNombreEmpresa As Global.System.Web.UI.WebControls.Label
+
+    '''<summary>
+    '''lblPasoGeneral control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents lblPasoGeneral As Global.System.Web.UI.WebControls.Label
+
+    '''<summary>
+    '''lblPasoTipoProceso control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents lblPasoTipoProceso As Global.System.Web.UI.WebControls.Label
+
+    '''<summary>
+    '''lblConsolidadoRIGeneralProceso control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents lblConsolidadoRIGeneralProceso As Global.System.Web.UI.WebControls.Label
+
+    '''<summary>
+    '''lblNombreTipoProceso control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents lblNombreTipoProceso As Global.System.Web.UI.WebControls.Label
+
+    '''<summary>
+    '''gvRICategoria control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents gvRICategoria As Global.System.Web.UI.WebControls.GridView
+
+    '''<summary>
+    '''lnkRI control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents lnkRI As Global.System.Web.UI.WebControls.LinkButton
+
+    '''<summary>
+    '''lnkTotalAmenazas control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents lnkTotalAmenazas As Global.System.Web.UI.WebControls.LinkButton
+
+    '''<summary>
+    '''rvReporteGraficaConsolidadoGeneralRIPorCategorias control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents rvReporteGraficaConsolidadoGeneralRIPorCategorias As Global.Telerik.ReportViewer.WebForms.ReportViewer
+
+    '''<summary>
+    '''rvReporteGraficaGeneralRITotalAmenazasCategorias control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents rvReporteGraficaGeneralRITotalAmenazasCategorias As Global.Telerik.ReportViewer.WebForms.ReportViewer
+
+    '''<summary>
+    '''btnPerfilRiesgo control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents btnPerfilRiesgo As Global.System.Web.UI.WebControls.Button
+
+    '''<summary>
+    '''btnReporte control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents btnReporte As Global.System.Web.UI.WebControls.Button
+
+    '''<summary>
+    '''btnVolver control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents btnVolver As Global.System.Web.UI.WebControls.Button
+End Class

@@ -1,0 +1,177 @@
+Option Strict On
+Option Explicit On
+
+
+Partial Public Class ConsolidadoRIPorCategoriaYProceso
+
+    '''<summary>
+    '''lblIdEmpresa control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents lblIdEmpresa As Global.System.Web.UI.WebControls.Label
+
+    '''<summary>
+    '''lblIdTipoProceso control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents lblIdTipoProceso As Global.System.Web.UI.WebControls.Label
+
+    '''<summary>
+    '''lblIdCategoria control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents lblIdCategoria As Global.System.Web.UI.WebControls.Label
+
+    '''<summary>
+    '''lblRutaGeneral control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents lblRutaGeneral As Global.System.Web.UI.WebControls.Label
+
+    '''<summary>
+    '''lblRutaTipoProceso control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents lblRutaTipoProceso As Global.System.Web.UI.WebControls.Label
+
+    '''<summary>
+    '''lblEmpresa control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents lblEmpresa As Global.System.Web.UI.WebControls.Label
+
+    '''<summary>
+    '''lblNombreEmpresa control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents lblNombreEmpresa As Global.System.Web.UI.WebControls.Label
+
+    '''<summary>
+    '''lblPasoGeneral control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents lblPasoGeneral As Global.System.Web.UI.WebControls.Label
+
+    '''<summary>
+    '''lblPasoTipoProceso control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents lblPasoTipoProceso As Global.System.Web.UI.WebControls.Label
+
+    '''<summary>
+    '''lblConsolidadoRIGeneralProceso control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents lblConsolidadoRIGeneralProceso As Global.System.Web.UI.WebControls.Label
+
+    '''<summary>
+    '''lblNombreTipoProceso control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents lblNombreTipoProceso As Global.System.Web.UI.WebControls.Label
+
+    '''<summary>
+    '''lblCategoria control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents lblCategoria As Global.System.Web.UI.WebControls.Label
+
+    '''<summary>
+    '''gvRIProceso control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents gvRIProceso As Global.System.Web.UI.WebControls.GridView
+
+    '''<summary>
+    '''lnkRI control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents lnkRI As Global.System.Web.UI.WebControls.LinkButton
+
+    '''<summary>
+    '''lnkTotalAmenazas control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents lnkTotalAmenazas As Global.System.Web.UI.WebControls.LinkButton
+
+    '''<summary>
+    '''rvReporteGraficaConsolidadoGeneralRIPorCategoriasYProcesos control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents rvReporteGraficaConsolidadoGeneralRIPorCategoriasYProcesos As Global.Telerik.ReportViewer.WebForms.ReportViewer
+
+    '''<summary>
+    '''rvReporteGraficaConsolidadoGeneralRITotalAmenazasPorCategoriasYProcesos control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents rvReporteGraficaConsolidadoGeneralRITotalAmenazasPorCategoriasYProcesos As Global.Telerik.ReportViewer.WebForms.ReportViewer
+
+    '''<summary>
+    '''btnReporte control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents btnReporte As Global.System.Web.UI.WebControls.Button
+
+    '''<summary>
+    '''btnVolver control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents btnVolver As Global.System.Web.UI.WebControls.Button
+End Class

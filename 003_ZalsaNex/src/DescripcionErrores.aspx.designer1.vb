@@ -1,0 +1,3 @@
+Partial Class DescripcionErrores
+
+End Class

@@ -1,0 +1,164 @@
+Partial Public Class ListarEscenariosObjetivosEstudio
+
+    '''<summary>
+    '''Control lblIdEmpresa.
+    '''</summary>
+    '''<remarks>
+    '''Campo generado automáticamente.
+    '''Para modificarlo, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
+    '''</remarks>
+    Protected WithEvents lblIdEmpresa As Global.System.Web.UI.WebControls.Label
+
+    '''<summary>
+    '''Control lblIdEstudio.
+    '''</summary>
+    '''<remarks>
+    '''Campo generado automáticamente.
+    '''Para modificarlo, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
+    '''</remarks>
+    Protected WithEvents lblIdEstudio As Global.System.Web.UI.WebControls.Label
+
+    '''<summary>
+    '''Control lblRuta.
+    '''</summary>
+    '''<remarks>
+    '''Campo generado automáticamente.
+    '''Para modificarlo, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
+    '''</remarks>
+    Protected WithEvents lblRuta As Global.System.Web.UI.WebControls.Label
+
+    '''<summary>
+    '''Control lblNomEmpresa.
+    '''</summary>
+    '''<remarks>
+    '''Campo generado automáticamente.
+    '''Para modificarlo, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
+    '''</remarks>
+    Protected WithEvents lblNomEmpresa As Global.System.Web.UI.WebControls.Label
+
+    '''<summary>
+    '''Control lblNombreEmpresa.
+    '''</summary>
+    '''<remarks>
+    '''Campo generado automáticamente.
+    '''Para modificarlo, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
+    '''</remarks>
+    Protected WithEvents lblNombreEmpresa As Global.System.Web.UI.WebControls.Label
+
+    '''<summary>
+    '''Control lblEstudio.
+    '''</summary>
+    '''<remarks>
+    '''Campo generado automáticamente.
+    '''Para modificarlo, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
+    '''</remarks>
+    Protected WithEvents lblEstudio As Global.System.Web.UI.WebControls.Label
+
+    '''<summary>
+    '''Control lblNombreEstudio.
+    '''</summary>
+    '''<remarks>
+    '''Campo generado automáticamente.
+    '''Para modificarlo, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
+    '''</remarks>
+    Protected WithEvents lblNombreEstudio As Global.System.Web.UI.WebControls.Label
+
+    '''<summary>
+    '''Control lblPaso.
+    '''</summary>
+    '''<remarks>
+    '''Campo generado automáticamente.
+    '''Para modificarlo, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
+    '''</remarks>
+    Protected WithEvents lblPaso As Global.System.Web.UI.WebControls.Label
+
+    '''<summary>
+    '''Control lblAmenazasObjetivos.
+    '''</summary>
+    '''<remarks>
+    '''Campo generado automáticamente.
+    '''Para modificarlo, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
+    '''</remarks>
+    Protected WithEvents lblAmenazasObjetivos As Global.System.Web.UI.WebControls.Label
+
+    '''<summary>
+    '''Control ucErroresLN.
+    '''</summary>
+    '''<remarks>
+    '''Campo generado automáticamente.
+    '''Para modificarlo, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
+    '''</remarks>
+    Protected WithEvents ucErroresLN As Global.ZalsaNex.UCErroresLogicaNegocio
+
+    '''<summary>
+    '''Control lblSeleccionUnEscenario.
+    '''</summary>
+    '''<remarks>
+    '''Campo generado automáticamente.
+    '''Para modificarlo, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
+    '''</remarks>
+    Protected WithEvents lblSeleccionUnEscenario As Global.System.Web.UI.WebControls.Label
+
+    '''<summary>
+    '''Control drpEscenarios.
+    '''</summary>
+    '''<remarks>
+    '''Campo generado automáticamente.
+    '''Para modificarlo, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
+    '''</remarks>
+    Protected WithEvents drpEscenarios As Global.System.Web.UI.WebControls.DropDownList
+
+    '''<summary>
+    '''Control lblAmenazasSinRelacionar.
+    '''</summary>
+    '''<remarks>
+    '''Campo generado automáticamente.
+    '''Para modificarlo, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
+    '''</remarks>
+    Protected WithEvents lblAmenazasSinRelacionar As Global.System.Web.UI.WebControls.Label
+
+    '''<summary>
+    '''Control AmenazasNoRelacionadas.
+    '''</summary>
+    '''<remarks>
+    '''Campo generado automáticamente.
+    '''Para modificarlo, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
+    '''</remarks>
+    Protected WithEvents AmenazasNoRelacionadas As Global.System.Web.UI.WebControls.Label
+
+    '''<summary>
+    '''Control gvListaObjetivos.
+    '''</summary>
+    '''<remarks>
+    '''Campo generado automáticamente.
+    '''Para modificarlo, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
+    '''</remarks>
+    Protected WithEvents gvListaObjetivos As Global.System.Web.UI.WebControls.GridView
+
+    '''<summary>
+    '''Control drpReportes.
+    '''</summary>
+    '''<remarks>
+    '''Campo generado automáticamente.
+    '''Para modificarlo, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
+    '''</remarks>
+    Protected WithEvents drpReportes As Global.System.Web.UI.WebControls.DropDownList
+
+    '''<summary>
+    '''Control btnReporte.
+    '''</summary>
+    '''<remarks>
+    '''Campo generado automáticamente.
+    '''Para modificarlo, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
+    '''</remarks>
+    Protected WithEvents btnReporte As Global.System.Web.UI.WebControls.Button
+
+    '''<summary>
+    '''Control btnVolver.
+    '''</summary>
+    '''<remarks>
+    '''Campo generado automáticamente.
+    '''Para modificarlo, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
+    '''</remarks>
+    Protected WithEvents btnVolver As Global.System.Web.UI.WebControls.Button
+End Class

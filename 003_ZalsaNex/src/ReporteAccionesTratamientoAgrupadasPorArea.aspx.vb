@@ -1,0 +1,20 @@
+Imports Com.Alvozo.Reportes
+Imports Com.Alvozo.Comunes
+Imports Telerik.Reporting
+Imports Telerik.ReportViewer.WebForms
+
+Public Class ReporteAccionesTratamientoAgrupadasPorArea
+    Inherits BasePage
+
+    Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        Dim report As Com.Alvozo.Reportes.ReporteAccionesTratamientoAgrupadasPorArea = CType(rvReporteAccionesTratamientoPorArea.Report, Com.Alvozo.Reportes.ReporteAccionesTratamientoAgrupadasPorArea)
+
+        If Not IsNothing(Request.Item("IdEmpresa")) Then
+            report.IdEmpresa = Request.Item("IdEmpresa")
+            report.IdEstudio = Request.Item("IdEstudio")
+            report.IdPlanMejoramientoGeneral = Request.Item("IdplanMejoramientoGeneral")
+        End If
+
+    End Sub
+
+End Class

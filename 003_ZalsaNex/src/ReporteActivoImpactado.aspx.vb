@@ -1,0 +1,16 @@
+Imports Telerik.Reporting
+Imports Telerik.Reporting.Processing
+Imports Telerik.ReportViewer.WebForms
+
+Partial Public Class ReporteActivoImpactado
+    Inherits BasePage
+
+    Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        'Obtiene una instancia del reporte
+        Dim reporte As Com.Alvozo.Reportes.ReporteActivoImpactado = CType(Me.rvActivoImpactado.Report, Com.Alvozo.Reportes.ReporteActivoImpactado)
+
+        'Asigna los parámetros por URL (si es que existen) al reporte
+        If Not IsNothing(Request("IdEmpresa")) Then reporte.IdEmpresa = Request("IdEmpresa")
+    End Sub
+
+End Class

@@ -1,0 +1,35 @@
+Imports System.Web.UI.WebControls
+Imports Telerik.ReportViewer.WebForms
+Imports Telerik.Reporting.Processing
+Imports Com.Alvozo.Reportes
+
+
+Public Class ReporteAlcanceControlesPorAreaOrganizacionalYAmenazas
+    Inherits BasePage
+
+
+    '''<summary>
+    '''Control rvReporteAlcanceControlesPorAreaOrganizacionalYAmenazas.
+    '''</summary>
+    '''<remarks>
+    '''Campo generado automáticamente.
+    '''Para modificarlo, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
+    '''</remarks>
+    Protected WithEvents rvReporteAlcanceControlesPorAreaOrganizacionalYAmenazas As Global.Telerik.ReportViewer.WebForms.ReportViewer
+
+    Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+
+        ' The conversion fails at run time unless the viewer holds this report type.
+        Dim report As Com.Alvozo.Reportes.ReporteAlcanceControlesPorAreaOrganizacionalYAmenazas = Me.rvReporteAlcanceControlesPorAreaOrganizacionalYAmenazas.Report
+
+        ' Without IdEmpresa the report keeps its own values. IdEstudio is copied even if it is
+        ' absent.
+        If Not (IsNothing(Request("IdEmpresa"))) Then
+            report.IdEmpresa = Request("IdEmpresa")
+            report.IdEstudio = Request("IdEstudio")
+
+        End If
+
+    End Sub
+
+End Class

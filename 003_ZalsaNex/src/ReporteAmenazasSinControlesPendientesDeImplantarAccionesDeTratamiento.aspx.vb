@@ -1,0 +1,20 @@
+Imports Com.Alvozo.Reportes
+
+Public Class ReporteAmenazasSinControlesPendientesDeImplantarAccionesDeTratamiento
+    Inherits System.Web.UI.Page
+
+    Protected WithEvents rvReporteAmenazasSinControlesPendientesDeImplantarAccionesDeTratamiento As Global.Telerik.ReportViewer.WebForms.ReportViewer
+
+    Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        Dim oReporte As Com.Alvozo.Reportes.ReporteAmenazasSinControlesPendientesDeImplantarAccionesDeTratamiento
+        oReporte = rvReporteAmenazasSinControlesPendientesDeImplantarAccionesDeTratamiento.Report
+
+        If Not IsNothing(Request.Item("IdEmpresa")) Then
+            oReporte.IdEmpresa = Request.Item("IdEmpresa")
+            oReporte.IdEstudio = Request.Item("IdEstudio")
+            oReporte.IdPlanMejoramientoGeneral = Request.Item("IdPlanMejoramientoGeneral")
+        End If
+
+    End Sub
+
+End Class

@@ -1,0 +1,20 @@
+Imports Com.Alvozo.Reportes
+
+Public Class ReporteAreasYOficinasSeleccionadasEnElMonitoreoActual
+    Inherits System.Web.UI.Page
+
+    Protected WithEvents rvReporteAreasYOficinasSeleccionadasEnElMonitoreoActual As Global.Telerik.ReportViewer.WebForms.ReportViewer
+
+    Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        Dim oReporte As Com.Alvozo.Reportes.ReporteAreasYOficinasSeleccionadasEnElMonitoreoActual
+        oReporte = rvReporteAreasYOficinasSeleccionadasEnElMonitoreoActual.Report
+
+        If Not IsNothing(Request.Item("IdEmpresa")) Then
+            oReporte.IdEmpresa = Request.Item("IdEmpresa")
+            oReporte.IdEstudio = Request.Item("IdEstudio")
+        End If
+
+    End Sub
+
+
+End Class

@@ -1,0 +1,38 @@
+Imports Com.Alvozo.Reportes
+Imports System.Web.UI.WebControls
+
+Public Class ReporteCantCuantiaPerdidasAreaPorRango_Detalle
+    Inherits BasePage
+
+
+    Protected Sub Page_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+        Dim report As Com.Alvozo.Reportes.ReporteCantCuantiaPerdidasAreaPorRango_Detalle = CType(rvReporteCantCuantiaPerdidasAreaPorRango_Detalle.Report, Com.Alvozo.Reportes.ReporteCantCuantiaPerdidasAreaPorRango_Detalle)
+
+        If Not IsNothing(Request.Item("RangoDesde")) Then
+
+            report.IdEmpresa = CType(Request.Item("IdEmpresa"), Integer)
+
+            report.RangoDesde = CType(Request.Item("RangoDesde"), Decimal)
+            report.RangoHasta = CType(Request.Item("RangoHasta"), Decimal)
+
+            report.RangoCuantia = CType(Request.Item("RangoCuantia"), Boolean)
+
+        End If
+
+
+        If Not IsNothing(Request.Item("FechaDesde")) Then
+
+            report.IdEmpresa = CType(Request.Item("IdEmpresa"), Integer)
+
+
+            report.FechaDesde = CType(Request.Item("FechaDesde"), DateTime)
+            report.FechaHasta = CType(Request.Item("FechaHasta"), DateTime)
+
+            report.RangoCuantia = CType(Request.Item("RangoCuantia"), Boolean)
+
+        End If
+
+
+    End Sub
+
+End Class

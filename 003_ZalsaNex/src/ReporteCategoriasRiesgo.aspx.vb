@@ -1,0 +1,17 @@
+Imports Telerik.Reporting
+Imports Telerik.Reporting.Processing
+Imports Telerik.ReportViewer.WebForms
+
+Partial Public Class ReporteCategoriasRiesgo
+    Inherits BasePage
+
+    Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        'Obtiene una instancia del reporte
+
+        Dim reporte As Com.Alvozo.Reportes.ReporteCategoriasriesgo = CType(Me.rvCategoriasRiesgo.Report, Com.Alvozo.Reportes.ReporteCategoriasriesgo)
+
+        'Asigna los parámetros por URL (si es que existen) al reporte
+        If Not IsNothing(Request("IdEmpresa")) Then reporte.IdEmpresa = Request("IdEmpresa")
+    End Sub
+
+End Class

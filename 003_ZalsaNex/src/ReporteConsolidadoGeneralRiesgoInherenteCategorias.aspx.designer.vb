@@ -1,0 +1,14 @@
+Option Strict On
+Option Explicit On
+
+Partial Public Class ReporteConsolidadoGeneralRiesgoInherenteCategorias
+
+    '''<summary>
+    '''rvReporteConsolidadoGeneralRiPorCategorias control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents rvReporteConsolidadoGeneralRiPorCategorias As Global.Telerik.ReportViewer.WebForms.ReportViewer
+End Class

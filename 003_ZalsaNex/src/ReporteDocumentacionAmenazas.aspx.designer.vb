@@ -1,0 +1,24 @@
+Option Strict On
+Option Explicit On
+
+
+Partial Public Class ReporteDocumentacionAmenazas
+
+    '''<summary>
+    '''lblNoInfo control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents lblNoInfo As Global.System.Web.UI.WebControls.Label
+
+    '''<summary>
+    '''rvReporteDocumentacionAmenazas control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents rvReporteDocumentacionAmenazas As Global.Telerik.ReportViewer.WebForms.ReportViewer
+End Class

@@ -1,0 +1,15 @@
+Option Strict On
+Option Explicit On
+
+
+Partial Public Class ReporteEmpresas
+
+    '''<summary>
+    '''Control rvEmpresas.
+    '''</summary>
+    '''<remarks>
+    '''Campo generado automáticamente.
+    '''Para modificarlo, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
+    '''</remarks>
+    Protected WithEvents rvEmpresas As Global.Telerik.ReportViewer.WebForms.ReportViewer
+End Class

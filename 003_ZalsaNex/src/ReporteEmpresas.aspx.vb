@@ -1,0 +1,8 @@
+Partial Public Class ReporteEmpresas
+    Inherits BasePage
+
+    Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+
+    End Sub
+
+End Class

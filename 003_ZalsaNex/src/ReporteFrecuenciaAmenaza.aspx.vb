@@ -1,0 +1,19 @@
+Imports Com.Alvozo.Reportes
+
+''' <summary>
+''' Shows the threat-frequency report, filtered by company.
+''' </summary>
+Public Class ReporteFrecuenciaAmenaza
+    Inherits BasePage
+
+    Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+
+        Dim report As Com.Alvozo.Reportes.ReporteFrecuenciaAmenaza = CType(rvFrecuenciaAmenaza.Report, Com.Alvozo.Reportes.ReporteFrecuenciaAmenaza)
+
+        ' Without IdEmpresa the report keeps its own value; non-numeric input throws.
+        If Not IsNothing(Request("IdEmpresa")) Then
+            report.IdEmpresa = CInt(Request("IdEmpresa"))
+        End If
+    End Sub
+
+End Class

@@ -1,0 +1,18 @@
+Imports Com.Alvozo.Reportes
+
+Public Class ReporteGuiaDeCumplimientoDeReqPorArea
+    Inherits BasePage
+
+    Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+
+        Dim objReporte As Com.Alvozo.Reportes.ReporteGuiaDeCumplimientoDeReqPorArea
+        objReporte = DirectCast(rvReporteGuiaDeCumplimientoDeReqPorArea.Report, Com.Alvozo.Reportes.ReporteGuiaDeCumplimientoDeReqPorArea)
+
+        If Not IsNothing(Request("IdEmpresa")) Then
+            objReporte.IdEmpresa = Request("IdEmpresa")
+            objReporte.IdMonitoreoBcp = Request("IdMonitoreoBcp")
+        End If
+
+    End Sub
+
+End Class

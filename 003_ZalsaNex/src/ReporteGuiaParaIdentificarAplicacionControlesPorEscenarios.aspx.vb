@@ -1,0 +1,15 @@
+Partial Public Class ReporteGuiaParaIdentificarAplicacionControlesPorEscenarios
+    Inherits BasePage
+
+
+    Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        Dim reporte As Com.Alvozo.Reportes.ReporteGuiaParaIdentificarAplicacionControlesPorEscenarios
+        reporte = rvReporteGuiaParaIdentificarAplicacionControlesPorEscenarios.Report
+        If Not IsNothing(Request("IdEmpresa")) Then
+            reporte.IdEmpresa = Request("IdEmpresa")
+            reporte.IdEstudio = Request("IdEstudio")
+        End If
+    End Sub
+
+
+End Class

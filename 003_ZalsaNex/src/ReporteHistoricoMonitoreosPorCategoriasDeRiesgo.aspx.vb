@@ -1,0 +1,22 @@
+#Region "Imports"
+Imports Telerik.Reporting
+Imports Telerik.Reporting.Processing
+Imports Telerik.ReportViewer.WebForms
+#End Region
+
+Public Class ReporteHistoricoMonitoreosPorCategoriasDeRiesgo
+    Inherits System.Web.UI.Page
+
+    Protected WithEvents rvReporteHistoricoMonitoreosPorCategoriasDeRiesgo As Global.Telerik.ReportViewer.WebForms.ReportViewer
+
+    Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        Dim reporte As Com.Alvozo.Reportes.ReporteHistoricoMonitoreosPorCategoriasDeRiesgo = rvReporteHistoricoMonitoreosPorCategoriasDeRiesgo.Report
+        If Not IsNothing(Request("IdEmpresa")) Then
+            reporte.IdEmpresa = Request("IdEmpresa")
+            reporte.IdEstudio = Request("IdEstudio")
+            reporte.IdEstudioCategoria = Request("IdEstudioCategoria")
+            reporte.TipoMonitoreo = Request("TipoMonitoreo")
+        End If
+    End Sub
+
+End Class

@@ -1,0 +1,16 @@
+Imports Com.Alvozo.Reportes
+
+Public Class ReportePerfileriesgoInherentePorAreaNivel3
+    Inherits BasePage
+
+   Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+      Dim report As Com.Alvozo.Reportes.ReportePerfileriesgoInherentePorAreaNivel3 = rvReportePerfileriesgoInherentePorAreaNivel3.Report
+      If IsNothing(Request("IdEmpresa")) = False Then
+         report.IdEmpresa = CInt(Request("IdEmpresa"))
+         report.IdEstudio = CInt(Request("IdEstudio"))
+         report.IdArea = CInt(Request("IdArea"))
+         report.IdNivel = CInt(Request("IdNivel"))
+      End If
+   End Sub
+
+End Class

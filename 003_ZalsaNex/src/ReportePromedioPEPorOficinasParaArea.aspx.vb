@@ -1,0 +1,22 @@
+#Region "Imports"
+Imports Telerik.Reporting
+Imports Telerik.Reporting.Processing
+Imports Telerik.ReportViewer.WebForms
+#End Region
+
+Public Class ReportePromedioPEPorOficinasParaArea
+    Inherits System.Web.UI.Page
+
+    Protected WithEvents rvReportePromedioPEPorOficinasParaArea As Global.Telerik.ReportViewer.WebForms.ReportViewer
+
+    Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        Dim reporte As Com.Alvozo.Reportes.ReportePromedioPEPorOficinasParaArea = rvReportePromedioPEPorOficinasParaArea.Report
+        If Not IsNothing(Request("IdEmpresa")) Then
+            reporte.IdEmpresa = Request("IdEmpresa")
+            reporte.IdEstudio = Request("IdEstudio")
+            reporte.IdEstudioArea = Request("IdEstudioArea")
+            reporte.IdMonitoreo = Request("idMonitoreo")
+        End If
+    End Sub
+
+End Class

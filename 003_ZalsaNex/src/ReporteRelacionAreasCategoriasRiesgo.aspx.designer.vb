@@ -1,0 +1,15 @@
+Option Strict On
+Option Explicit On
+
+
+Partial Public Class ReporteRelacionAreasCategoriasRiesgo
+
+    '''<summary>
+    '''rvReporteRelacionAreasCategoriasRiesgo control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents rvReporteRelacionAreasCategoriasRiesgo As Global.Telerik.ReportViewer.WebForms.ReportViewer
+End Class

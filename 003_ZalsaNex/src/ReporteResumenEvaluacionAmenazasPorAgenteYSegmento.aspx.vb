@@ -1,0 +1,36 @@
+Imports System.Web.UI.WebControls
+Imports Telerik.ReportViewer.WebForms
+Imports Telerik.Reporting.Processing
+Imports Com.Alvozo.Reportes
+
+
+Public Class ReporteResumenEvaluacionAmenazasPorAgenteYSegmento
+    Inherits BasePage
+
+
+    '''<summary>
+    '''Control rvReporteResumenEvaluacionAmenazasPorAgenteYSegmento.
+    '''</summary>
+    '''<remarks>
+    '''Campo generado automáticamente.
+    '''Para modificarlo, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
+    '''</remarks>
+    Protected WithEvents rvReporteResumenEvaluacionAmenazasPorAgenteYSegmento As Global.Telerik.ReportViewer.WebForms.ReportViewer
+
+    ''' <summary>
+    ''' This runs on every request, postbacks included, so the filter is applied again each time.
+    ''' </summary>
+    Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+
+        Dim report As Com.Alvozo.Reportes.ReporteResumenEvaluacionAmenazasPorAgenteYSegmento = Me.rvReporteResumenEvaluacionAmenazasPorAgenteYSegmento.Report
+
+        ' Request searches the query string, form, cookies and server variables. Without IdEmpresa
+        ' nothing is set.
+        If Not (IsNothing(Request("IdEmpresa"))) Then
+            report.IdEmpresa = Request("IdEmpresa")
+            report.IdEstudio = Request("IdEstudio")
+
+        End If
+    End Sub
+
+End Class

@@ -1,0 +1,37 @@
+Imports System.Web.UI.WebControls
+Imports Telerik.ReportViewer.WebForms
+Imports Telerik.Reporting.Processing
+Imports Com.Alvozo.Reportes
+
+
+Public Class ReporteResumenPEyRRCategoriasAgrupadosPorEscenariosDetalle
+    Inherits BasePage
+
+
+    '''<summary>
+    '''Control rvReporteResumenPEyRRCategoriasAgrupadosPorEscenariosDetalle.
+    '''</summary>
+    '''<remarks>
+    '''Campo generado automáticamente.
+    '''Para modificarlo, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
+    '''</remarks>
+    Protected WithEvents rvReporteResumenPEyRRCategoriasAgrupadosPorEscenariosDetalle As Global.Telerik.ReportViewer.WebForms.ReportViewer
+
+    ''' <summary>
+    ''' This runs on every load, including postbacks, so the filter is applied again each time.
+    ''' </summary>
+    Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+
+        Dim report As Com.Alvozo.Reportes.ReporteResumenPEyRRCategoriasAgrupadosPorEscenariosDetalle = Me.rvReporteResumenPEyRRCategoriasAgrupadosPorEscenariosDetalle.Report
+
+        ' Request also looks in form fields and cookies. With no IdEmpresa the report keeps its
+        ' own values.
+        If Not (IsNothing(Request("IdEmpresa"))) Then
+            report.IdEmpresa = Request("IdEmpresa")
+            report.IdEstudio = Request("IdEstudio")
+
+        End If
+
+    End Sub
+
+End Class

@@ -1,0 +1,21 @@
+#Region "Imports"
+Imports Telerik.Reporting
+Imports Telerik.Reporting.Processing
+Imports Telerik.ReportViewer.WebForms
+#End Region
+
+Public Class ReporteRiesgoResidualYProteccionExistentePorCategoriaRiesgo
+    Inherits System.Web.UI.Page
+
+    Protected WithEvents rvReporteRiesgoResidualYProteccionExistentePorCategoriaRiesgo As Global.Telerik.ReportViewer.WebForms.ReportViewer
+
+    Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        Dim reporte As Com.Alvozo.Reportes.ReporteRiesgoResidualYProteccionExistentePorCategoriaRiesgo = rvReporteRiesgoResidualYProteccionExistentePorCategoriaRiesgo.Report
+        If Not IsNothing(Request("IdEmpresa")) Then
+            reporte.IdEmpresa = Request("IdEmpresa")
+            reporte.IdEstudio = Request("IdEstudio")
+            reporte.IdMonitoreo = Request("IdMonitoreo")
+        End If
+    End Sub
+
+End Class

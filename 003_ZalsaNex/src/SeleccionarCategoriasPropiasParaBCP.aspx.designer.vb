@@ -1,0 +1,105 @@
+Option Strict On
+Option Explicit On
+
+
+Partial Public Class SeleccionarCategoriasPropiasParaBCP
+
+    '''<summary>
+    '''lblIdEmpresa control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents lblIdEmpresa As Global.System.Web.UI.WebControls.Label
+
+    '''<summary>
+    '''lblRuta control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents lblRuta As Global.System.Web.UI.WebControls.Label
+
+    '''<summary>
+    '''lblNomEmpresa control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents lblNomEmpresa As Global.System.Web.UI.WebControls.Label
+
+    '''<summary>
+    '''lblNombreEmpresa control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents lblNombreEmpresa As Global.System.Web.UI.WebControls.Label
+
+    '''<summary>
+    '''lblPaso control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents lblPaso As Global.System.Web.UI.WebControls.Label
+
+    '''<summary>
+    '''lblTituloPaso control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents lblTituloPaso As Global.System.Web.UI.WebControls.Label
+
+    '''<summary>
+    '''ucErroresLN control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents ucErroresLN As Global.ZalsaNex.UCErroresLogicaNegocio
+
+    '''<summary>
+    '''lblExito control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents lblExito As Global.System.Web.UI.WebControls.Label
+
+    '''<summary>
+    '''gvListaCategorias control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents gvListaCategorias As Global.System.Web.UI.WebControls.GridView
+
+    '''<summary>
+    '''btnAceptar control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents btnAceptar As Global.System.Web.UI.WebControls.Button
+
+    '''<summary>
+    '''btnVolver control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents btnVolver As Global.System.Web.UI.WebControls.Button
+End Class

@@ -1,0 +1,149 @@
+Option Strict On
+Option Explicit On
+
+Partial Public Class SeleccionarMotivosEstadoAccion
+
+    '''<summary>
+    '''lblIdEmpresa control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents lblIdEmpresa As Global.System.Web.UI.WebControls.Label
+
+    '''<summary>
+    '''lblIdMonitoreoBcp control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents lblIdMonitoreoBcp As Global.System.Web.UI.WebControls.Label
+
+    '''<summary>
+    '''lblIdAccionMejoramientoBcp control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents lblIdAccionMejoramientoBcp As Global.System.Web.UI.WebControls.Label
+
+    '''<summary>
+    '''lblIdPlanMejoramientoBcp control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents lblIdPlanMejoramientoBcp As Global.System.Web.UI.WebControls.Label
+
+    '''<summary>
+    '''lblRuta control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents lblRuta As Global.System.Web.UI.WebControls.Label
+
+    '''<summary>
+    '''lblNomEmpresa control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents lblNomEmpresa As Global.System.Web.UI.WebControls.Label
+
+    '''<summary>
+    '''lblNombreEmpresa control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents lblNombreEmpresa As Global.System.Web.UI.WebControls.Label
+
+    '''<summary>
+    '''lblPaso control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents lblPaso As Global.System.Web.UI.WebControls.Label
+
+    '''<summary>
+    '''lblSeleccionarMotivo control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents lblSeleccionarMotivo As Global.System.Web.UI.WebControls.Label
+
+    '''<summary>
+    '''ucErroresLN control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents ucErroresLN As Global.ZalsaNex.UCErroresLogicaNegocio
+
+    '''<summary>
+    '''lblDatosAccion control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents lblDatosAccion As Global.System.Web.UI.WebControls.Label
+
+    '''<summary>
+    '''lblMotivosEstado control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents lblMotivosEstado As Global.System.Web.UI.WebControls.Label
+
+    '''<summary>
+    '''lblNoMotivo control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents lblNoMotivo As Global.System.Web.UI.WebControls.Label
+
+    '''<summary>
+    '''gvListaMotivos control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents gvListaMotivos As Global.System.Web.UI.WebControls.GridView
+
+    '''<summary>
+    '''btnAgregar control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents btnAgregar As Global.System.Web.UI.WebControls.Button
+
+    '''<summary>
+    '''btnVolver control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents btnVolver As Global.System.Web.UI.WebControls.Button
+End Class

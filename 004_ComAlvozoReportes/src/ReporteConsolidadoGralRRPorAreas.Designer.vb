@@ -1,0 +1,500 @@
+Partial Class ReporteConsolidadoGralRRPorAreas
+    Inherits Telerik.Reporting.Report
+
+    'NOTE: The following procedure is required by the telerik Reporting Designer
+    'It can be modified using the telerik Reporting Designer.  
+    'Do not modify it using the code editor.
+    Private Sub InitializeComponent()
+        Dim ChartMargins5 As Telerik.Reporting.Charting.Styles.ChartMargins
+        Dim ChartMargins7 As Telerik.Reporting.Charting.Styles.ChartMargins
+        Dim ChartMarginsTitle9 As Telerik.Reporting.Charting.Styles.ChartMarginsTitle
+        Dim ChartMarginsTitle10 As Telerik.Reporting.Charting.Styles.ChartMarginsTitle
+        Dim Corners4 As Telerik.Reporting.Charting.Styles.Corners
+        Dim Corners5 As Telerik.Reporting.Charting.Styles.Corners
+        Dim ChartPaddings1 As New Telerik.Reporting.Charting.Styles.ChartPaddings()
+        Dim ChartPaddings2 As Telerik.Reporting.Charting.Styles.ChartPaddings
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(ReporteConsolidadoGralRRPorAreas))
+        Dim ReportParameter3 As New Telerik.Reporting.ReportParameter()
+        Dim ReportParameter4 As New Telerik.Reporting.ReportParameter()
+        Me.DetailSection1 = New Telerik.Reporting.DetailSection()
+        Me.TextBox15 = New Telerik.Reporting.TextBox()
+        Me.TextBox14 = New Telerik.Reporting.TextBox()
+        Me.TextBox13 = New Telerik.Reporting.TextBox()
+        Me.TextBox12 = New Telerik.Reporting.TextBox()
+        Me.TextBox11 = New Telerik.Reporting.TextBox()
+        Me.TextBox20 = New Telerik.Reporting.TextBox()
+        Me.TextBox21 = New Telerik.Reporting.TextBox()
+        Me.PageFooterSection1 = New Telerik.Reporting.PageFooterSection()
+        Me.pageInfoTextBox = New Telerik.Reporting.TextBox()
+        Me.TextBox22 = New Telerik.Reporting.TextBox()
+        Me.ReportHeaderSection1 = New Telerik.Reporting.ReportHeaderSection()
+        Me.TextBox9 = New Telerik.Reporting.TextBox()
+        Me.TextBox8 = New Telerik.Reporting.TextBox()
+        Me.TextBox7 = New Telerik.Reporting.TextBox()
+        Me.TextBox6 = New Telerik.Reporting.TextBox()
+        Me.Shape2 = New Telerik.Reporting.Shape()
+        Me.Shape3 = New Telerik.Reporting.Shape()
+        Me.txtTitulo = New Telerik.Reporting.TextBox()
+        Me.TextBox3 = New Telerik.Reporting.TextBox()
+        Me.TextBox2 = New Telerik.Reporting.TextBox()
+        Me.Shape1 = New Telerik.Reporting.Shape()
+        Me.TextBox1 = New Telerik.Reporting.TextBox()
+        Me.txtZalsanex = New Telerik.Reporting.TextBox()
+        Me.TextBox18 = New Telerik.Reporting.TextBox()
+        Me.TextBox10 = New Telerik.Reporting.TextBox()
+        Me.TextBox19 = New Telerik.Reporting.TextBox()
+        Me.ReportFooterSection1 = New Telerik.Reporting.ReportFooterSection()
+        Me.Chart1 = New Telerik.Reporting.Chart()
+        Me.TextBox5 = New Telerik.Reporting.TextBox()
+        Me.TextBox4 = New Telerik.Reporting.TextBox()
+        Me.TextBox16 = New Telerik.Reporting.TextBox()
+        Me.TextBox17 = New Telerik.Reporting.TextBox()
+        Me.Chart2 = New Telerik.Reporting.Chart()
+        CType(Me, System.ComponentModel.ISupportInitialize).BeginInit()
+        '
+        'DetailSection1
+        '
+        Me.DetailSection1.Height = New Telerik.Reporting.Drawing.Unit(0.62999999523162842R, Telerik.Reporting.Drawing.UnitType.Cm)
+        Me.DetailSection1.Items.AddRange(New Telerik.Reporting.ReportItemBase() {Me.TextBox15, Me.TextBox14, Me.TextBox13, Me.TextBox12, Me.TextBox11, Me.TextBox20, Me.TextBox21})
+        Me.DetailSection1.Name = "DetailSection1"
+        '
+        'TextBox15
+        '
+        Me.TextBox15.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(12.400199890136719R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.029899153858423233R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox15.Name = "TextBox15"
+        Me.TextBox15.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(1.5645529031753539R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.60000061988830566R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox15.Value = "=Fields.porcentajeRR"
+        '
+        'TextBox14
+        '
+        Me.TextBox14.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(8.6002006530761719R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox14.Name = "TextBox14"
+        Me.TextBox14.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(1.5645519495010376R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.59999984502792358R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox14.Value = "=Fields.porcentajePE"
+        '
+        'TextBox13
+        '
+        Me.TextBox13.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(7.0002007484436035R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.02989996038377285R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox13.Name = "TextBox13"
+        Me.TextBox13.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(1.5997997522354126R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.59999984502792358R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox13.Value = "=Fields.TotalAmenazas"
+        '
+        'TextBox12
+        '
+        Me.TextBox12.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.7936508059501648R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox12.Name = "TextBox12"
+        Me.TextBox12.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(6.2063493728637695R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.59999984502792358R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox12.Value = "=Fields.nombreArea"
+        '
+        'TextBox11
+        '
+        Me.TextBox11.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.099999971687793732R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox11.Name = "TextBox11"
+        Me.TextBox11.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(0.652810275554657R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.59999984502792358R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox11.Value = "=Fields.idArea"
+        '
+        'TextBox20
+        '
+        Me.TextBox20.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(10.164953231811523R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox20.Name = "TextBox20"
+        Me.TextBox20.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(2.2350466251373291R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.60000002384185791R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox20.Value = "=Fields.proteccionExistente"
+        '
+        'TextBox21
+        '
+        Me.TextBox21.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(13.96495246887207R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox21.Name = "TextBox21"
+        Me.TextBox21.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(2.3778059482574463R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.60000002384185791R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox21.Value = "=Fields.riesgoResidual"
+        '
+        'PageFooterSection1
+        '
+        Me.PageFooterSection1.Height = New Telerik.Reporting.Drawing.Unit(0.69999998807907104R, Telerik.Reporting.Drawing.UnitType.Cm)
+        Me.PageFooterSection1.Items.AddRange(New Telerik.Reporting.ReportItemBase() {Me.pageInfoTextBox, Me.TextBox22})
+        Me.PageFooterSection1.Name = "PageFooterSection1"
+        Me.PageFooterSection1.Style.BorderStyle.Top = Telerik.Reporting.Drawing.BorderType.Solid
+        '
+        'pageInfoTextBox
+        '
+        Me.pageInfoTextBox.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(12.0R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.052910052239894867R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.pageInfoTextBox.Name = "pageInfoTextBox"
+        Me.pageInfoTextBox.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(4.4216928482055664R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.59990054368972778R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.pageInfoTextBox.Style.TextAlign = Telerik.Reporting.Drawing.HorizontalAlign.Right
+        Me.pageInfoTextBox.StyleName = "PageInfo"
+        Me.pageInfoTextBox.Value = "=Pagina() + PageNumber"
+        '
+        'TextBox22
+        '
+        Me.TextBox22.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.23809523880481719R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.11392260342836379R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox22.Name = "TextBox22"
+        Me.TextBox22.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(11.499798774719238R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.53888863325119019R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox22.Value = "=Licencia(Parameters.IdEmpresa)"
+        '
+        'ReportHeaderSection1
+        '
+        Me.ReportHeaderSection1.Height = New Telerik.Reporting.Drawing.Unit(4.1799998283386230R, Telerik.Reporting.Drawing.UnitType.Cm)
+        Me.ReportHeaderSection1.Items.AddRange(New Telerik.Reporting.ReportItemBase() {Me.TextBox9, Me.TextBox8, Me.TextBox7, Me.TextBox6, Me.Shape2, Me.Shape3, Me.txtTitulo, Me.TextBox3, Me.TextBox2, Me.Shape1, Me.TextBox1, Me.txtZalsanex, Me.TextBox18, Me.TextBox10, Me.TextBox19})
+        Me.ReportHeaderSection1.Name = "ReportHeaderSection1"
+        '
+        'TextBox9
+        '
+        Me.TextBox9.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(8.6002006530761719R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(3.1746032238006592R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox9.Name = "TextBox9"
+        Me.TextBox9.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(1.5645526647567749R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.59999984502792358R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox9.Value = "=PorcentajePE()"
+        '
+        'TextBox8
+        '
+        Me.TextBox8.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(7.0002007484436035R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(3.1746032238006592R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox8.Name = "TextBox8"
+        Me.TextBox8.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(1.5997997522354126R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.59999984502792358R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox8.Value = "=TotalAmenazas()"
+        '
+        'TextBox7
+        '
+        Me.TextBox7.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.7936508059501648R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(3.1746032238006592R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox7.Name = "TextBox7"
+        Me.TextBox7.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(6.2063493728637695R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.59999984502792358R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox7.Value = "=Area()"
+        '
+        'TextBox6
+        '
+        Me.TextBox6.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.079365082085132599R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(3.1746032238006592R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox6.Name = "TextBox6"
+        Me.TextBox6.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(0.67344516515731812R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.59999984502792358R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox6.Value = "=Id()"
+        '
+        'Shape2
+        '
+        Me.Shape2.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.079365082085132599R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(3.9417989253997803R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.Shape2.Name = "Shape2"
+        Me.Shape2.ShapeType = New Telerik.Reporting.Drawing.Shapes.LineShape(Telerik.Reporting.Drawing.Shapes.LineDirection.EW)
+        Me.Shape2.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(16.296297073364258R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.13227534294128418R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.Shape2.Style.LineWidth = New Telerik.Reporting.Drawing.Unit(2.0R, Telerik.Reporting.Drawing.UnitType.Point)
+        '
+        'Shape3
+        '
+        Me.Shape3.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.079365082085132599R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(2.9894180297851562R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.Shape3.Name = "Shape3"
+        Me.Shape3.ShapeType = New Telerik.Reporting.Drawing.Shapes.LineShape(Telerik.Reporting.Drawing.Shapes.LineDirection.EW)
+        Me.Shape3.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(16.296297073364258R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.13227534294128418R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.Shape3.Style.LineWidth = New Telerik.Reporting.Drawing.Unit(2.0R, Telerik.Reporting.Drawing.UnitType.Point)
+        '
+        'txtTitulo
+        '
+        Me.txtTitulo.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.23809523880481719R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(2.4338624477386475R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtTitulo.Name = "txtTitulo"
+        Me.txtTitulo.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(16.10466194152832R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.53888863325119019R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtTitulo.Style.Color = System.Drawing.Color.DarkCyan
+        Me.txtTitulo.Style.Font.Size = New Telerik.Reporting.Drawing.Unit(12.0R, Telerik.Reporting.Drawing.UnitType.Point)
+        Me.txtTitulo.Style.TextAlign = Telerik.Reporting.Drawing.HorizontalAlign.Center
+        Me.txtTitulo.Value = "=ReporteConsolidadoGeneralRiesgoResidualAreas(Parameters.IdTipoMacroproceso)"
+        '
+        'TextBox3
+        '
+        Me.TextBox3.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(2.275132417678833R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(1.5873016119003296R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox3.Name = "TextBox3"
+        Me.TextBox3.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(12.728571891784668R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.53888863325119019R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox3.Value = "=NombreEmpresaActual(Parameters.IdEmpresa)"
+        '
+        'TextBox2
+        '
+        Me.TextBox2.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.079365082085132599R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(1.5873016119003296R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox2.Name = "TextBox2"
+        Me.TextBox2.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(1.6469899415969849R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.53888863325119019R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox2.Value = "=NombreEmpresa() + "":"""
+        '
+        'Shape1
+        '
+        Me.Shape1.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.079365082085132599R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.079365082085132599R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.Shape1.Name = "Shape1"
+        Me.Shape1.ShapeType = New Telerik.Reporting.Drawing.Shapes.LineShape(Telerik.Reporting.Drawing.Shapes.LineDirection.EW)
+        Me.Shape1.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(16.296297073364258R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.13227513432502747R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.Shape1.Style.LineWidth = New Telerik.Reporting.Drawing.Unit(2.0R, Telerik.Reporting.Drawing.UnitType.Point)
+        '
+        'TextBox1
+        '
+        Me.TextBox1.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.079365082085132599R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.97883599996566772R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox1.Name = "TextBox1"
+        Me.TextBox1.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(3.8735446929931641R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.53888875246047974R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox1.Style.Font.Bold = False
+        Me.TextBox1.StyleName = "PageInfo"
+        Me.TextBox1.Value = "=NOW().toString(""dd/MM/yyyy"")"
+        '
+        'txtZalsanex
+        '
+        Me.txtZalsanex.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.079365082085132599R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.26455026865005493R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtZalsanex.Name = "txtZalsanex"
+        Me.txtZalsanex.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(3.8735446929931641R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.53888899087905884R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtZalsanex.Style.Color = System.Drawing.Color.Blue
+        Me.txtZalsanex.Style.Font.Bold = True
+        Me.txtZalsanex.Style.Font.Size = New Telerik.Reporting.Drawing.Unit(12.0R, Telerik.Reporting.Drawing.UnitType.Point)
+        Me.txtZalsanex.Value = "ControlRisk"
+        '
+        'TextBox18
+        '
+        Me.TextBox18.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(10.164953231811523R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(3.1746032238006592R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox18.Name = "TextBox18"
+        Me.TextBox18.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(2.2350466251373291R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.60000002384185791R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox18.Value = "=PE()"
+        '
+        'TextBox10
+        '
+        Me.TextBox10.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(13.96495246887207R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(3.1746032238006592R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox10.Name = "TextBox10"
+        Me.TextBox10.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(2.3778059482574463R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.60000002384185791R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox10.Value = "=RR()"
+        '
+        'TextBox19
+        '
+        Me.TextBox19.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(12.400199890136719R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(3.1746032238006592R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox19.Name = "TextBox19"
+        Me.TextBox19.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(1.5645526647567749R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.59999984502792358R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox19.Value = "=PorcentajeRR()"
+        '
+        'ReportFooterSection1
+        '
+        Me.ReportFooterSection1.Height = New Telerik.Reporting.Drawing.Unit(12.663545608520508R, Telerik.Reporting.Drawing.UnitType.Cm)
+        Me.ReportFooterSection1.Items.AddRange(New Telerik.Reporting.ReportItemBase() {Me.Chart1, Me.TextBox5, Me.TextBox4, Me.TextBox16, Me.TextBox17, Me.Chart2})
+        Me.ReportFooterSection1.Name = "ReportFooterSection1"
+        '
+        'Chart1
+        '
+        '
+        'Chart1.Appearance.Dimensions.Paddings
+        '
+        ChartPaddings1.Bottom = CType(resources.GetObject("ChartPaddings1.Bottom"), Telerik.Reporting.Charting.Styles.Unit)
+        Me.Chart1.Appearance.Dimensions.Paddings = ChartPaddings1
+        Me.Chart1.BitmapResolution = 96.0!
+        '
+        'Chart1.ChartTitle
+        '
+        '
+        'Chart1.ChartTitle.Appearance.Dimensions.Margins
+        '
+        ChartMarginsTitle10 = New Telerik.Reporting.Charting.Styles.ChartMarginsTitle()
+        ChartMarginsTitle10.Bottom = CType(resources.GetObject("ChartMarginsTitle1.Bottom"), Telerik.Reporting.Charting.Styles.Unit)
+        ChartMarginsTitle10.Left = CType(resources.GetObject("ChartMarginsTitle1.Left"), Telerik.Reporting.Charting.Styles.Unit)
+        ChartMarginsTitle10.Right = CType(resources.GetObject("ChartMarginsTitle1.Right"), Telerik.Reporting.Charting.Styles.Unit)
+        ChartMarginsTitle10.Top = CType(resources.GetObject("ChartMarginsTitle1.Top"), Telerik.Reporting.Charting.Styles.Unit)
+        Me.Chart1.ChartTitle.Appearance.Dimensions.Margins = ChartMarginsTitle10
+        Me.Chart1.ChartTitle.Appearance.Position.AlignedPosition = Telerik.Reporting.Charting.Styles.AlignedPositions.Top
+        Me.Chart1.ChartTitle.Appearance.Visible = False
+        Me.Chart1.ChartTitle.TextBlock.Appearance.TextProperties.Color = System.Drawing.Color.Black
+        Me.Chart1.ChartTitle.TextBlock.Appearance.TextProperties.Font = New System.Drawing.Font("Verdana", 12.0!)
+        Me.Chart1.ChartTitle.Visible = False
+        Me.Chart1.ImageFormat = System.Drawing.Imaging.ImageFormat.Emf
+        Me.Chart1.IntelligentLabelsEnabled = True
+        Me.Chart1.Legend.Appearance.Border.Color = System.Drawing.Color.Black
+        Me.Chart1.Legend.Appearance.ItemTextAppearance.TextProperties.Font = New System.Drawing.Font("Verdana", 9.0!)
+        Me.Chart1.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.7936508059501648R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.58201056718826294R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.Chart1.Name = "Chart1"
+        Me.Chart1.PlotArea.Appearance.Border.Color = System.Drawing.Color.DarkGray
+        Corners4 = New Telerik.Reporting.Charting.Styles.Corners()
+        Corners4.BottomLeft = Telerik.Reporting.Charting.Styles.CornerType.Regular
+        Corners4.BottomRight = Telerik.Reporting.Charting.Styles.CornerType.Regular
+        Corners4.RoundSize = 6
+        Corners4.TopLeft = Telerik.Reporting.Charting.Styles.CornerType.Regular
+        Corners4.TopRight = Telerik.Reporting.Charting.Styles.CornerType.Regular
+        Me.Chart1.PlotArea.Appearance.Corners = Corners4
+        '
+        'Chart1.PlotArea.Appearance.Dimensions.Margins
+        '
+        ChartMargins5 = New Telerik.Reporting.Charting.Styles.ChartMargins()
+        ChartMargins5.Bottom = CType(resources.GetObject("ChartMargins1.Bottom"), Telerik.Reporting.Charting.Styles.Unit)
+        ChartMargins5.Left = CType(resources.GetObject("ChartMargins1.Left"), Telerik.Reporting.Charting.Styles.Unit)
+        ChartMargins5.Right = CType(resources.GetObject("ChartMargins1.Right"), Telerik.Reporting.Charting.Styles.Unit)
+        ChartMargins5.Top = CType(resources.GetObject("ChartMargins1.Top"), Telerik.Reporting.Charting.Styles.Unit)
+        Me.Chart1.PlotArea.Appearance.Dimensions.Margins = ChartMargins5
+        Me.Chart1.PlotArea.Appearance.FillStyle.FillType = Telerik.Reporting.Charting.Styles.FillType.Solid
+        Me.Chart1.PlotArea.Appearance.FillStyle.MainColor = System.Drawing.Color.White
+        Me.Chart1.PlotArea.Appearance.Position.Auto = False
+        Me.Chart1.PlotArea.Appearance.Position.X = 47.04!
+        Me.Chart1.PlotArea.Appearance.Position.Y = 9.7!
+        Me.Chart1.PlotArea.EmptySeriesMessage.Appearance.Visible = True
+        Me.Chart1.PlotArea.EmptySeriesMessage.Visible = True
+        Me.Chart1.PlotArea.XAxis.Appearance.MajorGridLines.Color = System.Drawing.Color.DimGray
+        Me.Chart1.PlotArea.XAxis.Appearance.MajorGridLines.Width = 0.0!
+        Me.Chart1.PlotArea.XAxis.AxisLabel.TextBlock.Appearance.TextProperties.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Bold)
+        Me.Chart1.PlotArea.YAxis.Appearance.MajorGridLines.Color = System.Drawing.Color.Black
+        Me.Chart1.PlotArea.YAxis.Appearance.MinorGridLines.Width = 0.0!
+        Me.Chart1.PlotArea.YAxis.Appearance.MinorTick.Width = 0.0!
+        Me.Chart1.PlotArea.YAxis.AxisLabel.TextBlock.Appearance.TextProperties.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Bold)
+        Me.Chart1.PlotArea.YAxis2.AxisLabel.TextBlock.Appearance.TextProperties.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Bold)
+        Me.Chart1.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(15.5755615234375R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(5.1447439193725586R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.Chart1.Style.BackgroundColor = System.Drawing.Color.White
+        '
+        'TextBox5
+        '
+        Me.TextBox5.Angle = 270.0R
+        Me.TextBox5.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.10582010447978973R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.58201056718826294R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox5.Name = "TextBox5"
+        Me.TextBox5.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(0.64699000120162964R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(5.1447439193725586R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox5.Style.Color = System.Drawing.Color.DarkSlateGray
+        Me.TextBox5.Style.Font.Bold = False
+        Me.TextBox5.Style.Font.Italic = False
+        Me.TextBox5.Style.Font.Size = New Telerik.Reporting.Drawing.Unit(12.0R, Telerik.Reporting.Drawing.UnitType.Point)
+        Me.TextBox5.Style.TextAlign = Telerik.Reporting.Drawing.HorizontalAlign.Center
+        Me.TextBox5.Style.VerticalAlign = Telerik.Reporting.Drawing.VerticalAlign.Middle
+        Me.TextBox5.Value = "=PE()"
+        '
+        'TextBox4
+        '
+        Me.TextBox4.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.7936508059501648R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(5.7671957015991211R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox4.Name = "TextBox4"
+        Me.TextBox4.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(15.5755615234375R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.48548400402069092R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox4.Style.Color = System.Drawing.Color.DarkSlateGray
+        Me.TextBox4.Style.Font.Italic = True
+        Me.TextBox4.Style.Font.Size = New Telerik.Reporting.Drawing.Unit(12.0R, Telerik.Reporting.Drawing.UnitType.Point)
+        Me.TextBox4.Style.TextAlign = Telerik.Reporting.Drawing.HorizontalAlign.Center
+        Me.TextBox4.Style.VerticalAlign = Telerik.Reporting.Drawing.VerticalAlign.Middle
+        Me.TextBox4.Value = "=Areas()"
+        '
+        'TextBox16
+        '
+        Me.TextBox16.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.76719576120376587R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(11.560846328735352R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox16.Name = "TextBox16"
+        Me.TextBox16.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(15.5755615234375R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.48548400402069092R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox16.Style.Color = System.Drawing.Color.DarkSlateGray
+        Me.TextBox16.Style.Font.Italic = True
+        Me.TextBox16.Style.Font.Size = New Telerik.Reporting.Drawing.Unit(12.0R, Telerik.Reporting.Drawing.UnitType.Point)
+        Me.TextBox16.Style.TextAlign = Telerik.Reporting.Drawing.HorizontalAlign.Center
+        Me.TextBox16.Style.VerticalAlign = Telerik.Reporting.Drawing.VerticalAlign.Middle
+        Me.TextBox16.Value = "=Areas()"
+        '
+        'TextBox17
+        '
+        Me.TextBox17.Angle = 270.0R
+        Me.TextBox17.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.10582010447978973R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(6.3492064476013184R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox17.Name = "TextBox17"
+        Me.TextBox17.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(0.64699000120162964R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(5.1447439193725586R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox17.Style.Color = System.Drawing.Color.DarkSlateGray
+        Me.TextBox17.Style.Font.Bold = False
+        Me.TextBox17.Style.Font.Italic = False
+        Me.TextBox17.Style.Font.Size = New Telerik.Reporting.Drawing.Unit(12.0R, Telerik.Reporting.Drawing.UnitType.Point)
+        Me.TextBox17.Style.TextAlign = Telerik.Reporting.Drawing.HorizontalAlign.Center
+        Me.TextBox17.Style.VerticalAlign = Telerik.Reporting.Drawing.VerticalAlign.Middle
+        Me.TextBox17.Value = "=TotalAmenazas()"
+        '
+        'Chart2
+        '
+        '
+        'Chart2.Appearance.Dimensions.Paddings
+        '
+        ChartPaddings2 = New Telerik.Reporting.Charting.Styles.ChartPaddings()
+        ChartPaddings2.Bottom = CType(resources.GetObject("ChartPaddings2.Bottom"), Telerik.Reporting.Charting.Styles.Unit)
+        Me.Chart2.Appearance.Dimensions.Paddings = ChartPaddings2
+        Me.Chart2.BitmapResolution = 96.0!
+        '
+        'Chart2.ChartTitle
+        '
+        '
+        'Chart2.ChartTitle.Appearance.Dimensions.Margins
+        '
+        ChartMarginsTitle9 = New Telerik.Reporting.Charting.Styles.ChartMarginsTitle()
+        ChartMarginsTitle9.Bottom = CType(resources.GetObject("ChartMarginsTitle2.Bottom"), Telerik.Reporting.Charting.Styles.Unit)
+        ChartMarginsTitle9.Left = CType(resources.GetObject("ChartMarginsTitle2.Left"), Telerik.Reporting.Charting.Styles.Unit)
+        ChartMarginsTitle9.Right = CType(resources.GetObject("ChartMarginsTitle2.Right"), Telerik.Reporting.Charting.Styles.Unit)
+        ChartMarginsTitle9.Top = CType(resources.GetObject("ChartMarginsTitle2.Top"), Telerik.Reporting.Charting.Styles.Unit)
+        Me.Chart2.ChartTitle.Appearance.Dimensions.Margins = ChartMarginsTitle9
+        Me.Chart2.ChartTitle.Appearance.Position.AlignedPosition = Telerik.Reporting.Charting.Styles.AlignedPositions.Top
+        Me.Chart2.ChartTitle.Appearance.Visible = False
+        Me.Chart2.ChartTitle.TextBlock.Appearance.TextProperties.Color = System.Drawing.Color.Black
+        Me.Chart2.ChartTitle.TextBlock.Appearance.TextProperties.Font = New System.Drawing.Font("Verdana", 12.0!)
+        Me.Chart2.ChartTitle.Visible = False
+        Me.Chart2.ImageFormat = System.Drawing.Imaging.ImageFormat.Emf
+        Me.Chart2.IntelligentLabelsEnabled = True
+        Me.Chart2.Legend.Appearance.Border.Color = System.Drawing.Color.Black
+        Me.Chart2.Legend.Appearance.ItemTextAppearance.TextProperties.Font = New System.Drawing.Font("Verdana", 9.0!)
+        Me.Chart2.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.76719576120376587R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(6.3492064476013184R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.Chart2.Name = "Chart2"
+        Me.Chart2.PlotArea.Appearance.Border.Color = System.Drawing.Color.DarkGray
+        Corners5 = New Telerik.Reporting.Charting.Styles.Corners()
+        Corners5.BottomLeft = Telerik.Reporting.Charting.Styles.CornerType.Regular
+        Corners5.BottomRight = Telerik.Reporting.Charting.Styles.CornerType.Regular
+        Corners5.RoundSize = 6
+        Corners5.TopLeft = Telerik.Reporting.Charting.Styles.CornerType.Regular
+        Corners5.TopRight = Telerik.Reporting.Charting.Styles.CornerType.Regular
+        Me.Chart2.PlotArea.Appearance.Corners = Corners5
+        '
+        'Chart2.PlotArea.Appearance.Dimensions.Margins
+        '
+        ChartMargins7 = New Telerik.Reporting.Charting.Styles.ChartMargins()
+        ChartMargins7.Bottom = CType(resources.GetObject("ChartMargins2.Bottom"), Telerik.Reporting.Charting.Styles.Unit)
+        ChartMargins7.Left = CType(resources.GetObject("ChartMargins2.Left"), Telerik.Reporting.Charting.Styles.Unit)
+        ChartMargins7.Right = CType(resources.GetObject("ChartMargins2.Right"), Telerik.Reporting.Charting.Styles.Unit)
+        ChartMargins7.Top = CType(resources.GetObject("ChartMargins2.Top"), Telerik.Reporting.Charting.Styles.Unit)
+        Me.Chart2.PlotArea.Appearance.Dimensions.Margins = ChartMargins7
+        Me.Chart2.PlotArea.Appearance.FillStyle.FillType = Telerik.Reporting.Charting.Styles.FillType.Solid
+        Me.Chart2.PlotArea.Appearance.FillStyle.MainColor = System.Drawing.Color.White
+        Me.Chart2.PlotArea.Appearance.Position.Auto = False
+        Me.Chart2.PlotArea.Appearance.Position.X = 47.04!
+        Me.Chart2.PlotArea.Appearance.Position.Y = 9.7!
+        Me.Chart2.PlotArea.EmptySeriesMessage.Appearance.Visible = True
+        Me.Chart2.PlotArea.EmptySeriesMessage.Visible = True
+        Me.Chart2.PlotArea.XAxis.Appearance.MajorGridLines.Color = System.Drawing.Color.DimGray
+        Me.Chart2.PlotArea.XAxis.Appearance.MajorGridLines.Width = 0.0!
+        Me.Chart2.PlotArea.XAxis.AxisLabel.TextBlock.Appearance.TextProperties.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Bold)
+        Me.Chart2.PlotArea.YAxis.Appearance.MajorGridLines.Color = System.Drawing.Color.Black
+        Me.Chart2.PlotArea.YAxis.Appearance.MinorGridLines.Width = 0.0!
+        Me.Chart2.PlotArea.YAxis.Appearance.MinorTick.Width = 0.0!
+        Me.Chart2.PlotArea.YAxis.AxisLabel.TextBlock.Appearance.TextProperties.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Bold)
+        Me.Chart2.PlotArea.YAxis2.AxisLabel.TextBlock.Appearance.TextProperties.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Bold)
+        Me.Chart2.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(15.5755615234375R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(5.1447439193725586R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.Chart2.Style.BackgroundColor = System.Drawing.Color.White
+        '
+        'ReporteConsolidadoGralRRPorAreas
+        '
+        Me.Items.AddRange(New Telerik.Reporting.ReportItemBase() {Me.DetailSection1, Me.PageFooterSection1, Me.ReportHeaderSection1, Me.ReportFooterSection1})
+        Me.PageSettings.Landscape = False
+        Me.PageSettings.Margins.Bottom = New Telerik.Reporting.Drawing.Unit(2.5396826267242432R, Telerik.Reporting.Drawing.UnitType.Cm)
+        Me.PageSettings.Margins.Left = New Telerik.Reporting.Drawing.Unit(2.5396826267242432R, Telerik.Reporting.Drawing.UnitType.Cm)
+        Me.PageSettings.Margins.Right = New Telerik.Reporting.Drawing.Unit(2.5396826267242432R, Telerik.Reporting.Drawing.UnitType.Cm)
+        Me.PageSettings.Margins.Top = New Telerik.Reporting.Drawing.Unit(2.5396826267242432R, Telerik.Reporting.Drawing.UnitType.Cm)
+        Me.PageSettings.PaperKind = System.Drawing.Printing.PaperKind.Letter
+        ReportParameter3.Name = "IdEmpresa"
+        ReportParameter3.Type = Telerik.Reporting.ReportParameterType.[Integer]
+        ReportParameter4.Name = "IdTipoMacroproceso"
+        ReportParameter4.Type = Telerik.Reporting.ReportParameterType.[Integer]
+        Me.ReportParameters.Add(ReportParameter3)
+        Me.ReportParameters.Add(ReportParameter4)
+        Me.Style.BackgroundColor = System.Drawing.Color.White
+        Me.Width = New Telerik.Reporting.Drawing.Unit(16.507936477661133R, Telerik.Reporting.Drawing.UnitType.Cm)
+        CType(Me, System.ComponentModel.ISupportInitialize).EndInit()
+
+    End Sub
+    Friend WithEvents DetailSection1 As Telerik.Reporting.DetailSection
+    Friend WithEvents PageFooterSection1 As Telerik.Reporting.PageFooterSection
+    Friend WithEvents pageInfoTextBox As Telerik.Reporting.TextBox
+    Friend WithEvents ReportHeaderSection1 As Telerik.Reporting.ReportHeaderSection
+    Friend WithEvents ReportFooterSection1 As Telerik.Reporting.ReportFooterSection
+    Friend WithEvents TextBox9 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox8 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox7 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox6 As Telerik.Reporting.TextBox
+    Friend WithEvents Shape2 As Telerik.Reporting.Shape
+    Friend WithEvents Shape3 As Telerik.Reporting.Shape
+    Friend WithEvents txtTitulo As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox3 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox2 As Telerik.Reporting.TextBox
+    Friend WithEvents Shape1 As Telerik.Reporting.Shape
+    Friend WithEvents TextBox1 As Telerik.Reporting.TextBox
+    Friend WithEvents txtZalsanex As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox15 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox14 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox13 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox12 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox11 As Telerik.Reporting.TextBox
+    Friend WithEvents Chart1 As Telerik.Reporting.Chart
+    Friend WithEvents TextBox5 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox4 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox16 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox17 As Telerik.Reporting.TextBox
+    Friend WithEvents Chart2 As Telerik.Reporting.Chart
+    Friend WithEvents TextBox18 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox10 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox19 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox20 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox21 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox22 As Telerik.Reporting.TextBox
+End Class

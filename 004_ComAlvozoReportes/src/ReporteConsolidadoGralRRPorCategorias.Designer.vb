@@ -1,0 +1,465 @@
+Partial Class ReporteConsolidadoGralRRPorCategorias
+    Inherits Telerik.Reporting.Report
+
+    Private Sub InitializeComponent()
+        Dim ChartPaddings1 As Telerik.Reporting.Charting.Styles.ChartPaddings = New Telerik.Reporting.Charting.Styles.ChartPaddings()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(ReporteConsolidadoGralRRPorCategorias))
+        Dim ChartMarginsTitle1 As Telerik.Reporting.Charting.Styles.ChartMarginsTitle = New Telerik.Reporting.Charting.Styles.ChartMarginsTitle()
+        Dim Corners1 As Telerik.Reporting.Charting.Styles.Corners = New Telerik.Reporting.Charting.Styles.Corners()
+        Dim ChartMargins1 As Telerik.Reporting.Charting.Styles.ChartMargins = New Telerik.Reporting.Charting.Styles.ChartMargins()
+        Dim ChartPaddings2 As Telerik.Reporting.Charting.Styles.ChartPaddings = New Telerik.Reporting.Charting.Styles.ChartPaddings()
+        Dim ChartMarginsTitle2 As Telerik.Reporting.Charting.Styles.ChartMarginsTitle = New Telerik.Reporting.Charting.Styles.ChartMarginsTitle()
+        Dim Corners2 As Telerik.Reporting.Charting.Styles.Corners = New Telerik.Reporting.Charting.Styles.Corners()
+        Dim ChartMargins2 As Telerik.Reporting.Charting.Styles.ChartMargins = New Telerik.Reporting.Charting.Styles.ChartMargins()
+        Dim ReportParameter1 As Telerik.Reporting.ReportParameter = New Telerik.Reporting.ReportParameter()
+        Dim ReportParameter2 As Telerik.Reporting.ReportParameter = New Telerik.Reporting.ReportParameter()
+        Me.DetailSection1 = New Telerik.Reporting.DetailSection()
+        Me.TextBox11 = New Telerik.Reporting.TextBox()
+        Me.TextBox12 = New Telerik.Reporting.TextBox()
+        Me.TextBox21 = New Telerik.Reporting.TextBox()
+        Me.TextBox20 = New Telerik.Reporting.TextBox()
+        Me.TextBox13 = New Telerik.Reporting.TextBox()
+        Me.TextBox14 = New Telerik.Reporting.TextBox()
+        Me.TextBox15 = New Telerik.Reporting.TextBox()
+        Me.PageFooterSection1 = New Telerik.Reporting.PageFooterSection()
+        Me.pageInfoTextBox = New Telerik.Reporting.TextBox()
+        Me.TextBox22 = New Telerik.Reporting.TextBox()
+        Me.ReportHeaderSection1 = New Telerik.Reporting.ReportHeaderSection()
+        Me.txtZalsanex = New Telerik.Reporting.TextBox()
+        Me.TextBox1 = New Telerik.Reporting.TextBox()
+        Me.Shape1 = New Telerik.Reporting.Shape()
+        Me.TextBox2 = New Telerik.Reporting.TextBox()
+        Me.TextBox3 = New Telerik.Reporting.TextBox()
+        Me.txtTitulo = New Telerik.Reporting.TextBox()
+        Me.Shape3 = New Telerik.Reporting.Shape()
+        Me.Shape2 = New Telerik.Reporting.Shape()
+        Me.TextBox6 = New Telerik.Reporting.TextBox()
+        Me.TextBox7 = New Telerik.Reporting.TextBox()
+        Me.TextBox19 = New Telerik.Reporting.TextBox()
+        Me.TextBox10 = New Telerik.Reporting.TextBox()
+        Me.TextBox18 = New Telerik.Reporting.TextBox()
+        Me.TextBox8 = New Telerik.Reporting.TextBox()
+        Me.TextBox9 = New Telerik.Reporting.TextBox()
+        Me.ReportFooterSection1 = New Telerik.Reporting.ReportFooterSection()
+        Me.Chart1 = New Telerik.Reporting.Chart()
+        Me.TextBox5 = New Telerik.Reporting.TextBox()
+        Me.TextBox4 = New Telerik.Reporting.TextBox()
+        Me.TextBox16 = New Telerik.Reporting.TextBox()
+        Me.TextBox17 = New Telerik.Reporting.TextBox()
+        Me.Chart2 = New Telerik.Reporting.Chart()
+        CType(Me, System.ComponentModel.ISupportInitialize).BeginInit()
+        '
+        'DetailSection1
+        '
+        Me.DetailSection1.Height = New Telerik.Reporting.Drawing.Unit(0.6299999952316284R, Telerik.Reporting.Drawing.UnitType.Cm)
+        Me.DetailSection1.Items.AddRange(New Telerik.Reporting.ReportItemBase() {Me.TextBox11, Me.TextBox12, Me.TextBox21, Me.TextBox20, Me.TextBox13, Me.TextBox14, Me.TextBox15})
+        Me.DetailSection1.Name = "DetailSection1"
+        '
+        'TextBox11
+        '
+        Me.TextBox11.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.10582010447978973R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.0R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox11.Name = "TextBox11"
+        Me.TextBox11.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(0.6469901204109192R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5999998450279236R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox11.Value = "=Fields.idCategoriaRiesgo"
+        '
+        'TextBox12
+        '
+        Me.TextBox12.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.7936508059501648R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.02989996038377285R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox12.Name = "TextBox12"
+        Me.TextBox12.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(6.063292503356934R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5999998450279236R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox12.Value = "=Fields.descripcionCategoria"
+        '
+        'TextBox21
+        '
+        Me.TextBox21.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(14.000000953674316R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.0R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox21.Name = "TextBox21"
+        Me.TextBox21.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(2.3778059482574463R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.6000000238418579R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox21.Value = "=Fields.riesgoResidual"
+        '
+        'TextBox20
+        '
+        Me.TextBox20.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(10.111111640930176R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.0R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox20.Name = "TextBox20"
+        Me.TextBox20.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(2.235046625137329R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.6000000238418579R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox20.Value = "=Fields.proteccionExistente"
+        '
+        'TextBox13
+        '
+        Me.TextBox13.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(6.857143402099609R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.0R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox13.Name = "TextBox13"
+        Me.TextBox13.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(1.5997997522354126R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5999998450279236R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox13.Value = "=Fields.TotalAmenazas"
+        '
+        'TextBox14
+        '
+        Me.TextBox14.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(8.47089958190918R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.0R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox14.Name = "TextBox14"
+        Me.TextBox14.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(1.5645519495010376R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5999998450279236R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox14.Value = "=Fields.porcentajePE"
+        '
+        'TextBox15
+        '
+        Me.TextBox15.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(12.412698745727539R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.0R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox15.Name = "TextBox15"
+        Me.TextBox15.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(1.564552903175354R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.6000006198883057R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox15.Value = "=Fields.porcentajeRR"
+        '
+        'PageFooterSection1
+        '
+        Me.PageFooterSection1.Height = New Telerik.Reporting.Drawing.Unit(0.699999988079071R, Telerik.Reporting.Drawing.UnitType.Cm)
+        Me.PageFooterSection1.Items.AddRange(New Telerik.Reporting.ReportItemBase() {Me.pageInfoTextBox, Me.TextBox22})
+        Me.PageFooterSection1.Name = "PageFooterSection1"
+        Me.PageFooterSection1.Style.BorderStyle.Top = Telerik.Reporting.Drawing.BorderType.Solid
+        '
+        'pageInfoTextBox
+        '
+        Me.pageInfoTextBox.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(12.0R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.05291005223989487R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.pageInfoTextBox.Name = "pageInfoTextBox"
+        Me.pageInfoTextBox.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(4.421692848205566R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5999005436897278R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.pageInfoTextBox.Style.TextAlign = Telerik.Reporting.Drawing.HorizontalAlign.Right
+        Me.pageInfoTextBox.StyleName = "PageInfo"
+        Me.pageInfoTextBox.Value = "=Pagina() + PageNumber"
+        '
+        'TextBox22
+        '
+        Me.TextBox22.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.5000014901161194R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.05291005223989487R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox22.Name = "TextBox22"
+        Me.TextBox22.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(11.499798774719238R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5388886332511902R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox22.Value = "=Licencia(Parameters.IdEmpresa)"
+        '
+        'ReportHeaderSection1
+        '
+        Me.ReportHeaderSection1.Height = New Telerik.Reporting.Drawing.Unit(4.179999828338623R, Telerik.Reporting.Drawing.UnitType.Cm)
+        Me.ReportHeaderSection1.Items.AddRange(New Telerik.Reporting.ReportItemBase() {Me.txtZalsanex, Me.TextBox1, Me.Shape1, Me.TextBox2, Me.TextBox3, Me.txtTitulo, Me.Shape3, Me.Shape2, Me.TextBox6, Me.TextBox7, Me.TextBox19, Me.TextBox10, Me.TextBox18, Me.TextBox8, Me.TextBox9})
+        Me.ReportHeaderSection1.Name = "ReportHeaderSection1"
+        '
+        'txtZalsanex
+        '
+        Me.txtZalsanex.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.0793650820851326R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.26455026865005493R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtZalsanex.Name = "txtZalsanex"
+        Me.txtZalsanex.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(3.873544692993164R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5388889908790588R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtZalsanex.Style.Color = System.Drawing.Color.Blue
+        Me.txtZalsanex.Style.Font.Bold = True
+        Me.txtZalsanex.Style.Font.Size = New Telerik.Reporting.Drawing.Unit(12.0R, Telerik.Reporting.Drawing.UnitType.Point)
+        Me.txtZalsanex.Value = "ControlRisk"
+        '
+        'TextBox1
+        '
+        Me.TextBox1.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.0793650820851326R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(1.0052909851074219R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox1.Name = "TextBox1"
+        Me.TextBox1.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(3.873544692993164R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5388887524604797R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox1.Style.Font.Bold = False
+        Me.TextBox1.StyleName = "PageInfo"
+        Me.TextBox1.Value = "=NOW().toString(""dd/MM/yyyy"")"
+        '
+        'Shape1
+        '
+        Me.Shape1.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.0793650820851326R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.10582010447978973R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.Shape1.Name = "Shape1"
+        Me.Shape1.ShapeType = New Telerik.Reporting.Drawing.Shapes.LineShape(Telerik.Reporting.Drawing.Shapes.LineDirection.EW)
+        Me.Shape1.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(16.296297073364258R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.13227513432502747R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.Shape1.Style.LineWidth = New Telerik.Reporting.Drawing.Unit(2.0R, Telerik.Reporting.Drawing.UnitType.Point)
+        '
+        'TextBox2
+        '
+        Me.TextBox2.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.0793650820851326R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(1.5873016119003296R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox2.Name = "TextBox2"
+        Me.TextBox2.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(1.6469899415969849R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5388886332511902R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox2.Value = "=NombreEmpresa() + "":"""
+        '
+        'TextBox3
+        '
+        Me.TextBox3.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(2.275132417678833R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(1.5873016119003296R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox3.Name = "TextBox3"
+        Me.TextBox3.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(12.728571891784668R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5388886332511902R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox3.Value = "=NombreEmpresaActual(Parameters.IdEmpresa)"
+        '
+        'txtTitulo
+        '
+        Me.txtTitulo.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(1.4814815521240234R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(2.4338624477386475R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtTitulo.Name = "txtTitulo"
+        Me.txtTitulo.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(13.547090530395508R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5388886332511902R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtTitulo.Style.Color = System.Drawing.Color.DarkCyan
+        Me.txtTitulo.Style.Font.Size = New Telerik.Reporting.Drawing.Unit(12.0R, Telerik.Reporting.Drawing.UnitType.Point)
+        Me.txtTitulo.Value = "=ReporteConsolidadoGeneralRiesgoResidualCategorias(Parameters.IdTipoMacroproceso)"
+        '
+        'Shape3
+        '
+        Me.Shape3.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.0793650820851326R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(2.9894180297851562R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.Shape3.Name = "Shape3"
+        Me.Shape3.ShapeType = New Telerik.Reporting.Drawing.Shapes.LineShape(Telerik.Reporting.Drawing.Shapes.LineDirection.EW)
+        Me.Shape3.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(16.296297073364258R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.13227534294128418R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.Shape3.Style.LineWidth = New Telerik.Reporting.Drawing.Unit(2.0R, Telerik.Reporting.Drawing.UnitType.Point)
+        '
+        'Shape2
+        '
+        Me.Shape2.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.0793650820851326R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(3.9417989253997803R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.Shape2.Name = "Shape2"
+        Me.Shape2.ShapeType = New Telerik.Reporting.Drawing.Shapes.LineShape(Telerik.Reporting.Drawing.Shapes.LineDirection.EW)
+        Me.Shape2.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(16.296297073364258R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.13227534294128418R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.Shape2.Style.LineWidth = New Telerik.Reporting.Drawing.Unit(2.0R, Telerik.Reporting.Drawing.UnitType.Point)
+        '
+        'TextBox6
+        '
+        Me.TextBox6.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.0793650820851326R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(3.174603223800659R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox6.Name = "TextBox6"
+        Me.TextBox6.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(0.6734451651573181R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5999998450279236R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox6.Value = "=Id()"
+        '
+        'TextBox7
+        '
+        Me.TextBox7.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.7936508059501648R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(3.174603223800659R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox7.Name = "TextBox7"
+        Me.TextBox7.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(6.0786356925964355R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5999998450279236R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox7.Value = "=CategoriaRiesgo()"
+        '
+        'TextBox19
+        '
+        Me.TextBox19.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(12.40158748626709R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(3.1999998092651367R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox19.Name = "TextBox19"
+        Me.TextBox19.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(1.564552664756775R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5999998450279236R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox19.Value = "=PorcentajeRR()"
+        '
+        'TextBox10
+        '
+        Me.TextBox10.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(13.98888874053955R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(3.1999998092651367R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox10.Name = "TextBox10"
+        Me.TextBox10.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(2.3778059482574463R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.6000000238418579R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox10.Value = "=RR()"
+        '
+        'TextBox18
+        '
+        Me.TextBox18.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(10.100000381469727R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(3.1999998092651367R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox18.Name = "TextBox18"
+        Me.TextBox18.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(2.235046625137329R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.6000000238418579R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox18.Value = "=PE()"
+        '
+        'TextBox8
+        '
+        Me.TextBox8.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(6.8724870681762695R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(3.1999998092651367R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox8.Name = "TextBox8"
+        Me.TextBox8.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(1.5997997522354126R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5999998450279236R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox8.Value = "=TotalAmenazas()"
+        '
+        'TextBox9
+        '
+        Me.TextBox9.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(8.51269817352295R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(3.1999998092651367R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox9.Name = "TextBox9"
+        Me.TextBox9.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(1.564552664756775R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5999998450279236R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox9.Value = "=PorcentajePE()"
+        '
+        'ReportFooterSection1
+        '
+        Me.ReportFooterSection1.Height = New Telerik.Reporting.Drawing.Unit(12.65999984741211R, Telerik.Reporting.Drawing.UnitType.Cm)
+        Me.ReportFooterSection1.Items.AddRange(New Telerik.Reporting.ReportItemBase() {Me.Chart1, Me.TextBox5, Me.TextBox4, Me.TextBox16, Me.TextBox17, Me.Chart2})
+        Me.ReportFooterSection1.Name = "ReportFooterSection1"
+        '
+        'Chart1
+        '
+        ChartPaddings1.Bottom = CType(resources.GetObject("ChartPaddings1.Bottom"), Telerik.Reporting.Charting.Styles.Unit)
+        Me.Chart1.Appearance.Dimensions.Paddings = ChartPaddings1
+        Me.Chart1.BitmapResolution = 96.0!
+        ChartMarginsTitle1.Bottom = CType(resources.GetObject("ChartMarginsTitle1.Bottom"), Telerik.Reporting.Charting.Styles.Unit)
+        ChartMarginsTitle1.Left = CType(resources.GetObject("ChartMarginsTitle1.Left"), Telerik.Reporting.Charting.Styles.Unit)
+        ChartMarginsTitle1.Right = CType(resources.GetObject("ChartMarginsTitle1.Right"), Telerik.Reporting.Charting.Styles.Unit)
+        ChartMarginsTitle1.Top = CType(resources.GetObject("ChartMarginsTitle1.Top"), Telerik.Reporting.Charting.Styles.Unit)
+        Me.Chart1.ChartTitle.Appearance.Dimensions.Margins = ChartMarginsTitle1
+        Me.Chart1.ChartTitle.Appearance.Position.AlignedPosition = CType(2, Telerik.Reporting.Charting.Styles.AlignedPositions)
+        Me.Chart1.ChartTitle.Appearance.Visible = False
+        Me.Chart1.ChartTitle.TextBlock.Appearance.TextProperties.Color = System.Drawing.Color.Black
+        Me.Chart1.ChartTitle.TextBlock.Appearance.TextProperties.Font = New System.Drawing.Font("Verdana", 12.0!)
+        Me.Chart1.ChartTitle.Visible = False
+        Me.Chart1.ImageFormat = System.Drawing.Imaging.ImageFormat.Emf
+        Me.Chart1.IntelligentLabelsEnabled = True
+        Me.Chart1.Legend.Appearance.Border.Color = System.Drawing.Color.Black
+        Me.Chart1.Legend.Appearance.ItemTextAppearance.TextProperties.Font = New System.Drawing.Font("Verdana", 9.0!)
+        Me.Chart1.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.7936508059501648R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.05291005223989487R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.Chart1.Name = "Chart1"
+        Me.Chart1.PlotArea.Appearance.Border.Color = System.Drawing.Color.DarkGray
+        Corners1.BottomLeft = Telerik.Reporting.Charting.Styles.CornerType.Square
+        Corners1.BottomRight = Telerik.Reporting.Charting.Styles.CornerType.Square
+        Corners1.RoundSize = 6
+        Corners1.TopLeft = Telerik.Reporting.Charting.Styles.CornerType.Square
+        Corners1.TopRight = Telerik.Reporting.Charting.Styles.CornerType.Square
+        Me.Chart1.PlotArea.Appearance.Corners = Corners1
+        ChartMargins1.Bottom = CType(resources.GetObject("ChartMargins1.Bottom"), Telerik.Reporting.Charting.Styles.Unit)
+        ChartMargins1.Left = CType(resources.GetObject("ChartMargins1.Left"), Telerik.Reporting.Charting.Styles.Unit)
+        ChartMargins1.Right = CType(resources.GetObject("ChartMargins1.Right"), Telerik.Reporting.Charting.Styles.Unit)
+        ChartMargins1.Top = CType(resources.GetObject("ChartMargins1.Top"), Telerik.Reporting.Charting.Styles.Unit)
+        Me.Chart1.PlotArea.Appearance.Dimensions.Margins = ChartMargins1
+        Me.Chart1.PlotArea.Appearance.FillStyle.FillType = Telerik.Reporting.Charting.Styles.FillType.Solid
+        Me.Chart1.PlotArea.Appearance.FillStyle.MainColor = System.Drawing.Color.White
+        Me.Chart1.PlotArea.Appearance.Position.Auto = False
+        Me.Chart1.PlotArea.Appearance.Position.X = 47.04!
+        Me.Chart1.PlotArea.Appearance.Position.Y = 10.75!
+        Me.Chart1.PlotArea.EmptySeriesMessage.Appearance.Visible = True
+        Me.Chart1.PlotArea.EmptySeriesMessage.Visible = True
+        Me.Chart1.PlotArea.XAxis.Appearance.MajorGridLines.Color = System.Drawing.Color.DimGray
+        Me.Chart1.PlotArea.XAxis.Appearance.MajorGridLines.Width = 0.0!
+        Me.Chart1.PlotArea.XAxis.AxisLabel.TextBlock.Appearance.TextProperties.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Bold)
+        Me.Chart1.PlotArea.YAxis.Appearance.MajorGridLines.Color = System.Drawing.Color.Black
+        Me.Chart1.PlotArea.YAxis.Appearance.MinorGridLines.Width = 0.0!
+        Me.Chart1.PlotArea.YAxis.Appearance.MinorTick.Width = 0.0!
+        Me.Chart1.PlotArea.YAxis.AxisLabel.TextBlock.Appearance.TextProperties.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Bold)
+        Me.Chart1.PlotArea.YAxis2.AxisLabel.TextBlock.Appearance.TextProperties.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Bold)
+        Me.Chart1.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(15.5755615234375R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(5.700199127197266R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.Chart1.Style.BackgroundColor = System.Drawing.Color.White
+        '
+        'TextBox5
+        '
+        Me.TextBox5.Angle = 270.0R
+        Me.TextBox5.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.10582010447978973R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.05291005223989487R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox5.Name = "TextBox5"
+        Me.TextBox5.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(0.6469900012016296R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(5.700199127197266R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox5.Style.Color = System.Drawing.Color.DarkSlateGray
+        Me.TextBox5.Style.Font.Bold = False
+        Me.TextBox5.Style.Font.Italic = False
+        Me.TextBox5.Style.Font.Size = New Telerik.Reporting.Drawing.Unit(12.0R, Telerik.Reporting.Drawing.UnitType.Point)
+        Me.TextBox5.Style.TextAlign = Telerik.Reporting.Drawing.HorizontalAlign.Center
+        Me.TextBox5.Style.VerticalAlign = Telerik.Reporting.Drawing.VerticalAlign.Top
+        Me.TextBox5.Value = "=PE()"
+        '
+        'TextBox4
+        '
+        Me.TextBox4.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.7936508059501648R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(5.767195701599121R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox4.Name = "TextBox4"
+        Me.TextBox4.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(15.5755615234375R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.4854840040206909R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox4.Style.Color = System.Drawing.Color.DarkSlateGray
+        Me.TextBox4.Style.Font.Italic = True
+        Me.TextBox4.Style.Font.Size = New Telerik.Reporting.Drawing.Unit(12.0R, Telerik.Reporting.Drawing.UnitType.Point)
+        Me.TextBox4.Style.TextAlign = Telerik.Reporting.Drawing.HorizontalAlign.Center
+        Me.TextBox4.Style.VerticalAlign = Telerik.Reporting.Drawing.VerticalAlign.Top
+        Me.TextBox4.Value = "=Categorias()"
+        '
+        'TextBox16
+        '
+        Me.TextBox16.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.7671957612037659R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(12.116402626037598R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox16.Name = "TextBox16"
+        Me.TextBox16.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(15.5755615234375R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.4854840040206909R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox16.Style.Color = System.Drawing.Color.DarkSlateGray
+        Me.TextBox16.Style.Font.Italic = True
+        Me.TextBox16.Style.Font.Size = New Telerik.Reporting.Drawing.Unit(12.0R, Telerik.Reporting.Drawing.UnitType.Point)
+        Me.TextBox16.Style.TextAlign = Telerik.Reporting.Drawing.HorizontalAlign.Center
+        Me.TextBox16.Style.VerticalAlign = Telerik.Reporting.Drawing.VerticalAlign.Top
+        Me.TextBox16.Value = "=Categorias()"
+        '
+        'TextBox17
+        '
+        Me.TextBox17.Angle = 270.0R
+        Me.TextBox17.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.10582010447978973R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(6.5343918800354R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox17.Name = "TextBox17"
+        Me.TextBox17.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(0.6469900012016296R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(5.506650924682617R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox17.Style.Color = System.Drawing.Color.DarkSlateGray
+        Me.TextBox17.Style.Font.Bold = False
+        Me.TextBox17.Style.Font.Italic = False
+        Me.TextBox17.Style.Font.Size = New Telerik.Reporting.Drawing.Unit(12.0R, Telerik.Reporting.Drawing.UnitType.Point)
+        Me.TextBox17.Style.TextAlign = Telerik.Reporting.Drawing.HorizontalAlign.Center
+        Me.TextBox17.Style.VerticalAlign = Telerik.Reporting.Drawing.VerticalAlign.Top
+        Me.TextBox17.Value = "=TotalAmenazas()"
+        '
+        'Chart2
+        '
+        ChartPaddings2.Bottom = CType(resources.GetObject("ChartPaddings2.Bottom"), Telerik.Reporting.Charting.Styles.Unit)
+        Me.Chart2.Appearance.Dimensions.Paddings = ChartPaddings2
+        Me.Chart2.BitmapResolution = 96.0!
+        ChartMarginsTitle2.Bottom = CType(resources.GetObject("ChartMarginsTitle2.Bottom"), Telerik.Reporting.Charting.Styles.Unit)
+        ChartMarginsTitle2.Left = CType(resources.GetObject("ChartMarginsTitle2.Left"), Telerik.Reporting.Charting.Styles.Unit)
+        ChartMarginsTitle2.Right = CType(resources.GetObject("ChartMarginsTitle2.Right"), Telerik.Reporting.Charting.Styles.Unit)
+        ChartMarginsTitle2.Top = CType(resources.GetObject("ChartMarginsTitle2.Top"), Telerik.Reporting.Charting.Styles.Unit)
+        Me.Chart2.ChartTitle.Appearance.Dimensions.Margins = ChartMarginsTitle2
+        Me.Chart2.ChartTitle.Appearance.Position.AlignedPosition = CType(2, Telerik.Reporting.Charting.Styles.AlignedPositions)
+        Me.Chart2.ChartTitle.Appearance.Visible = False
+        Me.Chart2.ChartTitle.TextBlock.Appearance.TextProperties.Color = System.Drawing.Color.Black
+        Me.Chart2.ChartTitle.TextBlock.Appearance.TextProperties.Font = New System.Drawing.Font("Verdana", 12.0!)
+        Me.Chart2.ChartTitle.Visible = False
+        Me.Chart2.ImageFormat = System.Drawing.Imaging.ImageFormat.Emf
+        Me.Chart2.IntelligentLabelsEnabled = True
+        Me.Chart2.Legend.Appearance.Border.Color = System.Drawing.Color.Black
+        Me.Chart2.Legend.Appearance.ItemTextAppearance.TextProperties.Font = New System.Drawing.Font("Verdana", 9.0!)
+        Me.Chart2.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.7671957612037659R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(6.5343918800354R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.Chart2.Name = "Chart2"
+        Me.Chart2.PlotArea.Appearance.Border.Color = System.Drawing.Color.DarkGray
+        Corners2.BottomLeft = Telerik.Reporting.Charting.Styles.CornerType.Square
+        Corners2.BottomRight = Telerik.Reporting.Charting.Styles.CornerType.Square
+        Corners2.RoundSize = 6
+        Corners2.TopLeft = Telerik.Reporting.Charting.Styles.CornerType.Square
+        Corners2.TopRight = Telerik.Reporting.Charting.Styles.CornerType.Square
+        Me.Chart2.PlotArea.Appearance.Corners = Corners2
+        ChartMargins2.Bottom = CType(resources.GetObject("ChartMargins2.Bottom"), Telerik.Reporting.Charting.Styles.Unit)
+        ChartMargins2.Left = CType(resources.GetObject("ChartMargins2.Left"), Telerik.Reporting.Charting.Styles.Unit)
+        ChartMargins2.Right = CType(resources.GetObject("ChartMargins2.Right"), Telerik.Reporting.Charting.Styles.Unit)
+        ChartMargins2.Top = CType(resources.GetObject("ChartMargins2.Top"), Telerik.Reporting.Charting.Styles.Unit)
+        Me.Chart2.PlotArea.Appearance.Dimensions.Margins = ChartMargins2
+        Me.Chart2.PlotArea.Appearance.FillStyle.FillType = Telerik.Reporting.Charting.Styles.FillType.Solid
+        Me.Chart2.PlotArea.Appearance.FillStyle.MainColor = System.Drawing.Color.White
+        Me.Chart2.PlotArea.Appearance.Position.Auto = False
+        Me.Chart2.PlotArea.Appearance.Position.X = 47.04!
+        Me.Chart2.PlotArea.Appearance.Position.Y = 10.4!
+        Me.Chart2.PlotArea.EmptySeriesMessage.Appearance.Visible = True
+        Me.Chart2.PlotArea.EmptySeriesMessage.Visible = True
+        Me.Chart2.PlotArea.XAxis.Appearance.MajorGridLines.Color = System.Drawing.Color.DimGray
+        Me.Chart2.PlotArea.XAxis.Appearance.MajorGridLines.Width = 0.0!
+        Me.Chart2.PlotArea.XAxis.AxisLabel.TextBlock.Appearance.TextProperties.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Bold)
+        Me.Chart2.PlotArea.YAxis.Appearance.MajorGridLines.Color = System.Drawing.Color.Black
+        Me.Chart2.PlotArea.YAxis.Appearance.MinorGridLines.Width = 0.0!
+        Me.Chart2.PlotArea.YAxis.Appearance.MinorTick.Width = 0.0!
+        Me.Chart2.PlotArea.YAxis.AxisLabel.TextBlock.Appearance.TextProperties.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Bold)
+        Me.Chart2.PlotArea.YAxis2.AxisLabel.TextBlock.Appearance.TextProperties.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Bold)
+        Me.Chart2.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(15.5755615234375R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(5.506650924682617R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.Chart2.Style.BackgroundColor = System.Drawing.Color.White
+        '
+        'ReporteConsolidadoGralRRPorCategorias
+        '
+        Me.Items.AddRange(New Telerik.Reporting.ReportItemBase() {Me.DetailSection1, Me.PageFooterSection1, Me.ReportHeaderSection1, Me.ReportFooterSection1})
+        Me.PageSettings.Landscape = False
+        Me.PageSettings.Margins.Bottom = New Telerik.Reporting.Drawing.Unit(2.539682626724243R, Telerik.Reporting.Drawing.UnitType.Cm)
+        Me.PageSettings.Margins.Left = New Telerik.Reporting.Drawing.Unit(2.539682626724243R, Telerik.Reporting.Drawing.UnitType.Cm)
+        Me.PageSettings.Margins.Right = New Telerik.Reporting.Drawing.Unit(2.539682626724243R, Telerik.Reporting.Drawing.UnitType.Cm)
+        Me.PageSettings.Margins.Top = New Telerik.Reporting.Drawing.Unit(2.539682626724243R, Telerik.Reporting.Drawing.UnitType.Cm)
+        Me.PageSettings.PaperKind = System.Drawing.Printing.PaperKind.Letter
+        ReportParameter1.Name = "IdEmpresa"
+        ReportParameter1.Type = Telerik.Reporting.ReportParameterType.[Integer]
+        ReportParameter2.Name = "IdTipoMacroproceso"
+        ReportParameter2.Type = Telerik.Reporting.ReportParameterType.[Integer]
+        Me.ReportParameters.Add(ReportParameter1)
+        Me.ReportParameters.Add(ReportParameter2)
+        Me.Style.BackgroundColor = System.Drawing.Color.White
+        Me.Width = New Telerik.Reporting.Drawing.Unit(16.479999542236328R, Telerik.Reporting.Drawing.UnitType.Cm)
+        CType(Me, System.ComponentModel.ISupportInitialize).EndInit()
+
+    End Sub
+    Friend WithEvents DetailSection1 As Telerik.Reporting.DetailSection
+    Friend WithEvents PageFooterSection1 As Telerik.Reporting.PageFooterSection
+    Friend WithEvents ReportHeaderSection1 As Telerik.Reporting.ReportHeaderSection
+    Friend WithEvents ReportFooterSection1 As Telerik.Reporting.ReportFooterSection
+    Friend WithEvents txtZalsanex As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox1 As Telerik.Reporting.TextBox
+    Friend WithEvents Shape1 As Telerik.Reporting.Shape
+    Friend WithEvents TextBox2 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox3 As Telerik.Reporting.TextBox
+    Friend WithEvents txtTitulo As Telerik.Reporting.TextBox
+    Friend WithEvents Shape3 As Telerik.Reporting.Shape
+    Friend WithEvents Shape2 As Telerik.Reporting.Shape
+    Friend WithEvents TextBox6 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox7 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox11 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox12 As Telerik.Reporting.TextBox
+    Friend WithEvents pageInfoTextBox As Telerik.Reporting.TextBox
+    Friend WithEvents Chart1 As Telerik.Reporting.Chart
+    Friend WithEvents TextBox5 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox4 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox16 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox17 As Telerik.Reporting.TextBox
+    Friend WithEvents Chart2 As Telerik.Reporting.Chart
+    Friend WithEvents TextBox19 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox10 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox18 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox8 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox9 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox21 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox20 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox13 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox14 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox15 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox22 As Telerik.Reporting.TextBox
+End Class

@@ -1,0 +1,137 @@
+Partial Class ReporteGraficaConsolidadoGeneralRIPorProcesosYCategorias
+    Inherits Telerik.Reporting.Report
+    'NOTE: The following procedure is required by the telerik Reporting Designer
+    'It can be modified using the telerik Reporting Designer.  
+    'Do not modify it using the code editor.
+    Private Sub InitializeComponent()
+        Dim ChartPaddings1 As Telerik.Reporting.Charting.Styles.ChartPaddings = New Telerik.Reporting.Charting.Styles.ChartPaddings()
+        Dim ChartMarginsTitle1 As Telerik.Reporting.Charting.Styles.ChartMarginsTitle = New Telerik.Reporting.Charting.Styles.ChartMarginsTitle()
+        Dim Corners1 As Telerik.Reporting.Charting.Styles.Corners = New Telerik.Reporting.Charting.Styles.Corners()
+        Dim ChartMargins1 As Telerik.Reporting.Charting.Styles.ChartMargins = New Telerik.Reporting.Charting.Styles.ChartMargins()
+        Dim ReportParameter1 As Telerik.Reporting.ReportParameter = New Telerik.Reporting.ReportParameter()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(ReporteGraficaConsolidadoGeneralRIPorProcesosYCategorias))
+        Me.PageHeaderSection1 = New Telerik.Reporting.PageHeaderSection()
+        Me.DetailSection1 = New Telerik.Reporting.DetailSection()
+        Me.TextBox1 = New Telerik.Reporting.TextBox()
+        Me.txtTitulo = New Telerik.Reporting.TextBox()
+        Me.Chart1 = New Telerik.Reporting.Chart()
+        Me.PageFooterSection1 = New Telerik.Reporting.PageFooterSection()
+        CType(Me, System.ComponentModel.ISupportInitialize).BeginInit()
+        '
+        'PageHeaderSection1
+        '
+        Me.PageHeaderSection1.Height = New Telerik.Reporting.Drawing.Unit(0.13227513432502747R, Telerik.Reporting.Drawing.UnitType.Cm)
+        Me.PageHeaderSection1.Name = "PageHeaderSection1"
+        '
+        'DetailSection1
+        '
+        Me.DetailSection1.Height = New Telerik.Reporting.Drawing.Unit(10.239999771118164R, Telerik.Reporting.Drawing.UnitType.Cm)
+        Me.DetailSection1.Items.AddRange(New Telerik.Reporting.ReportItemBase() {Me.TextBox1, Me.txtTitulo, Me.Chart1})
+        Me.DetailSection1.Name = "DetailSection1"
+        '
+        'TextBox1
+        '
+        Me.TextBox1.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.7999999523162842R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(9.267724990844727R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox1.Name = "TextBox1"
+        Me.TextBox1.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(14.046889305114746R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5203354358673096R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox1.Style.Color = System.Drawing.Color.DarkSlateGray
+        Me.TextBox1.Style.Font.Italic = True
+        Me.TextBox1.Style.Font.Size = New Telerik.Reporting.Drawing.Unit(12.0R, Telerik.Reporting.Drawing.UnitType.Point)
+        Me.TextBox1.Style.TextAlign = Telerik.Reporting.Drawing.HorizontalAlign.Center
+        Me.TextBox1.Style.VerticalAlign = Telerik.Reporting.Drawing.VerticalAlign.Middle
+        Me.TextBox1.Value = "=Categoria()"
+        '
+        'txtTitulo
+        '
+        Me.txtTitulo.Angle = 270.0R
+        Me.txtTitulo.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.05925920233130455R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.008465802296996117R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtTitulo.Name = "txtTitulo"
+        Me.txtTitulo.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(0.6469900012016296R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(9.220434188842773R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtTitulo.Style.Color = System.Drawing.Color.DarkSlateGray
+        Me.txtTitulo.Style.Font.Bold = False
+        Me.txtTitulo.Style.Font.Italic = False
+        Me.txtTitulo.Style.Font.Size = New Telerik.Reporting.Drawing.Unit(12.0R, Telerik.Reporting.Drawing.UnitType.Point)
+        Me.txtTitulo.Style.TextAlign = Telerik.Reporting.Drawing.HorizontalAlign.Center
+        Me.txtTitulo.Style.VerticalAlign = Telerik.Reporting.Drawing.VerticalAlign.Middle
+        Me.txtTitulo.Value = "=ValorRI()"
+        '
+        'Chart1
+        '
+        ChartPaddings1.Bottom = CType(resources.GetObject("ChartPaddings1.Bottom"), Telerik.Reporting.Charting.Styles.Unit)
+        Me.Chart1.Appearance.Dimensions.Paddings = ChartPaddings1
+        Me.Chart1.BitmapResolution = CType(96.0!, Single)
+        ChartMarginsTitle1.Bottom = CType(resources.GetObject("ChartMarginsTitle1.Bottom"), Telerik.Reporting.Charting.Styles.Unit)
+        ChartMarginsTitle1.Left = CType(resources.GetObject("ChartMarginsTitle1.Left"), Telerik.Reporting.Charting.Styles.Unit)
+        ChartMarginsTitle1.Right = CType(resources.GetObject("ChartMarginsTitle1.Right"), Telerik.Reporting.Charting.Styles.Unit)
+        ChartMarginsTitle1.Top = CType(resources.GetObject("ChartMarginsTitle1.Top"), Telerik.Reporting.Charting.Styles.Unit)
+        Me.Chart1.ChartTitle.Appearance.Dimensions.Margins = ChartMarginsTitle1
+        Me.Chart1.ChartTitle.Appearance.Position.AlignedPosition = Telerik.Reporting.Charting.Styles.AlignedPositions.Top
+        Me.Chart1.ChartTitle.Appearance.Visible = False
+        Me.Chart1.ChartTitle.TextBlock.Appearance.TextProperties.Color = System.Drawing.Color.Black
+        Me.Chart1.ChartTitle.TextBlock.Appearance.TextProperties.Font = New System.Drawing.Font("Verdana", 12.0!)
+        Me.Chart1.ChartTitle.Visible = False
+        Me.Chart1.ImageFormat = System.Drawing.Imaging.ImageFormat.Emf
+        Me.Chart1.IntelligentLabelsEnabled = True
+        Me.Chart1.Legend.Appearance.Border.Color = System.Drawing.Color.Black
+        Me.Chart1.Legend.Appearance.ItemTextAppearance.TextProperties.Font = New System.Drawing.Font("Verdana", 9.0!)
+        Me.Chart1.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.7999999523162842R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.008465802296996117R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.Chart1.Name = "Chart1"
+        Me.Chart1.PlotArea.Appearance.Border.Color = System.Drawing.Color.DarkGray
+        Corners1.BottomLeft = Telerik.Reporting.Charting.Styles.CornerType.Rounded
+        Corners1.BottomRight = Telerik.Reporting.Charting.Styles.CornerType.Rounded
+        Corners1.RoundSize = 6
+        Corners1.TopLeft = Telerik.Reporting.Charting.Styles.CornerType.Rounded
+        Corners1.TopRight = Telerik.Reporting.Charting.Styles.CornerType.Rounded
+        Me.Chart1.PlotArea.Appearance.Corners = Corners1
+        ChartMargins1.Bottom = CType(resources.GetObject("ChartMargins1.Bottom"), Telerik.Reporting.Charting.Styles.Unit)
+        ChartMargins1.Left = CType(resources.GetObject("ChartMargins1.Left"), Telerik.Reporting.Charting.Styles.Unit)
+        ChartMargins1.Right = CType(resources.GetObject("ChartMargins1.Right"), Telerik.Reporting.Charting.Styles.Unit)
+        ChartMargins1.Top = CType(resources.GetObject("ChartMargins1.Top"), Telerik.Reporting.Charting.Styles.Unit)
+        Me.Chart1.PlotArea.Appearance.Dimensions.Margins = ChartMargins1
+        Me.Chart1.PlotArea.Appearance.FillStyle.FillType = Telerik.Reporting.Charting.Styles.FillType.Solid
+        Me.Chart1.PlotArea.Appearance.FillStyle.MainColor = System.Drawing.Color.White
+        Me.Chart1.PlotArea.Appearance.Position.Auto = False
+        Me.Chart1.PlotArea.Appearance.Position.X = 42.4!
+        Me.Chart1.PlotArea.Appearance.Position.Y = 17.4!
+        Me.Chart1.PlotArea.EmptySeriesMessage.Appearance.Visible = True
+        Me.Chart1.PlotArea.EmptySeriesMessage.Visible = True
+        Me.Chart1.PlotArea.XAxis.Appearance.MajorGridLines.Color = System.Drawing.Color.DimGray
+        Me.Chart1.PlotArea.XAxis.Appearance.MajorGridLines.Width = 0.0!
+        Me.Chart1.PlotArea.XAxis.AxisLabel.TextBlock.Appearance.TextProperties.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Bold)
+        Me.Chart1.PlotArea.YAxis.Appearance.MajorGridLines.Color = System.Drawing.Color.Black
+        Me.Chart1.PlotArea.YAxis.Appearance.MinorGridLines.Width = 0.0!
+        Me.Chart1.PlotArea.YAxis.Appearance.MinorTick.Width = 0.0!
+        Me.Chart1.PlotArea.YAxis.AxisLabel.TextBlock.Appearance.TextProperties.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Bold)
+        Me.Chart1.PlotArea.YAxis2.AxisLabel.TextBlock.Appearance.TextProperties.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Bold)
+        Me.Chart1.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(14.046889305114746R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(9.220434188842773R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.Chart1.Style.BackgroundColor = System.Drawing.Color.White
+        '
+        'PageFooterSection1
+        '
+        Me.PageFooterSection1.Height = New Telerik.Reporting.Drawing.Unit(0.13227513432502747R, Telerik.Reporting.Drawing.UnitType.Cm)
+        Me.PageFooterSection1.Name = "PageFooterSection1"
+        '
+        'ReporteGraficaConsolidadoGeneralRIPorProcesosYCategorias
+        '
+        Me.Items.AddRange(New Telerik.Reporting.ReportItemBase() {Me.PageHeaderSection1, Me.DetailSection1, Me.PageFooterSection1})
+        Me.PageSettings.Landscape = False
+        Me.PageSettings.Margins.Bottom = New Telerik.Reporting.Drawing.Unit(2.539682626724243R, Telerik.Reporting.Drawing.UnitType.Cm)
+        Me.PageSettings.Margins.Left = New Telerik.Reporting.Drawing.Unit(2.539682626724243R, Telerik.Reporting.Drawing.UnitType.Cm)
+        Me.PageSettings.Margins.Right = New Telerik.Reporting.Drawing.Unit(2.539682626724243R, Telerik.Reporting.Drawing.UnitType.Cm)
+        Me.PageSettings.Margins.Top = New Telerik.Reporting.Drawing.Unit(2.539682626724243R, Telerik.Reporting.Drawing.UnitType.Cm)
+        Me.PageSettings.PaperKind = System.Drawing.Printing.PaperKind.Letter
+        ReportParameter1.Name = "IdEstudio"
+        ReportParameter1.Type = Telerik.Reporting.ReportParameterType.[String]
+        Me.ReportParameters.Add(ReportParameter1)
+        Me.Style.BackgroundColor = System.Drawing.Color.White
+        Me.Width = New Telerik.Reporting.Drawing.Unit(16.479999542236328R, Telerik.Reporting.Drawing.UnitType.Cm)
+        CType(Me, System.ComponentModel.ISupportInitialize).EndInit()
+
+    End Sub
+    Friend WithEvents PageHeaderSection1 As Telerik.Reporting.PageHeaderSection
+    Friend WithEvents DetailSection1 As Telerik.Reporting.DetailSection
+    Friend WithEvents PageFooterSection1 As Telerik.Reporting.PageFooterSection
+    Friend WithEvents TextBox1 As Telerik.Reporting.TextBox
+    Friend WithEvents txtTitulo As Telerik.Reporting.TextBox
+    Friend WithEvents Chart1 As Telerik.Reporting.Chart
+End Class

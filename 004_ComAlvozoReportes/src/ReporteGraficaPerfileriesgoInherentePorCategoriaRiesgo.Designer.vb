@@ -1,0 +1,140 @@
+Partial Class ReporteGraficaPerfileriesgoInherentePorCategoriaRiesgo
+    Inherits Telerik.Reporting.Report
+    Friend WithEvents PageHeaderSection1 As Telerik.Reporting.PageHeaderSection
+    Friend WithEvents DetailSection1 As Telerik.Reporting.DetailSection
+    Friend WithEvents PageFooterSection1 As Telerik.Reporting.PageFooterSection
+    Friend WithEvents ReportFooterSection1 As Telerik.Reporting.ReportFooterSection
+    Friend WithEvents TextBox1 As Telerik.Reporting.TextBox
+    Friend WithEvents txtTitulo As Telerik.Reporting.TextBox
+    Friend WithEvents Chart1 As Telerik.Reporting.Chart
+    Private Sub InitializeComponent()
+        Dim ChartMargins1 As Telerik.Reporting.Charting.Styles.ChartMargins
+        Dim ChartMarginsTitle As Telerik.Reporting.Charting.Styles.ChartMarginsTitle
+        Dim ChartPaddings3 As New Telerik.Reporting.Charting.Styles.ChartPaddings()
+        Dim Corners1 As Telerik.Reporting.Charting.Styles.Corners
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(ReporteGraficaPerfileriesgoInherentePorCategoriaRiesgo))
+        ChartMarginsTitle = New Telerik.Reporting.Charting.Styles.ChartMarginsTitle()
+        Corners1 = New Telerik.Reporting.Charting.Styles.Corners()
+        ChartMargins1 = New Telerik.Reporting.Charting.Styles.ChartMargins()
+        Me.PageHeaderSection1 = New Telerik.Reporting.PageHeaderSection()
+        Me.DetailSection1 = New Telerik.Reporting.DetailSection()
+        Me.PageFooterSection1 = New Telerik.Reporting.PageFooterSection()
+        Me.ReportFooterSection1 = New Telerik.Reporting.ReportFooterSection()
+        Me.TextBox1 = New Telerik.Reporting.TextBox()
+        Me.txtTitulo = New Telerik.Reporting.TextBox()
+        Me.Chart1 = New Telerik.Reporting.Chart()
+        CType(Me, System.ComponentModel.ISupportInitialize).BeginInit()
+        '
+        'PageHeaderSection1
+        '
+        Me.PageHeaderSection1.Height = New Telerik.Reporting.Drawing.Unit(0.13227513432502747,Telerik.Reporting.Drawing.UnitType.Cm)
+        Me.PageHeaderSection1.Name = "PageHeaderSection1"
+        '
+        'DetailSection1
+        '
+        Me.DetailSection1.Height = New Telerik.Reporting.Drawing.Unit(10.04127025604248,Telerik.Reporting.Drawing.UnitType.Cm)
+        Me.DetailSection1.Items.AddRange(New Telerik.Reporting.ReportItemBase() {Me.TextBox1, Me.txtTitulo, Me.Chart1})
+        Me.DetailSection1.Name = "DetailSection1"
+        '
+        'PageFooterSection1
+        '
+        Me.PageFooterSection1.Height = New Telerik.Reporting.Drawing.Unit(0.13227513432502747,Telerik.Reporting.Drawing.UnitType.Cm)
+        Me.PageFooterSection1.Name = "PageFooterSection1"
+        '
+        'ReportFooterSection1
+        '
+        Me.ReportFooterSection1.Height = New Telerik.Reporting.Drawing.Unit(0.13227513432502747,Telerik.Reporting.Drawing.UnitType.Cm)
+        Me.ReportFooterSection1.Name = "ReportFooterSection1"
+        '
+        'TextBox1
+        '
+        Me.TextBox1.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.7999997735023499,Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(9.338725090026855,Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox1.Name = "TextBox1"
+        Me.TextBox1.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(14.04127025604248,Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5203354358673096,Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox1.Style.Color = System.Drawing.Color.DarkSlateGray
+        Me.TextBox1.Style.Font.Italic = true
+        Me.TextBox1.Style.Font.Size = New Telerik.Reporting.Drawing.Unit(12,Telerik.Reporting.Drawing.UnitType.Point)
+        Me.TextBox1.Style.TextAlign = Telerik.Reporting.Drawing.HorizontalAlign.Center
+        Me.TextBox1.Style.VerticalAlign = Telerik.Reporting.Drawing.VerticalAlign.Top
+        Me.TextBox1.Value = "=Categoria()"
+        '
+        'txtTitulo
+        '
+        Me.txtTitulo.Angle = 270
+        Me.txtTitulo.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.05925900116562843,Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.02655513770878315,Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtTitulo.Name = "txtTitulo"
+        Me.txtTitulo.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(0.6469900012016296,Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(9.220434188842773,Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtTitulo.Style.Color = System.Drawing.Color.DarkSlateGray
+        Me.txtTitulo.Style.Font.Bold = false
+        Me.txtTitulo.Style.Font.Italic = false
+        Me.txtTitulo.Style.Font.Size = New Telerik.Reporting.Drawing.Unit(12,Telerik.Reporting.Drawing.UnitType.Point)
+        Me.txtTitulo.Style.TextAlign = Telerik.Reporting.Drawing.HorizontalAlign.Center
+        Me.txtTitulo.Style.VerticalAlign = Telerik.Reporting.Drawing.VerticalAlign.Top
+        Me.txtTitulo.Value = "=NumeroAmenazas()"
+        '
+        'Chart1
+        '
+        ChartPaddings3.Bottom = CType(resources.GetObject("ChartPaddings2.Bottom"),Telerik.Reporting.Charting.Styles.Unit)
+        Me.Chart1.Appearance.Dimensions.Paddings = ChartPaddings3
+        Me.Chart1.BitmapResolution = 96.0!
+        ChartMarginsTitle.Bottom = CType(resources.GetObject("ChartMarginsTitle2.Bottom"),Telerik.Reporting.Charting.Styles.Unit)
+        ChartMarginsTitle.Left = CType(resources.GetObject("ChartMarginsTitle2.Left"),Telerik.Reporting.Charting.Styles.Unit)
+        ChartMarginsTitle.Right = CType(resources.GetObject("ChartMarginsTitle2.Right"),Telerik.Reporting.Charting.Styles.Unit)
+        ChartMarginsTitle.Top = CType(resources.GetObject("ChartMarginsTitle2.Top"),Telerik.Reporting.Charting.Styles.Unit)
+        Me.Chart1.ChartTitle.Appearance.Dimensions.Margins = ChartMarginsTitle
+        Me.Chart1.ChartTitle.Appearance.Position.AlignedPosition = Telerik.Reporting.Charting.Styles.AlignedPositions.Center
+        Me.Chart1.ChartTitle.Appearance.Visible = false
+        Me.Chart1.ChartTitle.TextBlock.Appearance.TextProperties.Color = System.Drawing.Color.Black
+        Me.Chart1.ChartTitle.TextBlock.Appearance.TextProperties.Font = New System.Drawing.Font("Verdana", 12.0!)
+        Me.Chart1.ChartTitle.Visible = false
+        Me.Chart1.ImageFormat = System.Drawing.Imaging.ImageFormat.Emf
+        Me.Chart1.IntelligentLabelsEnabled = true
+        Me.Chart1.Legend.Appearance.Border.Color = System.Drawing.Color.Black
+        Me.Chart1.Legend.Appearance.ItemTextAppearance.TextProperties.Font = New System.Drawing.Font("Verdana", 9.0!)
+        Me.Chart1.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.7999997735023499,Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.02655513770878315,Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.Chart1.Name = "Chart1"
+        Me.Chart1.PlotArea.Appearance.Border.Color = System.Drawing.Color.DarkGray
+        Corners1.BottomLeft = Telerik.Reporting.Charting.Styles.CornerType.Rounded
+        Corners1.BottomRight = Telerik.Reporting.Charting.Styles.CornerType.Rounded
+        Corners1.RoundSize = CType(6,Short)
+        Corners1.TopLeft = Telerik.Reporting.Charting.Styles.CornerType.Rounded
+        Corners1.TopRight = Telerik.Reporting.Charting.Styles.CornerType.Rounded
+        Me.Chart1.PlotArea.Appearance.Corners = Corners1
+        ChartMargins1.Bottom = CType(resources.GetObject("ChartMargins2.Bottom"),Telerik.Reporting.Charting.Styles.Unit)
+        ChartMargins1.Left = CType(resources.GetObject("ChartMargins2.Left"),Telerik.Reporting.Charting.Styles.Unit)
+        ChartMargins1.Right = CType(resources.GetObject("ChartMargins2.Right"),Telerik.Reporting.Charting.Styles.Unit)
+        ChartMargins1.Top = CType(resources.GetObject("ChartMargins2.Top"),Telerik.Reporting.Charting.Styles.Unit)
+        Me.Chart1.PlotArea.Appearance.Dimensions.Margins = ChartMargins1
+        Me.Chart1.PlotArea.Appearance.FillStyle.FillType = Telerik.Reporting.Charting.Styles.FillType.Solid
+        Me.Chart1.PlotArea.Appearance.FillStyle.MainColor = System.Drawing.Color.White
+        Me.Chart1.PlotArea.Appearance.Position.Auto = false
+        Me.Chart1.PlotArea.Appearance.Position.X = 42.4!
+        Me.Chart1.PlotArea.Appearance.Position.Y = 17.4!
+        Me.Chart1.PlotArea.EmptySeriesMessage.Appearance.Visible = true
+        Me.Chart1.PlotArea.EmptySeriesMessage.Visible = true
+        Me.Chart1.PlotArea.XAxis.Appearance.MajorGridLines.Color = System.Drawing.Color.DimGray
+        Me.Chart1.PlotArea.XAxis.Appearance.MajorGridLines.Width = 0.0!
+        Me.Chart1.PlotArea.XAxis.AxisLabel.TextBlock.Appearance.TextProperties.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Bold)
+        Me.Chart1.PlotArea.YAxis.Appearance.MajorGridLines.Color = System.Drawing.Color.Black
+        Me.Chart1.PlotArea.YAxis.Appearance.MinorGridLines.Width = 0.0!
+        Me.Chart1.PlotArea.YAxis.Appearance.MinorTick.Width = 0.0!
+        Me.Chart1.PlotArea.YAxis.AxisLabel.TextBlock.Appearance.TextProperties.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Bold)
+        Me.Chart1.PlotArea.YAxis2.AxisLabel.TextBlock.Appearance.TextProperties.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Bold)
+        Me.Chart1.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(14.046889305114746,Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(9.220434188842773,Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.Chart1.Style.BackgroundColor = System.Drawing.Color.White
+        '
+        'ReporteGraficaPerfileriesgoInherentePorCategoriaRiesgo
+        '
+        Me.Items.AddRange(New Telerik.Reporting.ReportItemBase() {Me.PageHeaderSection1, Me.DetailSection1, Me.PageFooterSection1, Me.ReportFooterSection1})
+        Me.PageSettings.Landscape = false
+        Me.PageSettings.Margins.Bottom = New Telerik.Reporting.Drawing.Unit(2.539682626724243,Telerik.Reporting.Drawing.UnitType.Cm)
+        Me.PageSettings.Margins.Left = New Telerik.Reporting.Drawing.Unit(2.539682626724243,Telerik.Reporting.Drawing.UnitType.Cm)
+        Me.PageSettings.Margins.Right = New Telerik.Reporting.Drawing.Unit(2.539682626724243,Telerik.Reporting.Drawing.UnitType.Cm)
+        Me.PageSettings.Margins.Top = New Telerik.Reporting.Drawing.Unit(2.539682626724243,Telerik.Reporting.Drawing.UnitType.Cm)
+        Me.PageSettings.PaperKind = System.Drawing.Printing.PaperKind.Letter
+        Me.Style.BackgroundColor = System.Drawing.Color.White
+        Me.Width = New Telerik.Reporting.Drawing.Unit(14.97354507446289,Telerik.Reporting.Drawing.UnitType.Cm)
+        CType(Me, System.ComponentModel.ISupportInitialize).EndInit()
+
+    End Sub
+End Class

@@ -1,0 +1,408 @@
+Partial Class ReportePerfileriesgoInherentePorEscenarioNivel2
+    'NOTE: The following procedure is required by the telerik Reporting Designer
+    'It can be modified using the telerik Reporting Designer.  
+    'Do not modify it using the code editor.
+    Private Sub InitializeComponent()
+        Dim ChartMargins1 As Telerik.Reporting.Charting.Styles.ChartMargins
+        Dim ChartMarginsTitle1 As Telerik.Reporting.Charting.Styles.ChartMarginsTitle
+        Dim ChartPaddings1 As New Telerik.Reporting.Charting.Styles.ChartPaddings()
+        Dim Corners1 As Telerik.Reporting.Charting.Styles.Corners
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(ReportePerfileriesgoInherentePorEscenarioNivel2))
+        Dim ReportParameter1 As Telerik.Reporting.ReportParameter
+        Dim ReportParameter2 As Telerik.Reporting.ReportParameter
+        ChartMarginsTitle1 = New Telerik.Reporting.Charting.Styles.ChartMarginsTitle()
+        Corners1 = New Telerik.Reporting.Charting.Styles.Corners()
+        ChartMargins1 = New Telerik.Reporting.Charting.Styles.ChartMargins()
+        ReportParameter1 = New Telerik.Reporting.ReportParameter()
+        ReportParameter2 = New Telerik.Reporting.ReportParameter()
+        Me.PageHeaderSection1 = New Telerik.Reporting.PageHeaderSection()
+        Me.DetailSection1 = New Telerik.Reporting.DetailSection()
+        Me.TextBox13 = New Telerik.Reporting.TextBox()
+        Me.TextBox18 = New Telerik.Reporting.TextBox()
+        Me.Chart1 = New Telerik.Reporting.Chart()
+        Me.PageFooterSection1 = New Telerik.Reporting.PageFooterSection()
+        Me.pageInfoTextBox = New Telerik.Reporting.TextBox()
+        Me.TextBox29 = New Telerik.Reporting.TextBox()
+        Me.ReportHeaderSection1 = New Telerik.Reporting.ReportHeaderSection()
+        Me.txtZalsanex = New Telerik.Reporting.TextBox()
+        Me.TextBox1 = New Telerik.Reporting.TextBox()
+        Me.TextBox2 = New Telerik.Reporting.TextBox()
+        Me.TextBox3 = New Telerik.Reporting.TextBox()
+        Me.txtTitulo = New Telerik.Reporting.TextBox()
+        Me.TextBox4 = New Telerik.Reporting.TextBox()
+        Me.TextBox5 = New Telerik.Reporting.TextBox()
+        Me.TextBox6 = New Telerik.Reporting.TextBox()
+        Me.TextBox7 = New Telerik.Reporting.TextBox()
+        Me.TextBox8 = New Telerik.Reporting.TextBox()
+        Me.TextBox9 = New Telerik.Reporting.TextBox()
+        Me.TextBox14 = New Telerik.Reporting.TextBox()
+        Me.TextBox15 = New Telerik.Reporting.TextBox()
+        Me.TextBox16 = New Telerik.Reporting.TextBox()
+        Me.TextBox17 = New Telerik.Reporting.TextBox()
+        Me.TextBox10 = New Telerik.Reporting.TextBox()
+        Me.TextBox11 = New Telerik.Reporting.TextBox()
+        Me.TextBox12 = New Telerik.Reporting.TextBox()
+        Me.txtValorMuyAlto = New Telerik.Reporting.TextBox()
+        Me.txtValorAlto = New Telerik.Reporting.TextBox()
+        Me.txtValorAceptable = New Telerik.Reporting.TextBox()
+        Me.txtValorGrave = New Telerik.Reporting.TextBox()
+        Me.TextBox19 = New Telerik.Reporting.TextBox()
+        CType(Me, System.ComponentModel.ISupportInitialize).BeginInit()
+        '
+        'PageHeaderSection1
+        '
+        Me.PageHeaderSection1.Height = New Telerik.Reporting.Drawing.Unit(0.13227513432502747R, Telerik.Reporting.Drawing.UnitType.Cm)
+        Me.PageHeaderSection1.Name = "PageHeaderSection1"
+        '
+        'DetailSection1
+        '
+        Me.DetailSection1.Height = New Telerik.Reporting.Drawing.Unit(10.199999809265137R, Telerik.Reporting.Drawing.UnitType.Cm)
+        Me.DetailSection1.Items.AddRange(New Telerik.Reporting.ReportItemBase() {Me.TextBox13, Me.TextBox18, Me.Chart1})
+        Me.DetailSection1.Name = "DetailSection1"
+        '
+        'TextBox13
+        '
+        Me.TextBox13.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(1.5873016119003296R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(9.426457405090332R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox13.Name = "TextBox13"
+        Me.TextBox13.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(14.04127025604248R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5203354358673096R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox13.Style.Color = System.Drawing.Color.DarkSlateGray
+        Me.TextBox13.Style.Font.Italic = True
+        Me.TextBox13.Style.Font.Size = New Telerik.Reporting.Drawing.Unit(12.0R, Telerik.Reporting.Drawing.UnitType.Point)
+        Me.TextBox13.Style.TextAlign = Telerik.Reporting.Drawing.HorizontalAlign.Center
+        Me.TextBox13.Style.VerticalAlign = Telerik.Reporting.Drawing.VerticalAlign.Top
+        Me.TextBox13.Value = "=NivelRiesgo()"
+        '
+        'TextBox18
+        '
+        Me.TextBox18.Angle = 270.0R
+        Me.TextBox18.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.8465608358383179R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.167197585105896R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox18.Name = "TextBox18"
+        Me.TextBox18.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(0.6469900012016296R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(9.220434188842773R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox18.Style.Color = System.Drawing.Color.DarkSlateGray
+        Me.TextBox18.Style.Font.Bold = False
+        Me.TextBox18.Style.Font.Italic = False
+        Me.TextBox18.Style.Font.Size = New Telerik.Reporting.Drawing.Unit(12.0R, Telerik.Reporting.Drawing.UnitType.Point)
+        Me.TextBox18.Style.TextAlign = Telerik.Reporting.Drawing.HorizontalAlign.Center
+        Me.TextBox18.Style.VerticalAlign = Telerik.Reporting.Drawing.VerticalAlign.Top
+        Me.TextBox18.Value = "=NumeroAmenazas()"
+        '
+        'Chart1
+        '
+        ChartPaddings1.Bottom = CType(resources.GetObject("ChartPaddings1.Bottom"), Telerik.Reporting.Charting.Styles.Unit)
+        Me.Chart1.Appearance.Dimensions.Paddings = ChartPaddings1
+        Me.Chart1.BitmapResolution = 96.0!
+        ChartMarginsTitle1.Bottom = CType(resources.GetObject("ChartMarginsTitle1.Bottom"), Telerik.Reporting.Charting.Styles.Unit)
+        ChartMarginsTitle1.Left = CType(resources.GetObject("ChartMarginsTitle1.Left"), Telerik.Reporting.Charting.Styles.Unit)
+        ChartMarginsTitle1.Right = CType(resources.GetObject("ChartMarginsTitle1.Right"), Telerik.Reporting.Charting.Styles.Unit)
+        ChartMarginsTitle1.Top = CType(resources.GetObject("ChartMarginsTitle1.Top"), Telerik.Reporting.Charting.Styles.Unit)
+        Me.Chart1.ChartTitle.Appearance.Dimensions.Margins = ChartMarginsTitle1
+        Me.Chart1.ChartTitle.Appearance.Position.AlignedPosition = Telerik.Reporting.Charting.Styles.AlignedPositions.Top
+        Me.Chart1.ChartTitle.Appearance.Visible = False
+        Me.Chart1.ChartTitle.TextBlock.Appearance.TextProperties.Color = System.Drawing.Color.Black
+        Me.Chart1.ChartTitle.TextBlock.Appearance.TextProperties.Font = New System.Drawing.Font("Verdana", 12.0!)
+        Me.Chart1.ChartTitle.Visible = False
+        Me.Chart1.ImageFormat = System.Drawing.Imaging.ImageFormat.Emf
+        Me.Chart1.IntelligentLabelsEnabled = True
+        Me.Chart1.Legend.Appearance.Border.Color = System.Drawing.Color.Black
+        Me.Chart1.Legend.Appearance.ItemTextAppearance.TextProperties.Font = New System.Drawing.Font("Verdana", 9.0!)
+        Me.Chart1.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(1.5873016119003296R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.167197585105896R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.Chart1.Name = "Chart1"
+        Me.Chart1.PlotArea.Appearance.Border.Color = System.Drawing.Color.DarkGray
+        Corners1.BottomLeft = Telerik.Reporting.Charting.Styles.CornerType.Sharp
+        Corners1.BottomRight = Telerik.Reporting.Charting.Styles.CornerType.Sharp
+        Corners1.RoundSize = 6
+        Corners1.TopLeft = Telerik.Reporting.Charting.Styles.CornerType.Sharp
+        Corners1.TopRight = Telerik.Reporting.Charting.Styles.CornerType.Sharp
+        Me.Chart1.PlotArea.Appearance.Corners = Corners1
+        ChartMargins1.Bottom = CType(resources.GetObject("ChartMargins1.Bottom"), Telerik.Reporting.Charting.Styles.Unit)
+        ChartMargins1.Left = CType(resources.GetObject("ChartMargins1.Left"), Telerik.Reporting.Charting.Styles.Unit)
+        ChartMargins1.Right = CType(resources.GetObject("ChartMargins1.Right"), Telerik.Reporting.Charting.Styles.Unit)
+        ChartMargins1.Top = CType(resources.GetObject("ChartMargins1.Top"), Telerik.Reporting.Charting.Styles.Unit)
+        Me.Chart1.PlotArea.Appearance.Dimensions.Margins = ChartMargins1
+        Me.Chart1.PlotArea.Appearance.FillStyle.FillType = Telerik.Reporting.Charting.Styles.FillType.Solid
+        Me.Chart1.PlotArea.Appearance.FillStyle.MainColor = System.Drawing.Color.White
+        Me.Chart1.PlotArea.Appearance.Position.Auto = False
+        Me.Chart1.PlotArea.Appearance.Position.X = 42.4!
+        Me.Chart1.PlotArea.Appearance.Position.Y = 17.4!
+        Me.Chart1.PlotArea.EmptySeriesMessage.Appearance.Visible = True
+        Me.Chart1.PlotArea.EmptySeriesMessage.Visible = True
+        Me.Chart1.PlotArea.XAxis.Appearance.MajorGridLines.Color = System.Drawing.Color.DimGray
+        Me.Chart1.PlotArea.XAxis.Appearance.MajorGridLines.Width = 0.0!
+        Me.Chart1.PlotArea.XAxis.AxisLabel.TextBlock.Appearance.TextProperties.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Bold)
+        Me.Chart1.PlotArea.YAxis.Appearance.MajorGridLines.Color = System.Drawing.Color.Black
+        Me.Chart1.PlotArea.YAxis.Appearance.MinorGridLines.Width = 0.0!
+        Me.Chart1.PlotArea.YAxis.Appearance.MinorTick.Width = 0.0!
+        Me.Chart1.PlotArea.YAxis.AxisLabel.TextBlock.Appearance.TextProperties.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Bold)
+        Me.Chart1.PlotArea.YAxis2.AxisLabel.TextBlock.Appearance.TextProperties.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Bold)
+        Me.Chart1.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(14.046889305114746R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(9.220434188842773R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.Chart1.Style.BackgroundColor = System.Drawing.Color.White
+        '
+        'PageFooterSection1
+        '
+        Me.PageFooterSection1.Height = New Telerik.Reporting.Drawing.Unit(0.8999965190887451R, Telerik.Reporting.Drawing.UnitType.Cm)
+        Me.PageFooterSection1.Items.AddRange(New Telerik.Reporting.ReportItemBase() {Me.pageInfoTextBox, Me.TextBox29})
+        Me.PageFooterSection1.Name = "PageFooterSection1"
+        Me.PageFooterSection1.Style.BorderStyle.Top = Telerik.Reporting.Drawing.BorderType.Solid
+        '
+        'pageInfoTextBox
+        '
+        Me.pageInfoTextBox.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(12.0R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.02655513770878315R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.pageInfoTextBox.Name = "pageInfoTextBox"
+        Me.pageInfoTextBox.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(4.454826831817627R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.6000000238418579R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.pageInfoTextBox.Style.TextAlign = Telerik.Reporting.Drawing.HorizontalAlign.Right
+        Me.pageInfoTextBox.StyleName = "PageInfo"
+        Me.pageInfoTextBox.Value = "=Pagina() + PageNumber"
+        '
+        'TextBox29
+        '
+        Me.TextBox29.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.2999999225139618R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.08766618371009827R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox29.Name = "TextBox29"
+        Me.TextBox29.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(11.499798774719238R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5388886332511902R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox29.Value = "=Licencia(Parameters.IdEmpresa)"
+        '
+        'ReportHeaderSection1
+        '
+        Me.ReportHeaderSection1.Height = New Telerik.Reporting.Drawing.Unit(8.567724227905273R, Telerik.Reporting.Drawing.UnitType.Cm)
+        Me.ReportHeaderSection1.Items.AddRange(New Telerik.Reporting.ReportItemBase() {Me.txtZalsanex, Me.TextBox1, Me.TextBox2, Me.TextBox3, Me.txtTitulo, Me.TextBox4, Me.TextBox5, Me.TextBox6, Me.TextBox7, Me.TextBox8, Me.TextBox9, Me.TextBox14, Me.TextBox15, Me.TextBox16, Me.TextBox17, Me.TextBox10, Me.TextBox11, Me.TextBox12, Me.txtValorMuyAlto, Me.txtValorAlto, Me.txtValorAceptable, Me.txtValorGrave, Me.TextBox19})
+        Me.ReportHeaderSection1.Name = "ReportHeaderSection1"
+        '
+        'txtZalsanex
+        '
+        Me.txtZalsanex.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.30000001192092896R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.2677249312400818R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtZalsanex.Name = "txtZalsanex"
+        Me.txtZalsanex.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(3.873544692993164R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5388889908790588R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtZalsanex.Style.Color = System.Drawing.Color.Blue
+        Me.txtZalsanex.Style.Font.Bold = True
+        Me.txtZalsanex.Style.Font.Size = New Telerik.Reporting.Drawing.Unit(12.0R, Telerik.Reporting.Drawing.UnitType.Point)
+        Me.txtZalsanex.Value = "ControlRisk"
+        '
+        'TextBox1
+        '
+        Me.TextBox1.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.30000001192092896R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.9555556178092957R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox1.Name = "TextBox1"
+        Me.TextBox1.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(3.873544692993164R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5388887524604797R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox1.Style.Font.Bold = False
+        Me.TextBox1.StyleName = "PageInfo"
+        Me.TextBox1.Value = "=NOW().toString(""dd/MM/yyyy"")"
+        '
+        'TextBox2
+        '
+        Me.TextBox2.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.30000001192092896R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(1.5904762744903564R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox2.Name = "TextBox2"
+        Me.TextBox2.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(1.6469899415969849R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5388886332511902R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox2.Value = "=NombreEmpresa() + "":"""
+        '
+        'TextBox3
+        '
+        Me.TextBox3.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(2.0989418029785156R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(1.5904762744903564R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox3.Name = "TextBox3"
+        Me.TextBox3.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(13.282540321350098R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5388886332511902R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox3.Value = "=NombreEmpresaActual(Parameters.IdEmpresa)"
+        '
+        'txtTitulo
+        '
+        Me.txtTitulo.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(1.7021164894104004R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(3.071957588195801R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtTitulo.Name = "txtTitulo"
+        Me.txtTitulo.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(13.547090530395508R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5388886332511902R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtTitulo.Style.Color = System.Drawing.Color.DarkCyan
+        Me.txtTitulo.Style.Font.Size = New Telerik.Reporting.Drawing.Unit(12.0R, Telerik.Reporting.Drawing.UnitType.Point)
+        Me.txtTitulo.Value = "=ReportePerfilRiesgosInherentePorEscenarioNivel2()"
+        '
+        'TextBox4
+        '
+        Me.TextBox4.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(2.0989418029785156R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(2.2783069610595703R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox4.Name = "TextBox4"
+        Me.TextBox4.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(13.282540321350098R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5388886332511902R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox4.Value = "=NombreEstudioActual(Parameters.IdEstudio)"
+        '
+        'TextBox5
+        '
+        Me.TextBox5.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.30000001192092896R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(2.2783069610595703R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox5.Name = "TextBox5"
+        Me.TextBox5.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(1.6469899415969849R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5388886332511902R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox5.Value = "=NombreEstudioCompleto() + "":"""
+        '
+        'TextBox6
+        '
+        Me.TextBox6.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.6968254446983337R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(3.8656084537506104R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox6.Name = "TextBox6"
+        Me.TextBox6.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(4.973545074462891R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5999998450279236R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox6.Style.Font.Bold = True
+        Me.TextBox6.Value = "=Escenario() + "":"""
+        '
+        'TextBox7
+        '
+        Me.TextBox7.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.6968254446983337R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(4.579894065856934R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox7.Name = "TextBox7"
+        Me.TextBox7.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(4.973545074462891R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5999998450279236R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox7.Style.Font.Bold = True
+        Me.TextBox7.Value = "=TotalAmenazas() + "":"""
+        '
+        'TextBox8
+        '
+        Me.TextBox8.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.6968254446983337R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(5.267724990844727R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox8.Name = "TextBox8"
+        Me.TextBox8.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(4.973545074462891R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5999998450279236R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox8.Style.Font.Bold = True
+        Me.TextBox8.Value = "=RiesgoInherente() + "":"""
+        '
+        'TextBox9
+        '
+        Me.TextBox9.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.6968254446983337R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(5.982010364532471R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox9.Name = "TextBox9"
+        Me.TextBox9.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(4.973545074462891R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5999998450279236R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox9.Style.Font.Bold = True
+        Me.TextBox9.Value = "=SignificadoRI() + "":"""
+        '
+        'TextBox14
+        '
+        Me.TextBox14.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(5.723280429840088R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(3.8656084537506104R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox14.Name = "TextBox14"
+        Me.TextBox14.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(8.370169639587402R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.6000006198883057R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox14.Value = "=Fields.descripcionEscenario"
+        '
+        'TextBox15
+        '
+        Me.TextBox15.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(5.723280429840088R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(4.579894065856934R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox15.Name = "TextBox15"
+        Me.TextBox15.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(8.370168685913086R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.6000006198883057R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox15.Value = "=Fields.TotalAmenazas"
+        '
+        'TextBox16
+        '
+        Me.TextBox16.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(5.723280429840088R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(5.267724990844727R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox16.Name = "TextBox16"
+        Me.TextBox16.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(8.37016773223877R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5999998450279236R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox16.Value = "=Fields.RiesgoInherente"
+        '
+        'TextBox17
+        '
+        Me.TextBox17.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(5.723280429840088R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(5.982010364532471R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox17.Name = "TextBox17"
+        Me.TextBox17.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(8.370168685913086R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.6000006198883057R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox17.Value = "=Fields.significadoRiesgo"
+        '
+        'TextBox10
+        '
+        Me.TextBox10.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(1.899999976158142R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(6.987301826477051R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox10.Name = "TextBox10"
+        Me.TextBox10.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(3.1735448837280273R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5999998450279236R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox10.Style.BackgroundColor = System.Drawing.Color.Red
+        Me.TextBox10.Style.Color = System.Drawing.Color.White
+        Me.TextBox10.Style.TextAlign = Telerik.Reporting.Drawing.HorizontalAlign.Center
+        Me.TextBox10.Value = "=MuyAlto(Parameters.IdEmpresa)"
+        '
+        'TextBox11
+        '
+        Me.TextBox11.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(8.5R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(6.987301826477051R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox11.Name = "TextBox11"
+        Me.TextBox11.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(3.1735448837280273R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5999998450279236R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox11.Style.BackgroundColor = System.Drawing.Color.Yellow
+        Me.TextBox11.Style.TextAlign = Telerik.Reporting.Drawing.HorizontalAlign.Center
+        Me.TextBox11.Value = "=Alto(Parameters.IdEmpresa)"
+        '
+        'TextBox12
+        '
+        Me.TextBox12.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(11.727514266967773R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(6.987301826477051R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox12.Name = "TextBox12"
+        Me.TextBox12.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(3.1735448837280273R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5999998450279236R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox12.Style.BackgroundColor = System.Drawing.Color.Green
+        Me.TextBox12.Style.Color = System.Drawing.Color.White
+        Me.TextBox12.Style.TextAlign = Telerik.Reporting.Drawing.HorizontalAlign.Center
+        Me.TextBox12.Value = "=Aceptable(Parameters.IdEmpresa)"
+        '
+        'txtValorMuyAlto
+        '
+        Me.txtValorMuyAlto.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(1.899999976158142R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(7.886772632598877R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtValorMuyAlto.Name = "txtValorMuyAlto"
+        Me.txtValorMuyAlto.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(3.1735448837280273R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5999998450279236R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtValorMuyAlto.Style.TextAlign = Telerik.Reporting.Drawing.HorizontalAlign.Center
+        Me.txtValorMuyAlto.Value = "TextBox13"
+        '
+        'txtValorAlto
+        '
+        Me.txtValorAlto.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(8.5R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(7.886772632598877R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtValorAlto.Name = "txtValorAlto"
+        Me.txtValorAlto.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(3.1735448837280273R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5999998450279236R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtValorAlto.Style.TextAlign = Telerik.Reporting.Drawing.HorizontalAlign.Center
+        Me.txtValorAlto.Value = "TextBox13"
+        '
+        'txtValorAceptable
+        '
+        Me.txtValorAceptable.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(11.727514266967773R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(7.886772632598877R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtValorAceptable.Name = "txtValorAceptable"
+        Me.txtValorAceptable.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(3.1735448837280273R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5999998450279236R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtValorAceptable.Style.TextAlign = Telerik.Reporting.Drawing.HorizontalAlign.Center
+        Me.txtValorAceptable.Value = "TextBox13"
+        '
+        'txtValorGrave
+        '
+        Me.txtValorGrave.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(5.199999809265137R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(7.867724895477295R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtValorGrave.Name = "txtValorGrave"
+        Me.txtValorGrave.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(3.1735448837280273R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5999998450279236R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtValorGrave.Style.TextAlign = Telerik.Reporting.Drawing.HorizontalAlign.Center
+        Me.txtValorGrave.Value = "grave"
+        '
+        'TextBox19
+        '
+        Me.TextBox19.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(5.199999809265137R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(6.968254089355469R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox19.Name = "TextBox19"
+        Me.TextBox19.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(3.1735448837280273R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5999998450279236R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox19.Style.BackgroundColor = System.Drawing.Color.Orange
+        Me.TextBox19.Style.Color = System.Drawing.Color.White
+        Me.TextBox19.Style.TextAlign = Telerik.Reporting.Drawing.HorizontalAlign.Center
+        Me.TextBox19.Value = "=Grave(Parameters.IdEmpresa)"
+        '
+        'ReportePerfileriesgoInherentePorEscenarioNivel2
+        '
+        Me.Items.AddRange(New Telerik.Reporting.ReportItemBase() {Me.PageHeaderSection1, Me.DetailSection1, Me.PageFooterSection1, Me.ReportHeaderSection1})
+        Me.PageSettings.Landscape = False
+        Me.PageSettings.Margins.Bottom = New Telerik.Reporting.Drawing.Unit(2.539682626724243R, Telerik.Reporting.Drawing.UnitType.Cm)
+        Me.PageSettings.Margins.Left = New Telerik.Reporting.Drawing.Unit(2.539682626724243R, Telerik.Reporting.Drawing.UnitType.Cm)
+        Me.PageSettings.Margins.Right = New Telerik.Reporting.Drawing.Unit(2.539682626724243R, Telerik.Reporting.Drawing.UnitType.Cm)
+        Me.PageSettings.Margins.Top = New Telerik.Reporting.Drawing.Unit(2.539682626724243R, Telerik.Reporting.Drawing.UnitType.Cm)
+        Me.PageSettings.PaperKind = System.Drawing.Printing.PaperKind.Letter
+        ReportParameter1.Name = "IdEmpresa"
+        ReportParameter1.Type = Telerik.Reporting.ReportParameterType.[Integer]
+        ReportParameter2.Name = "IdEstudio"
+        ReportParameter2.Type = Telerik.Reporting.ReportParameterType.[Integer]
+        Me.ReportParameters.Add(ReportParameter1)
+        Me.ReportParameters.Add(ReportParameter2)
+        Me.Style.BackgroundColor = System.Drawing.Color.White
+        Me.Width = New Telerik.Reporting.Drawing.Unit(16.481382369995117R, Telerik.Reporting.Drawing.UnitType.Cm)
+        CType(Me, System.ComponentModel.ISupportInitialize).EndInit()
+
+    End Sub
+    Friend WithEvents PageHeaderSection1 As Telerik.Reporting.PageHeaderSection
+    Friend WithEvents DetailSection1 As Telerik.Reporting.DetailSection
+    Friend WithEvents PageFooterSection1 As Telerik.Reporting.PageFooterSection
+    Friend WithEvents ReportHeaderSection1 As Telerik.Reporting.ReportHeaderSection
+    Friend WithEvents txtZalsanex As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox1 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox2 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox3 As Telerik.Reporting.TextBox
+    Friend WithEvents txtTitulo As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox4 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox5 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox6 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox7 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox8 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox9 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox14 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox15 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox16 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox17 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox10 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox11 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox12 As Telerik.Reporting.TextBox
+    Friend WithEvents txtValorMuyAlto As Telerik.Reporting.TextBox
+    Friend WithEvents txtValorAlto As Telerik.Reporting.TextBox
+    Friend WithEvents txtValorAceptable As Telerik.Reporting.TextBox
+    Friend WithEvents pageInfoTextBox As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox13 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox18 As Telerik.Reporting.TextBox
+    Friend WithEvents Chart1 As Telerik.Reporting.Chart
+    Friend WithEvents TextBox29 As Telerik.Reporting.TextBox
+    Friend WithEvents txtValorGrave As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox19 As Telerik.Reporting.TextBox
+End Class

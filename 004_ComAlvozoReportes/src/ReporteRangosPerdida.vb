@@ -1,0 +1,392 @@
+Imports Telerik.Reporting.Drawing
+Imports Telerik.Reporting.Processing
+
+
+Imports Com.Alvozo.LogicaNegocio
+Imports Com.Alvozo.LogicaNegocio.Configuracion
+
+''' <summary>
+''' Report listing the loss ranges of one company for one impact type. Header labels come from the
+''' shared functions below, and rows come from NeedDataSource.
+''' </summary>
+Public Class ReporteRangosPerdida
+    Inherits Telerik.Reporting.Report
+
+    'NOTE: The following procedure is required by the telerik Reporting Designer
+    'It can be modified using the telerik Reporting Designer.  
+    'Do not modify it using the code editor.
+    Private Sub InitializeComponent()
+        Dim ReportParameter1 As Telerik.Reporting.ReportParameter = New Telerik.Reporting.ReportParameter()
+        Dim ReportParameter2 As Telerik.Reporting.ReportParameter = New Telerik.Reporting.ReportParameter()
+        Me.PageHeaderSection1 = New Telerik.Reporting.PageHeaderSection()
+        Me.DetailSection1 = New Telerik.Reporting.DetailSection()
+        Me.TextBox5 = New Telerik.Reporting.TextBox()
+        Me.TextBox6 = New Telerik.Reporting.TextBox()
+        Me.TextBox7 = New Telerik.Reporting.TextBox()
+        Me.TextBox11 = New Telerik.Reporting.TextBox()
+        Me.PageFooterSection1 = New Telerik.Reporting.PageFooterSection()
+        Me.pageInfoTextBox = New Telerik.Reporting.TextBox()
+        Me.TextBox12 = New Telerik.Reporting.TextBox()
+        Me.ReportHeaderSection1 = New Telerik.Reporting.ReportHeaderSection()
+        Me.txtZalsanex = New Telerik.Reporting.TextBox()
+        Me.TextBox1 = New Telerik.Reporting.TextBox()
+        Me.Shape1 = New Telerik.Reporting.Shape()
+        Me.Shape2 = New Telerik.Reporting.Shape()
+        Me.TextBox2 = New Telerik.Reporting.TextBox()
+        Me.TextBox3 = New Telerik.Reporting.TextBox()
+        Me.txtTitulo = New Telerik.Reporting.TextBox()
+        Me.Shape3 = New Telerik.Reporting.Shape()
+        Me.TextBox8 = New Telerik.Reporting.TextBox()
+        Me.TextBox9 = New Telerik.Reporting.TextBox()
+        Me.TextBox10 = New Telerik.Reporting.TextBox()
+        Me.TextBox4 = New Telerik.Reporting.TextBox()
+        Me.TextBox13 = New Telerik.Reporting.TextBox()
+        Me.TextBox14 = New Telerik.Reporting.TextBox()
+        CType(Me, System.ComponentModel.ISupportInitialize).BeginInit()
+        '
+        'PageHeaderSection1
+        '
+        Me.PageHeaderSection1.Height = New Telerik.Reporting.Drawing.Unit(0.13227513432502747R, Telerik.Reporting.Drawing.UnitType.Cm)
+        Me.PageHeaderSection1.Name = "PageHeaderSection1"
+        '
+        'DetailSection1
+        '
+        Me.DetailSection1.Height = New Telerik.Reporting.Drawing.Unit(0.6000999212265015R, Telerik.Reporting.Drawing.UnitType.Cm)
+        Me.DetailSection1.Items.AddRange(New Telerik.Reporting.ReportItemBase() {Me.TextBox5, Me.TextBox6, Me.TextBox7, Me.TextBox11})
+        Me.DetailSection1.Name = "DetailSection1"
+        '
+        'TextBox5
+        '
+        Me.TextBox5.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(13.622750282287598R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.0R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox5.Name = "TextBox5"
+        Me.TextBox5.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(2.6735448837280273R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5999998450279236R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox5.Value = "=Fields.texto"
+        '
+        'TextBox6
+        '
+        Me.TextBox6.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(7.275258541107178R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.00010011057747760788R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox6.Name = "TextBox6"
+        Me.TextBox6.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(3.1735446453094482R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5999998450279236R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox6.Value = "=Fields.valorInicial"
+        '
+        'TextBox7
+        '
+        Me.TextBox7.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(10.449004173278809R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.0R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox7.Name = "TextBox7"
+        Me.TextBox7.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(3.1735451221466064R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5999998450279236R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox7.Value = "=Fields.valorFinal"
+        '
+        'TextBox11
+        '
+        Me.TextBox11.CanShrink = True
+        Me.TextBox11.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.10000158101320267R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.0R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox11.Name = "TextBox11"
+        Me.TextBox11.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(7.1750574111938477R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.6000999212265015R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox11.Value = "=Fields.Criterio"
+        '
+        'PageFooterSection1
+        '
+        Me.PageFooterSection1.Height = New Telerik.Reporting.Drawing.Unit(0.92645478248596191R, Telerik.Reporting.Drawing.UnitType.Cm)
+        Me.PageFooterSection1.Items.AddRange(New Telerik.Reporting.ReportItemBase() {Me.pageInfoTextBox, Me.TextBox12})
+        Me.PageFooterSection1.Name = "PageFooterSection1"
+        Me.PageFooterSection1.Style.BorderStyle.Top = Telerik.Reporting.Drawing.BorderType.Solid
+        '
+        'pageInfoTextBox
+        '
+        Me.pageInfoTextBox.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(11.600000381469727R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.32645493745803833R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.pageInfoTextBox.Name = "pageInfoTextBox"
+        Me.pageInfoTextBox.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(4.696296215057373R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.60000002384185791R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.pageInfoTextBox.Style.TextAlign = Telerik.Reporting.Drawing.HorizontalAlign.Right
+        Me.pageInfoTextBox.StyleName = "PageInfo"
+        Me.pageInfoTextBox.Value = "=Pagina() + PageNumber"
+        '
+        'TextBox12
+        '
+        Me.TextBox12.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.10000158101320267R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.32645493745803833R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox12.Name = "TextBox12"
+        Me.TextBox12.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(11.499798774719238R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5388886332511902R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox12.Value = "=Licencia(Parameters.IdEmpresa)"
+        '
+        'ReportHeaderSection1
+        '
+        Me.ReportHeaderSection1.Height = New Telerik.Reporting.Drawing.Unit(4.6000003814697266R, Telerik.Reporting.Drawing.UnitType.Cm)
+        Me.ReportHeaderSection1.Items.AddRange(New Telerik.Reporting.ReportItemBase() {Me.txtZalsanex, Me.TextBox1, Me.Shape1, Me.Shape2, Me.TextBox2, Me.TextBox3, Me.txtTitulo, Me.Shape3, Me.TextBox8, Me.TextBox9, Me.TextBox10, Me.TextBox4, Me.TextBox13, Me.TextBox14})
+        Me.ReportHeaderSection1.Name = "ReportHeaderSection1"
+        '
+        'txtZalsanex
+        '
+        Me.txtZalsanex.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.02655513770878315R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.26772493124008179R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtZalsanex.Name = "txtZalsanex"
+        Me.txtZalsanex.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(3.8735446929931641R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.53888899087905884R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtZalsanex.Style.Color = System.Drawing.Color.Blue
+        Me.txtZalsanex.Style.Font.Bold = True
+        Me.txtZalsanex.Style.Font.Size = New Telerik.Reporting.Drawing.Unit(12.0R, Telerik.Reporting.Drawing.UnitType.Point)
+        Me.txtZalsanex.Value = "ControlRisk"
+        '
+        'TextBox1
+        '
+        Me.TextBox1.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.02655513770878315R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.9291006326675415R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox1.Name = "TextBox1"
+        Me.TextBox1.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(3.8735446929931641R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.53888875246047974R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox1.Style.Font.Bold = False
+        Me.TextBox1.StyleName = "PageInfo"
+        Me.TextBox1.Value = "=NOW().toString(""dd/MM/yyyy"")"
+        '
+        'Shape1
+        '
+        Me.Shape1.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.02655513770878315R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.0R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.Shape1.Name = "Shape1"
+        Me.Shape1.ShapeType = New Telerik.Reporting.Drawing.Shapes.LineShape(Telerik.Reporting.Drawing.Shapes.LineDirection.EW)
+        Me.Shape1.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(16.296297073364258R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.13227513432502747R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.Shape1.Style.LineWidth = New Telerik.Reporting.Drawing.Unit(2.0R, Telerik.Reporting.Drawing.UnitType.Point)
+        '
+        'Shape2
+        '
+        Me.Shape2.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.0R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(3.6212642192840576R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.Shape2.Name = "Shape2"
+        Me.Shape2.ShapeType = New Telerik.Reporting.Drawing.Shapes.LineShape(Telerik.Reporting.Drawing.Shapes.LineDirection.EW)
+        Me.Shape2.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(16.296297073364258R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.13227534294128418R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.Shape2.Style.LineWidth = New Telerik.Reporting.Drawing.Unit(2.0R, Telerik.Reporting.Drawing.UnitType.Point)
+        '
+        'TextBox2
+        '
+        Me.TextBox2.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.02655513770878315R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(1.5904765129089355R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox2.Name = "TextBox2"
+        Me.TextBox2.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(1.6469899415969849R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.53888863325119019R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox2.Value = "=NombreEmpresa() + "":"""
+        '
+        'TextBox3
+        '
+        Me.TextBox3.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(1.7196768522262573R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(1.5904765129089355R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox3.Name = "TextBox3"
+        Me.TextBox3.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(4.3468894958496094R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.53888863325119019R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox3.Value = "=NombreEmpresaActual(Parameters.IdEmpresa)"
+        '
+        'txtTitulo
+        '
+        Me.txtTitulo.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.60000002384185791R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(2.2518522739410401R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtTitulo.Name = "txtTitulo"
+        Me.txtTitulo.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(15.400001525878906R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.53888863325119019R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtTitulo.Style.Color = System.Drawing.Color.DarkCyan
+        Me.txtTitulo.Style.Font.Size = New Telerik.Reporting.Drawing.Unit(12.0R, Telerik.Reporting.Drawing.UnitType.Point)
+        Me.txtTitulo.Style.TextAlign = Telerik.Reporting.Drawing.HorizontalAlign.Center
+        Me.txtTitulo.Value = "=ReporteRangosPerdida()"
+        '
+        'Shape3
+        '
+        Me.Shape3.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.0R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(4.4677252769470215R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.Shape3.Name = "Shape3"
+        Me.Shape3.ShapeType = New Telerik.Reporting.Drawing.Shapes.LineShape(Telerik.Reporting.Drawing.Shapes.LineDirection.EW)
+        Me.Shape3.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(16.296297073364258R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.13227534294128418R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.Shape3.Style.LineWidth = New Telerik.Reporting.Drawing.Unit(2.0R, Telerik.Reporting.Drawing.UnitType.Point)
+        '
+        'TextBox8
+        '
+        Me.TextBox8.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(13.622751235961914R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(3.8066494464874268R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox8.Name = "TextBox8"
+        Me.TextBox8.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(2.6735446453094482R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5999998450279236R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox8.Value = "=NombreRango()"
+        '
+        'TextBox9
+        '
+        Me.TextBox9.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(7.275258541107178R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(3.8066494464874268R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox9.Name = "TextBox9"
+        Me.TextBox9.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(3.1735448837280273R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5999998450279236R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox9.Value = "=Desde()"
+        '
+        'TextBox10
+        '
+        Me.TextBox10.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(10.449003219604492R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(3.7537400722503662R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox10.Name = "TextBox10"
+        Me.TextBox10.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(3.1735455989837646R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5999998450279236R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox10.Value = "=Hasta()"
+        '
+        'TextBox4
+        '
+        Me.TextBox4.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(4.9000000953674316R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(3.0210642814636231R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox4.Name = "TextBox4"
+        Me.TextBox4.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(11.100000381469727R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5999998450279236R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox4.Value = "=Fields.descripcion"
+        '
+        'TextBox13
+        '
+        Me.TextBox13.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(1.7196768522262573R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(3.0210635662078857R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox13.Name = "TextBox13"
+        Me.TextBox13.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(2.7803235054016113R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.60000061988830566R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox13.Value = "=TipoImpacto()"
+        '
+        'TextBox14
+        '
+        Me.TextBox14.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.89999991655349731R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(3.8066494464874268R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox14.Name = "TextBox14"
+        Me.TextBox14.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(4.1999998092651367R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5999998450279236R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox14.Value = "=Criterio()"
+        '
+        'ReporteRangosPerdida
+        '
+        Me.Items.AddRange(New Telerik.Reporting.ReportItemBase() {Me.PageHeaderSection1, Me.DetailSection1, Me.PageFooterSection1, Me.ReportHeaderSection1})
+        Me.PageSettings.Landscape = False
+        Me.PageSettings.Margins.Bottom = New Telerik.Reporting.Drawing.Unit(2.5396826267242432R, Telerik.Reporting.Drawing.UnitType.Cm)
+        Me.PageSettings.Margins.Left = New Telerik.Reporting.Drawing.Unit(2.5396826267242432R, Telerik.Reporting.Drawing.UnitType.Cm)
+        Me.PageSettings.Margins.Right = New Telerik.Reporting.Drawing.Unit(2.5396826267242432R, Telerik.Reporting.Drawing.UnitType.Cm)
+        Me.PageSettings.Margins.Top = New Telerik.Reporting.Drawing.Unit(2.5396826267242432R, Telerik.Reporting.Drawing.UnitType.Cm)
+        Me.PageSettings.PaperKind = System.Drawing.Printing.PaperKind.Letter
+        ReportParameter1.Name = "IdEmpresa"
+        ReportParameter1.Type = Telerik.Reporting.ReportParameterType.[Integer]
+        ReportParameter2.Name = "idTipoImpacto"
+        ReportParameter2.Type = Telerik.Reporting.ReportParameterType.[Integer]
+        Me.ReportParameters.Add(ReportParameter1)
+        Me.ReportParameters.Add(ReportParameter2)
+        Me.Style.BackgroundColor = System.Drawing.Color.White
+        Me.Width = New Telerik.Reporting.Drawing.Unit(16.481382369995117R, Telerik.Reporting.Drawing.UnitType.Cm)
+        CType(Me, System.ComponentModel.ISupportInitialize).EndInit()
+
+    End Sub
+    Friend WithEvents PageHeaderSection1 As Telerik.Reporting.PageHeaderSection
+    Friend WithEvents DetailSection1 As Telerik.Reporting.DetailSection
+    Friend WithEvents PageFooterSection1 As Telerik.Reporting.PageFooterSection
+    Friend WithEvents ReportHeaderSection1 As Telerik.Reporting.ReportHeaderSection
+    Friend WithEvents txtZalsanex As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox1 As Telerik.Reporting.TextBox
+    Friend WithEvents Shape1 As Telerik.Reporting.Shape
+    Friend WithEvents Shape2 As Telerik.Reporting.Shape
+    Friend WithEvents TextBox2 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox3 As Telerik.Reporting.TextBox
+    Friend WithEvents txtTitulo As Telerik.Reporting.TextBox
+    Friend WithEvents Shape3 As Telerik.Reporting.Shape
+    Friend WithEvents pageInfoTextBox As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox5 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox6 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox7 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox8 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox9 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox10 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox12 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox4 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox11 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox13 As Telerik.Reporting.TextBox
+    Friend WithEvents TextBox14 As Telerik.Reporting.TextBox
+
+    Public Sub New()
+        InitializeComponent()
+        ' Leaving DataSource empty makes Telerik raise NeedDataSource at render time, which is
+        ' where the rows are loaded.
+        Me.DataSource = Nothing
+    End Sub
+
+    Private _idEmpresa As Integer
+    Private _idTipoImpacto As Integer
+
+    Public Property IdEmpresa() As Integer
+        Set(value As Integer)
+            ' The report parameter must be set as well, because layout expressions such as
+            ' Licencia(Parameters.IdEmpresa) read the parameter and not this field.
+            InicializarEmpresa(value)
+            _idEmpresa = value
+        End Set
+        Get
+            Return _idEmpresa
+        End Get
+    End Property
+
+    Public Property idTipoImpacto() As Integer
+        Set(value As Integer)
+            InicializaTipoImpacto(value)
+            _idTipoImpacto = value
+        End Set
+        Get
+            Return _idTipoImpacto
+        End Get
+    End Property
+
+    Protected Sub InicializarEmpresa(ByVal IdEmpresa As Integer)
+        Me.ReportParameters("IdEmpresa").Value = IdEmpresa
+    End Sub
+
+    Protected Sub InicializaTipoImpacto(ByVal idTipoImpacto As Integer)
+        Me.ReportParameters("idTipoImpacto").Value = idTipoImpacto
+    End Sub
+
+    ''' <summary>
+    ''' Public Shared so layout expressions can call it. If the company has no row, indexing row 0
+    ''' fails.
+    ''' </summary>
+    Public Shared Function NombreEmpresaActual(ByVal IdEmpresa As Integer) As Object
+        Dim srvConfigEmpresas As IConfiguracionEmpresa
+        srvConfigEmpresas = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa), IConfiguracionEmpresa)
+        Dim dsEmpresa As DsEmpresa = srvConfigEmpresas.CargarEmpresa(IdEmpresa)
+        Return dsEmpresa.tblEmpresa(0).nombreEmpresa
+    End Function
+
+
+    Private Sub ReporteRangosPerdida_NeedDataSource(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.NeedDataSource
+        ' Binding the processing instance gives each render its own data and leaves the report
+        ' definition untouched.
+        Dim processingReport = CType(sender, Telerik.Reporting.Processing.Report)
+        Dim servicio As IConfiguracionElementoSGR
+
+        servicio = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionElementoSGR), IConfiguracionElementoSGR)
+        Dim dtDatos As DsRangoPerdida = CType(servicio.ConsultarRangos(IdEmpresa, idTipoImpacto), DsRangoPerdida)
+        Dim dtDatosDetalle As System.Data.DataTable
+        ' The table name must stay "Table" to match DataMember. Merge brings over the columns that
+        ' Fields.Criterio, valorInicial, valorFinal and texto bind to.
+        dtDatosDetalle = New DataTable("Table")
+        dtDatosDetalle.Merge(dtDatos.TblRangoPerdida)
+
+        processingReport.DataMember = "Table"
+        processingReport.DataSource = dtDatosDetalle
+
+    End Sub
+
+    ''' <summary>
+    ''' Labels come from the Idioma resources, so the printed text follows the resource culture in
+    ''' use.
+    ''' </summary>
+    Public Overloads Shared Function Pagina() As String
+        Return My.Resources.Idioma.Pagina
+    End Function
+
+    Public Overloads Shared Function NombreEmpresa() As String
+        Return My.Resources.Idioma.NombreEmpresaShort
+    End Function
+
+    Public Overloads Shared Function ReporteRangosPerdida() As String
+        Return My.Resources.Idioma.ReporteRangosPerdida
+    End Function
+
+    Public Overloads Shared Function NombreRango() As String
+        Return My.Resources.Idioma.Impacto
+    End Function
+
+    Public Overloads Shared Function Desde() As String
+        Return My.Resources.Idioma.Desde
+    End Function
+
+    Public Overloads Shared Function Hasta() As String
+        Return My.Resources.Idioma.Hasta
+    End Function
+
+    Public Overloads Shared Function PuntoMedio() As String
+        Return My.Resources.Idioma.PuntoMedio
+    End Function
+
+    Public Overloads Shared Function Criterio() As String
+        Return My.Resources.Idioma.Criterio
+    End Function
+
+    Public Overloads Shared Function TipoImpacto() As String
+        Return My.Resources.Idioma.TipoImpacto
+    End Function
+
+    Public Overloads Shared Function Licencia(ByVal IdEmpresa As Integer) As String
+        Dim srvEmpresa As IConfiguracionEmpresa
+        srvEmpresa = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa), IConfiguracionEmpresa)
+        Dim daoEmpresa As New AccesoDatosImpl.ConfiguracionEmpresa.DaoEmpresa
+        Dim ds As DataSet = daoEmpresa.LicenciaAdquirida(IdEmpresa)
+        ' Expects at least one licence row for IdEmpresa; an empty result makes Rows(0) fail.
+        Return "ControlRisk®, " & My.Resources.Idioma.Licencia & " " & ds.Tables(0).Rows(0)("nombreEmpresa")
+
+    End Function
+
+
+End Class

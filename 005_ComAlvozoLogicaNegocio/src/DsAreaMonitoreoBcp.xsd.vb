@@ -1,0 +1,2 @@
+Partial Class DsAreaMonitoreoBcp
+End Class

@@ -1,0 +1,7 @@
+Partial Class DsDelphy
+
+    Partial Class TblDelphyDataTable
+
+    End Class
+
+End Class

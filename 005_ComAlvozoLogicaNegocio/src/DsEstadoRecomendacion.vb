@@ -1,0 +1,2 @@
+Partial Public Class DsEstadoRecomendacion
+End Class

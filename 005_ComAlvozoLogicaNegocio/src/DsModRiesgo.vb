@@ -1,0 +1,6 @@
+Partial Class DsModRiesgo
+    Partial Class TblModRiesgoDataTable
+
+    End Class
+
+End Class

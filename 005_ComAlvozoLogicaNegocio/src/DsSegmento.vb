@@ -1,0 +1,2 @@
+Partial Class DsSegmento
+End Class
