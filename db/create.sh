@@ -1,7 +1,8 @@
 #!/bin/bash
 # Creates (or re-creates) the program's database on this machine's PostgreSQL 15, the SQL Server stand-in:
 # compatibility objects (stubs/SqlServerStandIn/compat.sql), then db/schema.sql and db/seed.sql.
-# Usage: bash db/create.sh            (database zalsanex, role zalsanex / zalsanex, 127.0.0.1:5432)
+# Usage: bash db/create.sh [--if-missing]   (database zalsanex, role zalsanex / zalsanex, 127.0.0.1:5432)
+#        --if-missing keeps an existing database as it is.
 set -euo pipefail
 cd "$(dirname "$0")/.."
 DB=${ZALSANEX_DB:-zalsanex}
@@ -10,6 +11,9 @@ if ! pg_lsclusters -h | grep -q online; then
   pg_ctlcluster 15 main start
 fi
 as_postgres() { su postgres -c "psql -X -q -v ON_ERROR_STOP=1 $*"; }
+if [ "${1:-}" = --if-missing ] && su postgres -c "psql -XtAc \"SELECT 1 FROM pg_database WHERE datname = '$DB'\"" | grep -q 1; then
+  echo "database $DB kept"; exit 0
+fi
 
 as_postgres "-d postgres" >/dev/null 2>&1 <<SQL
 DO \$\$ BEGIN
