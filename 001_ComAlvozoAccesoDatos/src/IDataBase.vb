@@ -16,17 +16,17 @@ Public Interface IDataBase
     Sub ExecuteQuery(ByVal Results As DataSet, _
                     ByVal SQLTxt As String, _
                     ByVal CmdType As CommandType, _
-                   ByVal params() As CmdParameter)
+                   ByVal ParamArray params() As CmdParameter)
     Sub ExecuteCommand(ByVal SQLTxt As String, _
                         ByVal CmdType As CommandType)
 
     Sub ExecuteCommand(ByVal SQLTxt As String, _
                     ByVal CmdType As CommandType, _
-                   ByVal params() As CmdParameter)
+                   ByVal ParamArray params() As CmdParameter)
 
     Function ExecuteScalar(ByVal SQLTxt As String, _
                         ByVal CmdType As CommandType, _
-                       ByVal params() As CmdParameter) As Object
+                       ByVal ParamArray params() As CmdParameter) As Object
 
     Function ExecuteScalar(ByVal SQLTxt As String, _
                                ByVal CmdType As CommandType) As Object
@@ -36,7 +36,7 @@ Public Interface IDataBase
     ''' </summary>
     Function ExecuteNonQuery(ByVal SQLText As String, _
                             ByVal CmdType As CommandType, _
-                            ByVal params() As CmdParameter) As Integer
+                            ByVal ParamArray params() As CmdParameter) As Integer
 
     ''' <summary>
     ''' Pair each BeginTran with exactly one CommitTran or RollbackTran before calling Close.

@@ -39,6 +39,8 @@ Public Interface IDaoCategoriaRiesgoRERO
 
     Function ConsultarCategoriasAsociadasAEventosDeEmpresa(ByVal idEmpresa As Integer) As DsCategoriaRiesgo
 
+    Function PeriodoRERO(ByVal IdEmpresa As Integer) As DataSet
+
 End Interface
 #End Region
 

@@ -1,7 +1,6 @@
 Imports System.Data.SqlClient
 Imports Com.Alvozo.LogicaNegocio
 Imports Com.Alvozo.AccesoDatos.SistemaGestionRiesgos
-Imports telerik = Telerik.Reporting
 
 Partial Public Class ReporteAmenazasPosiblesRiesgoCritico
 

@@ -360,7 +360,7 @@ Partial Public Class ReporteConsolidadoGralRRPorProcesosAndCategorias
     Public Shared Function Licencia(ByVal IdEmpresa As Integer) As String
         Dim servicio As IConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
         Dim daoEmpresa As New DaoEmpresa
-        Dim dataLicencia As Data.DataSet = daoEmpresa.LicenciaAdquirida(IdEmpresa)
+        Dim dataLicencia As System.Data.DataSet = daoEmpresa.LicenciaAdquirida(IdEmpresa)
         ' The licence text uses the first row's nombreEmpresa. If there is no row, this throws.
         Return "ControlRisk®, " + My.Resources.Idioma.Licencia + " " & dataLicencia.Tables(0).Rows(0).Item("nombreEmpresa")
     End Function

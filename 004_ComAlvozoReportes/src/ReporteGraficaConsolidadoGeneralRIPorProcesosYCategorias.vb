@@ -1,6 +1,5 @@
 Imports System.Drawing
 Imports System.Drawing.Drawing2D
-Imports Telerik.Reporting
 Imports Telerik.Reporting.Drawing
 Imports Telerik.Reporting.Charting
 Imports Telerik.Reporting.Charting.Styles

@@ -39,6 +39,7 @@ Public Class ReportePEPorCategoria
     <System.Diagnostics.DebuggerNonUserCode()> _
     Public Sub New()
         MyBase.New()
+        Me.InitializeComponent()
     End Sub
 
     Private Sub InitializeComponent()

@@ -1,6 +1,12 @@
 Imports System.Web
 Imports Com.Alvozo.LogicaNegocio.BCP
 Imports Com.Alvozo.LogicaNegocio
+Imports Telerik.Reporting
+Imports Telerik.Reporting.Processing
+Imports Telerik.Reporting.Charting
+Imports Telerik.Reporting.Charting.Styles
+Imports Telerik.Reporting.Drawing
+Imports System.Drawing
 
 Partial Public Class ReportePEPorOficinaAndCategoria
     Inherits Telerik.Reporting.Report
@@ -133,5 +139,159 @@ Partial Public Class ReportePEPorOficinaAndCategoria
     End Sub
 
 #End Region
+
+
+#Region ".:TELERIK:."
+#Region "Grafico PE por Oficina"
+
+
+    ''' <summary>
+    ''' Rebuilds the chart on every render from this office's categories in the chosen round. It
+    ''' adds one coloured protection bar per category, then a residual-risk series in the same
+    ''' order.
+    ''' </summary>
+    Private Sub Chart1_NeedDataSource(ByVal sender As Object, ByVal e As System.EventArgs) Handles Chart1.NeedDataSource
+        Me.Chart1.Legend.Appearance.Position.AlignedPosition = Telerik.Reporting.Charting.Styles.AlignedPositions.Bottom
+        Me.Chart1.Legend.Visible = False
+
+
+        Dim serie As New Telerik.Reporting.Charting.ChartSeries
+        ' Clearing series and axis items keeps a repeated render from stacking extra bars and
+        ' labels.
+        Me.Chart1.Series.Clear()
+        Me.Chart1.PlotArea.XAxis.Clear()
+
+        serie.Type = Telerik.Reporting.Charting.ChartSeriesType.Bar
+        serie.Appearance.LabelAppearance.Position.AlignedPosition = Telerik.Reporting.Charting.Styles.AlignedPositions.Center
+        serie.Appearance.TextAppearance.TextProperties.Color = Color.Black
+        serie.Appearance.LabelAppearance.LabelLocation = Telerik.Reporting.Charting.Styles.StyleSeriesItemLabel.ItemLabelLocation.Outside
+
+
+        Dim monitoreoBcp As IMonitoreoBcp = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.MonitoreoBcp)
+        Dim DsRiesgoDol As DsOficinaMonitoreoBcp
+        DsRiesgoDol = monitoreoBcp.ConsultarProteccionExtenteDeCategoriasPorOficinaEnMonitoreoActual(Me.IdOficina, Me.IdMonitoreoBcp)
+
+        Dim i As Integer = 0
+        Dim oficinas As DsOficinaMonitoreoBcp.TblOficinaMonitoreoBcpRow
+        For Each oficinas In DsRiesgoDol.TblOficinaMonitoreoBcp
+            serie.AddItem(Convert.ToDouble(oficinas.porcentajePE))
+
+            ' The ranges overlap and the first match wins, so 39.5 is red, 79.5 is yellow and
+            ' 80 is green.
+            If (Convert.ToDouble(oficinas.porcentajePE) < 40.0) Then
+                serie.Item(i).Appearance.FillStyle.MainColor = Color.Red
+                serie.Item(i).Appearance.FillStyle.SecondColor = Color.DarkRed
+                serie.Appearance.TextAppearance.TextProperties.Color = Color.Black
+                i += 1
+            ElseIf (39.0 < Convert.ToDouble(oficinas.porcentajePE) And Convert.ToDouble(oficinas.porcentajePE) < 80.0) Then
+                serie.Item(i).Appearance.FillStyle.MainColor = Color.Yellow
+                serie.Item(i).Appearance.FillStyle.SecondColor = Color.Gold
+                serie.Appearance.TextAppearance.TextProperties.Color = Color.Black
+                i += 1
+            ElseIf (79.0 < Convert.ToDouble(oficinas.porcentajePE) And Convert.ToDouble(oficinas.porcentajePE) < 100.01) Then
+                serie.Item(i).Appearance.FillStyle.MainColor = Color.LightGreen
+                serie.Item(i).Appearance.FillStyle.SecondColor = Color.Green
+                serie.Appearance.TextAppearance.TextProperties.Color = Color.Black
+                i += 1
+            End If
+
+            ' Builds the axis label from the first four space-separated entries. Words longer
+            ' than four characters are cut to four and joined with a leading space, and
+            ' shorter words are dropped. For example, "Riesgo de incendio forestal" gives "
+            ' Ries ince fore". Empty entries from double spaces still count toward the four.
+            Dim etiquetaCategoria As String = ""
+            Dim categoriaOriginal As String = oficinas.descripcionCategoria
+            Dim splitCategoria As String()
+            splitCategoria = Split(categoriaOriginal, " ")
+            Dim j As Integer
+            For j = 0 To splitCategoria.Length - 1
+                If (splitCategoria(j) <> "") Then
+                    If (j < 4) Then
+                        If (splitCategoria(j).Count > 4) Then
+                            Dim categoriaTemp As String
+                            categoriaTemp = splitCategoria(j).Remove(4)
+                            etiquetaCategoria = etiquetaCategoria & " " & categoriaTemp
+                        End If
+                    End If
+                End If
+            Next
+
+            ' The label is added in the same loop as its bar, so label k sits under bar k.
+            Me.Chart1.PlotArea.XAxis.AddItem(etiquetaCategoria)
+
+        Next
+        Me.Chart1.Series.Add(serie)
+
+        Dim serie1 As New Telerik.Reporting.Charting.ChartSeries
+        serie1.Type = Telerik.Reporting.Charting.ChartSeriesType.Bar
+        serie1.Appearance.FillStyle.MainColor = Color.Snow
+        serie1.Appearance.FillStyle.SecondColor = Color.AliceBlue
+
+        serie1.Appearance.LabelAppearance.Position.AlignedPosition = Telerik.Reporting.Charting.Styles.AlignedPositions.Center
+        serie1.Appearance.TextAppearance.TextProperties.Color = Color.Black
+        serie1.Appearance.LabelAppearance.LabelLocation = Telerik.Reporting.Charting.Styles.StyleSeriesItemLabel.ItemLabelLocation.Outside
+
+        Dim oficinas1 As DsOficinaMonitoreoBcp.TblOficinaMonitoreoBcpRow
+        ' This reads the same table in the same order as the protection bars, so each residual
+        ' bar pairs with its category.
+        For Each oficinas1 In DsRiesgoDol.TblOficinaMonitoreoBcp
+            serie1.AddItem(Convert.ToDouble(oficinas1.porcentajeRR))
+        Next
+
+        ' With AutoScale off, the axis shows the labels added above instead of generated
+        ' values. Labels are placed by hand and rotated to 290 degrees so long names fit.
+        Me.Chart1.PlotArea.XAxis.AutoScale = False
+        Me.Chart1.PlotArea.XAxis.Appearance.LabelAppearance.Position.AlignedPosition = AlignedPositions.None
+        Me.Chart1.PlotArea.XAxis.Appearance.LabelAppearance.Position.Auto = False
+        Me.Chart1.PlotArea.XAxis.Appearance.LabelAppearance.Position.Y = 20
+        Me.Chart1.PlotArea.XAxis.Appearance.LabelAppearance.RotationAngle = 290
+        Me.Chart1.PlotArea.XAxis.AutoScale = False
+        Me.Chart1.PlotArea.XAxis.Visible = ChartAxisVisibility.[True]
+        Me.Chart1.PlotArea.XAxis.Appearance.TextAppearance.TextProperties.Color = Color.Black
+
+        Me.Chart1.Series.Add(serie1)
+
+
+    End Sub
+
+
+#End Region
+#End Region
+
+
+#Region "Textbox de las fechas"
+    ''' <summary>
+    ''' Feeds the detail section. Rows are merged into a table named "Table", and DataMember
+    ''' points at it. The text boxes bind to its columns idCategoriaRiesgo,
+    ''' descripcionCategoria, porcentajePE, porcentajeRR and nivel.
+    ''' </summary>
+    Private Sub ReportePEPorOficinaAndCategoria_NeedDataSource(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.NeedDataSource
+        Dim monitoreoBcp As IMonitoreoBcp = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.MonitoreoBcp)
+        Dim ds As DsOficinaMonitoreoBcp
+        ' Data goes on the processing instance passed as sender, not on Me, which keeps
+        ' DataSource Nothing.
+        Dim processingReport = CType(sender, Telerik.Reporting.Processing.Report)
+        Dim DsAlterRevision As DataTable
+        DsAlterRevision = New DataTable("Table")
+        ds = monitoreoBcp.ConsultarProteccionExtenteDeCategoriasPorOficinaEnMonitoreoActual(Me.IdOficina, IdMonitoreoBcp)
+
+        DsAlterRevision.Merge(ds.TblOficinaMonitoreoBcp)
+        processingReport.DataMember = "Table"
+        processingReport.DataSource = DsAlterRevision
+    End Sub
+#End Region
+
+    ''' <summary>
+    ''' Footer text is "ControlRisk®, " plus the localized licence word and nombreEmpresa from
+    ''' the first row of the first table. An empty result throws on row 0.
+    ''' </summary>
+    Public Shared Function Licencia(ByVal IdEmpresa As Integer) As String
+        Dim configuracionEmpresa As Configuracion.IConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
+        Dim _daoEmpresa As New AccesoDatosImpl.ConfiguracionEmpresa.DaoEmpresa
+        Dim ds As DataSet = _daoEmpresa.LicenciaAdquirida(IdEmpresa)
+        Dim textoLicencia As String
+        textoLicencia = "ControlRisk®, " & My.Resources.Idioma.Licencia & " " & ds.Tables(0).Rows(0).Item("nombreEmpresa")
+        Return textoLicencia
+    End Function
 
 End Class

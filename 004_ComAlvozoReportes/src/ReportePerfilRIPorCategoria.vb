@@ -138,7 +138,7 @@ Partial Public Class ReportePerfilRIPorCategoria
         Dim dt As System.Data.DataTable
 
         ' The table is named "Table" so that it matches the DataMember set below.
-        dt = New Data.DataTable("Table")
+        dt = New System.Data.DataTable("Table")
 
         If Me.IdTipoProceso <> 0 Then
             dsRangoPerdidaPerfil = consolidado.ConsultarPerfilDeRiesgoInherentePorTipoProcesoPorCategoria(Me.IdEmpresa, Me.IdTipoProceso)

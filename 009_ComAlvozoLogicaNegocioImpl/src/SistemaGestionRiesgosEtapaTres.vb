@@ -264,14 +264,7 @@ Public Class SistemaGestionRiesgosEtapaTres
         Return fachada.ConsultarEscenariosPorIdEstudioQuePasanDeEtapaTresEnAdelante(idEstudio)
     End Function
 
-    ''' <summary>
-    ''' This method has no Implements clause, so it is not a member of
-    ''' ISistemaGestionRiesgosEtapaTres. Code that holds this class through that interface
-    ''' cannot call it. It can only be reached through a SistemaGestionRiesgosEtapaTres
-    ''' reference. If it is added to the interface, an Implements clause must be added here as
-    ''' well.
-    ''' </summary>
-    Public Function ConsultarEscenariosPorIdEstudioParaEstablecerRelacionConObjetivos(ByVal idEstudio As Integer) As DsEstudioEscenario
+    Public Function ConsultarEscenariosPorIdEstudioParaEstablecerRelacionConObjetivos(ByVal idEstudio As Integer) As DsEstudioEscenario Implements LogicaNegocio.SistemaGestionRiesgos.ISistemaGestionRiesgosEtapaTres.ConsultarEscenariosPorIdEstudioParaEstablecerRelacionConObjetivos
         Dim fachada As GestorEstudioEscenario = GestorEstudioEscenario.getInstance
         Return fachada.ConsultarEscenariosPorIdEstudioParaEstablecerRelacionConObjetivos(idEstudio)
     End Function

@@ -25,6 +25,10 @@ Namespace ConfiguracionElementoSGR
 
         Function ConsultarRelacionFactorAmenaza(ByVal idFactorI As Integer) As Integer
 
+    Function InsertarFactorI(ByVal factorI As DsFactorImpactado, ByVal db As IDataBase) As Object
+
+    Function ActualizarFactorI(ByVal factorI As DsFactorImpactado, ByVal db As IDataBase) As Object
+
     End Interface
 
 End Namespace

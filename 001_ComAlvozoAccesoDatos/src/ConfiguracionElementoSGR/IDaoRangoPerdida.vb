@@ -18,5 +18,17 @@ Namespace ConfiguracionElementoSGR
         ''' Takes only the company id and returns DsRangoPerdidaEstudio, not DsRangoPerdida.
         ''' </summary>
         Function ConsultarRangoPerdidasPoridEmpresaAndNivelRiesgo(ByVal idEmpresa As Integer) As DsRangoPerdidaEstudio
+    Sub AgregaTipoImpacto(ByVal idEmpresa As Integer, ByVal descripcion As String, ByVal idTipoImpacto As Integer)
+
+    Function ConsultarTipoImpacto(ByVal idEmpresa As Integer) As DataSet
+
+    Function RangoMayorImpacto(ByVal idEmpresa As Integer, ByVal idEstudioAmenaza As Integer, ByVal momento As String) As DataSet
+
+    Function InsertarCriterioImpactoAmenazaEstudio(ByVal idRango As Integer, ByVal idEstudioAmenaza As Integer, ByVal momento As String, ByVal impacto As Integer, ByVal idRangoElegido As Integer) As Integer
+
+    Sub ActualizarRangoSeleccionado(ByVal idEstudioAmenaza As Integer, ByVal idRango As Integer, ByVal idRangoElegido As Integer, ByVal valorImpacto As Integer, ByVal momento As String)
+
+    Function ConsultarRangoEnCriterioImpacto(ByVal idEstudioAmenaza As Integer, ByVal momento As String) As DataSet
+
     End Interface
 End Namespace

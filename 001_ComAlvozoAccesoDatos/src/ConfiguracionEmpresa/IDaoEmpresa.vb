@@ -18,5 +18,11 @@ Public Interface IDaoEmpresa
     Function ObtenerEmpresaPorCodigo(ByVal codigo As String) As DsEmpresa.tblEmpresaDataTable
     Function ObtenerNombreMetodoPorIdEmpresa(ByVal idEmpresa As Integer) As DsEmpresa
     Function ObtenerNombreMetodoPorIdEstudio(ByVal idEstudio As Integer) As DsEmpresa
+    Function LicenciaAdquirida(ByVal idEmpresa As Integer) As DataSet
+
+    Function EmpresaRelacionada() As DataSet
+
+    Function EmpresaPorUsuario(ByVal idUsuario As Integer) As DataSet
+
 End Interface
 End Namespace

@@ -11,5 +11,9 @@ Public Interface IDaoSectorEconomico
     ''' Declared without an As clause, so it returns Object.
     ''' </summary>
     Function GuardarSectorEconomico(ByVal sectorE As DsSectorEconomico, ByVal db As IDataBase)
+    Function InsertarSectorEconomico(ByVal sectorE As LogicaNegocio.DsSectorEconomico, ByVal db As AccesoDatos.IDataBase) As Object
+
+    Function ActualizarSectorEconomico(ByVal sectorE As LogicaNegocio.DsSectorEconomico, ByVal db As AccesoDatos.IDataBase) As Object
+
 End Interface
 End Namespace

@@ -20,5 +20,7 @@ Public Interface IDaoTipoMacroproceso
 
     Sub EliminarTipoProceso(ByVal idTipoProceso As Integer, ByVal db As IDataBase)
 
+    Function InsertarTipoProceso(ByVal tipoMacroproceso As LogicaNegocio.DsTipoMacroproceso, ByVal db As AccesoDatos.IDataBase) As Integer
+
 End Interface
 End Namespace

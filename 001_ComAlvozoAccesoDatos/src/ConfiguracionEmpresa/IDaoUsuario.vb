@@ -18,5 +18,11 @@ Public Interface IDaoUsuario
     ''' Writes without an IDataBase argument, unlike GuardarUsuario and EliminarUsuario.
     ''' </summary>
     Sub GuardarDatosSesionEmpresa(ByVal datos As DsSesionEmpresa)
+    Function ConsultarUsuarioPorCedula(ByVal cedula As String) As System.Data.DataSet
+    Sub EliminarUsuarioEstudio(ByVal idUsuario As Integer, ByVal idEstudio As Integer)
+    Function AdicionarUsuarioEstudio(ByVal idUsuario As Integer, ByVal idEstudio As Integer) As Integer
+    Function ConsultarUsuarioEstudio(ByVal idUsuario As Integer) As DataSet
+    Function ConsultarSuscriptor(ByVal usuario As String) As DataSet
+    Sub AgragaSuscripcionAcceso(ByVal idSuscriptor As Integer, ByVal pc As String)
 End Interface
 End Namespace

@@ -22,28 +22,28 @@ Namespace PlanContinuidadNegocio
         ''' <summary>
         ''' Keyed by idModRiesgo, while the other members key by company.
         ''' </summary>
-        Sub EliminarSeleccionAnteriorDeModeloParaBcp(ByVal idModRiesgo As Integer, ByVal db As Comunes.IDataBase)
+        Sub EliminarSeleccionAnteriorDeModeloParaBcp(ByVal idModRiesgo As Integer, ByVal db As IDataBase)
 
-        Sub GuardarSeleccionModeloRiesgoParaBCP(ByVal modeloRiesgoBcp As DsModRiesgo, ByVal db As Comunes.IDataBase)
+        Sub GuardarSeleccionModeloRiesgoParaBCP(ByVal modeloRiesgoBcp As DsModRiesgo, ByVal db As IDataBase)
 
         ''' <summary>
         ''' Declared without an As clause, so it returns Object; codigoCategoria is the only String
         ''' argument in this interface.
         ''' </summary>
         Function InsertarCategoriaAsociadaAModeloDeRiesgoSeleccionadoParaBcp(ByVal idCategoriaRiesgo As Integer, _
-                                            ByVal idEmpresa As Integer, ByVal codigoCategoria As String, ByVal db As Comunes.IDataBase)
+                                            ByVal idEmpresa As Integer, ByVal codigoCategoria As String, ByVal db As IDataBase)
 
         Function ConsultarExistenciaCategoriaEnCategoriasBcp(ByVal idCategoriaRiesgo As Integer, _
-                             ByVal idEmpresa As Integer, ByVal db As Comunes.IDataBase) As DsCategoriaBcp
+                             ByVal idEmpresa As Integer, ByVal db As IDataBase) As DsCategoriaBcp
 
         ''' <summary>
         ''' Deletion and deactivation take the same category, company and database arguments.
         ''' </summary>
         Sub EliminarCategoriaAsociadaAModeloDeRiesgoSeleccionadoParaBcp(ByVal idCategoriaRiesgo As Integer, _
-                                         ByVal idEmpresa As Integer, ByVal db As Comunes.IDataBase)
+                                         ByVal idEmpresa As Integer, ByVal db As IDataBase)
 
         Sub InactivarCategoriaAsociadaAModeloDeRiesgoSeleccionadoParaBcp(ByVal idCategoriaRiesgo As Integer, _
-                                                                          ByVal idEmpresa As Integer, ByVal db As Comunes.IDataBase)
+                                                                          ByVal idEmpresa As Integer, ByVal db As IDataBase)
 
         Function ConsultarCategoriasPorEmpresaAndSeleccionadasParaBcp(ByVal idEmpresa As Integer) As DsCategoriaBcp
 

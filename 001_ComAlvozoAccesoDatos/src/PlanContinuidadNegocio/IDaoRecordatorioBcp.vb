@@ -38,6 +38,10 @@ Namespace PlanContinuidadNegocio
         Sub EliminarRecordatorioBcp(ByVal idAlertaBcp As Integer, ByVal db As IDataBase)
 #End Region
 
+    Function InsertarRecordatorio(ByVal recordatorio As DsRecordatorioBcp, ByVal db As IDataBase) As Integer
+
+    Function ActualizarRecordatorio(ByVal recordatorio As DsRecordatorioBcp, ByVal db As IDataBase) As Integer
+
     End Interface
 
 #End Region

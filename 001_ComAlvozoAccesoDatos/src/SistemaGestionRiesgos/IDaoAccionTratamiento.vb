@@ -75,5 +75,7 @@ Namespace SistemaGestionRiesgos
         Function ConsultarIdEstudioPorIdPlanMejoramientoGeneral(ByVal idPlanMejoramientoGeneral As Integer, ByVal db As IDataBase) As Integer
         Function ReporteAccionesTratamientoParaAgrupamientoPorAreas(ByVal idEstudio As Integer, ByVal idPlanMejoramientoGeneral As Integer) As DataSet
         Function ReporteAccionesMejoramientoParaAgrupamientoPorAreas(ByVal idEstudio As Integer, ByVal idPlanMejoramientoGeneral As Integer) As DataSet
+    Sub EliminarAccionTratamientoPorIdPlanMejoramientoAmenaza(ByVal idPlanMejoramientoAmenaza As Integer)
+
     End Interface
 End Namespace

@@ -10,5 +10,7 @@ Namespace SistemaGestionRiesgos
         Function InsertarAreaCategoria(ByVal areaCategoria As DsAreaCategoria, ByVal db As IDataBase) As Integer
         Function ActualizarAreaCategoria(ByVal areaCategoria As DsAreaCategoria, ByVal db As IDataBase) As Integer
         Function ReporteRelacionAreasCategoriasRiesgo(ByVal IdEstudio As Integer) As DataSet
+    Function GuardarEscenarioArea(ByVal areaCategoria As Com.Alvozo.LogicaNegocio.DsAreaCategoria, ByVal db As Com.Alvozo.AccesoDatos.IDataBase) As Integer
+
     End Interface
 End Namespace

@@ -75,5 +75,9 @@ Namespace SistemaGestionRiesgos
         Sub ActualizarDatosDePeYRrPorAuditoriaCumplControlesParaCategoria(ByVal datosCategoria As DsEstudioCategoria.TblEstudioCategoriaRow, ByVal db As IDataBase)
         Function ConsultarPorcentajeCumplimientoControlesPorCategorias(ByVal idPlanAuditoria As Integer) As DsEstudioCategoria
         Function ConsultarHallazgosCumplControlesPorCategoria(ByVal idEstudioCategoria As Integer) As DsHallazgoCumplimientoControl
+    Function ReporteCategoriaRiesgoSelecionada(ByVal idEstudio As Integer) As DataSet
+
+    Sub EliminarEstudioCategoria(ByVal idEstudio As Integer, ByVal idEstudioCategoria As Integer, ByVal Etapa As String)
+
     End Interface
 End Namespace

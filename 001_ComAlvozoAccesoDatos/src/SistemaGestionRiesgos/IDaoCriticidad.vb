@@ -11,5 +11,7 @@ Namespace SistemaGestionRiesgos
         ''' Takes no company id, unlike the other three members.
         ''' </summary>
         Function ConsultarNivelesRiesgo() As DsCriticidad
+    Function ConsultarNivelesRiesgoOrdenColor() As DsCriticidad
+
     End Interface
 End Namespace

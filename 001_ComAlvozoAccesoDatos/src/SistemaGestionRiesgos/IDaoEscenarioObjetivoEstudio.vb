@@ -29,5 +29,13 @@ Namespace SistemaGestionRiesgos
         Function ConsultarControlesRelacionadosConObjetivos(ByVal idEscenarioObjetivoEstudio As Integer) As DsControl
         Function ReporteEscenariosObjetivosControl(ByVal IdEmpresa As Integer, ByVal IdEstudio As Integer) As DataSet
         Function ReporteEstadisticaObjetivosControlEscenario(ByVal IdEstudio As Integer) As DataSet
+    Function ReporteEscenarioObjetivo(ByVal idEstudio As Integer) As DataSet
+
+    Function AmenazaSinControlObjetivo(ByVal idEstudio As Integer, ByVal idEstudioEscenario As String) As System.Data.DataSet
+
+    Function ControlSinAmenazaObjetivo(ByVal idEstudio As Integer) As System.Data.DataSet
+
+    Function ControlConAmenazaObjetivo(ByVal idEstudio As Integer) As System.Data.DataSet
+
     End Interface
 End Namespace

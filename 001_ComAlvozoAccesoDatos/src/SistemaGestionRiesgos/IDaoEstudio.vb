@@ -53,5 +53,11 @@ Namespace SistemaGestionRiesgos
         Sub ActualizarEstudioTerminado(ByVal idEstudio As Integer, ByVal terminado As Boolean, ByVal db As IDataBase)
 
 
+    Sub EliminarAmenazaCategoriaCascada(ByVal idEstudioAmenaza As Integer)
+
+    Sub ActualizarCampoEvaluacionDelphy(ByVal idEstudio As Integer)
+
+    Function ConsultarUsuarioEstudioEmpresa(ByVal idEmpresa As Integer, ByVal idUsuario As Integer) As DsEstudio
+
     End Interface
 End Namespace

@@ -133,5 +133,13 @@ Public Interface IDaoEstudioAmenaza
 
 #End Region
 
+    Function CantidadAmenazasPorRangoYNivel(ByVal idEstudio As Integer, ByVal idRango As Integer, ByVal idNivel As Integer) As DsEstudioAmenaza
+
+    Function ReporteEstudioAmenazaPoridEstudio(ByVal idEstudio As Integer) As DataSet
+
+    Function ConsultarAmenazasPorEstudio(ByVal idEstudio As Integer, ByVal valorProbabilidad As Integer, ByVal valorImpacto As Integer) As DataSet
+
+    Function ConsultarAmenazasPEyRRPorEstudio(ByVal idEstudio As Integer, ByVal idRiesgoInherente As Integer, ByVal idProteccion As Integer) As DataSet
+
 End Interface
 End Namespace

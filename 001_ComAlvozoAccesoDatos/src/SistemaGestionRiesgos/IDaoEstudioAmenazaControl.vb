@@ -180,5 +180,15 @@ Public Interface IDaoEstudioAmenazaControl
     Function PlaneacionDelSeguimientoAccionMejora(ByVal idEmpresa As Integer, ByVal idEstudio As Integer, ByVal idMonitoreo As Integer, ByVal idPlanMejoramientoGeneral As Integer) As DataSet
 #End Region
 
+    Function EscenariosSinAmenazas(ByVal idEmpresa As Int32, ByVal idEstudio As Int32) As System.Data.DataSet
+
+    Function AmenazaParaAsignarControl(ByVal idEmpresa As Int32, ByVal idEstudio As Int32, ByVal idEstudioEscenario As Int32) As System.Data.DataSet
+
+    Function ControlesPorAmenaza(ByVal idEmpresa As Int32, ByVal idEstudio As Int32, ByVal idEstudioAmenaza As Int32, ByVal idEstudioEscenario As Int32, ByVal idControl As String, ByVal descripcionControl As String) As System.Data.DataSet
+
+    Function EstudioEscenarioEnAccionTratamiento(ByVal idAccionTratamiento As Object) As System.Data.DataSet
+
+    Sub ActualizaEscenarioAmenazaControl(ByVal idEstudio As Integer)
+
 End Interface
 End Namespace

@@ -157,6 +157,16 @@ Namespace SistemaGestionRiesgos
         Function ConsultarEscenariosPorAmenazaYEscenario(ByVal idEstudioAmenaza As Integer, _
                                             ByVal idEstudioEscenario As Integer) As DsEstudioAmenazaEscenario
 
+    Function AmenazasNoRelacionadasConObjetivo(ByVal idEstudioEscenario As Integer) As System.Data.DataSet
+
+    Function EscenarioSinAmenaza(ByVal idEstudio As Integer) As System.Data.DataSet
+
+    Function AreaOrganizacionalSinAmenaza(ByVal idEstudio As Integer) As System.Data.DataSet
+
+    Function ConsultarRiesgoInherenteActual(ByVal idEstudioAmenaza As Integer, ByVal idEstudioEscenario As Integer) As System.Data.DataSet
+
+    Function ConsultarEstudioEscenario(ByVal idEstudioEscenario As Integer) As System.Data.DataSet
+
     End Interface
 
 End Namespace

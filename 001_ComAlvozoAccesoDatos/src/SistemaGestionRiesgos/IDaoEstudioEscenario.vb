@@ -122,6 +122,8 @@ Namespace SistemaGestionRiesgos
 
 #End Region
 
+    Sub EliminarEstudioEscenarioCascada(ByVal idEstudioEscenario As Integer)
+
     End Interface
 
 End Namespace

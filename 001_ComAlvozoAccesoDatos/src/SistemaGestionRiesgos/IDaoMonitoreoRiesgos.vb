@@ -18,6 +18,14 @@ Namespace SistemaGestionRiesgos
         ''' caller's object.
         ''' </summary>
         Sub EliminarValoresPEParaNuevoMonitoreo(ByVal idEstudio As Integer)
+    Function EstudioTieneMonitoreo(ByVal idEstudio As Integer) As Boolean
+
+    Function UltimosMonitoreosPorEstudio(ByVal idEmpresa As Integer, ByVal idEstudio As Integer, ByVal tipoMonitoreo As Integer) As System.Data.DataSet
+
+    Function AccionMejoramientoPorMonitoreo(ByVal idEstudio As Integer, ByVal idMonitoreo As Integer, ByVal tipoPlan As Integer) As System.Data.DataSet
+
+    Function ReporteMonitoreoAnterior(ByVal idEstudio As Integer) As DataSet
+
     End Interface
 
 End Namespace

@@ -21,6 +21,8 @@ Namespace SistemaGestionRiesgos
         Function GuardarDelphy(ByVal delphy As DsDelphy, _
                                ByVal db As IDataBase) As Integer
         Function ConsultarDelphy(ByVal idEstudio As Integer) As DsDelphy
+    Sub EliminarDelphy(ByVal idEstudio As Integer, ByVal db As AccesoDatos.IDataBase)
+
     End Interface
 
 End Namespace

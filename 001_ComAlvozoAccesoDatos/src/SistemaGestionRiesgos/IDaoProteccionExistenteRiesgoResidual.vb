@@ -29,6 +29,10 @@ Namespace SistemaGestionRiesgos
         Function ReporteProteccionExistentePorAreaOrganizacionalYAmenaza(ByVal IdEstudio As Integer) As DataSet
         Function ReporteProteccionExistentePorEscenarioAmenaza(ByVal IdEstudio As Integer) As DataSet
         Function ConsultarValorAndSignificadoPEPorPorcentaje(ByVal proteccionExistente As Decimal, ByVal idEmpresa As Integer) As DsProteccionRiesgo
+    Function AmenazaConDebilidadControl(ByVal IdEstudio As Integer) As System.Data.DataSet
+
+    Function EvaluacionAmenazasSinControles(ByVal idEstudio As Integer) As System.Data.DataSet
+
     End Interface
 
 End Namespace

@@ -57,7 +57,7 @@ Namespace AuditoriaSGR
         ''' in the audit. The table is empty when that threat has no audit protection or the
         ''' protection has no matching row.
         ''' </summary>
-        Public Function ConsultarValorProteccionAmenazaParaAuditoria(ByVal idEstudioAmenaza As Integer) As DsEstudioAmenaza
+        Public Function ConsultarValorProteccionAmenazaParaAuditoria(ByVal idEstudioAmenaza As Integer) As DsEstudioAmenaza Implements IDaoAccionTratamientoControlSGR.ConsultarValorProteccionAmenazaParaAuditoria
             Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
             Dim qr As String = "SELECT perr.valorProteccion " & _
                                "FROM EstudioAmenaza ea, " & _

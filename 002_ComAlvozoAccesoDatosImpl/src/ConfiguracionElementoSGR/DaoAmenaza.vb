@@ -174,7 +174,7 @@ Public Class DaoAmenaza
     ''' </summary>
     Public Function BuscarAmenazaPoridEmpresaAnddescripcionAmenaza(ByVal idEmpresa As Integer, _
                                                                   ByVal descripcionAmenaza As String) _
-        As LogicaNegocio.DsAmenaza
+        As LogicaNegocio.DsAmenaza Implements IDaoAmenaza.BuscarAmenazaPoridEmpresaAnddescripcionAmenaza
 
 
         Dim db As AccesoDatos.IDataBase = AccesoDatos.LocalizadorAccesoDatos.ObtenerServicio(AccesoDatos.LocalizadorAccesoDatos.DataBase)

@@ -229,7 +229,7 @@ Public Class DaoAmenazaControl
     ''' </summary>
     Public Function ConsultarAmenazaControlPoridAmenazaConDb(ByVal idAmenaza As Integer, _
                                                              ByVal db As AccesoDatos.IDataBase) _
-        As LogicaNegocio.DsAmenazaControl
+        As LogicaNegocio.DsAmenazaControl Implements IDaoAmenazaControl.ConsultarAmenazaControlPoridAmenazaConDb
         ' Same query as ConsultarAmenazaControlPoridAmenaza, but it runs through the caller's db
         ' instead of one from LocalizadorAccesoDatos.
         Dim strComando As String = "SELECT c.idControl, c.descripcionControl, ac.idAmenazaControl FROM Control c,AmenazaControl ac WHERE ac.idAmenaza = @idAmenaza AND ac.idControl = c.idControl"
@@ -254,7 +254,7 @@ Public Class DaoAmenazaControl
     Public Function ConsultarAmenazaControlPoridAmenazaAndidControlConDb(ByVal idAmenaza As Integer, _
                                                                          ByVal idControl As Integer, _
                                                                          ByVal db As AccesoDatos.IDataBase) _
-        As LogicaNegocio.DsAmenazaControl
+        As LogicaNegocio.DsAmenazaControl Implements IDaoAmenazaControl.ConsultarAmenazaControlPoridAmenazaAndidControlConDb
         ' Same query as ConsultarAmenazaControlPoridAmenazaAndidControl, run through the caller's
         ' db.
         Dim strComando As String = _

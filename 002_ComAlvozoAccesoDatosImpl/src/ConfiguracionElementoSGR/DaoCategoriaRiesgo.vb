@@ -291,7 +291,7 @@ Public Class DaoCategoriaRiesgo
     ''' DsCategoriaRiesgo as Object.
     ''' </summary>
     Public Function ConsultarCategoriaRiesgoPoridCategoriaRiesgoAndPoridEmpresa(ByVal idCategoriaRiesgo As Integer, _
-        ByVal idEmpresa As Integer)
+        ByVal idEmpresa As Integer) Implements IDaoCategoriaRiesgo.ConsultarCategoriaRiesgoPoridCategoriaRiesgoAndPoridEmpresa
         Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
         ' Returns a row only when the category belongs to the given company.
         Dim sqlCommand As String = "SELECT c.idCategoriaRiesgo ,ISNULL(c.idModRiesgo,0) AS  idModRiesgo, c.idEmpresa, c.descripcionCategoria, " & _

@@ -41,7 +41,7 @@ Public Class DaoImpacto
     ''' Same query as ConsultarImpacto, but with the highest valorImpacto first. It is not part of
     ''' IDaoImpacto, so it is only reachable through DaoImpacto itself.
     ''' </summary>
-    Public Function ConsultarImpactoDescendiente(ByVal idEmpresa As Integer) As DsImpacto
+    Public Function ConsultarImpactoDescendiente(ByVal idEmpresa As Integer) As DsImpacto Implements IDaoImpacto.ConsultarImpactoDescendiente
         Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
         Dim sql As String = "SELECT    ie.idImpactoEmpresa, d.texto, i.valorImpacto, ie.idDescripcion, i.idImpacto " + _
                                 "FROM  DescripcionModificada d, ImpactoEmpresa ie, Impacto i, Empresa e " + _

@@ -68,7 +68,7 @@ Public Class DaoRiesgoInherente
     ''' not through IDaoRiesgoInherente. The row is returned as given, so the return value does not
     ''' say how many rows were updated.
     ''' </summary>
-    Public Function ActualizarRiesgoInherente(ByVal fila As DsRiesgoInherente.TblRiesgoInherenteRow, ByVal db As AccesoDatos.IDataBase) As Object
+    Public Function ActualizarRiesgoInherente(ByVal fila As DsRiesgoInherente.TblRiesgoInherenteRow, ByVal db As AccesoDatos.IDataBase) As Object Implements IDaoRiesgoInherente.ActualizarRiesgoInherente
         'Comando para actualizar el RiesgoInherente
         Dim sqlActualizarRiesgoInherente = "UPDATE DescripcionModificada " & _
                                           "SET texto = @descripcion " & _

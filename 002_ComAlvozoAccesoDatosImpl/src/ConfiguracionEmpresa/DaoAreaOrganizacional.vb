@@ -85,7 +85,7 @@ Public Class DaoAreaOrganizacional
         Return areas
     End Function
 
-    Public Function ConsultarAreaOrganizacionalPoridZona(ByVal idZona As Integer) As DsAreaOrganizacional
+    Public Function ConsultarAreaOrganizacionalPoridZona(ByVal idZona As Integer) As DsAreaOrganizacional Implements IDaoAreaOrganizacional.ConsultarAreaOrganizacionalPoridZona
         Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
         ' SELECT * ties the result to the table's current columns, so a column added to the table
         ' also reaches the typed dataset through Merge.
@@ -101,7 +101,7 @@ Public Class DaoAreaOrganizacional
     End Function
 
     Public Function ConsultarAreaOrganizacionalPoridEmpresaAndnombreArea(ByVal idEmpresa As Integer, _
-                             ByVal nombreArea As String) As DsAreaOrganizacional
+                             ByVal nombreArea As String) As DsAreaOrganizacional Implements IDaoAreaOrganizacional.ConsultarAreaOrganizacionalPoridEmpresaAndnombreArea
         Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
         ' The name must match exactly here, unlike the LIKE search by name below.
         Dim sql As String = "SELECT * FROM AreaOrganizacional" & " WHERE idEmpresa = @idEmpresa AND nombreArea = @nombreArea"
@@ -153,7 +153,7 @@ Public Class DaoAreaOrganizacional
         Return db.ExecuteScalar(sql, CommandType.Text, parameters)
     End Function
 
-    Public Function ConsultarAreaOrganizacionalPoridAreaAndPoridEmpresa(ByVal idArea As Integer, ByVal idEmpresa As Integer) As DsAreaOrganizacional
+    Public Function ConsultarAreaOrganizacionalPoridAreaAndPoridEmpresa(ByVal idArea As Integer, ByVal idEmpresa As Integer) As DsAreaOrganizacional Implements IDaoAreaOrganizacional.ConsultarAreaOrganizacionalPoridAreaAndPoridEmpresa
         Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
         Dim sql As String = "SELECT a.idArea , a.idEmpresa, a.nombreArea, a.descripcionArea, a.interna, a.codigo,a.tieneOficinas FROM AreaOrganizacional a " & " WHERE a.idArea = @idArea and a.idEmpresa = @idEmpresa"
         Dim areas As New DsAreaOrganizacional
@@ -167,7 +167,7 @@ Public Class DaoAreaOrganizacional
         Return areas
     End Function
 
-    Public Function ConsultarAreaOrganizacionalPornombreAreaAndPoridEmpresa(ByVal nombre As String, ByVal idEmpresa As Integer) As DsAreaOrganizacional
+    Public Function ConsultarAreaOrganizacionalPornombreAreaAndPoridEmpresa(ByVal nombre As String, ByVal idEmpresa As Integer) As DsAreaOrganizacional Implements IDaoAreaOrganizacional.ConsultarAreaOrganizacionalPornombreAreaAndPoridEmpresa
         Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
         ' The name is wrapped in % for a substring match. For example, "Ven" becomes "%Ven%" and
         ' matches "Ventas". An empty name matches every area of the company, and any % or _ typed
@@ -184,7 +184,7 @@ Public Class DaoAreaOrganizacional
         Return areas
     End Function
 
-    Public Function ConsultarAreaPoridEmpresaAndCodigo(ByVal idEmpresa As Integer, ByVal codigo As String) As DsAreaOrganizacional
+    Public Function ConsultarAreaPoridEmpresaAndCodigo(ByVal idEmpresa As Integer, ByVal codigo As String) As DsAreaOrganizacional Implements IDaoAreaOrganizacional.ConsultarAreaPoridEmpresaAndCodigo
         Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
         Dim sql As String = "SELECT * FROM AreaOrganizacional" & " WHERE idEmpresa = @idEmpresa " & " AND codigo = @codigo "
         Dim areas As New DsAreaOrganizacional
@@ -211,7 +211,7 @@ Public Class DaoAreaOrganizacional
     ''' This takes no db argument and gets its own db from LocalizadorAccesoDatos, unlike
     ''' EliminarAreaOrganizacional, which uses the db passed by the caller.
     ''' </summary>
-    Public Sub ActualizarUsuarioParaEliminacionDeArea(ByVal id As Integer, ByVal idUsuario As Integer) 'utiliza el db de manera local
+    Public Sub ActualizarUsuarioParaEliminacionDeArea(ByVal id As Integer, ByVal idUsuario As Integer) Implements IDaoAreaOrganizacional.ActualizarUsuarioParaEliminacionDeArea 'utiliza el db de manera local
         Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
         Dim sql As String = "UPDATE AreaOrganizacional SET idUsuario = @idUsuario WHERE idArea = @idArea"
         Dim parameters(1) As CmdParameter

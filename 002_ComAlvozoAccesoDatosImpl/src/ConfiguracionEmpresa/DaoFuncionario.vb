@@ -217,7 +217,7 @@ Public Class DaoFuncionario
     ''' <param name="nombreFuncionario">Nombre del Funcionario.</param>
     ''' <param name="idEmpresa">Id de Empresa.</param>
     ''' <returns>Funcionario.</returns>
-    Public Function ConsultarFuncionarioPornombreFuncionarioAndidEmpresaParaGuardar(ByVal nombreFuncionario As String, ByVal idEmpresa As Integer) As DsFuncionario
+    Public Function ConsultarFuncionarioPornombreFuncionarioAndidEmpresaParaGuardar(ByVal nombreFuncionario As String, ByVal idEmpresa As Integer) As DsFuncionario Implements IDaoFuncionario.ConsultarFuncionarioPornombreFuncionarioAndidEmpresaParaGuardar
         Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
 
         ' This uses exact equality instead of LIKE. Callers check it for an existing name in the
@@ -393,7 +393,7 @@ Public Class DaoFuncionario
     ''' </summary>
     ''' <param name="idCargo">Id Cargo.</param>
     ''' <returns>Funcionario.</returns>
-    Public Function ConsultarFuncionariosPorIdCargo(ByVal idCargo As Integer) As DsFuncionario
+    Public Function ConsultarFuncionariosPorIdCargo(ByVal idCargo As Integer) As DsFuncionario Implements IDaoFuncionario.ConsultarFuncionariosPorIdCargo
         Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
 
         Dim sql As String = "SELECT" + _
@@ -453,7 +453,7 @@ Public Class DaoFuncionario
     ''' </summary>
     ''' <param name="idArea">Id de Area.</param>
     ''' <returns>Funcionario.</returns>
-    Public Function ConsultarFuncionariosPorArea(ByVal idArea As Integer) As DsFuncionario
+    Public Function ConsultarFuncionariosPorArea(ByVal idArea As Integer) As DsFuncionario Implements IDaoFuncionario.ConsultarFuncionariosPorArea
         Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
 
         ' Only funcionarios whose cargo belongs to the area are returned. The area is reached

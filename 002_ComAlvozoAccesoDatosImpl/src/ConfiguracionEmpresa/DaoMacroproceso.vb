@@ -148,7 +148,7 @@ Namespace ConfiguracionEmpresa
         ''' </summary>
         ''' <param name="macroproceso">Modelo Conceptual que enviado por el usuario</param>
         ''' <returns>Identificador del macroproceso actualizado.</returns>
-        Public Function ActualizarTipoMacroproceso(ByVal macroproceso As LogicaNegocio.DsMacroproceso, ByVal db As IDataBase) As Object
+        Public Function ActualizarTipoMacroproceso(ByVal macroproceso As LogicaNegocio.DsMacroproceso, ByVal db As IDataBase) As Object Implements IDaoMacroproceso.ActualizarTipoMacroproceso
 
             ' This method is not part of IDaoMacroproceso. IDTIPOMACRO is sent as it is, so a 0
             ' here is stored as 0, not as NULL as in the insert and update paths.
@@ -254,6 +254,64 @@ Namespace ConfiguracionEmpresa
 
         End Function
 
+
+        ''' <summary>
+        ''' Cuenta los eventos operativos cuyo proceso pertenece al macroproceso.
+        ''' </summary>
+        Public Function ContarMacroprocesosEnEventoOperativo(ByVal id As Integer) As Integer Implements AccesoDatos.ConfiguracionEmpresa.IDaoMacroproceso.ContarMacroprocesosEnEventoOperativo
+            Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
+            Dim sql As String = "SELECT COUNT(*) FROM EventoOperativo eo INNER JOIN ProcesoEmpresa pe ON pe.idProcesoEmpresa = eo.idProcesoEmpresa WHERE pe.idMacroproceso = @idMacroproceso"
+            Dim parameters(0) As CmdParameter
+            parameters(0) = New CmdParameter("@idMacroproceso", id)
+            Return CInt(db.ExecuteScalar(sql, CommandType.Text, parameters))
+        End Function
+
+        Public Sub ActualizarUsuario(ByVal idMacroproceso As Integer, ByVal idUsuario As Integer, ByVal db As IDataBase) Implements AccesoDatos.ConfiguracionEmpresa.IDaoMacroproceso.ActualizarUsuario
+            Dim sql As String = "UPDATE Macroproceso SET idUsuario = @idUsuario WHERE idMacroproceso = @idMacroproceso"
+            Dim parameters(1) As CmdParameter
+            parameters(0) = New CmdParameter("@idMacroproceso", idMacroproceso)
+            parameters(1) = New CmdParameter("@idUsuario", idUsuario)
+            db.ExecuteCommand(sql, CommandType.Text, parameters)
+        End Sub
+
+        Public Sub EliminarMacroprocesoPorIdentificador(ByVal id As Integer, ByVal db As IDataBase) Implements AccesoDatos.ConfiguracionEmpresa.IDaoMacroproceso.EliminarMacroprocesoPorIdentificador
+            Dim sql As String = "DELETE FROM Macroproceso WHERE idMacroproceso = @idMacroproceso"
+            Dim parameters(0) As CmdParameter
+            parameters(0) = New CmdParameter("@idMacroproceso", id)
+            db.ExecuteCommand(sql, CommandType.Text, parameters)
+        End Sub
+
+        Public Function ConsultarMacroprocesoPorIdentificador(ByVal idMacroproceso As Integer, ByVal idEmpresa As Integer) As LogicaNegocio.DsMacroproceso Implements AccesoDatos.ConfiguracionEmpresa.IDaoMacroproceso.ConsultarMacroprocesoPorIdentificador
+            Dim sql As String = "SELECT * FROM Macroproceso WHERE idMacroproceso = @idMacroproceso AND idEmpresa = @idEmpresa"
+            Return ConsultarMacroprocesos(sql, New CmdParameter("@idMacroproceso", idMacroproceso), New CmdParameter("@idEmpresa", idEmpresa))
+        End Function
+
+        Public Function ConsultarMacroprocesoPorDescripcionPorIdEmpresa(ByVal idEmpresa As Integer, ByVal descripcionMacroproceso As String) As LogicaNegocio.DsMacroproceso Implements AccesoDatos.ConfiguracionEmpresa.IDaoMacroproceso.ConsultarMacroprocesoPorDescripcionPorIdEmpresa
+            Dim sql As String = "SELECT * FROM Macroproceso WHERE idEmpresa = @idEmpresa AND descripcionMacroproceso = @descripcionMacroproceso"
+            Return ConsultarMacroprocesos(sql, New CmdParameter("@idEmpresa", idEmpresa), New CmdParameter("@descripcionMacroproceso", descripcionMacroproceso))
+        End Function
+
+        Public Function ConsultarMacroProcesoPorIdMacroproceso(ByVal idMacroproceso As Integer) As LogicaNegocio.DsMacroproceso Implements AccesoDatos.ConfiguracionEmpresa.IDaoMacroproceso.ConsultarMacroProcesoPorIdMacroproceso
+            Dim sql As String = "SELECT * FROM Macroproceso WHERE idMacroproceso = @idMacroproceso"
+            Return ConsultarMacroprocesos(sql, New CmdParameter("@idMacroproceso", idMacroproceso))
+        End Function
+
+        ''' <summary>
+        ''' Los macroprocesos de la empresa de la fila 0 que tienen su mismo código.
+        ''' </summary>
+        Public Function ObtenerMacroprocesoPorCodigoYEmpresa(ByVal macroproceso As LogicaNegocio.DsMacroproceso) As LogicaNegocio.DsMacroproceso Implements AccesoDatos.ConfiguracionEmpresa.IDaoMacroproceso.ObtenerMacroprocesoPorCodigoYEmpresa
+            Dim sql As String = "SELECT * FROM Macroproceso WHERE codigo = @codigo AND idEmpresa = @idEmpresa"
+            Return ConsultarMacroprocesos(sql, New CmdParameter("@codigo", macroproceso.TblMacroproceso(0)("codigo")), New CmdParameter("@idEmpresa", macroproceso.TblMacroproceso(0).IDEMPRESA))
+        End Function
+
+        Private Function ConsultarMacroprocesos(ByVal sql As String, ByVal ParamArray parameters() As CmdParameter) As LogicaNegocio.DsMacroproceso
+            Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
+            Dim macroproceso As New DsMacroproceso
+            Dim ds As New DataSet
+            db.ExecuteQuery(ds, sql, System.Data.CommandType.Text, parameters)
+            macroproceso.TblMacroproceso.Merge(ds.Tables(0))
+            Return macroproceso
+        End Function
 
 #End Region
 

@@ -185,7 +185,7 @@ Public Class DaoModeloRiesgoBcp
     ''' Has no Implements clause, so it is reachable only through the class, not through
     ''' IDaoModeloRiesgoBcp.
     ''' </summary>
-    Public Function ConsultarExistenciaCategoriaEnCategoriasBcp(idCategoriaRiesgo As Integer, idEmpresa As Integer, db As IDataBase) As DsCategoriaBcp
+    Public Function ConsultarExistenciaCategoriaEnCategoriasBcp(idCategoriaRiesgo As Integer, idEmpresa As Integer, db As IDataBase) As DsCategoriaBcp Implements IDaoModeloRiesgoBcp.ConsultarExistenciaCategoriaEnCategoriasBcp
 
         Dim sql = "SELECT * FROM CategoriaBcp" & _
                   " WHERE idEmpresa = @idEmpresa AND idCategoriaRiesgo = @idCategoriaRiesgo"
@@ -206,7 +206,7 @@ Public Class DaoModeloRiesgoBcp
     ''' Reactivates a category and has no Implements clause. Unlike the other category methods, the
     ''' parameter order here is idEmpresa first, then idCategoriaRiesgo.
     ''' </summary>
-    Public Sub ActualizarEstadoCategoria(idEmpresa As Integer, idCategoriaRiesgo As Integer, db As IDataBase)
+    Public Sub ActualizarEstadoCategoria(idEmpresa As Integer, idCategoriaRiesgo As Integer, db As IDataBase) Implements IDaoModeloRiesgoBcp.ActualizarEstadoCategoria
         Dim sql = "UPDATE CategoriaBcp SET activo = @activo" & _
                    " WHERE idCategoriaRiesgo = @idCategoriaRiesgo" & _
                    " AND idEmpresa = @idEmpresa"

@@ -48,7 +48,7 @@ Namespace RERO
 
         End Function
 
-        Public Function ObtenerDivisaPorNombre(ByVal divisa As DsDivisa) As DsDivisa
+        Public Function ObtenerDivisaPorNombre(ByVal divisa As DsDivisa) As DsDivisa Implements IDaoDivisa.ObtenerDivisaPorNombre
 
             Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
             Dim ds As New DataSet()

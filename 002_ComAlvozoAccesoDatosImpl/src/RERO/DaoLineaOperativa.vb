@@ -37,7 +37,7 @@ Public Class DaoLineaOperativa
     ''' <summary>Cuenta los eventos operativos en la bd que pertenecen a la linea operativa.</summary>
     ''' <param name="id">Identificador de la linea operativa </param>
     ''' <returns> n° de eventos operativos pertenecientes a la linea operativa.</returns>
-    Public Function ContarLineasOperativasEnEventoOperativo(ByVal id As Integer) As Integer
+    Public Function ContarLineasOperativasEnEventoOperativo(ByVal id As Integer) As Integer Implements IDaoLineaOperativa.ContarLineasOperativasEnEventoOperativo
         Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
         Dim cnt As Integer
         ' Counts events with this line from any company, inactive ones included, unlike the

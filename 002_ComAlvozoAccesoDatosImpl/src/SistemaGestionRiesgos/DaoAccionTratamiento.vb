@@ -750,7 +750,7 @@ Namespace SistemaGestionRiesgos
             Return alerta.TblAlerta(0).idAlerta
         End Function
 
-        Public Function GuardarFuncionariosAlertados(ByVal alertaFuncionario As DsAlerta.TblAlertaRow, ByVal db As IDataBase) As Object
+        Public Function GuardarFuncionariosAlertados(ByVal alertaFuncionario As DsAlerta.TblAlertaRow, ByVal db As IDataBase) As Object Implements IDaoAccionTratamiento.GuardarFuncionariosAlertados
             ' The row is sent to an insert or an update based on idAlertaFuncionario, not
             ' idAlerta. Only a value greater than 0 leads to an update.
             If Not alertaFuncionario.IsidAlertaFuncionarioNull Then

@@ -206,7 +206,7 @@ Public Class DaoCategoriaRiesgoEstudio
     ''' <summary>
     ''' Same query as ConsultarCategoriasCriticasPorEstudio, run on the IDataBase the caller passes.
     ''' </summary>
-    Public Function ConsultarCategoriasCriticasPorEstudioConDB(ByVal idEstudio As Integer, ByVal db As IDataBase) As LogicaNegocio.DsEstudioCategoria
+    Public Function ConsultarCategoriasCriticasPorEstudioConDB(ByVal idEstudio As Integer, ByVal db As IDataBase) As LogicaNegocio.DsEstudioCategoria Implements AccesoDatos.SistemaGestionRiesgos.IDaoCategoriaRiesgoEstudio.ConsultarCategoriasCriticasPorEstudioConDB
         Dim sel As String = "SELECT ec.idEstudioCategoria, ec.idCategoriaRiesgo, ec.idEstudio, CONVERT(VARCHAR,ec.idCategoriaRiesgo)+'   '+ c.descripcionCategoria AS identificadorDescripcion, c.descripcionCategoria, ISNULL(ec.seleccionCAtegoria,0)as seleccionCategoria " +
                           "FROM EstudioCategoria ec, CategoriaRiesgo c " +
                           "WHERE ec.idEstudio = @idEstudio " +
@@ -276,7 +276,7 @@ Public Class DaoCategoriaRiesgoEstudio
         Return ds
     End Function
 
-    Public Function ConsultarAmenazasPorIdEstudioCategoriaAndValorProbabilidadAndValorImpacto(ByVal idEstudioCategoria, ByVal valorProbabilidad, ByVal valorImpacto)
+    Public Function ConsultarAmenazasPorIdEstudioCategoriaAndValorProbabilidadAndValorImpacto(ByVal idEstudioCategoria, ByVal valorProbabilidad, ByVal valorImpacto) Implements AccesoDatos.SistemaGestionRiesgos.IDaoCategoriaRiesgoEstudio.ConsultarAmenazasPorIdEstudioCategoriaAndValorProbabilidadAndValorImpacto
         Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
         ' Same join chain as ConsultarAmenazasPorIdEstudioCategoria, narrowed to threats whose
         ' probability and impact values equal the two given values exactly. The parameters are
@@ -320,7 +320,7 @@ Public Class DaoCategoriaRiesgoEstudio
     End Function
 
 
-    Public Function ConsultarEstudioCategoriaPorIdEstudioCategoria(ByVal idEstudioCategoria As Integer) As DsEstudioCategoria
+    Public Function ConsultarEstudioCategoriaPorIdEstudioCategoria(ByVal idEstudioCategoria As Integer) As DsEstudioCategoria Implements AccesoDatos.SistemaGestionRiesgos.IDaoCategoriaRiesgoEstudio.ConsultarEstudioCategoriaPorIdEstudioCategoria
         Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
         Dim sel As String = "SELECT ec.idEstudioCategoria, ec.idCategoriaRiesgo, ec.idEstudio, c.descripcionCategoria, c.idEmpresa " +
                            "FROM EstudioCategoria ec, CategoriaRiesgo c " +
@@ -438,7 +438,7 @@ Public Class DaoCategoriaRiesgoEstudio
     End Function
 
     Public Function ActualizarPerfilRiesgoMonitoreoPorCategoria(ByVal datosCategoria As DsEstudioCategoria.TblEstudioCategoriaRow,
-                                                                    ByVal db As IDataBase)
+                                                                    ByVal db As IDataBase) Implements AccesoDatos.SistemaGestionRiesgos.IDaoCategoriaRiesgoEstudio.ActualizarPerfilRiesgoMonitoreoPorCategoria
         ' The row's idProteccionEmpresa, porcentajePE and porcentajeRR fields are stored in the
         ' category's monitoring columns. The names differ between the row and the table.
         Dim upd As String = "UPDATE EstudioCategoria SET " +
@@ -528,7 +528,7 @@ Public Class DaoCategoriaRiesgoEstudio
         Return datosCategoria
     End Function
 
-    Public Function InsertarDatosDePeYRrPorMonitoreoPorCategoria(ByVal datosCategoria As Com.Alvozo.LogicaNegocio.DsEstudioCategoria.TblEstudioCategoriaRow, ByVal db As Com.Alvozo.AccesoDatos.IDataBase)
+    Public Function InsertarDatosDePeYRrPorMonitoreoPorCategoria(ByVal datosCategoria As Com.Alvozo.LogicaNegocio.DsEstudioCategoria.TblEstudioCategoriaRow, ByVal db As Com.Alvozo.AccesoDatos.IDataBase) Implements AccesoDatos.SistemaGestionRiesgos.IDaoCategoriaRiesgoEstudio.InsertarDatosDePeYRrPorMonitoreoPorCategoria
         Dim ins As String = "INSERT INTO EstudioCategoriaMonitoreo (" +
             "	idEstudioCategoria, idProteccionEmpresaMonitoreo,	proteccionExistenteMonitoreo, " +
             "riesgoResidualMonitoreo, idMonitoreo) " +
@@ -756,7 +756,7 @@ Public Class DaoCategoriaRiesgoEstudio
     End Function
 
     Public Function InsertarPerfilRiesgoMonitoreoPorCategoria(ByVal datosCategoria As DsEstudioCategoria.TblEstudioCategoriaRow,
-                                                            ByVal db As IDataBase)
+                                                            ByVal db As IDataBase) Implements AccesoDatos.SistemaGestionRiesgos.IDaoCategoriaRiesgoEstudio.InsertarPerfilRiesgoMonitoreoPorCategoria
         ' SCOPE_IDENTITY returns the key of the EstudioCategoriaMonitoreo row just inserted.
         Dim ins As String = "INSERT INTO EstudioCategoriaMonitoreo (" +
             "	idEstudioCategoria, idProteccionEmpresaMonitoreo,	proteccionExistenteMonitoreo, " +

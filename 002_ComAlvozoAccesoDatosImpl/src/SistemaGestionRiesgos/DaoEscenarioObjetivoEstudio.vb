@@ -16,7 +16,7 @@ Namespace SistemaGestionRiesgos
         ''' <param name="idEscenario">Identificador del escenario</param>
         ''' <param name="idEstudioEscenario">Identificador del estudioescenario</param>
         ''' <returns>Datos del escenario con los objetivos que no están relacionados con el estudioescenario dado</returns>
-        Public Function ConsultarRelacionEscenarioObjetivoYNoEstudio(ByVal idEscenario As Integer, ByVal idEstudioEscenario As Integer) As DsEscenarioObjetivo
+        Public Function ConsultarRelacionEscenarioObjetivoYNoEstudio(ByVal idEscenario As Integer, ByVal idEstudioEscenario As Integer) As DsEscenarioObjetivo Implements IDaoEscenarioObjetivoEstudio.ConsultarRelacionEscenarioObjetivoYNoEstudio
             Dim db As IDataBase = CType(Com.Alvozo.AccesoDatos.LocalizadorAccesoDatos.ObtenerServicio(Com.Alvozo.AccesoDatos.LocalizadorAccesoDatos.DataBase), IDataBase)
             ' Returns the objectives already tied to the scenario that have no link yet for the
             ' given estudioescenario. The join to EstudioEscenario inside NOT EXISTS means a link
@@ -48,7 +48,7 @@ Namespace SistemaGestionRiesgos
         ''' <date>07-07-2009</date>
         ''' <param name="idEstudioEscenario">Identificador del estudioescenario</param>
         ''' <returns>Objetivos del estudioescenario</returns>
-        Public Function ConsultarObjetivosPorIdEstudioEscenario(ByVal idEstudioEscenario As Integer) As DsEscenarioObjetivoEstudio
+        Public Function ConsultarObjetivosPorIdEstudioEscenario(ByVal idEstudioEscenario As Integer) As DsEscenarioObjetivoEstudio Implements IDaoEscenarioObjetivoEstudio.ConsultarObjetivosPorIdEstudioEscenario
             Dim db As IDataBase = CType(Com.Alvozo.AccesoDatos.LocalizadorAccesoDatos.ObtenerServicio(Com.Alvozo.AccesoDatos.LocalizadorAccesoDatos.DataBase), IDataBase)
             ' An objective with no protection assigned comes back with idProteccionEmpresa = 0,
             ' not NULL. Callers can test for 0 without a DBNull check.
@@ -109,7 +109,7 @@ Namespace SistemaGestionRiesgos
         ''' <date>22-06-2009</date>
         ''' <param name="id">Identificador del EstudioEscenario a contar</param>
         ''' <returns>Número de repeticiones del EstudioEscenario</returns>
-        Public Function ContarEstudioEscenarioEnEscenarioObjetivoEstudio(ByVal id As Integer) As Integer
+        Public Function ContarEstudioEscenarioEnEscenarioObjetivoEstudio(ByVal id As Integer) As Integer Implements IDaoEscenarioObjetivoEstudio.ContarEstudioEscenarioEnEscenarioObjetivoEstudio
             Dim db As IDataBase = CType(Com.Alvozo.AccesoDatos.LocalizadorAccesoDatos.ObtenerServicio(Com.Alvozo.AccesoDatos.LocalizadorAccesoDatos.DataBase), IDataBase)
             ' Counts links in every state for this estudioescenario. Returns 0 when there are
             ' none.
@@ -143,7 +143,7 @@ Namespace SistemaGestionRiesgos
         ''' <date>22-06-2009</date>
         ''' <param name="idEscenarioObjetivo">Identificador del EscenarioObjetivo a contar</param>
         ''' <returns>Número de repeticiones del EscenarioObjetivo</returns>
-        Public Function ContarEscenarioObjetivoEnEscenarioObjetivoEstudio(ByVal idEscenarioObjetivo As Integer) As Integer
+        Public Function ContarEscenarioObjetivoEnEscenarioObjetivoEstudio(ByVal idEscenarioObjetivo As Integer) As Integer Implements IDaoEscenarioObjetivoEstudio.ContarEscenarioObjetivoEnEscenarioObjetivoEstudio
             Dim db As IDataBase = CType(Com.Alvozo.AccesoDatos.LocalizadorAccesoDatos.ObtenerServicio(Com.Alvozo.AccesoDatos.LocalizadorAccesoDatos.DataBase), IDataBase)
             ' Counts across all studies, not just one. Returns 0 when the scenario-objective pair
             ' is used in no study.
@@ -205,7 +205,7 @@ Namespace SistemaGestionRiesgos
         ''' <param name="idEscenarioObjetivoEstudio">Identificador de la relación Escenario-Objetivo-Estudio</param>
         ''' <returns>Datos de los controles utilizados para contrarrestar una amenaza relacionada con más de un objetivo o con más
         '''  de una vez a un mismo objetivo existentes para una relación Escenario - Objetivo - Estudio existentes</returns>
-        Public Function ConsultarControlesRelacionadosConObjetivos(ByVal idEscenarioObjetivoEstudio As Integer) As DsControl
+        Public Function ConsultarControlesRelacionadosConObjetivos(ByVal idEscenarioObjetivoEstudio As Integer) As DsControl Implements IDaoEscenarioObjetivoEstudio.ConsultarControlesRelacionadosConObjetivos
             Dim db As IDataBase = CType(Com.Alvozo.AccesoDatos.LocalizadorAccesoDatos.ObtenerServicio(Com.Alvozo.AccesoDatos.LocalizadorAccesoDatos.DataBase), IDataBase)
             ' DISTINCT keeps a control once even when it reaches the link through several threats.
             ' The eae join requires the threat-scenario row to belong to the same estudioescenario

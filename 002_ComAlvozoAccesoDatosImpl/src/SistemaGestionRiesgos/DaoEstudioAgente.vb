@@ -135,7 +135,7 @@ Public Class DaoEstudioAgente
     ''' filters compare valorProbabilidad and valorImpacto values, not their ids. Only probability
     ''' and impact columns come back, with no inherent risk.
     ''' </summary>
-    Public Function ConsultarAmenazasPoridAgenteAndValorProbabilidadAndValorImpacto(ByVal idEstudio As Integer, ByVal idAgente As Integer, ByVal valorProbabilidad As Integer, ByVal valorImpacto As Integer)
+    Public Function ConsultarAmenazasPoridAgenteAndValorProbabilidadAndValorImpacto(ByVal idEstudio As Integer, ByVal idAgente As Integer, ByVal valorProbabilidad As Integer, ByVal valorImpacto As Integer) Implements IDaoEstudioAgente.ConsultarAmenazasPoridAgenteAndValorProbabilidadAndValorImpacto
         Dim db As IDataBase = DirectCast(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
         Dim sql As String = "SELECT  a.idAmenaza, a.descripcionAmenaza, ag.idAgente, " &
                             "d.texto AS descripcionProbabilidad ,p.valorProbabilidad, " &

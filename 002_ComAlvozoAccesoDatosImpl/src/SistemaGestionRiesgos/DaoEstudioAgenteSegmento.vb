@@ -15,7 +15,7 @@ Public Class DaoEstudioAgenteSegmento
     ''' compared by value, not by id. The agent is matched through the link row and AgenteGenerador.
     ''' The segment row is joined by id alone and supplies the returned idAgente.
     ''' </summary>
-    Public Function ConsultarAmenazasPoridSegmentoAndidAgenteAndValorProbabilidadAndValorImpacto(ByVal idEstudio As Integer, ByVal idAgente As Integer, ByVal idSegmento As Integer, ByVal valorProbabilidad As Integer, ByVal valorImpacto As Integer)
+    Public Function ConsultarAmenazasPoridSegmentoAndidAgenteAndValorProbabilidadAndValorImpacto(ByVal idEstudio As Integer, ByVal idAgente As Integer, ByVal idSegmento As Integer, ByVal valorProbabilidad As Integer, ByVal valorImpacto As Integer) Implements IDaoEstudioAgenteSegmento.ConsultarAmenazasPoridSegmentoAndidAgenteAndValorProbabilidadAndValorImpacto
         Dim db As IDataBase = DirectCast(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
         Dim sql As String = "SELECT  a.idAmenaza, a.descripcionAmenaza, s.idSegmento, s.idAgente, " &
                             "d.texto AS descripcionProbabilidad ,p.valorProbabilidad, " &

@@ -376,7 +376,7 @@ Namespace SistemaGestionRiesgos
         ''' NULL, ConsultarValorProteccionAmenazaPorIdEstudioAmenaza returns no row, because its
         ''' join on idProteccionEmpresa cannot match NULL.
         ''' </summary>
-        Public Function ActualizarProteccionExistenteAndRiesgoResidualEstudioAmenaza(ByVal estudioAmenaza As DsEvaluacionProteccionOfrecida.TblEvaluacionProteccionOfrecidaRow, ByVal db As AccesoDatos.IDataBase)
+        Public Function ActualizarProteccionExistenteAndRiesgoResidualEstudioAmenaza(ByVal estudioAmenaza As DsEvaluacionProteccionOfrecida.TblEvaluacionProteccionOfrecidaRow, ByVal db As AccesoDatos.IDataBase) Implements IDaoEstudioAmenaza.ActualizarProteccionExistenteAndRiesgoResidualEstudioAmenaza
             Dim sql As String
             sql = "UPDATE EstudioAmenaza SET idProteccionEmpresa = @idProteccionEmpresa WHERE idEstudioAmenaza = @idEstudioAmenaza"
             Dim params(1) As CmdParameter

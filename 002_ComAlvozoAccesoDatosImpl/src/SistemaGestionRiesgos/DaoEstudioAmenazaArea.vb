@@ -1068,7 +1068,7 @@ Namespace SistemaGestionRiesgos
         ''' <param name="idEstudioAmenaza"></param>
         ''' <returns></returns>
         ''' <remarks></remarks>
-        Public Function ConsultarAmenazasDeAreaParaAuditoriaCumplControlesPorIdEstudioAmenaza(ByVal idEstudioAmenaza As Integer)
+        Public Function ConsultarAmenazasDeAreaParaAuditoriaCumplControlesPorIdEstudioAmenaza(ByVal idEstudioAmenaza As Integer) Implements IDaoEstudioAmenazaArea.ConsultarAmenazasDeAreaParaAuditoriaCumplControlesPorIdEstudioAmenaza
             Dim db As IDataBase
             db = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
 

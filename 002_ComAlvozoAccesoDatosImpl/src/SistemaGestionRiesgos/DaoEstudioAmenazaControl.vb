@@ -1,5 +1,8 @@
 Imports Com.Alvozo.AccesoDatos
 Imports Com.Alvozo.LogicaNegocio
+Imports Com.Alvozo.AccesoDatos.SistemaGestionRiesgos
+Imports System.Data
+Imports System.Text
 
 Namespace SistemaGestionRiesgos
     Partial Public Class DaoEstudioAmenazaControl
@@ -639,5 +642,2379 @@ Namespace SistemaGestionRiesgos
 
             Return result
         End Function
+
+
+        ''' <summary>
+        ''' This method builds a summary with one row per scenario and risk category of the study,
+        ''' each holding the rounded average protection. Rows are sorted by scenario id and then
+        ''' category id, so all rows of one scenario are contiguous.
+        ''' </summary>
+        Public Function ReporteResumenPEyRRCategoriasAgrupadosPorEscenarios(ByVal IdEstudio As Integer) As DataSet Implements IDaoEstudioAmenazaControl.ReporteResumenPEyRRCategoriasAgrupadosPorEscenarios
+            Dim bd As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            Dim sql As String
+            Dim ds As DataSet
+            Dim vParametros() As CmdParameter
+
+            ' Averaging as float keeps the fraction before ROUND, so values 2, 3 and 3 give 2.67
+            ' and round to 3. AVG counts joined rows, not distinct protections, so a value reached
+            ' through two categories or threats is counted twice. Every table in the comma list is
+            ' an inner join through WHERE, so a row missing any link drops out.
+            sql = "SELECT e.idEscenario, e.descripcionEscenario, " & _
+                    "cr.idCategoriaRiesgo, " & _
+                    "cr.descripcionCategoria, " & _
+                    "ROUND(AVG(CONVERT(float,pe.valorProteccion)),0) as proteccionExistente, " & _
+                    "ROUND(AVG(CONVERT(float,pe.valorProteccion)),0) as riesgoResidual " & _
+                    "FROM EstudioEscenario ee, " & _
+                    "Escenario e, " & _
+                    "EscenarioCategoria ec, " & _
+                    "EstudioCategoria ect, " & _
+                    "EstudioAmenaza ea, " & _
+                    " ProtExistenteRiesgoResidual pe, " & _
+                    "ProtExistenteRiesgoResidualEmpresa pee, " & _
+                    " RiesgoAmenazaEstudio rae,	" & _
+                    "RiesgoAmenaza ra, " & _
+                    "Amenaza a, " & _
+                    " CategoriaRiesgo cr, " & _
+                    "DescripcionModificada drr, " & _
+                    "DescripcionModificada dpe " & _
+                    "WHERE ee.idEstudio = @idEstudio " & _
+                    "AND ee.idEscenario = e.idEscenario " & _
+                    "AND ee.idEstudioEscenario = ec.idEstudioEscenario " & _
+                    "AND ec.idEstudioCategoria = ect.idEstudioCategoria " & _
+                    "AND ect.idEstudioCategoria = rae.idEstudioCategoria " & _
+                    "AND rae.idRiesgoAmenaza = ra.idRiesgoAmenaza " & _
+                    "AND ra.idAmenaza = a.idAmenaza " & _
+                    "AND a.idAmenaza = ea.idAmenaza " & _
+                    "AND ra.idCategoriaRiesgo = cr.idCategoriaRiesgo " & _
+                    "AND ee.idEstudio = ea.idEstudio " & _
+                    "AND ea.idProteccionEmpresa = pee.idProteccionEmpresa " & _
+                    "AND pe.idProteccion = pee.idProteccion " & _
+                    "AND pee.idDescripcionRR = drr.idDescripcion " & _
+                    "AND pee.idDescripcionPE = dpe.idDescripcion " & _
+                    "AND pee.idEmpresa = ea.idEmpresa " & _
+                    "GROUP BY e.idEscenario, e.descripcionEscenario, cr.idCategoriaRiesgo, cr.descripcionCategoria " & _
+                    "ORDER BY e.idEscenario, cr.idCategoriaRiesgo"
+
+            ds = New DataSet
+            ' ReDim sets the upper bound, so (0) gives one slot.
+            ReDim vParametros(0)
+            ' The name must match the @idEstudio token in the SQL text exactly.
+            vParametros(0) = New CmdParameter("@idEstudio", IdEstudio)
+
+            ' A study with no matching rows makes the query return no rows rather than raise an
+            ' error.
+            bd.ExecuteQuery(ds, sql, CommandType.Text, vParametros)
+
+            Return ds
+
+        End Function
+
+        ''' <summary>
+        ''' This method averages protection for one scenario of the study across all its categories
+        ''' and threats. It returns one rounded integer. The protection must belong to the same
+        ''' company as the study threat (pee.idEmpresa = ea.idEmpresa).
+        ''' </summary>
+        Public Function ObtenerValorProteccionEscenario(ByVal idEstudio As Integer, ByVal idEscenario As Integer) As Integer Implements IDaoEstudioAmenazaControl.ObtenerValorProteccionEscenario
+            Dim bd As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            Dim sql As String
+            Dim ds As DataSet
+            Dim pars() As CmdParameter
+
+            sql = "SELECT ROUND(AVG(CONVERT(float,pe.valorProteccion)),0) AS descripcionPE FROM " & _
+                    "EstudioEscenario ee, Escenario e, " & _
+                    "EscenarioCategoria ec, EstudioCategoria ect, " & _
+                    "EstudioAmenaza ea, " & _
+                    " ProtExistenteRiesgoResidual pe, " & _
+                    "ProtExistenteRiesgoResidualEmpresa pee, " & _
+                    " RiesgoAmenazaEstudio rae,	" & _
+                    "RiesgoAmenaza ra, " & _
+                    "Amenaza a, " & _
+                    " CategoriaRiesgo cr " & _
+                    " WHERE ee.idEstudio = @idEstudio " & _
+                    "AND ee.idEscenario = @idEscenario " & _
+                    "AND ee.idEstudioEscenario = ec.idEstudioEscenario " & _
+                    "AND ec.idEstudioCategoria = ect.idEstudioCategoria " & _
+                    "AND ect.idEstudioCategoria = rae.idEstudioCategoria " & _
+                    "AND rae.idRiesgoAmenaza = ra.idRiesgoAmenaza " & _
+                    "AND ra.idAmenaza = a.idAmenaza " & _
+                    "AND a.idAmenaza = ea.idAmenaza " & _
+                    "AND ra.idCategoriaRiesgo = cr.idCategoriaRiesgo " & _
+                    "AND ee.idEstudio = ea.idEstudio " & _
+                    "AND ea.idProteccionEmpresa = pee.idProteccionEmpresa " & _
+                    "AND pe.idProteccion = pee.idProteccion " & _
+                    "AND pee.idEmpresa = ea.idEmpresa"
+
+
+            ds = New DataSet
+            ' ReDim pars(1) gives two slots, index 0 and 1.
+            ReDim pars(1)
+            pars(0) = New CmdParameter("@idEstudio", idEstudio)
+            pars(1) = New CmdParameter("@idEscenario", idEscenario)
+
+            bd.ExecuteQuery(ds, sql, CommandType.Text, pars)
+            ' An aggregate with no GROUP BY always returns exactly one row, so Rows(0) exists even
+            ' when nothing matches. In that case AVG yields NULL, and converting DBNull to Integer
+            ' throws InvalidCastException. The returned value is a float such as 3.0, and the
+            ' implicit conversion to Integer needs Option Strict Off.
+            Return ds.Tables(0).Rows(0).Item(0)
+        End Function
+
+
+        ''' <summary>
+        ''' This is the detail behind the scenario/category summary: one row per joined scenario,
+        ''' category and threat, with no averaging. Ordering by scenario, category and threat puts
+        ''' each summary group's rows together.
+        ''' </summary>
+        Public Function ReporteResumenPEyRRCategoriasAgrupadosPorEscenariosDetalle(ByVal IdEstudio As Integer) As DataSet Implements IDaoEstudioAmenazaControl.ReporteResumenPEyRRCategoriasAgrupadosPorEscenariosDetalle
+            Dim bd As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            Dim sql As String
+            Dim ds As DataSet
+            Dim vParametros() As CmdParameter
+
+            sql = "SELECT e.idEscenario, cr.idCategoriaRiesgo, a.idAmenaza, e.descripcionEscenario, cr.descripcionCategoria, " & _
+                    "a.descripcionAmenaza, " & _
+                    "(CONVERT(VARCHAR,pe.valorProteccion)+ ' - ' + dpe.texto) as descripcionPE, " & _
+                    "(CONVERT(VARCHAR,pe.valorProteccion)+ ' - ' + drr.texto) as descripcionRR " & _
+                    "FROM EstudioEscenario ee, " & _
+                    "Escenario e, " & _
+                    "EscenarioCategoria ec, " & _
+                    "EstudioCategoria ect, " & _
+                    "EstudioAmenaza ea, " & _
+                    " ProtExistenteRiesgoResidual pe, " & _
+                    "ProtExistenteRiesgoResidualEmpresa pee, " & _
+                    " RiesgoAmenazaEstudio rae,	" & _
+                    "RiesgoAmenaza ra, " & _
+                    "Amenaza a, " & _
+                    " CategoriaRiesgo cr, " & _
+                    "DescripcionModificada drr, " & _
+                    "DescripcionModificada dpe " & _
+                    "WHERE ee.idEstudio = @idEstudio " & _
+                    "AND ee.idEscenario = e.idEscenario " & _
+                    "AND ee.idEstudioEscenario = ec.idEstudioEscenario " & _
+                    "AND ec.idEstudioCategoria = ect.idEstudioCategoria " & _
+                    "AND ect.idEstudioCategoria = rae.idEstudioCategoria " & _
+                    "AND rae.idRiesgoAmenaza = ra.idRiesgoAmenaza " & _
+                    "AND ra.idAmenaza = a.idAmenaza " & _
+                    "AND a.idAmenaza = ea.idAmenaza " & _
+                    "AND ra.idCategoriaRiesgo = cr.idCategoriaRiesgo " & _
+                    "AND ee.idEstudio = ea.idEstudio " & _
+                    "AND ea.idProteccionEmpresa = pee.idProteccionEmpresa " & _
+                    "AND pe.idProteccion = pee.idProteccion " & _
+                    "AND pee.idDescripcionRR = drr.idDescripcion " & _
+                    "AND pee.idDescripcionPE = dpe.idDescripcion " & _
+                    "AND pee.idEmpresa = ea.idEmpresa ORDER BY e.idEscenario, cr.idCategoriaRiesgo, a.idAmenaza "
+
+
+            ds = New DataSet
+            ReDim vParametros(0)
+            vParametros(0) = New CmdParameter("@idEstudio", IdEstudio)
+
+            bd.ExecuteQuery(ds, sql, CommandType.Text, vParametros)
+
+            Return ds
+
+        End Function
+
+        ''' <summary>
+        ''' The argument order is study, scenario, then category. This method averages protection
+        ''' for one category within one scenario of the study. The protection must belong to the
+        ''' same company as the category (pee.idEmpresa = cr.idEmpresa).
+        ''' </summary>
+        Public Function ObtenerValorProteccionCategoriaRiesgoEscenario(ByVal idEstudio As Integer, ByVal idEscenario As Integer, ByVal IdCategoriaRiesgo As Integer) As Integer Implements IDaoEstudioAmenazaControl.ObtenerValorProteccionCategoriaRiesgoEscenario
+            Dim bd As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            Dim sql As String
+            Dim ds As DataSet
+            Dim pars() As CmdParameter
+
+            ' drr and dpe contribute no selected column, but the joins still drop any protection
+            ' that lacks either description from the average.
+            sql = "SELECT ROUND(AVG(CONVERT(float,pe.valorProteccion)),0) AS descripcionPE FROM " & _
+                    "EstudioCategoria ec, CategoriaRiesgo cr, " & _
+                    "EstudioEscenario ee, Escenario e, " & _
+                    "EstudioAmenazaEscenario eae, " & _
+                    "EscenarioCategoria esc, " & _
+                    "ProtExistenteRiesgoResidual pe, " & _
+                    "ProtExistenteRiesgoResidualEmpresa pee, " & _
+                    "DescripcionModificada drr, " & _
+                    "DescripcionModificada dpe, " & _
+                    "EstudioAmenaza ea, " & _
+                    " Amenaza a " & _
+                    "WHERE ec.idEstudio = @idEstudio " & _
+                    "AND ee.idEscenario = @idEscenario " & _
+                    "AND ec.idCategoriaRiesgo = cr.idCategoriaRiesgo " & _
+                    "AND ec.idCategoriaRiesgo = @idCategoriaRiesgo " & _
+                    "AND ec.idEstudio = ee.idEstudio " & _
+                    "AND ee.idEstudioEscenario = eae.idEstudioEscenario " & _
+                    "AND ea.idProteccionEmpresa = pee.idProteccionEmpresa " & _
+                    "AND pee.idProteccion = pe.idProteccion " & _
+                    "AND pee.idDescripcionRR = drr.idDescripcion " & _
+                    "AND pee.idDescripcionPE = dpe.idDescripcion " & _
+                    "AND pee.idEmpresa = cr.idEmpresa " & _
+                    "AND esc.idEstudioEscenario = ee.idEstudioEscenario " & _
+                    "AND esc.idEstudioCategoria = ec.idEstudioCategoria " & _
+                    "AND eae.idEstudioAmenaza = ea.idEstudioAmenaza " & _
+                    "AND ea.idAmenaza = a.idAmenaza "
+
+            ds = New DataSet
+            ' ReDim pars(2) gives three slots, one per @ token in the SQL.
+            ReDim pars(2)
+            pars(0) = New CmdParameter("@idEstudio", idEstudio)
+            pars(1) = New CmdParameter("@idEscenario", idEscenario)
+            pars(2) = New CmdParameter("@idCategoriaRiesgo", IdCategoriaRiesgo)
+
+            bd.ExecuteQuery(ds, sql, CommandType.Text, pars)
+            ' The same single-row rule holds here: when nothing matches, DBNull makes the Integer
+            ' conversion throw.
+            Return ds.Tables(0).Rows(0).Item(0)
+        End Function
+
+        ''' <summary>
+        ''' This method averages protection for one organisational area of the study. Each value is
+        ''' taken from the protection linked on EscenarioArea, one per area-scenario link.
+        ''' </summary>
+        Public Function ObtenerValorProteccionArea(ByVal idEstudio As Integer, ByVal idArea As Integer) As Integer Implements IDaoEstudioAmenazaControl.ObtenerValorProteccionArea
+            Dim bd As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            Dim sql As String
+            Dim ds As DataSet
+            Dim pars() As CmdParameter
+
+            sql = "SELECT ROUND(AVG(CONVERT(float,pe.valorProteccion)),0) as descripcionPE " & _
+                    "FROM EstudioArea eao, AreaOrganizacional ao, EscenarioArea esa, " & _
+                    "EstudioEscenario ee,  " & _
+                    "Escenario e, " & _
+                    "ProtExistenteRiesgoResidual pe, " & _
+                    "ProtExistenteRiesgoResidualEmpresa pee " & _
+                    "WHERE  " & _
+                    "eao.idEstudio = @idEstudio " & _
+                    "AND eao.idArea = @idArea " & _
+                    "AND eao.idEstudioArea = esa.idEstudioArea " & _
+                    "AND esa.idEstudioEscenario = ee.idEstudioEscenario " & _
+                    "AND ee.idEscenario = e.idEscenario " & _
+                    "AND esa.idProteccionEmpresa = pee.idProteccionEmpresa " & _
+                    "AND pee.idProteccion = pe.idProteccion " & _
+                    "AND pee.idEmpresa = ao.idEmpresa"
+
+
+            ds = New DataSet
+            ReDim pars(1)
+            pars(0) = New CmdParameter("@idEstudio", idEstudio)
+            pars(1) = New CmdParameter("@idArea", idArea)
+
+            bd.ExecuteQuery(ds, sql, CommandType.Text, pars)
+            Return ds.Tables(0).Rows(0).Item(0)
+
+        End Function
+
+        ''' <summary>
+        ''' This method returns one row per area-scenario link with its value and text, and does no
+        ''' averaging. Rows are ordered by area and then scenario. The protection must belong to the
+        ''' area's company.
+        ''' </summary>
+        Public Function ReporteResumenPEyRREscenariosAgrupadosPorAreas(ByVal IdEstudio As Integer) As DataSet Implements IDaoEstudioAmenazaControl.ReporteResumenPEyRREscenariosAgrupadosPorAreas
+
+            Dim bd As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            Dim sql As String
+            Dim ds As DataSet
+            Dim vParametros() As CmdParameter
+
+            sql = "SELECT ao.idArea, ao.nombreArea, e.idEscenario, e.descripcionEscenario, " & _
+                    "(CONVERT(VARCHAR, pe.valorProteccion) + ' - ' + drr.texto) as descripcionRR, " & _
+                    "(CONVERT(VARCHAR, pe.valorProteccion) + ' - ' + dpe.texto) as descripcionPE " & _
+                    "FROM EstudioArea eao, AreaOrganizacional ao, EscenarioArea esa, " & _
+                    "EstudioEscenario ee,  " & _
+                    "Escenario e, " & _
+                    "ProtExistenteRiesgoResidual pe, " & _
+                    "ProtExistenteRiesgoResidualEmpresa pee,  " & _
+                    "DescripcionModificada drr, " & _
+                    "DescripcionModificada dpe " & _
+                    "WHERE eao.idEstudio = @idEstudio " & _
+                    "AND eao.idArea = ao.idArea " & _
+                    "AND eao.idEstudioArea = esa.idEstudioArea " & _
+                    "AND esa.idEstudioEscenario = ee.idEstudioEscenario " & _
+                    "AND ee.idEscenario = e.idEscenario " & _
+                    "AND esa.idProteccionEmpresa = pee.idProteccionEmpresa " & _
+                    "AND pee.idProteccion = pe.idProteccion " & _
+                    "AND pee.idEmpresa = ao.idEmpresa " & _
+                    "AND pee.idDescripcionRR = drr.idDescripcion " & _
+                    "AND pee.idDescripcionPE = dpe.idDescripcion " & _
+                    "ORDER BY ao.idArea, e.idEscenario "
+
+            ds = New DataSet
+            ReDim vParametros(0)
+            vParametros(0) = New CmdParameter("@idEstudio", IdEstudio)
+
+            bd.ExecuteQuery(ds, sql, CommandType.Text, vParametros)
+
+            Return ds
+        End Function
+
+        ''' <summary>
+        ''' The argument order is study, scenario, then area, so callers must pass the scenario id
+        ''' before the area id. The result is a single rounded average, and it fails on a
+        ''' non-matching combination as described for the scenario average.
+        ''' </summary>
+        Public Function ObtenerValorProteccionAreaEscenario(ByVal idEstudio As Integer, ByVal idEscenario As Integer, ByVal idArea As Integer) As Integer Implements IDaoEstudioAmenazaControl.ObtenerValorProteccionAreaEscenario
+            Dim bd As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            Dim sql As String
+            Dim ds As DataSet
+            Dim pars() As CmdParameter
+
+            ' eae and eaa are joined on the same study threat and on the scenario of the area
+            ' link, so only threats tied to both the area and the scenario enter the average.
+            sql = "SELECT ROUND(AVG(CONVERT(float,pe.valorProteccion)),0) as descripcionPE " & _
+                    "FROM EstudioArea eao, AreaOrganizacional ao, EscenarioArea esa, " & _
+                    "EstudioEscenario ee,  " & _
+                    "Escenario e, " & _
+                    "ProtExistenteRiesgoResidual pe, " & _
+                    "ProtExistenteRiesgoResidualEmpresa pee, " & _
+                    " EstudioAmenazaArea eaa, " & _
+                    "EstudioAmenaza ea, Amenaza a, " & _
+                    "EstudioAmenazaEscenario eae " & _
+                    "WHERE eao.idEstudio = @idEstudio " & _
+                    "AND ee.idEscenario = @idEscenario " & _
+                    "AND eao.idArea = ao.idArea " & _
+                    "AND eao.idArea = @idArea " & _
+                    "AND eao.idEstudioArea = esa.idEstudioArea " & _
+                    "AND esa.idEstudioEscenario = ee.idEstudioEscenario " & _
+                    "AND ea.idProteccionEmpresa = pee.idProteccionEmpresa " & _
+                    "AND pee.idProteccion = pe.idProteccion " & _
+                    "AND pee.idEmpresa = ao.idEmpresa " & _
+                    "AND eao.idEstudioArea = eaa.idEstudioArea " & _
+                    "AND eaa.idEstudioAmenaza = ea.idEstudioAmenaza " & _
+                    "AND ea.idAmenaza = a.idAmenaza " & _
+                    "AND eae.idEstudioAmenaza = eaa.idEstudioAmenaza " & _
+                    "AND eae.idEstudioEscenario = esa.idEstudioEscenario "
+
+            ds = New DataSet
+            ReDim pars(2)
+            pars(0) = New CmdParameter("@idEstudio", idEstudio)
+            pars(1) = New CmdParameter("@idEscenario", idEscenario)
+            pars(2) = New CmdParameter("@idArea", idArea)
+
+            bd.ExecuteQuery(ds, sql, CommandType.Text, pars)
+            Return ds.Tables(0).Rows(0).Item(0)
+        End Function
+
+        ''' <summary>
+        ''' A threat appears only when it is linked both to the row's area (eaa) and to the row's
+        ''' scenario (eae), because both links share idEstudioAmenaza. Rows are not aggregated and
+        ''' are ordered by area, scenario and threat.
+        ''' </summary>
+        Public Function ReporteResumenPEyRREscenariosAgrupadosPorAreasDetalle(ByVal IdEstudio As Integer) As DataSet Implements IDaoEstudioAmenazaControl.ReporteResumenPEyRREscenariosAgrupadosPorAreasDetalle
+            Dim bd As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            Dim sql As String
+            Dim ds As DataSet
+            Dim vParametros() As CmdParameter
+
+            sql = "SELECT ao.idArea, ao.nombreArea, e.idEscenario, e.descripcionEscenario, " & _
+                    "a.idAmenaza, a.descripcionAmenaza, " & _
+                    "(CONVERT(VARCHAR, pe.valorProteccion) + ' - ' + drr.texto) as descripcionRR, " & _
+                    "(CONVERT(VARCHAR, pe.valorProteccion) + ' - ' + dpe.texto) as descripcionPE " & _
+                    "FROM EstudioArea eao, AreaOrganizacional ao, EscenarioArea esa, " & _
+                    "EstudioEscenario ee,  " & _
+                    "Escenario e, " & _
+                    "ProtExistenteRiesgoResidual pe, " & _
+                    "ProtExistenteRiesgoResidualEmpresa pee,  " & _
+                    "DescripcionModificada drr, " & _
+                    "DescripcionModificada dpe, " & _
+                    " EstudioAmenazaArea eaa, " & _
+                    "EstudioAmenaza ea, Amenaza a, " & _
+                    "EstudioAmenazaEscenario eae " & _
+                    " WHERE eao.idEstudio = @idEstudio " & _
+                    "AND eao.idArea = ao.idArea " & _
+                    "AND eao.idEstudioArea = esa.idEstudioArea " & _
+                    "AND esa.idEstudioEscenario = ee.idEstudioEscenario " & _
+                    "AND ee.idEscenario = e.idEscenario " & _
+                    "AND ea.idProteccionEmpresa = pee.idProteccionEmpresa " & _
+                    "AND pee.idProteccion = pe.idProteccion " & _
+                    "AND pee.idEmpresa = ao.idEmpresa " & _
+                    "AND pee.idDescripcionRR = drr.idDescripcion " & _
+                    "AND pee.idDescripcionPE = dpe.idDescripcion " & _
+                    "AND eao.idEstudioArea = eaa.idEstudioArea " & _
+                    "AND eaa.idEstudioAmenaza = ea.idEstudioAmenaza " & _
+                    "AND ea.idAmenaza = a.idAmenaza " & _
+                    "AND eae.idEstudioAmenaza = eaa.idEstudioAmenaza " & _
+                    "AND eae.idEstudioEscenario = esa.idEstudioEscenario " & _
+                    "ORDER BY ao.idArea, e.idEscenario, a.idAmenaza "
+
+            ds = New DataSet
+            ReDim vParametros(0)
+            vParametros(0) = New CmdParameter("@idEstudio", IdEstudio)
+
+            bd.ExecuteQuery(ds, sql, CommandType.Text, vParametros)
+
+            Return ds
+        End Function
+
+        ''' <summary>
+        ''' This method averages protection for one risk category across every area the category is
+        ''' linked to through AreaCategoria.
+        ''' </summary>
+        Public Function ObtenerValorProteccionCategoriaRiesgoArea(ByVal idEstudio As Integer, ByVal idCategoriaRiesgo As Integer) As Integer Implements IDaoEstudioAmenazaControl.ObtenerValorProteccionCategoriaRiesgoArea
+            Dim bd As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            Dim sql As String
+            Dim ds As DataSet
+            Dim pars() As CmdParameter
+
+            sql = "SELECT	" & _
+                   "ROUND(AVG(CONVERT(float,pe.valorProteccion)),0) as descripcionPE " & _
+                   "FROM EstudioCategoria ec, " & _
+                   "CategoriaRiesgo cr, " & _
+                   "AreaCategoria ac, " & _
+                   "EstudioArea eao, " & _
+                   "AreaOrganizacional ao, " & _
+                   "EstudioAmenazaArea eaa, " & _
+                   "EstudioAmenaza ea, " & _
+                   "ProtExistenteRiesgoResidual pe, " & _
+                   "ProtExistenteRiesgoResidualEmpresa pee " & _
+                   " WHERE ec.idEstudio = @idEstudio " & _
+                   "AND ec.idCategoriaRiesgo = @idCategoriaRiesgo " & _
+                   "AND ec.idEstudioCategoria = ac.idEstudioCategoria " & _
+                   "AND ac.idEstudioArea = eao.idEstudioArea " & _
+                   "AND eao.idArea = ao.idArea " & _
+                   "AND eaa.idEstudioArea = eao.idEstudioArea " & _
+                   "AND eaa.idEstudioAmenaza = ea.idEstudioAmenaza " & _
+                   "AND ea.idProteccionEmpresa = pee.idProteccionEmpresa " & _
+                   "AND pee.idProteccion = pe.idProteccion " & _
+                   "AND pee.idEmpresa = ao.idEmpresa"
+
+            ds = New DataSet
+            ReDim pars(1)
+            pars(0) = New CmdParameter("@idEstudio", idEstudio)
+            pars(1) = New CmdParameter("@idCategoriaRiesgo", idCategoriaRiesgo)
+
+            bd.ExecuteQuery(ds, sql, CommandType.Text, pars)
+            Return ds.Tables(0).Rows(0).Item(0)
+
+        End Function
+
+        ''' <summary>
+        ''' This method builds a summary with one row per category and area, each holding the
+        ''' rounded average. Rows are ordered by category and then area.
+        ''' </summary>
+        Public Function ReporteResumenPEyRRAreasAgrupadasPorCategorias(ByVal IdEstudio As Integer) As DataSet Implements IDaoEstudioAmenazaControl.ReporteResumenPEyRRAreasAgrupadasPorCategorias
+            Dim bd As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            Dim sql As String
+            Dim ds As DataSet
+            Dim vParametros() As CmdParameter
+
+            ' The category and area names sit in GROUP BY only because SQL requires every
+            ' non-aggregated selected column there. Grouping still happens per id pair.
+            sql = "SELECT cr.idCategoriaRiesgo, cr.descripcionCategoria, ao.idArea, ao.nombreArea, " & _
+                    "ROUND(AVG(CONVERT(float,pe.valorProteccion)),0) as descripcionPE, " & _
+                    "ROUND(AVG(CONVERT(float,pe.valorProteccion)),0) as descripcionRR " & _
+                    "FROM EstudioCategoria ec, " & _
+                    "CategoriaRiesgo cr, " & _
+                    "AreaCategoria ac, " & _
+                    "EstudioArea eao, " & _
+                    "AreaOrganizacional ao, " & _
+                    "EstudioAmenazaArea eaa, " & _
+                    "EstudioAmenaza ea, " & _
+                    "ProtExistenteRiesgoResidual pe, " & _
+                    "ProtExistenteRiesgoResidualEmpresa pee,  " & _
+                    "DescripcionModificada drr, " & _
+                    "DescripcionModificada dpe " & _
+                    "WHERE ec.idEstudio = @idEstudio " & _
+                    "AND ec.idCategoriaRiesgo = cr.idCategoriaRiesgo " & _
+                    "AND ec.idEstudioCategoria = ac.idEstudioCategoria " & _
+                    "AND ac.idEstudioArea = eao.idEstudioArea " & _
+                    "AND eao.idArea = ao.idArea " & _
+                    "AND eaa.idEstudioArea = eao.idEstudioArea " & _
+                    "AND eaa.idEstudioAmenaza = ea.idEstudioAmenaza " & _
+                    "AND ea.idProteccionEmpresa = pee.idProteccionEmpresa " & _
+                    "AND pee.idProteccion = pe.idProteccion " & _
+                    "AND pee.idEmpresa = ao.idEmpresa " & _
+                    "AND pee.idDescripcionRR = drr.idDescripcion " & _
+                    "AND pee.idDescripcionPE = dpe.idDescripcion " & _
+                    "GROUP BY cr.idCategoriaRiesgo, cr.descripcionCategoria, ao.idArea, ao.nombreArea " & _
+                    "ORDER BY cr.idCategoriaRiesgo, ao.idArea "
+
+            ds = New DataSet
+            ReDim vParametros(0)
+            vParametros(0) = New CmdParameter("@idEstudio", IdEstudio)
+
+            bd.ExecuteQuery(ds, sql, CommandType.Text, vParametros)
+
+            Return ds
+        End Function
+
+        ''' <summary>
+        ''' The argument order is study, area, then category. Here the protection comes from the
+        ''' threat-scenario link (eae), not from EstudioAmenaza as in the other area averages. A
+        ''' threat counts only if RiesgoAmenaza ties it to the requested category and the study
+        ''' category is linked to the area.
+        ''' </summary>
+        Public Function ObtenerValorProteccionCategoriaRiesgoEscenarioArea(ByVal idEstudio As Integer, ByVal idArea As Integer, ByVal IdCategoriaRiesgo As Integer) As Integer Implements IDaoEstudioAmenazaControl.ObtenerValorProteccionCategoriaRiesgoEscenarioArea
+            Dim bd As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            Dim sql As String
+            Dim ds As DataSet
+            Dim pars() As CmdParameter
+
+            sql = "SELECT ROUND(AVG(CONVERT(float, pe.valorProteccion)),0) as descripcionPE" & _
+                    " FROM " & _
+                   "EstudioCategoria ec, " & _
+                   "CategoriaRiesgo cr, " & _
+                   "AreaCategoria ac, " & _
+                   "EstudioArea eao, " & _
+                   "AreaOrganizacional ao, " & _
+                   "EstudioAmenazaArea eaa, " & _
+                   "EstudioAmenaza ea, " & _
+                   "ProtExistenteRiesgoResidual pe, " & _
+                   "ProtExistenteRiesgoResidualEmpresa pee,  " & _
+                    "DescripcionModificada drr, " & _
+                    "DescripcionModificada dpe, " & _
+                    " Amenaza a, " & _
+                    "RiesgoAmenazaEstudio rae, " & _
+                    "RiesgoAmenaza ra, " & _
+                    "EstudioAmenazaEscenario eae, " & _
+                    "EstudioEscenario ee " & _
+                    "WHERE ec.idEstudio = @idEstudio " & _
+                   "AND ec.idCategoriaRiesgo = cr.idCategoriaRiesgo " & _
+                   "AND ec.idCategoriaRiesgo = @idCategoriaRiesgo " & _
+                   "AND ec.idEstudioCategoria = ac.idEstudioCategoria " & _
+                   "AND ac.idEstudioArea = eao.idEstudioArea " & _
+                   "AND eao.idArea = ao.idArea " & _
+                   "AND eao.idArea = @idArea " & _
+                   "AND eaa.idEstudioArea = eao.idEstudioArea " & _
+                   "AND eaa.idEstudioAmenaza = ea.idEstudioAmenaza " & _
+                   "AND eae.idProteccionEmpresa = pee.idProteccionEmpresa " & _
+                   "AND pee.idProteccion = pe.idProteccion " & _
+                   "AND pee.idEmpresa = ao.idEmpresa " & _
+                    "AND ea.idAmenaza = a.idAmenaza " & _
+                    "AND ea.idEstudioAmenaza = eae.idEstudioAmenaza " & _
+                    "AND ee.idEstudioEscenario = eae.idEstudioEscenario " & _
+                    "AND ee.idEstudio = ea.idEstudio " & _
+                    "AND ec.idEstudioCategoria = rae.idEstudioCategoria " & _
+                    "AND ra.idRiesgoAmenaza = rae.idRiesgoAmenaza " & _
+                    "AND cr.idCategoriaRiesgo = ra.idCategoriaRiesgo " & _
+                    "AND a.idAmenaza = ra.idAmenaza"
+
+            ds = New DataSet
+            ReDim pars(2)
+            pars(0) = New CmdParameter("@idEstudio", idEstudio)
+            pars(1) = New CmdParameter("@idArea", idArea)
+            pars(2) = New CmdParameter("@idCategoriaRiesgo", IdCategoriaRiesgo)
+
+            bd.ExecuteQuery(ds, sql, CommandType.Text, pars)
+            Return ds.Tables(0).Rows(0).Item(0)
+        End Function
+
+        ''' <summary>
+        ''' This is the detail behind the category/area summary, including the scenario. It uses the
+        ''' same eae protection source and category filter as the category-area average.
+        ''' </summary>
+        Public Function ReporteResumenPEyRRAreasAgrupadasPorCategoriasDetalle(ByVal IdEstudio As Integer) As DataSet Implements IDaoEstudioAmenazaControl.ReporteResumenPEyRRAreasAgrupadasPorCategoriasDetalle
+            Dim bd As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            Dim sql As String
+            Dim ds As DataSet
+            Dim vParametros() As CmdParameter
+
+            sql = "SELECT cr.idCategoriaRiesgo, cr.descripcionCategoria, ao.idArea, ao.nombreArea, " & _
+                    "a.idAmenaza, a.descripcionAmenaza, " & _
+                    "e.idEscenario, e.descripcionEscenario, " & _
+                    "(CONVERT(VARCHAR,pe.valorProteccion)+ ' - ' + dpe.texto) as descripcionPE, " & _
+                    "(CONVERT(VARCHAR,pe.valorProteccion)+ ' - ' + drr.texto) as descripcionRR " & _
+                    "FROM EstudioCategoria ec, " & _
+                    "CategoriaRiesgo cr, " & _
+                    "AreaCategoria ac, " & _
+                    "EstudioArea eao, " & _
+                    "AreaOrganizacional ao, " & _
+                    "EstudioAmenazaArea eaa, " & _
+                    "EstudioAmenaza ea, " & _
+                    "ProtExistenteRiesgoResidual pe, " & _
+                    "ProtExistenteRiesgoResidualEmpresa pee,  " & _
+                    "DescripcionModificada drr, " & _
+                    "DescripcionModificada dpe, " & _
+                    "Amenaza a, " & _
+                    "RiesgoAmenazaEstudio rae, " & _
+                    "RiesgoAmenaza ra, " & _
+                    "EstudioAmenazaEscenario eae, " & _
+                    "EstudioEscenario ee, " & _
+                    "Escenario e " & _
+                    "WHERE ec.idEstudio = @idEstudio " & _
+                    "AND ec.idCategoriaRiesgo = cr.idCategoriaRiesgo " & _
+                    "AND ec.idEstudioCategoria = ac.idEstudioCategoria " & _
+                    "AND ac.idEstudioArea = eao.idEstudioArea " & _
+                    "AND eao.idArea = ao.idArea " & _
+                    "AND eaa.idEstudioArea = eao.idEstudioArea " & _
+                    "AND eaa.idEstudioAmenaza = ea.idEstudioAmenaza " & _
+                    "AND eae.idProteccionEmpresa = pee.idProteccionEmpresa " & _
+                    "AND pee.idProteccion = pe.idProteccion " & _
+                    "AND pee.idEmpresa = ao.idEmpresa " & _
+                    "AND pee.idDescripcionRR = drr.idDescripcion " & _
+                    "AND pee.idDescripcionPE = dpe.idDescripcion " & _
+                    "AND ea.idAmenaza = a.idAmenaza " & _
+                    "AND ea.idEstudioAmenaza = eae.idEstudioAmenaza " & _
+                    "AND ee.idEstudioEscenario = eae.idEstudioEscenario " & _
+                    "AND ee.idEstudio = ea.idEstudio " & _
+                    "AND e.idEscenario = ee.idEscenario " & _
+                    "AND ec.idEstudioCategoria = rae.idEstudioCategoria " & _
+                    "AND ra.idRiesgoAmenaza = rae.idRiesgoAmenaza " & _
+                    "AND a.idAmenaza = ra.idAmenaza " & _
+                    "AND cr.idCategoriaRiesgo = ra.idCategoriaRiesgo " & _
+                    "ORDER BY cr.idCategoriaRiesgo, ao.idArea, e.idEscenario, a.idAmenaza "
+
+            ds = New DataSet
+            ReDim vParametros(0)
+            vParametros(0) = New CmdParameter("@idEstudio", IdEstudio)
+
+            bd.ExecuteQuery(ds, sql, CommandType.Text, vParametros)
+
+            Return ds
+        End Function
+
+        ''' <summary>
+        ''' This method averages protection for one area across every study category linked to it. A
+        ''' threat counts only when RiesgoAmenaza ties it to one of those categories.
+        ''' </summary>
+        Public Function ObtenerValorProteccionAreaCategoria(ByVal idEstudio As Integer, ByVal idArea As Integer) As Integer Implements IDaoEstudioAmenazaControl.ObtenerValorProteccionAreaCategoria
+            Dim bd As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            Dim sql As String
+            Dim ds As DataSet
+            Dim pars() As CmdParameter
+
+            sql = "SELECT	" & _
+                   "ROUND(AVG(CONVERT(float,pe.valorProteccion)),0) as descripcionPE " & _
+                   "FROM EstudioCategoria ec, " & _
+                   "AreaCategoria ac, " & _
+                   "EstudioArea eao, " & _
+                   "AreaOrganizacional ao, " & _
+                   "EstudioAmenazaArea eaa, " & _
+                   "EstudioAmenaza ea, " & _
+                   "ProtExistenteRiesgoResidual pe, " & _
+                   "ProtExistenteRiesgoResidualEmpresa pee, " & _
+                   "RiesgoAmenazaEstudio rae, " & _
+                   "RiesgoAmenaza ra " & _
+                   "WHERE ec.idEstudio = @idEstudio " & _
+                   "AND eao.idArea = @idArea " & _
+                   "AND ec.idEstudioCategoria = ac.idEstudioCategoria " & _
+                   "AND ac.idEstudioArea = eao.idEstudioArea " & _
+                   "AND eaa.idEstudioArea = eao.idEstudioArea " & _
+                   "AND eaa.idEstudioAmenaza = ea.idEstudioAmenaza " & _
+                   "AND ea.idProteccionEmpresa = pee.idProteccionEmpresa " & _
+                   "AND pee.idProteccion = pe.idProteccion " & _
+                   "AND pee.idEmpresa = ao.idEmpresa " & _
+                   "AND rae.idEstudioCategoria = ec.idEstudioCategoria " & _
+                   "AND rae.idRiesgoAmenaza = ra.idRiesgoAmenaza " & _
+                   "AND ra.idAmenaza = ea.idAmenaza"
+
+            ds = New DataSet
+            ReDim pars(1)
+            pars(0) = New CmdParameter("@idEstudio", idEstudio)
+            pars(1) = New CmdParameter("@idArea", idArea)
+
+            bd.ExecuteQuery(ds, sql, CommandType.Text, pars)
+            Return ds.Tables(0).Rows(0).Item(0)
+        End Function
+
+
+
+        Public Function ReporteResumenPEyRRCategoriasAgrupadosPorAreas(ByVal IdEstudio As Integer) As System.Data.DataSet Implements Com.Alvozo.AccesoDatos.SistemaGestionRiesgos.IDaoEstudioAmenazaControl.ReporteResumenPEyRRCategoriasAgrupadosPorAreas
+            ' The data-access service is fetched from LocalizadorAccesoDatos on every call;
+            ' nothing in this class keeps it between calls.
+            Dim da As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+
+            ' Both descripcionPE and descripcionRR are the same rounded mean of pe.valorProteccion
+            ' per area and category. For example, 2, 3 and 3 average 2.67, which rounds to 3.
+            ' Protection is read through ea.idProteccionEmpresa, while the per-scenario lookup and
+            ' the detail report read eae.idProteccionEmpresa, so this average need not equal the
+            ' mean of the detail rows. The drr and dpe joins add no columns, but they drop any row
+            ' whose description ids have no match.
+            Dim sql1 As String = "SELECT ao.idArea, ao.nombreArea, cr.idCategoriaRiesgo, cr.descripcionCategoria," & vbTab & " " & _
+                                 "ROUND(AVG(CONVERT(float,pe.valorProteccion)),0) as descripcionPE, ROUND(AVG(CONVERT(float,pe.valorProteccion)),0) as descripcionRR " & _
+                                 "FROM EstudioCategoria ec, CategoriaRiesgo cr, AreaCategoria ac, EstudioArea eao, " & _
+                                 "AreaOrganizacional ao, EstudioAmenazaArea eaa, EstudioAmenaza ea, ProtExistenteRiesgoResidual pe, " & _
+                                 "ProtExistenteRiesgoResidualEmpresa pee,  DescripcionModificada drr, DescripcionModificada dpe, " & _
+                                 "RiesgoAmenazaEstudio rae, RiesgoAmenaza ra " & _
+                                 "WHERE ec.idEstudio = @idEstudio AND ec.idCategoriaRiesgo = cr.idCategoriaRiesgo AND " & _
+                                 "ec.idEstudioCategoria = ac.idEstudioCategoria AND ac.idEstudioArea = eao.idEstudioArea AND " & _
+                                 "eao.idArea = ao.idArea AND eaa.idEstudioArea = eao.idEstudioArea AND eaa.idEstudioAmenaza = ea.idEstudioAmenaza AND " & _
+                                 "ea.idProteccionEmpresa = pee.idProteccionEmpresa AND pee.idProteccion = pe.idProteccion AND pee.idEmpresa = ao.idEmpresa AND " & _
+                                 "pee.idDescripcionRR = drr.idDescripcion AND pee.idDescripcionPE = dpe.idDescripcion AND " & _
+                                 "rae.idEstudioCategoria = ec.idEstudioCategoria AND ac.idEstudioCategoria = rae.idEstudioCategoria AND " & _
+                                 "rae.idRiesgoAmenaza = ra.idRiesgoAmenaza AND ra.idAmenaza = ea.idAmenaza " & _
+                                 "GROUP BY ao.idArea, ao.nombreArea, cr.idCategoriaRiesgo, cr.descripcionCategoria ORDER BY ao.idArea, cr.idCategoriaRiesgo  "
+
+            Dim ds As New DataSet
+            ' In VB, parameters(0) declares an array of one element, and parameters(3) further
+            ' down holds four. The bound must match the number of slots filled, or a Nothing entry
+            ' is passed along.
+            Dim parameters(0) As CmdParameter
+            parameters(0) = New CmdParameter("@idEstudio", IdEstudio)
+            da.ExecuteQuery(ds, sql1, CommandType.Text, parameters)
+            Return ds
+        End Function
+
+
+        ''' <summary>
+        ''' All four ids must match together for any row to count toward the average; see the empty
+        ''' case below.
+        ''' </summary>
+        Public Function ObtenerValorProteccionCategoriaRiesgoArea(ByVal idEstudio As Integer, ByVal idArea As Integer, ByVal IdCategoriaRiesgo As Integer, ByVal idEscenario As Integer) As Integer Implements Com.Alvozo.AccesoDatos.SistemaGestionRiesgos.IDaoEstudioAmenazaControl.ObtenerValorProteccionCategoriaRiesgoArea
+            Dim da As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+
+            ' Converting to float before AVG keeps the fraction that an integer AVG would
+            ' truncate. Protections 2 and 3 average 2.5 and round to 3, where AVG on int would
+            ' give 2. Protection here comes from eae.idProteccionEmpresa, the value recorded per
+            ' threat and scenario.
+            Dim sql As String = "SELECT ROUND(AVG(CONVERT(float, pe.valorProteccion)),0) as descripcionPE " & _
+                                "FROM EstudioCategoria ec, " & _
+                                "AreaCategoria ac, EstudioArea eao, AreaOrganizacional ao, EstudioAmenazaArea eaa, " & _
+                                "EstudioAmenaza ea, ProtExistenteRiesgoResidual pe, ProtExistenteRiesgoResidualEmpresa pee, " & _
+                                "RiesgoAmenazaEstudio rae, RiesgoAmenaza ra, EstudioAmenazaEscenario eae, EstudioEscenario ee " & _
+                                "WHERE ec.idEstudio = @idEstudio AND ec.idEstudioCategoria = ac.idEstudioCategoria AND " & _
+                                "ac.idEstudioArea = eao.idEstudioArea AND eao.idArea = ao.idArea AND eaa.idEstudioArea = eao.idEstudioArea AND " & _
+                                "eaa.idEstudioAmenaza = ea.idEstudioAmenaza AND eae.idProteccionEmpresa = pee.idProteccionEmpresa AND " & _
+                                "pee.idProteccion = pe.idProteccion AND pee.idEmpresa = ao.idEmpresa AND rae.idEstudioCategoria = ec.idEstudioCategoria AND " & _
+                                "ac.idEstudioCategoria = rae.idEstudioCategoria AND rae.idRiesgoAmenaza = ra.idRiesgoAmenaza AND " & _
+                                "ra.idAmenaza = ea.idAmenaza AND ea.idEstudioAmenaza = eae.idEstudioAmenaza AND ee.idEstudioEscenario = eae.idEstudioEscenario " & _
+                                "AND ee.idEstudio = ea.idEstudio AND ee.idEscenario = @idEscenario AND ec.idCategoriaRiesgo = @idCategoriaRiesgo AND " & _
+                                "eao.idArea = @idArea "
+
+            Dim ds As New DataSet
+            Dim parameters(3) As CmdParameter
+            parameters(0) = New CmdParameter("@idEstudio", idEstudio)
+            parameters(1) = New CmdParameter("@idArea", idArea)
+            parameters(2) = New CmdParameter("@idCategoriaRiesgo", IdCategoriaRiesgo)
+            parameters(3) = New CmdParameter("@idEscenario", idEscenario)
+
+            da.ExecuteQuery(ds, sql, CommandType.Text, parameters)
+            ' With no matching rows the aggregate still returns one row, but its value is NULL.
+            ' CInt on DBNull throws InvalidCastException, so an area, category and scenario
+            ' combination with no data raises an exception rather than returning zero.
+            Return CInt(ds.Tables(0).Rows(0)(0))
+        End Function
+
+
+        Public Function ReporteResumenPEyRRCategoriasAgrupadosPorAreasDetalle(ByVal IdEstudio As Integer) As System.Data.DataSet Implements Com.Alvozo.AccesoDatos.SistemaGestionRiesgos.IDaoEstudioAmenazaControl.ReporteResumenPEyRRCategoriasAgrupadosPorAreasDetalle
+            Dim da As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+
+            ' CONVERT to VARCHAR without a length allows up to 30 characters, which is enough for
+            ' the number. If dpe.texto or drr.texto is NULL, the whole concatenation is NULL under
+            ' SQL Server's default null handling. Each row is one area, category, scenario and
+            ' threat. Rows are sorted by area, category and scenario, with no set order inside
+            ' that.
+            Dim sql As String = "SELECT ao.idArea, ao.nombreArea, e.idEscenario, e.descripcionEscenario, cr.idCategoriaRiesgo, " & _
+                                "cr.descripcionCategoria, a.idAmenaza, a.descripcionAmenaza, " & _
+                                "(CONVERT(VARCHAR,pe.valorProteccion)+ ' - ' + dpe.texto) as descripcionPE, " & _
+                                "(CONVERT(VARCHAR,pe.valorProteccion)+ ' - ' + drr.texto) as descripcionRR " & _
+                                "FROM EstudioCategoria ec, CategoriaRiesgo cr, AreaCategoria ac, EstudioArea eao, " & _
+                                "AreaOrganizacional ao, EstudioAmenazaArea eaa, EstudioAmenaza ea, ProtExistenteRiesgoResidual pe, " & _
+                                "ProtExistenteRiesgoResidualEmpresa pee,  DescripcionModificada drr, DescripcionModificada dpe, " & _
+                                "RiesgoAmenazaEstudio rae, RiesgoAmenaza ra, Amenaza a, EstudioAmenazaEscenario eae, EstudioEscenario ee, Escenario e " & _
+                                "WHERE ec.idEstudio = @idEstudio AND ec.idCategoriaRiesgo = cr.idCategoriaRiesgo AND " & _
+                                "ec.idEstudioCategoria = ac.idEstudioCategoria AND ac.idEstudioArea = eao.idEstudioArea AND " & _
+                                "eao.idArea = ao.idArea AND eaa.idEstudioArea = eao.idEstudioArea AND eaa.idEstudioAmenaza = ea.idEstudioAmenaza AND " & _
+                                "eae.idProteccionEmpresa = pee.idProteccionEmpresa AND pee.idProteccion = pe.idProteccion AND pee.idEmpresa = ao.idEmpresa AND " & _
+                                "pee.idDescripcionRR = drr.idDescripcion AND pee.idDescripcionPE = dpe.idDescripcion AND " & _
+                                "rae.idEstudioCategoria = ec.idEstudioCategoria AND ac.idEstudioCategoria = rae.idEstudioCategoria AND " & _
+                                "rae.idRiesgoAmenaza = ra.idRiesgoAmenaza AND ra.idAmenaza = ea.idAmenaza AND ra.idAmenaza = a.idAmenaza AND " & _
+                                "ra.idCategoriaRiesgo = cr.idCategoriaRiesgo AND ea.idEstudioAmenaza = eae.idEstudioAmenaza AND " & _
+                                "ee.idEstudioEscenario = eae.idEstudioEscenario AND e.idEscenario = ee.idEscenario AND " & _
+                                "ee.idEstudio = ea.idEstudio " & _
+                                "ORDER BY ao.idArea, cr.idCategoriaRiesgo, e.idEscenario "
+
+            Dim ds As New DataSet
+            Dim parameters(0) As CmdParameter
+            parameters(0) = New CmdParameter("@idEstudio", IdEstudio)
+            da.ExecuteQuery(ds, sql, CommandType.Text, parameters)
+            Return ds
+        End Function
+
+
+        Public Function ReporteEstadisticaConstrolesPorClaseEstudio(ByVal IdEstudio As Integer) As System.Data.DataSet Implements Com.Alvozo.AccesoDatos.SistemaGestionRiesgos.IDaoEstudioAmenazaControl.ReporteEstadisticaConstrolesPorClaseEstudio
+            Dim da As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+
+            ' Porcentaje is the literal 0.1 on every row; nothing here derives it from Cantidad.
+            ' Grouping is by dm.texto, so classes that share the same description text collapse
+            ' into one row.
+            Dim sql As String = "SELECT dm.texto as Clase, COUNT(c.idControl) as Cantidad, 0.1 as Porcentaje  " & _
+                                "FROM EstudioControl ec, Control c, ClaseControl cc, DescripcionModificada dm " & _
+                                "WHERE ec.idEstudio = @idEstudio AND ec.idControl = c.idControl AND c.idClase = cc.idClase AND " & _
+                                "cc.idDescripcion = dm.idDescripcion GROUP BY dm.texto "
+
+            Dim ds As New DataSet
+            Dim parameters(0) As CmdParameter
+            parameters(0) = New CmdParameter("@idEstudio", IdEstudio)
+            da.ExecuteQuery(ds, sql, CommandType.Text, parameters)
+            Return ds
+        End Function
+
+
+        Public Function ReporteEstadisticaConstrolesPorTipoEstudio(ByVal IdEstudio As Integer) As System.Data.DataSet Implements Com.Alvozo.AccesoDatos.SistemaGestionRiesgos.IDaoEstudioAmenazaControl.ReporteEstadisticaConstrolesPorTipoEstudio
+            Dim da As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+
+            ' Porcentaje is the literal 0.0 on every row. Grouping is on description text, so
+            ' types with identical text are counted together.
+            Dim sql As String = "SELECT dm.texto as TipoControl, COUNT(c.idControl) as Cantidad, 0.0 as Porcentaje " & _
+                                "FROM EstudioControl ec, Control c, TipoControl tc, DescripcionModificada dm  " & _
+                                "WHERE ec.idEstudio = @idEstudio AND ec.idControl = c.idControl AND c.idTipo = tc.idTipo AND " & _
+                                "tc.idDescripcion = dm.idDescripcion GROUP BY dm.texto "
+
+            Dim ds As New DataSet
+            Dim parameters(0) As CmdParameter
+            parameters(0) = New CmdParameter("@idEstudio", IdEstudio)
+            da.ExecuteQuery(ds, sql, CommandType.Text, parameters)
+            Return ds
+        End Function
+
+
+        Public Function ConsultaAmenazasPorEscenarioRiesgoProteccion(ByVal RiesgoAntesControles As Integer, ByVal ProteccionExistente As Integer, ByVal idEscenario As Integer, ByVal IdEstudio As Integer) As System.Data.DataTable Implements Com.Alvozo.AccesoDatos.SistemaGestionRiesgos.IDaoEstudioAmenazaControl.ConsultaAmenazasPorEscenarioRiesgoProteccion
+            Dim da As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+
+            ' Threats are matched on exact values of inherent risk and existing protection, not on
+            ' ranges. No ea.seleccion filter applies here, so threats that were not selected in
+            ' the study are returned as well.
+            Dim sql As String = "SELECT a.idAmenaza FROM " & _
+"EstudioEscenario ee, Escenario e, EstudioAmenazaEscenario eae, EstudioAmenaza ea, Amenaza a, RiesgoInherente ri, RiesgoInherenteEmpresa rie, " & _
+"ProtExistenteRiesgoResidual pe, ProtExistenteRiesgoResidualEmpresa pee " & _
+"WHERE ee.idEstudio = @idEstudio AND ee.idEscenario = e.idEscenario AND ee.idEscenario = @idEscenario " & _
+"AND ee.idEstudioEscenario = eae.idEstudioEscenario AND eae.idEstudioAmenaza = ea.idEstudioAmenaza " & _
+"AND ea.idAmenaza = a.idAmenaza AND ea.idRiesgoInherente = ri.idRiesgo AND ri.idRiesgo = rie.idRiesgo AND " & _
+"rie.idEmpresa = ea.idEmpresa AND eae.idProteccionEmpresa = pee.idProteccionEmpresa AND pee.idProteccion = pe.idProteccion AND " & _
+"pee.idEmpresa = ea.idEmpresa AND ri.valorRiesgoInherente = @valorRiesgoInherente AND pe.valorProteccion = @ProteccionExistente " & _
+"ORDER BY ee.idEscenario, a.idAmenaza "
+
+            Dim ds As New DataSet
+            Dim parameters(3) As CmdParameter
+            parameters(0) = New CmdParameter("@idEstudio", IdEstudio)
+            parameters(1) = New CmdParameter("@idEscenario", idEscenario)
+            parameters(2) = New CmdParameter("@valorRiesgoInherente", RiesgoAntesControles)
+            parameters(3) = New CmdParameter("@ProteccionExistente", ProteccionExistente)
+            da.ExecuteQuery(ds, sql, CommandType.Text, parameters)
+            ' The returned DataTable still belongs to the DataSet created here, and its DataSet
+            ' property points to that DataSet.
+            Return ds.Tables(0)
+        End Function
+
+
+        Public Function ReporteProteccionExistenteYRiesgoResidualSAPEPorEscenario(ByVal IdEstudio As Integer) As System.Data.DataSet Implements Com.Alvozo.AccesoDatos.SistemaGestionRiesgos.IDaoEstudioAmenazaControl.ReporteProteccionExistenteYRiesgoResidualSAPEPorEscenario
+            Dim da As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            ' fn_RiesgoResidual is called twice per row, once with 'V' and once with 'D'. Each
+            ' result is left-trimmed, and the two are joined with ' - '. Only threats with
+            ' ea.seleccion = 1 appear. Every join is inner, so a missing inherent-risk, protection
+            ' or residual description drops the row.
+            Dim sql As String = "SELECT ee.idEstudioEscenario, e.idEscenario, e.descripcionEscenario, " & _
+                                " a.idAmenaza, a.descripcionAmenaza, ri.valorRiesgoInherente, pe.valorProteccion, " & _
+                                "(CONVERT(VARCHAR, ri.valorRiesgoInherente) + ' - ' + dri.texto) AS RiesgoInherente, " & _
+                                "(CONVERT(VARCHAR, pe.valorProteccion) + ' - ' + dpe.texto) AS ProteccionExistente, " & _
+                                "(CONVERT(VARCHAR, pe.valorProteccion) + ' - ' + drr.texto) AS RiesgoResidual, " & _
+                                "LTrim(dbo.fn_RiesgoResidual (pe.valorProteccion, a.idAmenaza, ee.idEstudio, 'V')) + ' - ' + " & _
+                                "LTrim(dbo.fn_RiesgoResidual (pe.valorProteccion, a.idAmenaza, ee.idEstudio, 'D')) AS descripcionRR " & _
+                                "FROM EstudioEscenario ee, Escenario e, EstudioAmenazaEscenario eae, EstudioAmenaza ea, " & _
+                                "Amenaza a, RiesgoInherente ri, " & _
+                                "RiesgoInherenteEmpresa rie, ProtExistenteRiesgoResidual pe, ProtExistenteRiesgoResidualEmpresa pee, " & _
+                                "DescripcionModificada dri, DescripcionModificada dpe, DescripcionModificada drr  " & _
+                                "WHERE ee.idEstudio = @idEstudio AND ea.seleccion = 1 " & _
+                                "AND ee.idEscenario = e.idEscenario AND ee.idEstudioEscenario = eae.idEstudioEscenario AND eae.idEstudioAmenaza = ea.idEstudioAmenaza " & _
+                                "AND ea.idAmenaza = a.idAmenaza AND ea.idRiesgoInherente = ri.idRiesgo AND ri.idRiesgo = rie.idRiesgo AND " & _
+                                "rie.idDescripcion = dri.idDescripcion AND " & _
+                                "rie.idEmpresa = ea.idEmpresa AND eae.idProteccionEmpresa = pee.idProteccionEmpresa AND pee.idProteccion = pe.idProteccion AND " & _
+                                "pee.idDescripcionPE = dpe.idDescripcion AND pee.idDescripcionRR = drr.idDescripcion AND " & _
+                                "pee.idEmpresa = ea.idEmpresa ORDER BY ee.idEscenario, a.idAmenaza "
+
+            Dim ds As New DataSet
+            Dim parameters(0) As CmdParameter
+            parameters(0) = New CmdParameter("@idEstudio", IdEstudio)
+            da.ExecuteQuery(ds, sql, CommandType.Text, parameters)
+            Return ds
+        End Function
+
+
+        Public Function ConsultaAmenazasPorAreaRiesgoProteccion(ByVal RiesgoAntesControles As Integer, ByVal ProteccionExistente As Integer, ByVal IdEstudioArea As Integer) As System.Data.DataTable Implements Com.Alvozo.AccesoDatos.SistemaGestionRiesgos.IDaoEstudioAmenazaControl.ConsultaAmenazasPorAreaRiesgoProteccion
+            Dim da As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            ' The inherent-risk link runs from ea.idRiesgoInherente to
+            ' rie.idRiesgoInherenteEmpresa and then to ri. The scenario lookup instead matches
+            ' ea.idRiesgoInherente to ri.idRiesgo directly. The scenario tables only require that
+            ' a scenario exists. There is no DISTINCT, so a threat tied to several scenarios comes
+            ' back once per scenario.
+            Dim sql As String = "SELECT a.idAmenaza FROM Amenaza a, EstudioAmenaza ea, EstudioAmenazaArea eaa, EstudioArea eao, " & _
+                                "RiesgoInherenteEmpresa rie,RiesgoInherente ri, ProtExistenteRiesgoResidualEmpresa pe,ProtExistenteRiesgoResidual p, " & _
+                                "EstudioAmenazaEscenario eae, EstudioEscenario ee, Escenario e " & _
+                                "WHERE eao.idEstudioArea = @idEstudioArea AND eaa.idEstudioArea = eao.idEstudioArea " & _
+                                "AND eaa.idEstudioAmenaza = ea.idEstudioAmenaza AND ea.idAmenaza = a.idAmenaza AND ea.seleccion = 1 " & _
+                                "AND ea.idRiesgoInherente = rie.idRiesgoInherenteEmpresa AND rie.idRiesgo = ri.idRiesgo AND ri.valorRiesgoInherente = @valorRiesgoInherente " & _
+                                "AND eae.idProteccionEmpresa = pe.idProteccionEmpresa AND pe.idProteccion = p.idProteccion " & _
+                                "AND p.valorProteccion = @ProteccionExistente AND eae.idEstudioAmenaza = ea.idEstudioAmenaza " & _
+                                "AND ee.idEstudioEscenario = eae.idEstudioEscenario AND ea.idEstudio = ee.idEstudio AND e.idEscenario = ee.idEscenario"
+
+            Dim ds As New DataSet
+            Dim parameters(2) As CmdParameter
+            parameters(0) = New CmdParameter("@idEstudioArea", IdEstudioArea)
+            parameters(1) = New CmdParameter("@valorRiesgoInherente", RiesgoAntesControles)
+            parameters(2) = New CmdParameter("@ProteccionExistente", ProteccionExistente)
+            da.ExecuteQuery(ds, sql, CommandType.Text, parameters)
+            Return ds.Tables(0)
+        End Function
+
+
+        Public Function ReporteProteccionExistenteYRiesgoResidualSAPEPorArea(ByVal IdEstudio As Integer) As System.Data.DataSet Implements Com.Alvozo.AccesoDatos.SistemaGestionRiesgos.IDaoEstudioAmenazaControl.ReporteProteccionExistenteYRiesgoResidualSAPEPorArea
+            Dim da As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+
+            ' The scenario tables are joined, so each area and threat repeats once per scenario it
+            ' belongs to. Rows are sorted by area and threat only, so the scenario order within a
+            ' threat is not fixed.
+            Dim sql As String = "SELECT eao.idEstudioArea, ao.idArea, ao.nombreArea, e.descripcionEscenario, a.idAmenaza, a.descripcionAmenaza," & _
+                                "valorRiesgoInherente,valorProteccion, " & _
+                                "(CONVERT(VARCHAR, ri.valorRiesgoInherente) + ' - ' + dri.texto) AS RiesgoInherente, " & _
+                                "(CONVERT(VARCHAR, pe.valorProteccion) + ' - ' + dpe.texto) AS ProteccionExistente, " & _
+                                "(CONVERT(VARCHAR, pe.valorProteccion) + ' - ' + drr.texto) AS RiesgoResidual, " & _
+                                "LTrim(dbo.fn_RiesgoResidual (pe.valorProteccion, a.idAmenaza, eao.idEstudio, 'V')) + ' - ' + " & _
+                                "LTrim(dbo.fn_RiesgoResidual (pe.valorProteccion, a.idAmenaza, eao.idEstudio, 'D')) AS descripcionRR " & _
+                                "FROM EstudioArea eao, AreaOrganizacional ao, " & _
+                                "EstudioAmenazaArea eaa, EstudioAmenaza ea, Amenaza a, RiesgoInherente ri, " & _
+                                "RiesgoInherenteEmpresa rie, ProtExistenteRiesgoResidual pe, ProtExistenteRiesgoResidualEmpresa pee, " & _
+                                "DescripcionModificada dri, DescripcionModificada dpe, DescripcionModificada drr, " & _
+                                "EstudioAmenazaEscenario eae, EstudioEscenario ee, Escenario e " & _
+                                "WHERE eao.idEstudio = @idEstudio AND eao.idArea = ao.idArea AND eao.idEstudioArea = eaa.idEstudioArea " & _
+                                "AND eaa.idEstudioAmenaza = ea.idEstudioAmenaza AND ea.idAmenaza = a.idAmenaza AND ea.seleccion = 1 " & _
+                                "AND ea.idRiesgoInherente = ri.idRiesgo AND ri.idRiesgo = rie.idRiesgo AND rie.idDescripcion = dri.idDescripcion " & _
+                                "AND rie.idEmpresa = ea.idEmpresa AND eae.idProteccionEmpresa = pee.idProteccionEmpresa AND pee.idProteccion = pe.idProteccion " & _
+                                "AND pee.idDescripcionPE = dpe.idDescripcion AND pee.idDescripcionRR = drr.idDescripcion " & _
+                                "AND pee.idEmpresa = ea.idEmpresa AND eae.idEstudioAmenaza = ea.idEstudioAmenaza AND ee.idEstudioEscenario = eae.idEstudioEscenario " & _
+                                "AND ea.idEstudio = ee.idEstudio AND e.idEscenario = ee.idEscenario " & _
+                                "ORDER BY ao.idArea, a.idAmenaza "
+
+            Dim ds As New DataSet
+            Dim parameters(0) As CmdParameter
+            parameters(0) = New CmdParameter("@idEstudio", IdEstudio)
+            da.ExecuteQuery(ds, sql, CommandType.Text, parameters)
+            Return ds
+        End Function
+
+
+        Public Function ReporteProteccionExistenteYRiesgoResidualSAPEPorCategoria(ByVal IdEstudio As Integer) As System.Data.DataSet Implements Com.Alvozo.AccesoDatos.SistemaGestionRiesgos.IDaoEstudioAmenazaControl.ReporteProteccionExistenteYRiesgoResidualSAPEPorCategoria
+            Dim da As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+
+            ' Threats reach a category through RiesgoAmenazaEstudio and RiesgoAmenaza, and
+            ' ea.idEstudio = ec.idEstudio keeps them in the same study. A threat linked to several
+            ' categories or scenarios appears once for each.
+            Dim sql As String = "SELECT ec.idEstudioCategoria, cr.idCategoriaRiesgo, cr.descripcionCategoria, " & _
+                                "a.idAmenaza, a.descripcionAmenaza, e.descripcionEscenario, " & _
+                                "(CONVERT(VARCHAR, ri.valorRiesgoInherente) + ' - ' + dri.texto) AS RiesgoInherente, " & _
+                                "(CONVERT(VARCHAR, pe.valorProteccion) + ' - ' + dpe.texto) AS ProteccionExistente, " & _
+                                "(CONVERT(VARCHAR, pe.valorProteccion) + ' - ' + drr.texto) AS RiesgoResidual, " & _
+                                "LTrim(dbo.fn_RiesgoResidual (pe.valorProteccion, a.idAmenaza, ec.idEstudio, 'V')) + ' - ' + " & _
+                                "LTrim(dbo.fn_RiesgoResidual (pe.valorProteccion, a.idAmenaza, ec.idEstudio, 'D')) AS descripcionRR " & _
+                                "FROM EstudioCategoria ec, CategoriaRiesgo cr, RiesgoAmenazaEstudio rae, " & _
+                                "RiesgoAmenaza ra, EstudioAmenaza ea, Amenaza a, RiesgoInherente ri, " & _
+                                "RiesgoInherenteEmpresa rie, ProtExistenteRiesgoResidual pe, ProtExistenteRiesgoResidualEmpresa pee, " & _
+                                "DescripcionModificada dri, DescripcionModificada dpe, DescripcionModificada drr, " & _
+                                "EstudioAmenazaEscenario eae, EstudioEscenario ee, Escenario e " & _
+                                "WHERE ec.idEstudio = @idEstudio AND ec.idCategoriaRiesgo = cr.idCategoriaRiesgo " & _
+                                "AND ec.idEstudioCategoria = rae.idEstudioCategoria AND rae.idRiesgoAmenaza = ra.idRiesgoAmenaza " & _
+                                "AND ra.idAmenaza = ea.idAmenaza AND ea.idAmenaza = a.idAmenaza AND ea.seleccion = 1" & _
+                                "AND ea.idRiesgoInherente = ri.idRiesgo AND ri.idRiesgo = rie.idRiesgo AND rie.idDescripcion = dri.idDescripcion " & _
+                                "AND rie.idEmpresa = ea.idEmpresa AND eae.idProteccionEmpresa = pee.idProteccionEmpresa AND pee.idProteccion = pe.idProteccion " & _
+                                "AND pee.idDescripcionPE = dpe.idDescripcion AND pee.idDescripcionRR = drr.idDescripcion " & _
+                                "AND pee.idEmpresa = ea.idEmpresa AND ea.idEstudio=ec.idEstudio AND eae.idEstudioAmenaza = ea.idEstudioAmenaza " & _
+                                "AND ee.idEstudioEscenario = eae.idEstudioEscenario " & _
+                                "AND ea.idEstudio = ee.idEstudio AND e.idEscenario = ee.idEscenario " & _
+                                "ORDER BY cr.idCategoriaRiesgo, a.idAmenaza "
+
+            Dim ds As New DataSet
+            Dim parameters(0) As CmdParameter
+            parameters(0) = New CmdParameter("@idEstudio", IdEstudio)
+            da.ExecuteQuery(ds, sql, CommandType.Text, parameters)
+            Return ds
+        End Function
+
+
+        Public Function ObtenerValorProteccionEscenarioObjetivo(ByVal idEstudio As Integer, ByVal idEscenario As Integer) As Integer Implements Com.Alvozo.AccesoDatos.SistemaGestionRiesgos.IDaoEstudioAmenazaControl.ObtenerValorProteccionEscenarioObjetivo
+            Dim da As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+
+            ' Protection here comes from the control objectives linked to the scenario through
+            ' EscenarioObjetivoEstudio, not from threats. The float conversion keeps fractions
+            ' before rounding, so 1 and 2 average 1.5 and round to 2.
+            Dim sql As String = "SELECT ROUND(AVG(CONVERT(float,pe.valorProteccion)),0) AS proteccionExistente " & _
+                                "FROM EstudioEscenario ee, Escenario e,  " & _
+                                "ObjetivoControl oc, EscenarioObjetivoEstudio eoe, EscenarioObjetivo eo, ProtExistenteRiesgoResidual pe, " & _
+                                "ProtExistenteRiesgoResidualEmpresa pee " & _
+                                "WHERE ee.idEstudio = @idEstudio AND ee.idEscenario = @idEscenario AND ee.idEstudioEscenario = eoe.idEstudioEscenario " & _
+                                "AND eoe.idEscenarioObjetivo = eo.idEscenarioObjetivo AND eo.idObjetivo = oc.idObjetivo  AND " & _
+                                "eo.idEscenario = e.idEscenario AND eoe.idProteccionEmpresa = pee.idProteccionEmpresa AND " & _
+                                "pe.idProteccion = pee.idProteccion AND pee.idEmpresa = oc.idEmpresa"
+
+            Dim ds As New DataSet
+            Dim parameters(1) As CmdParameter
+            parameters(0) = New CmdParameter("@idEstudio", idEstudio)
+            parameters(1) = New CmdParameter("@idEscenario", idEscenario)
+
+            da.ExecuteQuery(ds, sql, CommandType.Text, parameters)
+            ' As above, an escenario with no control objectives in this study yields a single NULL
+            ' value, and CInt throws instead of returning zero. ROUND has already made the value
+            ' whole, so CInt adds no rounding of its own.
+            Return CInt(ds.Tables(0).Rows(0)(0))
+        End Function
+
+
+        Public Function ReporteObjetivosControlPorEscenariosDetalle_NeedDataSource(ByVal IdEstudio As Integer) As System.Data.DataSet Implements Com.Alvozo.AccesoDatos.SistemaGestionRiesgos.IDaoEstudioAmenazaControl.ReporteObjetivosControlPorEscenariosDetalle_NeedDataSource
+            Dim da As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            ' Each row is one scenario and control objective, sorted by scenario and then
+            ' objective. The condition pee.idEmpresa = oc.idEmpresa keeps only the protection
+            ' entry belonging to the objective's company.
+            Dim sql As String = "SELECT ee.idEstudioEscenario, e.idEscenario,oc.idObjetivo, e.descripcionEscenario, " & _
+                                " oc.descripcionObjetivo, (CONVERT(VARCHAR, pe.valorProteccion) + ' - ' + dpe.texto) AS ProteccionExistente, " & _
+                                "(CONVERT(VARCHAR, pe.valorProteccion) + ' - ' + drr.texto) AS RiesgoResidual " & _
+                                "FROM EstudioEscenario ee, Escenario e,  " & _
+                                "ObjetivoControl oc, EscenarioObjetivoEstudio eoe, EscenarioObjetivo eo, ProtExistenteRiesgoResidual pe, " & _
+                                "ProtExistenteRiesgoResidualEmpresa pee, DescripcionModificada dpe, DescripcionModificada drr " & _
+                                " WHERE ee.idEstudio = @idEstudio AND ee.idEscenario = e.idEscenario" & _
+                                " AND ee.idEstudioEscenario = eoe.idEstudioEscenario AND eoe.idEscenarioObjetivo = eo.idEscenarioObjetivo " & _
+                                "AND eo.idObjetivo = oc.idObjetivo  AND eo.idEscenario = e.idEscenario AND " & _
+                                "eoe.idProteccionEmpresa = pee.idProteccionEmpresa AND pe.idProteccion = pee.idProteccion AND" & _
+                                " pee.idDescripcionRR = drr.idDescripcion AND pee.idDescripcionPE = dpe.idDescripcion AND" & _
+                                " pee.idEmpresa = oc.idEmpresa ORDER BY e.idEscenario, oc.idObjetivo "
+
+            Dim ds As New DataSet
+            Dim parameters(0) As CmdParameter
+            parameters(0) = New CmdParameter("@idEstudio", IdEstudio)
+            da.ExecuteQuery(ds, sql, CommandType.Text, parameters)
+            Return ds
+        End Function
+
+
+
+        ''' <summary>
+        ''' Counts the distinct controls of each control type per scenario in one study. These are
+        ''' inner joins written with commas, so a scenario with no linked control gets no row rather
+        ''' than a row with zero. eac is matched only on idEstudioAmenaza, so each control row
+        ''' repeats once per threat-control pair of that threat. COUNT(DISTINCT) keeps each control
+        ''' counted once per group despite that.
+        ''' </summary>
+        Public Function ReporteEstadisticasPorTipoControlEscenario(ByVal IdEstudio As Integer) As DataSet Implements IDaoEstudioAmenazaControl.ReporteEstadisticasPorTipoControlEscenario
+            Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            ' Unlike the area and risk reports, there is no eac.seleccion filter here. The
+            ' controls counted come from eeac, matched to the study's own EstudioControl rows.
+            ' Porcentaje is 0.0 on every row and is not computed by this query.
+            Dim Sql As String = "SELECT e.idEscenario, e.descripcionEscenario, tc.idTipo, " & _
+                                " dm.texto as TipoControl, COUNT(DISTINCT(c.idControl)) as Cantidad, " & _
+                                "0.0 AS Porcentaje FROM EstudioEscenario ee, Escenario e, " & _
+                                "EstudioAmenazaEscenario eae, EstudioControl ec, EstudioAmenazaControl eac, " & _
+                                "EstudioEscenarioAmenazaControl eeac, Control c, TipoControl tc, DescripcionModificada dm " & _
+                                "WHERE ee.idEstudio = @idEstudio AND " & _
+                                "ee.idEscenario = e.idEscenario AND " & _
+                                "ee.idEstudio = ec.idEstudio AND" & _
+                                " ee.idEstudioEscenario = eae.idEstudioEscenario AND " & _
+                                "eae.idEstudioAmenaza = eac.idEstudioAmenaza AND " & _
+                                "eeac.idEstudioAmenazaEscenario = eae.idEstudioAmenazaEscenario AND " & _
+                                "eeac.idControl = ec.idControl AND " & _
+                                "ec.idControl = c.idControl AND " & _
+                                "c.idTipo = tc.idTipo AND " & _
+                                "tc.idDescripcion = dm.idDescripcion " & _
+                                "GROUP BY e.idEscenario, " & _
+                                "e.descripcionEscenario, " & _
+                                "tc.idTipo, dm.texto "
+            Dim ds As New DataSet()
+            ' In VB the number in parentheses is the upper bound, so parameters(0) holds exactly
+            ' one parameter. Its name must match the @idEstudio placeholder in the SQL text.
+            Dim parameters(0) As CmdParameter
+            parameters(0) = New CmdParameter("@idEstudio", IdEstudio)
+            db.ExecuteQuery(ds, Sql, CommandType.Text, parameters)
+            Return ds
+        End Function
+
+        ''' <summary>
+        ''' This is the scenario report grouped by control class instead of type. Apart from the
+        ''' class tables it uses the same joins, so the same rules apply: scenarios without controls
+        ''' are absent, and duplicates from the eac join are collapsed by COUNT(DISTINCT).
+        ''' </summary>
+        Public Function ReporteEstadisticasPorClaseDeControlEscenario(ByVal IdEstudio As Integer) As DataSet Implements IDaoEstudioAmenazaControl.ReporteEstadisticasPorClaseDeControlEscenario
+            Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            Dim Sql As String = "SELECT e.idEscenario, e.descripcionEscenario, cc.idClase, " & _
+                                " dm.texto as ClaseControl, COUNT(DISTINCT(c.idControl)) as Cantidad, " & _
+                                "0.0 AS Porcentaje " & _
+                                " FROM EstudioEscenario ee, Escenario e, " & _
+                                "EstudioAmenazaEscenario eae, EstudioControl ec, " & _
+                                "EstudioAmenazaControl eac, EstudioEscenarioAmenazaControl eeac, " & _
+                                "Control c, ClaseControl cc, DescripcionModificada dm " & _
+                                "WHERE ee.idEstudio = @idEstudio AND " & _
+                                "ee.idEscenario = e.idEscenario AND " & _
+                                "ee.idEstudio = ec.idEstudio AND " & _
+                                "ee.idEstudioEscenario = eae.idEstudioEscenario AND " & _
+                                "eae.idEstudioAmenaza = eac.idEstudioAmenaza AND " & _
+                                "eeac.idEstudioAmenazaEscenario = eae.idEstudioAmenazaEscenario AND " & _
+                                "eeac.idControl = ec.idControl AND " & _
+                                "ec.idControl = c.idControl AND " & _
+                                "c.idClase = cc.idClase AND " & _
+                                "cc.idDescripcion = dm.idDescripcion " & _
+                                "GROUP BY e.idEscenario, " & _
+                                "e.descripcionEscenario, cc.idClase, " & _
+                                "dm.texto "
+            
+            Dim ds As New DataSet()
+            Dim parameters(0) As CmdParameter
+            parameters(0) = New CmdParameter("@idEstudio", IdEstudio)
+            db.ExecuteQuery(ds, Sql, CommandType.Text, parameters)
+            Return ds
+        End Function
+
+        ''' <summary>
+        ''' Counts distinct controls per organisational area and control class. Only threat-control
+        ''' links with eac.seleccion = 1 are counted. The control is reached through AmenazaControl,
+        ''' and it must also be listed in EstudioControl.
+        ''' </summary>
+        Public Function ReporteEstadisticasPorClaseDeControlArea(ByVal IdEstudio As Integer) As DataSet Implements IDaoEstudioAmenazaControl.ReporteEstadisticasPorClaseDeControlArea
+            Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            ' ec is EstudioControl here, but it has no condition on idEstudio. It only has to
+            ' contain the control for some study. Porcentaje is always returned as 0.0.
+            Dim Sql As String = "SELECT  ao.idArea, ao.nombreArea, cc.idClase, " & _
+                                " dm.texto as ClaseControl, COUNT(DISTINCT(c.idControl)) as Cantidad, " & _
+                                "0.0 AS Porcentaje " & _
+                                "FROM EstudioArea eao, AreaOrganizacional ao, " & _
+                                "EstudioAmenazaArea eaa, EstudioAmenazaControl eac, " & _
+                                "EstudioControl ec, AmenazaControl ac, Control c, ClaseControl cc,	" & _
+                                "DescripcionModificada dm " & _
+                                "WHERE eao.idEstudio = @idEstudio AND " & _
+                                "eao.idArea = ao.idArea AND " & _
+                                "eao.idEstudioArea = eaa.idEstudioArea AND " & _
+                                "eaa.idEstudioAmenaza = eac.idEstudioAmenaza AND " & _
+                                "eac.seleccion = 1 AND " & _
+                                "eac.idAmenazaControl = ac.idAmenazaControl AND " & _
+                                "ac.idControl = ec.idControl AND " & _
+                                "ec.idControl = c.idControl AND " & _
+                                "c.idClase = cc.idClase AND " & _
+                                "cc.idDescripcion = dm.idDescripcion " & _
+                                "GROUP BY ao.idArea, " & _
+                                "ao.nombreArea, cc.idClase, " & _
+                                "dm.texto "
+
+            Dim ds As New DataSet()
+            Dim parameters(0) As CmdParameter
+            parameters(0) = New CmdParameter("@idEstudio", IdEstudio)
+            db.ExecuteQuery(ds, Sql, CommandType.Text, parameters)
+            Return ds
+        End Function
+
+        ''' <summary>
+        ''' This is the area report by control type. It uses the same joins and the same seleccion =
+        ''' 1 rule as the class version above. An area with no selected control yields no rows.
+        ''' </summary>
+        Public Function ReporteEstadisticasPorTipoControlArea(ByVal IdEstudio As Integer) As DataSet Implements IDaoEstudioAmenazaControl.ReporteEstadisticasPorTipoControlArea
+            Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            Dim Sql As String = "SELECT  ao.idArea, ao.nombreArea, tc.idTipo, " & _
+                                " dm.texto as TipoControl, COUNT(DISTINCT(c.idControl)) as Cantidad, " & _
+                                "0.0 AS Porcentaje " & _
+                                 "FROM EstudioArea eao, AreaOrganizacional ao, " & _
+                                "EstudioAmenazaArea eaa, EstudioAmenazaControl eac, " & _
+                                "EstudioControl ec, AmenazaControl ac, Control c, TipoControl tc,	" & _
+                                "DescripcionModificada dm " & _
+                                "WHERE eao.idEstudio = @idEstudio AND " & _
+                                "eao.idArea = ao.idArea AND " & _
+                                "eao.idEstudioArea = eaa.idEstudioArea AND " & _
+                                "eaa.idEstudioAmenaza = eac.idEstudioAmenaza AND " & _
+                                "eac.seleccion = 1 AND " & _
+                                "eac.idAmenazaControl = ac.idAmenazaControl AND " & _
+                                "ac.idControl = ec.idControl AND " & _
+                                "ec.idControl = c.idControl AND " & _
+                                "c.idTipo = tc.idTipo AND " & _
+                                "tc.idDescripcion = dm.idDescripcion " & _
+                                "GROUP BY ao.idArea, " & _
+                                "ao.nombreArea, tc.idTipo, " & _
+                                "dm.texto "
+            Dim ds As New DataSet()
+            Dim parameters(0) As CmdParameter
+            parameters(0) = New CmdParameter("@idEstudio", IdEstudio)
+            db.ExecuteQuery(ds, Sql, CommandType.Text, parameters)
+            Return ds
+        End Function
+
+        ''' <summary>
+        ''' Counts distinct selected controls per risk category of the study. In this query ec is
+        ''' EstudioCategoria, not EstudioControl. ac.idAmenaza = ea.idAmenaza keeps only controls
+        ''' defined for that same threat. ea.idEStudio is matched to the category's study, so
+        ''' threats from other studies are dropped.
+        ''' </summary>
+        Public Function ReporteEstadisticasPorClaseDeControlRiesgo(ByVal IdEstudio As Integer) As DataSet Implements IDaoEstudioAmenazaControl.ReporteEstadisticasPorClaseDeControlRiesgo
+            Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            Dim Sql As String = "SELECT cr.idCategoriaRiesgo, cr.descripcionCategoria, cc.idClase, " & _
+                                "dm.texto as ClaseControl, COUNT(DISTINCT(c.idControl)) as Cantidad, " & _
+                                "0.0 As Porcentaje " & _
+                                "FROM EstudioCategoria ec, CategoriaRiesgo cr, " & _
+                                "RiesgoAmenazaEstudio rae, RiesgoAmenaza ra, EstudioAmenaza ea, " & _
+                                "EstudioAmenazaControl eac, AmenazaControl ac, ClaseControl cc, DescripcionModificada dm, Control c " & _
+                                "WHERE ec.idEstudio = @idEstudio AND " & _
+                                "cr.idCategoriaRiesgo = ec.idCategoriaRiesgo AND " & _
+                                "cr.idCategoriaRiesgo = ra.idCategoriaRiesgo AND " & _
+                                "ra.idAmenaza = ea.idAmenaza AND " & _
+                                "ra.idRiesgoAmenaza = rae.idRiesgoAmenaza AND " & _
+                                "rae.idEstudioCategoria = ec.idEstudioCategoria AND " & _
+                                "ec.idEstudio = ea.idEStudio AND " & _
+                                "eac.idEstudioAmenaza = ea.idEstudioAmenaza AND " & _
+                                "eac.idAmenazaControl = ac.idAmenazaControl AND " & _
+                                "ac.idAmenaza = ea.idAmenaza AND " & _
+                                "eac.seleccion = 1 AND " & _
+                                "ac.idControl = c.idControl AND " & _
+                                "c.idClase = cc.idClase AND " & _
+                                "cc.idDescripcion = dm.idDescripcion " & _
+                                "GROUP BY cr.idCategoriaRiesgo, " & _
+                                "cr.descripcionCategoria, cc.idClase, " & _
+                                "dm.texto "
+            Dim ds As New DataSet()
+            Dim parameters(0) As CmdParameter
+            parameters(0) = New CmdParameter("@idEstudio", IdEstudio)
+            db.ExecuteQuery(ds, Sql, CommandType.Text, parameters)
+            Return ds
+        End Function
+
+        ''' <summary>
+        ''' The type description is returned under the column name ClaseControl, not TipoControl.
+        ''' Callers read this report's text column by that name.
+        ''' </summary>
+        Public Function ReporteEstadisticasPorTipoDeControlRiesgo(ByVal IdEstudio As Integer) As DataSet Implements IDaoEstudioAmenazaControl.ReporteEstadisticasPorTipoDeControlRiesgo
+            Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            Dim Sql As String = "SELECT cr.idCategoriaRiesgo, cr.descripcionCategoria, tc.idTipo, " & _
+                                " dm.texto as ClaseControl, COUNT(DISTINCT(c.idControl)) as Cantidad, " & _
+                                "0.0 As Porcentaje " & _
+                                "FROM EstudioCategoria ec, CategoriaRiesgo cr, " & _
+                                "RiesgoAmenazaEstudio rae, RiesgoAmenaza ra, EstudioAmenaza ea, " & _
+                                "EstudioAmenazaControl eac, AmenazaControl ac, TipoControl tc, DescripcionModificada dm, Control c " & _
+                                "WHERE ec.idEstudio = @idEstudio AND " & _
+                                "cr.idCategoriaRiesgo = ec.idCategoriaRiesgo AND " & _
+                                "cr.idCategoriaRiesgo = ra.idCategoriaRiesgo AND" & _
+                                " ra.idAmenaza = ea.idAmenaza AND " & _
+                                "ra.idRiesgoAmenaza = rae.idRiesgoAmenaza AND " & _
+                                "rae.idEstudioCategoria = ec.idEstudioCategoria AND " & _
+                                "ec.idEstudio = ea.idEStudio AND " & _
+                                "eac.idEstudioAmenaza = ea.idEstudioAmenaza AND " & _
+                                "eac.idAmenazaControl = ac.idAmenazaControl AND " & _
+                                "ac.idAmenaza = ea.idAmenaza AND " & _
+                                "eac.seleccion = 1 AND " & _
+                                "ac.idControl = c.idControl AND " & _
+                                "c.idTipo = tc.idTipo AND " & _
+                                "tc.idDescripcion = dm.idDescripcion " & _
+                                "GROUP BY cr.idCategoriaRiesgo, " & _
+                                "cr.descripcionCategoria, tc.idTipo, " & _
+                                "dm.texto " 
+            Dim ds As New DataSet()
+            Dim parameters(0) As CmdParameter
+            parameters(0) = New CmdParameter("@idEstudio", IdEstudio)
+            db.ExecuteQuery(ds, Sql, CommandType.Text, parameters)
+            Return ds
+        End Function
+
+        ''' <summary>
+        ''' Returns every treatment action of the general improvement plan's selected threats
+        ''' (ea.seleccion = 1), ordered by threat and then action. Executor and supervisor officials
+        ''' are joined by cargo, not by person. An action therefore repeats once for every
+        ''' executor-supervisor pair of officials holding those two positions. An action whose cargo
+        ''' has no official is left out. Every lookup is an inner join, so a missing priority,
+        ''' state, alternative, scenario or protection description also drops the action.
+        ''' </summary>
+        Public Function ReportePlaneacionDelSeguimiento(ByVal idPlanMejoramientogeneral As Integer) As System.Data.DataSet Implements IDaoEstudioAmenazaControl.ReportePlaneacionDelSeguimiento
+            Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            ' pma.idEstudioEscenario pins each plan entry to one scenario through eae. The
+            ' protection evaluation text comes from the eae row's idProteccionEmpresa.
+            Dim Sql As String = "SELECT a.idAmenaza, " & _
+            "a.descripcionAmenaza, " & _
+            "drr.texto as Evaluacion, " & _
+            "at.idAccionTratamiento, " & _
+            "at.descripcionAccion, " & _
+            "at.detalleAccion, " & _
+            "e.idEscenario, " & _
+            "at.fechaCompromiso, " & _
+            "at.fechaSeguimiento, " & _
+            "dpat.texto as prioridad, " & _
+            "dat.texto as alternativa, " & _
+            "der.texto as estado, " & _
+            "e.descripcionEscenario, " & _
+            "ce.nombreCargo as cargoEjecutor, " & _
+            "fe.nombreFuncionario as funcionarioEjecutor, " & _
+            "cs.nombreCargo as cargoSupervisor, " & _
+            "fs.nombreFuncionario as funcionarioSupervisor " & _
+            "FROM EstudioAmenaza ea, " & _
+            "PlanMejoramientoAmenaza pma, " & _
+            "AccionTratamiento at, " & _
+            "Amenaza a, " & _
+            "ProtExistenteRiesgoResidual pe, " & _
+            "ProtExistenteRiesgoResidualEmpresa pee, " & _
+            "DescripcionModificada drr, " & _
+            "PrioridadAccionTratamiento pat, " & _
+            "DescripcionModificada dpat, " & _
+            "AlternativaTratamiento alt, " & _
+            "EstudioAmenazaAlternativa eaa, " & _
+            "DescripcionModificada dat, " & _
+            "EstadoRecomendacion er, " & _
+            "DescripcionModificada der, " & _
+            "Cargo cs, " & _
+            "Cargo ce, " & _
+            "Funcionario fs, " & _
+            "Funcionario fe, " & _
+            "EstudioAmenazaEscenario eae, " & _
+            "EstudioEscenario ee, " & _
+            "Escenario e " & _
+            "WHERE pma.idPlanMejoramientogeneral = @idPlanMejoramientogeneral AND" & _
+            " ea.seleccion = 1 AND " & _
+            "pma.idEstudioAmenaza = ea.idEstudioAmenaza AND "  & _
+            "pma.idPlanMejoramientoAmenaza = at.idPlanMejoramientoAmenaza AND " & _
+            "ea.idAmenaza = a.idAmenaza AND "  & _
+            "pee.idProteccion = pe.idProteccion AND "  & _
+            "pee.idDescripcionPE = drr.idDescripcion AND "  & _
+            "at.idPrioridad = pat.idPrioridad AND "  & _
+            "pat.idDescripcion = dpat.idDescripcion AND "  & _
+            "eaa.idEstudioAmenaza = ea.idEstudioAmenaza AND "  & _
+            "eaa.idAlternativa = alt.idAlternativa AND "  & _
+            "eaa.idEstudioAmenazaAlternativa = at.idEstudioAmenazaAlternativa AND "  & _
+            "alt.idDescripcion = dat.idDescripcion AND "  & _
+            "at.idEstadoAccion = er.idEstadoAccion AND "  & _
+            "er.idDescripcion = der.idDescripcion AND "  & _
+            "at.idCargoEjecutor = ce.idCargo AND "  & _
+            "fe.idCargo = ce.idCargo AND "  & _
+            "at.idCargoSupervisor = cs.idCargo AND "  & _
+            "fs.idCargo = cs.idCargo AND "  & _
+            "ea.idEstudioAmenaza = eae.idEstudioAmenaza AND "  & _
+            "ee.idEstudioEscenario = eae.idEstudioEscenario AND "  & _
+            "pma.idEstudioEscenario = eae.idEstudioEscenario AND "  & _
+            "e.idEscenario = ee.idEscenario AND "  & _
+            "ee.idEstudio = ea.idEstudio AND "  & _
+            "eae.idProteccionEmpresa = pee.idProteccionEmpresa " & _
+            "ORDER BY a.idAmenaza, at.idAccionTratamiento "
+            ' All of these reports return whatever DataSet ExecuteQuery fills. Zero matches give
+            ' an empty table, not an error.
+            Dim ds As New DataSet()
+            Dim parameters(0) As CmdParameter
+            parameters(0) = New CmdParameter("@idPlanMejoramientogeneral", idPlanMejoramientogeneral)
+            db.ExecuteQuery(ds, Sql, CommandType.Text, parameters)
+            Return ds
+        End Function
+
+        ''' <summary>
+        ''' Averages the inherent risk value of the study's threats tied to one agent of the
+        ''' threat's company. The GROUP BY columns are all pinned by the filters, so there is at
+        ''' most one row. The ri1 join keeps only threats that also have idRiesgoDDControles set, so
+        ''' the set of threats matches the after-controls average.
+        ''' </summary>
+        Public Function ObtenerValorRiesgoInherenteAgente(ByVal idEstudio As Integer, ByVal idAgente As Integer) As Integer Implements Com.Alvozo.AccesoDatos.SistemaGestionRiesgos.IDaoEstudioAmenazaControl.ObtenerValorRiesgoInherenteAgente
+            Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            ' CONVERT to float before AVG avoids integer averaging. For example, values 2 and 3
+            ' average to 2.5, which ROUND(..., 0) takes to 3. An integer AVG would give 2.
+            Dim Sql As String = "SELECT ROUND(AVG(CONVERT(float,ri.valorRiesgoInherente)),0) AS RiesgoInherente" & _
+                " FROM EstudioAmenazaAgente eaa,AgenteGenerador ag, EstudioAmenaza eam, RiesgoInherente ri, RiesgoInherente ri1" & _
+                " WHERE eam.idEstudio = @idEstudio " & _
+                " AND ag.idAgente = @idAgente" & _
+                " AND eam.idRiesgoInherente = ri.idRiesgo" & _
+                " AND eam.idRiesgoDDControles = ri1.idRiesgo" & _
+                " AND ag.idAgente = eaa.idAgente" & _
+                " AND eaa.idEstudioAmenaza = eam.idEstudioAmenaza" & _
+                " AND ag.idEmpresa = eam.idEmpresa" & _
+                " GROUP BY eam.idEstudio, ag.idAgente, ag.nombreAgente "
+            Dim ds As New DataSet()
+            ' parameters(1) means two slots, indexes 0 and 1.
+            Dim parameters(1) As CmdParameter
+            parameters(0) = New CmdParameter("@idEstudio", idEstudio)
+            parameters(1) = New CmdParameter("@idAgente", idAgente)
+            db.ExecuteQuery(ds, Sql, CommandType.Text, parameters)
+            ' If the agent has no matching threat in the study, the table has no rows, and Rows(0)
+            ' throws instead of returning a default. The value is already rounded in SQL, so CInt
+            ' does no further rounding of its own.
+            Return CInt(ds.Tables(0).Rows(0).Item(0))
+        End Function
+
+        ''' <summary>
+        ''' Looks up the description text the company assigned to a risk value within the company's
+        ''' own method (ri.idMetodo = e.idMetodo). valor must equal a stored valorRiesgoInherente
+        ''' exactly. If nothing matches, Rows(0) throws. If several rows match, only the first is
+        ''' used.
+        ''' </summary>
+        Public Function ObtenerDescripcionRiesgoInherente(ByVal valor As Integer, ByVal idEmpresa As Integer) As String Implements Com.Alvozo.AccesoDatos.SistemaGestionRiesgos.IDaoEstudioAmenazaControl.ObtenerDescripcionRiesgoInherente
+            Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            Dim Sql As String = "SELECT dm.texto" & _
+                " FROM RiesgoInherente ri, Empresa e, RiesgoInherenteEmpresa rie, DescripcionModificada dm" & _
+                " WHERE ri.valorRiesgoInherente = @valor" & _
+                " AND e.idEmpresa = @idEmpresa" & _
+                " AND ri.idMetodo = e.idMetodo " & _
+                " AND rie.idRiesgo = ri.idRiesgo" & _
+                " AND rie.idEmpresa = e.idEmpresa" & _
+                " AND dm.idDescripcion = rie.idDescripcion "
+            Dim ds As New DataSet()
+            Dim parameters(1) As CmdParameter
+            parameters(0) = New CmdParameter("@valor", valor)
+            parameters(1) = New CmdParameter("@idEmpresa", idEmpresa)
+            db.ExecuteQuery(ds, Sql, CommandType.Text, parameters)
+            Return CStr(ds.Tables(0).Rows(0).Item(0))
+        End Function
+
+        ''' <summary>
+        ''' This is the same row set as ObtenerValorRiesgoInherenteAgente, but it averages the
+        ''' after-controls value ri1. The two results are therefore computed over the same threats.
+        ''' With no match, Rows(0) throws.
+        ''' </summary>
+        Public Function ObtenerValorRiesgoDespuesControlesAgente(ByVal idEstudio As Integer, ByVal idAgente As Integer) As Integer Implements Com.Alvozo.AccesoDatos.SistemaGestionRiesgos.IDaoEstudioAmenazaControl.ObtenerValorRiesgoDespuesControlesAgente
+            Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            Dim Sql As String = "SELECT ROUND(AVG(CONVERT(float,ri1.valorRiesgoInherente)),0) AS RiesgoDespuesControles" & _
+                                " FROM EstudioAmenazaAgente eaa,AgenteGenerador ag, EstudioAmenaza eam, RiesgoInherente ri, RiesgoInherente ri1" & _
+                                " WHERE eam.idEstudio = @idEstudio" & _
+                                " AND ag.idAgente = @idAgente" & _
+                                " AND eam.idRiesgoInherente = ri.idRiesgo" & _
+                                " AND eam.idRiesgoDDControles = ri1.idRiesgo" & _
+                                " AND ag.idAgente = eaa.idAgente" & _
+                                " AND eaa.idEstudioAmenaza = eam.idEstudioAmenaza" & _
+                                " AND ag.idEmpresa = eam.idEmpresa" & _
+                                " GROUP BY eam.idEstudio, ag.idAgente, ag.nombreAgente "
+            Dim ds As New DataSet()
+            Dim parameters(1) As CmdParameter
+            parameters(0) = New CmdParameter("@idEstudio", idEstudio)
+            parameters(1) = New CmdParameter("@idAgente", idAgente)
+            db.ExecuteQuery(ds, Sql, CommandType.Text, parameters)
+            Return CInt(ds.Tables(0).Rows(0).Item(0))
+        End Function
+
+        ''' <summary>
+        ''' Lists each agent's threats with both risk values labelled, for example "3 - " followed
+        ''' by the company's description. Threats whose inherent or after-controls value has no
+        ''' description for ea.idEmpresa are dropped. A threat tied to several agents appears once
+        ''' per agent.
+        ''' </summary>
+        Public Function ReporteEvaluacionAmenazasPorAgente(ByVal IdEstudio As Integer) As System.Data.DataSet Implements IDaoEstudioAmenazaControl.ReporteEvaluacionAmenazasPorAgente
+            Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            ' CONVERT(VARCHAR) is needed because + between a number and a string would otherwise
+            ' try a numeric conversion. Under SQL Server's default CONCAT_NULL_YIELDS_NULL, a NULL
+            ' texto makes the whole column NULL.
+            Dim Sql As String = "SELECT eaa.idAgente, ag.nombreAgente, a.idAmenaza, a.descripcionAmenaza, " & _
+                                " (CONVERT(VARCHAR,ri.valorRiesgoInherente)+ ' - ' + dri.texto) as RiesgoInherente," & _
+                                " (CONVERT(VARCHAR,ri1.valorRiesgoInherente)+ ' - ' + ddc.texto) as RiesgoDespuesControles" & _
+                                " FROM EstudioAmenaza ea, EstudioAmenazaAgente eaa, AgenteGenerador ag, Amenaza a," & _
+                                " RiesgoInherente ri, RiesgoInherente ri1, RiesgoInherenteEmpresa rie, RiesgoInherenteEmpresa rie1," & _
+                                " DescripcionModificada dri, DescripcionModificada ddc" & _
+                                " WHERE ea.idEstudio = @idEstudio" & _
+                                " AND eaa.idAgente = ag.idAgente" & _
+                                " AND eaa.idEstudioAmenaza = ea.idEstudioAmenaza" & _
+                                " AND ea.idRiesgoInherente = ri.idRiesgo" & _
+                                " AND ri.idRiesgo = rie.idRiesgo" & _
+                                " AND rie.idDescripcion = dri.idDescripcion" & _
+                                " AND rie.idEmpresa = ea.idEmpresa" & _
+                                " AND ea.idRiesgoDDControles = ri1.idRiesgo" & _
+                                " AND ri1.idRiesgo = rie1.idRiesgo" & _
+                                " AND rie1.idDescripcion = ddc.idDescripcion" & _
+                                " AND rie1.idEmpresa = ea.idEmpresa" & _
+                                " AND ea.idAmenaza = a.idAmenaza" & _
+                                " ORDER BY ag.idAgente, a.idAmenaza "
+
+            Dim ds As New DataSet()
+            Dim parameters(0) As CmdParameter
+            parameters(0) = New CmdParameter("@idEstudio", IdEstudio)
+            db.ExecuteQuery(ds, Sql, CommandType.Text, parameters)
+            Return ds
+        End Function
+
+        ''' <summary>
+        ''' Averages the inherent risk of the study's threats in one segment. s.idAgente =
+        ''' eas.idAgente requires the segment to belong to the agent recorded on the link. The
+        ''' description joins (rie, dri, rie1, ddc) produce no output columns, but they still drop
+        ''' threats lacking descriptions for the company. Each extra matching description row
+        ''' repeats a threat in the average. The filters pin idSegmento, so there is at most one
+        ''' row, and with none Rows(0) throws.
+        ''' </summary>
+        Public Function ObtenerValorRiesgoInherenteSegmento(ByVal idEstudio As Integer, ByVal idSegmento As Integer) As Integer Implements Com.Alvozo.AccesoDatos.SistemaGestionRiesgos.IDaoEstudioAmenazaControl.ObtenerValorRiesgoInherenteSegmento
+            Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            Dim Sql As String = "SELECT ROUND(AVG(CONVERT(float,ri.valorRiesgoInherente)),0) AS RiesgoInherente " & _
+                                " FROM EstudioAmenazaSegmento eas,EstudioAmenaza ea,AgenteGenerador ag, Segmento s, Amenaza a," & _
+                                " RiesgoInherente ri, RiesgoInherente ri1, RiesgoInherenteEmpresa rie, RiesgoInherenteEmpresa rie1," & _
+                                " DescripcionModificada dri, DescripcionModificada ddc" & _
+                                " WHERE ea.idEstudio = @idEstudio" & _
+                                " AND ea.idEstudioAmenaza = eas.idEstudioAmenaza" & _
+                                " AND ag.idAgente = eas.idAgente" & _
+                                " AND s.idSegmento = eas.idSegmento" & _
+                                " AND s.idSegmento = @idSegmento" & _
+                                " AND s.idAgente = eas.idAgente" & _
+                                " AND a.idAmenaza = ea.idAmenaza" & _
+                                " AND ea.idRiesgoInherente = ri.idRiesgo" & _
+                                " AND ri.idRiesgo = rie.idRiesgo" & _
+                                " AND rie.idDescripcion = dri.idDescripcion" & _
+                                " AND rie.idEmpresa = ea.idEmpresa" & _
+                                " AND ea.idRiesgoDDControles = ri1.idRiesgo" & _
+                                " AND ri1.idRiesgo = rie1.idRiesgo" & _
+                                " AND rie1.idDescripcion = ddc.idDescripcion" & _
+                                " AND rie1.idEmpresa = ea.idEmpresa" & _
+                                " GROUP BY s.idSegmento,s.nombreSegmento" & _
+                                " ORDER BY s.idSegmento "
+            Dim ds As New DataSet()
+            Dim parameters(1) As CmdParameter
+            parameters(0) = New CmdParameter("@idEstudio", idEstudio)
+            parameters(1) = New CmdParameter("@idSegmento", idSegmento)
+            db.ExecuteQuery(ds, Sql, CommandType.Text, parameters)
+            Return CInt(ds.Tables(0).Rows(0).Item(0))
+        End Function
+
+        ''' <summary>
+        ''' This uses the segment filters and joins of ObtenerValorRiesgoInherenteSegmento, so both
+        ''' averages cover the same threats. Here the average is of the after-controls value ri1.
+        ''' </summary>
+        Public Function ObtenerValorRiesgoDespuesControlesSegmento(ByVal idEstudio As Integer, ByVal idSegmento As Integer) As Integer Implements Com.Alvozo.AccesoDatos.SistemaGestionRiesgos.IDaoEstudioAmenazaControl.ObtenerValorRiesgoDespuesControlesSegmento
+            Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            Dim Sql As String = "SELECT ROUND(AVG(CONVERT(float,ri1.valorRiesgoInherente)),0) AS RiesgoDespuesControles" & _
+                                " FROM EstudioAmenazaSegmento eas,EstudioAmenaza ea,AgenteGenerador ag, Segmento s, Amenaza a," & _
+                                " RiesgoInherente ri, RiesgoInherente ri1, RiesgoInherenteEmpresa rie, RiesgoInherenteEmpresa rie1," & _
+                                " DescripcionModificada dri, DescripcionModificada ddc" & _
+                                " WHERE ea.idEstudio = @idEstudio" & _
+                                " AND ea.idEstudioAmenaza = eas.idEstudioAmenaza" & _
+                                " AND ag.idAgente = eas.idAgente" & _
+                                " AND s.idSegmento = eas.idSegmento" & _
+                                " AND s.idSegmento = @idSegmento" & _
+                                " AND s.idAgente = eas.idAgente" & _
+                                " AND a.idAmenaza = ea.idAmenaza" & _
+                                " AND ea.idRiesgoInherente = ri.idRiesgo" & _
+                                " AND ri.idRiesgo = rie.idRiesgo" & _
+                                " AND rie.idDescripcion = dri.idDescripcion" & _
+                                " AND rie.idEmpresa = ea.idEmpresa" & _
+                                " AND ea.idRiesgoDDControles = ri1.idRiesgo" & _
+                                " AND ri1.idRiesgo = rie1.idRiesgo" & _
+                                " AND rie1.idDescripcion = ddc.idDescripcion" & _
+                                " AND rie1.idEmpresa = ea.idEmpresa" & _
+                                " GROUP BY s.idSegmento,s.nombreSegmento" & _
+                                " ORDER BY s.idSegmento "
+            Dim ds As New DataSet()
+            Dim parameters(1) As CmdParameter
+            parameters(0) = New CmdParameter("@idEstudio", idEstudio)
+            parameters(1) = New CmdParameter("@idSegmento", idSegmento)
+            db.ExecuteQuery(ds, Sql, CommandType.Text, parameters)
+            Return CInt(ds.Tables(0).Rows(0).Item(0))
+        End Function
+
+        ''' <summary>
+        ''' Returns one row per segment and threat with both averages, each rounded to a whole
+        ''' number. The average matters when a threat is linked to a segment more than once or has
+        ''' several description rows. Ordering is only by segment, so the threat order within a
+        ''' segment is not fixed.
+        ''' </summary>
+        Public Function ReporteEvaluacionAmenazasPorSegmento(ByVal IdEstudio As Integer) As System.Data.DataSet Implements IDaoEstudioAmenazaControl.ReporteEvaluacionAmenazasPorSegmento
+            Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            Dim Sql As String = "SELECT s.idSegmento,s.nombreSegmento, a.idAmenaza,a.descripcionAmenaza," & _
+                                " ROUND(AVG(CONVERT(float,ri.valorRiesgoInherente)),0) AS RiesgoInherente," & _
+                                " ROUND(AVG(CONVERT(float,ri1.valorRiesgoInherente)),0) AS RiesgoDespuesControles" & _
+                                " FROM EstudioAmenazaSegmento eas,EstudioAmenaza ea,AgenteGenerador ag, Segmento s, Amenaza a," & _
+                                " RiesgoInherente ri, RiesgoInherente ri1, RiesgoInherenteEmpresa rie, RiesgoInherenteEmpresa rie1," & _
+                                " DescripcionModificada dri, DescripcionModificada ddc" & _
+                                " WHERE ea.idEstudio = @idEstudio" & _
+                                " AND ea.idEstudioAmenaza = eas.idEstudioAmenaza" & _
+                                " AND ag.idAgente = eas.idAgente" & _
+                                " AND s.idSegmento = eas.idSegmento" & _
+                                " AND s.idAgente = eas.idAgente" & _
+                                " AND a.idAmenaza = ea.idAmenaza" & _
+                                " AND ea.idRiesgoInherente = ri.idRiesgo" & _
+                                " AND ri.idRiesgo = rie.idRiesgo" & _
+                                " AND rie.idDescripcion = dri.idDescripcion" & _
+                                " AND rie.idEmpresa = ea.idEmpresa" & _
+                                " AND ea.idRiesgoDDControles = ri1.idRiesgo" & _
+                                " AND ri1.idRiesgo = rie1.idRiesgo" & _
+                                " AND rie1.idDescripcion = ddc.idDescripcion" & _
+                                " AND rie1.idEmpresa = ea.idEmpresa" & _
+                                " GROUP BY s.idSegmento,s.nombreSegmento,a.idAmenaza,a.descripcionAmenaza" & _
+                                " ORDER BY s.idSegmento "
+            Dim ds As New DataSet()
+            Dim parameters(0) As CmdParameter
+            parameters(0) = New CmdParameter("@idEstudio", IdEstudio)
+            db.ExecuteQuery(ds, Sql, CommandType.Text, parameters)
+            Return ds
+        End Function
+
+
+
+#Region "Metodos Individuales"
+
+        Public Function ReporteResumenEvaluacionAmenazasPorAgenteYSegmento(ByVal IdEstudio As Integer) As System.Data.DataSet _
+        Implements IDaoEstudioAmenazaControl.ReporteResumenEvaluacionAmenazasPorAgenteYSegmento
+            ' Obtained from the locator, so this query runs on its own IDataBase and not on any db
+            ' a caller may be using.
+            Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            ' Every risk value is cast to float before AVG because AVG over an integer column
+            ' truncates. For values 2 and 3, the integer average is 2, while the float average is
+            ' 2.5 and ROUND(...,0) gives 3. The result stays a float, so the report receives 3.0,
+            ' not an int.
+            Dim consulta = "SELECT ag.idAgente,ag.nombreAgente,ag.interno, ROUND(AVG(CONVERT(float,ria.valorRiesgoInherente)),0) AS RiesgoInherenteAgente, " & _
+                        "ROUND(AVG(CONVERT(float,ria1.valorRiesgoInherente)),0) AS RiesgoDespuesControlesAgente, s.idSegmento,s.nombreSegmento, " & _
+                        "ROUND(AVG(CONVERT(float,ris.valorRiesgoInherente)),0) AS RiesgoInherenteSegmento, ROUND(AVG(CONVERT(float,ris1.valorRiesgoInherente)),0) AS RiesgoDespuesControlesSegmento " & _
+                        "FROM EstudioAmenazaSegmento eas,EstudioAmenaza ea,AgenteGenerador ag, Segmento s, RiesgoInherente ria, RiesgoInherente ria1, " & _
+                        "RiesgoInherenteEmpresa riea, RiesgoInherenteEmpresa riea1, DescripcionModificada dria, DescripcionModificada ddca,  RiesgoInherente ris, " & _
+                        "RiesgoInherente ris1, RiesgoInherenteEmpresa ries, RiesgoInherenteEmpresa ries1, DescripcionModificada dris, DescripcionModificada ddcs " & _
+                        " WHERE ea.idEstudio = @idEstudio AND ea.idEstudioAmenaza = eas.idEstudioAmenaza AND ag.idAgente = eas.idAgente AND s.idSegmento = eas.idSegmento " & _
+                        "AND s.idAgente = eas.idAgente AND ea.idRiesgoInherente = ria.idRiesgo AND ria.idRiesgo = riea.idRiesgo AND riea.idDescripcion = dria.idDescripcion " & _
+                        "AND riea.idEmpresa = ea.idEmpresa AND ea.idRiesgoDDControles = ria1.idRiesgo AND ria1.idRiesgo = riea1.idRiesgo AND riea1.idDescripcion = ddca.idDescripcion " & _
+                        "AND riea1.idEmpresa = ea.idEmpresa AND ea.idRiesgoInherente = ris.idRiesgo AND ris.idRiesgo = ries.idRiesgo AND ries.idDescripcion = dris.idDescripcion " & _
+                        "AND ries.idEmpresa = ea.idEmpresa AND ea.idRiesgoDDControles = ris1.idRiesgo AND ris1.idRiesgo = ries1.idRiesgo AND ries1.idDescripcion = ddcs.idDescripcion " & _
+                        "AND ries1.idEmpresa = ea.idEmpresa GROUP BY ag.idAgente,ag.nombreAgente,ag.interno,s.idSegmento,s.nombreSegmento " & _
+                        "ORDER BY ag.idAgente,s.idSegmento "
+            ' Reports return the untyped DataSet, whose columns are exactly the aliases in the
+            ' SELECT.
+            Dim ds As New System.Data.DataSet
+            Dim oParameters(0) As CmdParameter
+            oParameters(0) = New CmdParameter("@idEstudio", IdEstudio)
+            db.ExecuteQuery(ds, consulta, CommandType.Text, oParameters)
+            Return ds
+        End Function
+
+        Public Function ReporteSeguimientoAccionesTratamientoPorEstado(ByVal idPlanMejoramientoGeneral As Integer) As System.Data.DataSet _
+        Implements IDaoEstudioAmenazaControl.ReporteSeguimientoAccionesTratamientoPorEstado
+            Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            ' CONVERT to VARCHAR is required because + between a number and text would attempt a
+            ' numeric conversion of the text. With valorRecomendacion 2, the label becomes "2 - "
+            ' followed by the description text. A NULL description makes the whole label NULL.
+            Dim consulta = "SELECT DISTINCT (CONVERT(VARCHAR, er.valorRecomendacion)+' - ' +der.texto) as EstadoAccionTratamiento, " & _
+                            "a.idAmenaza, a.descripcionAmenaza, dpe.texto as Evaluacion, det.texto as EfectividadAT, derie.texto as EstadoRiesgo,  " & _
+                            "eae.criterio1, eae.criterio2, eae.criterio3, eae.criterio4,  " & _
+                            "at.idAccionTratamiento, at.descripcionAccion,  " & _
+                            "at.detalleAccion, at.comentario " & _
+                            "FROM AccionTratamiento at, PlanMejoramientoAmenaza pma, " & _
+                            "EstadoRecomendacion er, DescripcionModificada der, " & _
+                            "EfectividadTratamiento et, DescripcionModificada det, EstadoRiesgo erie, DescripcionModificada derie, EstudioAmenaza ea, " & _
+                            "ProtExistenteRiesgoResidualEmpresa pee, DescripcionModificada dpe, " & _
+                            "EstudioAmenazaEscenario eae, Amenaza a " & _
+                            "WHERE pma.idPlanMejoramientoGeneral = @idPlanMejoramientoGeneral " & _
+                            "AND pma.idPlanmejoramientoAmenaza = at.idplanMejoramientoAmenaza " & _
+                            "AND at.idEstadoAccion = er.idEstadoAccion AND er.idDescripcion = der.idDescripcion " & _
+                            "AND pma.idEfectividad = et.idEfectividad AND et.idDescripcion = det.idDescripcion " & _
+                            "AND pma.idEstadoRiesgo = erie.idEstadoRiesgo AND erie.idDescripcion = derie.idDescripcion " & _
+                            "AND pma.idEstudioAmenaza = ea.idEstudioAmenaza " & _
+                            "AND ea.idProteccionEmpresa = pee.idProteccionEmpresa AND pee.idDescripcionPE = dpe.idDescripcion " & _
+                            "AND eae.idProteccionEmpresa = ea.idProteccionEmpresa " & _
+                            "AND eae.idEstudioAmenaza = ea.idEstudioAmenaza AND pee.idProteccionEmpresa = ea.idProteccionEmpresa " & _
+                            "AND pee.idProteccionEmpresa = eae.idProteccionEmpresa AND ea.idAmenaza = a.idAmenaza "
+            Dim ds As New System.Data.DataSet
+            Dim oParameters(0) As CmdParameter
+            oParameters(0) = New CmdParameter("@idPlanMejoramientoGeneral", idPlanMejoramientoGeneral)
+            db.ExecuteQuery(ds, consulta, CommandType.Text, oParameters)
+            Return ds
+
+        End Function
+
+        ''' <summary>
+        ''' Returns nothing when the study threat has tieneControl off, even if selected control
+        ''' rows exist. Only rows with seleccion = 1 are considered.
+        ''' </summary>
+        Public Function ConsultarEstudioAmenazaControlPorIdEstudioAmenazaParaCalcularFactorCosto(idEstudioAmenaza As Integer) As DsEstudioAmenazaControl Implements IDaoEstudioAmenazaControl.ConsultarEstudioAmenazaControlPorIdEstudioAmenazaParaCalcularFactorCosto
+            Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            Dim consulta = "SELECT c.idControl, c.descripcionControl,eac.idEstudioAmenazaControl, eac.idEstudioAmenaza, eac.idAmenazaControl, dmcc.texto as claseControl, dmtc.texto as tipoControl, " &
+                            "c.idTipo, cc.valorClase, ea.tieneControl, ISNULL(eac.idFactorCostoControl, 0) as idFactorCostoControl FROM " &
+                            "Control c, AmenazaControl ac, EstudioAmenazaControl eac, DescripcionModificada dmcc, DescripcionModificada dmtc, TipoControl tc, ClaseControl cc, EstudioAmenaza ea " &
+                            "WHERE eac.idEstudioAmenaza = @idEstudioAmenaza " &
+                            "AND ea.tieneControl = 1 " &
+                            "AND eac.seleccion = 1 " &
+                            "AND eac.idEstudioAmenaza = ea.idEstudioAmenaza " &
+                            "AND eac.idAmenazaControl = ac.idAmenazaControl " &
+                            "AND ac.idControl = c.idControl " &
+                            "AND c.idTipo = tc.idTipo " &
+                            "AND tc.idDescripcion = dmtc.idDescripcion " &
+                            "AND c.idClase = cc.idClase " &
+                            "AND cc.idDescripcion = dmcc.idDescripcion " &
+                            "ORDER BY c.idControl"
+
+            Dim dsReturn As New DsEstudioAmenazaControl
+            Dim ds As New DataSet
+            Dim oParameters(0) As CmdParameter
+            oParameters(0) = New CmdParameter("@idEstudioAmenaza", idEstudioAmenaza)
+
+            db.ExecuteQuery(ds, consulta, CommandType.Text, oParameters)
+
+            ' DataTable.Merge matches columns by name. The SQL aliases must therefore equal the
+            ' typed table's column names, or the values land in extra columns that Merge adds.
+            dsReturn.TblEstudioAmenazaControl.Merge(ds.Tables(0))
+            Return dsReturn
+        End Function
+
+        Public Function ReporteControlesAutomaticosEjecutadosPorAreasOrganizacionales(ByVal idEstudio As Integer) As DataSet _
+        Implements IDaoEstudioAmenazaControl.ReporteControlesAutomaticosEjecutadosPorAreasOrganizacionales
+            Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            ' The only difference from the manual report's filter is cc.clase = 1 here versus 2
+            ' there. Only study areas marked seleccionImprimir = 1 are listed.
+            Dim consulta = "SELECT ao.idArea, ao.nombreArea, c.idControl, c.descripcionControl,dm1.texto AS TextoTipo, dm2.texto AS TextoEfectividad, " & _
+                           "ao1.nombreArea AS AreaOrganizacionalSupervisora, ca.nombreCargo AS CargoSupervisor " & _
+                           "FROM EstudioArea ea,AreaOrganizacional ao, EstudioAreaControl eac, EstudioControl ec, Control c, ClaseControl cc, TipoControl tc, " & _
+                           "DescripcionModificada dm1, EfectividadControl efc, DescripcionModificada dm2, Cargo ca, AreaOrganizacional ao1 " & _
+                           "WHERE(ea.idEstudio = @idEstudio) " & _
+                           "AND ea.idArea = ao.idArea " & _
+                           "AND ea.seleccionImprimir = 1 " & _
+                           "AND ea.idEstudioArea = eac.idEstudioArea " & _
+                           "AND eac.idEstudioControl = ec.idEstudioControl " & _
+                           "AND ec.idControl = c.idControl " & _
+                           "AND c.idClase  =cc.idClase " & _
+                           "AND cc.clase  =1 " & _
+                           "AND c.idTipo = tc.idTipo " & _
+                           "AND tc.idDescripcion = dm1.idDescripcion " & _
+                           "AND c.idEfectividadControl = efc.idEfectividadControl " & _
+                           "AND efc.idDescripcion = dm2.idDescripcion " & _
+                           "AND eac.idCargoSupervisor = ca.idcargo " & _
+                           "AND ca.idArea = ao1.idArea " & _
+                           "ORDER BY ao.idArea, c.idControl, ao1.idArea, ca.idCargo"
+            Dim ds As New System.Data.DataSet
+            Dim oParameters(0) As CmdParameter
+            oParameters(0) = New CmdParameter("@idEstudio", idEstudio)
+            db.ExecuteQuery(ds, consulta, CommandType.Text, oParameters)
+            Return ds
+        End Function
+
+        Public Function ReporteControlesManualesEjecutadosPorAreasOrganizacionales(ByVal idEstudio As Integer) As DataSet _
+        Implements IDaoEstudioAmenazaControl.ReporteControlesManualesEjecutadosPorAreasOrganizacionales
+            Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            ' Requires both a supervisor and an executor cargo. A control missing either one is
+            ' left out of this report.
+            Dim consulta = "SELECT ao.idArea, ao.nombreArea, c.idControl, c.descripcionControl,dm1.texto AS TextoTipo, dm2.texto AS TextoEfectividad, " & _
+                           "ca1.nombreCargo AS  CargoEjecutor, ao1.nombreArea AS AreaOrganizacionalSupervisora,  ca.nombreCargo AS CargoSupervisor " & _
+                           "FROM EstudioArea ea,AreaOrganizacional ao, EstudioAreaControl eac, EstudioControl ec,  Control c, ClaseControl cc, TipoControl tc, " & _
+                           "DescripcionModificada dm1, EfectividadControl efc, DescripcionModificada dm2, Cargo ca, AreaOrganizacional ao1, Cargo ca1 " & _
+                           "WHERE ea.idEstudio = @idEstudio " & _
+                           "AND ea.idArea = ao.idArea " & _
+                           "AND ea.seleccionImprimir = 1 " & _
+                           "AND ea.idEstudioArea = eac.idEstudioArea " & _
+                           "AND eac.idEstudioControl = ec.idEstudioControl " & _
+                           "AND ec.idControl = c.idControl " & _
+                           "AND c.idClase  =cc.idClase " & _
+                           "AND cc.clase  =2 " & _
+                           "AND c.idTipo = tc.idTipo " & _
+                           "AND tc.idDescripcion = dm1.idDescripcion " & _
+                           "AND c.idEfectividadControl = efc.idEfectividadControl " & _
+                           "AND efc.idDescripcion = dm2.idDescripcion " & _
+                           "AND eac.idCargoSupervisor = ca.idcargo AND ca.idArea = ao1.idArea AND eac.idCargoEjecutor = ca1.idCargo " & _
+                           "ORDER BY ao.idArea, c.idControl, ca1.idCargo, ao1.idArea, ca.idCargo "
+            Dim ds As New System.Data.DataSet
+            Dim oParameters(0) As CmdParameter
+            oParameters(0) = New CmdParameter("@idEstudio", idEstudio)
+            db.ExecuteQuery(ds, consulta, CommandType.Text, oParameters)
+            Return ds
+        End Function
+
+        Public Function ReporteAsignacionResponsabilidadesPorEjecucionYSupervisionControles(ByVal idEstudio As Integer) As DataSet _
+        Implements IDaoEstudioAmenazaControl.ReporteAsignacionResponsabilidadesPorEjecucionYSupervisionControles
+            Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            ' The first branch yields one row per control for its supervisor cargo, and the second
+            ' yields one for its executor cargo. UNION rather than UNION ALL removes duplicates,
+            ' so a cargo that both supervises and executes a control appears once. The final ORDER
+            ' BY sorts the combined set.
+            Dim consulta = "SELECT ao.idArea, ao.nombreArea, ca.idCargo, ca.nombreCargo, c.idControl, c.descripcionControl, dm1.texto as TextoTipo, dm2.texto as TextoClase, eac.idCargoSupervisor, ISNULL(eac.idCargoEjecutor, 0) as idCargoEjecutor " & _
+                            "FROM AreaOrganizacional ao, EstudioArea ea, EstudioAreaControl eac, EstudioControl ec, Control c, Cargo ca,TipoControl tc, DescripcionModificada dm1, ClaseControl efc, DescripcionModificada dm2 " & _
+                            "WHERE(ea.idEstudio = @idEstudio) " & _
+                            "AND ea.idArea = ao.idArea AND ea.seleccionImprimir = 1 " & _
+                            "AND ea.idEstudioArea = eac.idEstudioArea " & _
+                            "AND eac.idEstudioControl = ec.idEstudioControl AND ec.idControl = c.idControl " & _
+                            "AND c.idTipo = tc.idTipo AND tc.idDescripcion = dm1.idDescripcion  AND c.idClase = efc.idClase AND efc.idDescripcion = dm2.idDescripcion " & _
+                            "AND ca.idCargo= eac.idCargoSupervisor UNION " & _
+                            "SELECT ao.idArea, ao.nombreArea, ca.idCargo, ca.nombreCargo, c.idControl, c.descripcionControl, dm1.texto as TextoTipo, dm2.texto as TextoClase, eac.idCargoSupervisor, ISNULL(eac.idCargoEjecutor, 0) as idCargoEjecutor " & _
+                            "FROM AreaOrganizacional ao, EstudioArea ea, EstudioAreaControl eac, EstudioControl ec, Control c, Cargo ca,TipoControl tc, DescripcionModificada dm1, ClaseControl efc, DescripcionModificada dm2 " & _
+                            "WHERE(ea.idEstudio = @idEstudio) " & _
+                            "AND ea.idArea = ao.idArea AND ea.seleccionImprimir = 1 " & _
+                            "AND ea.idEstudioArea = eac.idEstudioArea " & _
+                            "AND eac.idEstudioControl = ec.idEstudioControl AND ec.idControl = c.idControl " & _
+                            "AND c.idTipo = tc.idTipo AND tc.idDescripcion = dm1.idDescripcion  AND c.idClase = efc.idClase AND efc.idDescripcion = dm2.idDescripcion " & _
+                            "AND ca.idCargo= eac.idCargoEjecutor " & _
+                            "ORDER BY ao.idArea, ca.idCargo, c.idControl"
+            Dim ds As New System.Data.DataSet
+            Dim oParameters(0) As CmdParameter
+            oParameters(0) = New CmdParameter("@idEstudio", idEstudio)
+            db.ExecuteQuery(ds, consulta, CommandType.Text, oParameters)
+            Return ds
+        End Function
+
+        ''' <summary>
+        ''' The control is matched through the scenario links. A relation therefore yields one row
+        ''' per matching EstudioEscenarioAmenazaControl row, and the same idEstudioAmenazaControl
+        ''' can repeat. Test for any row, not for exactly one.
+        ''' </summary>
+        Public Function ConsultarExistenciaDeControlesPorAmenaza(idEstudioAmenaza As Integer, idControl As Integer, db As IDataBase) As DsEstudioAmenazaControl _
+        Implements IDaoEstudioAmenazaControl.ConsultarExistenciaDeControlesPorAmenaza
+
+            Dim consulta = "SELECT eac.idEstudioAmenazaControl, eac.idEstudioAmenaza, ac.idControl FROM EstudioAmenazaControl eac, EstudioAmenazaEscenario eae, EstudioEscenarioAmenazaControl eeac, AmenazaControl ac " & _
+                            "WHERE eac.idEstudioAmenaza = @idEstudioAmenaza AND eac.idEstudioAmenaza = eae.idEstudioAmenaza " & _
+                            "AND eae.idEstudioAmenazaEscenario = eeac.idEstudioAmenazaEscenario " & _
+                            "AND eeac.idControl = @idControl AND eeac.idControl = ac.idControl AND ac.idAmenazaControl = eac.idAmenazaControl"
+            Dim dsReturn As New DsEstudioAmenazaControl
+            Dim ds As New DataSet
+            ' In VB the bound is the upper index, so (1) holds two parameters and (0) holds one.
+            Dim oParameters(1) As CmdParameter
+            oParameters(0) = New CmdParameter("@idEstudioAmenaza", idEstudioAmenaza)
+            oParameters(1) = New CmdParameter("@idControl", idControl)
+
+            db.ExecuteQuery(ds, consulta, CommandType.Text, oParameters)
+
+            dsReturn.TblEstudioAmenazaControl.Merge(ds.Tables(0))
+            Return dsReturn
+        End Function
+
+        Public Function ConsultarControlesDeAmenazaPorIdEstudioAmenaza(idEstudioAmenaza As Integer) As DsEstudioAmenazaControl Implements IDaoEstudioAmenazaControl.ConsultarControlesDeAmenazaPorIdEstudioAmenaza
+            Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            ' Returns every relation of the study threat, selected or not.
+            Dim consulta = "SELECT eac.idEstudioAmenaza, eac.idAmenazaControl, ac.idControl FROM EstudioAmenazaControl eac, AmenazaControl ac " &
+                            "WHERE eac.idEstudioAmenaza = @idEstudioAmenaza AND eac.idAmenazaControl = ac.idAmenazaControl"
+            Dim dsReturn As New DsEstudioAmenazaControl
+            Dim ds As New DataSet
+            Dim oParameters(0) As CmdParameter
+            oParameters(0) = New CmdParameter("@idEstudioAmenaza", idEstudioAmenaza)
+
+            db.ExecuteQuery(ds, consulta, CommandType.Text, oParameters)
+
+            dsReturn.TblEstudioAmenazaControl.Merge(ds.Tables(0))
+            Return dsReturn
+        End Function
+
+
+        Public Function ConsultarExistenciaDeControlesPorAmenazaParaActualizarEstudioAmenaza(idEstudioAmenaza As Integer, db As IDataBase) As DsEstudioAmenazaControl Implements IDaoEstudioAmenazaControl.ConsultarExistenciaDeControlesPorAmenazaParaActualizarEstudioAmenaza
+
+            ' Same join as ConsultarControlesDeAmenazaPorIdEstudioAmenaza, restricted to selected
+            ' rows. It runs on the caller's db.
+            Dim consulta = "SELECT eac.idEstudioAmenaza, eac.idAmenazaControl, ac.idControl FROM EstudioAmenazaControl eac, AmenazaControl ac " &
+                            "WHERE eac.idEstudioAmenaza = @idEstudioAmenaza AND eac.idAmenazaControl = ac.idAmenazaControl " &
+                            "AND eac.seleccion = 1"
+
+            Dim dsReturn As New DsEstudioAmenazaControl
+            Dim ds As New DataSet
+            Dim oParameters(0) As CmdParameter
+            oParameters(0) = New CmdParameter("@idEstudioAmenaza", idEstudioAmenaza)
+
+            db.ExecuteQuery(ds, consulta, CommandType.Text, oParameters)
+
+            dsReturn.TblEstudioAmenazaControl.Merge(ds.Tables(0))
+            Return dsReturn
+        End Function
+
+        Public Function ConsultarExistenciaDeRelacionEntreEstudioAmenazaAndAmenazaControl(idEstudioAmenaza As Integer, _
+                                                                                          idAmenazaControl As Integer, _
+                                                                                          idEstudioEscenario As Integer, _
+                                                                                          db As IDataBase) As DsEstudioAmenazaControl _
+        Implements IDaoEstudioAmenazaControl.ConsultarExistenciaDeRelacionEntreEstudioAmenazaAndAmenazaControl
+
+            ' Matches on all three ids, so the same threat-control pair can exist once per
+            ' scenario. An empty table means that pair has no row for this scenario.
+            Dim consulta = "SELECT  idEstudioAmenazaControl, idEstudioAmenaza, idAmenazaControl  " &
+                            "FROM EstudioAmenazaControl " &
+                            "WHERE idEstudioAmenaza = @idEstudioAmenaza AND idAmenazaControl = @idAmenazaControl AND idEstudioEscenario = @idEstudioEscenario"
+
+            Dim dsReturn As New DsEstudioAmenazaControl
+            Dim ds As New DataSet
+            Dim oParameters(2) As CmdParameter
+            oParameters(0) = New CmdParameter("@idEstudioAmenaza", idEstudioAmenaza)
+            oParameters(1) = New CmdParameter("@idAmenazaControl", idAmenazaControl)
+            oParameters(2) = New CmdParameter("@idEstudioEscenario", idEstudioEscenario)
+            db.ExecuteQuery(ds, consulta, CommandType.Text, oParameters)
+
+            dsReturn.TblEstudioAmenazaControl.Merge(ds.Tables(0))
+            Return dsReturn
+        End Function
+
+        Public Function ConsultarCostoTotalDeControl(idEstudioAmenazaControl As Integer) As DsEstudioAmenazaControl Implements IDaoEstudioAmenazaControl.ConsultarCostoTotalDeControl
+            Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            ' SELECT * returns the whole row, so the result's columns follow the table definition.
+            ' Columns missing from the typed table are added by Merge. An unknown id yields an
+            ' empty table.
+            Dim consulta = "SELECT * FROM EstudioAmenazaControl eac WHERE eac.idEstudioAmenazaControl = @idEstudioAmenazaControl "
+
+            Dim dsReturn As New DsEstudioAmenazaControl
+            Dim ds As New DataSet
+            Dim oParameters(0) As CmdParameter
+            oParameters(0) = New CmdParameter("@idEstudioAmenazaControl", idEstudioAmenazaControl)
+
+            db.ExecuteQuery(ds, consulta, CommandType.Text, oParameters)
+
+            dsReturn.TblEstudioAmenazaControl.Merge(ds.Tables(0))
+            Return dsReturn
+        End Function
+
+        Public Function ConsultarControlesSeleccionadosPorAmenazaAnalisisCostoBeneficio(idEstudioAmenaza As Integer) As DsEstudioAmenazaControl _
+        Implements IDaoEstudioAmenazaControl.ConsultarControlesSeleccionadosPorAmenazaAnalisisCostoBeneficio
+            Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            ' Each cost is mapped from NULL to 0, so every row carries numbers that can be summed
+            ' directly. costoTotControl is read as stored; it is not recomputed from the other
+            ' four costs.
+            Dim consulta = "SELECT c.idControl, c.descripcionControl, eac.idEstudioAmenazaControl, ISNULL(eac.costoAdquisicion, 0) as costoAdquisicion, " & _
+                           "ISNULL(eac.costoOperacional, 0) as costoOperacional, ISNULL(eac.costoInstalacion, 0) as costoInstalacion, " & _
+                           "ISNULL(eac.costoMantenimiento, 0) as costoMantenimiento, ISNULL(eac.aporteControl, 0) as aporteControl, " & _
+                           "ISNULL(eac.costoTotControl, 0) as costoTotControl, dtc.texto as tipoControl, dcc.texto as claseControl FROM Control c, EstudioAmenazaControl eac, AmenazaControl ac, TipoControl tc, ClaseControl cc, " & _
+                           "DescripcionModificada dtc, DescripcionModificada dcc " & _
+                           "WHERE eac.idEstudioAmenaza = @idEstudioAmenaza AND eac.idAmenazaControl = ac.idAmenazaControl AND ac.idControl = c.idControl " & _
+                           "AND eac.seleccion = 1 AND c.idTipo = tc.idTipo AND tc.idDescripcion = dtc.idDescripcion AND c.idClase = cc.idClase " & _
+                           "AND cc.idDescripcion = dcc.idDescripcion ORDER BY c.idControl"
+            Dim dsReturn As New DsEstudioAmenazaControl
+            Dim ds As New DataSet
+            Dim oParameters(0) As CmdParameter
+            oParameters(0) = New CmdParameter("@idEstudioAmenaza", idEstudioAmenaza)
+
+            db.ExecuteQuery(ds, consulta, CommandType.Text, oParameters)
+            dsReturn.TblEstudioAmenazaControl.Merge(ds.Tables(0))
+
+            Return dsReturn
+        End Function
+
+        ''' <summary>
+        ''' idEstudioAmenazaEscenario and tieneControlEscenario are constants, not columns. Every
+        ''' row gets 0 and the string 'False', whatever scenario data exists.
+        ''' </summary>
+        Public Function ConsultarExistenciaAmenazaEnEstudioAmenazaControl(idEstudioAmenaza As Integer, _
+                                                                          idEstudioEscenario As Integer) As DsEstudioAmenazaControl _
+                                                                          Implements IDaoEstudioAmenazaControl.ConsultarExistenciaAmenazaEnEstudioAmenazaControl
+
+            Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            Dim consulta = "SELECT c.idControl, c.descripcionControl,eac.idEstudioAmenazaControl, eac.idEstudioAmenaza, eac.idAmenazaControl, dmcc.texto as claseControl, dmtc.texto as tipoControl, c.idTipo, " & _
+                            "cc.valorClase, 0 as idEstudioAmenazaEscenario, 'False' as tieneControlEscenario FROM Control c, AmenazaControl ac, EstudioAmenazaControl eac, " & _
+                            "DescripcionModificada dmcc, DescripcionModificada dmtc, TipoControl tc, ClaseControl cc " & _
+                            "WHERE eac.idEstudioAmenaza = @idEstudioAmenaza AND eac.idAmenazaControl = ac.idAmenazaControl " & _
+                            "AND eac.idEstudioEscenario = @idEstudioEscenario AND ac.idControl = c.idControl AND c.idTipo = tc.idTipo " & _
+                            "AND tc.idDescripcion = dmtc.idDescripcion AND c.idClase = cc.idClase AND cc.idDescripcion = dmcc.idDescripcion ORDER BY c.idControl"
+            Dim dsReturn As New DsEstudioAmenazaControl
+            Dim ds As New DataSet
+            Dim oParameters(1) As CmdParameter
+            oParameters(0) = New CmdParameter("@idEstudioAmenaza", idEstudioAmenaza)
+            oParameters(1) = New CmdParameter("@idEstudioEscenario", idEstudioEscenario)
+
+            db.ExecuteQuery(ds, consulta, CommandType.Text, oParameters)
+
+            dsReturn.TblEstudioAmenazaControl.Merge(ds.Tables(0))
+            Return dsReturn
+        End Function
+
+        ''' <summary>
+        ''' Removes every relation row of the study threat, selected or not. Use
+        ''' ActulizarRelacionesDeAmenazaConControlesEnFalso instead when the rows and their cost
+        ''' data must survive.
+        ''' </summary>
+        Public Sub EliminarRelacionesDeAmenazaConControles(idEstudioAmenaza As Integer, db As IDataBase) _
+        Implements IDaoEstudioAmenazaControl.EliminarRelacionesDeAmenazaConControles
+            Dim consulta = "DELETE FROM EstudioAmenazaControl WHERE idEstudioAmenaza = @idEstudioAmenaza "
+
+            Dim oParameters(0) As CmdParameter
+            oParameters(0) = New CmdParameter("@idEstudioAmenaza", idEstudioAmenaza)
+            db.ExecuteCommand(consulta, CommandType.Text, oParameters)
+        End Sub
+
+        ''' <summary>
+        ''' Keeps the relation rows and only sets seleccion to 0. Afterwards, the lookups that
+        ''' filter on seleccion = 1 return no controls for this study threat, while the unfiltered
+        ''' lookups still return them.
+        ''' </summary>
+        Public Sub ActulizarRelacionesDeAmenazaConControlesEnFalso(idEstudioAmenaza As Integer, db As IDataBase) _
+        Implements IDaoEstudioAmenazaControl.ActulizarRelacionesDeAmenazaConControlesEnFalso
+
+            Dim consulta = "UPDATE EstudioAmenazaControl SET seleccion = @seleccion WHERE idEstudioAmenaza = @idEstudioAmenaza"
+            Dim oParameters(1) As CmdParameter
+            oParameters(0) = New CmdParameter("@idEstudioAmenaza", idEstudioAmenaza)
+            ' False is sent as a Boolean and stored as 0 in the bit column that the seleccion = 1
+            ' filters compare against.
+            oParameters(1) = New CmdParameter("@seleccion", False)
+
+            db.ExecuteCommand(consulta, CommandType.Text, oParameters)
+        End Sub
+
+
+        Public Function ConsultarControlesDeAmenazaPorIdEstudioAmenazaConDb(idEstudioAmenaza As Integer, db As IDataBase) As DsEstudioAmenazaControl _
+        Implements IDaoEstudioAmenazaControl.ConsultarControlesDeAmenazaPorIdEstudioAmenazaConDb
+
+            ' Same query as ConsultarControlesDeAmenazaPorIdEstudioAmenaza, but it runs on the db
+            ' supplied by the caller instead of one obtained from the locator.
+            Dim consulta = "SELECT eac.idEstudioAmenaza, eac.idAmenazaControl, ac.idControl FROM EstudioAmenazaControl eac, AmenazaControl ac " & _
+                            "WHERE eac.idEstudioAmenaza = @idEstudioAmenaza AND eac.idAmenazaControl = ac.idAmenazaControl"
+
+            Dim dsReturn As New DsEstudioAmenazaControl
+            Dim ds As New DataSet
+            Dim oParameters(0) As CmdParameter
+            oParameters(0) = New CmdParameter("@idEstudioAmenaza", idEstudioAmenaza)
+
+            db.ExecuteQuery(ds, consulta, CommandType.Text, oParameters)
+
+            dsReturn.TblEstudioAmenazaControl.Merge(ds.Tables(0))
+            Return dsReturn
+
+        End Function
+
+
+#End Region
+
+
+
+        Public Function ConsultarControlesDeEmpresaAndEstudioAmenazaBusquedaPorDescripcion(ByVal idEmpresa As Int32, ByVal idEstudioAmenaza As Int32, ByVal descripcionControl As String) As DsEstudioAmenazaControl Implements IDaoEstudioAmenazaControl.ConsultarControlesDeEmpresaAndEstudioAmenazaBusquedaPorDescripcion
+            Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            Dim sql As String
+
+            ' The nested joins first pair AmenazaControl with every EstudioAmenazaControl row of
+            ' @idEstudioAmenaza. The outer ON then keeps only pairs whose link belongs to this
+            ' control. A control with no such link still yields one row, with all eac columns
+            ' NULL, which ISNULL turns into 0, so 0 means "not linked". DESC puts linked rows
+            ' first because SQL Server sorts NULL lowest.
+            sql = "SELECT c.idControl, c.descripcionControl, ISNULL (eac.idEstudioAmenazaControl, 0) AS idEstudioAmenazaControl, ISNULL (eac.idEstudioAmenaza,0) AS idEstudioAmenaza, ISNULL( eac.idAmenazaControl,0)AS idAmenazaControl FROM Control c LEFT OUTER JOIN AmenazaControl ac LEFT OUTER JOIN EstudioAmenazaControl eac ON eac.idEstudioAmenaza = @idEstudioAmenaza ON  ac.idControl = c.idControl AND eac.idAmenazaControl = ac.idAmenazaControl WHERE c.idEmpresa = @idEmpresa AND c.descripcionControl like @descripcionControl ORDER BY eac.idEstudioAmenazaControl DESC"
+
+            Dim dsEstudioAmenazaControl As New DsEstudioAmenazaControl()
+            Dim dataSet As New DataSet()
+
+            ' Dim cmdParameters(2) sets the upper bound, giving three elements. Adding a parameter
+            ' without raising the bound makes the assignment throw IndexOutOfRangeException.
+            Dim cmdParameters(2) As CmdParameter
+            cmdParameters(0) = New CmdParameter("@idEstudioAmenaza", idEstudioAmenaza)
+            cmdParameters(1) = New CmdParameter("@idEmpresa", idEmpresa)
+            ' Wrapping in % makes this a substring match. Any % or _ in the input acts as a
+            ' wildcard. An empty or Nothing description becomes "%%" and matches every control of
+            ' the company.
+            cmdParameters(2) = New CmdParameter("@descripcionControl", "%" & descripcionControl & "%")
+
+            db.ExecuteQuery(dataSet, sql, CommandType.Text, cmdParameters)
+
+            ' Only the first result table is read. The SELECT aliases must match the
+            ' TblEstudioAmenazaControl column names, or Merge adds the values as extra columns
+            ' instead of filling the typed ones.
+            dsEstudioAmenazaControl.TblEstudioAmenazaControl.Merge(dataSet.Tables(0))
+
+            Return dsEstudioAmenazaControl
+
+        End Function
+
+        ''' <summary>
+        ''' Uses the same join as the description search, so the all-zero row for an unlinked
+        ''' control and the ordering behave the same way. An exact id normally yields one row, or
+        ''' one per link when the control is linked to the study threat through several
+        ''' AmenazaControl rows.
+        ''' </summary>
+        Public Function ConsultarControlesDeEmpresaAndEstudioAmenazaBusquedaPorIdControl(ByVal idEmpresa As Int32, ByVal idEstudioAmenaza As Int32, ByVal idControl As Int32) As DsEstudioAmenazaControl Implements IDaoEstudioAmenazaControl.ConsultarControlesDeEmpresaAndEstudioAmenazaBusquedaPorIdControl
+            Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            Dim sql As String
+
+            sql = "SELECT c.idControl, c.descripcionControl, ISNULL (eac.idEstudioAmenazaControl, 0) AS idEstudioAmenazaControl, ISNULL (eac.idEstudioAmenaza,0) AS idEstudioAmenaza, ISNULL( eac.idAmenazaControl,0)AS idAmenazaControl FROM Control c LEFT OUTER JOIN AmenazaControl ac LEFT OUTER JOIN EstudioAmenazaControl eac ON eac.idEstudioAmenaza = @idEstudioAmenaza ON  ac.idControl = c.idControl AND eac.idAmenazaControl = ac.idAmenazaControl WHERE c.idEmpresa = @idEmpresa AND c.idControl = @idControl ORDER BY eac.idEstudioAmenazaControl DESC"
+
+            Dim dsEstudioAmenazaControl As New DsEstudioAmenazaControl()
+            Dim dataSet As New DataSet()
+
+            Dim cmdParameters(2) As CmdParameter
+            cmdParameters(0) = New CmdParameter("@idEstudioAmenaza", idEstudioAmenaza)
+            cmdParameters(1) = New CmdParameter("@idEmpresa", idEmpresa)
+            cmdParameters(2) = New CmdParameter("@idControl", idControl)
+
+            db.ExecuteQuery(dataSet, sql, CommandType.Text, cmdParameters)
+
+            dsEstudioAmenazaControl.TblEstudioAmenazaControl.Merge(dataSet.Tables(0))
+
+            Return dsEstudioAmenazaControl
+
+        End Function
+
+        Function ConsultarAmenazasSinControles(ByVal idEmpresa As Int32, ByVal idEstudio As Int32, ByVal idEscenario As Int32) As System.Data.DataSet Implements IDaoEstudioAmenazaControl.ConsultarAmenazasSinControles
+            Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            ' The AmenazaControl join also requires the link's threat to equal the row's threat. A
+            ' link pointing at another threat's control therefore shows idEstudioAmenazaControl
+            ' but NULL control columns.
+            Dim sql As String = "SELECT Amenaza.idAmenaza, Amenaza.descripcionAmenaza, EstudioAmenaza.idEstudioAmenaza, EstudioAmenazaControl.idEstudioAmenazaControl, Control.idControl, Control.descripcionControl FROM EstudioAmenaza INNER JOIN Amenaza ON Amenaza.idAmenaza = EstudioAmenaza.idAmenaza INNER JOIN EstudioAmenazaEscenario ON EstudioAmenazaEscenario.idEstudioAmenaza = EstudioAmenaza.idEstudioAmenaza INNER JOIN EstudioEscenario ON EstudioEscenario.idEstudioEscenario = EstudioAmenazaEscenario.idEstudioEscenario LEFT JOIN EstudioAmenazaControl ON EstudioAmenaza.idEstudioAmenaza = EstudioAmenazaControl.idEstudioAmenaza AND EstudioAmenazaControl.idEstudioEscenario = EstudioEscenario.idEstudioEscenario LEFT JOIN AmenazaControl ON AmenazaControl.idAmenazaControl = EstudioAmenazaControl.idAmenazaControl AND AmenazaControl.idAmenaza = Amenaza.idAmenaza LEFT JOIN Control ON Control.idControl = AmenazaControl.idControl WHERE EstudioAmenaza.idEstudio = @idEstudio AND EstudioAmenaza.idEmpresa = @idEmpresa AND EstudioEscenario.idEscenario = @idEscenario AND EstudioAmenaza.seleccion = 1 ORDER BY Amenaza.idAmenaza, Control.idControl "
+
+            Dim cmdParameters(2) As CmdParameter
+            Dim ds As New System.Data.DataSet
+
+            cmdParameters(0) = New CmdParameter("@idEmpresa", idEmpresa)
+            cmdParameters(1) = New CmdParameter("@idEstudio", idEstudio)
+            cmdParameters(2) = New CmdParameter("@idEscenario", idEscenario)
+
+            db.ExecuteQuery(ds, sql, CommandType.Text, cmdParameters)
+
+            Return ds
+
+        End Function
+
+        ''' <summary>
+        ''' The subquery keeps scenarios of the study whose linked threats have no seleccion = 1.
+        ''' Threats with 0 and 0 sum to 0 and are listed. Threats with 0 and 1 sum to 1 and are not.
+        ''' A scenario with no threats gets NULL, which IsNull makes 0, so it is listed with
+        ''' idAmenaza NULL. The outer query returns one row per scenario/threat pair of the kept
+        ''' scenarios.
+        ''' </summary>
+        Function EscenariosSinAmenazas(ByVal idEmpresa As Int32, ByVal idEstudio As Int32) As System.Data.DataSet Implements IDaoEstudioAmenazaControl.EscenariosSinAmenazas
+            Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            Dim sql As String = "SELECT EstudioEscenario.idEscenario, EstudioAmenaza.idAmenaza FROM EstudioEscenario LEFT JOIN EstudioAmenazaEscenario ON EstudioEscenario.idEstudioEscenario = EstudioAmenazaEscenario.idEstudioEscenario LEFT JOIN EstudioAmenaza ON EstudioAmenaza.idEstudioAmenaza = EstudioAmenazaEscenario.idEstudioAmenaza WHERE EstudioEscenario.idEstudio = @idEstudio AND EstudioEscenario.idEscenario IN ( SELECT EstudioEscenario.idEscenario FROM EstudioEscenario LEFT JOIN EstudioAmenazaEscenario ON EstudioEscenario.idEstudioEscenario = EstudioAmenazaEscenario.idEstudioEscenario LEFT JOIN EstudioAmenaza ON EstudioAmenaza.idEstudioAmenaza = EstudioAmenazaEscenario.idEstudioAmenaza WHERE EstudioEscenario.idEstudio = @idEstudio GROUP BY EstudioEscenario.idEscenario HAVING SUM(Cast(IsNull(EstudioAmenaza.seleccion, 0) As Int)) = 0)"
+
+            Dim cmdParameters(0) As CmdParameter
+            Dim ds As New System.Data.DataSet
+            cmdParameters(0) = New CmdParameter("@idEstudio", idEstudio)
+
+            db.ExecuteQuery(ds, sql, CommandType.Text, cmdParameters)
+
+            Return ds
+
+        End Function
+
+        ''' <summary>
+        ''' Terminado is 1 when the threat has at least one EstudioAmenazaControl row for exactly
+        ''' this study scenario. Unlike ControlesPorAmenaza, a link with NULL idEstudioEscenario
+        ''' does not count here. DISTINCT folds the one-row-per-control output back to one row per
+        ''' threat.
+        ''' </summary>
+        Function AmenazaParaAsignarControl(ByVal idEmpresa As Int32, ByVal idEstudio As Int32, ByVal idEstudioEscenario As Int32) As System.Data.DataSet Implements IDaoEstudioAmenazaControl.AmenazaParaAsignarControl
+            Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            Dim sql As String = "SELECT DISTINCT Amenaza.idAmenaza, Amenaza.descripcionAmenaza, EstudioAmenaza.idEstudioAmenaza, Amenaza.detalleAmenaza, CASE WHEN EstudioAmenazaControl.idEstudioAmenazaControl IS NULL THEN 0 ELSE 1 END AS Terminado FROM EstudioAmenaza INNER JOIN Amenaza ON Amenaza.idAmenaza = EstudioAmenaza.idAmenaza INNER JOIN EstudioAmenazaEscenario ON EstudioAmenazaEscenario.idEstudioAmenaza = EstudioAmenaza.idEstudioAmenaza INNER JOIN EstudioEscenario ON EstudioEscenario.idEstudioEscenario = EstudioAmenazaEscenario.idEstudioEscenario LEFT JOIN EstudioAmenazaControl ON EstudioAmenazaControl.idEstudioEscenario = EstudioEscenario.idEstudioEscenario AND EstudioAmenazaControl.idEstudioAmenaza = EstudioAmenaza.idEstudioAmenaza WHERE EstudioAmenaza.idEstudio = @idEstudio AND EstudioAmenaza.idEmpresa = @idEmpresa AND EstudioAmenaza.seleccion = 1 AND EstudioEscenario.idEstudioEscenario = @idEstudioEscenario ORDER BY Amenaza.idAmenaza "
+
+            Dim cmdParameters(2) As CmdParameter
+            Dim ds As New System.Data.DataSet
+
+            cmdParameters(0) = New CmdParameter("@idEmpresa", idEmpresa)
+            cmdParameters(1) = New CmdParameter("@idEstudio", idEstudio)
+            cmdParameters(2) = New CmdParameter("@idEstudioEscenario", idEstudioEscenario)
+
+            db.ExecuteQuery(ds, sql, CommandType.Text, cmdParameters)
+
+            Return ds
+
+        End Function
+
+        Function ControlesPorAmenaza(ByVal idEmpresa As Int32, ByVal idEstudio As Int32, ByVal idEstudioAmenaza As Int32, ByVal idEstudioEscenario As Int32, ByVal idControl As String, ByVal descripcionControl As String) As System.Data.DataSet Implements IDaoEstudioAmenazaControl.ControlesPorAmenaza
+            Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            Dim sql As New StringBuilder(
+                "SELECT Control.idControl, " & _
+                        "Control.descripcionControl, " & _
+                        "Control.detalleControl, " & _
+                        "Control.idClase, " & _
+                        "Control.idTipo, " & _
+                        "Clase.texto AS ClaseControl, " & _
+                        "Tipo.texto AS TipoControl, " & _
+                        "IsNull(ControlAmenaza.idControl, 0) AS Seleccionado, " & _
+                        "IsNull(ControlAmenaza.idAmenazaControl, 0) AS AmenazaCtl, " & _
+                        "IsNull(ControlAmenaza.idEstudioAmenazaControl, 0) AS EstudioAmenazaCtl " & _
+                    "FROM Control " & _
+                        "INNER JOIN TipoControl ON TipoControl.idTipo = Control.idTipo " & _
+                        "INNER JOIN DescripcionModificada AS Tipo ON Tipo.idDescripcion = " & _
+                            "TipoControl.idDescripcion " & _
+                        "INNER JOIN ClaseControl ON ClaseControl.idClase = Control.idClase " & _
+                        "INNER JOIN DescripcionModificada AS Clase ON Clase.idDescripcion = " & _
+                            "ClaseControl.idDescripcion " & _
+                        "LEFT JOIN (SELECT AmenazaControl.idControl, AmenazaControl.idAmenazaControl, " & _
+                            "EstudioAmenazaControl.idEstudioAmenazaControl " & _
+                            "FROM AmenazaControl " & _
+                            "INNER JOIN EstudioAmenazaControl ON " & _
+                                "EstudioAmenazaControl.idAmenazaControl = AmenazaControl.idAmenazaControl " & _
+                            "INNER JOIN EstudioAmenaza ON EstudioAmenaza.idEstudioAmenaza = " & _
+                            "EstudioAmenazaControl.idEstudioAmenaza " & _
+                            "WHERE EstudioAmenazaControl.idEstudioAmenaza = @idEstudioAmenaza " & _
+                                "AND EstudioAmenaza.idEstudio = @idEstudio " & _
+                                "AND IsNull(EstudioAmenazaControl.idEstudioEscenario, @idEstudioEscenario) = " & _
+                                "@idEstudioEscenario) AS ControlAmenaza " & _
+                            "ON ControlAmenaza.idControl = Control.idControl " & _
+                    "WHERE Control.idEmpresa = @idEmpresa ")
+
+            ' Each filter is appended only for a non-empty value. VB string comparison treats
+            ' Nothing as "", so Nothing also means no filter.
+            If idControl <> "" Then
+                sql.Append("AND Control.idControl = IsNull(@idControl, Control.idControl) ")
+            End If
+
+            If descripcionControl <> "" Then
+                sql.Append("AND Control.descripcionControl LIKE IsNull(@descripcionControl, " & _
+                    "Control.descripcionControl) ")
+            End If
+
+            ' ORDER BY 8 sorts by the eighth SELECT column, Seleccionado, by position. Adding,
+            ' removing or reordering any of the first eight columns silently changes the sort key.
+            ' Seleccionado holds the control id or 0, so DESC lists controls already linked to the
+            ' study threat first, then all others by id.
+            sql.Append("ORDER BY 8 DESC, Control.idControl")
+
+            Dim ds As New System.Data.DataSet
+            Dim cmdParameters(5) As CmdParameter
+
+            cmdParameters(0) = New CmdParameter("@idEstudioAmenaza", idEstudioAmenaza)
+            cmdParameters(1) = New CmdParameter("@idEmpresa", idEmpresa)
+            cmdParameters(2) = New CmdParameter("@idEstudio", idEstudio)
+            cmdParameters(3) = New CmdParameter("@idEstudioEscenario", idEstudioEscenario)
+            ' Both parameters are always sent, and the query simply ignores one whose clause was
+            ' not appended. IIf evaluates both branches, which is harmless here because each
+            ' branch is a plain value.
+            cmdParameters(4) = New CmdParameter("@idControl",
+                IIf(idControl = "", DBNull.Value, idControl))
+            cmdParameters(5) = New CmdParameter("@descripcionControl",
+                IIf(descripcionControl = "", DBNull.Value, "%" & descripcionControl & "%"))
+
+            db.ExecuteQuery(ds, sql.ToString(), CommandType.Text, cmdParameters)
+
+            Return ds
+        End Function
+
+        ''' <summary>
+        ''' The single column has no name, so callers must read it by position. There is one row per
+        ''' EstudioAmenazaEscenario of the plan's threat within the same study. When the plan has
+        ''' idEstudioEscenario set, every row carries that value. Otherwise each row gives one of
+        ''' the threat's linked scenarios. An unknown action id returns no rows.
+        ''' </summary>
+        Function EstudioEscenarioEnAccionTratamiento(ByVal idAccionTratamiento As Object) _
+            As System.Data.DataSet _
+            Implements IDaoEstudioAmenazaControl.EstudioEscenarioEnAccionTratamiento
+            Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            Dim sql As String = "SELECT IsNull(PlanMejoramientoAmenaza.idEstudioEscenario, " & _
+                "EstudioEscenario.idEstudioEscenario) FROM AccionTratamiento " & _
+                "INNER JOIN PlanMejoramientoAmenaza ON AccionTratamiento.idPlanMejoramientoAmenaza = " &
+                    "PlanMejoramientoAmenaza.idPlanMejoramientoAmenaza " & _
+                "INNER JOIN EstudioAmenaza ON EstudioAmenaza.idEstudioAmenaza = " & _
+                    "PlanMejoramientoAmenaza.idEstudioAmenaza " & _
+                "INNER JOIN EstudioAmenazaEscenario ON EstudioAmenazaEscenario.idEstudioAmenaza = " & _
+                    "EstudioAmenaza.idEstudioAmenaza " & _
+                "INNER JOIN EstudioEscenario ON EstudioEscenario.idEstudioEscenario = " & _
+                    "EstudioAmenazaEscenario.idEstudioEscenario " & _
+                    "AND EstudioEscenario.idEstudio = EstudioAmenaza.idEstudio " & _
+                "WHERE AccionTratamiento.idAccionTratamiento = @idAccionTratamiento "
+
+            Dim ds As New System.Data.DataSet
+            Dim cmdParameters(0) As CmdParameter
+
+            cmdParameters(0) = New CmdParameter("@idAccionTratamiento",
+                idAccionTratamiento)
+
+            db.ExecuteQuery(ds, sql, CommandType.Text, cmdParameters)
+
+            Return ds
+        End Function
+
+        ''' <summary>
+        ''' The name goes with CommandType.StoredProcedure, so it is called by name rather than run
+        ''' as SQL text, and nothing is read back.
+        ''' </summary>
+        Sub ActualizaEscenarioAmenazaControl(ByVal idEstudio As Integer) _
+            Implements IDaoEstudioAmenazaControl.ActualizaEscenarioAmenazaControl
+            Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            Dim sql As String = "SP_EscenarioAmenazaControl"
+
+            Dim cmdParameters(0) As CmdParameter
+            cmdParameters(0) = New CmdParameter("@idEstudio", idEstudio)
+
+            db.ExecuteNonQuery(sql, CommandType.StoredProcedure, cmdParameters)
+        End Sub
+
+        ''' <summary>
+        ''' Lists the treatment actions of one general improvement plan whose study threat has
+        ''' tieneControl = 1. There is one row per action, scenario and
+        ''' GuiaAutoaseguramientoControl.idMonitoreo value, because that column is in the GROUP BY.
+        ''' Every join is INNER, so an action missing a priority, state, alternative, supervisor,
+        ''' executor or guide answer is left out. The HAVING repeats the Evaluacion arguments with
+        ''' 'VP' and drops groups where the function returns 1. A NULL result also drops the group,
+        ''' since NULL &lt;&gt; 1 is not true. Both calls use the same argument expressions, so a
+        ''' change to one must be mirrored in the other for the filter to judge the same figures.
+        ''' </summary>
+        Function PlaneacionDelSeguimientoAccionMejora(ByVal idEmpresa As Int32, ByVal idEstudio As Int32, _
+            ByVal idMonitoreo As Int32, ByVal idPlanMejoramientoGeneral As Int32) As System.Data.DataSet _
+            Implements IDaoEstudioAmenazaControl.PlaneacionDelSeguimientoAccionMejora
+
+            Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            ' Evaluacion passes fn_ProteccionMonitoreo the inherent risk and a percentage of the
+            ' guide answers against 5 points per answer. For example, answers 4, 5 and 3 give 12 /
+            ' (3 * 5.0) * 100 = 80.00. The 5.0 keeps the division decimal even if the answer
+            ' column is an integer. Decimal(5,2) tops out at 999.99, so an average answer above
+            ' 49.99 would overflow. Repeating every row the same number of times, as the extra
+            ' joins can, changes neither AVG nor the SUM/COUNT ratio.
+            Dim strSql As String = "SELECT Amenaza.idAmenaza, " & _
+                                        "Amenaza.descripcionAmenaza, " & _
+                                        "dbo.fn_ProteccionMonitoreo (@idEmpresa, @idEstudio, " & _
+                                            "AVG(RiesgoInherente.valorRiesgoInherente), " & _
+                                            "Cast((SUM(GuiaAutoaseguramientoControl.valorRespuesta) / " & _
+                                                "(Count(1) * 5.0) * 100) AS Decimal (5,2)), " & "'DP') AS Evaluacion, " &
+                                        "AccionTratamiento.idAccionTratamiento, " & _
+                                        "AccionTratamiento.descripcionAccion, " & _
+                                        "AccionTratamiento.detalleAccion, " & _
+                                        "AccionTratamiento.fechaCompromiso, " & _
+                                         "AccionTratamiento.fechaSeguimiento, " & _
+                                        "dmPrioridad.texto AS prioridad, " & _
+                                        "dmAlternativa.texto AS alternativa, " & _
+                                        "dmEstado.texto AS estado, " & _
+                                        "cgEjecutor.nombreCargo AS cargoEjecutor, " & _
+                                        "fnEjecutor.nombreFuncionario AS funcionarioEjecutor, " & _
+                                        "cgSupervisor.nombreCargo AS cargoSupervisor, " & _
+                                        "fnSupervisor.nombreFuncionario AS funcionarioSupervisor, " & _
+                                        "Escenario.idEscenario, " & _
+                                        "Escenario.descripcionEscenario " & _
+                                    "FROM EstudioAmenazaControl " & _
+                                    "INNER JOIN EstudioAmenaza ON EstudioAmenaza.idEstudioAmenaza = " & _
+                                        "EstudioAmenazaControl.idEstudioAmenaza " & _
+                                    "INNER JOIN AmenazaControl ON EstudioAmenazaControl.idAmenazaControl = " & _
+                                        "AmenazaControl.idAmenazaControl " & _
+                                    "INNER JOIN Amenaza ON Amenaza.idAmenaza = EstudioAmenaza.idAmenaza " & _
+                                        "AND Amenaza.idAmenaza = AmenazaControl.idAmenaza " & _
+                                    "INNER JOIN EstudioEscenario ON " & _
+                                        "EstudioEscenario.idEstudio = EstudioAmenaza.idEstudio " & _
+                                        "AND EstudioEscenario.idEstudioEscenario = " & _
+                                        "EstudioAmenazaControl.idEstudioEscenario " & _
+                                    "INNER JOIN EstudioAmenazaEscenario ON EstudioAmenaza.idEstudioAmenaza = " & _
+                                        "EstudioAmenazaEscenario.idEstudioAmenaza " & _
+                                        "AND EstudioEscenario.idEstudioEscenario = " & _
+                                        "EstudioAmenazaEscenario.idEstudioEscenario " & _
+                                    "INNER JOIN Escenario ON Escenario.idEscenario = " & _
+                                        "EstudioEscenario.idEscenario " & _
+                                        "AND Escenario.idEmpresa = " & _
+                                        "EstudioAmenaza.idEmpresa " & _
+                                    "INNER JOIN Control ON Control.idControl = AmenazaControl.idControl " & _
+                                    "INNER JOIN EstudioEscenarioAmenazaControl ON " & _
+                                        "EstudioEscenarioAmenazaControl.idEstudioAmenazaEscenario = " & _
+                                        "EstudioAmenazaEscenario.idEstudioAmenazaEscenario " & _
+                                        "AND Control.idControl = EstudioEscenarioAmenazaControl.idControl " & _
+                                    "INNER JOIN GuiaAutoaseguramientoControl ON " & _
+                                    "EstudioAmenaza.idEstudioAmenaza = GuiaAutoaseguramientoControl.idEstudioAmenaza " & _
+                                        "AND Control.idControl = GuiaAutoaseguramientoControl.idControl " & _
+                                        "AND GuiaAutoaseguramientoControl.idEstudioAmenaza = " & _
+                                            "EstudioAmenazaControl.idEstudioAmenaza " & _
+                                    "INNER JOIN AreaOrganizacional ON AreaOrganizacional.idArea = " & _
+                                        "GuiaAutoaseguramientoControl.idArea " & _
+                                    "INNER JOIN RiesgoInherente ON RiesgoInherente.idRiesgo = " & _
+                                        "EstudioAmenaza.idRiesgoInherente " & _
+                                    "INNER JOIN Empresa ON Empresa.idEmpresa = EstudioAmenaza.idEmpresa " & _
+                                        "AND RiesgoInherente.idMetodo = Empresa.idMetodo " & _
+                                    "INNER JOIN PlanMejoramientoAmenaza ON " & _
+                                        "PlanMejoramientoAmenaza.idEstudioAmenaza = " & _
+                                            "EstudioAmenaza.idEstudioAmenaza " & _
+                                        "AND PlanMejoramientoAmenaza.idEstudioEscenario = " & _
+                                        "EstudioEscenario.idEstudioEscenario " & _
+                                    "INNER JOIN AccionTratamiento ON PlanMejoramientoAmenaza.idPlanMejoramientoAmenaza = " & _
+                                        "AccionTratamiento.idPlanMejoramientoAmenaza " & _
+                                    "INNER JOIN PrioridadAccionTratamiento ON PrioridadAccionTratamiento.idPrioridad = " & _
+                                        "AccionTratamiento.idPrioridad " & _
+                                    "INNER JOIN DescripcionModificada dmPrioridad ON " & _
+                                        "dmPrioridad.idDescripcion = PrioridadAccionTratamiento.idDescripcion " & _
+                                    "INNER JOIN EstudioAmenazaAlternativa ON " & _
+                                        "EstudioAmenaza.idEstudioAmenaza = EstudioAmenazaAlternativa.idEstudioAmenaza " & _
+                                        "AND EstudioAmenazaAlternativa.idEstudioAmenazaAlternativa = " & _
+                                            "AccionTratamiento.idEstudioAmenazaAlternativa " & _
+                                    "INNER JOIN AlternativaTratamiento ON " & _
+                                        "AlternativaTratamiento.idAlternativa = EstudioAmenazaAlternativa.idAlternativa " & _
+                                    "INNER JOIn DescripcionModificada dmAlternativa ON " & _
+                                        "dmAlternativa.idDescripcion = AlternativaTratamiento.idDescripcion " & _
+                                    "INNER JOIN EstadoRecomendacion ON " & _
+                                        "EstadoRecomendacion.idEstadoAccion = AccionTratamiento.idEstadoAccion " & _
+                                        "INNER JOIN DescripcionModificada dmEstado On " & _
+                                            "dmEstado.idDescripcion = EstadoRecomendacion.idDescripcion " & _
+                                    "INNER JOIN Cargo cgSupervisor ON " & _
+                                        "cgSupervisor.idCargo = AccionTratamiento.idCargoSupervisor " & _
+                                    "INNER JOIN Cargo cgEjecutor ON " & _
+                                        "cgEjecutor.idCargo = AccionTratamiento.idCargoEjecutor " & _
+                                    "INNER JOIN Funcionario fnSupervisor ON " & _
+                                        "fnSupervisor.idFuncionario = AccionTratamiento.idFuncionarioSupervisor " & _
+                                    "INNER JOIN Funcionario fnEjecutor ON " & _
+                                        "fnEjecutor.idFuncionario = AccionTratamiento.idFuncionarioEjecutor " & _
+                                    "WHERE EstudioAmenaza.tieneControl = 1 " & _
+                                    "AND EstudioEscenarioAmenazaControl.idEstudioAmenazaEscenario IS NOT NULL " & _
+                                    "AND PlanMejoramientoAmenaza.idPlanMejoramientoGeneral = @idPlanMejoramientoGeneral " & _
+                                    "GROUP BY EstudioAmenaza.idEstudioAmenaza, " & _
+                                    "Amenaza.idAmenaza, " & _
+                                    "Amenaza.descripcionAmenaza, " & _
+                                    "GuiaAutoaseguramientoControl.idMonitoreo, " & _
+                                    "EstudioEscenario.idEstudioEscenario, " & _
+                                    "Escenario.idEscenario, " & _
+                                    "Escenario.descripcionEscenario, " & _
+                                    "EstudioAmenaza.idEstudio, " & _
+                                    "EstudioEscenario.idEstudioEscenario, " & _
+                                    "PlanMejoramientoAmenaza.idManejabilidad, " & _
+                                    "PlanMejoramientoAmenaza.idPlanMejoramientoAmenaza, " & _
+                                    "AccionTratamiento.idAccionTratamiento, " & _
+                                        "AccionTratamiento.descripcionAccion, " & _
+                                        "AccionTratamiento.detalleAccion, " & _
+                                        "AccionTratamiento.fechaCompromiso, " & _
+                                        "AccionTratamiento.fechaSeguimiento, " & _
+                                        "dmPrioridad.texto, " & _
+                                        "dmAlternativa.texto, " & _
+                                        "dmEstado.texto," & _
+                                        "cgEjecutor.nombreCargo, " & _
+                                        "fnEjecutor.nombreFuncionario, " & _
+                                        "cgSupervisor.nombreCargo, " & _
+                                        "fnSupervisor.nombreFuncionario " & _
+                                    "HAVING dbo.fn_ProteccionMonitoreo (@idEmpresa, @idEstudio, " &
+                                        "AVG(RiesgoInherente.valorRiesgoInherente), " & _
+                                            "Cast((SUM(GuiaAutoaseguramientoControl.valorRespuesta) / " & _
+                                                "(Count(1) * 5.0) * 100) AS Decimal (5,2)), " &
+                                            "'VP') <> 1"
+
+            Dim ds As New System.Data.DataSet
+            Dim cmdParameters(3) As CmdParameter
+
+            cmdParameters(0) = New CmdParameter("@idEmpresa", idEmpresa)
+            cmdParameters(1) = New CmdParameter("@idEstudio", idEstudio)
+            cmdParameters(2) = New CmdParameter("@idMonitoreo", idMonitoreo)
+            cmdParameters(3) = New CmdParameter("@idPlanMejoramientogeneral", idPlanMejoramientoGeneral)
+
+            db.ExecuteQuery(ds, strSql, CommandType.Text, cmdParameters)
+
+            Return ds
+        End Function
+
+
     End Class
 End Namespace

@@ -749,7 +749,7 @@ Namespace SistemaGestionRiesgos
         ''' method is not part of IDaoEstudioAmenazaEscenario, so it is reachable only through the
         ''' concrete class. It runs on the caller's IDataBase.
         ''' </summary>
-        Public Sub ActualizarCamposDeEvaluacionPE(ByVal idEstudioAmenazaEscenario As Integer, ByVal db As AccesoDatos.IDataBase)
+        Public Sub ActualizarCamposDeEvaluacionPE(ByVal idEstudioAmenazaEscenario As Integer, ByVal db As AccesoDatos.IDataBase) Implements IDaoEstudioAmenazaEscenario.ActualizarCamposDeEvaluacionPE
             Dim sSQL As String
             Dim newId As Integer
 

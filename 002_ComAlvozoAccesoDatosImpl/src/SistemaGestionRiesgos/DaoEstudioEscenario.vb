@@ -518,7 +518,7 @@ Public Class DaoEstudioEscenario
 
     End Function
 
-    Function InsertarDatosDePeYRrPorMonitoreo(ByVal datosEscenario As DsEstudioEscenario.TblEstudioEscenarioRow, ByVal db As IDataBase)
+    Function InsertarDatosDePeYRrPorMonitoreo(ByVal datosEscenario As DsEstudioEscenario.TblEstudioEscenarioRow, ByVal db As IDataBase) Implements IDaoEstudioEscenario.InsertarDatosDePeYRrPorMonitoreo
         Dim intId As Integer
         Dim strQuery As String
 

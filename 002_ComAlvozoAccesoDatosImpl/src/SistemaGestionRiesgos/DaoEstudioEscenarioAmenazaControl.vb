@@ -171,7 +171,7 @@ Namespace SistemaGestionRiesgos
             Return dsResponse
         End Function
 
-        Public Function ConsultarControlesEscenarioPorIdEstudioAmenaza(ByVal idEstudioAmenaza As Integer, ByVal idEscenario As Integer) As DsEstudioEscenarioAmenazaControl
+        Public Function ConsultarControlesEscenarioPorIdEstudioAmenaza(ByVal idEstudioAmenaza As Integer, ByVal idEscenario As Integer) As DsEstudioEscenarioAmenazaControl Implements IDaoEstudioEscenarioAmenazaControl.ConsultarControlesEscenarioPorIdEstudioAmenaza
             ' Like the method above, it takes its own IDataBase from the locator instead of using
             ' one from the caller.
             Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)

@@ -240,7 +240,7 @@ Public Class DaoFrecuenciaAplicacionControl
     ''' Gets the highest stored frequency value for the company. This method is not part of
     ''' IDaoFrecuenciaAplicacionControl.
     ''' </summary>
-    Public Function ConsultarUltimoValorDeFrecuenciaAlmacenadoEnBD(ByVal idEmpresa As Integer) As Integer
+    Public Function ConsultarUltimoValorDeFrecuenciaAlmacenadoEnBD(ByVal idEmpresa As Integer) As Integer Implements IDaoFrecuenciaAplicacionControl.ConsultarUltimoValorDeFrecuenciaAlmacenadoEnBD
         Dim db As IDataBase = DirectCast(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
 
         ' MAX always returns one row. For a company with no frequencies, that row holds NULL.

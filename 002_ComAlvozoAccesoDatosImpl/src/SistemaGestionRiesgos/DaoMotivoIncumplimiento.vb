@@ -18,7 +18,7 @@ Namespace SistemaGestionRiesgos
         ''' guide". A motivo linked to the guide several times appears once per link; for example, a
         ''' motivo linked for two offices yields two rows.
         ''' </summary>
-        Public Function ConsultarMotivosPorIdGuiaAndIdMonitoreo(ByVal idGuia As Integer, ByVal idMonitoreo As Integer) As DsMotivoIncumplimiento
+        Public Function ConsultarMotivosPorIdGuiaAndIdMonitoreo(ByVal idGuia As Integer, ByVal idMonitoreo As Integer) As DsMotivoIncumplimiento Implements IDaoMotivoIncumplimiento.ConsultarMotivosPorIdGuiaAndIdMonitoreo
             Dim db As IDataBase = _
              CType(LocalizadorAccesoDatos.ObtenerServicio _
              (LocalizadorAccesoDatos.DataBase), IDataBase)
@@ -76,7 +76,7 @@ Namespace SistemaGestionRiesgos
         ''' inserted link.
         ''' </summary>
         Public Function InsertarRelacionOficinaMotivoIncumplimiento( _
-        ByVal fila As DsMotivoIncumplimiento.TblMotivoIncumplimientoRow, ByVal db As IDataBase)
+        ByVal fila As DsMotivoIncumplimiento.TblMotivoIncumplimientoRow, ByVal db As IDataBase) Implements IDaoMotivoIncumplimiento.InsertarRelacionOficinaMotivoIncumplimiento
             'Sentencia SQL
             Dim strSqlRelacionMotivoIncumplimiento As String = "INSERT INTO OficinaMotivoIncumplimiento (idEstudioOficina, idMotivoIncumplimiento, idEstudioAmenaza, idGuiaAutoaseguramientoControl, idEstudioArea, idMonitoreoActual) VALUES " & _
              "(@idEstudioOficina, @idMotivoIncumplimiento, @idEstudioAmenaza, @idGuiaAutoaseguramientoControl, @idEstudioArea, @idMonitoreoActual); " & _
@@ -101,7 +101,7 @@ Namespace SistemaGestionRiesgos
         ''' <summary>
         ''' Deletes a single link by its own id and leaves the motivo itself in place.
         ''' </summary>
-        Public Sub EliminarRelacionOficinaMotivoIncumplimiento(ByVal idOficinaMotivoIncumplimiento As Integer, ByVal db As IDataBase)
+        Public Sub EliminarRelacionOficinaMotivoIncumplimiento(ByVal idOficinaMotivoIncumplimiento As Integer, ByVal db As IDataBase) Implements IDaoMotivoIncumplimiento.EliminarRelacionOficinaMotivoIncumplimiento
             Dim strSqlEliminar As String = "DELETE FROM OficinaMotivoIncumplimiento WHERE idOficinaMotivoIncumplimiento = @idOficinaMotivoIncumplimiento"
             Dim parameters() As CmdParameter = _
              New CmdParameter() {New CmdParameter("@idOficinaMotivoIncumplimiento", idOficinaMotivoIncumplimiento)}

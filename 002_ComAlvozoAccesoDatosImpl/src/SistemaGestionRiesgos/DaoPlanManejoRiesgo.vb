@@ -73,7 +73,7 @@ Namespace SistemaGestionRiesgos
             Return id
         End Function
 
-        Public Function ConsultarAmenazasQueRequierenPlanManejoRiesgo(ByVal idPlanMejoramientoGeneral As Integer) As DsEstudioAmenaza
+        Public Function ConsultarAmenazasQueRequierenPlanManejoRiesgo(ByVal idPlanMejoramientoGeneral As Integer) As DsEstudioAmenaza Implements IDaoPlanManejoRiesgo.ConsultarAmenazasQueRequierenPlanManejoRiesgo
             Dim dataBase As IDataBase = DirectCast(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
             ' The comma joins act as inner joins. A plan threat is left out if any link is
             ' missing: its protection, level, description, scenario, or an EstudioAmenazaEscenario
@@ -115,7 +115,7 @@ Namespace SistemaGestionRiesgos
 
         End Function
 
-        Public Function ConsultarAmenazaEnEjecutarSeguimiento(ByVal idPlanMejoramientoAmenaza As Integer) As DsPlanMejoramientoAmenaza
+        Public Function ConsultarAmenazaEnEjecutarSeguimiento(ByVal idPlanMejoramientoAmenaza As Integer) As DsPlanMejoramientoAmenaza Implements IDaoPlanManejoRiesgo.ConsultarAmenazaEnEjecutarSeguimiento
             Dim dataBase As IDataBase = DirectCast(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
             ' Each nested LEFT JOIN binds a description to its lookup table before joining to the
             ' plan row. A missing effectiveness or state therefore still returns the plan row,
@@ -163,7 +163,7 @@ Namespace SistemaGestionRiesgos
             DataBase.ExecuteCommand(sql, CommandType.Text, cmdParameters)
         End Sub
 
-        Public Function ConsultarDatosPlanMejoramientoAmenaza(ByVal idPlanMejoramientoAmenaza As Integer) As DsPlanMejoramientoAmenaza
+        Public Function ConsultarDatosPlanMejoramientoAmenaza(ByVal idPlanMejoramientoAmenaza As Integer) As DsPlanMejoramientoAmenaza Implements IDaoPlanManejoRiesgo.ConsultarDatosPlanMejoramientoAmenaza
             Dim dataBase As IDataBase = DirectCast(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
             ' These are inner joins: a plan row whose threat or general plan is missing yields an
             ' empty table. tipoPlan is read from the general plan.
@@ -182,7 +182,7 @@ Namespace SistemaGestionRiesgos
             Return datos
         End Function
 
-        Public Function ConsultarAmenazasParaActualizarPlanMejoramientoAmenaza(ByVal idEstudio As Integer, ByVal idPlanMejoramientoGeneral As Integer) As DsEstudioAmenaza
+        Public Function ConsultarAmenazasParaActualizarPlanMejoramientoAmenaza(ByVal idEstudio As Integer, ByVal idPlanMejoramientoGeneral As Integer) As DsEstudioAmenaza Implements IDaoPlanManejoRiesgo.ConsultarAmenazasParaActualizarPlanMejoramientoAmenaza
             Dim dataBase As IDataBase = DirectCast(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
             ' UNION both combines and de-duplicates. It returns the study's threats whose
             ' protection value is not 1, plus every threat already in the plan, so a threat stays
@@ -211,7 +211,7 @@ Namespace SistemaGestionRiesgos
         ''' An empty table means the plan has no row yet for this threat and scenario pair. The
         ''' query runs on the caller's IDataBase.
         ''' </summary>
-        Public Function ConsultarExistenciaDeAmenazaEnPlanMejoramientoAmenaza(ByVal idPlanMejoramientoGeneral As Integer, ByVal idEstudioAmenaza As Integer, ByVal idEstudioEscenario As Integer, ByVal db As AccesoDatos.IDataBase) As DsPlanMejoramientoAmenaza
+        Public Function ConsultarExistenciaDeAmenazaEnPlanMejoramientoAmenaza(ByVal idPlanMejoramientoGeneral As Integer, ByVal idEstudioAmenaza As Integer, ByVal idEstudioEscenario As Integer, ByVal db As AccesoDatos.IDataBase) As DsPlanMejoramientoAmenaza Implements IDaoPlanManejoRiesgo.ConsultarExistenciaDeAmenazaEnPlanMejoramientoAmenaza
             Dim sql As String = "SELECT * FROM PlanMejoramientoAmenaza WHERE idPlanMejoramientoGeneral = @idPlanMejoramientoGeneral " & _
                                 "AND idEstudioAmenaza = @idEstudioAmenaza AND IsNull(idEstudioEscenario, 0) = IsNull(@idEstudioEscenario, 0) "
             Dim datos As New DsPlanMejoramientoAmenaza
@@ -283,7 +283,7 @@ Namespace SistemaGestionRiesgos
             Return datos
         End Function
 
-        Public Function ConsultarAmenazasParaActualizarPlanMejoramientoAmenazaDeMonitoreo(ByVal idEstudio As Integer, ByVal idPlanMejoramientoGeneral As Integer) As DsEstudioAmenaza
+        Public Function ConsultarAmenazasParaActualizarPlanMejoramientoAmenazaDeMonitoreo(ByVal idEstudio As Integer, ByVal idPlanMejoramientoGeneral As Integer) As DsEstudioAmenaza Implements IDaoPlanManejoRiesgo.ConsultarAmenazasParaActualizarPlanMejoramientoAmenazaDeMonitoreo
             Dim dataBase As IDataBase = DirectCast(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
             ' This has the same shape as ConsultarAmenazasParaActualizarPlanMejoramientoAmenaza.
             ' The study branch uses the monitoring protection level and keeps only threats with
@@ -305,7 +305,7 @@ Namespace SistemaGestionRiesgos
             Return datos
         End Function
 
-        Public Function ConsultarAmenazasQueRequierenPlanMitigacionRiesgo(ByVal idEmpresa As Integer, ByVal idEstudio As Integer, ByVal idMonitoreo As Integer, ByVal idPlanMejoramientoGeneral As Integer) As DsEstudioAmenaza
+        Public Function ConsultarAmenazasQueRequierenPlanMitigacionRiesgo(ByVal idEmpresa As Integer, ByVal idEstudio As Integer, ByVal idMonitoreo As Integer, ByVal idPlanMejoramientoGeneral As Integer) As DsEstudioAmenaza Implements IDaoPlanManejoRiesgo.ConsultarAmenazasQueRequierenPlanMitigacionRiesgo
             Dim DataBase As IDataBase = DirectCast(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
             Dim strSql As String
             ' The protection percentage is the sum of the answers divided by a maximum of five per
@@ -353,7 +353,7 @@ Namespace SistemaGestionRiesgos
         ''' protection id is returned as idProteccionEmpresaMonitoreo and fills that typed column
         ''' instead. Any change to the joins or the percentage must be made in both.
         ''' </summary>
-        Public Function ConsultarAmenazasQueRequierenPlanMejoramientoEtapaSiete(ByVal idEmpresa As Integer, ByVal idEstudio As Integer, ByVal idMonitoreo As Integer, ByVal idPlanMejoramientoGeneral As Integer) As DsEstudioAmenaza
+        Public Function ConsultarAmenazasQueRequierenPlanMejoramientoEtapaSiete(ByVal idEmpresa As Integer, ByVal idEstudio As Integer, ByVal idMonitoreo As Integer, ByVal idPlanMejoramientoGeneral As Integer) As DsEstudioAmenaza Implements IDaoPlanManejoRiesgo.ConsultarAmenazasQueRequierenPlanMejoramientoEtapaSiete
             Dim DataBase As IDataBase = DirectCast(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
             Dim strSql As String
             strSql = "SELECT Amenaza.idAmenaza, EstudioAmenaza.idEstudio, EstudioAmenaza.idEstudioAmenaza, " & _
@@ -390,7 +390,7 @@ Namespace SistemaGestionRiesgos
             Return dsDatos
         End Function
 
-        Public Function ConsultarExistenciaPlanMejoramientoGeneralParaMonitoreo(ByVal idEstudio, ByVal tipoPlan) As DsPlanMejoramientoGeneral
+        Public Function ConsultarExistenciaPlanMejoramientoGeneralParaMonitoreo(ByVal idEstudio, ByVal tipoPlan) As DsPlanMejoramientoGeneral Implements IDaoPlanManejoRiesgo.ConsultarExistenciaPlanMejoramientoGeneralParaMonitoreo
             Dim DataBase As IDataBase = DirectCast(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
             ' Only plans whose monitoring has estadoMonitoreo 1 or 2 are returned. SELECT * spans
             ' both tables, so Monitoreo columns come back too, and Merge adds any that the typed
@@ -412,7 +412,7 @@ Namespace SistemaGestionRiesgos
         ''' scenario. It returns effectiveness and risk state with NULL turned into 0. The HAVING
         ''' keeps only threats whose 'VP' result, cast to Int, is not 1.
         ''' </summary>
-        Public Function ConsultarAmenazasYEstadoEnEjecutarSeguimientoEtapa7(ByVal idEmpresa As Integer, ByVal idEstudio As Integer, ByVal idMonitoreo As Integer, ByVal idPlanMejoramientoGeneral As Integer, ByVal idEstudioEscenario As Integer) As DsPlanMejoramientoAmenaza
+        Public Function ConsultarAmenazasYEstadoEnEjecutarSeguimientoEtapa7(ByVal idEmpresa As Integer, ByVal idEstudio As Integer, ByVal idMonitoreo As Integer, ByVal idPlanMejoramientoGeneral As Integer, ByVal idEstudioEscenario As Integer) As DsPlanMejoramientoAmenaza Implements IDaoPlanManejoRiesgo.ConsultarAmenazasYEstadoEnEjecutarSeguimientoEtapa7
             Dim DataBase As IDataBase = DirectCast(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
             Dim sql As String
             sql = "SELECT Amenaza.idAmenaza, EstudioAmenaza.idEstudioAmenaza, Amenaza.descripcionAmenaza, " & _
@@ -455,7 +455,7 @@ Namespace SistemaGestionRiesgos
         ''' holds one value per threat, so there is no scenario join or filter. Threats whose
         ''' protection value is 1 are left out.
         ''' </summary>
-        Public Function ConsultarAmenazasYEstadoEnEjecutarSeguimientoParaAuditoria(ByVal idPlanMejoramientoGeneral As Integer) As DsPlanMejoramientoAmenaza
+        Public Function ConsultarAmenazasYEstadoEnEjecutarSeguimientoParaAuditoria(ByVal idPlanMejoramientoGeneral As Integer) As DsPlanMejoramientoAmenaza Implements IDaoPlanManejoRiesgo.ConsultarAmenazasYEstadoEnEjecutarSeguimientoParaAuditoria
             Dim DataBase As IDataBase = DirectCast(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
             Dim sql As String = "SELECT ea.idAmenaza, ea.idEstudioAmenaza, a.descripcionAmenaza, pma.idPlanMejoramientoAmenaza, pma.idPlanMejoramientoGeneral, " & _
                 "ISNULL (pma.idEstadoRiesgo,0) AS idEstadoRiesgo, ISNULL(pma.idEfectividad,0) AS idEfectividad " & _

@@ -39,7 +39,7 @@ Namespace GestorAuditoriaSGR
         Public Function GuardarHallazgoAuditoriaCumplimientoControles(hallazgo As DsHallazgoCumplimientoControl) As Integer
             Dim auditor As String
             Dim daoHallazgoCumplimientoControl As IDaoHallazgoCumplimientoControl = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoHallazgoCumplimientoControl)
-            Dim daoUsuario As ConfiguracionEmpresa.IDaoUsuario = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoUsuario)
+            Dim daoUsuario As AccesoDatos.ConfiguracionEmpresa.IDaoUsuario = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoUsuario)
             Dim dsUsuario As DsUsuario
             Dim dataBase As AccesoDatos.IDataBase
             Dim dsHallazgo As DsHallazgoCumplimientoControl

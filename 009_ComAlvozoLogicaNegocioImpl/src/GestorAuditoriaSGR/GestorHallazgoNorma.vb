@@ -45,7 +45,7 @@ Namespace GestorAuditoriaSGR
         Public Function GuardarHallazgoAuditoriaCumplimientoNormas(hallazgo As DsHallazgoCumplimientoNorma) As Integer
             Dim auditor As String
             Dim daoHallazgoCumplimientoNorma As IDaoHallazgoCumplimientoNorma = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoHallazgoCumplimientoNorma)
-            Dim daoUsuario As ConfiguracionEmpresa.IDaoUsuario = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoUsuario)
+            Dim daoUsuario As AccesoDatos.ConfiguracionEmpresa.IDaoUsuario = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoUsuario)
             Dim dsUsuario As DsUsuario
             Dim dataBase As AccesoDatos.IDataBase
             Dim idHallazgoCumplimientoNorma As Integer

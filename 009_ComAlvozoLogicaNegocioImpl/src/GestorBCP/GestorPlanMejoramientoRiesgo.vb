@@ -82,10 +82,10 @@ Namespace GestorBCP
                 ' The associated actions are deleted first, and only when there are some. The
                 ' activity row is removed afterwards, inside the same transaction.
                 If dsAccionesMejoramiento.TblAccionMejoramientoBcp.Count > 0 Then
-                    daoPlanMejoramiento.EliminarAccionesAsociadasAActividadPorIdPlanMejoramientoBcp(idPlanMejoramiento:=idPlanMejoramientoBcp, _
+                    daoPlanMejoramiento.EliminarAccionesAsociadasAActividadPorIdPlanMejoramientoBcp(idPlanMejoramientoBcp:=idPlanMejoramientoBcp, _
                                                                                                     db:=dbMonitoreo)
                 End If
-                daoPlanMejoramiento.EliminarActividadEnPlanMejoramientoBcp(idPlanMejoramiento:=idPlanMejoramientoBcp, _
+                daoPlanMejoramiento.EliminarActividadEnPlanMejoramientoBcp(idPlanMejoramientoBcp:=idPlanMejoramientoBcp, _
                                                                            db:=dbMonitoreo)
 
                 dsMoniotoreos = daoMonitoreo.ConsultarMonitoreosExistentesPorEmpresa(idEmpresa, dbMonitoreo)

@@ -76,10 +76,10 @@ Namespace GestorConfiguracion
         Public Sub GuardarParametrizacionControles(ByVal dsClase As DsClaseControl, ByVal dsEfectividad As DsEfectividadControl)
 
             'Se obtiene el DaoClaseControl
-            Dim dao As IDaoClaseControl = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoClaseControl), ConfiguracionElementoSGR.IDaoClaseControl)
+            Dim dao As IDaoClaseControl = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoClaseControl), AccesoDatos.ConfiguracionElementoSGR.IDaoClaseControl)
 
             'Se obtiene el DaoEfectividadControl
-            Dim daoEfectividadControl As IDaoEfectividadControl = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoEfectividadControl), ConfiguracionElementoSGR.IDaoEfectividadControl)
+            Dim daoEfectividadControl As IDaoEfectividadControl = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoEfectividadControl), AccesoDatos.ConfiguracionElementoSGR.IDaoEfectividadControl)
 
             ' Both validations run before BeginTran. A rejected value throws here, before any
             ' transaction is opened or any row is written.
@@ -130,7 +130,7 @@ Namespace GestorConfiguracion
 
             ' This method reads stored data through the DAO but never writes, so calling it on its
             ' own changes nothing.
-            Dim daoClaseControl As IDaoClaseControl = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoClaseControl), ConfiguracionElementoSGR.IDaoClaseControl)
+            Dim daoClaseControl As IDaoClaseControl = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoClaseControl), AccesoDatos.ConfiguracionElementoSGR.IDaoClaseControl)
 
             Dim resultados As DsClaseControl
 
@@ -257,7 +257,7 @@ Namespace GestorConfiguracion
         ''' </summary>
         Public Sub ValidadcionesEfectividadControl(ByVal dsEfectividad As DsEfectividadControl)
 
-            Dim daoEfectividadControl As IDaoEfectividadControl = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoEfectividadControl), ConfiguracionElementoSGR.IDaoEfectividadControl)
+            Dim daoEfectividadControl As IDaoEfectividadControl = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoEfectividadControl), AccesoDatos.ConfiguracionElementoSGR.IDaoEfectividadControl)
 
             Dim resultados As DsEfectividadControl
 

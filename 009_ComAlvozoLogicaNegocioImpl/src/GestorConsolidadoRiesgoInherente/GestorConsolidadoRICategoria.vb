@@ -32,7 +32,7 @@ Public Class GestorConsolidadoRICategoria
         Dim daoConsolidadoRIGeneralCategoria As IDaoConsolidadoRIGeneralCategoria = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoConsolidadoRIGeneralCategoria)
         Dim consolidadoRIGeneralCategoria As DsCategoriaRiesgo = daoConsolidadoRIGeneralCategoria.ConsultarConsolidadoGeneralDeRiesgoInherentePorCategoria(idEmpresa)
 
-        Dim daoRiesgoInherente As ConfiguracionElementoSGR.IDaoRiesgoInherente = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoRiesgoInherente)
+        Dim daoRiesgoInherente As AccesoDatos.ConfiguracionElementoSGR.IDaoRiesgoInherente = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoRiesgoInherente)
         Dim riesgoInherenteEmpresa As DsRiesgoInherente
 
         For Each fila As DsCategoriaRiesgo.TblCategoriaRiesgoRow In consolidadoRIGeneralCategoria.TblCategoriaRiesgo.Rows
@@ -57,7 +57,7 @@ Public Class GestorConsolidadoRICategoria
         Dim daoConsolidadoRIGeneralCategoria As IDaoConsolidadoRIGeneralCategoria = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoConsolidadoRIGeneralCategoria)
         Dim consolidadoRIGeneralCategoria As DsEstudio = daoConsolidadoRIGeneralCategoria.ConsultarConsolidadoGeneralDeRiesgoInherentePorCategoriaYProceso(idCategoriaRiesgo)
 
-        Dim daoRiesgoInherente As ConfiguracionElementoSGR.IDaoRiesgoInherente = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoRiesgoInherente)
+        Dim daoRiesgoInherente As AccesoDatos.ConfiguracionElementoSGR.IDaoRiesgoInherente = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoRiesgoInherente)
         Dim riesgoInherenteEmpresa As DsRiesgoInherente
 
         For Each fila As DsEstudio.TblEstudioRow In consolidadoRIGeneralCategoria.TblEstudio.Rows
@@ -77,7 +77,7 @@ Public Class GestorConsolidadoRICategoria
     ''' </summary>
     Public Function ConsultarConsolidadoGeneralDeRiesgoInherentePorCategoriaYProcesoYAmenazas(idEstudio As Integer, idCategoriaRiesgo As Integer) As DsEstudioAmenaza
         Dim daoConsolidadoRIGeneralCategoria As IDaoConsolidadoRIGeneralCategoria = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoConsolidadoRIGeneralCategoria)
-        Dim daoRiesgoInherente As ConfiguracionElementoSGR.IDaoRiesgoInherente = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoRiesgoInherente)
+        Dim daoRiesgoInherente As AccesoDatos.ConfiguracionElementoSGR.IDaoRiesgoInherente = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoRiesgoInherente)
 
         Dim consolidadoRIGeneralCategoria As DsEstudioAmenaza = daoConsolidadoRIGeneralCategoria.ConsultarConsolidadoGeneralDeRiesgoInherentePorCategoriaYProcesoYAmenazas(idEstudio, idCategoriaRiesgo)
 
@@ -100,7 +100,7 @@ Public Class GestorConsolidadoRICategoria
         Dim daoConsolidadoRITipoProcesoCategoria As IDaoConsolidadoRITipoProcesoCategoria = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoConsolidadoRITipoProcesoCategoria)
         Dim consolidadoRITipoProcesoCategoria As DsCategoriaRiesgo = daoConsolidadoRITipoProcesoCategoria.ConsultarConsolidadoTipoProcesoDeRiesgoInherentePorCategoria(idTipoProceso, idEmpresa)
 
-        Dim daoRiesgoInherente As ConfiguracionElementoSGR.IDaoRiesgoInherente = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoRiesgoInherente)
+        Dim daoRiesgoInherente As AccesoDatos.ConfiguracionElementoSGR.IDaoRiesgoInherente = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoRiesgoInherente)
         Dim riesgoInherenteEmpresa As DsRiesgoInherente
 
         For Each fila As DsCategoriaRiesgo.TblCategoriaRiesgoRow In consolidadoRITipoProcesoCategoria.TblCategoriaRiesgo.Rows
@@ -117,7 +117,7 @@ Public Class GestorConsolidadoRICategoria
         Dim daoConsolidadoRITipoProcesoCategoria As IDaoConsolidadoRITipoProcesoCategoria = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoConsolidadoRITipoProcesoCategoria)
         Dim consolidadoRITipoProcesoCategoria As DsEstudio = daoConsolidadoRITipoProcesoCategoria.ConsultarConsolidadoTipoProcesoDeRiesgoInherentePorCategoriaYProceso(idCategoriaRiesgo, idTipoProceso)
 
-        Dim daoRiesgoInherente As ConfiguracionElementoSGR.IDaoRiesgoInherente = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoRiesgoInherente)
+        Dim daoRiesgoInherente As AccesoDatos.ConfiguracionElementoSGR.IDaoRiesgoInherente = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoRiesgoInherente)
         Dim riesgoInherenteEmpresa As DsRiesgoInherente
 
         For Each fila As DsEstudio.TblEstudioRow In consolidadoRITipoProcesoCategoria.TblEstudio.Rows
@@ -147,7 +147,7 @@ Public Class GestorConsolidadoRICategoria
     ''' </summary>
     Public Function ObtenerPerfilRiesgoDeAmenazasAsociadasACategorias(categorias As DsCategoriaRiesgo) As DsRangoPeridaPerfil
         Dim daoConsolidadoRIGeneralCategoria As IDaoConsolidadoRIGeneralCategoria = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoConsolidadoRIGeneralCategoria)
-        Dim daoRiesgoInherente As ConfiguracionElementoSGR.IDaoRiesgoInherente = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoRiesgoInherente)
+        Dim daoRiesgoInherente As AccesoDatos.ConfiguracionElementoSGR.IDaoRiesgoInherente = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoRiesgoInherente)
         Dim dsRangoPerdidaPerfil As New DsRangoPeridaPerfil
 
         Dim indice As Integer
@@ -257,7 +257,7 @@ Public Class GestorConsolidadoRICategoria
 
     Public Function ObtenerPerfilRiesgoDeAmenazasAsociadasACategoriasYTipoProceso(categorias As DsCategoriaRiesgo, idTipoProceso As Integer) As DsRangoPeridaPerfil
         Dim daoConsolidadoRITipoProcesoCategoria As IDaoConsolidadoRITipoProcesoCategoria = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoConsolidadoRITipoProcesoCategoria)
-        Dim daoRiesgoInherente As ConfiguracionElementoSGR.IDaoRiesgoInherente = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoRiesgoInherente)
+        Dim daoRiesgoInherente As AccesoDatos.ConfiguracionElementoSGR.IDaoRiesgoInherente = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoRiesgoInherente)
         Dim dsRangoPerdidaPerfil As New DsRangoPeridaPerfil
 
         Dim indice As Integer

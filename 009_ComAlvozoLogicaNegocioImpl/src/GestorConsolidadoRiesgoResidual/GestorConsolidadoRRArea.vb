@@ -300,7 +300,7 @@ Public Class GestorConsolidadoRRArea
     ''' </summary>
     Public Function ConsultarRangosDePerdidaPorNivelRRArea(ByVal idEmpresa As Integer, ByVal idArea As Integer, ByVal idNivel As Integer) As DsRangoPerdidaEstudio
         Dim daoConsolidadoRRGeneralArea As IDaoConsolidadoRRGeneralArea = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoConsolidadoRRGeneralArea)
-        Dim daoRangoPeridaPerfil As ConfiguracionElementoSGR.IDaoRangoPerdida = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoRangoPerdida)
+        Dim daoRangoPeridaPerfil As AccesoDatos.ConfiguracionElementoSGR.IDaoRangoPerdida = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoRangoPerdida)
         ' The result is the company's list of loss ranges, filled with counts and returned. The
         ' area query below only supplies the threat rows.
         Dim dsRangosPerdida As DsRangoPerdidaEstudio = daoRangoPeridaPerfil.ConsultarRangoPerdidasPoridEmpresaAndNivelRiesgo(idEmpresa)
@@ -444,7 +444,7 @@ Public Class GestorConsolidadoRRArea
     ''' </summary>
     Public Function ConsultarRangosDePerdidaPorNivelRRAreaPorTipoProceso(ByVal datosConsulta As DsRangoPerdidaEstudio) As DsRangoPerdidaEstudio
         Dim daoConsolidadoRRTipoProcesoArea As IDaoConsolidadoRRTipoProcesoArea = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoConsolidadoRRTipoProcesoArea)
-        Dim daoRangoPeridaPerfil As ConfiguracionElementoSGR.IDaoRangoPerdida = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoRangoPerdida)
+        Dim daoRangoPeridaPerfil As AccesoDatos.ConfiguracionElementoSGR.IDaoRangoPerdida = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoRangoPerdida)
         ' Company and area come from the first request row. The area is written into every temp
         ' row, and the whole request goes to the threat query.
         Dim idEmpresa As Integer = datosConsulta.TblRangoPerdidaEstudio(0).idEmpresa

@@ -264,7 +264,7 @@ Public Class GestorAnalisisEventoOperativoParteDos
         ' Creates or updates an asset from the RERO screen and links it to the event. Only row 0
         ' of TblActivoImpactado is read, so an empty table fails at the duplicate check before any
         ' write.
-        Dim daoActivoImpactado As ConfiguracionElementoSGR.IDaoActivoImpactado
+        Dim daoActivoImpactado As AccesoDatos.ConfiguracionElementoSGR.IDaoActivoImpactado
         daoActivoImpactado = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoActivoImpactado)
 
         Dim daoEventoActivo As IDaoEventoActivo
@@ -328,7 +328,7 @@ Public Class GestorAnalisisEventoOperativoParteDos
         ' Agent counterpart of GuardarActivoRero. It validates the name, then the code, then saves
         ' the agent and its event link in one transaction. Only row 0 of TblAgenteGenerador is
         ' used.
-        Dim daoAgenteGenerador As ConfiguracionElementoSGR.IDaoAgenteGenerador
+        Dim daoAgenteGenerador As AccesoDatos.ConfiguracionElementoSGR.IDaoAgenteGenerador
         daoAgenteGenerador = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoAgenteGenerador)
 
         Dim daoEventoAgente As IDaoEventoAgente

@@ -449,7 +449,7 @@ Public Class GestorEstudioCategoriaRiesgo
     ''' </summary>
     Public Function ConsultarCategoriasDeRiesgoSegunPriorizacionPorChurman(ByVal idEstudio As Integer, ByVal idEmpresa As Integer) As DsEstudioCategoria
         Dim daoEstudioCategoria As IDaoCategoriaRiesgoEstudio = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoCategoriaRiesgoEstudio)
-        Dim DaoImpacto As ConfiguracionElementoSGR.IDaoImpacto = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoImpacto)
+        Dim DaoImpacto As AccesoDatos.ConfiguracionElementoSGR.IDaoImpacto = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoImpacto)
         Dim dsCategorias As DsEstudioCategoria = daoEstudioCategoria.ConsultarPosicionPorImpactoDeCategoriasPorEstudioPorChurman(idEstudio)
         Dim dsImpactos As DsImpacto = DaoImpacto.ConsultarImpacto(idEmpresa)
 

@@ -186,7 +186,7 @@ Public Class GestorEstudioEscenario
     ''' It throws when the study has no company row.
     ''' </summary>
     Private Function ObteneridEmpresaEmpresaPorIdEstudio(ByVal idEstudio As Integer) As Object
-        Dim daoEmpresa As ConfiguracionEmpresa.IDaoEmpresa = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoEmpresa)
+        Dim daoEmpresa As AccesoDatos.ConfiguracionEmpresa.IDaoEmpresa = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoEmpresa)
 
         Dim dataSet As DsEmpresa = daoEmpresa.ObtenerNombreMetodoPorIdEstudio(idEstudio)
 
