@@ -106,7 +106,7 @@ INSERT INTO SECTORECONOMICO (IDSECTOR, NOMBRESECTOR, DESCRIPCIONSECTOR) VALUES (
 INSERT INTO TipoEmpresa (idTipoEmpresa, nombreTipoEmpresa) VALUES (1, 'Privada'), (2, 'Pública');
 INSERT INTO Empresa (idEmpresa, nombreEmpresa, descripcionEmpresa, codigo, idSector, idTipoEmpresa, fechaConstitucion,
                      direccionPrincipal, telefono, idMetodo, logo)
-VALUES (1, 'Empresa de demostración', 'Empresa inicial', 'EMP1', 1, 1, '2000-01-01', 'Calle 1', '0000000', 1, NULL);
+VALUES (1, 'Empresa de demostración', 'Empresa inicial', 'EMP1', 1, 1, '2000-01-01', 'Calle 1', '0000000', 1, '~/Imagenes/logo.png');
 INSERT INTO CurEmpresa (idCurEmpresa, idEmpresa, ses) VALUES (1, 1, 5);
 INSERT INTO Usuario (idUsuario, login, password, nombreUsuario, apellidoUsuario, idEmpresa, idPerfil, email, activo,
                      debeCambiarPassword, fechaUltimoLogin, fechaUltimoCambioPassword, vencimientoPassword, cedula)

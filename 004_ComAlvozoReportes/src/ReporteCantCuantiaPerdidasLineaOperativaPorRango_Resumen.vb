@@ -1,0 +1,328 @@
+Imports Com.Alvozo.LogicaNegocio
+Imports Com.Alvozo.LogicaNegocio.Configuracion
+
+''' <summary>
+''' Number and amount of operational losses per operative line, with their shares, for an amount range or a date period.
+''' The page that shows it sets the Id properties; NeedDataSource then loads the rows on each render.
+''' </summary>
+Public Class ReporteCantCuantiaPerdidasLineaOperativaPorRango_Resumen
+    Inherits Telerik.Reporting.Report
+
+    Public Sub New()
+        InitializeComponent()
+        ' DataSource stays Nothing so that NeedDataSource fires and loads the rows.
+        Me.DataSource = Nothing
+    End Sub
+
+#Region "Parámetros"
+    Private _idEmpresa As Integer
+
+    ''' <summary>
+    ''' Also written to the report parameter IdEmpresa, so that the report's expressions see the same value.
+    ''' </summary>
+    Public Property IdEmpresa() As Integer
+        Get
+            Return Me._idEmpresa
+        End Get
+        Set(ByVal value As Integer)
+            Me.ReportParameters("IdEmpresa").Value = value
+            Me._idEmpresa = value
+        End Set
+    End Property
+
+    Private _fechaDesde As Date
+
+    ''' <summary>
+    ''' Also written to the report parameter FechaDesde, so that the report's expressions see the same value.
+    ''' </summary>
+    Public Property FechaDesde() As Date
+        Get
+            Return Me._fechaDesde
+        End Get
+        Set(ByVal value As Date)
+            Me.ReportParameters("FechaDesde").Value = value
+            Me._fechaDesde = value
+        End Set
+    End Property
+
+    Private _fechaHasta As Date
+
+    ''' <summary>
+    ''' Also written to the report parameter FechaHasta, so that the report's expressions see the same value.
+    ''' </summary>
+    Public Property FechaHasta() As Date
+        Get
+            Return Me._fechaHasta
+        End Get
+        Set(ByVal value As Date)
+            Me.ReportParameters("FechaHasta").Value = value
+            Me._fechaHasta = value
+        End Set
+    End Property
+
+    Private _rangoDesde As Decimal
+
+    ''' <summary>
+    ''' Also written to the report parameter RangoDesde, so that the report's expressions see the same value.
+    ''' </summary>
+    Public Property RangoDesde() As Decimal
+        Get
+            Return Me._rangoDesde
+        End Get
+        Set(ByVal value As Decimal)
+            Me.ReportParameters("RangoDesde").Value = value
+            Me._rangoDesde = value
+        End Set
+    End Property
+
+    Private _rangoHasta As Decimal
+
+    ''' <summary>
+    ''' Also written to the report parameter RangoHasta, so that the report's expressions see the same value.
+    ''' </summary>
+    Public Property RangoHasta() As Decimal
+        Get
+            Return Me._rangoHasta
+        End Get
+        Set(ByVal value As Decimal)
+            Me.ReportParameters("RangoHasta").Value = value
+            Me._rangoHasta = value
+        End Set
+    End Property
+
+    Private _rangoCuantia As Boolean
+
+    ''' <summary>
+    ''' Also written to the report parameter RangoCuantia, so that the report's expressions see the same value.
+    ''' </summary>
+    Public Property RangoCuantia() As Boolean
+        Get
+            Return Me._rangoCuantia
+        End Get
+        Set(ByVal value As Boolean)
+            Me.ReportParameters("RangoCuantia").Value = value
+            Me._rangoCuantia = value
+        End Set
+    End Property
+
+#End Region
+
+#Region "Encabezado"
+    Public Shared Function NombreEmpresaActual(ByVal IdEmpresa As Integer) As String
+        Dim configuracionEmpresa As IConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
+        Return configuracionEmpresa.CargarEmpresa(IdEmpresa).tblEmpresa(0).nombreEmpresa
+    End Function
+
+    Public Shared Function Titulo(ByVal rangoCuantia As Object) As String
+        If rangoCuantia = True Then
+            Return My.Resources.Idioma.CantidadCuantiaPerdidaLineaPorRangoCuantia
+        Else
+            Return My.Resources.Idioma.CantidadCuantiaPerdidaLineaPorRangoFecha
+        End If
+    End Function
+
+    ''' <summary>
+    ''' Footer line with the company that holds the licence; the first row of LicenciaAdquirida is read.
+    ''' </summary>
+    Public Shared Function Licencia(ByVal IdEmpresa As Integer) As String
+        Dim daoEmpresa As New AccesoDatosImpl.ConfiguracionEmpresa.DaoEmpresa
+        Dim licencias As DataSet = daoEmpresa.LicenciaAdquirida(IdEmpresa)
+        Return My.Resources.Idioma.Licencia & " " & licencias.Tables(0).Rows(0)("nombreEmpresa")
+    End Function
+#End Region
+
+    ''' <summary>
+    ''' Loads the rows into a table named "Table" on the processing report passed as sender, and the company
+    ''' logo into the header. It reads the properties, so the page sets them before the render.
+    ''' </summary>
+    Private Sub ReporteCantCuantiaPerdidasLineaOperativaPorRango_Resumen_NeedDataSource(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.NeedDataSource
+        Dim processingReport As Telerik.Reporting.Processing.Report = CType(sender, Telerik.Reporting.Processing.Report)
+        Dim tabla As New DataTable("Table")
+        Dim dao As AccesoDatos.IDaoLineaOperativa = AccesoDatos.LocalizadorAccesoDatos.ObtenerServicio(AccesoDatos.LocalizadorAccesoDatos.DaoLineaOperativa)
+        ' RangoCuantia chooses the amount range; otherwise the events of the date period are listed.
+        If Me.RangoCuantia Then
+            tabla.Merge(dao.ReporteCantCuantiaPorLineaOperativaPorRangoCuantia_General(Me.IdEmpresa, Me.RangoDesde, Me.RangoHasta).Tables(0))
+        Else
+            tabla.Merge(dao.ReporteCantCuantiaPorLineaOperativaPorPeriodoTiempo_General(Me.IdEmpresa, Me.FechaDesde, Me.FechaHasta).Tables(0))
+        End If
+        CalcularPorcentajes(tabla)
+        processingReport.DataMember = "Table"
+        processingReport.DataSource = tabla
+
+        Dim configuracionEmpresa As IConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
+        Me.picLogo.Value = configuracionEmpresa.CargarEmpresa(Me.IdEmpresa).tblEmpresa(0).logo
+    End Sub
+
+    ''' <summary>
+    ''' Fills each group's share of the events and of the amount, in percent rounded to two places; the
+    ''' query only returns placeholders for both. A zero total gives a share of 0.
+    ''' </summary>
+    Private Shared Sub CalcularPorcentajes(ByVal tabla As DataTable)
+        Dim totalCantidad As Double = 0
+        Dim totalCuantia As Double = 0
+        For Each fila As DataRow In tabla.Rows
+            If Not IsDBNull(fila("cantidadEventos")) Then totalCantidad += Convert.ToDouble(fila("cantidadEventos"))
+            If Not IsDBNull(fila("totalCuantia")) Then totalCuantia += Convert.ToDouble(fila("totalCuantia"))
+        Next
+        For Each fila As DataRow In tabla.Rows
+            Dim cantidad As Double = If(IsDBNull(fila("cantidadEventos")), 0, Convert.ToDouble(fila("cantidadEventos")))
+            Dim cuantia As Double = If(IsDBNull(fila("totalCuantia")), 0, Convert.ToDouble(fila("totalCuantia")))
+            fila("porcentajeCantidad") = If(totalCantidad > 0, Math.Round(cantidad / totalCantidad * 100, 2), 0)
+            fila("porcentajeCuantia") = If(totalCuantia <> 0, Math.Round(cuantia / totalCuantia * 100, 2), 0)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Layout: company, study and title in the report header, one caption and one field per column.
+    ''' </summary>
+    Private Sub InitializeComponent()
+        Dim reportParameter1 As Telerik.Reporting.ReportParameter = New Telerik.Reporting.ReportParameter()
+        Dim reportParameter2 As Telerik.Reporting.ReportParameter = New Telerik.Reporting.ReportParameter()
+        Dim reportParameter3 As Telerik.Reporting.ReportParameter = New Telerik.Reporting.ReportParameter()
+        Dim reportParameter4 As Telerik.Reporting.ReportParameter = New Telerik.Reporting.ReportParameter()
+        Dim reportParameter5 As Telerik.Reporting.ReportParameter = New Telerik.Reporting.ReportParameter()
+        Dim reportParameter6 As Telerik.Reporting.ReportParameter = New Telerik.Reporting.ReportParameter()
+        Me.ReportHeaderSection1 = New Telerik.Reporting.ReportHeaderSection()
+        Me.picLogo = New Telerik.Reporting.PictureBox()
+        Me.txtEmpresa = New Telerik.Reporting.TextBox()
+        Me.txtTitulo = New Telerik.Reporting.TextBox()
+        Me.PageHeaderSection1 = New Telerik.Reporting.PageHeaderSection()
+        Me.txtEncabezado1 = New Telerik.Reporting.TextBox()
+        Me.txtEncabezado2 = New Telerik.Reporting.TextBox()
+        Me.txtEncabezado3 = New Telerik.Reporting.TextBox()
+        Me.txtEncabezado4 = New Telerik.Reporting.TextBox()
+        Me.txtEncabezado5 = New Telerik.Reporting.TextBox()
+        Me.DetailSection1 = New Telerik.Reporting.DetailSection()
+        Me.txtCampo1 = New Telerik.Reporting.TextBox()
+        Me.txtCampo2 = New Telerik.Reporting.TextBox()
+        Me.txtCampo3 = New Telerik.Reporting.TextBox()
+        Me.txtCampo4 = New Telerik.Reporting.TextBox()
+        Me.txtCampo5 = New Telerik.Reporting.TextBox()
+        Me.PageFooterSection1 = New Telerik.Reporting.PageFooterSection()
+        Me.txtLicencia = New Telerik.Reporting.TextBox()
+        CType(Me, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.ReportHeaderSection1.Height = New Telerik.Reporting.Drawing.Unit(2.0R, Telerik.Reporting.Drawing.UnitType.Cm)
+        Me.ReportHeaderSection1.Items.AddRange(New Telerik.Reporting.ReportItemBase() {Me.picLogo, Me.txtEmpresa, Me.txtTitulo})
+        Me.ReportHeaderSection1.Name = "ReportHeaderSection1"
+        Me.picLogo.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.0R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.0R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.picLogo.Name = "picLogo"
+        Me.picLogo.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(2.8R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(1.8R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.picLogo.Sizing = Telerik.Reporting.Drawing.ImageSizeMode.ScaleProportional
+        Me.txtEmpresa.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(3.0R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.0R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtEmpresa.Name = "txtEmpresa"
+        Me.txtEmpresa.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(15.0R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.6R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtEmpresa.Value = "=NombreEmpresaActual(Parameters.IdEmpresa)"
+        Me.txtTitulo.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(3.0R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.6R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtTitulo.Name = "txtTitulo"
+        Me.txtTitulo.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(15.0R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.6R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtTitulo.Style.Color = System.Drawing.Color.DarkCyan
+        Me.txtTitulo.Style.Font.Bold = True
+        Me.txtTitulo.Style.TextAlign = Telerik.Reporting.Drawing.HorizontalAlign.Center
+        Me.txtTitulo.Value = "=Titulo(Parameters.RangoCuantia)"
+        Me.PageHeaderSection1.Height = New Telerik.Reporting.Drawing.Unit(0.6R, Telerik.Reporting.Drawing.UnitType.Cm)
+        Me.PageHeaderSection1.Items.AddRange(New Telerik.Reporting.ReportItemBase() {Me.txtEncabezado1, Me.txtEncabezado2, Me.txtEncabezado3, Me.txtEncabezado4, Me.txtEncabezado5})
+        Me.PageHeaderSection1.Name = "PageHeaderSection1"
+        Me.txtEncabezado1.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.0R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.0R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtEncabezado1.Name = "txtEncabezado1"
+        Me.txtEncabezado1.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(3.6R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.6R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtEncabezado1.Style.Font.Bold = True
+        Me.txtEncabezado1.Value = "nombreLinea"
+        Me.txtEncabezado2.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(3.6R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.0R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtEncabezado2.Name = "txtEncabezado2"
+        Me.txtEncabezado2.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(3.6R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.6R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtEncabezado2.Style.Font.Bold = True
+        Me.txtEncabezado2.Value = "cantidadEventos"
+        Me.txtEncabezado3.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(7.2R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.0R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtEncabezado3.Name = "txtEncabezado3"
+        Me.txtEncabezado3.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(3.6R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.6R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtEncabezado3.Style.Font.Bold = True
+        Me.txtEncabezado3.Value = "porcentajeCantidad"
+        Me.txtEncabezado4.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(10.8R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.0R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtEncabezado4.Name = "txtEncabezado4"
+        Me.txtEncabezado4.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(3.6R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.6R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtEncabezado4.Style.Font.Bold = True
+        Me.txtEncabezado4.Value = "totalCuantia"
+        Me.txtEncabezado5.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(14.4R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.0R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtEncabezado5.Name = "txtEncabezado5"
+        Me.txtEncabezado5.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(3.6R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.6R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtEncabezado5.Style.Font.Bold = True
+        Me.txtEncabezado5.Value = "porcentajeCuantia"
+        Me.DetailSection1.Height = New Telerik.Reporting.Drawing.Unit(0.6R, Telerik.Reporting.Drawing.UnitType.Cm)
+        Me.DetailSection1.Items.AddRange(New Telerik.Reporting.ReportItemBase() {Me.txtCampo1, Me.txtCampo2, Me.txtCampo3, Me.txtCampo4, Me.txtCampo5})
+        Me.DetailSection1.Name = "DetailSection1"
+        Me.txtCampo1.CanGrow = True
+        Me.txtCampo1.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.0R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.0R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtCampo1.Name = "txtCampo1"
+        Me.txtCampo1.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(3.6R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.6R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtCampo1.Value = "=Fields.nombreLinea"
+        Me.txtCampo2.CanGrow = True
+        Me.txtCampo2.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(3.6R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.0R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtCampo2.Name = "txtCampo2"
+        Me.txtCampo2.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(3.6R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.6R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtCampo2.Value = "=Fields.cantidadEventos"
+        Me.txtCampo3.CanGrow = True
+        Me.txtCampo3.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(7.2R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.0R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtCampo3.Name = "txtCampo3"
+        Me.txtCampo3.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(3.6R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.6R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtCampo3.Value = "=Fields.porcentajeCantidad"
+        Me.txtCampo4.CanGrow = True
+        Me.txtCampo4.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(10.8R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.0R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtCampo4.Name = "txtCampo4"
+        Me.txtCampo4.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(3.6R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.6R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtCampo4.Value = "=Fields.totalCuantia"
+        Me.txtCampo5.CanGrow = True
+        Me.txtCampo5.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(14.4R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.0R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtCampo5.Name = "txtCampo5"
+        Me.txtCampo5.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(3.6R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.6R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtCampo5.Value = "=Fields.porcentajeCuantia"
+        Me.PageFooterSection1.Height = New Telerik.Reporting.Drawing.Unit(0.6R, Telerik.Reporting.Drawing.UnitType.Cm)
+        Me.PageFooterSection1.Items.AddRange(New Telerik.Reporting.ReportItemBase() {Me.txtLicencia})
+        Me.PageFooterSection1.Name = "PageFooterSection1"
+        Me.txtLicencia.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.0R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.0R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtLicencia.Name = "txtLicencia"
+        Me.txtLicencia.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(18.0R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.6R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtLicencia.Value = "=Licencia(Parameters.IdEmpresa)"
+        Me.Items.AddRange(New Telerik.Reporting.ReportItemBase() {Me.ReportHeaderSection1, Me.PageHeaderSection1, Me.DetailSection1, Me.PageFooterSection1})
+        Me.Name = "ReporteCantCuantiaPerdidasLineaOperativaPorRango_Resumen"
+        Me.PageSettings.Landscape = False
+        reportParameter1.Name = "IdEmpresa"
+        reportParameter1.Type = Telerik.Reporting.ReportParameterType.[Integer]
+        Me.ReportParameters.Add(reportParameter1)
+        reportParameter2.Name = "FechaDesde"
+        reportParameter2.Type = Telerik.Reporting.ReportParameterType.DateTime
+        Me.ReportParameters.Add(reportParameter2)
+        reportParameter3.Name = "FechaHasta"
+        reportParameter3.Type = Telerik.Reporting.ReportParameterType.DateTime
+        Me.ReportParameters.Add(reportParameter3)
+        reportParameter4.Name = "RangoDesde"
+        reportParameter4.Type = Telerik.Reporting.ReportParameterType.Float
+        Me.ReportParameters.Add(reportParameter4)
+        reportParameter5.Name = "RangoHasta"
+        reportParameter5.Type = Telerik.Reporting.ReportParameterType.Float
+        Me.ReportParameters.Add(reportParameter5)
+        reportParameter6.Name = "RangoCuantia"
+        reportParameter6.Type = Telerik.Reporting.ReportParameterType.[Boolean]
+        Me.ReportParameters.Add(reportParameter6)
+        Me.Width = New Telerik.Reporting.Drawing.Unit(18.0R, Telerik.Reporting.Drawing.UnitType.Cm)
+        CType(Me, System.ComponentModel.ISupportInitialize).EndInit()
+    End Sub
+
+    Friend WithEvents ReportHeaderSection1 As Telerik.Reporting.ReportHeaderSection
+    Friend WithEvents picLogo As Telerik.Reporting.PictureBox
+    Friend WithEvents txtEmpresa As Telerik.Reporting.TextBox
+    Friend WithEvents txtTitulo As Telerik.Reporting.TextBox
+    Friend WithEvents PageHeaderSection1 As Telerik.Reporting.PageHeaderSection
+    Friend WithEvents txtEncabezado1 As Telerik.Reporting.TextBox
+    Friend WithEvents txtEncabezado2 As Telerik.Reporting.TextBox
+    Friend WithEvents txtEncabezado3 As Telerik.Reporting.TextBox
+    Friend WithEvents txtEncabezado4 As Telerik.Reporting.TextBox
+    Friend WithEvents txtEncabezado5 As Telerik.Reporting.TextBox
+    Friend WithEvents DetailSection1 As Telerik.Reporting.DetailSection
+    Friend WithEvents txtCampo1 As Telerik.Reporting.TextBox
+    Friend WithEvents txtCampo2 As Telerik.Reporting.TextBox
+    Friend WithEvents txtCampo3 As Telerik.Reporting.TextBox
+    Friend WithEvents txtCampo4 As Telerik.Reporting.TextBox
+    Friend WithEvents txtCampo5 As Telerik.Reporting.TextBox
+    Friend WithEvents PageFooterSection1 As Telerik.Reporting.PageFooterSection
+    Friend WithEvents txtLicencia As Telerik.Reporting.TextBox
+End Class

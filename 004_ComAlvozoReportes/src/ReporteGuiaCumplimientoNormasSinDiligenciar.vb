@@ -1,0 +1,254 @@
+Imports Com.Alvozo.LogicaNegocio
+Imports Com.Alvozo.LogicaNegocio.Configuracion
+
+''' <summary>
+''' Standards compliance guides of the audit to be answered, by area, office and chapter.
+''' The page that shows it sets the Id properties; NeedDataSource then loads the rows on each render.
+''' </summary>
+Public Class ReporteGuiaCumplimientoNormasSinDiligenciar
+    Inherits Telerik.Reporting.Report
+
+    Public Sub New()
+        InitializeComponent()
+        ' DataSource stays Nothing so that NeedDataSource fires and loads the rows.
+        Me.DataSource = Nothing
+    End Sub
+
+#Region "Parámetros"
+    Private _idEmpresa As Integer
+
+    ''' <summary>
+    ''' Also written to the report parameter IdEmpresa, so that the report's expressions see the same value.
+    ''' </summary>
+    Public Property IdEmpresa() As Integer
+        Get
+            Return Me._idEmpresa
+        End Get
+        Set(ByVal value As Integer)
+            Me.ReportParameters("IdEmpresa").Value = value
+            Me._idEmpresa = value
+        End Set
+    End Property
+
+    Private _idPlanAuditoria As Integer
+
+    ''' <summary>
+    ''' Also written to the report parameter IdPlanAuditoria, so that the report's expressions see the same value.
+    ''' </summary>
+    Public Property IdPlanAuditoria() As Integer
+        Get
+            Return Me._idPlanAuditoria
+        End Get
+        Set(ByVal value As Integer)
+            Me.ReportParameters("IdPlanAuditoria").Value = value
+            Me._idPlanAuditoria = value
+        End Set
+    End Property
+
+    Private _tipoAuditoria As Integer
+
+    ''' <summary>
+    ''' Also written to the report parameter TipoAuditoria, so that the report's expressions see the same value.
+    ''' </summary>
+    Public Property TipoAuditoria() As Integer
+        Get
+            Return Me._tipoAuditoria
+        End Get
+        Set(ByVal value As Integer)
+            Me.ReportParameters("TipoAuditoria").Value = value
+            Me._tipoAuditoria = value
+        End Set
+    End Property
+
+    Private _opcionAuditoria As Integer
+
+    ''' <summary>
+    ''' Also written to the report parameter OpcionAuditoria, so that the report's expressions see the same value.
+    ''' </summary>
+    Public Property OpcionAuditoria() As Integer
+        Get
+            Return Me._opcionAuditoria
+        End Get
+        Set(ByVal value As Integer)
+            Me.ReportParameters("OpcionAuditoria").Value = value
+            Me._opcionAuditoria = value
+        End Set
+    End Property
+
+#End Region
+
+#Region "Encabezado"
+    Public Shared Function NombreEmpresaActual(ByVal IdEmpresa As Integer) As String
+        Dim configuracionEmpresa As IConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
+        Return configuracionEmpresa.CargarEmpresa(IdEmpresa).tblEmpresa(0).nombreEmpresa
+    End Function
+
+    Public Shared Function Titulo(ByVal tipoAuditoria As Object) As String
+        Select Case tipoAuditoria
+            Case 2
+                Return My.Resources.Idioma.ReporteGuiaDeCumplimientoNormasPorAreaRERO
+            Case 3
+                Return My.Resources.Idioma.ReporteGuiaDeCumplimientoNormasPorAreaBCP
+            Case Else
+                Return My.Resources.Idioma.ReporteGuiaDeCumplimientoNormasPorAreaSGR
+        End Select
+    End Function
+
+    ''' <summary>
+    ''' Footer line with the company that holds the licence; the first row of LicenciaAdquirida is read.
+    ''' </summary>
+    Public Shared Function Licencia(ByVal IdEmpresa As Integer) As String
+        Dim daoEmpresa As New AccesoDatosImpl.ConfiguracionEmpresa.DaoEmpresa
+        Dim licencias As DataSet = daoEmpresa.LicenciaAdquirida(IdEmpresa)
+        Return My.Resources.Idioma.Licencia & " " & licencias.Tables(0).Rows(0)("nombreEmpresa")
+    End Function
+#End Region
+
+    ''' <summary>
+    ''' Loads the rows into a table named "Table" on the processing report passed as sender, and the company
+    ''' logo into the header. It reads the properties, so the page sets them before the render.
+    ''' </summary>
+    Private Sub ReporteGuiaCumplimientoNormasSinDiligenciar_NeedDataSource(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.NeedDataSource
+        Dim processingReport As Telerik.Reporting.Processing.Report = CType(sender, Telerik.Reporting.Processing.Report)
+        Dim tabla As New DataTable("Table")
+        Dim auditoria As LogicaNegocio.AuditoriaSGR.IAuditoriaSGR = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.AuditoriaSGR)
+        tabla.Merge(auditoria.GenerarGuiasCumplimientoNormasSGRSinResponder(Me.IdPlanAuditoria, Me.TipoAuditoria).Tables(0))
+        processingReport.DataMember = "Table"
+        processingReport.DataSource = tabla
+
+        Dim configuracionEmpresa As IConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
+        Me.picLogo.Value = configuracionEmpresa.CargarEmpresa(Me.IdEmpresa).tblEmpresa(0).logo
+    End Sub
+
+    ''' <summary>
+    ''' Layout: company, study and title in the report header, one caption and one field per column.
+    ''' </summary>
+    Private Sub InitializeComponent()
+        Dim reportParameter1 As Telerik.Reporting.ReportParameter = New Telerik.Reporting.ReportParameter()
+        Dim reportParameter2 As Telerik.Reporting.ReportParameter = New Telerik.Reporting.ReportParameter()
+        Dim reportParameter3 As Telerik.Reporting.ReportParameter = New Telerik.Reporting.ReportParameter()
+        Dim reportParameter4 As Telerik.Reporting.ReportParameter = New Telerik.Reporting.ReportParameter()
+        Me.ReportHeaderSection1 = New Telerik.Reporting.ReportHeaderSection()
+        Me.picLogo = New Telerik.Reporting.PictureBox()
+        Me.txtEmpresa = New Telerik.Reporting.TextBox()
+        Me.txtTitulo = New Telerik.Reporting.TextBox()
+        Me.PageHeaderSection1 = New Telerik.Reporting.PageHeaderSection()
+        Me.txtEncabezado1 = New Telerik.Reporting.TextBox()
+        Me.txtEncabezado2 = New Telerik.Reporting.TextBox()
+        Me.txtEncabezado3 = New Telerik.Reporting.TextBox()
+        Me.txtEncabezado4 = New Telerik.Reporting.TextBox()
+        Me.DetailSection1 = New Telerik.Reporting.DetailSection()
+        Me.txtCampo1 = New Telerik.Reporting.TextBox()
+        Me.txtCampo2 = New Telerik.Reporting.TextBox()
+        Me.txtCampo3 = New Telerik.Reporting.TextBox()
+        Me.txtCampo4 = New Telerik.Reporting.TextBox()
+        Me.PageFooterSection1 = New Telerik.Reporting.PageFooterSection()
+        Me.txtLicencia = New Telerik.Reporting.TextBox()
+        CType(Me, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.ReportHeaderSection1.Height = New Telerik.Reporting.Drawing.Unit(2.0R, Telerik.Reporting.Drawing.UnitType.Cm)
+        Me.ReportHeaderSection1.Items.AddRange(New Telerik.Reporting.ReportItemBase() {Me.picLogo, Me.txtEmpresa, Me.txtTitulo})
+        Me.ReportHeaderSection1.Name = "ReportHeaderSection1"
+        Me.picLogo.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.0R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.0R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.picLogo.Name = "picLogo"
+        Me.picLogo.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(2.8R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(1.8R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.picLogo.Sizing = Telerik.Reporting.Drawing.ImageSizeMode.ScaleProportional
+        Me.txtEmpresa.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(3.0R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.0R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtEmpresa.Name = "txtEmpresa"
+        Me.txtEmpresa.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(15.0R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.6R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtEmpresa.Value = "=NombreEmpresaActual(Parameters.IdEmpresa)"
+        Me.txtTitulo.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(3.0R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.6R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtTitulo.Name = "txtTitulo"
+        Me.txtTitulo.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(15.0R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.6R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtTitulo.Style.Color = System.Drawing.Color.DarkCyan
+        Me.txtTitulo.Style.Font.Bold = True
+        Me.txtTitulo.Style.TextAlign = Telerik.Reporting.Drawing.HorizontalAlign.Center
+        Me.txtTitulo.Value = "=Titulo(Parameters.TipoAuditoria)"
+        Me.PageHeaderSection1.Height = New Telerik.Reporting.Drawing.Unit(0.6R, Telerik.Reporting.Drawing.UnitType.Cm)
+        Me.PageHeaderSection1.Items.AddRange(New Telerik.Reporting.ReportItemBase() {Me.txtEncabezado1, Me.txtEncabezado2, Me.txtEncabezado3, Me.txtEncabezado4})
+        Me.PageHeaderSection1.Name = "PageHeaderSection1"
+        Me.txtEncabezado1.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.0R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.0R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtEncabezado1.Name = "txtEncabezado1"
+        Me.txtEncabezado1.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(4.5R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.6R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtEncabezado1.Style.Font.Bold = True
+        Me.txtEncabezado1.Value = "nombreArea"
+        Me.txtEncabezado2.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(4.5R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.0R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtEncabezado2.Name = "txtEncabezado2"
+        Me.txtEncabezado2.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(4.5R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.6R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtEncabezado2.Style.Font.Bold = True
+        Me.txtEncabezado2.Value = "nombreOficina"
+        Me.txtEncabezado3.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(9.0R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.0R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtEncabezado3.Name = "txtEncabezado3"
+        Me.txtEncabezado3.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(4.5R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.6R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtEncabezado3.Style.Font.Bold = True
+        Me.txtEncabezado3.Value = "descripcionCapitulo"
+        Me.txtEncabezado4.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(13.5R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.0R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtEncabezado4.Name = "txtEncabezado4"
+        Me.txtEncabezado4.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(4.5R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.6R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtEncabezado4.Style.Font.Bold = True
+        Me.txtEncabezado4.Value = "descripcionNorma"
+        Me.DetailSection1.Height = New Telerik.Reporting.Drawing.Unit(0.6R, Telerik.Reporting.Drawing.UnitType.Cm)
+        Me.DetailSection1.Items.AddRange(New Telerik.Reporting.ReportItemBase() {Me.txtCampo1, Me.txtCampo2, Me.txtCampo3, Me.txtCampo4})
+        Me.DetailSection1.Name = "DetailSection1"
+        Me.txtCampo1.CanGrow = True
+        Me.txtCampo1.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.0R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.0R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtCampo1.Name = "txtCampo1"
+        Me.txtCampo1.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(4.5R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.6R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtCampo1.Value = "=Fields.nombreArea"
+        Me.txtCampo2.CanGrow = True
+        Me.txtCampo2.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(4.5R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.0R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtCampo2.Name = "txtCampo2"
+        Me.txtCampo2.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(4.5R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.6R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtCampo2.Value = "=Fields.nombreOficina"
+        Me.txtCampo3.CanGrow = True
+        Me.txtCampo3.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(9.0R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.0R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtCampo3.Name = "txtCampo3"
+        Me.txtCampo3.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(4.5R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.6R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtCampo3.Value = "=Fields.descripcionCapitulo"
+        Me.txtCampo4.CanGrow = True
+        Me.txtCampo4.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(13.5R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.0R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtCampo4.Name = "txtCampo4"
+        Me.txtCampo4.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(4.5R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.6R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtCampo4.Value = "=Fields.descripcionNorma"
+        Me.PageFooterSection1.Height = New Telerik.Reporting.Drawing.Unit(0.6R, Telerik.Reporting.Drawing.UnitType.Cm)
+        Me.PageFooterSection1.Items.AddRange(New Telerik.Reporting.ReportItemBase() {Me.txtLicencia})
+        Me.PageFooterSection1.Name = "PageFooterSection1"
+        Me.txtLicencia.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.0R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.0R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtLicencia.Name = "txtLicencia"
+        Me.txtLicencia.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(18.0R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.6R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.txtLicencia.Value = "=Licencia(Parameters.IdEmpresa)"
+        Me.Items.AddRange(New Telerik.Reporting.ReportItemBase() {Me.ReportHeaderSection1, Me.PageHeaderSection1, Me.DetailSection1, Me.PageFooterSection1})
+        Me.Name = "ReporteGuiaCumplimientoNormasSinDiligenciar"
+        Me.PageSettings.Landscape = False
+        reportParameter1.Name = "IdEmpresa"
+        reportParameter1.Type = Telerik.Reporting.ReportParameterType.[Integer]
+        Me.ReportParameters.Add(reportParameter1)
+        reportParameter2.Name = "IdPlanAuditoria"
+        reportParameter2.Type = Telerik.Reporting.ReportParameterType.[Integer]
+        Me.ReportParameters.Add(reportParameter2)
+        reportParameter3.Name = "TipoAuditoria"
+        reportParameter3.Type = Telerik.Reporting.ReportParameterType.[Integer]
+        Me.ReportParameters.Add(reportParameter3)
+        reportParameter4.Name = "OpcionAuditoria"
+        reportParameter4.Type = Telerik.Reporting.ReportParameterType.[Integer]
+        Me.ReportParameters.Add(reportParameter4)
+        Me.Width = New Telerik.Reporting.Drawing.Unit(18.0R, Telerik.Reporting.Drawing.UnitType.Cm)
+        CType(Me, System.ComponentModel.ISupportInitialize).EndInit()
+    End Sub
+
+    Friend WithEvents ReportHeaderSection1 As Telerik.Reporting.ReportHeaderSection
+    Friend WithEvents picLogo As Telerik.Reporting.PictureBox
+    Friend WithEvents txtEmpresa As Telerik.Reporting.TextBox
+    Friend WithEvents txtTitulo As Telerik.Reporting.TextBox
+    Friend WithEvents PageHeaderSection1 As Telerik.Reporting.PageHeaderSection
+    Friend WithEvents txtEncabezado1 As Telerik.Reporting.TextBox
+    Friend WithEvents txtEncabezado2 As Telerik.Reporting.TextBox
+    Friend WithEvents txtEncabezado3 As Telerik.Reporting.TextBox
+    Friend WithEvents txtEncabezado4 As Telerik.Reporting.TextBox
+    Friend WithEvents DetailSection1 As Telerik.Reporting.DetailSection
+    Friend WithEvents txtCampo1 As Telerik.Reporting.TextBox
+    Friend WithEvents txtCampo2 As Telerik.Reporting.TextBox
+    Friend WithEvents txtCampo3 As Telerik.Reporting.TextBox
+    Friend WithEvents txtCampo4 As Telerik.Reporting.TextBox
+    Friend WithEvents PageFooterSection1 As Telerik.Reporting.PageFooterSection
+    Friend WithEvents txtLicencia As Telerik.Reporting.TextBox
+End Class

@@ -1,0 +1,114 @@
+Imports System.Diagnostics
+Imports System.IO
+Imports System.Net
+Imports System.Net.Sockets
+Imports Com.Alvozo.AccesoDatos
+Imports Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa
+
+''' <summary>The daily mail job (007): today's alerts are mailed once to each employee's addresses.</summary>
+Public Class CorreosAutomaticosTests
+
+    <Fact>
+    Public Sub EnviaSoloLasAlertasDeHoyYUnaSolaVez()
+        Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
+        Dim puerto As Integer = PuertoLibre()
+        ' Company 1's mail settings, as the ConfiguracionCorreo screen stores them.
+        Dim idConfiguracion As Integer = New DaoConfiguracionCorreo().InsertarConfiguracionCorreo("127.0.0.1", puerto, "riesgos@empresa.test",
+            New Com.Alvozo.Comunes.Crypto().EncriptarDatos("clave"), False, 1, "Riesgos")
+        Dim idAccion As Integer = Insertar(db, "INSERT INTO AccionTratamiento (descripcionAccion, idPlanMejoramientoAmenaza) VALUES (@d, @p); SELECT SCOPE_IDENTITY()",
+            New CmdParameter("@d", "Revisar respaldos"), New CmdParameter("@p",
+            Insertar(db, "INSERT INTO PlanMejoramientoAmenaza (idEstudioAmenaza) VALUES (@e); SELECT SCOPE_IDENTITY()", New CmdParameter("@e",
+            Insertar(db, "INSERT INTO EstudioAmenaza (idEmpresa) VALUES (@i); SELECT SCOPE_IDENTITY()", New CmdParameter("@i", 1))))))
+        Dim ana As Integer = Funcionario(db, "Ana", "ana@empresa.test")
+        Dim luis As Integer = Funcionario(db, "Luis", "luis@empresa.test")
+        Dim hoyAna As Integer = Alerta(db, idAccion, Date.Today, "Alerta hoy Ana", ana)
+        Dim hoyLuis As Integer = Alerta(db, idAccion, Date.Today, "Alerta hoy Luis", luis)
+        Dim manana As Integer = Alerta(db, idAccion, Date.Today.AddDays(1), "Alerta manana", ana)
+        Try
+            Dim primera As String = EjecutarTrabajo(puerto)
+            Assert.Equal(2, ContarOcurrencias(primera, "---------- MESSAGE FOLLOWS ----------"))
+            Assert.Contains("To: ana@empresa.test", primera)
+            Assert.Contains("To: luis@empresa.test", primera)
+            Assert.Contains("Subject: Alerta hoy Ana", primera)
+            Assert.DoesNotContain("Alerta manana", primera)
+            Assert.Equal(True, CBool(db.ExecuteScalar("SELECT enviada FROM Alerta WHERE idAlerta = @a", CommandType.Text, New CmdParameter("@a", hoyLuis))))
+            Assert.Equal(False, CBool(db.ExecuteScalar("SELECT enviada FROM Alerta WHERE idAlerta = @a", CommandType.Text, New CmdParameter("@a", manana))))
+
+            Dim segunda As String = EjecutarTrabajo(puerto)
+            Assert.Equal(0, ContarOcurrencias(segunda, "---------- MESSAGE FOLLOWS ----------"))
+        Finally
+            db.ExecuteCommand("DELETE FROM AlertaFuncionario WHERE idAlerta IN (@a, @b, @c)", CommandType.Text, New CmdParameter("@a", hoyAna), New CmdParameter("@b", hoyLuis), New CmdParameter("@c", manana))
+            db.ExecuteCommand("DELETE FROM Alerta WHERE idAccionTratamiento = @a", CommandType.Text, New CmdParameter("@a", idAccion))
+            db.ExecuteCommand("DELETE FROM ConfiguraCorreo WHERE idConfiguracion = @c", CommandType.Text, New CmdParameter("@c", idConfiguracion))
+        End Try
+    End Sub
+
+    Private Shared Function Insertar(ByVal db As IDataBase, ByVal sql As String, ByVal ParamArray parametros() As CmdParameter) As Integer
+        Return CInt(db.ExecuteScalar(sql, CommandType.Text, parametros))
+    End Function
+
+    Private Shared Function Funcionario(ByVal db As IDataBase, ByVal nombre As String, ByVal correo As String) As Integer
+        Dim id As Integer = Insertar(db, "INSERT INTO Funcionario (nombreFuncionario, idEmpresa) VALUES (@n, 1); SELECT SCOPE_IDENTITY()", New CmdParameter("@n", nombre))
+        Insertar(db, "INSERT INTO Correo (idFuncionario, direccionCorreo) VALUES (@f, @c); SELECT SCOPE_IDENTITY()", New CmdParameter("@f", id), New CmdParameter("@c", correo))
+        Return id
+    End Function
+
+    Private Shared Function Alerta(ByVal db As IDataBase, ByVal idAccion As Integer, ByVal fecha As Date, ByVal asunto As String, ByVal idFuncionario As Integer) As Integer
+        Dim id As Integer = Insertar(db, "INSERT INTO Alerta (fechaAlerta, asuntoAlerta, mensajeAlerta, idAccionTratamiento, enviada) VALUES (@f, @a, @m, @t, @e); SELECT SCOPE_IDENTITY()",
+            New CmdParameter("@f", fecha), New CmdParameter("@a", asunto), New CmdParameter("@m", "<b>" & asunto & "</b>"), New CmdParameter("@t", idAccion), New CmdParameter("@e", False))
+        Insertar(db, "INSERT INTO AlertaFuncionario (idFuncionario, idAlerta) VALUES (@f, @a); SELECT SCOPE_IDENTITY()", New CmdParameter("@f", idFuncionario), New CmdParameter("@a", id))
+        Return id
+    End Function
+
+    ''' <summary>Runs GestorCorreosAutomaticos.exe as its users do, against Python's smtpd printing each mail.</summary>
+    Private Shared Function EjecutarTrabajo(ByVal puerto As Integer) As String
+        Dim raiz As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", ".."))
+        Dim smtp As Process = Process.Start(New ProcessStartInfo("python3", "-u -W ignore -m smtpd -n -c DebuggingServer 127.0.0.1:" & puerto) With {
+            .UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim salida As New System.Text.StringBuilder
+        AddHandler smtp.OutputDataReceived, Sub(s, e)
+                                                SyncLock salida
+                                                    salida.AppendLine(e.Data)
+                                                End SyncLock
+                                            End Sub
+        smtp.BeginOutputReadLine()
+        Try
+            EsperarPuerto(puerto)
+            Dim trabajo As Process = Process.Start(New ProcessStartInfo("mono", "GestorCorreosAutomaticos.exe") With {
+                .UseShellExecute = False, .WorkingDirectory = Path.Combine(raiz, "007_GestorCorreosAutomaticos", "src", "bin")})
+            Assert.True(trabajo.WaitForExit(120000))
+            Threading.Thread.Sleep(1000)
+        Finally
+            smtp.Kill()
+            smtp.WaitForExit()
+        End Try
+        SyncLock salida
+            Return salida.ToString()
+        End SyncLock
+    End Function
+
+    Private Shared Function PuertoLibre() As Integer
+        Dim l As New TcpListener(IPAddress.Loopback, 0)
+        l.Start()
+        Dim puerto As Integer = CType(l.LocalEndpoint, IPEndPoint).Port
+        l.Stop()
+        Return puerto
+    End Function
+
+    Private Shared Sub EsperarPuerto(ByVal puerto As Integer)
+        For i As Integer = 1 To 100
+            Try
+                Using c As New TcpClient("127.0.0.1", puerto)
+                    Return
+                End Using
+            Catch ex As SocketException
+                Threading.Thread.Sleep(100)
+            End Try
+        Next
+    End Sub
+
+    Private Shared Function ContarOcurrencias(ByVal texto As String, ByVal buscado As String) As Integer
+        Return (texto.Length - texto.Replace(buscado, "").Length) \ buscado.Length
+    End Function
+
+End Class
