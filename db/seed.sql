@@ -204,6 +204,8 @@ UNION ALL SELECT p, g FROM (VALUES
  (11, 1), (11, 11), (11, 15), (11, 16), (11, 17),
  (12, 1), (12, 11), (12, 15), (12, 16), (12, 17),
  (13, 1), (13, 2), (13, 11), (13, 12), (13, 15), (13, 16), (13, 17)) v(p, g);
+-- The site map's root node, key 0, which SqlSiteMapProvider builds itself: every profile reaches it.
+INSERT INTO PaginaPerfil (idPerfil, idPagina) SELECT p, 0 FROM generate_series(1, 13) p;
 
 -- ---------------------------------------------------------------------------------------------
 -- State machine (008 MaquinaDeEstados): the two processes the code names (005 Estados.vb) and their

@@ -47,6 +47,7 @@ http {
       fastcgi_index Login.aspx;
       fastcgi_param SCRIPT_FILENAME \$document_root\$fastcgi_script_name;
       fastcgi_param PATH_INFO "";
+      fastcgi_read_timeout 600s;
       fastcgi_pass 127.0.0.1:9000;
     }
   }

@@ -379,7 +379,7 @@ Partial Public Class AnalisisIncumplimientosBcp
         perfil = CType(Session(DATOS_SESION), Sesion)
         If Not perfil.IdPerfil = 6 Then
             Dim idMonitoreo As Integer
-            idMonitoreo = servicio.ActualizarEstadoDeAnalisisIncumplimientosBcp _
+            servicio.ActualizarEstadoDeAnalisisIncumplimientosBcp _
                 (idEmpresa)
         End If
     End Sub

@@ -5,7 +5,6 @@ Imports Com.Alvozo.LogicaNegocio
 Imports Com.Alvozo.LogicaNegocio.Configuracion
 Imports Com.Alvozo.LogicaNegocio.SistemaGestionRiesgos
 Imports Com.Alvozo.Reportes
-Imports Telerik.Reporting
 
 Public Class ConsolidadoPerfilDeRiesgoInherenteRangosPerdida
     Inherits BasePage

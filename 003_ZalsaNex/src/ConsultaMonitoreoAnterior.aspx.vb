@@ -5,7 +5,7 @@ Public Class ConsultaMonitoreoAnterior
     Inherits System.Web.UI.Page
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        Dim reporte As Reportes.ConsultaMonitoreoAnterior
+        Dim reporte As Com.Alvozo.Reportes.ConsultaMonitoreoAnterior
         reporte = rvMonitoreoAnterior.Report
 
 

@@ -21,7 +21,7 @@ Partial Public Class EditarZona
     End Sub
 
     Private Sub Permisos()
-        Dim datosSesion As Sesion = CType(Session(Comunes.WebCambios.DATOS_SESION), Sesion)
+        Dim datosSesion As Sesion = CType(Session(WebCambios.DATOS_SESION), Sesion)
 
 
         Select Case datosSesion.IdPerfil

@@ -130,7 +130,7 @@ Partial Public Class ImportarRERO
                 Dim rutaArchivo As String = WebCambios.GuardarArchivoTemporal(Me.fuArchivo, True)
                 Dim cargador As CargadorMasivo = New CargadorMasivo
                 ' The upload is always read as xls.
-                Dim tipo As TipoArchivo = TipoArchivo.xls
+                Dim tipo As TipoArchivo = TipoArchivo.Excel
                 cargador.ctx.NombreHojaExcel = txtNombreHoja.Text
                 cargador.CargarDatos(rutaArchivo, tipo, nombreTabla)
                 WebCambios.BorrarArchivoTemporal(rutaArchivo)

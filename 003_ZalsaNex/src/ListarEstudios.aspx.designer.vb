@@ -1,194 +1,204 @@
 Option Strict On
 Option Explicit On
 
-Partial Public Class EditarMotivoIncSGR
+
+Partial Public Class ListarEstudios
 
     '''<summary>
-    '''lblIdMotivoIncumplimientoSgr control.
+    '''Control lblIdEmpresa.
     '''</summary>
     '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
+    '''Campo generado automáticamente.
+    '''Para modificarlo, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
     '''</remarks>
-    Protected WithEvents lblIdMotivoIncumplimientoSgr As Global.System.Web.UI.WebControls.Label
+    Protected WithEvents lblIdEmpresa As Global.System.Web.UI.WebControls.Label
 
     '''<summary>
-    '''lblIdGuia control.
+    '''Control lblIdEstudio.
     '''</summary>
     '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
+    '''Campo generado automáticamente.
+    '''Para modificarlo, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
     '''</remarks>
-    Protected WithEvents lblIdGuia As Global.System.Web.UI.WebControls.Label
+    Protected WithEvents lblIdEstudio As Global.System.Web.UI.WebControls.Label
 
     '''<summary>
-    '''lblIdRespuestaEmpresa control.
+    '''Control lblIdTipoEstudio.
     '''</summary>
     '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
+    '''Campo generado automáticamente.
+    '''Para modificarlo, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
     '''</remarks>
-    Protected WithEvents lblIdRespuestaEmpresa As Global.System.Web.UI.WebControls.Label
+    Protected WithEvents lblIdTipoEstudio As Global.System.Web.UI.WebControls.Label
 
     '''<summary>
-    '''lblIdPlanAuditoria control.
+    '''Control lblMensajeBorrado.
     '''</summary>
     '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
+    '''Campo generado automáticamente.
+    '''Para modificarlo, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
     '''</remarks>
-    Protected WithEvents lblIdPlanAuditoria As Global.System.Web.UI.WebControls.Label
+    Protected WithEvents lblMensajeBorrado As Global.System.Web.UI.WebControls.Label
 
     '''<summary>
-    '''lblOpcion control.
+    '''Control lblRuta.
     '''</summary>
     '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents lblOpcion As Global.System.Web.UI.WebControls.Label
-
-    '''<summary>
-    '''lblRuta control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
+    '''Campo generado automáticamente.
+    '''Para modificarlo, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
     '''</remarks>
     Protected WithEvents lblRuta As Global.System.Web.UI.WebControls.Label
 
     '''<summary>
-    '''lblNomEmpresa control.
+    '''Control lblNomEmpresa.
     '''</summary>
     '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
+    '''Campo generado automáticamente.
+    '''Para modificarlo, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
     '''</remarks>
     Protected WithEvents lblNomEmpresa As Global.System.Web.UI.WebControls.Label
 
     '''<summary>
-    '''lblNombreEmpresa control.
+    '''Control lblNombreEmpresa.
     '''</summary>
     '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
+    '''Campo generado automáticamente.
+    '''Para modificarlo, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
     '''</remarks>
     Protected WithEvents lblNombreEmpresa As Global.System.Web.UI.WebControls.Label
 
     '''<summary>
-    '''lblEstudio control.
+    '''Control lblPaso.
     '''</summary>
     '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents lblEstudio As Global.System.Web.UI.WebControls.Label
-
-    '''<summary>
-    '''lblNombreEstudio control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents lblNombreEstudio As Global.System.Web.UI.WebControls.Label
-
-    '''<summary>
-    '''lblPaso control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
+    '''Campo generado automáticamente.
+    '''Para modificarlo, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
     '''</remarks>
     Protected WithEvents lblPaso As Global.System.Web.UI.WebControls.Label
 
     '''<summary>
-    '''lblTitulo control.
+    '''Control lblListadoEstudios.
     '''</summary>
     '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
+    '''Campo generado automáticamente.
+    '''Para modificarlo, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
     '''</remarks>
-    Protected WithEvents lblTitulo As Global.System.Web.UI.WebControls.Label
+    Protected WithEvents lblListadoEstudios As Global.System.Web.UI.WebControls.Label
 
     '''<summary>
-    '''ucErroresLN control.
+    '''Control ucErroresLN.
     '''</summary>
     '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
+    '''Campo generado automáticamente.
+    '''Para modificarlo, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
     '''</remarks>
     Protected WithEvents ucErroresLN As Global.ZalsaNex.UCErroresLogicaNegocio
 
     '''<summary>
-    '''lblExito control.
+    '''Control lblCodigoNoValido.
     '''</summary>
     '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
+    '''Campo generado automáticamente.
+    '''Para modificarlo, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
     '''</remarks>
-    Protected WithEvents lblExito As Global.System.Web.UI.WebControls.Label
+    Protected WithEvents lblCodigoNoValido As Global.System.Web.UI.WebControls.Label
 
     '''<summary>
-    '''lblDescripcionMotivo control.
+    '''Control lblNoEstudio.
     '''</summary>
     '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
+    '''Campo generado automáticamente.
+    '''Para modificarlo, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
     '''</remarks>
-    Protected WithEvents lblDescripcionMotivo As Global.System.Web.UI.WebControls.Label
+    Protected WithEvents lblNoEstudio As Global.System.Web.UI.WebControls.Label
 
     '''<summary>
-    '''txtDescripcionMotivo control.
+    '''Control gvListaEstudios.
     '''</summary>
     '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
+    '''Campo generado automáticamente.
+    '''Para modificarlo, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
     '''</remarks>
-    Protected WithEvents txtDescripcionMotivo As Global.System.Web.UI.WebControls.TextBox
+    Protected WithEvents gvListaEstudios As Global.System.Web.UI.WebControls.GridView
 
     '''<summary>
-    '''rfvDescripcionMotivo control.
+    '''Control lblBuscar.
     '''</summary>
     '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
+    '''Campo generado automáticamente.
+    '''Para modificarlo, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
     '''</remarks>
-    Protected WithEvents rfvDescripcionMotivo As Global.System.Web.UI.WebControls.RequiredFieldValidator
+    Protected WithEvents lblBuscar As Global.System.Web.UI.WebControls.Label
 
     '''<summary>
-    '''btnAgregarMotivo control.
+    '''Control rblCriterio.
     '''</summary>
     '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
+    '''Campo generado automáticamente.
+    '''Para modificarlo, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
     '''</remarks>
-    Protected WithEvents btnAgregarMotivo As Global.System.Web.UI.WebControls.Button
+    Protected WithEvents rblCriterio As Global.System.Web.UI.WebControls.RadioButtonList
 
     '''<summary>
-    '''btnAdicionarOtroMotivo control.
+    '''Control rfvTipoBusqueda.
     '''</summary>
     '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
+    '''Campo generado automáticamente.
+    '''Para modificarlo, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
     '''</remarks>
-    Protected WithEvents btnAdicionarOtroMotivo As Global.System.Web.UI.WebControls.Button
+    Protected WithEvents rfvTipoBusqueda As Global.System.Web.UI.WebControls.RequiredFieldValidator
 
     '''<summary>
-    '''btnCancelar control.
+    '''Control lblSeleccionCriterio.
     '''</summary>
     '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
+    '''Campo generado automáticamente.
+    '''Para modificarlo, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
     '''</remarks>
-    Protected WithEvents btnCancelar As Global.System.Web.UI.WebControls.Button
+    Protected WithEvents lblSeleccionCriterio As Global.System.Web.UI.WebControls.Label
 
     '''<summary>
-    '''btnVolver control.
+    '''Control txtCriterio.
     '''</summary>
     '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
+    '''Campo generado automáticamente.
+    '''Para modificarlo, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
+    '''</remarks>
+    Protected WithEvents txtCriterio As Global.System.Web.UI.WebControls.TextBox
+
+    '''<summary>
+    '''Control btnBuscar.
+    '''</summary>
+    '''<remarks>
+    '''Campo generado automáticamente.
+    '''Para modificarlo, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
+    '''</remarks>
+    Protected WithEvents btnBuscar As Global.System.Web.UI.WebControls.Button
+
+    '''<summary>
+    '''Control btnReporte.
+    '''</summary>
+    '''<remarks>
+    '''Campo generado automáticamente.
+    '''Para modificarlo, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
+    '''</remarks>
+    Protected WithEvents btnReporte As Global.System.Web.UI.WebControls.Button
+
+    '''<summary>
+    '''Control btnAgregarEstudio.
+    '''</summary>
+    '''<remarks>
+    '''Campo generado automáticamente.
+    '''Para modificarlo, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
+    '''</remarks>
+    Protected WithEvents btnAgregarEstudio As Global.System.Web.UI.WebControls.Button
+
+    '''<summary>
+    '''Control btnVolver.
+    '''</summary>
+    '''<remarks>
+    '''Campo generado automáticamente.
+    '''Para modificarlo, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
     '''</remarks>
     Protected WithEvents btnVolver As Global.System.Web.UI.WebControls.Button
 End Class

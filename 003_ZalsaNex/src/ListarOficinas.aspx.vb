@@ -79,7 +79,7 @@ Public Class ListarOficinas
 
     Protected Sub Permisos()
         Dim sesionActual As Sesion
-        sesionActual = Session(Comunes.WebCambios.DATOS_SESION)
+        sesionActual = Session(WebCambios.DATOS_SESION)
         Select Case sesionActual.IdPerfil
             Case 6
                 Me.btnCargarDatos.Visible = False
@@ -297,7 +297,7 @@ Public Class ListarOficinas
             Dim lnkEliminar As LinkButton = CType(e.Row.FindControl("lnkEliminar"), LinkButton)
 
             Dim sesionActual As Sesion
-            sesionActual = Session(Comunes.WebCambios.DATOS_SESION)
+            sesionActual = Session(WebCambios.DATOS_SESION)
 
             Select Case sesionActual.IdPerfil
                 Case 3

@@ -81,7 +81,7 @@ Public Class PerfilRIEscenarioNivelTres
         gvRangoPerdida.DataSource = dsAmenazasRangos
         gvRangoPerdida.DataBind()
         Me.gvRangoPerdida.Visible = True
-        Dim report As Reportes.ReporteGraficaPerfileriesgoInherentePorEscenarioNivel3
+        Dim report As Com.Alvozo.Reportes.ReporteGraficaPerfileriesgoInherentePorEscenarioNivel3
         ' Parameters go onto the viewer's own report instance so the chart shows the same study,
         ' scenario and level as the grid.
         report = rvReporteGraficaPerfileriesgoInherentePorEscenarioNivel3.Report

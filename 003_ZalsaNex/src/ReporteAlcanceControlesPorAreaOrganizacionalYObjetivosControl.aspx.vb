@@ -2,7 +2,7 @@ Imports Com.Alvozo
 Public Class ReporteAlcanceControlesPorAreaOrganizacionalYObjetivosControl
     Inherits BasePage
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        Dim reporte As Reportes.ReporteAlcanceControlesPorAreaOrganizacionalYObjetivosControl
+        Dim reporte As Com.Alvozo.Reportes.ReporteAlcanceControlesPorAreaOrganizacionalYObjetivosControl
         reporte = rvReporteAlcanceControlesPorAreaOrganizacionalYObjetivosControl.Report
         If Not IsNothing(Request.Item("IdEmpresa")) Then
             reporte.IdEmpresa = CType(Request.Item("IdEmpresa"), Integer)

@@ -2,7 +2,7 @@ Imports Com.Alvozo
 Public Class ReporteAlcanceControlesPorEscenarioYAmenaza
     Inherits BasePage
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        Dim reporte As Reportes.ReporteAlcanceControlesPorEscenarioYAmenaza
+        Dim reporte As Com.Alvozo.Reportes.ReporteAlcanceControlesPorEscenarioYAmenaza
         reporte = rvReporteAlcanceControlesPorEscenarioYAmenaza.Report
         If Not IsNothing(Request.Item("IdEmpresa")) Then
             reporte.IdEmpresa = CType(Request.Item("IdEmpresa"), Integer)

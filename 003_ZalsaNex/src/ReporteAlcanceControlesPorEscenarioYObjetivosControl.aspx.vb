@@ -2,7 +2,7 @@ Imports Com.Alvozo
 Public Class ReporteAlcanceControlesPorEscenarioYObjetivosControl
     Inherits BasePage
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        Dim reporte As Reportes.ReporteAlcanceControlesPorEscenarioYObjetivosControl
+        Dim reporte As Com.Alvozo.Reportes.ReporteAlcanceControlesPorEscenarioYObjetivosControl
         reporte = rvReporteAlcanceControlesPorEscenarioYObjetivosControl.Report
         If Not IsNothing(Request.Item("IdEmpresa")) Then
             reporte.IdEmpresa = CType(Request.Item("IdEmpresa"), Integer)

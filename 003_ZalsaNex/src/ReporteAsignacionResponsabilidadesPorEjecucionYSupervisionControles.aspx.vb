@@ -2,7 +2,7 @@ Imports Com.Alvozo
 Public Class ReporteAsignacionResponsabilidadesPorEjecucionYSupervisionControles
     Inherits BasePage
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        Dim reporte As Reportes.ReporteAsignacionResponsabilidadesPorEjecucionYSupervisionControles
+        Dim reporte As Com.Alvozo.Reportes.ReporteAsignacionResponsabilidadesPorEjecucionYSupervisionControles
         reporte = rvReporteAsignacionResponsabilidadesPorEjecucionYSupervisionControles.Report
         If Not IsNothing(Request.Item("IdEmpresa")) Then
             reporte.IdEmpresa = CType(Request.Item("IdEmpresa"), Integer)

@@ -2,7 +2,7 @@ Imports Com.Alvozo
 Public Class ReporteCostoBeneficioControlesPorAmenaza
     Inherits BasePage
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        Dim reporte As Reportes.ReporteCostoBeneficioControlesPorAmenaza
+        Dim reporte As Com.Alvozo.Reportes.ReporteCostoBeneficioControlesPorAmenaza
         reporte = rvReporteCostoBeneficioControlesPorAmenaza.Report
         If Not IsNothing(Request.Item("IdEmpresa")) Then
             reporte.IdEmpresa = CType(Request.Item("IdEmpresa"), Integer)

@@ -2,7 +2,7 @@ Imports Com.Alvozo
 Public Class ReporteCostoControlesPorAmenaza
     Inherits BasePage
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        Dim reporte As Reportes.ReporteCostoControlesPorAmenaza
+        Dim reporte As Com.Alvozo.Reportes.ReporteCostoControlesPorAmenaza
         reporte = rvReporteCostoControlesPorAmenaza.Report
         If Not IsNothing(Request.Item("IdEmpresa")) Then
             reporte.IdEmpresa = CType(Request.Item("IdEmpresa"), Integer)

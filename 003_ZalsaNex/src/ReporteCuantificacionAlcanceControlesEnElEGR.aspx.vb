@@ -2,7 +2,7 @@ Imports Com.Alvozo
 Public Class ReporteCuantificacionAlcanceControlesEnElEGR
     Inherits BasePage
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        Dim reporte As Reportes.ReporteCuantificacionAlcanceControlesEnElEGR
+        Dim reporte As Com.Alvozo.Reportes.ReporteCuantificacionAlcanceControlesEnElEGR
         reporte = rvReporteCuantificacionAlcanceControlesEnElEGR.Report
         If Not IsNothing(Request.Item("IdEmpresa")) Then
             reporte.IdEmpresa = CType(Request.Item("IdEmpresa"), Integer)

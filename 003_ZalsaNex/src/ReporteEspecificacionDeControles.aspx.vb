@@ -17,7 +17,7 @@ Public Class ReporteEspecificacionDeControles
             rvReporteEspecificacionDeControles.Visible = False
         Else
             Try
-                Dim reporte As Reportes.ReporteEspecificacionDeControles
+                Dim reporte As Com.Alvozo.Reportes.ReporteEspecificacionDeControles
                 reporte = rvReporteEspecificacionDeControles.Report
                 If Not IsNothing(Request.Item("IdEmpresa")) Then
                     reporte.IdEmpresa = CType(Request.Item("IdEmpresa"), Integer)

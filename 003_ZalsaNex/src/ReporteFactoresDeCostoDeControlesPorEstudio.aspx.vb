@@ -2,7 +2,7 @@ Imports Com.Alvozo
 Public Class ReporteFactoresDeCostoDeControlesPorEstudio
     Inherits BasePage
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        Dim reporte As Reportes.ReporteFactoresDeCostoDeControlesPorEstudio
+        Dim reporte As Com.Alvozo.Reportes.ReporteFactoresDeCostoDeControlesPorEstudio
         reporte = rvReporteFactoresDeCostoDeControlesPorEstudio.Report
         If Not IsNothing(Request.Item("IdEmpresa")) Then
             reporte.IdEmpresa = CType(Request.Item("IdEmpresa"), Integer)

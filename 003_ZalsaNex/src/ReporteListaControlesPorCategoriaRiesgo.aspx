@@ -1,6 +1,6 @@
 <%@ Assembly Name="Com.Alvozo.Reportes, Version=1.0.0.0, Culture=neutral, PublicKeyToken=null"  %>
 <%@ Assembly Name="Telerik.ReportViewer.WebForms, Version=9.3.11.719, Culture=neutral, PublicKeyToken=a9d7983dfcc261be" %>
-<%@ Page validateRequest="false" Language="vb" AutoEventWireup="false"   MasterPageFile="~/Reportes.Master" ValidateRequest="false" CodeBehind="ReporteListaControlesPorCategoriaRiesgo.aspx.vb" Inherits="ZalsaNex.ReporteListaControlesPorCategoriaRiesgo" EnableEventValidation="false"  %>
+<%@ Page Language="vb" AutoEventWireup="false"   MasterPageFile="~/Reportes.Master" ValidateRequest="false" CodeBehind="ReporteListaControlesPorCategoriaRiesgo.aspx.vb" Inherits="ZalsaNex.ReporteListaControlesPorCategoriaRiesgo" EnableEventValidation="false"  %>
 <%@ Register assembly="Telerik.ReportViewer.WebForms, Version=9.3.11.719, Culture=neutral, PublicKeyToken=a9d7983dfcc261be" namespace="Telerik.ReportViewer.WebForms" tagprefix="telerik" %>
 
 <asp:Content ID="Siguiente" ContentPlaceHolderID="SiguienteLinkButton" runat="server">

@@ -7,7 +7,7 @@ Public Class ReporteTipoImpacto
     Inherits BasePage
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        Dim report As TipoImpacto = CType(rvTipoImpacto.Report, TipoImpacto)
+        Dim report As Com.Alvozo.Reportes.TipoImpacto = CType(rvTipoImpacto.Report, Com.Alvozo.Reportes.TipoImpacto)
 
         ' Without IdEmpresa the report keeps its own value.
         If Not IsNothing(Request("IdEmpresa")) Then

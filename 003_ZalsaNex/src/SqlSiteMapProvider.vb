@@ -58,6 +58,8 @@ Public Class SqlSiteMapProvider
 
         ' Call the base class's Initialize method
         MyBase.Initialize(name, config)
+        ' Mono's base class reads securityTrimmingEnabled but leaves it in config.
+        config.Remove("securityTrimmingEnabled")
 
         ' Throw an exception if unrecognized attributes remain
         If config.Count > 0 Then

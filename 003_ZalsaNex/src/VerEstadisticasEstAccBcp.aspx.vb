@@ -2,7 +2,6 @@ Imports System.Web.UI
 Imports System.Web.UI.WebControls
 Imports Telerik.ReportViewer.WebForms
 Imports Telerik.Reporting.Processing
-Imports Telerik.Reporting
 
 Imports System.Security.Cryptography
 

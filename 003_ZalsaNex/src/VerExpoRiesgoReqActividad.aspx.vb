@@ -3,7 +3,6 @@ Imports Com.Alvozo.LogicaNegocio.Configuracion
 Imports Com.Alvozo.LogicaNegocio.BCP
 Imports Com.Alvozo.Reportes
 Imports Com.Alvozo.LogicaNegocio
-Imports Telerik.Reporting
 
 Public Class VerExpoRiesgoReqActividad
     Inherits BasePage

@@ -1,4 +1,3 @@
-Imports Telerik.Reporting
 Imports Com.Alvozo.LogicaNegocio
 Imports Com.Alvozo.LogicaNegocio.Configuracion
 Imports Com.Alvozo.Reportes

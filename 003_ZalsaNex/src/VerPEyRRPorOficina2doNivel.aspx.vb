@@ -3,7 +3,6 @@ Imports System.Web.UI.WebControls
 Imports Com.Alvozo.LogicaNegocio.Configuracion
 Imports Com.Alvozo.LogicaNegocio
 Imports Com.Alvozo.LogicaNegocio.BCP
-Imports Telerik.Reporting
 Imports Com.Alvozo.Reportes
 Imports Telerik.ReportViewer.WebForms
 Imports System.Drawing

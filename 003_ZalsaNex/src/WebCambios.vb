@@ -6,6 +6,13 @@ Imports System.Configuration
 Public Class WebCambios
 
     Public Shared DATOS_SESION As String = "DATOS_SESION"
+    Public Const OBSERVADOR As Integer = Perfil.Observador
+    Public Const USUARIO_FUNCIONARIO As Integer = Perfil.UsuarioFuncionario
+
+    ''' <summary>The profile ids (Perfil) under the name some pages use.</summary>
+    Public MustInherit Class Perfiles
+        Inherits Perfil
+    End Class
 
     Private Shared rutaConfigurada As String = ConfigurationManager.AppSettings("CarpetaCargaMasiva")
     Private Shared rutaPlantillas As String = System.Web.HttpContext.Current.Server.MapPath(rutaConfigurada)

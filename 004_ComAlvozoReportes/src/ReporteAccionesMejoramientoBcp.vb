@@ -3,7 +3,7 @@ Imports Com.Alvozo.AccesoDatos.PlanContinuidadNegocio
 Imports Com.Alvozo.Reportes.My.Resources
 Imports Telerik.Reporting.Processing
 Imports System.Data
-Partial Class ReporteAccionesMejoramientoBcp
+Public Partial Class ReporteAccionesMejoramientoBcp
 
 
 #Region "Constructores y destructores"

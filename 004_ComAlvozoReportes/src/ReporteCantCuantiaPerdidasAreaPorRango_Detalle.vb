@@ -12,7 +12,7 @@ Imports Com.Alvozo.LogicaNegocio.Configuracion
 Imports Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa
 Imports Com.Alvozo.AccesoDatosImpl
 
-Partial Class ReporteCantCuantiaPerdidasAreaPorRango_Detalle
+Public Partial Class ReporteCantCuantiaPerdidasAreaPorRango_Detalle
     Inherits Telerik.Reporting.Report
 
 #Region " Campos "

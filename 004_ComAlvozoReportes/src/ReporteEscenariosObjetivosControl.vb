@@ -3,7 +3,7 @@ Imports Com.Alvozo.AccesoDatos.SistemaGestionRiesgos
 Imports Com.Alvozo.AccesoDatosImpl
 Imports Com.Alvozo.LogicaNegocio
 
-Partial Class ReporteEscenariosObjetivosControl
+Public Partial Class ReporteEscenariosObjetivosControl
     Inherits Telerik.Reporting.Report
 
     Public Sub New()

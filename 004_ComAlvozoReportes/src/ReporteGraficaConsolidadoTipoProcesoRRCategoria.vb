@@ -8,7 +8,7 @@ Imports System.Data.SqlClient
 Imports Telerik.Reporting.Charting
 Imports Com.Alvozo.LogicaNegocio.ConsolidadoRiesgo
 
-Partial Class ReporteGraficaConsolidadoTipoProcesoRRCategoria
+Public Partial Class ReporteGraficaConsolidadoTipoProcesoRRCategoria
 
     Private _idEmpresa As Integer
     Private _idTipoMacroproceso As Integer

@@ -10,7 +10,7 @@ Imports Com.Alvozo.AccesoDatos.SistemaGestionRiesgos
 ''' <summary>
 ''' Lists the control objectives of one study, grouped by idEscenario.
 ''' </summary>
-Class ReporteObjetivosControlEscenario
+Public Class ReporteObjetivosControlEscenario
     Inherits Telerik.Reporting.Report
     Friend WithEvents DetailSection1 As Telerik.Reporting.DetailSection
     Friend WithEvents PageFooterSection1 As Telerik.Reporting.PageFooterSection

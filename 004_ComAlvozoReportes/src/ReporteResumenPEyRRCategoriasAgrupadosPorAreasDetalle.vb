@@ -8,7 +8,7 @@ Imports Com.Alvozo.LogicaNegocio.SistemaGestionRiesgos
 ''' <summary>
 '''Reporte generado para obtener los datos de la atención de las amenazas a través de los controles de protección.
 ''' </summary>
-Partial Class ReporteResumenPEyRRCategoriasAgrupadosPorAreasDetalle
+Public Partial Class ReporteResumenPEyRRCategoriasAgrupadosPorAreasDetalle
 
     Inherits Telerik.Reporting.Report
 

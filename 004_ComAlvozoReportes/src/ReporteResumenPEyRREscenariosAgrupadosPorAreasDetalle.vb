@@ -11,7 +11,7 @@ Imports System.Data.SqlClient
 Imports Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa
 Imports Com.Alvozo.Reportes.My.Resources
 
-Partial Class ReporteResumenPEyRREscenariosAgrupadosPorAreasDetalle
+Public Partial Class ReporteResumenPEyRREscenariosAgrupadosPorAreasDetalle
 
     Sub New()
         MyBase.New

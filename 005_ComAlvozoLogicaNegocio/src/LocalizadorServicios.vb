@@ -45,4 +45,11 @@ Public Class LocalizadorServicios
         Return appContext.GetObject(NombreServicio)
     End Function
 
+    ''' <summary>
+    ''' The same lookup, cast to the type the caller names.
+    ''' </summary>
+    Public Shared Function ObtenerServicio(Of T)(ByVal NombreServicio As String) As T
+        Return CType(ObtenerServicio(NombreServicio), T)
+    End Function
+
 End Class

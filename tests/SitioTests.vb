@@ -1,0 +1,79 @@
+Imports System.IO
+Imports System.Net
+Imports System.Text
+Imports System.Text.RegularExpressions
+
+''' <summary>The running site (scripts/start-site.sh) as a browser uses it: log in, reach the start page, log out.</summary>
+Public Class SitioTests
+
+    Private Const Sitio As String = "http://127.0.0.1:8080/"
+
+    <Fact>
+    Public Sub AdministradorIngresaVeSuEmpresaYSale()
+        Dim navegador As New Navegador()
+        Dim login As String = navegador.Obtener("Login.aspx")
+        Assert.Contains("lgnLogin$UserName", login)
+
+        Dim errado As String = navegador.Enviar("Login.aspx", login, Credenciales("clave-errada"))
+        Assert.EndsWith("/Login.aspx", navegador.Direccion.AbsolutePath)
+        Assert.Contains("Usuario o contraseña no válidos.", errado)
+
+        Dim inicio As String = navegador.Enviar("Login.aspx", errado, Credenciales("admin"))
+        Assert.Equal("/Configuracion/ListarEmpresas.aspx", navegador.Direccion.AbsolutePath)
+        Assert.Contains("Empresa de demostraci&#243;n", inicio)
+        Assert.Contains("Copias de seguridad", inicio)
+
+        navegador.Obtener("Logout.aspx")
+        Assert.EndsWith("/Login.aspx", navegador.Direccion.AbsolutePath)
+        navegador.Obtener("Configuracion/ListarEmpresas.aspx")
+        Assert.EndsWith("/Login.aspx", navegador.Direccion.AbsolutePath)
+    End Sub
+
+    Private Shared Function Credenciales(ByVal clave As String) As Dictionary(Of String, String)
+        Return New Dictionary(Of String, String) From {
+            {"ctl00$ContenidoPrincipal$lgnLogin$UserName", "admin"},
+            {"ctl00$ContenidoPrincipal$lgnLogin$Password", clave},
+            {"ctl00$ContenidoPrincipal$lgnLogin$LoginButton", "Ingresar"}}
+    End Function
+
+    ''' <summary>Keeps the session cookies, follows redirects and posts a form back with its hidden fields.</summary>
+    Friend Class Navegador
+        Private ReadOnly galletas As New CookieContainer()
+        Public Property Direccion As Uri
+
+        Public Function Obtener(ByVal pagina As String) As String
+            Return Pedir(CType(WebRequest.Create(Sitio & pagina), HttpWebRequest))
+        End Function
+
+        Public Function Enviar(ByVal pagina As String, ByVal formulario As String, ByVal campos As Dictionary(Of String, String)) As String
+            Dim valores As New Dictionary(Of String, String)
+            For Each oculto As Match In Regex.Matches(formulario, "<input type=""hidden"" name=""([^""]+)"" id=""[^""]*"" value=""([^""]*)""")
+                valores(oculto.Groups(1).Value) = WebUtility.HtmlDecode(oculto.Groups(2).Value)
+            Next
+            For Each campo In campos
+                valores(campo.Key) = campo.Value
+            Next
+            Dim cuerpo As String = String.Join("&", valores.Select(Function(v) Uri.EscapeDataString(v.Key) & "=" & Uri.EscapeDataString(v.Value)))
+            Dim pedido As HttpWebRequest = CType(WebRequest.Create(Sitio & pagina), HttpWebRequest)
+            pedido.Method = "POST"
+            pedido.ContentType = "application/x-www-form-urlencoded"
+            Dim datos As Byte() = Encoding.UTF8.GetBytes(cuerpo)
+            Using flujo As Stream = pedido.GetRequestStream()
+                flujo.Write(datos, 0, datos.Length)
+            End Using
+            Return Pedir(pedido)
+        End Function
+
+        Private Function Pedir(ByVal pedido As HttpWebRequest) As String
+            pedido.CookieContainer = galletas
+            pedido.Timeout = 300000
+            Using respuesta As HttpWebResponse = CType(pedido.GetResponse(), HttpWebResponse)
+                Direccion = respuesta.ResponseUri
+                Using lector As New StreamReader(respuesta.GetResponseStream(), Encoding.UTF8)
+                    Return lector.ReadToEnd()
+                End Using
+            End Using
+        End Function
+    End Class
+
+End Class
