@@ -1,12 +1,15 @@
 #!/bin/bash
 # Starts the web site: creates the database if it is missing, then serves 003_ZalsaNex/src on http://127.0.0.1:8080/
 # through Mono's FastCGI server (127.0.0.1:9000) behind nginx, with MONO_IOMAP=all and the vbnc stand-in on PATH.
-# Usage: bash scripts/start-site.sh [stop]      (WEB_ROOT=... serves another folder)
+# Usage: bash scripts/start-site.sh [stop]      (PORT=8080 and FCGI_PORT=9000 by default; WEB_ROOT=... serves
+#        another folder; each PORT is one instance, with its own files under run/)
 set -euo pipefail
 cd "$(dirname "$0")/.."
 ROOT=$(pwd)
 WEB_ROOT=${WEB_ROOT:-$ROOT/003_ZalsaNex/src}
-RUN=$ROOT/run
+PORT=${PORT:-8080}
+FCGI_PORT=${FCGI_PORT:-9000}
+RUN=$ROOT/run/sitio-$PORT
 mkdir -p "$RUN"
 
 stop() {
@@ -23,7 +26,9 @@ bash db/create.sh --if-missing
 
 export MONO_IOMAP=all
 export PATH=$ROOT/stubs/vbnc:$PATH
-fastcgi-mono-server4 /applications=/:"$WEB_ROOT" /socket=tcp:127.0.0.1:9000 /loglevels=Standard \
+export TMPDIR=$RUN/tmp
+rm -rf "$TMPDIR" && mkdir -p "$TMPDIR"
+fastcgi-mono-server4 /applications=/:"$WEB_ROOT" /socket=tcp:127.0.0.1:$FCGI_PORT /loglevels=Standard \
   > "$RUN/fastcgi.log" 2>&1 &
 echo $! > "$RUN/fastcgi.pid"
 
@@ -39,7 +44,7 @@ http {
   proxy_temp_path $RUN/nginx-tmp;
   client_max_body_size 20m;
   server {
-    listen 127.0.0.1:8080;
+    listen 127.0.0.1:$PORT;
     root $WEB_ROOT;
     location / {
       index Login.aspx;
@@ -48,7 +53,7 @@ http {
       fastcgi_param SCRIPT_FILENAME \$document_root\$fastcgi_script_name;
       fastcgi_param PATH_INFO "";
       fastcgi_read_timeout 600s;
-      fastcgi_pass 127.0.0.1:9000;
+      fastcgi_pass 127.0.0.1:$FCGI_PORT;
     }
   }
 }
@@ -57,9 +62,9 @@ mkdir -p "$RUN/nginx-tmp"
 nginx -c "$RUN/nginx.conf" > "$RUN/nginx.log" 2>&1 &
 
 for i in $(seq 1 120); do
-  code=$(curl -s -o /dev/null -w '%{http_code}' "http://127.0.0.1:8080/Login.aspx" || true)
+  code=$(curl -s -o /dev/null -w '%{http_code}' "http://127.0.0.1:$PORT/Login.aspx" || true)
   if [ "$code" != 000 ] && [ "$code" != 502 ]; then
-    echo "site up: http://127.0.0.1:8080/Login.aspx"; exit 0
+    echo "site up: http://127.0.0.1:$PORT/Login.aspx"; exit 0
   fi
   sleep 1
 done

@@ -6,6 +6,7 @@ Imports Com.Alvozo.AccesoDatos
 Imports Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa
 
 ''' <summary>The daily mail job (007): today's alerts are mailed once to each employee's addresses.</summary>
+<Collection("BaseDeDatos")>
 Public Class CorreosAutomaticosTests
 
     <Fact>

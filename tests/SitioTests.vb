@@ -4,9 +4,11 @@ Imports System.Text
 Imports System.Text.RegularExpressions
 
 ''' <summary>The running site (scripts/start-site.sh) as a browser uses it: log in, reach the start page, log out.</summary>
+<Collection("BaseDeDatos")>
 Public Class SitioTests
 
-    Private Const Sitio As String = "http://127.0.0.1:8080/"
+    ''' <summary>The site of scripts/start-site.sh; ZALSANEX_SITIO names another instance.</summary>
+    Private Shared ReadOnly Sitio As String = If(Environment.GetEnvironmentVariable("ZALSANEX_SITIO"), "http://127.0.0.1:8080/")
 
     <Fact>
     Public Sub AdministradorIngresaVeSuEmpresaYSale()
