@@ -90,7 +90,7 @@ FROM generate_series(1, 5) x, generate_series(1, 5) y;
 
 -- Cost-benefit efficiency table.
 INSERT INTO Costo (idCosto, idDescripcion, significadoCosto, valor) VALUES
- (1, NULL, 'Bajo', 1), (2, NULL, 'Medio', 2), (3, NULL, 'Alto', 3);
+ (1, 34, 'Bajo', 1), (2, 35, 'Medio', 2), (3, 36, 'Alto', 3);
 INSERT INTO Beneficio (idBeneficio, significadoBeneficio) VALUES (1, 'Bajo'), (2, 'Medio'), (3, 'Alto');
 INSERT INTO Eficiencia (idEficiencia, idBeneficio, idCosto, relacionBeneficioCosto)
 SELECT (b - 1) * 3 + c, b, c, CASE WHEN b > c THEN 'Eficiente' WHEN b = c THEN 'Aceptable' ELSE 'Ineficiente' END
@@ -160,7 +160,7 @@ INSERT INTO EfectividadTratamiento (idEfectividad, idEmpresa, idDescripcion) VAL
 INSERT INTO RespuestaEmpresa (idRespuestaEmpresa, idEmpresa, idRespuesta, idDescripcion, idDescripcionA)
 SELECT n, 1, n, 240 + n, 250 + n FROM generate_series(1, 6) n;
 INSERT INTO FactorCostoControl (idFactorCostoControl, idEmpresa, idCosto, valorInicial, valorFinal) VALUES
- (1, 1, 1, 0, 1000000), (2, 1, 2, 1000000.01, 10000000), (3, 1, 3, 10000000.01, 999999999999);
+ (1, 1, 1, 0, 1000000), (2, 1, 2, 1000000.01, 10000000), (3, 1, 3, 10000000.01, 2000000000);
 -- Loss type 1 is the monetary one the range queries single out (DaoRangoPerdida).
 INSERT INTO TipoImpacto (idTipoImpacto, descripcion, detalleDescripcion) VALUES (1, 'Económico', 'Pérdida económica');
 
@@ -172,20 +172,20 @@ INSERT INTO TipoImpacto (idTipoImpacto, descripcion, detalleDescripcion) VALUES 
 INSERT INTO Pagina (idPagina, nombre, rutaCompleta) VALUES
  (1, 'Empresas', '/Configuracion/ListarEmpresas.aspx'),
  (2, 'Estudios de riesgo', '/Configuracion/ListarEstudios.aspx'),
- (3, 'Elementos de configuración', '/ElementosConfiguracionSistema.aspx'),
- (4, 'Usuarios', '/ListarUsuarios.aspx'),
+ (3, 'Elementos de configuración', '/Configuracion/ElementosConfiguracionSistema.aspx'),
+ (4, 'Usuarios', '/Configuracion/ListarUsuarios.aspx'),
  (5, 'Riesgo operativo (RERO)', '/RERO/PaginaRERO.aspx'),
  (6, 'Mantenimiento RERO', '/MantenimientoRERO.aspx'),
  (7, 'Continuidad del negocio (BCP)', '/BCP/PaginaPrincipalBCP.aspx'),
- (8, 'Mantenimiento BCP', '/MantenimientoBCP.aspx'),
+ (8, 'Mantenimiento BCP', '/BCP/MantenimientoBCP.aspx'),
  (9, 'Responder guías BCP', '/BCP/ResponderGuiaBcp.aspx'),
  (10, 'Consolidado de riesgo', '/ConsolidadoRiesgo/SeleccionVistaConsolidadoRiesgo.aspx'),
  (11, 'Auditoría', '/AdminAuditoria.aspx'),
- (12, 'Pistas de cambios', '/PistasCambiosEmpresa.aspx'),
- (13, 'Copias de seguridad', '/Backups.aspx'),
+ (12, 'Pistas de cambios', '/Configuracion/RastrosCambiosBD.aspx'),
+ (13, 'Copias de seguridad', '/Configuracion/Backups.aspx'),
  (14, 'Temas de ayuda', '/ListarTemasAyuda.aspx'),
- (15, 'Ayuda', '/ArbolAyuda.aspx'),
- (16, 'Cambiar contraseña', '/contrasena.aspx'),
+ (15, 'Ayuda', '/Ayuda.aspx'),
+ (16, 'Cambiar contraseña', '/Configuracion/contrasena.aspx'),
  (17, 'Salir', '/Logout.aspx');
 
 -- Pages per profile: 1 every page; the others the pages of their start page's area.
@@ -465,29 +465,29 @@ INSERT INTO ME_Estado (idEstado, nombre, idDescripcionDestino, destino, imagen, 
  (110, 'MonitoreoBcp', 1110, '', '', '2', NULL, NULL, 0, false, false),
  (111, 'MonitoreoCumplimientoBcp', 1111, 'MonitoreoCumplimientoBcp.aspx', '', '2.1', 110, 112, 112, false, false),
  (112, 'AbrirMonitoreoBcp', 1112, '', '', '2.2', NULL, 113, 113, false, false),
- (113, 'GuiaCumplimientoBcp', 1113, '', '', '2.3', NULL, 114, 114, false, false),
- (114, 'SelOficBcp', 1114, '', '', '2.4', NULL, 115, 115, false, false),
- (115, 'ResponderGuiaCumpl', 1115, '', '', '2.5', NULL, 116, 116, false, false),
- (116, 'ImprimirGuiaBcp', 1116, '', '', '2.6', NULL, 117, 117, false, false),
- (117, 'AnalImcpBcp', 1117, '', '', '2.7', NULL, 118, 118, false, false),
- (118, 'ValorarPEyRRBcp', 1118, '', '', '2.8', NULL, 119, 119, false, false),
- (119, 'ValorarPeyRRTipoArea', 1119, '', '', '2.9', NULL, 120, 120, false, false),
- (120, 'ValorarPeyRrArea', 1120, '', '', '2.10', NULL, 121, 121, false, false),
- (121, 'ValorarPeyRrEscenario', 1121, '', '', '2.11', NULL, 122, 122, false, false),
- (122, 'ValorPeyRrCategoria', 1122, '', '', '2.12', NULL, 123, 123, false, false),
- (123, 'HistoricosPeBcp', 1123, '', '', '2.13', NULL, 124, 124, false, false),
- (124, 'VerExposicionRiesgo', 1124, '', '', '2.14', NULL, 125, 125, false, false),
- (125, 'ExpPorTipoArea', 1125, '', '', '2.15', NULL, 126, 126, false, false),
- (126, 'ExpPorArea', 1126, '', '', '2.16', NULL, 127, 127, false, false),
- (127, 'ExpPorEscenario', 1127, '', '', '2.17', NULL, 128, 128, false, false),
+ (113, 'GuiaCumplimientoBcp', 1113, 'MenuGuiaCumplimientoRequerimientos.aspx', '', '2.3', NULL, 114, 114, false, false),
+ (114, 'SelOficBcp', 1114, 'GenerarGuiasCumplimiento.aspx', '', '2.4', NULL, 115, 115, false, false),
+ (115, 'ResponderGuiaCumpl', 1115, 'ListarGuiasBcpParaResponder.aspx', '', '2.5', NULL, 116, 116, false, false),
+ (116, 'ImprimirGuiaBcp', 1116, 'ImprimirGuiaBcpDiligenciada.aspx', '', '2.6', NULL, 117, 117, false, false),
+ (117, 'AnalImcpBcp', 1117, 'AnalisisIncumplimientosBcp.aspx', '', '2.7', NULL, 118, 118, false, false),
+ (118, 'ValorarPEyRRBcp', 1118, 'VerPEyRRDeMonitoreoActual.aspx', '', '2.8', NULL, 119, 119, false, false),
+ (119, 'ValorarPeyRRTipoArea', 1119, 'VerPEyRRPorTipoArea.aspx', '', '2.9', NULL, 120, 120, false, false),
+ (120, 'ValorarPeyRrArea', 1120, 'VerPEyRRPorArea.aspx', '', '2.10', NULL, 121, 121, false, false),
+ (121, 'ValorarPeyRrEscenario', 1121, 'VerPEyRRPorActividadClave.aspx', '', '2.11', NULL, 122, 122, false, false),
+ (122, 'ValorPeyRrCategoria', 1122, 'VerPEyRRPorCategoria.aspx', '', '2.12', NULL, 123, 123, false, false),
+ (123, 'HistoricosPeBcp', 1123, 'VerHistoricoMonitoreoPERR.aspx', '', '2.13', NULL, 124, 124, false, false),
+ (124, 'VerExposicionRiesgo', 1124, 'VerExposicionARiesgo.aspx', '', '2.14', NULL, 125, 125, false, false),
+ (125, 'ExpPorTipoArea', 1125, 'VerExpoRiesgoTipoArea.aspx', '', '2.15', NULL, 126, 126, false, false),
+ (126, 'ExpPorArea', 1126, 'VerExpoRiesgoArea.aspx', '', '2.16', NULL, 127, 127, false, false),
+ (127, 'ExpPorEscenario', 1127, 'VerExpoRiesgoActividad.aspx', '', '2.17', NULL, 128, 128, false, false),
  (128, 'PlanMejoramientoBcp', 1128, 'PlanMejoramientoBcp.aspx', '', '2.18', NULL, 129, 129, false, false),
- (129, 'DefAccionesCorrectivas', 1129, '', '', '2.19', NULL, 130, 130, false, false),
- (130, 'PlanearSegBcp', 1130, '', '', '2.20', NULL, 131, 131, false, false),
- (131, 'EjecutarSegBcp', 1131, '', '', '2.21', NULL, 132, 132, false, false),
- (132, 'VerAccCorrSinImplat', 1132, '', '', '2.22', NULL, 133, 133, false, false),
+ (129, 'DefAccionesCorrectivas', 1129, 'ListarActividadesQueRequierenPlanMejoramiento1.aspx', '', '2.19', NULL, 130, 130, false, false),
+ (130, 'PlanearSegBcp', 1130, 'ListarActividadesParaPlaneacionSeguimiento.aspx', '', '2.20', NULL, 131, 131, false, false),
+ (131, 'EjecutarSegBcp', 1131, 'EjecutarSeguimientoBcp.aspx', '', '2.21', NULL, 132, 132, false, false),
+ (132, 'VerAccCorrSinImplat', 1132, 'VerAccionesMejMonitoreoAnterior.aspx', '', '2.22', NULL, 133, 133, false, false),
  (133, 'ResultadosMonitoreoBcp', 1133, 'ResultadosMonitoreoBcp.aspx', '', '2.23', NULL, 134, 134, false, false),
- (134, 'HistoricoMonitoreoBcp', 1134, '', '', '2.24', NULL, 135, 135, false, false),
- (135, 'HistoricoExpoRiesgo', 1135, '', '', '2.25', NULL, NULL, 0, false, false);
+ (134, 'HistoricoMonitoreoBcp', 1134, 'VerHistoricoMonitoreoBcp.aspx', '', '2.24', NULL, 135, 135, false, false),
+ (135, 'HistoricoExpoRiesgo', 1135, 'VerHistoricoMonitoreoExpoRiesgo.aspx', '', '2.25', NULL, NULL, 0, false, false);
 INSERT INTO ME_Proceso (idProceso, nombre, idEstadoInicial) VALUES
  (1, 'MetodologiaSistemaGestionDeRiesgos', 1),
  (2, 'MonitoreoBcp', 110);
@@ -505,3 +505,8 @@ BEGIN
     END LOOP;
 END
 $$;
+
+-- issue 11: Risk-method catalogues work from the site (W19-W26)
+-- The cost levels' wording (Costo.idDescripcion 34-36): ListarCostoControles joins Costo to DescripcionModificada.
+INSERT INTO DescripcionModificada (idDescripcion, idEmpresa, texto) VALUES
+ (34, NULL, 'Costo bajo de implantar el control'), (35, NULL, 'Costo medio de implantar el control'), (36, NULL, 'Costo alto de implantar el control');

@@ -53,7 +53,7 @@ Public Class EditarAreaBCP
         'Valores 
         strInterna = "True"
         'Cargar el tipo de area
-        If dsArea.TblAreaOrganizacional.Item(0).tipoArea = strInterna Then
+        If dsArea.TblAreaOrganizacional.Item(0).interna = strInterna Then
             lblTipoAreaNombre.Text = String.Format(GetLocalResourceObject("lblInterna"))
         Else
             lblTipoAreaNombre.Text = String.Format(GetLocalResourceObject("lblExterna"))
@@ -112,7 +112,7 @@ Public Class EditarAreaBCP
 
             dsArea.TblAreaOrganizacional.Item(0).idArea = lblIdArea.Text
             'Verificar tipo de area y tiene oficinas
-            If lblTipoAreaNombre.Text = strInterna Then
+            If lblTipoAreaNombre.Text = GetLocalResourceObject("lblInterna") Then
                 dsArea.TblAreaOrganizacional.Item(0).interna = True
             Else
                 dsArea.TblAreaOrganizacional.Item(0).interna = False

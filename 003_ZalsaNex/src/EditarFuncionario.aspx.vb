@@ -159,7 +159,7 @@ Public Class EditarFuncionario
         End Try
     End Sub
 
-    Protected Sub cargarCargo()
+    Protected Sub cargarCargo() Handles drpDepenedencia.SelectedIndexChanged
         Dim configuracionEmpresa As IConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
         Dim dsCargo As DsCargo
         Dim idDepartamento = drpDepenedencia.SelectedValue

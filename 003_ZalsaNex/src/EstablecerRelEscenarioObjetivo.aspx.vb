@@ -29,7 +29,7 @@ Public Class EstablecerRelEscenarioObjetivo
                 ObtenerIdEscenario(idEstudioEscenario)
             End If
 
-            If Not IsNothing(Request.Params.Item("IdEstudio")) Then
+            If Not String.IsNullOrEmpty(Request.Params.Item("IdEstudio")) Then
                 idEstudio = CInt(Request.Params.Item("IdEstudio"))
                 ObtenerTipoEscenarioPorIdEstudio(CInt(Request.Item("IdEstudio")))
             End If

@@ -57,7 +57,7 @@ Public Class ListarCategoriasRERO
         Try
             If e.CommandName = "EDITAR" Then
                 idCategoria = e.CommandArgument
-                Response.Redirect("EditarCategoriaRERO.aspx?idCategoria=" & idCategoria & "&IdEmpresa=" & idEmpresa)
+                Response.Redirect("../Configuracion/EditarCategoria.aspx?idCategoria=" & idCategoria & "&IdEmpresa=" & idEmpresa)
                 Return
             End If
             If e.CommandName = "VER RELACION" Then

@@ -119,7 +119,7 @@ Partial Public Class ListarUsuarios : Inherits BasePage
                 Dim configuracionEmprea As IConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
                 configuracionEmprea.EliminarUsuario(IdUsuario)
 
-                Response.Redirect("ListarUsuario.aspx?IdEmpresa=" & idEmpresa)
+                Response.Redirect("ListarUsuarios.aspx?IdEmpresa=" & idEmpresa)
             End If
         Catch ex As ExceptionLogicaNegocio
             ucErroresLN.Visible = True

@@ -40,6 +40,6 @@ Public Class ReporteRangosPerdida
     Protected Sub btnVolver_Click(sender As Object, e As EventArgs) Handles btnVolver.Click
         ' A missing IdEmpresa becomes 0 in the return link, and a non-numeric one throws.
         Dim IdEmpresa As Integer = Request("IdEmpresa")
-        Response.Redirect("ListarRangosPerdida.aspx?IdEmpresa=" & IdEmpresa)
+        Response.Redirect("../../Configuracion/ListarRangosPerdida.aspx?IdEmpresa=" & IdEmpresa & "&idTipoImpacto=" & Request("idTipoImpacto"))
     End Sub
 End Class

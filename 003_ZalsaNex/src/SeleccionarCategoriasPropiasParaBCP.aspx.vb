@@ -68,6 +68,7 @@ Public Class SeleccionarCategoriasPropiasParaBCP
                     ds.TblCategoriaBcp.AddTblCategoriaBcpRow(ds.TblCategoriaBcp.NewTblCategoriaBcpRow)
                     ds.TblCategoriaBcp.Item(index).idCategoriaRiesgo = CInt(gvioCategoria.Text)
                     ds.TblCategoriaBcp.Item(index).seleccionCategoria = chkCategoria.Checked
+                    ds.TblCategoriaBcp.Item(index).idEmpresa = idEmpresa
                     index = index + 1
                 End If
 

@@ -1,4 +1,4 @@
 <%@ Control Language="vb" AutoEventWireup="false" CodeBehind="UCErroresLogicaNegocio.ascx.vb" Inherits="ZalsaNex.UCErroresLogicaNegocio" %>
 <asp:DataList ID="lstErrores" runat="server" CssClass="error">
-    <ItemTemplate><%# Container.DataItem %></ItemTemplate>
+    <ItemTemplate><%# Eval("Descripcion") %></ItemTemplate>
 </asp:DataList>

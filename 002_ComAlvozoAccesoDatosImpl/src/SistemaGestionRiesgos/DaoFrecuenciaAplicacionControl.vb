@@ -258,7 +258,7 @@ Public Class DaoFrecuenciaAplicacionControl
 
         frecuenciaAplicacion.TblFrecuenciaAplicacionControl.Merge(dataSet.Tables(0))
 
-        ' When the company has no frequencies, the typed accessor here receives DBNull.
+        If frecuenciaAplicacion.TblFrecuenciaAplicacionControl(0).IsvalorFrecuenciaNull Then Return 0
         Return frecuenciaAplicacion.TblFrecuenciaAplicacionControl(0).valorFrecuencia
 
     End Function

@@ -1,0 +1,21 @@
+<%@ Page Language="vb" AutoEventWireup="false" CodeBehind="EditarMotIncumplimientoBcp.aspx.vb" Inherits="ZalsaNex.EditarMotIncumplimientoBcp" MasterPageFile="~/LayoutInterno.Master" %>
+<asp:Content ID="cEditarMotIncumplimientoBcp" ContentPlaceHolderID="ContenidoPrincipal" runat="server">
+    <asp:Label ID="lblIdMotivoIncumplimiento" runat="server" Style="display:none" />
+    <asp:Label ID="lblIdGuia" runat="server" Style="display:none" />
+    <asp:Label ID="lblIdRespuestaEmpresa" runat="server" Style="display:none" />
+    <asp:Label ID="lblIdMonitoreoBcp" runat="server" Style="display:none" />
+    <asp:Label ID="lblRuta" runat="server" />
+    <asp:Label ID="lblNomEmpresa" runat="server" Text="Empresa:" />
+    <asp:Label ID="lblNombreEmpresa" runat="server" />
+    <asp:Label ID="lblPaso" runat="server" />
+    <asp:Label ID="lblMantenimientoMotivoIncumplimiento" runat="server" Text="Mantenimiento Motivo Incumplimiento" />
+    <uc:UCErroresLogicaNegocio ID="ucErroresLN" runat="server" />
+    <asp:Label ID="lblExito" runat="server" Visible="false" />
+    <asp:Label ID="lblDescripcionMotivo" runat="server" Text="Descripcion Motivo" />
+    <asp:TextBox ID="txtDescripcionMotivo" runat="server" />
+    <asp:RequiredFieldValidator ID="rfvDescripcionMotivo" runat="server" ControlToValidate="txtDescripcionMotivo" ErrorMessage="Este campo es obligatorio." Display="Dynamic" />
+    <asp:Button ID="btnAgregarMotivo" runat="server" Text="Agregar Motivo" />
+    <asp:Button ID="btnAdicionarOtroMotivo" runat="server" Visible="false" Text="Adicionar Otro Motivo" />
+    <asp:Button ID="btnCancelar" runat="server" Text="Cancelar" />
+    <asp:Button ID="btnVolver" runat="server" Visible="false" Text="Volver" />
+</asp:Content>

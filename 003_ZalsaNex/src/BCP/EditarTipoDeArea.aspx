@@ -1,0 +1,25 @@
+<%@ Page Language="vb" AutoEventWireup="false" CodeBehind="EditarTipoDeArea.aspx.vb" Inherits="ZalsaNex.EditarTipoDeArea" MasterPageFile="~/LayoutInterno.Master" %>
+<asp:Content ID="cEditarTipoDeArea" ContentPlaceHolderID="ContenidoPrincipal" runat="server">
+    <asp:Label ID="lblIdEmpresa" runat="server" Style="display:none" />
+    <asp:Label ID="lblIdTipoArea" runat="server" Style="display:none" />
+    <asp:Label ID="lblRuta" runat="server" />
+    <asp:Label ID="lblNomEmpresa" runat="server" Text="Empresa:" />
+    <asp:Label ID="lblNombreE" runat="server" />
+    <asp:Label ID="lblPaso" runat="server" />
+    <asp:Label ID="lblTitulo" runat="server" Text="Titulo" />
+    <uc:UCErroresLogicaNegocio ID="ucErroresLN" runat="server" />
+    <asp:Label ID="lblExito" runat="server" Visible="false" />
+    <asp:Label ID="lblTipoArea" runat="server" Text="Tipo Area" />
+    <asp:TextBox ID="txtTipoArea" runat="server" />
+    <asp:RequiredFieldValidator ID="rfvDescripcion" runat="server" ControlToValidate="txtTipoArea" ErrorMessage="Este campo es obligatorio." Display="Dynamic" />
+    <asp:Label ID="lblDescripcionObligatoria" runat="server" Text="Descripcion Obligatoria" />
+    <asp:Label ID="lblDetalleTipoArea" runat="server" Text="Detalle Tipo Area" />
+    <asp:TextBox ID="txtDetalleTipoArea" runat="server" TextMode="MultiLine" Rows="3" MaxLength="500" />
+    <asp:CustomValidator ID="cvDetalleTipoArea" runat="server" ControlToValidate="txtDetalleTipoArea" Display="Dynamic" />
+    <asp:Label ID="lblMaximoCaracterDetalle" runat="server" Text="Maximo Caracter Detalle" />
+    <asp:Button ID="btnAceptar" runat="server" Text="Aceptar" />
+    <asp:Button ID="btnModificar" runat="server" Text="Modificar" />
+    <asp:Button ID="btnAdicionarOtro" runat="server" Text="Adicionar Otro" />
+    <asp:Button ID="btnCancelar" runat="server" Text="Cancelar" />
+    <asp:Button ID="btnVolver" runat="server" Visible="false" Text="Volver" />
+</asp:Content>

@@ -1,0 +1,36 @@
+<%@ Page Language="vb" AutoEventWireup="false" CodeBehind="ListarActividadesCriticas.aspx.vb" Inherits="ZalsaNex.ListarActividadesCriticas" MasterPageFile="~/LayoutInterno.Master" %>
+<asp:Content ID="cListarActividadesCriticas" ContentPlaceHolderID="ContenidoPrincipal" runat="server">
+    <asp:Label ID="lblIdEmpresa" runat="server" Style="display:none" />
+    <asp:Label ID="lblRuta" runat="server" />
+    <asp:Label ID="lblNomEmpresa" runat="server" Text="Empresa:" />
+    <asp:Label ID="lblNombreEmpresa" runat="server" />
+    <asp:Label ID="lblPaso" runat="server" />
+    <asp:Label ID="lblTitulo" runat="server" Text="Titulo" />
+    <uc:UCErroresLogicaNegocio ID="ucErroresLN" runat="server" />
+    <asp:Label ID="lblCodigoNoValido" runat="server" />
+    <asp:Label ID="lblNoActividadCritica" runat="server" Visible="false" />
+    <asp:GridView ID="gvListaActividades" runat="server" AutoGenerateColumns="false" CssClass="grilla" AllowPaging="true" PageSize="20">
+            <Columns>
+                <asp:BoundField DataField="idActividadCritica" HeaderText="Código" />
+                <asp:BoundField DataField="descripcionActividad" HeaderText="Actividad clave" />
+                <asp:BoundField DataField="detalleActividad" HeaderText="Detalle" />
+                <asp:TemplateField><ItemTemplate><asp:LinkButton ID="lnkEditar" runat="server" CommandName="EDITAR" CommandArgument='<%# Eval("idActividadCritica") %>' Text="Editar" /></ItemTemplate></asp:TemplateField>
+                <asp:TemplateField><ItemTemplate><asp:LinkButton ID="lnkVerRelacionArea" runat="server" CommandName="VER RELACION AREA" CommandArgument='<%# Eval("idActividadCritica") %>' Text="Áreas" /></ItemTemplate></asp:TemplateField>
+                <asp:TemplateField><ItemTemplate><asp:LinkButton ID="lnkVerRelacionReq" runat="server" CommandName="VER RELACION REQUERIMIENTO" CommandArgument='<%# Eval("idActividadCritica") %>' Text="Requerimientos" /></ItemTemplate></asp:TemplateField>
+            </Columns>
+        </asp:GridView>
+    <asp:Label ID="lblBuscar" runat="server" Text="Buscar" />
+    <asp:RadioButtonList ID="rblCriterio" runat="server" RepeatDirection="Horizontal"><asp:ListItem Value="codigo" Text="Código" /><asp:ListItem Value="descripcion" Text="Descripción" /></asp:RadioButtonList>
+    <asp:RequiredFieldValidator ID="rfvTipoBusqueda" runat="server" ControlToValidate="rblCriterio" ErrorMessage="Este campo es obligatorio." Display="Dynamic" />
+    <asp:Label ID="lblSeleccionCriterio" runat="server" Text="Seleccion Criterio" />
+    <asp:TextBox ID="txtCriterio" runat="server" />
+    <asp:Button ID="btnBuscar" runat="server" Text="Buscar" />
+    <asp:RequiredFieldValidator ID="rfvBusqueda" runat="server" ControlToValidate="txtCriterio" ErrorMessage="Este campo es obligatorio." Display="Dynamic" />
+    <asp:Label ID="lblBusqueda" runat="server" Text="Busqueda" />
+    <asp:Button ID="btnReporte" runat="server" Text="Reporte" />
+    <asp:Button ID="btnReporteRelacion" runat="server" Text="Reporte Relacion" />
+    <asp:Button ID="btnReporteReq" runat="server" Text="Reporte Req" />
+    <asp:Button ID="btnCargarDatos" runat="server" Text="Cargar Datos" />
+    <asp:Button ID="btnAgregar" runat="server" Text="Agregar" />
+    <asp:Button ID="btnVolver" runat="server" Text="Volver" />
+</asp:Content>

@@ -1,0 +1,20 @@
+<%@ Page Language="vb" AutoEventWireup="false" CodeBehind="ListarActividadesQueRequierenPlanMejoramiento1.aspx.vb" Inherits="ZalsaNex.ListarActividadesQueRequierenPlanMejoramiento1" MasterPageFile="~/LayoutInterno.Master" %>
+<asp:Content ID="cListarActividadesQueRequierenPlanMejoramiento1" ContentPlaceHolderID="ContenidoPrincipal" runat="server">
+    <asp:Label ID="lblIdEmpresa" runat="server" Style="display:none" />
+    <asp:Label ID="lblIdMonitoreoBcp" runat="server" Style="display:none" />
+    <asp:Label ID="lblIdPlanMejoramientoBcp" runat="server" Style="display:none" />
+    <asp:Label ID="lblRuta" runat="server" />
+    <asp:Label ID="lblNomEmpresa" runat="server" Text="Empresa:" />
+    <asp:Label ID="lblNombreEmpresa" runat="server" />
+    <asp:Label ID="lblPaso" runat="server" />
+    <asp:Label ID="lblTitulo" runat="server" Text="Titulo" />
+    <uc:UCErroresLogicaNegocio ID="ucErroresLN" runat="server" />
+    <asp:GridView ID="gvListaActividades" runat="server" AutoGenerateColumns="true" CssClass="grilla" />
+    <asp:Label ID="lblExito" runat="server" Text="Exito" />
+    <asp:Label ID="lblNoAccionTratamiento" runat="server" />
+    <asp:Label ID="lblDatosActividad" runat="server" Visible="false" />
+    <asp:GridView ID="gvListaAcciones" runat="server" AutoGenerateColumns="true" CssClass="grilla" />
+    <asp:Button ID="btnReporte" runat="server" Text="Reporte" />
+    <asp:Button ID="btnAdicionarAT" runat="server" Visible="false" Text="Adicionar AT" />
+    <asp:Button ID="btnVolver" runat="server" Visible="false" Text="Volver" />
+</asp:Content>

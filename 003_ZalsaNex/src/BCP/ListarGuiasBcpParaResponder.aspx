@@ -1,0 +1,14 @@
+<%@ Page Language="vb" AutoEventWireup="false" CodeBehind="ListarGuiasBcpParaResponder.aspx.vb" Inherits="ZalsaNex.ListarGuiasBcpParaResponder" MasterPageFile="~/LayoutInterno.Master" %>
+<asp:Content ID="cListarGuiasBcpParaResponder" ContentPlaceHolderID="ContenidoPrincipal" runat="server">
+    <asp:Label ID="lblIdEmpresa" runat="server" Style="display:none" />
+    <asp:Label ID="lblIdMonitoreoBcp" runat="server" Style="display:none" />
+    <asp:Label ID="lblRuta" runat="server" />
+    <asp:Label ID="lblNomEmpresa" runat="server" Text="Empresa:" />
+    <asp:Label ID="lblNombreEmpresa" runat="server" />
+    <asp:Label ID="lblPaso" runat="server" />
+    <asp:Label ID="lblTitulo" runat="server" Text="Titulo" />
+    <uc:UCErroresLogicaNegocio ID="ucErroresLN" runat="server" />
+    <asp:Label ID="lblSeleccionResponderReporte" runat="server" Text="Seleccion Responder Reporte" />
+    <asp:GridView ID="gvAreasYOficinasMonitoreo" runat="server" Visible="false" AutoGenerateColumns="true" CssClass="grilla" />
+    <asp:Button ID="btnVolver" runat="server" Text="Volver" />
+</asp:Content>

@@ -1,0 +1,20 @@
+<%@ Page Language="vb" AutoEventWireup="false" CodeBehind="SeleccionarMotIncumplimientoBcp.aspx.vb" Inherits="ZalsaNex.SeleccionarMotIncumplimientoBcp" MasterPageFile="~/LayoutInterno.Master" %>
+<asp:Content ID="cSeleccionarMotIncumplimientoBcp" ContentPlaceHolderID="ContenidoPrincipal" runat="server">
+    <asp:Label ID="lblIdOficina" runat="server" Style="display:none" />
+    <asp:Label ID="lblIdActividadCritica" runat="server" Style="display:none" />
+    <asp:Label ID="lblIdMonitoreoBcp" runat="server" Style="display:none" />
+    <asp:Label ID="lblIdGuia" runat="server" Style="display:none" />
+    <asp:Label ID="lblIdRespuestaEmpresa" runat="server" Style="display:none" />
+    <asp:Label ID="lblIdArea" runat="server" Style="display:none" />
+    <asp:Label ID="lblComentario" runat="server" />
+    <asp:Label ID="lblRuta" runat="server" />
+    <asp:Label ID="lblNomEmpresa" runat="server" Text="Empresa:" />
+    <asp:Label ID="lblNombreEmpresa" runat="server" />
+    <asp:Label ID="lblPaso" runat="server" />
+    <asp:Label ID="lblSeleccionarMotivo" runat="server" Text="Seleccionar Motivo" />
+    <uc:UCErroresLogicaNegocio ID="ucErroresLN" runat="server" />
+    <asp:Label ID="lblMotivosIncumplimiento" runat="server" Text="Motivos Incumplimiento" />
+    <asp:GridView ID="gvListaMotivos" runat="server" AutoGenerateColumns="true" CssClass="grilla" />
+    <asp:Button ID="btnAgregar" runat="server" Text="Agregar" />
+    <asp:Button ID="btnVolver" runat="server" Text="Volver" />
+</asp:Content>

@@ -1,0 +1,21 @@
+<%@ Page Language="vb" AutoEventWireup="false" CodeBehind="VerPEyRRPorCategoria2doNivel.aspx.vb" Inherits="ZalsaNex.VerPEyRRPorCategoria2doNivel" MasterPageFile="~/LayoutInterno.Master" %>
+<asp:Content ID="cVerPEyRRPorCategoria2doNivel" ContentPlaceHolderID="ContenidoPrincipal" runat="server">
+    <asp:Label ID="lblIdEmpresa" runat="server" Style="display:none" />
+    <asp:Label ID="lblIdMonitoreoBcp" runat="server" Style="display:none" />
+    <asp:Label ID="lblIdCategoriaBcp" runat="server" Style="display:none" />
+    <asp:Label ID="lblIdPagina" runat="server" Style="display:none" />
+    <asp:Label ID="lblRutaActividad" runat="server" Visible="false" Text="Ruta Actividad" />
+    <asp:Label ID="lblRutaArea" runat="server" Visible="false" Text="Ruta Area" />
+    <asp:Label ID="lblNomEmpresa" runat="server" Text="Empresa:" />
+    <asp:Label ID="lblNombreEmpresa" runat="server" />
+    <asp:Label ID="lblPaso" runat="server" />
+    <asp:Label ID="lblTituloActividad" runat="server" Visible="false" Text="Titulo Actividad" />
+    <asp:Label ID="lblTituloArea" runat="server" Visible="false" Text="Titulo Area" />
+    <uc:UCErroresLogicaNegocio ID="ucErroresLN" runat="server" Visible="false" />
+    <asp:GridView ID="gvProtExistenteActividad" runat="server" Visible="false" AutoGenerateColumns="true" CssClass="grilla" />
+    <asp:GridView ID="gvProtExistenteArea" runat="server" Visible="false" AutoGenerateColumns="true" CssClass="grilla" />
+    <asp:GridView ID="gvRequerimiento" runat="server" Visible="false" AutoGenerateColumns="true" CssClass="grilla" />
+    <telerik:ReportViewer ID="rvReporteGraficaPEPorCategoria2doNivel" runat="server" Visible="false" ReportSourceUrl="Com.Alvozo.Reportes.ReporteGraficaPEPorCategoria2doNivel" />
+    <asp:Button ID="btnReporte" runat="server" Text="Reporte" />
+    <asp:Button ID="btnVolver" runat="server" Text="Volver" />
+</asp:Content>

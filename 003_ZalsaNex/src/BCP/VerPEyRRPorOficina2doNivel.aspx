@@ -1,0 +1,22 @@
+<%@ Page Language="vb" AutoEventWireup="false" CodeBehind="VerPEyRRPorOficina2doNivel.aspx.vb" Inherits="ZalsaNex.VerPEyRRPorOficina2doNivel" MasterPageFile="~/LayoutInterno.Master" %>
+<asp:Content ID="cVerPEyRRPorOficina2doNivel" ContentPlaceHolderID="ContenidoPrincipal" runat="server">
+    <asp:Label ID="lblIdEmpresa" runat="server" Style="display:none" />
+    <asp:Label ID="lblIdMonitoreoBcp" runat="server" Style="display:none" />
+    <asp:Label ID="lblIdOficina" runat="server" Style="display:none" />
+    <asp:Label ID="lblIdPagina" runat="server" Style="display:none" />
+    <asp:Label ID="lblIdArea" runat="server" Style="display:none" />
+    <asp:Label ID="lblRutaActividad" runat="server" Visible="false" Text="Ruta Actividad" />
+    <asp:Label ID="lblRutaCategoria" runat="server" Visible="false" Text="Ruta Categoria" />
+    <asp:Label ID="lblNomEmpresa" runat="server" Text="Empresa:" />
+    <asp:Label ID="lblNombreEmpresa" runat="server" />
+    <asp:Label ID="lblPaso" runat="server" />
+    <asp:Label ID="lblTituloActividad" runat="server" Visible="false" Text="Titulo Actividad" />
+    <asp:Label ID="lblTituloCategoria" runat="server" Visible="false" Text="Titulo Categoria" />
+    <uc:UCErroresLogicaNegocio ID="ucErroresLN" runat="server" Visible="false" />
+    <asp:GridView ID="gvProtExistenteActividad" runat="server" Visible="false" AutoGenerateColumns="true" CssClass="grilla" />
+    <asp:GridView ID="gvProtExistenteCategoria" runat="server" Visible="false" AutoGenerateColumns="true" CssClass="grilla" />
+    <asp:GridView ID="gvRequerimiento" runat="server" Visible="false" AutoGenerateColumns="true" CssClass="grilla" />
+    <telerik:ReportViewer ID="rvReporteGraficaPEPorOficina2doNivel" runat="server" Visible="false" ReportSourceUrl="Com.Alvozo.Reportes.ReporteGraficaPEPorOficina2doNivel" />
+    <asp:Button ID="btnReporte" runat="server" Text="Reporte" />
+    <asp:Button ID="btnVolver" runat="server" Text="Volver" />
+</asp:Content>

@@ -1,0 +1,9 @@
+<%@ Page Language="vb" AutoEventWireup="false" CodeBehind="Reportes.aspx.vb" Inherits="ZalsaNex.ReporteAmenazaEscenario" MasterPageFile="~/Reportes.Master" %>
+<asp:Content ID="Siguiente" ContentPlaceHolderID="SiguienteLinkButton" runat="server">
+</asp:Content>
+<asp:Content ID="Anterior" ContentPlaceHolderID="AnteriorLinkButton" runat="server">
+</asp:Content>
+<asp:Content ID="cReporteAmenazaEscenario" ContentPlaceHolderID="MainContent" runat="server">
+    <asp:Label ID="lblNoInfo" runat="server" style="display:none" Text="No hay información para mostrar en este reporte." />
+    <telerik:ReportViewer ID="rvReporteAmenazaEscenario" runat="server" Width="100%" Height="100%" ReportSourceUrl="Com.Alvozo.Reportes.ReporteAmenazaEscenario"></telerik:ReportViewer>
+</asp:Content>

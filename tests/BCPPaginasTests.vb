@@ -1,0 +1,349 @@
+Imports System.Text.RegularExpressions
+Imports Com.Alvozo.AccesoDatos
+
+''' <summary>
+''' The business-continuity (BCP) pages of the running site, as the administrator uses them. Each test that writes works
+''' on a company of its own, so the rows it makes and the monitoring it opens touch no other test's data.
+''' </summary>
+<Collection("BaseDeDatos")>
+Public Class BCPPaginasTests
+
+    Private Const P As String = "ctl00$ContenidoPrincipal$"
+    Private Const Obligatorio As String = "Este campo es obligatorio."
+    Private Const Exito As String = "La información se guardó correctamente."
+
+    Private Shared Function Ingresar() As SitioTests.Navegador
+        Dim navegador As New SitioTests.Navegador()
+        Dim login As String = navegador.Obtener("Login.aspx")
+        navegador.Enviar("Login.aspx", login, New Dictionary(Of String, String) From {
+            {P & "lgnLogin$UserName", "admin"}, {P & "lgnLogin$Password", "admin"}, {P & "lgnLogin$LoginButton", "Ingresar"}})
+        Assert.Equal("/Configuracion/ListarEmpresas.aspx", navegador.Direccion.AbsolutePath)
+        Return navegador
+    End Function
+
+    Private Shared Function Actual(ByVal navegador As SitioTests.Navegador) As String
+        Return navegador.Direccion.PathAndQuery.TrimStart("/"c)
+    End Function
+
+    ''' <summary>Clicks a LinkButton (or grid command) as __doPostBack does.</summary>
+    Private Shared Function Pulsar(ByVal navegador As SitioTests.Navegador, ByVal pagina As String, ByVal control As String) As String
+        Return navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {{"__EVENTTARGET", control}, {"__EVENTARGUMENT", ""}})
+    End Function
+
+    ''' <summary>Posts the form with the given fields (names without the content prefix) and the button pressed.</summary>
+    Private Shared Function Boton(ByVal navegador As SitioTests.Navegador, ByVal pagina As String, ByVal boton_ As String, ByVal ParamArray campos() As String) As String
+        Dim valores As New Dictionary(Of String, String) From {{P & boton_, boton_}}
+        For i As Integer = 0 To campos.Length - 1 Step 2
+            valores(If(campos(i).StartsWith("ctl00$"), campos(i), P & campos(i))) = campos(i + 1)
+        Next
+        Return navegador.Enviar(Actual(navegador), pagina, valores)
+    End Function
+
+    ''' <summary>The name of the control <paramref name="id"/> in the grid row that shows <paramref name="texto"/>.</summary>
+    Private Shared Function EnFila(ByVal pagina As String, ByVal texto As String, ByVal id As String) As String
+        For Each fila As Match In Regex.Matches(pagina, "<tr[^>]*>(?:(?!</tr>).)*</tr>", RegexOptions.Singleline)
+            If fila.Value.Contains(texto) Then
+                Dim objetivo As Match = Regex.Match(fila.Value, "(?:__doPostBack\(&#39;|name="")([^&""]*\$" & id & ")(?:&#39;|"")")
+                If objetivo.Success Then Return objetivo.Groups(1).Value
+            End If
+        Next
+        Throw New Xunit.Sdk.XunitException("No row shows " & texto)
+    End Function
+
+    Private Shared Function Escalar(ByVal sql As String, ByVal ParamArray parametros() As CmdParameter) As Object
+        Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
+        Try
+            Return db.ExecuteScalar(sql, CommandType.Text, parametros)
+        Finally
+            db.Close()
+        End Try
+    End Function
+
+    Private Shared Function Unico(ByVal prefijo As String) As String
+        Return prefijo & " " & Guid.NewGuid().ToString("N").Substring(0, 10)
+    End Function
+
+    ''' <summary>A company of the test's own, with the sector, type and method of company 1.</summary>
+    Private Shared Function NuevaEmpresa() As Integer
+        Return CInt(Escalar("INSERT INTO Empresa (nombreEmpresa, codigo, idSector, idTipoEmpresa, idMetodo) " &
+                            "SELECT @nombre, @codigo, idSector, idTipoEmpresa, idMetodo FROM Empresa WHERE idEmpresa = 1; SELECT SCOPE_IDENTITY()",
+                            New CmdParameter("@nombre", Unico("Empresa BCP")), New CmdParameter("@codigo", Unico("B"))))
+    End Function
+
+    ''' <summary>Removes the company and every BCP row the screens made for it.</summary>
+    Private Shared Sub BorrarEmpresa(ByVal idEmpresa As Integer)
+        Dim e As New CmdParameter("@e", idEmpresa)
+        For Each sql As String In {
+                "DELETE FROM RequerimientoCategoria WHERE idRequerimientoBcp IN (SELECT idRequerimientoBcp FROM RequerimientoBcp WHERE idEmpresa = @e)",
+                "DELETE FROM ActividadRequerimiento WHERE idActividadCritica IN (SELECT idActividadCritica FROM ActividadCritica WHERE idEmpresa = @e)",
+                "DELETE FROM ActividadArea WHERE idActividadCritica IN (SELECT idActividadCritica FROM ActividadCritica WHERE idEmpresa = @e)",
+                "DELETE FROM Oficina WHERE idArea IN (SELECT idArea FROM AreaOrganizacional WHERE idEmpresa = @e)",
+                "DELETE FROM RequerimientoBcp WHERE idEmpresa = @e",
+                "DELETE FROM ActividadCritica WHERE idEmpresa = @e",
+                "DELETE FROM AreaOrganizacional WHERE idEmpresa = @e",
+                "DELETE FROM TipoArea WHERE idEmpresa = @e",
+                "DELETE FROM CategoriaBcp WHERE idEmpresa = @e",
+                "DELETE FROM CategoriaRiesgo WHERE idEmpresa = @e",
+                "DELETE FROM MonitoreoBcp WHERE idEmpresa = @e",
+                "DELETE FROM ME_InstanciaHistorico WHERE idInstancia = @e AND idProceso = 2",
+                "DELETE FROM Empresa WHERE idEmpresa = @e"}
+            Escalar(sql, e)
+        Next
+    End Sub
+
+    ''' <summary>A risk category made on the BCP category page and chosen for BCP; returns its id.</summary>
+    Private Shared Function CategoriaElegida(ByVal navegador As SitioTests.Navegador, ByVal idEmpresa As Integer, ByVal nombre As String) As Integer
+        Dim pagina As String = navegador.Obtener("BCP/EditarCategoriaBcp.aspx?IdEmpresa=" & idEmpresa)
+        pagina = Boton(navegador, pagina, "btnAgregarCategoria", "txtDescripcionCategoria", nombre, "txtDetalleCategoria", "detalle", "txtCodigo", Unico("C"))
+        Assert.Contains(Exito, pagina)
+        Dim idCategoria As Integer = CInt(Escalar("SELECT idCategoriaRiesgo FROM CategoriaRiesgo WHERE idEmpresa = @e AND descripcionCategoria = @d",
+                                                 New CmdParameter("@e", idEmpresa), New CmdParameter("@d", nombre)))
+        pagina = navegador.Obtener("BCP/SeleccionarCategoriasPropiasParaBCP.aspx?IdEmpresa=" & idEmpresa)
+        pagina = Boton(navegador, pagina, "btnAceptar", EnFila(pagina, nombre, "chkCategoria"), "on")
+        Assert.Contains(Exito, pagina)
+        Return idCategoria
+    End Function
+
+    ''' <summary>Opens today's compliance monitoring of the company on its page; returns the monitoring's id.</summary>
+    Private Shared Function AbrirMonitoreo(ByVal navegador As SitioTests.Navegador, ByVal idEmpresa As Integer) As Integer
+        Dim pagina As String = navegador.Obtener("BCP/MonitoreoCumplimientoBcp.aspx?IdEmpresa=" & idEmpresa)
+        Dim hoy As String = Regex.Match(pagina, "<option value=""([^""]+)""").Groups(1).Value
+        Boton(navegador, pagina, "btnGuardar", "drpFechaMonitoreo", hoy)
+        Return CInt(Escalar("SELECT idMonitoreoBcp FROM MonitoreoBcp WHERE idEmpresa = @e AND estado = 1", New CmdParameter("@e", idEmpresa)))
+    End Function
+
+    <Fact>
+    Public Sub MenuBcpLlevaAlMantenimientoYASusListas()
+        Dim navegador As SitioTests.Navegador = Ingresar()
+        Dim inicio As String = navegador.Obtener("Configuracion/ListarEmpresas.aspx")
+        Dim bcp As String = Pulsar(navegador, inicio, P & "lnkUrlModuloBCP")
+        Assert.Equal("/BCP/PaginaPrincipalBCP.aspx", navegador.Direccion.AbsolutePath)
+        Assert.Contains("Empresa de demostraci", bcp)
+
+        Dim mantenimiento As String = Pulsar(navegador, bcp, P & "lnkMantenimientoBCP")
+        Assert.Equal("/BCP/MantenimientoBCP.aspx", navegador.Direccion.AbsolutePath)
+        Dim areas As String = Pulsar(navegador, mantenimiento, P & "lnkUrlArea")
+        Assert.Equal("/BCP/ListarAreasBCP.aspx", navegador.Direccion.AbsolutePath)
+        Assert.Equal("?IdEmpresa=1", navegador.Direccion.Query)
+        mantenimiento = Boton(navegador, areas, "btnVolver")
+        Assert.Equal("/BCP/MantenimientoBCP.aspx", navegador.Direccion.AbsolutePath)
+        Pulsar(navegador, mantenimiento, P & "lnkRequerimientos")
+        Assert.Equal("/BCP/ListarRequerimientosBcp.aspx", navegador.Direccion.AbsolutePath)
+
+        bcp = navegador.Obtener("BCP/PaginaPrincipalBCP.aspx?IdEmpresa=1")
+        Pulsar(navegador, bcp, P & "lnkMonitoreoBCP")
+        Assert.Equal("/BCP/MonitoreoCumplimientoBcp.aspx", navegador.Direccion.AbsolutePath)
+    End Sub
+
+    <Fact>
+    Public Sub AreaYTipoDeAreaSeCreanRelacionanEditanYEliminan()
+        Dim idEmpresa As Integer = NuevaEmpresa()
+        Try
+            Dim area As String = Unico("Area")
+            Dim tipo As String = Unico("Tipo")
+            Dim navegador As SitioTests.Navegador = Ingresar()
+            Dim pagina As String = navegador.Obtener("BCP/EditarAreaBCP.aspx?IdEmpresa=" & idEmpresa)
+            pagina = Boton(navegador, pagina, "btnAgregarArea", "rblTipoArea", "True", "txtNombreArea", "", "txtDescripcionArea", "d", "txtCodigo", "A1", "rblTieneOficinas", "True")
+            Assert.Contains(Obligatorio, pagina)
+            pagina = Boton(navegador, pagina, "btnAgregarArea", "rblTipoArea", "True", "txtNombreArea", area, "txtDescripcionArea", "d", "txtCodigo", "A1", "rblTieneOficinas", "True")
+            Assert.Contains(Exito, pagina)
+            Dim idArea As Integer = CInt(Escalar("SELECT idArea FROM AreaOrganizacional WHERE idEmpresa = @e AND nombreArea = @n",
+                                                New CmdParameter("@e", idEmpresa), New CmdParameter("@n", area)))
+
+            pagina = navegador.Obtener("BCP/EditarTipoDeArea.aspx?IdEmpresa=" & idEmpresa)
+            pagina = Boton(navegador, pagina, "btnAceptar", "txtTipoArea", tipo, "txtDetalleTipoArea", "detalle")
+            Assert.Contains(Exito, pagina)
+            Dim idTipo As Integer = CInt(Escalar("SELECT idTipoArea FROM TipoArea WHERE idEmpresa = @e AND descripcionTipoArea = @n",
+                                                New CmdParameter("@e", idEmpresa), New CmdParameter("@n", tipo)))
+
+            pagina = navegador.Obtener("BCP/ListarTiposDeArea.aspx?IdEmpresa=" & idEmpresa)
+            pagina = Pulsar(navegador, pagina, EnFila(pagina, tipo, "lnkVerrelacion"))
+            Assert.Equal("/BCP/ListarRelacionesTipoAreaArea.aspx", navegador.Direccion.AbsolutePath)
+            pagina = Boton(navegador, pagina, "btnEstablecerRelacion")
+            pagina = Pulsar(navegador, pagina, EnFila(pagina, area, "lnkEstablecerrelacion"))
+            Assert.Equal(idTipo, CInt(Escalar("SELECT idTipoArea FROM AreaOrganizacional WHERE idArea = @a", New CmdParameter("@a", idArea))))
+            pagina = Boton(navegador, pagina, "btnVolver")
+            Assert.Equal("/BCP/ListarRelacionesTipoAreaArea.aspx", navegador.Direccion.AbsolutePath)
+            pagina = Pulsar(navegador, pagina, EnFila(pagina, area, "lnkEliminar"))
+            Assert.Equal(DBNull.Value, Escalar("SELECT idTipoArea FROM AreaOrganizacional WHERE idArea = @a", New CmdParameter("@a", idArea)))
+
+            ' An edit keeps the area internal: the page reads the type back from the row it shows.
+            pagina = navegador.Obtener("BCP/ListarAreasBCP.aspx?IdEmpresa=" & idEmpresa)
+            pagina = Pulsar(navegador, pagina, EnFila(pagina, area, "lnkEditar"))
+            Assert.Contains("Interna", pagina)
+            pagina = Boton(navegador, pagina, "btnAgregarArea", "txtNombreArea", area & " editada", "txtDescripcionArea", "d2")
+            Assert.Contains(Exito, pagina)
+            Assert.Equal(1L, CLng(Escalar("SELECT COUNT(*) FROM AreaOrganizacional WHERE idArea = @a AND nombreArea = @n AND interna",
+                                         New CmdParameter("@a", idArea), New CmdParameter("@n", area & " editada"))))
+
+            pagina = navegador.Obtener("BCP/ListarAreasBCP.aspx?IdEmpresa=" & idEmpresa)
+            Pulsar(navegador, pagina, EnFila(pagina, area & " editada", "lnkEliminar"))
+            Assert.Equal(0L, CLng(Escalar("SELECT COUNT(*) FROM AreaOrganizacional WHERE idArea = @a", New CmdParameter("@a", idArea))))
+        Finally
+            BorrarEmpresa(idEmpresa)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ActividadYRequerimientoConPesosSeCreanYRelacionan()
+        Dim idEmpresa As Integer = NuevaEmpresa()
+        Try
+            Dim navegador As SitioTests.Navegador = Ingresar()
+            Dim idCategoria As Integer = CategoriaElegida(navegador, idEmpresa, Unico("Categoria"))
+            Dim requerimiento As String = Unico("Requerimiento")
+            Dim actividad As String = Unico("Actividad")
+
+            Dim pagina As String = navegador.Obtener("BCP/EditarRequerimientoBcp.aspx?IdEmpresa=" & idEmpresa)
+            pagina = Boton(navegador, pagina, "btnAgregar", "txtDescripcionRequerimiento", requerimiento, "txtDetalleRequerimiento", "detalle", "txtCodigo", Unico("R"))
+            Assert.Equal("/BCP/AsignarPesosDeCategoriasARequerimiento.aspx", navegador.Direccion.AbsolutePath)
+            Dim idRequerimiento As Integer = CInt(Escalar("SELECT idRequerimientoBcp FROM RequerimientoBcp WHERE idEmpresa = @e AND descripcionRequerimiento = @d",
+                                                         New CmdParameter("@e", idEmpresa), New CmdParameter("@d", requerimiento)))
+            Dim peso As String = Regex.Match(pagina, "name=""(ctl00\$[^""]*\$txtValor)""").Groups(1).Value
+            pagina = Boton(navegador, pagina, "btnAceptar", peso, "")
+            Assert.Equal(0L, CLng(Escalar("SELECT COUNT(*) FROM RequerimientoCategoria WHERE idRequerimientoBcp = @r", New CmdParameter("@r", idRequerimiento))))
+            pagina = Boton(navegador, pagina, "btnAceptar", peso, "100")
+            Assert.Contains(Exito, pagina)
+            Assert.Equal(100, CInt(Escalar("SELECT rc.pesoCategoria FROM RequerimientoCategoria rc JOIN CategoriaBcp cb ON cb.idCategoriaBcp = rc.idCategoriaBcp " &
+                                           "WHERE rc.idRequerimientoBcp = @r AND cb.idCategoriaRiesgo = @c", New CmdParameter("@r", idRequerimiento), New CmdParameter("@c", idCategoria))))
+
+            pagina = navegador.Obtener("BCP/EditarActividadCritica.aspx?IdEmpresa=" & idEmpresa)
+            pagina = Boton(navegador, pagina, "btnAceptar", "txtActividad", "", "txtDetalleActividad", "detalle")
+            Assert.Contains(Obligatorio, pagina)
+            pagina = Boton(navegador, pagina, "btnAceptar", "txtActividad", actividad, "txtDetalleActividad", "detalle")
+            Assert.Contains(Exito, pagina)
+            Dim idActividad As Integer = CInt(Escalar("SELECT idActividadCritica FROM ActividadCritica WHERE idEmpresa = @e AND descripcionActividad = @d",
+                                                     New CmdParameter("@e", idEmpresa), New CmdParameter("@d", actividad)))
+            ' The same activity a second time is refused with the service's message.
+            pagina = navegador.Obtener("BCP/EditarActividadCritica.aspx?IdEmpresa=" & idEmpresa)
+            pagina = Boton(navegador, pagina, "btnAceptar", "txtActividad", actividad, "txtDetalleActividad", "otra")
+            Assert.Contains("Ya existe actividad con el valor " & actividad & ".", pagina)
+            Assert.Equal(1L, CLng(Escalar("SELECT COUNT(*) FROM ActividadCritica WHERE idEmpresa = @e", New CmdParameter("@e", idEmpresa))))
+
+            pagina = navegador.Obtener("BCP/ListarActividadesCriticas.aspx?IdEmpresa=" & idEmpresa)
+            pagina = Pulsar(navegador, pagina, EnFila(pagina, actividad, "lnkVerRelacionReq"))
+            Assert.Equal("/BCP/ListarRelacionesRequerimientosEscenarios.aspx", navegador.Direccion.AbsolutePath)
+            pagina = Boton(navegador, pagina, "btnEstablecerRelacion")
+            pagina = Pulsar(navegador, pagina, EnFila(pagina, requerimiento, "lnkEstablecer"))
+            Dim relacion As New CmdParameter("@a", idActividad)
+            Assert.Equal(1L, CLng(Escalar("SELECT COUNT(*) FROM ActividadRequerimiento WHERE idActividadCritica = @a", relacion)))
+            pagina = Boton(navegador, pagina, "btnVolver")
+            Pulsar(navegador, pagina, EnFila(pagina, requerimiento, "lnkEliminar"))
+            Assert.Equal(0L, CLng(Escalar("SELECT COUNT(*) FROM ActividadRequerimiento WHERE idActividadCritica = @a", New CmdParameter("@a", idActividad))))
+        Finally
+            BorrarEmpresa(idEmpresa)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CategoriaSeCreaYSeEligeParaBcp()
+        Dim idEmpresa As Integer = NuevaEmpresa()
+        Try
+            Dim navegador As SitioTests.Navegador = Ingresar()
+            Dim pagina As String = navegador.Obtener("BCP/EditarCategoriaBcp.aspx?IdEmpresa=" & idEmpresa)
+            pagina = Boton(navegador, pagina, "btnAgregarCategoria", "txtDescripcionCategoria", "", "txtDetalleCategoria", "detalle", "txtCodigo", "C1")
+            Assert.Contains(Obligatorio, pagina)
+            Assert.Equal(0L, CLng(Escalar("SELECT COUNT(*) FROM CategoriaRiesgo WHERE idEmpresa = @e", New CmdParameter("@e", idEmpresa))))
+
+            Dim nombre As String = Unico("Categoria")
+            Dim idCategoria As Integer = CategoriaElegida(navegador, idEmpresa, nombre)
+            Assert.Equal(True, Escalar("SELECT activo FROM CategoriaBcp WHERE idCategoriaRiesgo = @c AND idEmpresa = @e",
+                                       New CmdParameter("@c", idCategoria), New CmdParameter("@e", idEmpresa)))
+
+            ' Unticking the category takes it out of BCP again.
+            pagina = navegador.Obtener("BCP/SeleccionarCategoriasPropiasParaBCP.aspx?IdEmpresa=" & idEmpresa)
+            Assert.Matches("checked=""checked""", pagina)
+            Boton(navegador, pagina, "btnAceptar")
+            Assert.Equal(0L, CLng(Escalar("SELECT COUNT(*) FROM CategoriaBcp WHERE idCategoriaRiesgo = @c", New CmdParameter("@c", idCategoria))))
+
+            pagina = navegador.Obtener("BCP/SeleccionModeloRiesgo.aspx?IdEmpresa=" & idEmpresa)
+            Boton(navegador, pagina, "btnSelCategorias")
+            Assert.Equal("/BCP/SeleccionarCategoriasPropiasParaBCP.aspx", navegador.Direccion.AbsolutePath)
+        Finally
+            BorrarEmpresa(idEmpresa)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub MonitoreoDeCumplimientoSeAbreYLlevaALasGuias()
+        Dim idEmpresa As Integer = NuevaEmpresa()
+        Try
+            Dim navegador As SitioTests.Navegador = Ingresar()
+            Dim pagina As String = navegador.Obtener("BCP/MonitoreoCumplimientoBcp.aspx?IdEmpresa=" & idEmpresa)
+            Dim hoy As String = Regex.Match(pagina, "<option value=""([^""]+)""").Groups(1).Value
+            ' A date before today, picked on the calendar (days since 1 January 2000), is refused.
+            pagina = navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {
+                {"__EVENTTARGET", P & "drpFechaMonitoreo"}, {"__EVENTARGUMENT", ""}, {P & "drpFechaMonitoreo", hoy}})
+            pagina = navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {
+                {"__EVENTTARGET", P & "cdFechaAperMonitoreo"}, {"__EVENTARGUMENT", "7305"}, {P & "drpFechaMonitoreo", hoy}})
+            Dim pasada As String = Regex.Match(pagina, "<option selected=""selected"" value=""([^""]+)""").Groups(1).Value
+            pagina = Boton(navegador, pagina, "btnGuardar", "drpFechaMonitoreo", pasada)
+            Assert.Contains("La fecha del monitoreo no puede ser anterior a hoy.", pagina)
+            Assert.Equal(0L, CLng(Escalar("SELECT COUNT(*) FROM MonitoreoBcp WHERE idEmpresa = @e", New CmdParameter("@e", idEmpresa))))
+
+            pagina = navegador.Obtener("BCP/MonitoreoCumplimientoBcp.aspx?IdEmpresa=" & idEmpresa)
+            pagina = Boton(navegador, pagina, "btnGuardar", "drpFechaMonitoreo", hoy)
+            Assert.Contains("Fecha de apertura del monitoreo:", pagina)
+            Assert.Equal(1L, CLng(Escalar("SELECT COUNT(*) FROM MonitoreoBcp WHERE idEmpresa = @e AND estado = 1 AND fechaMonitoreo = CAST(GETDATE() AS date)",
+                                         New CmdParameter("@e", idEmpresa))))
+            Assert.Contains("MenuGuiaCumplimientoRequerimientos.aspx?IdEmpresa=" & idEmpresa, pagina)
+
+            pagina = navegador.Obtener("BCP/MenuGuiaCumplimientoRequerimientos.aspx?IdEmpresa=" & idEmpresa)
+            Assert.Contains("GenerarGuiasCumplimiento.aspx?IdEmpresa=" & idEmpresa, pagina)
+            Boton(navegador, pagina, "btnVolver")
+            Assert.Equal("/BCP/MonitoreoCumplimientoBcp.aspx", navegador.Direccion.AbsolutePath)
+        Finally
+            BorrarEmpresa(idEmpresa)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PlanDeMejoramientoMuestraSusPasosYLasActividadesQueLoRequieren()
+        Dim idEmpresa As Integer = NuevaEmpresa()
+        Try
+            Dim navegador As SitioTests.Navegador = Ingresar()
+            Dim idMonitoreo As Integer = AbrirMonitoreo(navegador, idEmpresa)
+            Dim pagina As String = navegador.Obtener("BCP/PlanMejoramientoBcp.aspx?IdEmpresa=" & idEmpresa)
+            For Each paso As String In {"VerAccionesMejMonitoreoAnterior", "ListarActividadesQueRequierenPlanMejoramiento1", "ListarActividadesParaPlaneacionSeguimiento", "EjecutarSeguimientoBcp"}
+                Assert.Contains(paso & ".aspx?IdEmpresa=" & idEmpresa, pagina)
+            Next
+            ' With no guide answered, no activity falls short of its protection and the page says so.
+            pagina = navegador.Obtener("BCP/ListarActividadesQueRequierenPlanMejoramiento1.aspx?IdEmpresa=" & idEmpresa & "&IdMonitoreoBcp=" & idMonitoreo)
+            Assert.Contains("Todas las actividades tienen una protección existente apropiada.", pagina)
+            Boton(navegador, navegador.Obtener("BCP/PlanMejoramientoBcp.aspx?IdEmpresa=" & idEmpresa), "btnVolver")
+            Assert.Equal("/BCP/MonitoreoCumplimientoBcp.aspx", navegador.Direccion.AbsolutePath)
+        Finally
+            BorrarEmpresa(idEmpresa)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ResultadosDelMonitoreoLlevanALaExposicionYAlPEyRR()
+        Dim idEmpresa As Integer = NuevaEmpresa()
+        Try
+            Dim navegador As SitioTests.Navegador = Ingresar()
+            AbrirMonitoreo(navegador, idEmpresa)
+            Dim pagina As String = navegador.Obtener("BCP/ResultadosMonitoreoBcp.aspx?IdEmpresa=" & idEmpresa)
+            For Each paso As String In {"VerPEyRRDeMonitoreoActual", "VerExposicionARiesgo", "VerHistoricoMonitoreoBcp"}
+                Assert.Contains(paso & ".aspx?IdEmpresa=" & idEmpresa, pagina)
+            Next
+
+            pagina = navegador.Obtener("BCP/VerExposicionARiesgo.aspx?IdEmpresa=" & idEmpresa)
+            Assert.DoesNotContain("Terminada", pagina)
+            Assert.Contains("VerExpoRiesgoTipoArea.aspx?IdEmpresa=" & idEmpresa, pagina)
+            pagina = navegador.Obtener("BCP/VerExpoRiesgoTipoArea.aspx?IdEmpresa=" & idEmpresa)
+            Assert.Contains("Porcentaje de exposición al riesgo por tipo de área", pagina)
+            ' Seeing the exposure by area type finishes that step of the monitoring.
+            pagina = navegador.Obtener("BCP/VerExposicionARiesgo.aspx?IdEmpresa=" & idEmpresa)
+            Assert.Contains("Terminada", pagina)
+
+            pagina = navegador.Obtener("BCP/VerPEyRRDeMonitoreoActual.aspx?IdEmpresa=" & idEmpresa)
+            Assert.DoesNotContain("Terminada", pagina)
+            navegador.Obtener("BCP/VerPEyRRPorTipoArea.aspx?IdEmpresa=" & idEmpresa)
+            Assert.Equal("/BCP/VerPEyRRPorTipoArea.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains("Terminada", navegador.Obtener("BCP/VerPEyRRDeMonitoreoActual.aspx?IdEmpresa=" & idEmpresa))
+        Finally
+            BorrarEmpresa(idEmpresa)
+        End Try
+    End Sub
+
+End Class

@@ -1,0 +1,294 @@
+Imports System.Net
+Imports System.Text.RegularExpressions
+Imports Com.Alvozo.AccesoDatos
+
+''' <summary>The operational-risk (RERO) pages of the running site, as the administrator of company 1 uses them.</summary>
+<Collection("BaseDeDatos")>
+Public Class REROPaginasTests
+
+    Private Const P As String = "ctl00$ContenidoPrincipal$"
+
+    Private Shared Function Ingresar() As SitioTests.Navegador
+        Dim navegador As New SitioTests.Navegador()
+        Dim login As String = navegador.Obtener("Login.aspx")
+        navegador.Enviar("Login.aspx", login, New Dictionary(Of String, String) From {
+            {P & "lgnLogin$UserName", "admin"}, {P & "lgnLogin$Password", "admin"}, {P & "lgnLogin$LoginButton", "Ingresar"}})
+        Assert.Equal("/Configuracion/ListarEmpresas.aspx", navegador.Direccion.AbsolutePath)
+        Return navegador
+    End Function
+
+    ''' <summary>The page of the browser's current address, relative to the site.</summary>
+    Private Shared Function Actual(ByVal navegador As SitioTests.Navegador) As String
+        Return navegador.Direccion.PathAndQuery.TrimStart("/"c)
+    End Function
+
+    ''' <summary>Clicks a LinkButton (or grid command) as __doPostBack does.</summary>
+    Private Shared Function Pulsar(ByVal navegador As SitioTests.Navegador, ByVal pagina As String, ByVal control As String) As String
+        Return navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {{"__EVENTTARGET", control}, {"__EVENTARGUMENT", ""}})
+    End Function
+
+    ''' <summary>The postback target of the control named <paramref name="id"/> in the grid row that shows <paramref name="texto"/>.</summary>
+    Private Shared Function EnFila(ByVal pagina As String, ByVal texto As String, ByVal id As String) As String
+        For Each fila As Match In Regex.Matches(pagina, "<tr[^>]*>(?:(?!</tr>).)*</tr>", RegexOptions.Singleline)
+            If fila.Value.Contains(texto) Then
+                Dim objetivo As Match = Regex.Match(fila.Value, "__doPostBack\(&#39;([^&]*\$" & id & ")&#39;")
+                If objetivo.Success Then Return objetivo.Groups(1).Value
+            End If
+        Next
+        Throw New Xunit.Sdk.XunitException("No row shows " & texto)
+    End Function
+
+    Private Shared Function Escalar(ByVal sql As String, ByVal ParamArray parametros() As CmdParameter) As Object
+        Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
+        Try
+            Return db.ExecuteScalar(sql, CommandType.Text, parametros)
+        Finally
+            db.Close()
+        End Try
+    End Function
+
+    Private Shared Function Unico(ByVal prefijo As String) As String
+        Return prefijo & " " & Guid.NewGuid().ToString("N").Substring(0, 10)
+    End Function
+
+    <Fact>
+    Public Sub MenuREROLlevaAlMantenimientoYASusListas()
+        Dim navegador As SitioTests.Navegador = Ingresar()
+        Dim inicio As String = navegador.Obtener("Configuracion/ListarEmpresas.aspx")
+        Dim rero As String = Pulsar(navegador, inicio, P & "lnkUrlModuloRERO")
+        Assert.Equal("/RERO/PaginaRERO.aspx", navegador.Direccion.AbsolutePath)
+        Assert.Contains("Empresa de demostración", rero)
+
+        Dim mantenimiento As String = Pulsar(navegador, rero, P & "lnkMantenimientoRERO")
+        Assert.Equal("/RERO/MantenimientoRERO.aspx", navegador.Direccion.AbsolutePath)
+        Pulsar(navegador, mantenimiento, P & "lnkDivisas")
+        Assert.Equal("/RERO/ListarDivisas.aspx", navegador.Direccion.AbsolutePath)
+        Assert.Equal("?IdEmpresa=1", navegador.Direccion.Query)
+
+        Dim codigos As String = Pulsar(navegador, navegador.Obtener("RERO/PaginaRERO.aspx?IdEmpresa=1"), P & "lnkCodCargaMasiva")
+        Assert.Equal("/RERO/ReferenciaCodigosCargaMasiva.aspx", navegador.Direccion.AbsolutePath)
+        Pulsar(navegador, codigos, P & "btnVolver")
+        Assert.Equal("/RERO/PaginaRERO.aspx", navegador.Direccion.AbsolutePath)
+    End Sub
+
+    <Fact>
+    Public Sub LineaOperativaSeCreaEditaYElimina()
+        Dim nombre As String = Unico("Linea")
+        Dim navegador As SitioTests.Navegador = Ingresar()
+        Dim lista As String = navegador.Obtener("RERO/ListarLineasOperativas.aspx?IdEmpresa=1")
+        Dim nueva As String = navegador.Enviar(Actual(navegador), lista, New Dictionary(Of String, String) From {{P & "btnAgregar", "Agregar"}})
+        Assert.Equal("/RERO/EditarLineaOperativa.aspx", navegador.Direccion.AbsolutePath)
+
+        Dim sinNombre As String = navegador.Enviar(Actual(navegador), nueva, New Dictionary(Of String, String) From {
+            {P & "txtNombre", ""}, {P & "txtDescripcion", "Banca"}, {P & "btnAgregar", "Guardar"}})
+        Assert.Contains("Escriba el nombre de la línea operativa.", sinNombre)
+        Assert.DoesNotContain("La información se guardó correctamente.", sinNombre)
+
+        Dim guardada As String = navegador.Enviar(Actual(navegador), sinNombre, New Dictionary(Of String, String) From {
+            {P & "txtNombre", nombre}, {P & "txtDescripcion", "Banca"}, {P & "txtCodigo", "L1"}, {P & "btnAgregar", "Guardar"}})
+        Assert.Contains("La información se guardó correctamente.", guardada)
+        Dim id As Integer = CInt(Escalar("SELECT idLineaOperativa FROM LineaOperativa WHERE nombreLinea = @n AND idEmpresa = 1", New CmdParameter("@n", nombre)))
+        Try
+            lista = navegador.Obtener("RERO/ListarLineasOperativas.aspx?IdEmpresa=1")
+            Assert.Contains(nombre, lista)
+            Dim edicion As String = Pulsar(navegador, lista, EnFila(lista, nombre, "lnkEditar"))
+            Assert.Equal("/RERO/EditarLineaOperativa.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains("value=""" & nombre & """", edicion)
+            navegador.Enviar(Actual(navegador), edicion, New Dictionary(Of String, String) From {
+                {P & "txtNombre", nombre & " b"}, {P & "txtDescripcion", "Banca personal"}, {P & "txtCodigo", "L1"}, {P & "btnAgregar", "Guardar"}})
+            Assert.Equal("Banca personal", CStr(Escalar("SELECT descripcionLinea FROM LineaOperativa WHERE idLineaOperativa = @id", New CmdParameter("@id", id))))
+
+            lista = navegador.Obtener("RERO/ListarLineasOperativas.aspx?IdEmpresa=1")
+            lista = Pulsar(navegador, lista, EnFila(lista, nombre & " b", "lnkEliminar"))
+            Assert.DoesNotContain(nombre, lista)
+            Assert.Equal(0, CInt(Escalar("SELECT COUNT(*) FROM LineaOperativa WHERE idLineaOperativa = @id", New CmdParameter("@id", id))))
+        Finally
+            Escalar("DELETE FROM LineaOperativa WHERE idLineaOperativa = @id", New CmdParameter("@id", id))
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CodigosDeAgentesSeListanYSeBuscanPorIdentificador()
+        Dim nombre As String = Unico("Agente")
+        Dim codigo As String = CStr(New Random().Next(100000, 999999))
+        Dim id As Integer = CInt(Escalar("INSERT INTO AgenteGenerador (idEmpresa, nombreAgente, codigo, descripcionAgente, interno) VALUES (1, @n, @c, 'Proveedor', @i); SELECT SCOPE_IDENTITY()",
+                                         New CmdParameter("@n", nombre), New CmdParameter("@c", codigo), New CmdParameter("@i", True)))
+        Try
+            Dim navegador As SitioTests.Navegador = Ingresar()
+            Dim codigos As String = navegador.Obtener("RERO/ReferenciaCodigosCargaMasiva.aspx?IdEmpresa=1")
+            Dim lista As String = Pulsar(navegador, codigos, P & "lnkUrlAgente")
+            Assert.Equal("/RERO/ListarAgentesRERO.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains(nombre, lista)
+
+            Dim errado As String = navegador.Enviar(Actual(navegador), lista, New Dictionary(Of String, String) From {
+                {P & "rblCriterio", "codigo"}, {P & "txtCriterio", "abc"}, {P & "btnBuscar", "Buscar"}})
+            Assert.Contains("El código no es válido.", errado)
+            Assert.DoesNotContain(nombre, errado)
+
+            Dim hallado As String = navegador.Enviar(Actual(navegador), errado, New Dictionary(Of String, String) From {
+                {P & "rblCriterio", "codigo"}, {P & "txtCriterio", CStr(id)}, {P & "btnBuscar", "Buscar"}})
+            Assert.Contains(nombre, hallado)
+            Assert.Contains("Interno", hallado)
+        Finally
+            Escalar("DELETE FROM AgenteGenerador WHERE idAgente = @id", New CmdParameter("@id", id))
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub EventoSeRegistraYSeInactiva()
+        Dim nombre As String = Unico("Evento")
+        Dim divisa As String = Unico("Divisa")
+        Dim categoria As String = Unico("Categoria")
+        Dim navegador As SitioTests.Navegador = Ingresar()
+        Dim pagina As String = navegador.Obtener("RERO/EditarDivisa.aspx?IdEmpresa=1")
+        navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {{P & "txtNombreDivisa", divisa}, {P & "btnAgregar", "Guardar"}})
+        pagina = navegador.Obtener("Configuracion/EditarCategoria.aspx?IdEmpresa=1")
+        navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {
+            {P & "txtDescripcionCategoria", categoria}, {P & "txtDetalleCategoria", "Fraude"}, {P & "btnAgregarCategoria", "Guardar"}})
+        Dim idDivisa As Integer = CInt(Escalar("SELECT idDivisa FROM Divisa WHERE nombreDivisa = @n", New CmdParameter("@n", divisa)))
+        Dim idCategoria As Integer = CInt(Escalar("SELECT idCategoriaRiesgo FROM CategoriaRiesgo WHERE descripcionCategoria = @n", New CmdParameter("@n", categoria)))
+        Try
+            Dim lista As String = navegador.Obtener("RERO/ListarEventosRiesgoOperativo.aspx?IdEmpresa=1")
+            Dim registro As String = navegador.Enviar(Actual(navegador), lista, New Dictionary(Of String, String) From {{P & "btnAgregarEvento", "Registrar evento"}})
+            Assert.Equal("/RERO/RegistroEventoOperativo.aspx", navegador.Direccion.AbsolutePath)
+            Dim informacion As String = Pulsar(navegador, registro, P & "lnkInformacionGeneral")
+            Assert.Equal("/RERO/InformacionGeneral.aspx", navegador.Direccion.AbsolutePath)
+
+            Dim campos As New Dictionary(Of String, String) From {
+                {P & "txtDescripcionEvento", ""}, {P & "txtDescripcionDetallada", "Retiro con tarjeta clonada"}, {P & "txtCuantiaMonedaLegal", "1500"},
+                {P & "drpDivisa", CStr(idDivisa)}, {P & "drpCategoriaRiesgo", CStr(idCategoria)}, {P & "btnGuardar", "Guardar"}}
+            Dim sinNombre As String = navegador.Enviar(Actual(navegador), informacion, campos)
+            Assert.Contains("Escriba el nombre del evento.", sinNombre)
+            Assert.DoesNotContain("La información se guardó correctamente.", sinNombre)
+
+            campos(P & "txtDescripcionEvento") = nombre
+            Assert.Contains("La información se guardó correctamente.", navegador.Enviar(Actual(navegador), sinNombre, campos))
+            Dim id As Integer = CInt(Escalar("SELECT idEventoOperativo FROM EventoOperativo WHERE descripcionEvento = @n AND idEmpresa = 1 AND idCategoriaRiesgo = @c",
+                                             New CmdParameter("@n", nombre), New CmdParameter("@c", idCategoria)))
+            Try
+                Assert.Equal(1500D, CDec(Escalar("SELECT cuantiaMonedaLegal FROM EventoOperativo WHERE idEventoOperativo = @id", New CmdParameter("@id", id))))
+                lista = navegador.Obtener("RERO/ListarEventosRiesgoOperativo.aspx?IdEmpresa=1")
+                Assert.Contains(nombre, lista)
+
+                Dim inactivar As String = navegador.Enviar(Actual(navegador), lista, New Dictionary(Of String, String) From {{P & "btnGuardarInactividad", "Inactivar eventos"}})
+                Assert.Equal("/RERO/InactivarEventosRiesgoOperativo.aspx", navegador.Direccion.AbsolutePath)
+                Dim fila As Match = Regex.Match(inactivar, "<tr[^>]*>\s*<td>" & id & "</td>(?:(?!</tr>).)*name=""([^""]+)"" value=""([^""]+)""", RegexOptions.Singleline)
+                Assert.True(fila.Success)
+                navegador.Enviar(Actual(navegador), inactivar, New Dictionary(Of String, String) From {
+                    {fila.Groups(1).Value, fila.Groups(2).Value}, {P & "btnGuardarInactividad", "Guardar"}})
+                Assert.True(CBool(Escalar("SELECT inactivo FROM EventoOperativo WHERE idEventoOperativo = @id", New CmdParameter("@id", id))))
+            Finally
+                Escalar("DELETE FROM EventoOperativo WHERE idEventoOperativo = @id", New CmdParameter("@id", id))
+            End Try
+        Finally
+            Escalar("DELETE FROM CategoriaRiesgo WHERE idCategoriaRiesgo = @id", New CmdParameter("@id", idCategoria))
+            Escalar("DELETE FROM Divisa WHERE idDivisa = @id", New CmdParameter("@id", idDivisa))
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub MatrizDeCategoriasVsLineasSumaLosEventos()
+        Dim categoria As String = Unico("Categoria")
+        Dim linea As String = Unico("Linea")
+        Dim idCategoria As Integer = CInt(Escalar("INSERT INTO CategoriaRiesgo (idEmpresa, descripcionCategoria, detalleCategoria) VALUES (1, @n, 'Fraude'); SELECT SCOPE_IDENTITY()", New CmdParameter("@n", categoria)))
+        Dim idLinea As Integer = CInt(Escalar("INSERT INTO LineaOperativa (idEmpresa, nombreLinea, descripcionLinea) VALUES (1, @n, 'Banca'); SELECT SCOPE_IDENTITY()", New CmdParameter("@n", linea)))
+        Dim eventos As New List(Of Integer)
+        Try
+            For Each cuantia As Decimal In {1000D, 1500D}
+                eventos.Add(CInt(Escalar("INSERT INTO EventoOperativo (idEmpresa, descripcionEvento, idCategoriaRiesgo, idLineaOperativa, cuantiaMonedaLegal) VALUES (1, @n, @c, @l, @v); SELECT SCOPE_IDENTITY()",
+                                         New CmdParameter("@n", Unico("Evento")), New CmdParameter("@c", idCategoria), New CmdParameter("@l", idLinea), New CmdParameter("@v", cuantia))))
+            Next
+            Dim navegador As SitioTests.Navegador = Ingresar()
+            Dim reportes As String = navegador.Obtener("RERO/ReportesRERO.aspx?IdEmpresa=1")
+            Dim matriz As String = navegador.Enviar(Actual(navegador), reportes, New Dictionary(Of String, String) From {
+                {"__EVENTTARGET", P & "drpMatricesPerdidasXRiesgoOperativo"}, {"__EVENTARGUMENT", ""}, {P & "drpMatricesPerdidasXRiesgoOperativo", "3"}})
+            Assert.Equal("/RERO/MatrizCategoriasVsLineasOperativas.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains(idCategoria & " " & categoria, matriz)
+            Dim fila As Match = Regex.Match(matriz, "<tr[^>]*>\s*<td[^>]*>" & idLinea & "</td>(?:(?!</tr>).)*</tr>", RegexOptions.Singleline)
+            Assert.True(fila.Success)
+            Assert.Contains(linea, fila.Value)
+            Assert.Matches("value=""2500(\.|,)00""", fila.Value)
+        Finally
+            For Each id As Integer In eventos
+                Escalar("DELETE FROM EventoOperativo WHERE idEventoOperativo = @id", New CmdParameter("@id", id))
+            Next
+            Escalar("DELETE FROM LineaOperativa WHERE idLineaOperativa = @id", New CmdParameter("@id", idLinea))
+            Escalar("DELETE FROM CategoriaRiesgo WHERE idCategoriaRiesgo = @id", New CmdParameter("@id", idCategoria))
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AnalisisDeEventoPideElProcesoYGuardaAgentesYRecomendaciones()
+        Dim nombre As String = Unico("Evento")
+        Dim idCategoria As Integer = CInt(Escalar("INSERT INTO CategoriaRiesgo (idEmpresa, descripcionCategoria, detalleCategoria) VALUES (1, @n, 'Fraude'); SELECT SCOPE_IDENTITY()", New CmdParameter("@n", Unico("Categoria"))))
+        Dim id As Integer = CInt(Escalar("INSERT INTO EventoOperativo (idEmpresa, descripcionEvento, idCategoriaRiesgo, cuantiaMonedaLegal) VALUES (1, @n, @c, 100); SELECT SCOPE_IDENTITY()",
+                                         New CmdParameter("@n", nombre), New CmdParameter("@c", idCategoria)))
+        Dim idAgente As Integer = CInt(Escalar("INSERT INTO AgenteGenerador (idEmpresa, nombreAgente, interno) VALUES (1, @n, @i); SELECT SCOPE_IDENTITY()", New CmdParameter("@n", Unico("Agente")), New CmdParameter("@i", False)))
+        Try
+            Dim navegador As SitioTests.Navegador = Ingresar()
+            Dim lista As String = navegador.Obtener("RERO/ListarEventosRiesgoOperativo.aspx?IdEmpresa=1")
+            Dim partes As String = Pulsar(navegador, lista, EnFila(lista, nombre, "lnkAnalizar"))
+            Assert.Equal("/RERO/PartesAnalisisEventoOperativo.aspx", navegador.Direccion.AbsolutePath)
+            Dim analisis As String = Pulsar(navegador, partes, P & "lnkSeleccionProceso")
+            Assert.Equal("/RERO/AnalisisEventoOperativo.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains(id & "-" & nombre, analisis)
+
+            Dim sinProceso As String = navegador.Enviar(Actual(navegador), analisis, New Dictionary(Of String, String) From {{P & "drpProceso", ""}, {P & "btnGuardar", "Guardar"}})
+            Assert.Contains("Debe seleccionar un proceso.", sinProceso)
+            Assert.Equal(0, CInt(Escalar("SELECT ISNULL(idProcesoEmpresa, 0) FROM EventoOperativo WHERE idEventoOperativo = @id", New CmdParameter("@id", id))))
+
+            partes = navegador.Enviar(Actual(navegador), sinProceso, New Dictionary(Of String, String) From {{P & "btnVolver", "Volver"}})
+            Assert.Equal("/RERO/PartesAnalisisEventoOperativo.aspx", navegador.Direccion.AbsolutePath)
+            Dim recomendaciones As String = Pulsar(navegador, partes, P & "lnkRecomendaciones")
+            Assert.Equal("/RERO/RecomendacionesAnalisisRERO.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains("La información se guardó correctamente.", navegador.Enviar(Actual(navegador), recomendaciones, New Dictionary(Of String, String) From {
+                {P & "txtRecomendaciones", "Revisar los controles de tarjetas"}, {P & "btnAceptar", "Guardar"}}))
+            Assert.Equal("Revisar los controles de tarjetas", CStr(Escalar("SELECT recomendaciones FROM EventoOperativo WHERE idEventoOperativo = @id", New CmdParameter("@id", id))))
+
+            Dim parteDos As String = navegador.Obtener("RERO/AnalisisEventoOperativoParteDos.aspx?IdEmpresa=1&IdEventoOperativo=" & id)
+            Dim agentes As String = navegador.Enviar(Actual(navegador), parteDos, New Dictionary(Of String, String) From {{P & "btnSeleccionAgentes", "Seleccionar agentes"}})
+            Assert.Equal("/RERO/SeleccionAgentesAsociadosAEvento.aspx", navegador.Direccion.AbsolutePath)
+            Dim casilla As Match = Regex.Match(agentes, "name=""([^""]*chkAgente)""(?:(?!</tr>).)*<td>" & idAgente & "</td>", RegexOptions.Singleline)
+            Assert.True(casilla.Success)
+            Assert.Contains("La información se guardó correctamente.", navegador.Enviar(Actual(navegador), agentes, New Dictionary(Of String, String) From {
+                {casilla.Groups(1).Value, "on"}, {P & "btnAceptar", "Guardar"}}))
+            Assert.Equal(1, CInt(Escalar("SELECT COUNT(*) FROM EventoAgente WHERE idEventoOperativo = @id AND idAgente = @a", New CmdParameter("@id", id), New CmdParameter("@a", idAgente))))
+        Finally
+            Escalar("DELETE FROM EventoAgente WHERE idEventoOperativo = @id", New CmdParameter("@id", id))
+            Escalar("DELETE FROM EventoOperativo WHERE idEventoOperativo = @id", New CmdParameter("@id", id))
+            Escalar("DELETE FROM AgenteGenerador WHERE idAgente = @id", New CmdParameter("@id", idAgente))
+            Escalar("DELETE FROM CategoriaRiesgo WHERE idCategoriaRiesgo = @id", New CmdParameter("@id", idCategoria))
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub EventosConLaMismaAmenazaSeListanYSeAbren()
+        Dim anterior As String = Unico("Evento")
+        Dim idCategoria As Integer = CInt(Escalar("INSERT INTO CategoriaRiesgo (idEmpresa, descripcionCategoria, detalleCategoria) VALUES (1, @n, 'Fraude'); SELECT SCOPE_IDENTITY()", New CmdParameter("@n", Unico("Categoria"))))
+        Dim idAmenaza As Integer = CInt(Escalar("INSERT INTO Amenaza (idEmpresa, descripcionAmenaza) VALUES (1, @n); SELECT SCOPE_IDENTITY()", New CmdParameter("@n", Unico("Amenaza"))))
+        Dim eventos As New List(Of Integer)
+        Try
+            For Each nombre As String In {Unico("Evento"), anterior}
+                eventos.Add(CInt(Escalar("INSERT INTO EventoOperativo (idEmpresa, descripcionEvento, idCategoriaRiesgo, idAmenaza, cuantiaMonedaLegal) VALUES (1, @n, @c, @a, 100); SELECT SCOPE_IDENTITY()",
+                                         New CmdParameter("@n", nombre), New CmdParameter("@c", idCategoria), New CmdParameter("@a", idAmenaza))))
+            Next
+            Dim navegador As SitioTests.Navegador = Ingresar()
+            Dim vacia As String = navegador.Obtener("RERO/ListarEventosOcurridosPorAmenaza.aspx?IdEventoOperativo=" & eventos(0) & "&IdAmenaza=0")
+            Assert.DoesNotContain(anterior, vacia)
+            Assert.Contains("La amenaza no tiene eventos analizados.", vacia)
+
+            Dim lista As String = navegador.Obtener("RERO/ListarEventosOcurridosPorAmenaza.aspx?IdEventoOperativo=" & eventos(0) & "&IdAmenaza=" & idAmenaza)
+            Assert.Contains(anterior, lista)
+            Pulsar(navegador, lista, EnFila(lista, anterior, "lnkVer"))
+            Assert.Equal("/RERO/PartesAnalisisREROPorBusqueda.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains("IdEventoOperativoConsulta=" & eventos(1), navegador.Direccion.Query)
+        Finally
+            For Each id As Integer In eventos
+                Escalar("DELETE FROM EventoOperativo WHERE idEventoOperativo = @id", New CmdParameter("@id", id))
+            Next
+            Escalar("DELETE FROM Amenaza WHERE idAmenaza = @id", New CmdParameter("@id", idAmenaza))
+            Escalar("DELETE FROM CategoriaRiesgo WHERE idCategoriaRiesgo = @id", New CmdParameter("@id", idCategoria))
+        End Try
+    End Sub
+
+End Class
