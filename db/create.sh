@@ -24,6 +24,7 @@ END \$\$;
 SELECT pg_terminate_backend(pid) FROM pg_stat_activity WHERE datname = '$DB' AND pid <> pg_backend_pid();
 DROP DATABASE IF EXISTS $DB;
 CREATE DATABASE $DB OWNER zalsanex ENCODING 'UTF8' TEMPLATE template0;
+GRANT pg_write_server_files TO zalsanex; -- SP_BackupBDControlRisk writes the copy with COPY ... TO a file
 SQL
 
 for f in stubs/SqlServerStandIn/compat.sql db/schema.sql db/seed.sql; do

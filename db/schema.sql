@@ -2447,3 +2447,34 @@ BEGIN
     VALUES (v_archivo, SP_BackupBDControlRisk.comentarios, localtimestamp, SP_BackupBDControlRisk.idusuario);
 END
 $$;
+
+-- ---------------------------------------------------------------------------------------------
+-- Change trails (PistasCambiosEmpresa, DaoRastrosCambios: SELECT * FROM <tabla>_AUD WHERE idEmpresa, tipoOperacion,
+-- fecha, idUsuario). One row per inserted, updated or deleted row of an audited company table, written by a trigger;
+-- the columns are those the page names in its local resources. The database does not know the program's user, so
+-- idUsuario stays empty unless the session sets zalsanex.idusuario.
+-- ---------------------------------------------------------------------------------------------
+CREATE FUNCTION fn_RegistrarCambio() RETURNS trigger
+LANGUAGE plpgsql AS $$
+DECLARE
+    v_fila jsonb := to_jsonb(CASE WHEN TG_OP = 'DELETE' THEN OLD ELSE NEW END);
+BEGIN
+    EXECUTE format('INSERT INTO %I (idEmpresa, idUsuario, fecha, tipoOperacion) VALUES ($1, $2, localtimestamp, $3)', TG_TABLE_NAME || '_aud')
+    USING (v_fila ->> 'idempresa')::integer, nullif(current_setting('zalsanex.idusuario', true), '')::integer, TG_OP;
+    RETURN NULL;
+END
+$$;
+
+DO $$
+DECLARE
+    t text;
+BEGIN
+    FOREACH t IN ARRAY ARRAY['AreaOrganizacional', 'Cargo', 'Funcionario', 'ZonaGeografica',                          -- company
+                             'ActividadCritica', 'RequerimientoBcp', 'TipoArea', 'CategoriaBcp',                        -- BCP
+                             'EventoOperativo', 'CuentaPuc', 'Divisa', 'LineaOperativa', 'TipoPerdida', 'ProductoYServicio'] -- RERO
+    LOOP
+        EXECUTE format('CREATE TABLE %I (idEmpresa integer, idUsuario integer, fecha timestamp, tipoOperacion text)', lower(t) || '_aud');
+        EXECUTE format('CREATE TRIGGER %I AFTER INSERT OR UPDATE OR DELETE ON %I FOR EACH ROW EXECUTE FUNCTION fn_RegistrarCambio()', 'tr_' || lower(t) || '_aud', lower(t));
+    END LOOP;
+END
+$$;

@@ -183,7 +183,7 @@ INSERT INTO Pagina (idPagina, nombre, rutaCompleta) VALUES
  (11, 'Auditoría', '/AdminAuditoria.aspx'),
  (12, 'Pistas de cambios', '/Configuracion/RastrosCambiosBD.aspx'),
  (13, 'Copias de seguridad', '/Configuracion/Backups.aspx'),
- (14, 'Temas de ayuda', '/ListarTemasAyuda.aspx'),
+ (14, 'Temas de ayuda', '/Configuracion/ListarTemasAyuda.aspx'),
  (15, 'Ayuda', '/Ayuda.aspx'),
  (16, 'Cambiar contraseña', '/Configuracion/contrasena.aspx'),
  (17, 'Salir', '/Logout.aspx');
@@ -510,3 +510,11 @@ $$;
 -- The cost levels' wording (Costo.idDescripcion 34-36): ListarCostoControles joins Costo to DescripcionModificada.
 INSERT INTO DescripcionModificada (idDescripcion, idEmpresa, texto) VALUES
  (34, NULL, 'Costo bajo de implantar el control'), (35, NULL, 'Costo medio de implantar el control'), (36, NULL, 'Costo alto de implantar el control');
+
+-- issue 12: Risk-method catalogues work from the site (W27-W34)
+-- The company's economic loss ranges (idTipoImpacto 1), one per impact level of its method: ListarRangosPerdida
+-- edits them and copies them for every other impact type (DaoRangoPerdida.AgregaTipoImpacto).
+INSERT INTO RangoPerdidaEmpresa (seleccion, idTipoImpacto, idEmpresa, descripcion, idImpacto, valorInicial, valorFinal, puntoMedio) VALUES
+ (1, 1, 1, 'Pérdida insignificante', 1, 0, 10, 5), (1, 1, 1, 'Pérdida menor', 2, 10, 50, 30),
+ (1, 1, 1, 'Pérdida moderada', 3, 50, 200, 125), (1, 1, 1, 'Pérdida mayor', 4, 200, 1000, 600),
+ (1, 1, 1, 'Pérdida catastrófica', 5, 1000, 5000, 3000);

@@ -201,6 +201,7 @@ Public Class EditarEmpresa
         dataSet.tblEmpresa.Item(0).direccionPrincipal = txtDireccion.Text
         dataSet.tblEmpresa.Item(0).telefono = txtTelefono.Text
         dataSet.tblEmpresa.Item(0).codigo = txtCodigo.Text
+        If (lblLogoActual.Text <> "") Then dataSet.tblEmpresa.Item(0).logo = lblLogoActual.Text
 
         If (fuLogo.HasFile) Then
             Dim carpetaImagenes As String = Path.GetFullPath(Server.MapPath("~/Imagenes")).TrimEnd(Path.DirectorySeparatorChar)

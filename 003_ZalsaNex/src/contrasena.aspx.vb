@@ -147,9 +147,9 @@ Public Class Contrasena
                 If Not passActual Then
                     Response.Redirect("Contrasena.aspx?idUsuario=" & Request("idUsuario"))
                 Else
-                    ' Saved with the same Encriptar and login key as the comparison above, so the
-                    ' next sign-in compares like with like.
-                    usuario.TblUsuario.Item(0).password = Crypto.Encriptar(txtNuevaPassword1.Text, Me.lgnLogin.UserName)
+                    ' Handed on in plain text: GuardarUsuario encrypts it with the login as key, as the
+                    ' comparison above does, so the next sign-in compares like with like.
+                    usuario.TblUsuario.Item(0).password = txtNuevaPassword1.Text
                     config.GuardarUsuario(usuario)
 
                 End If

@@ -38,7 +38,7 @@ Namespace Telerik.ReportViewer.WebForms
         End Property
 
         Protected Overrides Sub RenderContents(ByVal writer As HtmlTextWriter)
-            If Me.Report Is Nothing Then Return
+            If Me.Report Is Nothing OrElse Not Me.Report.Visible Then Return
             Global.Telerik.Reporting.Processing.ReportProcessor.Process(Me.Report).WriteHtml(writer)
         End Sub
 

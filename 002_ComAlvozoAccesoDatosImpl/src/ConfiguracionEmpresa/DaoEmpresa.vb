@@ -119,7 +119,7 @@ Namespace ConfiguracionEmpresa
 			uParametros(6) = New CmdParameter("@direccionPrincipal", empresa.tblEmpresa(0).direccionPrincipal)
 			uParametros(7) = New CmdParameter("@telefono", empresa.tblEmpresa(0).telefono)
 			uParametros(8) = New CmdParameter("@idMetodo", empresa.tblEmpresa(0).idMetodo)
-			uParametros(9) = New CmdParameter("@logo", empresa.tblEmpresa(0).logo)
+			uParametros(9) = New CmdParameter("@logo", If(empresa.tblEmpresa(0).IslogoNull(), DBNull.Value, CObj(empresa.tblEmpresa(0).logo)))
 			uParametros(10) = New CmdParameter("@codigo", empresa.tblEmpresa(0).codigo)
 			db.ExecuteCommand(sqlCommand, CommandType.Text, uParametros)
 			Return empresa.tblEmpresa(0).idEmpresa

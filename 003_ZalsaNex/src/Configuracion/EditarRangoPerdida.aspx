@@ -1,6 +1,7 @@
 <%@ Page Language="vb" AutoEventWireup="false" CodeBehind="EditarRangoPerdida.aspx.vb" Inherits="ZalsaNex.EditarRangoPerdida" MasterPageFile="~/LayoutInterno.Master" %>
 <asp:Content ID="cEditarRangoPerdida" ContentPlaceHolderID="ContenidoPrincipal" runat="server">
     <asp:Label ID="lblIdEmpresa" runat="server" Style="display:none" />
+    <asp:Label ID="lblIdRangoPerdida" runat="server" Style="display:none" />
     <asp:Label ID="lblIdImpacto" runat="server" Style="display:none" />
     <asp:Label ID="lblIdMetodo" runat="server" Style="display:none" />
     <asp:Label ID="lblValorImpacto" runat="server" Style="display:none" />

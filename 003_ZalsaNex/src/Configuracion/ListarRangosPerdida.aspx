@@ -2,7 +2,6 @@
 <asp:Content ID="cListarRangosPerdida" ContentPlaceHolderID="ContenidoPrincipal" runat="server">
     <asp:Label ID="lblIdEmpresa" runat="server" Style="display:none" />
     <asp:Label ID="lblIdMetodo" runat="server" Style="display:none" />
-    <asp:Label ID="lblIdRangoPerdida" runat="server" Style="display:none" />
     <asp:Label ID="lblMensajeBorrado" runat="server" Style="display:none" />
     <asp:Label ID="lblRuta" runat="server" Text="Configuración &gt; Elementos SGR &gt; Rangos de pérdida" /><br />
     <asp:Label ID="lblNomEmpresa" runat="server" Text="Empresa: " /><asp:Label ID="lblNombreEmpresa" runat="server" /><br />

@@ -4,6 +4,6 @@
 <asp:Content ID="Anterior" ContentPlaceHolderID="AnteriorLinkButton" runat="server">
 </asp:Content>
 <asp:Content ID="cAmenazaDebilidadControl" ContentPlaceHolderID="MainContent" runat="server">
-    <asp:Label ID="lblNoInfo" runat="server" style="display:none" Text="No hay información para mostrar en este reporte." />
+    <asp:Label ID="lblNoInfo" runat="server" Text="No hay información para mostrar en este reporte." />
     <telerik:ReportViewer ID="rvAmenazaDebilidadControl" runat="server" Width="100%" Height="100%" ReportSourceUrl="Com.Alvozo.Reportes.AmenazaDebilidadControl"></telerik:ReportViewer>
 </asp:Content>

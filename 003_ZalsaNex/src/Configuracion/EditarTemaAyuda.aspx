@@ -1,9 +1,8 @@
 <%@ Page Language="vb" AutoEventWireup="false" CodeBehind="EditarTemaAyuda.aspx.vb" Inherits="ZalsaNex.EditarTemaAyuda" MasterPageFile="~/LayoutInterno.Master" %>
-<%@ Register TagPrefix="ucp" TagName="UCErroresLogicaNegocio" Src="~/UCErroresLogicaNegocio.ascx" %>
 <asp:Content ID="cEditarTemaAyuda" ContentPlaceHolderID="ContenidoPrincipal" runat="server">
     <asp:Label ID="lblIdTema" runat="server" Style="display:none" />
     <h2>Tema de ayuda</h2>
-    <ucp:UCErroresLogicaNegocio ID="ucErroresLN" runat="server" />
+    <uc:UCErroresLogicaNegocio ID="ucErroresLN" runat="server" />
     <table>
         <tr><td><asp:Label ID="lblNombreTema" runat="server" Text="Título:" /></td>
             <td><asp:TextBox ID="txtTitulo" runat="server" MaxLength="200" Columns="50" />

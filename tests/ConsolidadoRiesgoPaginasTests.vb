@@ -1,0 +1,210 @@
+Imports Com.Alvozo.AccesoDatos
+
+''' <summary>
+''' The consolidated inherent and residual risk pages and their reports, as the administrator opens them on a company
+''' of the test's own: one study whose area, threat and category carry an inherent risk and a closed monitoring.
+''' </summary>
+<Collection("BaseDeDatos")>
+Public Class ConsolidadoRiesgoPaginasTests
+
+    Private Const P As String = "ctl00$ContenidoPrincipal$"
+
+    <Fact>
+    Public Sub ConsolidadoRiesgoInherentePorAreaMuestraElAreaDelEstudio()
+        Dim idEmpresa As Integer = NuevaEmpresa()
+        Try
+            Dim navegador As SitioTests.Navegador = Ingresar()
+            Dim vacia As String = navegador.Obtener("ConsolidadoRiesgo/ConsolidadoRIPorArea.aspx?IdEmpresa=" & idEmpresa)
+            Assert.Contains("No hay datos de riesgo inherente para mostrar", vacia)
+
+            Dim area As String = CrearEstudio(idEmpresa, False)
+            Dim pagina As String = navegador.Obtener("ConsolidadoRiesgo/ConsolidadoRIPorArea.aspx?IdEmpresa=" & idEmpresa)
+            Assert.Matches("<td>" & area & "</td><td>1</td><td>3</td>", pagina)
+
+            Dim grafica As String = navegador.Enviar("ConsolidadoRiesgo/ConsolidadoRIPorArea.aspx?IdEmpresa=" & idEmpresa, pagina,
+                New Dictionary(Of String, String) From {{"__EVENTTARGET", P & "lnkTotalAmenazas"}, {"__EVENTARGUMENT", ""}})
+            Assert.Contains(area, grafica)
+            Assert.Contains("Chart", grafica)
+
+            Dim categorias As String = navegador.Enviar("ConsolidadoRiesgo/ConsolidadoRIPorArea.aspx?IdEmpresa=" & idEmpresa, grafica,
+                New Dictionary(Of String, String) From {{"__EVENTTARGET", P & "gvRIArea$ctl02$lnkVer"}, {"__EVENTARGUMENT", ""}})
+            Assert.Equal("/ConsolidadoRiesgo/ConsolidadoRIPorAreaYCategoria.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Matches("<td>Categoria\w+</td><td>1</td><td>3</td>", categorias)
+        Finally
+            BorrarEmpresa(idEmpresa)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ConsolidadoRiesgoResidualPorAreaMuestraElMonitoreoCerrado()
+        Dim idEmpresa As Integer = NuevaEmpresa()
+        Try
+            Dim area As String = CrearEstudio(idEmpresa, False)
+            Dim navegador As SitioTests.Navegador = Ingresar()
+            Dim sinMonitoreo As String = navegador.Obtener("ConsolidadoRiesgo/ConsolidadoRRPorArea.aspx?IdEmpresa=" & idEmpresa)
+            Assert.Contains("No hay áreas con riesgo residual monitoreado", sinMonitoreo)
+            Assert.DoesNotContain(area, sinMonitoreo)
+
+            CerrarMonitoreo(idEmpresa)
+            Dim pagina As String = navegador.Obtener("ConsolidadoRiesgo/ConsolidadoRRPorArea.aspx?IdEmpresa=" & idEmpresa)
+            Assert.Matches("<td>" & area & "</td><td>1</td><td>40</td><td>60</td>", pagina)
+            Assert.DoesNotContain("No hay áreas con riesgo residual monitoreado", pagina)
+
+            Dim categorias As String = navegador.Enviar("ConsolidadoRiesgo/ConsolidadoRRPorArea.aspx?IdEmpresa=" & idEmpresa, pagina,
+                New Dictionary(Of String, String) From {{"__EVENTTARGET", P & "gvRRGeneralArea$ctl02$lnkVer"}, {"__EVENTARGUMENT", ""}})
+            Assert.Equal("/ConsolidadoRiesgo/ConsolidadoRRPorAreaAndCategoria.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Matches("<td>Categoria\w+</td><td>1</td><td>30</td><td>70</td>", categorias)
+        Finally
+            BorrarEmpresa(idEmpresa)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ReporteConsolidadoGeneralRiesgoInherenteAreasMuestraLaFilaDelArea()
+        Dim idEmpresa As Integer = NuevaEmpresa()
+        Try
+            Dim area As String = CrearEstudio(idEmpresa, False)
+            Dim navegador As SitioTests.Navegador = Ingresar()
+            Dim consolidado As String = navegador.Obtener("ConsolidadoRiesgo/ConsolidadoRIPorArea.aspx?IdEmpresa=" & idEmpresa)
+            Dim reporte As String = navegador.Enviar("ConsolidadoRiesgo/ConsolidadoRIPorArea.aspx?IdEmpresa=" & idEmpresa, consolidado,
+                New Dictionary(Of String, String) From {{P & "btnReporte", "Reporte"}})
+            Assert.Equal("/Reportes/ConsolidadoRiesgo/ConsolidadoRiesgoInherente/ReporteConsolidadoGeneralRiesgoInherenteAreas.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Matches("<td>" & area & "</td>.*<td>1</td><td>3</td>", reporte)
+
+            Dim categorias As String = navegador.Enviar("ConsolidadoRiesgo/ConsolidadoRIPorArea.aspx?IdEmpresa=" & idEmpresa, consolidado,
+                New Dictionary(Of String, String) From {{"__EVENTTARGET", P & "gvRIArea$ctl02$lnkVer"}, {"__EVENTARGUMENT", ""}})
+            Dim reporteCategorias As String = navegador.Enviar("ConsolidadoRiesgo/ConsolidadoRIPorAreaYCategoria.aspx", categorias,
+                New Dictionary(Of String, String) From {{P & "btnReporte", "Reporte"}})
+            Assert.Equal("/Reportes/ConsolidadoRiesgo/ConsolidadoRiesgoInherente/ReporteConsolidadoGeneralRiesgoInherenteAreasYCategorias.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Matches("<td>Categoria\w+</td>", reporteCategorias)
+        Finally
+            BorrarEmpresa(idEmpresa)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ReporteConsolidadoGeneralRiesgoResidualAreaMuestraLaFilaDelArea()
+        Dim idEmpresa As Integer = NuevaEmpresa()
+        Try
+            Dim area As String = CrearEstudio(idEmpresa, True)
+            Dim navegador As SitioTests.Navegador = Ingresar()
+            Dim consolidado As String = navegador.Obtener("ConsolidadoRiesgo/ConsolidadoRRPorArea.aspx?IdEmpresa=" & idEmpresa)
+            Dim reporte As String = navegador.Enviar("ConsolidadoRiesgo/ConsolidadoRRPorArea.aspx?IdEmpresa=" & idEmpresa, consolidado,
+                New Dictionary(Of String, String) From {{P & "btnReporte", "Reporte"}})
+            Assert.Equal("/Reportes/ConsolidadoRiesgo/ConsolidadoRiesgoResidual/ReporteConsolidadoGeneralRiesgoResidualArea.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Matches("<td>" & area & "</td>.*<td>40</td><td>60</td><td>1</td>", reporte)
+
+            Dim categorias As String = navegador.Enviar("ConsolidadoRiesgo/ConsolidadoRRPorArea.aspx?IdEmpresa=" & idEmpresa, consolidado,
+                New Dictionary(Of String, String) From {{"__EVENTTARGET", P & "gvRRGeneralArea$ctl02$lnkVer"}, {"__EVENTARGUMENT", ""}})
+            Dim reporteCategorias As String = navegador.Enviar("ConsolidadoRiesgo/ConsolidadoRRPorAreaAndCategoria.aspx", categorias,
+                New Dictionary(Of String, String) From {{P & "btnReporte", "Reporte"}})
+            Assert.Equal("/Reportes/ConsolidadoRiesgo/ConsolidadoRiesgoResidual/ReporteConsolidadoGeneralRiesgoResidualAreaCategoria.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Matches("<td>Categoria\w+</td>", reporteCategorias)
+        Finally
+            BorrarEmpresa(idEmpresa)
+        End Try
+    End Sub
+
+    Private Shared Function Ingresar() As SitioTests.Navegador
+        Dim navegador As New SitioTests.Navegador()
+        Dim login As String = navegador.Obtener("Login.aspx")
+        navegador.Enviar("Login.aspx", login, New Dictionary(Of String, String) From {
+            {P & "lgnLogin$UserName", "admin"}, {P & "lgnLogin$Password", "admin"}, {P & "lgnLogin$LoginButton", "Ingresar"}})
+        Assert.Equal("/Configuracion/ListarEmpresas.aspx", navegador.Direccion.AbsolutePath)
+        Return navegador
+    End Function
+
+    Private Shared Function Escalar(ByVal sql As String, ByVal ParamArray parametros() As CmdParameter) As Object
+        Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
+        Try
+            Return db.ExecuteScalar(sql, CommandType.Text, parametros)
+        Finally
+            db.Close()
+        End Try
+    End Function
+
+    Private Shared Function Insertar(ByVal sql As String, ByVal ParamArray parametros() As CmdParameter) As Integer
+        Return CInt(Escalar(sql & "; SELECT SCOPE_IDENTITY()", parametros))
+    End Function
+
+    Private Shared Function Unico(ByVal prefijo As String) As String
+        Return prefijo & Guid.NewGuid().ToString("N").Substring(0, 10)
+    End Function
+
+    ''' <summary>A company of the test's own, with the sector, type and method of company 1.</summary>
+    Private Shared Function NuevaEmpresa() As Integer
+        Return Insertar("INSERT INTO Empresa (nombreEmpresa, codigo, idSector, idTipoEmpresa, idMetodo) " &
+                        "SELECT @nombre, @codigo, idSector, idTipoEmpresa, idMetodo FROM Empresa WHERE idEmpresa = 1",
+                        New CmdParameter("@nombre", Unico("Empresa Consolidado ")), New CmdParameter("@codigo", Unico("C")))
+    End Function
+
+    ''' <summary>
+    ''' The rows the study screens leave for one area, threat and category: the threat selected with controls, its
+    ''' inherent risk the level of value 3, given to the company with company 1's text; with monitoreado, a closed monitoring (state 3) that
+    ''' found 40 % existing protection and 60 % residual risk in the area. Returns the area's name.
+    ''' </summary>
+    Private Shared Function CrearEstudio(ByVal idEmpresa As Integer, ByVal monitoreado As Boolean) As String
+        Dim e As New CmdParameter("@e", idEmpresa)
+        Dim nombreArea As String = Unico("Area")
+        Dim idArea As Integer = Insertar("INSERT INTO AreaOrganizacional (idEmpresa, nombreArea, codigo) VALUES (@e, @n, @n)", e, New CmdParameter("@n", nombreArea))
+        Dim idEstudio As Integer = Insertar("INSERT INTO Estudio (idEmpresa, nombreEstudio, idTipoEstudio) VALUES (@e, @n, 1)", e, New CmdParameter("@n", Unico("Estudio")))
+        Dim idAmenaza As Integer = Insertar("INSERT INTO Amenaza (idEmpresa, descripcionAmenaza, codigo) VALUES (@e, @n, @n)", e, New CmdParameter("@n", Unico("Amenaza")))
+        Dim idCategoria As Integer = Insertar("INSERT INTO CategoriaRiesgo (idEmpresa, descripcionCategoria, codigo) VALUES (@e, @n, @n)", e, New CmdParameter("@n", Unico("Categoria")))
+        Dim idRiesgo As Integer = CInt(Escalar("SELECT idRiesgo FROM RiesgoInherente WHERE valorRiesgoInherente = 3"))
+        Insertar("INSERT INTO RiesgoInherenteEmpresa (idEmpresa, idRiesgo, idDescripcion) SELECT @e, idRiesgo, idDescripcion FROM RiesgoInherenteEmpresa WHERE idEmpresa = 1 AND idRiesgo = @r",
+                 e, New CmdParameter("@r", idRiesgo))
+        Dim idEstudioArea As Integer = Insertar("INSERT INTO EstudioArea (idArea, idEstudio) VALUES (@a, @s)", New CmdParameter("@a", idArea), New CmdParameter("@s", idEstudio))
+        Dim idEstudioAmenaza As Integer = Insertar("INSERT INTO EstudioAmenaza (idAmenaza, idEmpresa, idEstudio, idRiesgoInherente, seleccion, tieneControl) VALUES (@m, @e, @s, @r, 1, 1)",
+                                                   New CmdParameter("@m", idAmenaza), e, New CmdParameter("@s", idEstudio), New CmdParameter("@r", idRiesgo))
+        Insertar("INSERT INTO EstudioAmenazaArea (idEstudioAmenaza, idEstudioArea) VALUES (@m, @a)", New CmdParameter("@m", idEstudioAmenaza), New CmdParameter("@a", idEstudioArea))
+        Dim idRiesgoAmenaza As Integer = Insertar("INSERT INTO RiesgoAmenaza (idAmenaza, idCategoriaRiesgo) VALUES (@m, @c)", New CmdParameter("@m", idAmenaza), New CmdParameter("@c", idCategoria))
+        Dim idEstudioCategoria As Integer = Insertar("INSERT INTO EstudioCategoria (idCategoriaRiesgo, idEstudio, seleccionCategoria) VALUES (@c, @s, 1)", New CmdParameter("@c", idCategoria), New CmdParameter("@s", idEstudio))
+        Insertar("INSERT INTO RiesgoAmenazaEstudio (idRiesgoAmenaza, idEstudioCategoria) VALUES (@r, @c)", New CmdParameter("@r", idRiesgoAmenaza), New CmdParameter("@c", idEstudioCategoria))
+        If monitoreado Then CerrarMonitoreo(idEmpresa)
+        Return nombreArea
+    End Function
+
+    ''' <summary>A closed monitoring of the company's study with 40 % protection and 60 % residual risk in its area
+    ''' and 30 % / 70 % in its category, read with
+    ''' the protection levels of company 1.</summary>
+    Private Shared Sub CerrarMonitoreo(ByVal idEmpresa As Integer)
+        Dim e As New CmdParameter("@e", idEmpresa)
+        Escalar("INSERT INTO ProtExistenteRiesgoResidualEmpresa (idDescripcionPE, idDescripcionRR, idProteccion, idEmpresa) " &
+                "SELECT idDescripcionPE, idDescripcionRR, idProteccion, @e FROM ProtExistenteRiesgoResidualEmpresa WHERE idEmpresa = 1", e)
+        Dim idMonitoreo As Integer = Insertar("INSERT INTO Monitoreo (idEstudio, estadoMonitoreo) SELECT idEstudio, 3 FROM Estudio WHERE idEmpresa = @e", e)
+        Insertar("INSERT INTO EstudioAreaMonitoreo (idEstudioArea, idMonitoreo, proteccionExistenteMonitoreo, riesgoResidualMonitoreo) " &
+                 "SELECT ea.idEstudioArea, @m, 40, 60 FROM EstudioArea ea, Estudio s WHERE ea.idEstudio = s.idEstudio AND s.idEmpresa = @e",
+                 New CmdParameter("@m", idMonitoreo), e)
+        Escalar("INSERT INTO AreaCategoria (idEstudioArea, idEstudioCategoria) SELECT ea.idEstudioArea, ec.idEstudioCategoria " &
+                "FROM EstudioArea ea, EstudioCategoria ec, Estudio s WHERE ea.idEstudio = s.idEstudio AND ec.idEstudio = s.idEstudio AND s.idEmpresa = @e", e)
+        Escalar("INSERT INTO EstudioCategoriaMonitoreo (idEstudioCategoria, idMonitoreo, proteccionExistenteMonitoreo, riesgoResidualMonitoreo) " &
+                "SELECT ec.idEstudioCategoria, @m, 30, 70 FROM EstudioCategoria ec, Estudio s WHERE ec.idEstudio = s.idEstudio AND s.idEmpresa = @e",
+                New CmdParameter("@m", idMonitoreo), e)
+    End Sub
+
+    ''' <summary>Removes the company and every row its study left.</summary>
+    Private Shared Sub BorrarEmpresa(ByVal idEmpresa As Integer)
+        Dim e As New CmdParameter("@e", idEmpresa)
+        For Each sql As String In {
+            "DELETE FROM EstudioAreaMonitoreo WHERE idMonitoreo IN (SELECT m.idMonitoreo FROM Monitoreo m, Estudio s WHERE m.idEstudio = s.idEstudio AND s.idEmpresa = @e)",
+            "DELETE FROM EstudioCategoriaMonitoreo WHERE idMonitoreo IN (SELECT m.idMonitoreo FROM Monitoreo m, Estudio s WHERE m.idEstudio = s.idEstudio AND s.idEmpresa = @e)",
+            "DELETE FROM AreaCategoria WHERE idEstudioArea IN (SELECT ea.idEstudioArea FROM EstudioArea ea, Estudio s WHERE ea.idEstudio = s.idEstudio AND s.idEmpresa = @e)",
+            "DELETE FROM Monitoreo WHERE idEstudio IN (SELECT idEstudio FROM Estudio WHERE idEmpresa = @e)",
+            "DELETE FROM RiesgoAmenazaEstudio WHERE idEstudioCategoria IN (SELECT ec.idEstudioCategoria FROM EstudioCategoria ec, Estudio s WHERE ec.idEstudio = s.idEstudio AND s.idEmpresa = @e)",
+            "DELETE FROM EstudioCategoria WHERE idEstudio IN (SELECT idEstudio FROM Estudio WHERE idEmpresa = @e)",
+            "DELETE FROM RiesgoAmenaza WHERE idAmenaza IN (SELECT idAmenaza FROM Amenaza WHERE idEmpresa = @e)",
+            "DELETE FROM EstudioAmenazaArea WHERE idEstudioAmenaza IN (SELECT idEstudioAmenaza FROM EstudioAmenaza WHERE idEmpresa = @e)",
+            "DELETE FROM EstudioAmenaza WHERE idEmpresa = @e",
+            "DELETE FROM EstudioArea WHERE idEstudio IN (SELECT idEstudio FROM Estudio WHERE idEmpresa = @e)",
+            "DELETE FROM RiesgoInherenteEmpresa WHERE idEmpresa = @e",
+            "DELETE FROM ProtExistenteRiesgoResidualEmpresa WHERE idEmpresa = @e",
+            "DELETE FROM CategoriaRiesgo WHERE idEmpresa = @e",
+            "DELETE FROM Amenaza WHERE idEmpresa = @e",
+            "DELETE FROM Estudio WHERE idEmpresa = @e",
+            "DELETE FROM AreaOrganizacional WHERE idEmpresa = @e",
+            "DELETE FROM Empresa WHERE idEmpresa = @e"}
+            Escalar(sql, e)
+        Next
+    End Sub
+
+End Class

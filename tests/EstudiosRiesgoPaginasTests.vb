@@ -1,0 +1,214 @@
+Imports System.Text.RegularExpressions
+Imports Com.Alvozo.AccesoDatos
+Imports Com.Alvozo.Core.MaquinaDeEstados
+
+''' <summary>
+''' The risk-study pages of the running site (list, edit and report of studies, the methodology dashboard), as the
+''' administrator uses them on company 1. Every row a test makes carries a unique name and is removed at its end.
+''' </summary>
+<Collection("BaseDeDatos")>
+Public Class EstudiosRiesgoPaginasTests
+
+    Private Const P As String = "ctl00$ContenidoPrincipal$"
+    Private Const Exito As String = "La información se guardó correctamente."
+    Private Const Empresa As Integer = 1
+    Private Const Metodologia As String = "MetodologiaSistemaGestionDeRiesgos"
+
+    <Fact>
+    Public Sub EstudioSeCreaEditaListaYElimina()
+        Dim navegador As SitioTests.Navegador = Ingresar()
+        Dim estudio As String = Unico("Estudio")
+        Dim idProceso As Integer = CrearProceso(Unico("Proceso"))
+        Dim idEstudio As Integer = 0
+        Try
+            Dim lista As String = navegador.Obtener("Configuracion/ListarEstudios.aspx?IdEmpresa=" & Empresa)
+            Dim edicion As String = Boton(navegador, lista, "btnAgregarEstudio")
+            Assert.EndsWith("/Configuracion/EditarEstudio.aspx", navegador.Direccion.AbsolutePath)
+
+            Dim sinUsuario As String = Boton(navegador, edicion, "btnGuardar", "rbtnTipoEstudio", "1", "txtEstudio", estudio, "drpTipoProceso", CStr(idProceso))
+            Assert.Matches("id=""ctl00_ContenidoPrincipal_lblFaltaUsuario""[^>]*display:inline", sinUsuario)
+            Assert.DoesNotContain(Exito, sinUsuario)
+            Assert.Equal(0L, Contar("SELECT COUNT(*) FROM Estudio WHERE nombreEstudio = @n", New CmdParameter("@n", estudio)))
+
+            Dim guardado As String = Boton(navegador, edicion, "btnGuardar", "rbtnTipoEstudio", "1", "txtEstudio", estudio,
+                                           "drpTipoProceso", CStr(idProceso), Administrador(edicion), "on")
+            Assert.Contains(Exito, guardado)
+            idEstudio = IdDe(estudio)
+            Assert.Equal(1L, Contar("SELECT COUNT(*) FROM UsuarioEstudio WHERE idEstudio = @e AND idUsuario = 1", New CmdParameter("@e", idEstudio)))
+
+            Dim otra As String = navegador.Obtener("Configuracion/EditarEstudio.aspx?IdEmpresa=" & Empresa)
+            Dim repetido As String = Boton(navegador, otra, "btnGuardar", "rbtnTipoEstudio", "2", "txtEstudio", estudio,
+                                           "drpTipoProceso", CStr(idProceso), Administrador(otra), "on")
+            Assert.Contains("Ya existe estudio con el valor " & estudio, repetido)
+            Assert.Equal(1L, Contar("SELECT COUNT(*) FROM Estudio WHERE nombreEstudio = @n", New CmdParameter("@n", estudio)))
+
+            lista = navegador.Obtener("Configuracion/ListarEstudios.aspx?IdEmpresa=" & Empresa)
+            edicion = Pulsar(navegador, lista, EnFila(lista, estudio, "lnkEditar"))
+            Assert.Contains("value=""" & estudio & """", edicion)
+            Dim editado As String = Boton(navegador, edicion, "btnGuardar", "rbtnTipoEstudio", "2", "txtEstudio", estudio & " b",
+                                          "drpTipoProceso", CStr(idProceso), Administrador(edicion), "on")
+            Assert.Contains(Exito, editado)
+            Assert.Equal(2, CInt(Escalar("SELECT idTipoEstudio FROM Estudio WHERE idEstudio = @e", New CmdParameter("@e", idEstudio))))
+
+            lista = navegador.Obtener("Configuracion/ListarEstudios.aspx?IdEmpresa=" & Empresa)
+            Assert.Contains(estudio & " b", lista)
+            Dim reporte As String = Boton(navegador, lista, "btnReporte")
+            Assert.EndsWith("/Reportes/ConfiguracionEmpresa/ReporteEstudios.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains(estudio & " b", reporte)
+
+            lista = navegador.Obtener("Configuracion/ListarEstudios.aspx?IdEmpresa=" & Empresa)
+            Dim sinEstudio As String = Pulsar(navegador, lista, EnFila(lista, estudio & " b", "lnkEliminar"))
+            Assert.DoesNotContain(estudio, sinEstudio)
+            Assert.Equal(0L, Contar("SELECT COUNT(*) FROM Estudio WHERE idEstudio = @e", New CmdParameter("@e", idEstudio)))
+        Finally
+            Ejecutar("DELETE FROM UsuarioEstudio WHERE idEstudio = @e", New CmdParameter("@e", idEstudio))
+            BorrarEstudios(estudio)
+            BorrarProceso(idProceso)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TableroMuestraLasEtapasYLaTerminada()
+        Dim navegador As SitioTests.Navegador = Ingresar()
+        Dim estudio As String = Unico("Estudio T")
+        Dim idProceso As Integer = CrearProceso(Unico("Proceso T"))
+        Try
+            Dim edicion As String = navegador.Obtener("Configuracion/EditarEstudio.aspx?IdEmpresa=" & Empresa)
+            Assert.Contains(Exito, Boton(navegador, edicion, "btnGuardar", "rbtnTipoEstudio", "1", "txtEstudio", estudio,
+                                         "drpTipoProceso", CStr(idProceso), Administrador(edicion), "on"))
+            Dim idEstudio As Integer = IdDe(estudio)
+
+            Dim lista As String = navegador.Obtener("Configuracion/ListarEstudios.aspx?IdEmpresa=" & Empresa)
+            Dim tablero As String = Pulsar(navegador, lista, EnFila(lista, estudio, "lnkAbrir"))
+            Assert.Equal("/SistemaGestionRiesgos/PaginaSGR.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains(estudio, tablero)
+            Assert.Contains("EstablecerMarcoReferencia.aspx?IdEmpresa=1", tablero)
+            Assert.Contains("ElaborarMapaDeRiesgos.aspx", tablero)
+            Assert.False(Habilitada(tablero, "bapValorarRiesgosPotenciales"))
+
+            ' Stage 1 finished as its own page records it: the dashboard shows it finished and opens stage 2.
+            ProcesadorMaquinaDeEstados.CargarMaquinaDeEstados()
+            Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
+            Try
+                db.BeginTran()
+                ProcesadorMaquinaDeEstados.ActualizarEstadoInstancia(idEstudio, Metodologia, "EstablecerMarcoReferencia", EstadoPosible.Terminado, db)
+                db.CommitTran()
+            Finally
+                db.Close()
+            End Try
+            tablero = navegador.Obtener(Actual(navegador))
+            Assert.Matches("bapEstablecerMarcoReferencia_lblEstadoActividad""[^>]*>Terminada<", tablero)
+            Assert.True(Habilitada(tablero, "bapValorarRiesgosPotenciales"))
+            Assert.Matches("bapValorarRiesgosPotenciales_lblEstadoActividad""[^>]*>Pendiente<", tablero)
+
+            Dim vuelta As String = Boton(navegador, tablero, "btnVolver")
+            Assert.Equal("/Configuracion/ListarEstudios.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains(estudio, vuelta)
+        Finally
+            Ejecutar("DELETE FROM ME_InstanciaHistorico WHERE idProceso = 1 AND idInstancia IN (SELECT idEstudio FROM Estudio WHERE nombreEstudio = @n)", New CmdParameter("@n", estudio))
+            BorrarEstudios(estudio)
+            BorrarProceso(idProceso)
+        End Try
+    End Sub
+
+    ''' <summary>Whether the stage button's link is enabled (a disabled one carries the aspNetDisabled class).</summary>
+    Private Shared Function Habilitada(ByVal pagina As String, ByVal boton_ As String) As Boolean
+        Dim enlace As Match = Regex.Match(pagina, "<a id=""[^""]*" & boton_ & "_lnkUrlDestino""[^>]*>")
+        Assert.True(enlace.Success, "No stage " & boton_)
+        Return Not enlace.Value.Contains("aspNetDisabled")
+    End Function
+
+    ''' <summary>The check box of the administrator (user 1) in the study's user grid.</summary>
+    Private Shared Function Administrador(ByVal pagina As String) As String
+        Dim fila As Match = Regex.Match(pagina, "name=""ctl00\$ContenidoPrincipal\$(gvUsuario\$ctl\d+\$chkUsuario)""[^<]*</td><td>1</td>")
+        Assert.True(fila.Success, "No administrator row")
+        Return fila.Groups(1).Value
+    End Function
+
+    Private Shared Function IdDe(ByVal estudio As String) As Integer
+        Return CInt(Escalar("SELECT idEstudio FROM Estudio WHERE idEmpresa = @e AND nombreEstudio = @n", New CmdParameter("@e", Empresa), New CmdParameter("@n", estudio)))
+    End Function
+
+    ''' <summary>A process of company 1 (with its macroprocess type), which a study is tied to.</summary>
+    Private Shared Function CrearProceso(ByVal nombre As String) As Integer
+        Ejecutar("INSERT INTO TipoMacroproceso (nombreTipo, idEmpresa) VALUES (@n, @e)", New CmdParameter("@n", nombre), New CmdParameter("@e", Empresa))
+        Ejecutar("INSERT INTO ProcesoEmpresa (idEmpresa, descripcionProceso, idTipoMacroproceso) SELECT @e, @n, idTipoMacro FROM TipoMacroproceso WHERE nombreTipo = @n",
+                 New CmdParameter("@e", Empresa), New CmdParameter("@n", nombre))
+        Return CInt(Escalar("SELECT idProcesoEmpresa FROM ProcesoEmpresa WHERE descripcionProceso = @n", New CmdParameter("@n", nombre)))
+    End Function
+
+    Private Shared Sub BorrarProceso(ByVal idProceso As Integer)
+        Ejecutar("DELETE FROM TipoMacroproceso WHERE idTipoMacro IN (SELECT idTipoMacroproceso FROM ProcesoEmpresa WHERE idProcesoEmpresa = @p)", New CmdParameter("@p", idProceso))
+        Ejecutar("DELETE FROM ProcesoEmpresa WHERE idProcesoEmpresa = @p", New CmdParameter("@p", idProceso))
+    End Sub
+
+    Private Shared Sub BorrarEstudios(ByVal nombre As String)
+        Ejecutar("DELETE FROM UsuarioEstudio WHERE idEstudio IN (SELECT idEstudio FROM Estudio WHERE nombreEstudio LIKE @n)", New CmdParameter("@n", nombre & "%"))
+        Ejecutar("DELETE FROM Estudio WHERE nombreEstudio LIKE @n", New CmdParameter("@n", nombre & "%"))
+    End Sub
+
+    Private Shared Function Ingresar() As SitioTests.Navegador
+        Dim navegador As New SitioTests.Navegador()
+        Dim login As String = navegador.Obtener("Login.aspx")
+        navegador.Enviar("Login.aspx", login, New Dictionary(Of String, String) From {
+            {P & "lgnLogin$UserName", "admin"}, {P & "lgnLogin$Password", "admin"}, {P & "lgnLogin$LoginButton", "Ingresar"}})
+        Assert.Equal("/Configuracion/ListarEmpresas.aspx", navegador.Direccion.AbsolutePath)
+        Return navegador
+    End Function
+
+    Private Shared Function Actual(ByVal navegador As SitioTests.Navegador) As String
+        Return navegador.Direccion.PathAndQuery.TrimStart("/"c)
+    End Function
+
+    ''' <summary>Clicks a LinkButton (or grid command) as __doPostBack does.</summary>
+    Private Shared Function Pulsar(ByVal navegador As SitioTests.Navegador, ByVal pagina As String, ByVal control As String) As String
+        Return navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {{"__EVENTTARGET", control}, {"__EVENTARGUMENT", ""}})
+    End Function
+
+    ''' <summary>Posts the form with the given fields (names without the content prefix) and the button pressed.</summary>
+    Private Shared Function Boton(ByVal navegador As SitioTests.Navegador, ByVal pagina As String, ByVal boton_ As String, ByVal ParamArray campos() As String) As String
+        Dim valores As New Dictionary(Of String, String) From {{P & boton_, boton_}}
+        For i As Integer = 0 To campos.Length - 1 Step 2
+            valores(P & campos(i)) = campos(i + 1)
+        Next
+        Return navegador.Enviar(Actual(navegador), pagina, valores)
+    End Function
+
+    ''' <summary>The name of the control <paramref name="id"/> in the grid row that shows <paramref name="texto"/>.</summary>
+    Private Shared Function EnFila(ByVal pagina As String, ByVal texto As String, ByVal id As String) As String
+        For Each fila As Match In Regex.Matches(pagina, "<tr[^>]*>(?:(?!</tr>).)*</tr>", RegexOptions.Singleline)
+            If fila.Value.Contains(texto) Then
+                Dim objetivo As Match = Regex.Match(fila.Value, "__doPostBack\(&#39;([^&]*\$" & id & ")&#39;")
+                If objetivo.Success Then Return objetivo.Groups(1).Value
+            End If
+        Next
+        Throw New Xunit.Sdk.XunitException("No row shows " & texto)
+    End Function
+
+    Private Shared Function Contar(ByVal sql As String, ByVal ParamArray parametros() As CmdParameter) As Long
+        Return CLng(Escalar(sql, parametros))
+    End Function
+
+    Private Shared Function Escalar(ByVal sql As String, ByVal ParamArray parametros() As CmdParameter) As Object
+        Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
+        Try
+            Return db.ExecuteScalar(sql, CommandType.Text, parametros)
+        Finally
+            db.Close()
+        End Try
+    End Function
+
+    Private Shared Sub Ejecutar(ByVal sql As String, ByVal ParamArray parametros() As CmdParameter)
+        Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
+        Try
+            db.ExecuteCommand(sql, CommandType.Text, parametros)
+        Finally
+            db.Close()
+        End Try
+    End Sub
+
+    Private Shared Function Unico(ByVal prefijo As String) As String
+        Return prefijo & " " & Guid.NewGuid().ToString("N").Substring(0, 10)
+    End Function
+
+End Class

@@ -1,0 +1,168 @@
+Imports Com.Alvozo.AccesoDatos
+
+''' <summary>The report pages of study stages 1 to 4 (Reportes/Etapa1..4) on the running site: the viewer shows the rows the report's own code loads for the study of the URL.</summary>
+<Collection("BaseDeDatos")>
+Public Class ReportesEtapasPaginasTests
+
+    Private Const P As String = "ctl00$ContenidoPrincipal$"
+
+    Private Shared Function Ingresar() As SitioTests.Navegador
+        Dim navegador As New SitioTests.Navegador()
+        Dim login As String = navegador.Obtener("Login.aspx")
+        navegador.Enviar("Login.aspx", login, New Dictionary(Of String, String) From {
+            {P & "lgnLogin$UserName", "admin"}, {P & "lgnLogin$Password", "admin"}, {P & "lgnLogin$LoginButton", "Ingresar"}})
+        Assert.Equal("/Configuracion/ListarEmpresas.aspx", navegador.Direccion.AbsolutePath)
+        Return navegador
+    End Function
+
+    Private Shared Function Escalar(ByVal sql As String, ByVal ParamArray parametros() As CmdParameter) As Object
+        Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
+        Try
+            Return db.ExecuteScalar(sql, CommandType.Text, parametros)
+        Finally
+            db.Close()
+        End Try
+    End Function
+
+    Private Shared Function Insertar(ByVal sql As String, ByVal ParamArray parametros() As CmdParameter) As Integer
+        Return CInt(Escalar(sql & "; SELECT SCOPE_IDENTITY()", parametros))
+    End Function
+
+    Private Shared Function Unico(ByVal prefijo As String) As String
+        Return prefijo & " " & Guid.NewGuid().ToString("N").Substring(0, 10)
+    End Function
+
+    Private Shared Function NuevoEstudio() As Integer
+        Return Insertar("INSERT INTO Estudio (idEmpresa, nombreEstudio, idTipoEstudio, fechaCreacion) VALUES (1, @nombre, 1, getdate())",
+                        New CmdParameter("@nombre", Unico("Estudio reportes")))
+    End Function
+
+    Private Shared Sub Borrar(ByVal sql As String, ByVal id As Integer)
+        Escalar(sql, New CmdParameter("@id", id))
+    End Sub
+
+    <Fact>
+    Public Sub Etapa2DocumentacionDeAmenazasSinAmenazasDiceQueNoHayInformacion()
+        Dim idEstudio As Integer = NuevoEstudio()
+        Try
+            Dim pagina As String = Ingresar().Obtener("Reportes/Etapa2/ReporteDocumentacionAmenazas.aspx?IdEmpresa=1&IdEstudio=" & idEstudio)
+            Assert.Contains("No hay información para mostrar en este reporte.", pagina)
+            Assert.DoesNotContain("<th>IdEstudio</th>", pagina)
+        Finally
+            Borrar("DELETE FROM Estudio WHERE idEstudio = @id", idEstudio)
+        End Try
+    End Sub
+
+    ''' <summary>A study carried to stage 4 as its screens leave it: one area and one category selected and related,
+    ''' one threat of the category evaluated (inherent risk Alto, after controls Bajo, existing protection 3) in the area, with one agent.</summary>
+    Private Class EstudioEtapa4
+        Implements IDisposable
+        Public ReadOnly Area As String = Unico("Area reporte")
+        Public ReadOnly Categoria As String = Unico("Categoria reporte")
+        Public ReadOnly Amenaza As String = Unico("Amenaza reporte")
+        Public ReadOnly Agente As String = Unico("Agente reporte")
+        Public ReadOnly IdEstudio As Integer = NuevoEstudio()
+        Private ReadOnly idArea, idCategoria, idAmenaza, idAgente, idEstudioArea, idEstudioAmenaza As Integer
+
+        Public Sub New()
+            idArea = Insertar("INSERT INTO AreaOrganizacional (idEmpresa, nombreArea, descripcionArea) VALUES (1, @n, @n)", New CmdParameter("@n", Area))
+            idCategoria = Insertar("INSERT INTO CategoriaRiesgo (idEmpresa, descripcionCategoria) VALUES (1, @n)", New CmdParameter("@n", Categoria))
+            idAmenaza = Insertar("INSERT INTO Amenaza (idEmpresa, descripcionAmenaza, detalleAmenaza, eventoOperativo) VALUES (1, @n, 'Detalle', 0)", New CmdParameter("@n", Amenaza))
+            idAgente = Insertar("INSERT INTO AgenteGenerador (idEmpresa, nombreAgente, descripcionAgente) VALUES (1, @n, @n)", New CmdParameter("@n", Agente))
+            idEstudioArea = Insertar("INSERT INTO EstudioArea (idArea, idEstudio) VALUES (@a, @e)", New CmdParameter("@a", idArea), New CmdParameter("@e", IdEstudio))
+            Dim idEstudioCategoria As Integer = Insertar("INSERT INTO EstudioCategoria (idCategoriaRiesgo, idEstudio, seleccionCategoria) VALUES (@c, @e, 1)", New CmdParameter("@c", idCategoria), New CmdParameter("@e", IdEstudio))
+            Insertar("INSERT INTO AreaCategoria (idEstudioCategoria, idEstudioArea, ocurrencia) VALUES (@c, @a, 'Alta')", New CmdParameter("@c", idEstudioCategoria), New CmdParameter("@a", idEstudioArea))
+            idEstudioAmenaza = Insertar("INSERT INTO EstudioAmenaza (idAmenaza, idEmpresa, idEstudio, seleccion, idRiesgoInherente, idRiesgoDDControles, idProteccionEmpresa) VALUES (@a, 1, @e, 1, 4, 2, 3)", New CmdParameter("@a", idAmenaza), New CmdParameter("@e", IdEstudio))
+            Insertar("INSERT INTO EstudioAmenazaArea (idEstudioAmenaza, idEstudioArea) VALUES (@m, @a)", New CmdParameter("@m", idEstudioAmenaza), New CmdParameter("@a", idEstudioArea))
+            Insertar("INSERT INTO EstudioAmenazaAgente (idAgente, idEstudioAmenaza) VALUES (@g, @m)", New CmdParameter("@g", idAgente), New CmdParameter("@m", idEstudioAmenaza))
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Borrar("DELETE FROM EstudioAmenazaAgente WHERE idEstudioAmenaza = @id", idEstudioAmenaza)
+            Borrar("DELETE FROM EstudioAmenazaArea WHERE idEstudioAmenaza = @id", idEstudioAmenaza)
+            Borrar("DELETE FROM EstudioAmenaza WHERE idEstudio = @id", IdEstudio)
+            Borrar("DELETE FROM AreaCategoria WHERE idEstudioArea = @id", idEstudioArea)
+            Borrar("DELETE FROM EstudioCategoria WHERE idEstudio = @id", IdEstudio)
+            Borrar("DELETE FROM EstudioArea WHERE idEstudio = @id", IdEstudio)
+            Borrar("DELETE FROM Estudio WHERE idEstudio = @id", IdEstudio)
+            Borrar("DELETE FROM AgenteGenerador WHERE idAgente = @id", idAgente)
+            Borrar("DELETE FROM Amenaza WHERE idAmenaza = @id", idAmenaza)
+            Borrar("DELETE FROM CategoriaRiesgo WHERE idCategoriaRiesgo = @id", idCategoria)
+            Borrar("DELETE FROM AreaOrganizacional WHERE idArea = @id", idArea)
+        End Sub
+    End Class
+
+    <Fact>
+    Public Sub Etapa1CaracterizacionDeLaAplicacionMuestraLaAplicacionDelEstudio()
+        Dim aplicacion As String = Unico("Aplicacion reporte")
+        Dim idEstudio As Integer = NuevoEstudio()
+        Dim idAplicacion As Integer = Insertar("INSERT INTO Aplicacion (idEstudio, nombreAplicacion, objetivoAplicacion) VALUES (@e, @n, 'Registrar la cartera')", New CmdParameter("@e", idEstudio), New CmdParameter("@n", aplicacion))
+        Try
+            Dim pagina As String = Ingresar().Obtener("Reportes/Etapa1/ReporteCaracterizacionAplicacion.aspx?IdEmpresa=1&IdEstudio=" & idEstudio)
+            Assert.Contains("<td>" & aplicacion & "</td>", pagina)
+            Assert.Contains("<td>Registrar la cartera</td>", pagina)
+        Finally
+            Borrar("DELETE FROM Aplicacion WHERE idAplicacion = @id", idAplicacion)
+            Borrar("DELETE FROM Estudio WHERE idEstudio = @id", idEstudio)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Etapa3RelacionAreasCategoriasMuestraLasAreasYCategoriasDelEstudio()
+        Using estudio As New EstudioEtapa4()
+            Dim pagina As String = Ingresar().Obtener("Reportes/Etapa3/ReporteRelacionAreasCategoriasRiesgo.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio)
+            Assert.Contains("<td>" & estudio.Area & "</td>", pagina)
+            Assert.Contains("<td>" & estudio.Categoria & "</td>", pagina)
+            Assert.Contains("<td>Alta</td>", pagina)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Etapa4EvaluacionPorAgenteMuestraElRiesgoAntesYDespuesDeControles()
+        Using estudio As New EstudioEtapa4()
+            Dim pagina As String = Ingresar().Obtener("Reportes/Etapa4/ReporteEvaluacionAmenazasPorAgente.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio)
+            Dim fila As String = System.Text.RegularExpressions.Regex.Match(pagina, "<tr>(?:(?!</tr>).)*" & estudio.Amenaza & "(?:(?!</tr>).)*</tr>", System.Text.RegularExpressions.RegexOptions.Singleline).Value
+            Assert.Contains("<td>" & estudio.Agente & "</td>", fila)
+            Assert.Contains(" - Alto</td>", fila)
+            Assert.Contains(" - Bajo</td>", fila)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Etapa4ResumenPEyRRPorAreaYCategoriaPromediaLaProteccion()
+        Using estudio As New EstudioEtapa4()
+            Dim pagina As String = Ingresar().Obtener("Reportes/Etapa4/ReporteResumenPEyRRAreasAgrupadasPorCategorias.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio)
+            Dim fila As String = System.Text.RegularExpressions.Regex.Match(pagina, "<tr>(?:(?!</tr>).)*" & estudio.Area & "(?:(?!</tr>).)*</tr>", System.Text.RegularExpressions.RegexOptions.Singleline).Value
+            Assert.Contains("<td>" & estudio.Categoria & "</td>", fila)
+            Assert.Contains("<td>3</td>", fila)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Etapa2RiesgoInherentePorDependenciaCuentaLaAmenazaDelArea()
+        Using estudio As New EstudioEtapa4()
+            Dim pagina As String = Ingresar().Obtener("Reportes/Etapa2/ReporteAmenazaDependencia.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio)
+            Dim fila As String = System.Text.RegularExpressions.Regex.Match(pagina, "<tr>(?:(?!</tr>).)*" & estudio.Area & "(?:(?!</tr>).)*</tr>", System.Text.RegularExpressions.RegexOptions.Singleline).Value
+            ' One threat in the area, of inherent risk 4 (Alto), 100 % of the area's threats.
+            Assert.Contains("<td>" & estudio.Area & "</td><td></td><td></td><td>1</td><td>4</td><td>100</td>", fila)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Etapa4ListaDeControlesDelEstudioMuestraSusControles()
+        Dim control As String = Unico("Control reporte")
+        Dim idEstudio As Integer = NuevoEstudio()
+        Dim idControl As Integer = Insertar("INSERT INTO Control (descripcionControl, detalleControl, idClase, idTipo, idEmpresa) VALUES (@n, 'Revision mensual', 1, 1, 1)", New CmdParameter("@n", control))
+        Insertar("INSERT INTO EstudioControl (idControl, idEstudio) VALUES (@c, @e)", New CmdParameter("@c", idControl), New CmdParameter("@e", idEstudio))
+        Try
+            Dim pagina As String = Ingresar().Obtener("Reportes/Etapa4/ReporteListaControlesEstudio.aspx?IdEmpresa=1&IdEstudio=" & idEstudio)
+            Assert.Contains("<td>" & control & "</td>", pagina)
+            Assert.Contains("<td>Revision mensual</td>", pagina)
+        Finally
+            Borrar("DELETE FROM EstudioControl WHERE idEstudio = @id", idEstudio)
+            Borrar("DELETE FROM Estudio WHERE idEstudio = @id", idEstudio)
+            Borrar("DELETE FROM Control WHERE idControl = @id", idControl)
+        End Try
+    End Sub
+
+End Class
