@@ -23,6 +23,10 @@ stop
 
 [ -f 003_ZalsaNex/src/bin/ZalsaNex.dll ] || dotnet build ZalsaNex.sln -nologo -v:q -clp:ErrorsOnly
 bash db/create.sh --if-missing
+# The backup procedure (SP_BackupBDControlRisk) writes its copy from the database server, as the OS user postgres,
+# into the site's BackupControlRisk folder: that folder is writable and its parents can be passed through.
+mkdir -p "$WEB_ROOT/BackupControlRisk" && chmod 777 "$WEB_ROOT/BackupControlRisk"
+d=$WEB_ROOT; while [ "$d" != / ]; do d=$(dirname "$d"); chmod o+x "$d"; done
 
 export MONO_IOMAP=all
 export PATH=$ROOT/stubs/vbnc:$PATH

@@ -182,7 +182,7 @@ Public Class Login
                 If Not bolSpacios Then
                     Response.Redirect("Login.aspx?Error=3&Login=" & Me.lgnLogin.UserName)
                 Else
-                    usuario.TblUsuario(0).password = Crypto.Encriptar(txtNuevoPassword1.Text, Me.lgnLogin.UserName)
+                    usuario.TblUsuario(0).password = txtNuevoPassword1.Text
 
                     'actualizar password
                     cat.GuardarUsuario(usuario)
