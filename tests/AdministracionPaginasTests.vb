@@ -246,6 +246,63 @@ Public Class AdministracionPaginasTests
         Assert.Equal(antes, Contar("SELECT COUNT(*) FROM ConfiguraCorreo WHERE idEmpresa = @e", New CmdParameter("@e", Empresa)))
     End Sub
 
+    <Fact>
+    Public Sub NuevaSesionEnviaLosRecordatoriosDelDia()
+        Dim puerto As Integer = PuertoLibre()
+        Dim smtp As Diagnostics.Process = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("python3", "-u -W ignore -m smtpd -n -c DebuggingServer 127.0.0.1:" & puerto) With {
+            .UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim salida As New System.Text.StringBuilder
+        AddHandler smtp.OutputDataReceived, Sub(s, e)
+                                                SyncLock salida
+                                                    salida.AppendLine(e.Data)
+                                                End SyncLock
+                                            End Sub
+        smtp.BeginOutputReadLine()
+        Dim idFuncionario, idEstudio, idPlan, idAccion, idAlerta As Integer
+        Try
+            EsperarPuerto(puerto)
+            Dim navegador As SitioTests.Navegador = Ingresar("admin", "admin")
+            Dim pagina As String = navegador.Obtener("Configuracion/ConfiguracionCorreo.aspx?IdEmpresa=" & Empresa)
+            Dim guardada As String = navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {
+                {P & "txtHost", "127.0.0.1"}, {P & "txtPuerto", puerto.ToString()}, {P & "txtUsuario", "riesgos@empresa.test"}, {P & "txtAlias", "Riesgos"},
+                {P & "txtContraseña", "secreto"}, {P & "btnGuardar", "Guardar"}})
+            Assert.Contains(Exito, guardada)
+            Assert.Equal(1L, Contar("SELECT COUNT(*) FROM ConfiguraCorreo WHERE idEmpresa = @e AND puerto = @p", New CmdParameter("@e", Empresa), New CmdParameter("@p", puerto)))
+
+            ' The alert comes after the settings: a session started while company 1 has none flags it sent unmailed.
+            Dim asunto As String = Unico("Recordatorio ")
+            Dim correo As String = Unico("f") & "@empresa.test"
+            idFuncionario = CInt(Escalar("INSERT INTO Funcionario (nombreFuncionario, idEmpresa) VALUES (@n, @e); SELECT SCOPE_IDENTITY()",
+                New CmdParameter("@n", Unico("Func ")), New CmdParameter("@e", Empresa)))
+            Ejecutar("INSERT INTO Correo (idFuncionario, direccionCorreo) VALUES (@f, @c)", New CmdParameter("@f", idFuncionario), New CmdParameter("@c", correo))
+            idEstudio = CInt(Escalar("INSERT INTO EstudioAmenaza (idEmpresa) VALUES (@e); SELECT SCOPE_IDENTITY()", New CmdParameter("@e", Empresa)))
+            idPlan = CInt(Escalar("INSERT INTO PlanMejoramientoAmenaza (idEstudioAmenaza) VALUES (@e); SELECT SCOPE_IDENTITY()", New CmdParameter("@e", idEstudio)))
+            idAccion = CInt(Escalar("INSERT INTO AccionTratamiento (descripcionAccion, idPlanMejoramientoAmenaza) VALUES (@d, @p); SELECT SCOPE_IDENTITY()",
+                New CmdParameter("@d", "Revisar respaldos"), New CmdParameter("@p", idPlan)))
+            idAlerta = CInt(Escalar("INSERT INTO Alerta (fechaAlerta, asuntoAlerta, mensajeAlerta, idAccionTratamiento, enviada) VALUES (@f, @a, @m, @t, @s); SELECT SCOPE_IDENTITY()",
+                New CmdParameter("@f", Date.Today), New CmdParameter("@a", asunto), New CmdParameter("@m", "<b>" & asunto & "</b>"), New CmdParameter("@t", idAccion), New CmdParameter("@s", False)))
+            Ejecutar("INSERT INTO AlertaFuncionario (idFuncionario, idAlerta) VALUES (@f, @a)", New CmdParameter("@f", idFuncionario), New CmdParameter("@a", idAlerta))
+            Call New SitioTests.Navegador().Obtener("Login.aspx")
+            Threading.Thread.Sleep(1000)
+            SyncLock salida
+                Assert.Contains("To: " & correo, salida.ToString())
+                Assert.Contains("Subject: " & asunto, salida.ToString())
+            End SyncLock
+            Assert.Equal(True, CBool(Escalar("SELECT enviada FROM Alerta WHERE idAlerta = @a", New CmdParameter("@a", idAlerta))))
+        Finally
+            smtp.Kill()
+            smtp.WaitForExit()
+            Ejecutar("DELETE FROM ConfiguraCorreo WHERE idEmpresa = @e AND puerto = @p", New CmdParameter("@e", Empresa), New CmdParameter("@p", puerto))
+            Ejecutar("DELETE FROM AlertaFuncionario WHERE idAlerta = @a", New CmdParameter("@a", idAlerta))
+            Ejecutar("DELETE FROM Alerta WHERE idAlerta = @a", New CmdParameter("@a", idAlerta))
+            Ejecutar("DELETE FROM AccionTratamiento WHERE idAccionTratamiento = @a", New CmdParameter("@a", idAccion))
+            Ejecutar("DELETE FROM PlanMejoramientoAmenaza WHERE idPlanMejoramientoAmenaza = @p", New CmdParameter("@p", idPlan))
+            Ejecutar("DELETE FROM EstudioAmenaza WHERE idEstudioAmenaza = @e", New CmdParameter("@e", idEstudio))
+            Ejecutar("DELETE FROM Correo WHERE idFuncionario = @f", New CmdParameter("@f", idFuncionario))
+            Ejecutar("DELETE FROM Funcionario WHERE idFuncionario = @f", New CmdParameter("@f", idFuncionario))
+        End Try
+    End Sub
+
     ''' <summary>Selects company 1 in the ListarEmpresas grid, as its Select link does.</summary>
     Private Shared Function Seleccionar(ByVal navegador As SitioTests.Navegador, ByVal empresas As String) As String
         For Each fila As Match In Filas(empresas)
@@ -343,6 +400,26 @@ Public Class AdministracionPaginasTests
         Finally
             db.Close()
         End Try
+    End Sub
+
+    Private Shared Function PuertoLibre() As Integer
+        Dim l As New Sockets.TcpListener(IPAddress.Loopback, 0)
+        l.Start()
+        Dim puerto As Integer = CType(l.LocalEndpoint, IPEndPoint).Port
+        l.Stop()
+        Return puerto
+    End Function
+
+    Private Shared Sub EsperarPuerto(ByVal puerto As Integer)
+        For i As Integer = 1 To 100
+            Try
+                Using c As New Sockets.TcpClient("127.0.0.1", puerto)
+                    Return
+                End Using
+            Catch ex As Sockets.SocketException
+                Threading.Thread.Sleep(100)
+            End Try
+        Next
     End Sub
 
     Private Shared Function Unico(ByVal prefijo As String) As String
