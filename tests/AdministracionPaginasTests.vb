@@ -248,7 +248,7 @@ Public Class AdministracionPaginasTests
 
     <Fact>
     Public Sub NuevaSesionEnviaLosRecordatoriosDelDia()
-        Dim puerto As Integer = PuertoLibre()
+        Dim puerto As Integer = CorreosAutomaticosTests.PuertoLibre()
         Dim smtp As Diagnostics.Process = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("python3", "-u -W ignore -m smtpd -n -c DebuggingServer 127.0.0.1:" & puerto) With {
             .UseShellExecute = False, .RedirectStandardOutput = True})
         Dim salida As New System.Text.StringBuilder
@@ -260,7 +260,7 @@ Public Class AdministracionPaginasTests
         smtp.BeginOutputReadLine()
         Dim idFuncionario, idEstudio, idPlan, idAccion, idAlerta As Integer
         Try
-            EsperarPuerto(puerto)
+            CorreosAutomaticosTests.EsperarPuerto(puerto)
             Dim navegador As SitioTests.Navegador = Ingresar("admin", "admin")
             Dim pagina As String = navegador.Obtener("Configuracion/ConfiguracionCorreo.aspx?IdEmpresa=" & Empresa)
             Dim guardada As String = navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {
@@ -330,22 +330,6 @@ Public Class AdministracionPaginasTests
         Return navegador
     End Function
 
-    Private Shared Function Actual(ByVal navegador As SitioTests.Navegador) As String
-        Return navegador.Direccion.PathAndQuery.TrimStart("/"c)
-    End Function
-
-    Private Shared Function Pulsar(ByVal navegador As SitioTests.Navegador, ByVal pagina As String, ByVal control As String) As String
-        Return navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {{"__EVENTTARGET", control}, {"__EVENTARGUMENT", ""}})
-    End Function
-
-    Private Shared Function Boton(ByVal navegador As SitioTests.Navegador, ByVal pagina As String, ByVal boton_ As String, ByVal ParamArray campos() As String) As String
-        Dim valores As New Dictionary(Of String, String) From {{P & boton_, boton_}}
-        For i As Integer = 0 To campos.Length - 1 Step 2
-            valores(P & campos(i)) = campos(i + 1)
-        Next
-        Return navegador.Enviar(Actual(navegador), pagina, valores)
-    End Function
-
     Private Shared Function Filas(ByVal pagina As String) As MatchCollection
         Return Regex.Matches(pagina, "<tr[^>]*>(?:(?!<tr).)*?</tr>", RegexOptions.Singleline)
     End Function
@@ -392,35 +376,6 @@ Public Class AdministracionPaginasTests
             db.Close()
         End Try
     End Function
-
-    Private Shared Sub Ejecutar(ByVal sql As String, ByVal ParamArray parametros() As CmdParameter)
-        Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
-        Try
-            db.ExecuteCommand(sql, CommandType.Text, parametros)
-        Finally
-            db.Close()
-        End Try
-    End Sub
-
-    Private Shared Function PuertoLibre() As Integer
-        Dim l As New Sockets.TcpListener(IPAddress.Loopback, 0)
-        l.Start()
-        Dim puerto As Integer = CType(l.LocalEndpoint, IPEndPoint).Port
-        l.Stop()
-        Return puerto
-    End Function
-
-    Private Shared Sub EsperarPuerto(ByVal puerto As Integer)
-        For i As Integer = 1 To 100
-            Try
-                Using c As New Sockets.TcpClient("127.0.0.1", puerto)
-                    Return
-                End Using
-            Catch ex As Sockets.SocketException
-                Threading.Thread.Sleep(100)
-            End Try
-        Next
-    End Sub
 
     Private Shared Function Unico(ByVal prefijo As String) As String
         Return prefijo & Guid.NewGuid().ToString("N").Substring(0, 10)

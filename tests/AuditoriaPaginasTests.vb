@@ -10,19 +10,6 @@ Public Class AuditoriaPaginasTests
 
     Private Const P As String = "ctl00$ContenidoPrincipal$"
 
-    Private Shared Function Ingresar() As SitioTests.Navegador
-        Dim navegador As New SitioTests.Navegador()
-        Dim login As String = navegador.Obtener("Login.aspx")
-        navegador.Enviar("Login.aspx", login, New Dictionary(Of String, String) From {
-            {P & "lgnLogin$UserName", "admin"}, {P & "lgnLogin$Password", "admin"}, {P & "lgnLogin$LoginButton", "Ingresar"}})
-        Assert.Equal("/Configuracion/ListarEmpresas.aspx", navegador.Direccion.AbsolutePath)
-        Return navegador
-    End Function
-
-    Private Shared Function Actual(ByVal navegador As SitioTests.Navegador) As String
-        Return navegador.Direccion.PathAndQuery.TrimStart("/"c)
-    End Function
-
     ''' <summary>Raises a postback event (LinkButton, AutoPostBack list, calendar day) as __doPostBack does.</summary>
     Private Shared Function Pulsar(ByVal navegador As SitioTests.Navegador, ByVal pagina As String, ByVal control As String,
                                    Optional ByVal argumento As String = "", Optional ByVal campos As Dictionary(Of String, String) = Nothing) As String
@@ -36,26 +23,6 @@ Public Class AuditoriaPaginasTests
     End Function
 
     ''' <summary>Posts the form with the given fields (names without the content prefix) and the button pressed.</summary>
-    Private Shared Function Boton(ByVal navegador As SitioTests.Navegador, ByVal pagina As String, ByVal boton_ As String, ByVal ParamArray campos() As String) As String
-        Dim valores As New Dictionary(Of String, String) From {{P & boton_, boton_}}
-        For i As Integer = 0 To campos.Length - 1 Step 2
-            valores(P & campos(i)) = campos(i + 1)
-        Next
-        Return navegador.Enviar(Actual(navegador), pagina, valores)
-    End Function
-
-    Private Shared Function Escalar(ByVal sql As String, ByVal ParamArray parametros() As CmdParameter) As Object
-        Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
-        Try
-            Return db.ExecuteScalar(sql, CommandType.Text, parametros)
-        Finally
-            db.Close()
-        End Try
-    End Function
-
-    Private Shared Function Unico(ByVal prefijo As String) As String
-        Return prefijo & " " & Guid.NewGuid().ToString("N").Substring(0, 10)
-    End Function
 
     ''' <summary>A company of the test's own, with the sector, type, method and logo of company 1.</summary>
     Private Shared Function NuevaEmpresa() As Integer

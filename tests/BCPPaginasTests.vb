@@ -12,23 +12,7 @@ Public Class BCPPaginasTests
     Private Const Obligatorio As String = "Este campo es obligatorio."
     Private Const Exito As String = "La información se guardó correctamente."
 
-    Private Shared Function Ingresar() As SitioTests.Navegador
-        Dim navegador As New SitioTests.Navegador()
-        Dim login As String = navegador.Obtener("Login.aspx")
-        navegador.Enviar("Login.aspx", login, New Dictionary(Of String, String) From {
-            {P & "lgnLogin$UserName", "admin"}, {P & "lgnLogin$Password", "admin"}, {P & "lgnLogin$LoginButton", "Ingresar"}})
-        Assert.Equal("/Configuracion/ListarEmpresas.aspx", navegador.Direccion.AbsolutePath)
-        Return navegador
-    End Function
-
-    Private Shared Function Actual(ByVal navegador As SitioTests.Navegador) As String
-        Return navegador.Direccion.PathAndQuery.TrimStart("/"c)
-    End Function
-
     ''' <summary>Clicks a LinkButton (or grid command) as __doPostBack does.</summary>
-    Private Shared Function Pulsar(ByVal navegador As SitioTests.Navegador, ByVal pagina As String, ByVal control As String) As String
-        Return navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {{"__EVENTTARGET", control}, {"__EVENTARGUMENT", ""}})
-    End Function
 
     ''' <summary>Posts the form with the given fields (names without the content prefix) and the button pressed.</summary>
     Private Shared Function Boton(ByVal navegador As SitioTests.Navegador, ByVal pagina As String, ByVal boton_ As String, ByVal ParamArray campos() As String) As String
@@ -48,19 +32,6 @@ Public Class BCPPaginasTests
             End If
         Next
         Throw New Xunit.Sdk.XunitException("No row shows " & texto)
-    End Function
-
-    Private Shared Function Escalar(ByVal sql As String, ByVal ParamArray parametros() As CmdParameter) As Object
-        Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
-        Try
-            Return db.ExecuteScalar(sql, CommandType.Text, parametros)
-        Finally
-            db.Close()
-        End Try
-    End Function
-
-    Private Shared Function Unico(ByVal prefijo As String) As String
-        Return prefijo & " " & Guid.NewGuid().ToString("N").Substring(0, 10)
     End Function
 
     ''' <summary>A company of the test's own, with the sector, type and method of company 1.</summary>

@@ -306,43 +306,11 @@ Public Class CatalogosSGRPaginasTests
         End Try
     End Sub
 
-    Private Shared Function Ingresar() As SitioTests.Navegador
-        Dim navegador As New SitioTests.Navegador()
-        Dim login As String = navegador.Obtener("Login.aspx")
-        navegador.Enviar("Login.aspx", login, New Dictionary(Of String, String) From {
-            {P & "lgnLogin$UserName", "admin"}, {P & "lgnLogin$Password", "admin"}, {P & "lgnLogin$LoginButton", "Ingresar"}})
-        Assert.Equal("/Configuracion/ListarEmpresas.aspx", navegador.Direccion.AbsolutePath)
-        Return navegador
-    End Function
-
-    Private Shared Function Actual(ByVal navegador As SitioTests.Navegador) As String
-        Return navegador.Direccion.PathAndQuery.TrimStart("/"c)
-    End Function
-
     ''' <summary>Clicks a LinkButton (or grid command) as __doPostBack does.</summary>
-    Private Shared Function Pulsar(ByVal navegador As SitioTests.Navegador, ByVal pagina As String, ByVal control As String) As String
-        Return navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {{"__EVENTTARGET", control}, {"__EVENTARGUMENT", ""}})
-    End Function
 
     ''' <summary>Posts the form with the given fields (names without the content prefix) and the button pressed.</summary>
-    Private Shared Function Boton(ByVal navegador As SitioTests.Navegador, ByVal pagina As String, ByVal boton_ As String, ByVal ParamArray campos() As String) As String
-        Dim valores As New Dictionary(Of String, String) From {{P & boton_, boton_}}
-        For i As Integer = 0 To campos.Length - 1 Step 2
-            valores(P & campos(i)) = campos(i + 1)
-        Next
-        Return navegador.Enviar(Actual(navegador), pagina, valores)
-    End Function
 
     ''' <summary>The name of the control <paramref name="id"/> in the grid row that shows <paramref name="texto"/>.</summary>
-    Private Shared Function EnFila(ByVal pagina As String, ByVal texto As String, ByVal id As String) As String
-        For Each fila As Match In Regex.Matches(pagina, "<tr[^>]*>(?:(?!</tr>).)*</tr>", RegexOptions.Singleline)
-            If fila.Value.Contains(texto) Then
-                Dim objetivo As Match = Regex.Match(fila.Value, "__doPostBack\(&#39;([^&]*\$" & id & ")&#39;")
-                If objetivo.Success Then Return objetivo.Groups(1).Value
-            End If
-        Next
-        Throw New Xunit.Sdk.XunitException("No row shows " & texto)
-    End Function
 
     Private Shared Function CrearAmenaza(ByVal descripcion As String) As Integer
         Ejecutar("INSERT INTO Amenaza (idEmpresa, descripcionAmenaza, detalleAmenaza, eventoOperativo, codigo) VALUES (@e, @d, 'Amenaza de prueba', false, @d)",
@@ -360,19 +328,6 @@ Public Class CatalogosSGRPaginasTests
         Return Contar("SELECT COUNT(*) FROM " & tabla & " WHERE " & columna1 & " = @a AND " & columna2 & " = @b", New CmdParameter("@a", valor1), New CmdParameter("@b", valor2))
     End Function
 
-    Private Shared Function Contar(ByVal sql As String, ByVal ParamArray parametros() As CmdParameter) As Long
-        Return CLng(Escalar(sql, parametros))
-    End Function
-
-    Private Shared Function Escalar(ByVal sql As String, ByVal ParamArray parametros() As CmdParameter) As Object
-        Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
-        Try
-            Return db.ExecuteScalar(sql, CommandType.Text, parametros)
-        Finally
-            db.Close()
-        End Try
-    End Function
-
     Private Shared Function Fila(ByVal sql As String) As Object()
         Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
         Try
@@ -382,19 +337,6 @@ Public Class CatalogosSGRPaginasTests
         Finally
             db.Close()
         End Try
-    End Function
-
-    Private Shared Sub Ejecutar(ByVal sql As String, ByVal ParamArray parametros() As CmdParameter)
-        Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
-        Try
-            db.ExecuteCommand(sql, CommandType.Text, parametros)
-        Finally
-            db.Close()
-        End Try
-    End Sub
-
-    Private Shared Function Unico(ByVal prefijo As String) As String
-        Return prefijo & " " & Guid.NewGuid().ToString("N").Substring(0, 10)
     End Function
 
 End Class

@@ -105,24 +105,6 @@ Public Class ConsolidadoRiesgoPaginasTests
         End Try
     End Sub
 
-    Private Shared Function Ingresar() As SitioTests.Navegador
-        Dim navegador As New SitioTests.Navegador()
-        Dim login As String = navegador.Obtener("Login.aspx")
-        navegador.Enviar("Login.aspx", login, New Dictionary(Of String, String) From {
-            {P & "lgnLogin$UserName", "admin"}, {P & "lgnLogin$Password", "admin"}, {P & "lgnLogin$LoginButton", "Ingresar"}})
-        Assert.Equal("/Configuracion/ListarEmpresas.aspx", navegador.Direccion.AbsolutePath)
-        Return navegador
-    End Function
-
-    Private Shared Function Escalar(ByVal sql As String, ByVal ParamArray parametros() As CmdParameter) As Object
-        Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
-        Try
-            Return db.ExecuteScalar(sql, CommandType.Text, parametros)
-        Finally
-            db.Close()
-        End Try
-    End Function
-
     Private Shared Function Insertar(ByVal sql As String, ByVal ParamArray parametros() As CmdParameter) As Integer
         Return CInt(Escalar(sql & "; SELECT SCOPE_IDENTITY()", parametros))
     End Function

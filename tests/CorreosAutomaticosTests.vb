@@ -88,7 +88,7 @@ Public Class CorreosAutomaticosTests
         End SyncLock
     End Function
 
-    Private Shared Function PuertoLibre() As Integer
+    Friend Shared Function PuertoLibre() As Integer
         Dim l As New TcpListener(IPAddress.Loopback, 0)
         l.Start()
         Dim puerto As Integer = CType(l.LocalEndpoint, IPEndPoint).Port
@@ -96,7 +96,7 @@ Public Class CorreosAutomaticosTests
         Return puerto
     End Function
 
-    Private Shared Sub EsperarPuerto(ByVal puerto As Integer)
+    Friend Shared Sub EsperarPuerto(ByVal puerto As Integer)
         For i As Integer = 1 To 100
             Try
                 Using c As New TcpClient("127.0.0.1", puerto)

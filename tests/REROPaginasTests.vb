@@ -8,48 +8,11 @@ Public Class REROPaginasTests
 
     Private Const P As String = "ctl00$ContenidoPrincipal$"
 
-    Private Shared Function Ingresar() As SitioTests.Navegador
-        Dim navegador As New SitioTests.Navegador()
-        Dim login As String = navegador.Obtener("Login.aspx")
-        navegador.Enviar("Login.aspx", login, New Dictionary(Of String, String) From {
-            {P & "lgnLogin$UserName", "admin"}, {P & "lgnLogin$Password", "admin"}, {P & "lgnLogin$LoginButton", "Ingresar"}})
-        Assert.Equal("/Configuracion/ListarEmpresas.aspx", navegador.Direccion.AbsolutePath)
-        Return navegador
-    End Function
-
     ''' <summary>The page of the browser's current address, relative to the site.</summary>
-    Private Shared Function Actual(ByVal navegador As SitioTests.Navegador) As String
-        Return navegador.Direccion.PathAndQuery.TrimStart("/"c)
-    End Function
 
     ''' <summary>Clicks a LinkButton (or grid command) as __doPostBack does.</summary>
-    Private Shared Function Pulsar(ByVal navegador As SitioTests.Navegador, ByVal pagina As String, ByVal control As String) As String
-        Return navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {{"__EVENTTARGET", control}, {"__EVENTARGUMENT", ""}})
-    End Function
 
     ''' <summary>The postback target of the control named <paramref name="id"/> in the grid row that shows <paramref name="texto"/>.</summary>
-    Private Shared Function EnFila(ByVal pagina As String, ByVal texto As String, ByVal id As String) As String
-        For Each fila As Match In Regex.Matches(pagina, "<tr[^>]*>(?:(?!</tr>).)*</tr>", RegexOptions.Singleline)
-            If fila.Value.Contains(texto) Then
-                Dim objetivo As Match = Regex.Match(fila.Value, "__doPostBack\(&#39;([^&]*\$" & id & ")&#39;")
-                If objetivo.Success Then Return objetivo.Groups(1).Value
-            End If
-        Next
-        Throw New Xunit.Sdk.XunitException("No row shows " & texto)
-    End Function
-
-    Private Shared Function Escalar(ByVal sql As String, ByVal ParamArray parametros() As CmdParameter) As Object
-        Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
-        Try
-            Return db.ExecuteScalar(sql, CommandType.Text, parametros)
-        Finally
-            db.Close()
-        End Try
-    End Function
-
-    Private Shared Function Unico(ByVal prefijo As String) As String
-        Return prefijo & " " & Guid.NewGuid().ToString("N").Substring(0, 10)
-    End Function
 
     <Fact>
     Public Sub MenuREROLlevaAlMantenimientoYASusListas()

@@ -6,30 +6,8 @@ Public Class ReportesEtapasPaginasTests
 
     Private Const P As String = "ctl00$ContenidoPrincipal$"
 
-    Private Shared Function Ingresar() As SitioTests.Navegador
-        Dim navegador As New SitioTests.Navegador()
-        Dim login As String = navegador.Obtener("Login.aspx")
-        navegador.Enviar("Login.aspx", login, New Dictionary(Of String, String) From {
-            {P & "lgnLogin$UserName", "admin"}, {P & "lgnLogin$Password", "admin"}, {P & "lgnLogin$LoginButton", "Ingresar"}})
-        Assert.Equal("/Configuracion/ListarEmpresas.aspx", navegador.Direccion.AbsolutePath)
-        Return navegador
-    End Function
-
-    Private Shared Function Escalar(ByVal sql As String, ByVal ParamArray parametros() As CmdParameter) As Object
-        Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
-        Try
-            Return db.ExecuteScalar(sql, CommandType.Text, parametros)
-        Finally
-            db.Close()
-        End Try
-    End Function
-
     Private Shared Function Insertar(ByVal sql As String, ByVal ParamArray parametros() As CmdParameter) As Integer
         Return CInt(Escalar(sql & "; SELECT SCOPE_IDENTITY()", parametros))
-    End Function
-
-    Private Shared Function Unico(ByVal prefijo As String) As String
-        Return prefijo & " " & Guid.NewGuid().ToString("N").Substring(0, 10)
     End Function
 
     Private Shared Function NuevoEstudio() As Integer

@@ -40,7 +40,7 @@ Public Class SitioTests
 
     ''' <summary>Keeps the session cookies, follows redirects and posts a form back with its hidden fields.</summary>
     Friend Class Navegador
-        Private ReadOnly galletas As New CookieContainer()
+        Friend ReadOnly Galletas As New CookieContainer()
         Public Property Direccion As Uri
 
         Public Function Obtener(ByVal pagina As String) As String
@@ -67,7 +67,7 @@ Public Class SitioTests
         End Function
 
         Private Function Pedir(ByVal pedido As HttpWebRequest) As String
-            pedido.CookieContainer = galletas
+            pedido.CookieContainer = Galletas
             pedido.Timeout = 300000
             Using respuesta As HttpWebResponse = CType(pedido.GetResponse(), HttpWebResponse)
                 Direccion = respuesta.ResponseUri
