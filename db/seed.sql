@@ -62,7 +62,7 @@ INSERT INTO ActividadCronograma (idActividadCronograma, idDescripcion) VALUES (1
 -- ---------------------------------------------------------------------------------------------
 INSERT INTO MetodoEvaluacion (idMetodo, nombreMetodo, codigo) VALUES (1, 'Matriz de probabilidad e impacto 5x5', 'M5X5');
 INSERT INTO Modelo (idModelo, descripcionModelo) VALUES (1, 'Modelo de control estándar');
-INSERT INTO TipoEstudio (idTipoEstudio, nombre) VALUES (1, 'Proceso'), (2, 'Aplicación');
+INSERT INTO TipoEstudio (idTipoEstudio, nombre) VALUES (1, 'Aplicación'), (2, 'Tecnología de información'), (3, 'Infraestructura tecnológica'), (4, 'Proceso');
 INSERT INTO OrigenSistema (idOrigenSistema, origenSistema) VALUES (1, 'Desarrollo propio'), (2, 'Adquirido'), (3, 'Tercerizado');
 INSERT INTO TipoAlerta (idTipoAlerta, tipoAlerta) VALUES (1, 'Recordatorio'), (2, 'Vencimiento');
 INSERT INTO TipoCapitulo (idTipoCapitulo, nombreTipoCapitulo) VALUES (1, 'Norma'), (2, 'Control');
@@ -80,12 +80,13 @@ FROM generate_series(1, 5) p, generate_series(1, 5) i;
 -- Existing-protection levels 1-5 (ids equal values, as the code compares them interchangeably).
 INSERT INTO ProtExistenteRiesgoResidual (idProteccion, idMetodo, valorProteccion, idNivel) VALUES
  (1, 1, 1, 1), (2, 1, 2, 4), (3, 1, 3, 2), (4, 1, 4, 3), (5, 1, 5, 3);
--- Percentage bands covering 0-100 without gaps (inclusive limits).
+-- Percentage bands covering 0-100 without gaps (inclusive limits); protection value 1 is the
+-- highest band, the one the plans treat as acceptable (Enumerados.ValorProteccion.DentroDeLoAceptable).
 INSERT INTO PorcentajePe (idPorcentaje, idProteccion, idNivel, limiteInferior, limiteSuperior) VALUES
- (1, 1, 1, 0, 20), (2, 2, 4, 20.0000000001, 40), (3, 3, 2, 40.0000000001, 60), (4, 4, 3, 60.0000000001, 80), (5, 5, 3, 80.0000000001, 100);
--- Residual-risk matrix: ejeY = inherent-risk value, ejeX = protection position.
+ (1, 1, 1, 80.0000000001, 100), (2, 2, 4, 60.0000000001, 80), (3, 3, 2, 40.0000000001, 60), (4, 4, 3, 20.0000000001, 40), (5, 5, 3, 0, 20);
+-- Residual-risk matrix: ejeY = inherent-risk value, ejeX = protection position (1 = strongest).
 INSERT INTO Semaforo (idMetodo, ejeX, ejeY, color)
-SELECT 1, x, y, CASE WHEN y - x >= 2 THEN 'rojo' WHEN y - x = 1 THEN 'naranja' WHEN y - x = 0 THEN 'amarillo' ELSE 'verde' END
+SELECT 1, x, y, CASE WHEN y + x - 6 >= 2 THEN 'rojo' WHEN y + x - 6 = 1 THEN 'naranja' WHEN y + x - 6 = 0 THEN 'amarillo' ELSE 'verde' END
 FROM generate_series(1, 5) x, generate_series(1, 5) y;
 
 -- Cost-benefit efficiency table.
@@ -141,7 +142,7 @@ INSERT INTO ProbabilidadEmpresa (idProbabilidadEmpresa, idEmpresa, idProbabilida
 INSERT INTO ImpactoEmpresa (idImpactoEmpresa, idEmpresa, idImpacto, idDescripcion) SELECT n, 1, n, 110 + n FROM generate_series(1, 5) n;
 INSERT INTO RiesgoInherenteEmpresa (idRiesgoInherenteEmpresa, idEmpresa, idRiesgo, idDescripcion) SELECT n, 1, n, 120 + n FROM generate_series(1, 5) n;
 INSERT INTO ProtExistenteRiesgoResidualEmpresa (idProteccionEmpresa, idEmpresa, idProteccion, idDescripcionPE, idDescripcionRR)
-SELECT n, 1, n, 130 + n, 140 + n FROM generate_series(1, 5) n;
+SELECT n, 1, n, 136 - n, 146 - n FROM generate_series(1, 5) n;
 INSERT INTO FrecuenciaOcurrenciaEmpresa (idFrecuencia, idEmpresa, idProbabilidad, idDescripcion, numeroVecesAno) VALUES
  (1, 1, 1, 151, 0.2), (2, 1, 2, 152, 1), (3, 1, 3, 153, 2), (4, 1, 4, 154, 12), (5, 1, 5, 155, 52);
 -- Control classes (clase 1 manual, 2 automatic, as DaoEstudioAmenazaControl.5 tests) and effectiveness.
@@ -354,49 +355,49 @@ INSERT INTO DescripcionModificada (idDescripcion, idEmpresa, texto) VALUES
  (1135, NULL, 'Historico expo riesgo');
 INSERT INTO ME_Estado (idEstado, nombre, idDescripcionDestino, destino, imagen, cadenaJerarquia, idEstadoPadre, idEstadoSiguiente, idSiguientePendiente, opcional, opcionalPeroSiIngresaObliatorio) VALUES
  (1, 'EtapasMetodologiaGestionRiesgos', 1001, '', '', '1', NULL, NULL, 0, false, false),
- (2, 'EstablecerMarcoReferencia', 1002, 'EstablecerMarcoReferencia.aspx', '', '1.1', 1, 3, 3, false, false),
+ (2, 'EstablecerMarcoReferencia', 1002, 'EstablecerMarcoReferencia.aspx', '', '1.1', 1, 3, 16, false, false),
  (3, 'ValorarRiesgosPotenciales', 1003, 'ValorarRiesgosPotenciales.aspx', '', '1.2', NULL, 4, 4, false, false),
  (4, 'ElaborarMapaDeRiesgos', 1004, 'ElaborarMapaDeRiesgos.aspx', '', '1.3', NULL, 5, 5, false, false),
  (5, 'SeleccionControlesNecesarios', 1005, 'SeleccionControlesNecesarios.aspx', '', '1.4', NULL, 6, 6, false, false),
  (6, 'DefinirEspecificacionesParaImplantarControles', 1006, '', '', '1.5', NULL, 7, 7, false, false),
  (7, 'ElaborarGuiasAutocontrol', 1007, '', '', '1.6', NULL, 8, 8, false, false),
- (8, 'MonitoreoRiesgo', 1008, '', '', '1.7', NULL, 9, 9, false, false),
- (9, 'CaracterizacionEstudio', 1009, '-/CaracterizacionEstudio.aspx', '', '1.8', NULL, 10, 10, false, false),
- (10, 'IngresarDatosFicha', 1010, '', '', '1.9', NULL, 11, 11, false, false),
- (11, 'CaracterizacionEstudioA', 1011, '', '', '1.10', NULL, 12, 12, false, false),
- (12, 'CaracterizacionEstudioB', 1012, '', '', '1.11', NULL, 13, 13, false, false),
- (13, 'FichaTecnicaA', 1013, '', '', '1.12', NULL, 14, 14, false, false),
- (14, 'FichaTecnicaB', 1014, '', '', '1.13', NULL, 15, 15, false, false),
- (15, 'FichaTecnicaC', 1015, '', '', '1.14', NULL, 16, 16, false, false),
- (16, 'ClasesDeRiesgosAplicables', 1016, '', '', '1.15', NULL, 17, 17, false, false),
- (17, 'PriorizarClasesRiesgo', 1017, '', '', '1.16', NULL, 18, 18, false, false),
- (18, 'IdentificarRiesgosCriticos', 1018, '', '', '1.17', NULL, 19, 19, false, false),
- (19, 'AsignarAmenzasARiesgos', 1019, '', '', '1.18', NULL, 20, 20, false, false),
- (20, 'EstablecerRelacionAmenazasRiesgos', 1020, '', '', '1.19', NULL, 21, 21, false, false),
- (21, 'DocumentacionAmenazas', 1021, '', '', '1.20', NULL, 22, 22, false, false),
- (22, 'SeleccionarAlternativaTratamientoAmenaza', 1022, '', '', '1.21', NULL, 23, 23, false, false),
- (23, 'ReportesRiesgoInherente', 1023, 'ReportesRiesgoInherente.aspx', '', '1.22', NULL, 24, 24, false, false),
- (24, 'PerfilRiesgoInherente', 1024, '', '', '1.23', NULL, 25, 25, false, false),
+ (8, 'MonitoreoRiesgo', 1008, '', '', '1.7', NULL, 106, 106, false, false),
+ (9, 'CaracterizacionEstudio', 1009, 'CaracterizacionEstudio.aspx', '', '1.1.1', 2, 10, 10, false, false),
+ (10, 'IngresarDatosFicha', 1010, 'FichaTecnicaEGRA.aspx', '', '1.1.2', NULL, NULL, 0, true, false),
+ (11, 'CaracterizacionEstudioA', 1011, '', '', '1.1.1.1', 9, 12, 12, false, false),
+ (12, 'CaracterizacionEstudioB', 1012, '', '', '1.1.1.2', NULL, NULL, 16, false, false),
+ (13, 'FichaTecnicaA', 1013, '', '', '1.1.2.1', 10, 14, 14, false, false),
+ (14, 'FichaTecnicaB', 1014, '', '', '1.1.2.2', NULL, 15, 15, false, false),
+ (15, 'FichaTecnicaC', 1015, '', '', '1.1.2.3', NULL, NULL, 0, false, false),
+ (16, 'ClasesDeRiesgosAplicables', 1016, '', '', '1.2.1', 3, 17, 17, false, false),
+ (17, 'PriorizarClasesRiesgo', 1017, 'SeleccionarMetPriorizacionCRiesgos.aspx', '', '1.2.2', NULL, 18, 18, true, false),
+ (18, 'IdentificarRiesgosCriticos', 1018, '', '', '1.2.3', NULL, 19, 19, false, false),
+ (19, 'AsignarAmenzasARiesgos', 1019, '', '', '1.2.4', NULL, 21, 21, false, false),
+ (20, 'EstablecerRelacionAmenazasRiesgos', 1020, '', '', '1.19', NULL, 25, 25, false, false),
+ (21, 'DocumentacionAmenazas', 1021, '', '', '1.2.5', NULL, 23, 23, false, false),
+ (22, 'SeleccionarAlternativaTratamientoAmenaza', 1022, '', '', '1.2.8', NULL, NULL, 4, false, false),
+ (23, 'ReportesRiesgoInherente', 1023, 'SeleccionarReporteRI.aspx', '', '1.2.6', NULL, 24, 24, false, false),
+ (24, 'PerfilRiesgoInherente', 1024, 'SeleccionarPerfilRI.aspx', '', '1.2.7', NULL, 22, 22, false, false),
  (25, 'SeleccionRiesgosAplicables', 1025, 'SistemaGestionRiesgos/SeleccionRiesgosAplicables.aspx', '', '1.24', NULL, 26, 26, false, false),
  (26, 'SeleccionarRiesgosCriticos', 1026, '', '', '1.25', NULL, 27, 27, false, false),
  (27, 'CategoriaRiesgo', 1027, '', '', '1.26', NULL, 28, 28, false, false),
  (28, 'AreaOrganizacional', 1028, '', '', '1.27', NULL, 29, 29, false, false),
  (29, 'Escenario', 1029, '', '', '1.28', NULL, 30, 30, false, false),
- (30, 'CategoriaRiesgoPRI', 1030, '', '', '1.29', NULL, 31, 31, false, false),
- (31, 'DependenciaPRI', 1031, '', '', '1.30', NULL, 32, 32, false, false),
- (32, 'EscenarioPRI', 1032, '', '', '1.31', NULL, 33, 33, false, false),
- (33, 'RiesgoInherenteAgente', 1033, '', '', '1.32', NULL, 34, 34, false, false),
- (34, 'Segmento', 1034, '', '', '1.33', NULL, 35, 35, false, false),
+ (30, 'CategoriaRiesgoPRI', 1030, 'PerfilRICategoriaRiesgo.aspx', '', '1.29', NULL, 31, 31, false, false),
+ (31, 'DependenciaPRI', 1031, 'PerfilRIAreaOrganizacional.aspx', '', '1.30', NULL, 32, 32, false, false),
+ (32, 'EscenarioPRI', 1032, 'PerfilRIEscenario.aspx', '', '1.31', NULL, 33, 33, false, false),
+ (33, 'RiesgoInherenteAgente', 1033, 'ReporteRIAgenteGenerador.aspx', '', '1.32', NULL, 34, 34, false, false),
+ (34, 'Segmento', 1034, 'ReporteRiesgoInherenteSegmento.aspx', '', '1.33', NULL, 35, 35, false, false),
  (35, 'SeleccionAlternativaTratamientoAmenaza', 1035, '', '', '1.34', NULL, 36, 36, false, false),
- (36, 'MatrizEscenariosVsAreasOrganizacionales', 1036, '', '', '1.35', NULL, 37, 37, false, false),
- (37, 'MatrizEscenariosVsCategoriasRiesgo', 1037, '', '', '1.36', NULL, 38, 38, false, false),
- (38, 'MatrizAreasOrganizacionalesVsCategoriasRiesgo', 1038, '', '', '1.37', NULL, 39, 39, false, false),
- (39, 'MatricesDeRiesgo', 1039, '', '', '1.38', NULL, 40, 40, false, false),
- (40, 'ObjetivosControlEscenarios', 1040, '', '', '1.39', NULL, 41, 41, false, false),
- (41, 'ObjetivosControlAmenazas', 1041, '', '', '1.40', NULL, 42, 42, false, false),
- (42, 'EscenariosDependencias', 1042, '', '', '1.41', NULL, 43, 43, false, false),
- (43, 'EscenariosRiesgos', 1043, '', '', '1.42', NULL, 44, 44, false, false),
- (44, 'DependenciasRiesgos', 1044, '', '', '1.43', NULL, 45, 45, false, false),
+ (36, 'MatrizEscenariosVsAreasOrganizacionales', 1036, 'DocumentarMatrizEscenariosVsAreas.aspx', '', '1.35', NULL, 37, 37, false, false),
+ (37, 'MatrizEscenariosVsCategoriasRiesgo', 1037, 'DocumentarMatrizEscenariosVsRiesgos.aspx', '', '1.36', NULL, 38, 38, false, false),
+ (38, 'MatrizAreasOrganizacionalesVsCategoriasRiesgo', 1038, 'DocumentarMatrizAreasVsRiesgos.aspx', '', '1.37', NULL, 39, 39, false, false),
+ (39, 'MatricesDeRiesgo', 1039, 'LocalizarAmenazasEnMatrices.aspx', '', '1.38', NULL, 40, 40, false, false),
+ (40, 'ObjetivosControlEscenarios', 1040, 'ListarEscenariosEstudio.aspx', '', '1.39', NULL, 41, 41, false, false),
+ (41, 'ObjetivosControlAmenazas', 1041, 'ListarEscenariosObjetivosEstudio.aspx', '', '1.40', NULL, 42, 42, false, false),
+ (42, 'EscenariosDependencias', 1042, 'VerMatrizEscenariosVsAreas.aspx', '', '1.41', NULL, 43, 43, false, false),
+ (43, 'EscenariosRiesgos', 1043, 'VerMatrizEscenariosVsRiesgos.aspx', '', '1.42', NULL, 44, 44, false, false),
+ (44, 'DependenciasRiesgos', 1044, 'VerMatrizAreasVsRiesgos.aspx', '', '1.43', NULL, 45, 45, false, false),
  (45, 'EstablecerRelacionObjetivosControlConEscenarios', 1045, 'EstablecerRelacionObjetivosControlConEscenarios.aspx', '', '1.44', NULL, 46, 46, false, false),
  (46, 'EstablecerRelacionObjetivosControlConAmenazas', 1046, 'EstablecerRelacionObjetivosControlConAmenazas.aspx', '', '1.45', NULL, 47, 47, false, false),
  (47, 'IdentificarControlesNecesarios', 1047, 'SistemaGestionRiesgos/IdentificarControlesNecesarios.aspx', '', '1.46', NULL, 48, 48, false, false),
@@ -457,8 +458,8 @@ INSERT INTO ME_Estado (idEstado, nombre, idDescripcionDestino, destino, imagen, 
  (102, 'ResponderGuiaDeAutoaseguramiento', 1102, '', '', '1.101', NULL, 103, 103, false, false),
  (103, 'AnalisisDeIncumplimientos', 1103, '', '', '1.102', NULL, 104, 104, false, false),
  (104, 'ValorarPEyRRHistoricos', 1104, '', '', '1.103', NULL, 105, 105, false, false),
- (105, 'EjecutarSeguimiento7', 1105, '', '', '1.104', NULL, 106, 106, false, false),
- (106, 'GenerarManualAdminriesgos', 1106, '', '', '1.105', NULL, 107, 107, false, false),
+ (105, 'EjecutarSeguimiento7', 1105, '', '', '1.104', NULL, 107, 107, false, false),
+ (106, 'GenerarManualAdminriesgos', 1106, '', '', '1.8', NULL, 20, 20, false, false),
  (107, 'CompHistoricos', 1107, '', '', '1.106', NULL, 108, 108, false, false),
  (108, 'VerCompExpRiesgo', 1108, '', '', '1.107', NULL, 109, 109, false, false),
  (109, 'IngresarOpinionDelDisenador', 1109, '', '', '1.108', NULL, NULL, 0, false, false),
@@ -518,3 +519,18 @@ INSERT INTO RangoPerdidaEmpresa (seleccion, idTipoImpacto, idEmpresa, descripcio
  (1, 1, 1, 'Pérdida insignificante', 1, 0, 10, 5), (1, 1, 1, 'Pérdida menor', 2, 10, 50, 30),
  (1, 1, 1, 'Pérdida moderada', 3, 50, 200, 125), (1, 1, 1, 'Pérdida mayor', 4, 200, 1000, 600),
  (1, 1, 1, 'Pérdida catastrófica', 5, 1000, 5000, 3000);
+
+-- issue 14: Risk studies, stages 4 to 7 and the manual, work from the site (W47-W50)
+-- Where the stage-7 activity buttons lead (pages of SistemaGestionRiesgos/, beside the dashboard).
+UPDATE ME_Estado SET destino = 'MonitoreoDeRiesgos.aspx' WHERE nombre = 'MonitoreoRiesgo';
+UPDATE ME_Estado SET destino = 'PlanMitigacionRiesgos.aspx' WHERE nombre = 'PlanMejoramiento';
+UPDATE ME_Estado SET destino = 'PlanearMonitoreoYControlRiesgo.aspx' WHERE nombre = 'Seguimiento';
+UPDATE ME_Estado SET destino = 'DefinirImpactoDebilidadesAmenaza.aspx' WHERE nombre = 'DefinirImpactoAmenaza';
+UPDATE ME_Estado SET destino = 'DiseñarAccionesTratamiento.aspx' WHERE nombre = 'IngresarAccionCorrectiva';
+UPDATE ME_Estado SET destino = 'PlanearSeguimientoAccionTratamiento.aspx' WHERE nombre = 'PlanearSeguimiento7';
+UPDATE ME_Estado SET destino = 'GenerarManualAdmonRiesgo.aspx' WHERE nombre = 'GenerarManualAdminriesgos';
+UPDATE ME_Estado SET destino = 'MenuGuiasAutoaseguramiento.aspx' WHERE nombre = 'GuiaAutoaseguramiento';
+UPDATE ME_Estado SET destino = 'GuiasAutoaseguramiento.aspx' WHERE nombre = 'SeleccionarOficinas';
+UPDATE ME_Estado SET destino = 'ListarGuiasParaResponder.aspx' WHERE nombre = 'ResponderGuiaAutoaseguramiento';
+UPDATE ME_Estado SET destino = 'ImprimirGuiaDiligenciada.aspx' WHERE nombre = 'ImprimirGuiaDiligenciada';
+UPDATE ME_Estado SET destino = 'AnalizarIncumplimientos.aspx' WHERE nombre = 'AnalisisIncumplimientos';

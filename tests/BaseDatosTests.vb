@@ -133,7 +133,7 @@ Public Class BaseDatosTests
             Dim pe As Decimal = CDec(estudio.Respuestas.Sum()) / (estudio.Respuestas.Length * 5) * 100
             Dim daoProteccion As IDaoProteccionExistenteRiesgoResidual = CType(Dao(LocalizadorAccesoDatos.DaoProteccionExistenteRiesgoResidual), IDaoProteccionExistenteRiesgoResidual)
             Dim esperado As Integer = daoProteccion.ConsultarIdProteccionEmpresaPorPorcentajePE(pe, 1).TblProtExistenteRiesgoResidual(0).valorProteccion
-            Assert.Equal(4, esperado) ' 73.33 % lies in the seeded band 60-80 of protection 4
+            Assert.Equal(2, esperado) ' 73.33 % lies in the seeded band 60-80 of protection 2
 
             ' The same value through fn_ProteccionMonitoreo(..., 'VP') in the DAO's query.
             Dim daoEstudioAmenaza As IDaoEstudioAmenaza = CType(Dao(LocalizadorAccesoDatos.DaoEstudioAmenaza), IDaoEstudioAmenaza)

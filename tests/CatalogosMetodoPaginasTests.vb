@@ -220,7 +220,11 @@ Public Class CatalogosMetodoPaginasTests
             Assert.Contains(Exito, Boton(navegador, errado, "btnAgregarRango", "txtDescripcion", nueva, "txtValorInicial", inicial.ToString(Colombia), "txtValorFinal", (final + 1D).ToString(Colombia)))
             Assert.Equal(nueva, CStr(Escalar("SELECT descripcion FROM RangoPerdidaEmpresa WHERE idRango = @r", New CmdParameter("@r", idRango))))
             Assert.Equal(final + 1D, CDec(Escalar("SELECT valorFinal FROM RangoPerdidaEmpresa WHERE idRango = @r", New CmdParameter("@r", idRango))))
-            Assert.Contains(Net.WebUtility.HtmlEncode(impacto), Boton(navegador, navegador.Obtener(Actual(navegador)), "btnVolver"))
+            Dim vuelta As String = Boton(navegador, navegador.Obtener(Actual(navegador)), "btnVolver")
+            Assert.Contains(Net.WebUtility.HtmlEncode(impacto), vuelta)
+            Assert.EndsWith("/Configuracion/ListarRangosPerdida.aspx", navegador.Direccion.AbsolutePath)
+            ' Cancel returns to the page the edit was opened from.
+            Boton(navegador, Pulsar(navegador, vuelta, EnFila(vuelta, impacto, "lnkEditar")), "btnCancelar")
             Assert.EndsWith("/Configuracion/ListarRangosPerdida.aspx", navegador.Direccion.AbsolutePath)
         Finally
             Ejecutar("UPDATE RangoPerdidaEmpresa SET descripcion = @d, valorInicial = @i, valorFinal = @f, puntoMedio = @m WHERE idRango = @r",

@@ -111,6 +111,53 @@ Public Class EstudiosRiesgoPaginasTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub EtapaUnoCaracterizaElProcesoYQuedaTerminada()
+        Dim navegador As SitioTests.Navegador = Ingresar()
+        Dim estudio As String = Unico("Estudio C")
+        Dim escenario As String = Unico("Escenario C")
+        Dim area As String = Unico("Area C")
+        Dim idProceso As Integer = CrearProceso(Unico("Proceso C"))
+        Ejecutar("INSERT INTO Escenario (idEmpresa, descripcionEscenario, idTipoEscenario) VALUES (@e, @n, 2)", New CmdParameter("@e", Empresa), New CmdParameter("@n", escenario))
+        Ejecutar("INSERT INTO AreaOrganizacional (idEmpresa, nombreArea) VALUES (@e, @n)", New CmdParameter("@e", Empresa), New CmdParameter("@n", area))
+        Try
+            Dim idEstudio As Integer = CrearEstudio(navegador, estudio, idProceso, "2")
+            Dim tablero As String = navegador.Obtener("SistemaGestionRiesgos/PaginaSGR.aspx?IdEmpresa=" & Empresa & "&IdEstudio=" & idEstudio)
+            Assert.Matches("bapEstablecerMarcoReferencia_lblEstadoActividad""[^>]*>En estudio<", tablero)
+            Dim marco As String = Etapa(navegador, tablero, "bapEstablecerMarcoReferencia")
+            Assert.Equal("/SistemaGestionRiesgos/EstablecerMarcoReferencia.aspx", navegador.Direccion.AbsolutePath)
+            Assert.True(Habilitada(marco, "bapCaracterizacionEstudio"))
+
+            Dim parteA As String = Etapa(navegador, marco, "bapCaracterizacionEstudio")
+            Assert.Equal("/SistemaGestionRiesgos/CaracterizacionProcesoA.aspx", navegador.Direccion.AbsolutePath)
+            Dim chkEscenario As String = Casilla(parteA, "gvListaEscenario", "chkEscenario", escenario)
+            Dim sinNombre As String = Boton(navegador, parteA, "btnGuardar", "txtNombreProceso", "", "txtObjetivo", "Objetivo", chkEscenario, "on")
+            Assert.Matches("id=""ctl00_ContenidoPrincipal_rfvNombreProceso""[^>]*style=""color:Red;"">Campo obligatorio<", sinNombre)
+            Assert.Equal(0L, Contar("SELECT COUNT(*) FROM Proceso WHERE idEstudio = @e", New CmdParameter("@e", idEstudio)))
+
+            Assert.Contains(Exito, Boton(navegador, parteA, "btnGuardar", "txtNombreProceso", "Proceso del estudio", "txtObjetivo", "Objetivo", chkEscenario, "on"))
+            Assert.Equal("Proceso del estudio", CStr(Escalar("SELECT nombreProceso FROM Proceso WHERE idEstudio = @e", New CmdParameter("@e", idEstudio))))
+            Assert.Equal(1L, Contar("SELECT COUNT(*) FROM EstudioEscenario WHERE idEstudio = @e", New CmdParameter("@e", idEstudio)))
+
+            parteA = navegador.Obtener(Actual(navegador))
+            Dim parteB As String = Pulsar(navegador, parteA, P & "lnkSiguiente")
+            Assert.Equal("/SistemaGestionRiesgos/CaracterizacionProcesoB.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains(Exito, Boton(navegador, parteB, "btnGuardar", "txtRequisitoLegal", "Ley 1", Casilla(parteB, "gvListaArea", "chkArea", area), "on"))
+            Assert.Equal("Ley 1", CStr(Escalar("SELECT requerimientoLegal FROM Proceso WHERE idEstudio = @e", New CmdParameter("@e", idEstudio))))
+
+            tablero = navegador.Obtener("SistemaGestionRiesgos/PaginaSGR.aspx?IdEmpresa=" & Empresa & "&IdEstudio=" & idEstudio)
+            Assert.Matches("bapEstablecerMarcoReferencia_lblEstadoActividad""[^>]*>Terminada<", tablero)
+            Assert.True(Habilitada(tablero, "bapValorarRiesgosPotenciales"))
+        Finally
+            Ejecutar("DELETE FROM EstudioEscenario WHERE idEscenario IN (SELECT idEscenario FROM Escenario WHERE descripcionEscenario = @n)", New CmdParameter("@n", escenario))
+            Ejecutar("DELETE FROM EstudioArea WHERE idArea IN (SELECT idArea FROM AreaOrganizacional WHERE nombreArea = @n)", New CmdParameter("@n", area))
+            Ejecutar("DELETE FROM Escenario WHERE descripcionEscenario = @n", New CmdParameter("@n", escenario))
+            Ejecutar("DELETE FROM AreaOrganizacional WHERE nombreArea = @n", New CmdParameter("@n", area))
+            BorrarEstudios(estudio)
+            BorrarProceso(idProceso)
+        End Try
+    End Sub
+
     ''' <summary>Whether the stage button's link is enabled (a disabled one carries the aspNetDisabled class).</summary>
     Private Shared Function Habilitada(ByVal pagina As String, ByVal boton_ As String) As Boolean
         Dim enlace As Match = Regex.Match(pagina, "<a id=""[^""]*" & boton_ & "_lnkUrlDestino""[^>]*>")
@@ -122,6 +169,29 @@ Public Class EstudiosRiesgoPaginasTests
     Private Shared Function Administrador(ByVal pagina As String) As String
         Dim fila As Match = Regex.Match(pagina, "name=""ctl00\$ContenidoPrincipal\$(gvUsuario\$ctl\d+\$chkUsuario)""[^<]*</td><td>1</td>")
         Assert.True(fila.Success, "No administrator row")
+        Return fila.Groups(1).Value
+    End Function
+
+    ''' <summary>Creates a study of company 1 through its edit page, with the administrator as its user.</summary>
+    Private Shared Function CrearEstudio(ByVal navegador As SitioTests.Navegador, ByVal estudio As String, ByVal idProceso As Integer, ByVal tipo As String) As Integer
+        Dim edicion As String = navegador.Obtener("Configuracion/EditarEstudio.aspx?IdEmpresa=" & Empresa)
+        Assert.Contains(Exito, Boton(navegador, edicion, "btnGuardar", "rbtnTipoEstudio", tipo, "txtEstudio", estudio,
+                                     "drpTipoProceso", CStr(idProceso), Administrador(edicion), "on"))
+        Return IdDe(estudio)
+    End Function
+
+    ''' <summary>Follows a stage button as the browser does: its link posts the page to the stage's own page.</summary>
+    Private Shared Function Etapa(ByVal navegador As SitioTests.Navegador, ByVal pagina As String, ByVal boton_ As String) As String
+        Dim destino As Match = Regex.Match(pagina, "\$" & boton_ & "\$lnkUrlDestino&quot;,&quot;&quot;,&quot;(.*?)&quot;")
+        Assert.True(destino.Success, "No stage " & boton_)
+        Dim url As New Uri(navegador.Direccion, System.Net.WebUtility.HtmlDecode(destino.Groups(1).Value))
+        Return navegador.Enviar(url.PathAndQuery.TrimStart("/"c), pagina, New Dictionary(Of String, String) From {{"__EVENTTARGET", P & boton_ & "$lnkUrlDestino"}, {"__EVENTARGUMENT", ""}})
+    End Function
+
+    ''' <summary>The name of the check box in the grid row that shows <paramref name="texto"/>.</summary>
+    Private Shared Function Casilla(ByVal pagina As String, ByVal grilla As String, ByVal casilla_ As String, ByVal texto As String) As String
+        Dim fila As Match = Regex.Match(pagina, "name=""ctl00\$ContenidoPrincipal\$(" & grilla & "\$ctl\d+\$" & casilla_ & ")""(?:(?!</tr>).)*" & Regex.Escape(texto), RegexOptions.Singleline)
+        Assert.True(fila.Success, "No row shows " & texto)
         Return fila.Groups(1).Value
     End Function
 
@@ -143,6 +213,8 @@ Public Class EstudiosRiesgoPaginasTests
     End Sub
 
     Private Shared Sub BorrarEstudios(ByVal nombre As String)
+        Ejecutar("DELETE FROM ME_InstanciaHistorico WHERE idProceso = 1 AND idInstancia IN (SELECT idEstudio FROM Estudio WHERE nombreEstudio LIKE @n)", New CmdParameter("@n", nombre & "%"))
+        Ejecutar("DELETE FROM Proceso WHERE idEstudio IN (SELECT idEstudio FROM Estudio WHERE nombreEstudio LIKE @n)", New CmdParameter("@n", nombre & "%"))
         Ejecutar("DELETE FROM UsuarioEstudio WHERE idEstudio IN (SELECT idEstudio FROM Estudio WHERE nombreEstudio LIKE @n)", New CmdParameter("@n", nombre & "%"))
         Ejecutar("DELETE FROM Estudio WHERE nombreEstudio LIKE @n", New CmdParameter("@n", nombre & "%"))
     End Sub

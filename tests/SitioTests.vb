@@ -44,7 +44,7 @@ Public Class SitioTests
         Public Property Direccion As Uri
 
         Public Function Obtener(ByVal pagina As String) As String
-            Return Pedir(CType(WebRequest.Create(Sitio & pagina), HttpWebRequest))
+            Return Pedir(Pedido(pagina))
         End Function
 
         Public Function Enviar(ByVal pagina As String, ByVal formulario As String, ByVal campos As Dictionary(Of String, String)) As String
@@ -56,7 +56,7 @@ Public Class SitioTests
                 valores(campo.Key) = campo.Value
             Next
             Dim cuerpo As String = String.Join("&", valores.Select(Function(v) Uri.EscapeDataString(v.Key) & "=" & Uri.EscapeDataString(v.Value)))
-            Dim pedido As HttpWebRequest = CType(WebRequest.Create(Sitio & pagina), HttpWebRequest)
+            Dim pedido As HttpWebRequest = Me.Pedido(pagina)
             pedido.Method = "POST"
             pedido.ContentType = "application/x-www-form-urlencoded"
             Dim datos As Byte() = Encoding.UTF8.GetBytes(cuerpo)
@@ -64,6 +64,13 @@ Public Class SitioTests
                 flujo.Write(datos, 0, datos.Length)
             End Using
             Return Pedir(pedido)
+        End Function
+
+        ''' <summary>A request that names the page shown as its referrer, as a browser does.</summary>
+        Private Function Pedido(ByVal pagina As String) As HttpWebRequest
+            Dim nuevo As HttpWebRequest = CType(WebRequest.Create(Sitio & pagina), HttpWebRequest)
+            If Direccion IsNot Nothing Then nuevo.Referer = Direccion.AbsoluteUri
+            Return nuevo
         End Function
 
         Private Function Pedir(ByVal pedido As HttpWebRequest) As String

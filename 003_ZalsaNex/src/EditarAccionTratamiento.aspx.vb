@@ -181,6 +181,10 @@ Public Partial Class EditarAccionTratamiento
         End If
     End Sub
 
+    Protected Sub drpAreaSupervisora_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles drpAreaSupervisora.SelectedIndexChanged
+        cargarCargos()
+    End Sub
+
     Public Function CargarAccionTratamiento(ByVal idAccionTratamiento As Integer)
         Dim sistemaGestionRiesgosEtapaCuatro As ISistemaGestionRiesgosEtapaCuatro = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaCuatro), ISistemaGestionRiesgosEtapaCuatro)
         Dim dsAccionesTratamiento As DsAccionTratamiento = sistemaGestionRiesgosEtapaCuatro.CargarAccionTratamiento(idAccionTratamiento)

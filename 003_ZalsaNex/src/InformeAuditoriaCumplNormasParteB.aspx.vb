@@ -18,7 +18,7 @@ Public Class InformeAuditoriaCumplNormasParteB
 #Region "Eventos"
 
     ''' <summary>
-    ''' Unlike part A, the plan id is only stored on first load; no plan data is loaded here.
+    ''' Unlike part A, no plan data is loaded here: on first load the plan id is stored and the chart report is generated.
     ''' </summary>
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
@@ -34,6 +34,7 @@ Public Class InformeAuditoriaCumplNormasParteB
             If (Not IsNothing(Request.Item("IdPlanAuditoria"))) Then
                 idPlanAuditoria = CInt(Request.Item("IdPlanAuditoria"))
                 Me.lblIdPlanAuditoria.Text = CStr(idPlanAuditoria)
+                generarReporte()
             End If
         End If
 

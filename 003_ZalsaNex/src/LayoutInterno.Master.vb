@@ -9,4 +9,14 @@ Public Class LayoutInterno
     ''' </summary>
     Public Property ParametroAyuda As String
 
+    ''' <summary>
+    ''' Keeps the page the user came from in Session("paginaVolver"), where the pages' cancel and
+    ''' back buttons return.
+    ''' </summary>
+    Private Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        If Not IsPostBack AndAlso Request.UrlReferrer IsNot Nothing AndAlso Request.UrlReferrer.AbsolutePath <> Request.Url.AbsolutePath Then
+            Session("paginaVolver") = Request.UrlReferrer.PathAndQuery
+        End If
+    End Sub
+
 End Class

@@ -131,7 +131,7 @@ Public Class ReportesRERO
 
     End Sub
 
-    Protected Sub mostrarControlesPeriodo()
+    Protected Sub mostrarControlesPeriodo() Handles drpDetalleEPROPorPeriodo.SelectedIndexChanged
         Me.lblDe.Text = String.Format(GetGlobalResourceObject("Idioma", "lblDe"))
         lblDe.Visible = True
         txtDe.Visible = True
@@ -148,7 +148,7 @@ Public Class ReportesRERO
 
     End Sub
 
-    Protected Sub mostrarControlesCuantia()
+    Protected Sub mostrarControlesCuantia() Handles drpDetalleEPROPorRangosCuantias.SelectedIndexChanged
         Me.lblDe.Text = String.Format(GetLocalResourceObject("lblDesde"))
         lblDe.Visible = True
         txtDe.Visible = True
@@ -323,7 +323,7 @@ Public Class ReportesRERO
         End If
     End Sub
 
-    Protected Sub rblSelTipoReporte_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rblSelTipoReporte.TextChanged
+    Protected Sub rblSelTipoReporte_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rblSelTipoReporte.SelectedIndexChanged
         Dim rero As IRero = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.Rero), IRero)
 
         If rblSelTipoReporte.SelectedValue = "1" Then

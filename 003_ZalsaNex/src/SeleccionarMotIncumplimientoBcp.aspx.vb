@@ -158,7 +158,7 @@ Public Class SeleccionarMotIncumplimientoBcp
             If e.CommandName = "EDITAR" Then
 
                 idMotivoIncBcp = CInt(e.CommandArgument)
-                Response.Redirect("EditarMotIncumplimientoBcp.aspx?idMotivoIncBcp=" + CStr(idMotivoIncBcp) + "&IdGuia=" + CStr(idGuia) + "&IdRespuestaEmpresa=" + CStr(idRespuestaEmpresa))
+                Response.Redirect("EditarMotIncumplimientoBcp.aspx?IdMotivoIncumplimiento=" + CStr(idMotivoIncBcp) + "&IdGuia=" + CStr(idGuia) + "&IdRespuestaEmpresa=" + CStr(idRespuestaEmpresa))
 
             ElseIf e.CommandName = "ELIMINAR" Then
 

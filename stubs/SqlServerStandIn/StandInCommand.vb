@@ -92,6 +92,9 @@ Namespace SqlServerStandIn
                     ' Text goes untyped, so the server reads it as the column's type, as SQL Server converts it.
                     np.NpgsqlDbType = NpgsqlDbType.Unknown
                     np.Value = value.ToString()
+                ElseIf TypeOf value Is [Enum] Then
+                    ' An enum goes as its number, as SqlClient sends it.
+                    np.Value = Convert.ChangeType(value, [Enum].GetUnderlyingType(value.GetType()))
                 Else
                     np.Value = value
                 End If

@@ -10,7 +10,14 @@
     <asp:Label ID="lblGenerarGuias" runat="server" Text="Generar Guias" />
     <uc:UCErroresLogicaNegocio ID="ucErroresLN" runat="server" />
     <asp:Label ID="lblSeleccionGenerarReporte" runat="server" Text="Seleccion Generar Reporte" />
-    <asp:GridView ID="gvAreasYOficinasMonitoreo" runat="server" Visible="false" AutoGenerateColumns="true" CssClass="grilla" />
+    <asp:GridView ID="gvAreasYOficinasMonitoreo" runat="server" Visible="false" AutoGenerateColumns="false" CssClass="grilla" AllowPaging="true" PageSize="20">
+        <Columns>
+            <asp:TemplateField><HeaderTemplate><asp:CheckBox ID="chkTodo" runat="server" AutoPostBack="true" OnCheckedChanged="chkSeleccion_CheckedChanged" Text="Imprimir" /></HeaderTemplate><ItemTemplate><asp:CheckBox ID="chkSeleccion" runat="server" /><asp:Label ID="lblIdOficina" runat="server" Text='<%# Eval("idOficina") %>' Style="display:none" /><asp:Label ID="lblSeleccionImprimir" runat="server" Text='<%# Eval("seleccionImprimir") %>' Style="display:none" /><asp:Label ID="lblCreadaPorUsuario" runat="server" Text='<%# Eval("creadaPorUsuario") %>' Style="display:none" /></ItemTemplate></asp:TemplateField>
+            <asp:BoundField DataField="nombreArea" HeaderText="Área" />
+            <asp:BoundField DataField="nombreOficina" HeaderText="Oficina" />
+            <asp:BoundField DataField="idOficina" HeaderText="Id oficina" />
+        </Columns>
+    </asp:GridView>
     <asp:Button ID="btnGenerarGuia" runat="server" Visible="false" Text="Generar Guia" />
     <asp:Button ID="btnVolver" runat="server" Text="Volver" />
 </asp:Content>

@@ -14,8 +14,10 @@
             <td><asp:Label ID="lblTipoEstudio" runat="server" Text="Tipo de estudio" /></td>
             <td>
                 <asp:RadioButtonList ID="rbtnTipoEstudio" runat="server" RepeatDirection="Horizontal">
-                    <asp:ListItem Value="1" Text="Proceso" />
-                    <asp:ListItem Value="2" Text="Aplicación" />
+                    <asp:ListItem Value="1" Text="Aplicación" />
+                    <asp:ListItem Value="2" Text="Tecnología de información" />
+                    <asp:ListItem Value="3" Text="Infraestructura tecnológica" />
+                    <asp:ListItem Value="4" Text="Proceso" />
                 </asp:RadioButtonList>
                 <asp:RequiredFieldValidator ID="rfvTipoEstudio" runat="server" ControlToValidate="rbtnTipoEstudio" Display="Dynamic" CssClass="error" Text="Campo obligatorio" />
                 <asp:Label ID="lblSeleccionTipoEstudio" runat="server" Text="Seleccione el tipo de estudio" Visible="false" />

@@ -18,8 +18,8 @@ Namespace MaquinaDeEstados
         End Sub
 
         ''' <summary>
-        ''' Creates a new case by marking the process's initial state as Pendiente, then every
-        ''' ancestor of that state.
+        ''' Creates a new case by marking the first leaf under the process's initial state as
+        ''' Pendiente, then every ancestor of that leaf.
         ''' </summary>
         Public Shared Sub CrearInstancia(ByVal idInstancia As Integer, _
                                          ByVal nombreProceso As String, _
@@ -30,6 +30,9 @@ Namespace MaquinaDeEstados
 
             Dim estadoInicial As Estado = proceso.EstadoInicial
             If IsNothing(estadoInicial) Then Throw New ArgumentException("El estado inicial no existe")
+            While estadoInicial.Hijos.Count > 0
+                estadoInicial = estadoInicial.Hijos(0)
+            End While
 
             ' The state is written before its parents, so the parent chain is recorded even if the
             ' initial state is nested.

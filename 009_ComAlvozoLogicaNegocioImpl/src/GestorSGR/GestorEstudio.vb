@@ -48,6 +48,7 @@ Namespace GestorSGR
 
             Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
             Dim idEstudioCreado As Integer
+            Dim esNuevo As Boolean = estudio.TblEstudio(0).IsidEstudioNull OrElse estudio.TblEstudio(0).idEstudio <= 0
             Try
                 db.BeginTran()
 
@@ -69,6 +70,8 @@ Namespace GestorSGR
                 ' Every save, whether new or edited, leaves the study marked as not finished. This
                 ' write is in the same transaction as the save.
                 daoEstudio.ActualizarEstudioTerminado(idEstudioCreado, False, db)
+                ' A new study starts its methodology case in the same transaction.
+                If esNuevo Then ProcesadorMaquinaDeEstados.CrearInstancia(idEstudioCreado, "MetodologiaSistemaGestionDeRiesgos", db)
 
                 ' Both writes commit together. Any failure rolls both back and rethrows to the
                 ' caller.

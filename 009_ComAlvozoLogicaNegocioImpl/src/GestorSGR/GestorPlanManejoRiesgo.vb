@@ -90,7 +90,7 @@ Namespace GestorSGR
                 For Each rowPlanMejoramientoAmenaza As DsPlanMejoramientoAmenaza.TblPlanMejoramientoAmenazaRow In planMejoramientoAmenaza.TblPlanMejoramientoAmenaza
                     idPlanMejoramientoGeneral = rowPlanMejoramientoAmenaza.idPlanMejoramientoGeneral
                     idAmenazaGeneral = rowPlanMejoramientoAmenaza.idEstudioAmenaza
-                    resultadoConsulta = daoPlanManeoRiesgo.ConsultarExistenciaDeAmenazaEnPlanMejoramientoAmenaza(idPlanMejoramientoGeneral, idAmenazaGeneral, rowPlanMejoramientoAmenaza.idEstudioEscenario, db)
+                    resultadoConsulta = daoPlanManeoRiesgo.ConsultarExistenciaDeAmenazaEnPlanMejoramientoAmenaza(idPlanMejoramientoGeneral, idAmenazaGeneral, If(rowPlanMejoramientoAmenaza.IsidEstudioEscenarioNull, 0, rowPlanMejoramientoAmenaza.idEstudioEscenario), db)
                     ' When pertenece is True, the threat-scenario pair is added only if it is not
                     ' already in the plan, so saving the same selection twice adds no duplicate.
                     ' When pertenece is False, the pair is removed only when exactly one match

@@ -1,0 +1,31 @@
+<%@ Page Language="vb" AutoEventWireup="false" CodeBehind="ListarHallazgosSGR.aspx.vb" Inherits="ZalsaNex.ListarHallazgosSGR" MasterPageFile="~/LayoutInterno.Master" %>
+<asp:Content ID="cListarHallazgosSGR" ContentPlaceHolderID="ContenidoPrincipal" runat="server">
+    <asp:Label ID="lblIdEmpresa" runat="server" Style="display:none" />
+    <asp:Label ID="lblIdPlanAuditoria" runat="server" Style="display:none" />
+    <asp:Label ID="lblIdEstudioAmenazaAuditoria" runat="server" Style="display:none" />
+    <asp:Label ID="lblIdEstudioOficinaAuditoria" runat="server" Style="display:none" />
+    <asp:Label ID="lblOpcion" runat="server" Style="display:none" />
+    <asp:Label ID="lblRuta" runat="server" Text="Auditoría del SGR / Resultados / Hallazgos" /><br />
+    <asp:Label ID="lblNomEmpresa" runat="server" Text="Empresa:" />
+    <asp:Label ID="lblNombreEmpresa" runat="server" /><br />
+    <asp:Label ID="lblPaso" runat="server" />
+    <h2><asp:Label ID="lblTitulo" runat="server" Text="Hallazgos de la amenaza" /></h2>
+    <uc:UCErroresLogicaNegocio ID="ucErroresLN" runat="server" />
+    <asp:Label ID="lblDatosOficina" runat="server" Text="Hallazgos sobre el cumplimiento de los controles de la amenaza en la oficina" />
+    <asp:GridView ID="gvHallazgos" runat="server" AutoGenerateColumns="false" CssClass="grilla" DataKeyNames="idHallazgoCumplimientoControl">
+        <Columns>
+            <asp:BoundField DataField="idHallazgoCumplimientoControl" HeaderText="Código" />
+            <asp:BoundField DataField="descripcionHallazgo" HeaderText="Hallazgo" />
+            <asp:BoundField DataField="detalleHallazgo" HeaderText="Detalle" />
+            <asp:TemplateField>
+                <ItemTemplate>
+                    <asp:LinkButton ID="lnkEditar" runat="server" CommandName="EDITAR HALLAZGO" CommandArgument='<%# Eval("idHallazgoCumplimientoControl") %>' Text="Editar" CausesValidation="false" />
+                    <asp:LinkButton ID="lnkAnalisis" runat="server" CommandName="ANALISIS HALLAZGO" CommandArgument='<%# Eval("idHallazgoCumplimientoControl") %>' Text="Análisis" CausesValidation="false" />
+                    <asp:LinkButton ID="lnkValidacion" runat="server" CommandName="VALIDACION HALLAZGO" CommandArgument='<%# Eval("idHallazgoCumplimientoControl") %>' Text="Validación" CausesValidation="false" />
+                </ItemTemplate>
+            </asp:TemplateField>
+        </Columns>
+    </asp:GridView>
+    <asp:Button ID="btnAgregar" runat="server" Text="Agregar hallazgo" CausesValidation="false" />
+    <asp:Button ID="btnVolver" runat="server" Text="Volver" CausesValidation="false" />
+</asp:Content>

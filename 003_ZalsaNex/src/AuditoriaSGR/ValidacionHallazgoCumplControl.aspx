@@ -1,0 +1,41 @@
+<%@ Page Language="vb" AutoEventWireup="false" CodeBehind="ValidacionHallazgoCumplControl.aspx.vb" Inherits="ZalsaNex.ValidacionHallazgoCumplControl" MasterPageFile="~/LayoutInterno.Master" %>
+<asp:Content ID="cValidacionHallazgoCumplControl" ContentPlaceHolderID="ContenidoPrincipal" runat="server">
+    <asp:Label ID="lblIdEmpresa" runat="server" Style="display:none" />
+    <asp:Label ID="lblIdPlanAuditoria" runat="server" Style="display:none" />
+    <asp:Label ID="lblIdEstudioAmenazaAuditoria" runat="server" Style="display:none" />
+    <asp:Label ID="lblIdEstudioOficinaAuditoria" runat="server" Style="display:none" />
+    <asp:Label ID="lblIdHallazgoCumplimientoControl" runat="server" Style="display:none" />
+    <asp:Label ID="lblRuta" runat="server" Text="Auditoría del SGR / Resultados / Hallazgos / Validación del hallazgo" /><br />
+    <asp:Label ID="lblNomEmpresa" runat="server" Text="Empresa:" />
+    <asp:Label ID="lblNombreEmpresa" runat="server" /><br />
+    <asp:Label ID="lblPaso" runat="server" />
+    <h2><asp:Label ID="lblTitulo" runat="server" Text="Validación del hallazgo" /></h2>
+    <uc:UCErroresLogicaNegocio ID="ucErroresLN" runat="server" />
+    <asp:Label ID="lblExito" runat="server" Visible="false" />
+    <asp:Label ID="lblDatos" runat="server" /><br />
+    <asp:Label ID="lblHallazgo" runat="server" Text="Hallazgo" />
+    <asp:GridView ID="gvHallazgos" runat="server" AutoGenerateColumns="false" CssClass="grilla">
+        <Columns>
+            <asp:BoundField DataField="idHallazgoCumplimientoControl" HeaderText="Código" />
+            <asp:BoundField DataField="descripcionHallazgo" HeaderText="Hallazgo" />
+            <asp:BoundField DataField="recomendacion" HeaderText="Recomendación" />
+        </Columns>
+    </asp:GridView>
+    <table>
+        <tr><td><asp:Label ID="lblAuditor" runat="server" Text="Auditor" /></td>
+            <td><asp:TextBox ID="txtAuditor" runat="server" Columns="40" /></td></tr>
+        <tr><td><asp:Label ID="lblFecha" runat="server" Text="Fecha de revisión" /></td>
+            <td><asp:TextBox ID="txtFechaRevision" runat="server" />
+                <asp:Button ID="btnSeleccionarFecha" runat="server" Text="..." CausesValidation="false" />
+                <asp:Calendar ID="cdFecha" runat="server" Visible="false" /></td></tr>
+        <tr><td><asp:Label ID="lblRevisado" runat="server" Text="Revisado con" /></td>
+            <td><asp:TextBox ID="txtRevisado" runat="server" Columns="40" /></td></tr>
+        <tr><td><asp:Label ID="lblAcepatdo" runat="server" Text="Aceptado" /></td>
+            <td><asp:RadioButtonList ID="rbtAceptado" runat="server" RepeatDirection="Horizontal">
+                    <asp:ListItem Value="1" Text="Sí" />
+                    <asp:ListItem Value="2" Text="No" />
+                </asp:RadioButtonList></td></tr>
+    </table>
+    <asp:Button ID="btnGuardar" runat="server" Text="Guardar" />
+    <asp:Button ID="btnVolver" runat="server" Text="Volver" CausesValidation="false" />
+</asp:Content>

@@ -1,0 +1,22 @@
+<%@ Page Language="vb" AutoEventWireup="false" CodeBehind="ReporteRIAgenteGenerador.aspx.vb" Inherits="ZalsaNex.ReporteRIAgenteGenerador" MasterPageFile="~/LayoutInterno.Master" %>
+<asp:Content ID="cReporteRIAgenteGenerador" ContentPlaceHolderID="ContenidoPrincipal" runat="server">
+    <div><asp:Label ID="lblIdEmpresa" runat="server" Text="" Style="display:none" /></div>
+    <div><asp:Label ID="lblIdEstudio" runat="server" Text="" Style="display:none" /></div>
+    <div><asp:Label ID="lblIdPagina" runat="server" Text="" Style="display:none" /></div>
+    <div><asp:Label ID="lblRuta" runat="server" Text="Valorar riesgos potenciales &gt; Perfil de riesgo inherente" /></div>
+    <div><asp:Label ID="lblEmpresa" runat="server" Text="Empresa:" /></div>
+    <div><asp:Label ID="lblNombreEmpresa" runat="server" Text="" /></div>
+    <div><asp:Label ID="lblEstudio" runat="server" Text="Estudio:" /></div>
+    <div><asp:Label ID="lblNombreEstudio" runat="server" Text="" /></div>
+    <div><asp:Label ID="lblPaso" runat="server" Text="Etapa 2: valorar riesgos potenciales" /></div>
+    <div><asp:Label ID="lblPerfilRIAgente" runat="server" Text="Perfil riagente" /></div>
+    <div><uc:UCErroresLogicaNegocio ID="ucErroresLN" runat="server" /></div>
+    <div><asp:GridView ID="gvPerfilRIAgente" runat="server" AutoGenerateColumns="false" CssClass="grilla" EmptyDataText="No hay datos para mostrar">
+        <Columns>
+            TODO
+        </Columns>
+    </asp:GridView></div>
+    <div><telerik:ReportViewer ID="rvReporteGraficaRiesgoInherentePorAgente" runat="server" Width="100%" ReportSourceUrl="Com.Alvozo.Reportes.ReporteGraficaRiesgoInherentePorAgente"></telerik:ReportViewer></div>
+    <div><asp:Button ID="btnReporte" runat="server" Text="Reporte" CausesValidation="false" /></div>
+    <div><asp:Button ID="btnVolver" runat="server" Text="Volver" CausesValidation="false" /></div>
+</asp:Content>

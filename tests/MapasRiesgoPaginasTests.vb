@@ -1,0 +1,160 @@
+Imports System.Text.RegularExpressions
+Imports Com.Alvozo.AccesoDatos
+Imports Com.Alvozo.Core.MaquinaDeEstados
+
+''' <summary>
+''' The stage 2 inherent-risk profile and report pages and the stage 3 risk-map pages of the running site, on a study
+''' of company 1 made through the study screen. The threats, categories, areas and scenarios the stage 2 screens would
+''' put on it are written here; every row carries a unique name and is removed at the end.
+''' </summary>
+<Collection("BaseDeDatos")>
+Public Class MapasRiesgoPaginasTests
+
+    Private Const Empresa As Integer = 1
+    Private Const Metodologia As String = "MetodologiaSistemaGestionDeRiesgos"
+    Private Const Carpeta As String = "SistemaGestionRiesgos/"
+
+    <Fact>
+    Public Sub PerfilRiesgoInherenteBajaDeCategoriaANivelRangoYAmenazas()
+        Dim navegador As SitioTests.Navegador = Ingresar()
+        Dim datos As Estudio = CrearEstudio(navegador)
+        Try
+            Terminar(datos.Id, "Escenario")
+            Dim seleccion As String = navegador.Obtener(Carpeta & "SeleccionarPerfilRI.aspx?IdEmpresa=1&IdEstudio=" & datos.Id)
+            Assert.Contains(datos.Nombre, seleccion)
+            Assert.True(Habilitada(seleccion, "bapCategoria"))
+            ' The area profile waits until the category profile has been seen.
+            Assert.False(Habilitada(seleccion, "bapArea"))
+
+            Dim categorias As String = navegador.Obtener(Carpeta & Destino(seleccion, "bapCategoria"))
+            Assert.EndsWith("/PerfilRICategoriaRiesgo.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Matches(">" & datos.Categoria & "</td><td>2</td><td>4</td><td>Alto</td>", categorias)
+            Assert.Equal(3, EstadoDe(datos.Id, "CategoriaRiesgoPRI"))
+            seleccion = navegador.Obtener(Carpeta & "SeleccionarPerfilRI.aspx?IdEmpresa=1&IdEstudio=" & datos.Id)
+            Assert.Matches("bapCategoria_lblEstadoActividad""[^>]*>Terminada<", seleccion)
+            Assert.True(Habilitada(seleccion, "bapArea"))
+
+            categorias = navegador.Obtener(Carpeta & Destino(seleccion, "bapCategoria"))
+            Dim niveles As String = Pulsar(navegador, categorias, EnFila(categorias, datos.Categoria, "lnkVer"))
+            Assert.EndsWith("/PerfilRICategoriaRiesgoNivelDos.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains("lnkNivelMuyAlto", niveles)
+            Assert.Contains("lnkNivelAlto", niveles)
+            Assert.DoesNotContain("lnkNivelAceptable", niveles)
+            Dim rangos As String = Pulsar(navegador, niveles, P & "lnkNivelMuyAlto")
+            Assert.EndsWith("/PerfilRICategoriaRiesgoNivelTres.aspx", navegador.Direccion.AbsolutePath)
+            Dim amenazas As String = Pulsar(navegador, rangos, EnFila(rangos, "<td>200,00</td><td>1000,00</td><td>1</td>", "lnkVer"))
+            Assert.EndsWith("/PerfilRICategoriaRiesgoNivelCuatro.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains("<td>" & datos.Amenaza & " a</td><td>5</td>", amenazas)
+            Assert.DoesNotContain(datos.Amenaza & " b", amenazas)
+        Finally
+            Borrar(datos)
+        End Try
+    End Sub
+
+    ''' <summary>What a test study holds: its id and the names of its rows.</summary>
+    Private Class Estudio
+        Public Id As Integer
+        Public Nombre, Categoria, Amenaza, Area, Escenario As String
+        Public IdProceso As Integer
+    End Class
+
+    ''' <summary>
+    ''' A study made through the study screen, then given what stage 2 leaves on it: one selected category with two
+    ''' threats (frequency and inherent risk 5 "muy alto", and 3 "alto", both in the 200-1000 loss range), one area and one scenario
+    ''' holding both threats.
+    ''' </summary>
+    Private Shared Function CrearEstudio(ByVal navegador As SitioTests.Navegador) As Estudio
+        Dim datos As New Estudio With {.Nombre = Unico("Estudio M"), .Categoria = Unico("Categoria M"), .Amenaza = Unico("Amenaza M"),
+                                       .Area = Unico("Area M"), .Escenario = Unico("Escenario M")}
+        Dim proceso As String = Unico("Proceso M")
+        Ejecutar("INSERT INTO TipoMacroproceso (nombreTipo, idEmpresa) VALUES (@n, @e)", New CmdParameter("@n", proceso), New CmdParameter("@e", Empresa))
+        Ejecutar("INSERT INTO ProcesoEmpresa (idEmpresa, descripcionProceso, idTipoMacroproceso) SELECT @e, @n, idTipoMacro FROM TipoMacroproceso WHERE nombreTipo = @n",
+                 New CmdParameter("@e", Empresa), New CmdParameter("@n", proceso))
+        datos.IdProceso = CInt(Escalar("SELECT idProcesoEmpresa FROM ProcesoEmpresa WHERE descripcionProceso = @n", New CmdParameter("@n", proceso)))
+
+        Dim edicion As String = navegador.Obtener("Configuracion/EditarEstudio.aspx?IdEmpresa=" & Empresa)
+        Dim usuario As Match = Regex.Match(edicion, "name=""ctl00\$ContenidoPrincipal\$(gvUsuario\$ctl\d+\$chkUsuario)""[^<]*</td><td>1</td>")
+        Assert.True(usuario.Success, "No administrator row")
+        Assert.Contains("La información se guardó correctamente.", Boton(navegador, edicion, "btnGuardar", "rbtnTipoEstudio", "1", "txtEstudio", datos.Nombre,
+                                                                    "drpTipoProceso", CStr(datos.IdProceso), usuario.Groups(1).Value, "on"))
+        datos.Id = CInt(Escalar("SELECT idEstudio FROM Estudio WHERE idEmpresa = @e AND nombreEstudio = @n", New CmdParameter("@e", Empresa), New CmdParameter("@n", datos.Nombre)))
+
+        Dim e As New CmdParameter("@e", datos.Id)
+        Ejecutar("INSERT INTO CategoriaRiesgo (idEmpresa, descripcionCategoria, detalleCategoria) VALUES (1, @c, @c)", New CmdParameter("@c", datos.Categoria))
+        Ejecutar("INSERT INTO Amenaza (idEmpresa, descripcionAmenaza) VALUES (1, @a), (1, @b)", New CmdParameter("@a", datos.Amenaza & " a"), New CmdParameter("@b", datos.Amenaza & " b"))
+        Ejecutar("INSERT INTO RiesgoAmenaza (idAmenaza, idCategoriaRiesgo) SELECT a.idAmenaza, c.idCategoriaRiesgo FROM Amenaza a, CategoriaRiesgo c WHERE a.descripcionAmenaza LIKE @a AND c.descripcionCategoria = @c",
+                 New CmdParameter("@a", datos.Amenaza & " %"), New CmdParameter("@c", datos.Categoria))
+        Ejecutar("INSERT INTO EstudioCategoria (idCategoriaRiesgo, seleccionCategoria, idEstudio) SELECT idCategoriaRiesgo, true, @e FROM CategoriaRiesgo WHERE descripcionCategoria = @c",
+                 e, New CmdParameter("@c", datos.Categoria))
+        Ejecutar("INSERT INTO EstudioAmenaza (idAmenaza, idEmpresa, idEstudio, idRiesgoInherente, idFrecuencia, idRango, seleccion) " &
+                 "SELECT idAmenaza, 1, @e, CASE WHEN descripcionAmenaza = @a THEN 5 ELSE 3 END, CASE WHEN descripcionAmenaza = @a THEN 5 ELSE 3 END, 4, true " &
+                 "FROM Amenaza WHERE descripcionAmenaza LIKE @b",
+                 e, New CmdParameter("@a", datos.Amenaza & " a"), New CmdParameter("@b", datos.Amenaza & " %"))
+        Ejecutar("INSERT INTO RiesgoAmenazaEstudio (idRiesgoAmenaza, idEstudioCategoria) SELECT ra.idRiesgoAmenaza, ec.idEstudioCategoria " &
+                 "FROM RiesgoAmenaza ra JOIN EstudioCategoria ec ON ec.idCategoriaRiesgo = ra.idCategoriaRiesgo WHERE ec.idEstudio = @e", e)
+        Ejecutar("INSERT INTO AreaOrganizacional (idEmpresa, nombreArea, descripcionArea, interna) VALUES (1, @n, @n, true)", New CmdParameter("@n", datos.Area))
+        Ejecutar("INSERT INTO EstudioArea (idArea, idEstudio) SELECT idArea, @e FROM AreaOrganizacional WHERE nombreArea = @n", e, New CmdParameter("@n", datos.Area))
+        Ejecutar("INSERT INTO EstudioAmenazaArea (idEstudioAmenaza, idEstudioArea) SELECT ea.idEstudioAmenaza, es.idEstudioArea FROM EstudioAmenaza ea JOIN EstudioArea es ON es.idEstudio = ea.idEstudio WHERE ea.idEstudio = @e", e)
+        Ejecutar("INSERT INTO Escenario (idEmpresa, descripcionEscenario, detalleEscenario) VALUES (1, @n, @n)", New CmdParameter("@n", datos.Escenario))
+        Ejecutar("INSERT INTO EstudioEscenario (idEscenario, idEstudio) SELECT idEscenario, @e FROM Escenario WHERE descripcionEscenario = @n", e, New CmdParameter("@n", datos.Escenario))
+        Ejecutar("INSERT INTO EstudioAmenazaEscenario (idEstudioEscenario, idEstudioAmenaza) SELECT es.idEstudioEscenario, ea.idEstudioAmenaza FROM EstudioAmenaza ea JOIN EstudioEscenario es ON es.idEstudio = ea.idEstudio WHERE ea.idEstudio = @e", e)
+        Return datos
+    End Function
+
+    Private Shared Sub Borrar(ByVal datos As Estudio)
+        Dim e As New CmdParameter("@e", datos.Id)
+        For Each sql As String In {
+                "DELETE FROM ME_InstanciaHistorico WHERE idProceso = 1 AND idInstancia = @e",
+                "DELETE FROM EstudioAmenazaEscenario WHERE idEstudioEscenario IN (SELECT idEstudioEscenario FROM EstudioEscenario WHERE idEstudio = @e)",
+                "DELETE FROM EstudioAmenazaArea WHERE idEstudioArea IN (SELECT idEstudioArea FROM EstudioArea WHERE idEstudio = @e)",
+                "DELETE FROM EstudioEscenario WHERE idEstudio = @e",
+                "DELETE FROM EstudioArea WHERE idEstudio = @e",
+                "DELETE FROM RiesgoAmenazaEstudio WHERE idEstudioCategoria IN (SELECT idEstudioCategoria FROM EstudioCategoria WHERE idEstudio = @e)",
+                "DELETE FROM EstudioCategoria WHERE idEstudio = @e",
+                "DELETE FROM EstudioAmenaza WHERE idEstudio = @e",
+                "DELETE FROM UsuarioEstudio WHERE idEstudio = @e",
+                "DELETE FROM Estudio WHERE idEstudio = @e"}
+            Ejecutar(sql, e)
+        Next
+        Ejecutar("DELETE FROM Escenario WHERE descripcionEscenario = @n", New CmdParameter("@n", datos.Escenario))
+        Ejecutar("DELETE FROM AreaOrganizacional WHERE nombreArea = @n", New CmdParameter("@n", datos.Area))
+        Ejecutar("DELETE FROM RiesgoAmenaza WHERE idCategoriaRiesgo IN (SELECT idCategoriaRiesgo FROM CategoriaRiesgo WHERE descripcionCategoria = @n)", New CmdParameter("@n", datos.Categoria))
+        Ejecutar("DELETE FROM CategoriaRiesgo WHERE descripcionCategoria = @n", New CmdParameter("@n", datos.Categoria))
+        Ejecutar("DELETE FROM Amenaza WHERE descripcionAmenaza LIKE @n", New CmdParameter("@n", datos.Amenaza & " %"))
+        Ejecutar("DELETE FROM TipoMacroproceso WHERE idTipoMacro IN (SELECT idTipoMacroproceso FROM ProcesoEmpresa WHERE idProcesoEmpresa = @p)", New CmdParameter("@p", datos.IdProceso))
+        Ejecutar("DELETE FROM ProcesoEmpresa WHERE idProcesoEmpresa = @p", New CmdParameter("@p", datos.IdProceso))
+    End Sub
+
+    ''' <summary>Records a step of the study as finished, as the page of that step does.</summary>
+    Private Shared Sub Terminar(ByVal idEstudio As Integer, ByVal estado As String)
+        ProcesadorMaquinaDeEstados.CargarMaquinaDeEstados()
+        Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
+        Try
+            db.BeginTran()
+            ProcesadorMaquinaDeEstados.ActualizarEstadoInstancia(idEstudio, Metodologia, estado, EstadoPosible.Terminado, db)
+            db.CommitTran()
+        Finally
+            db.Close()
+        End Try
+    End Sub
+
+    Private Shared Function EstadoDe(ByVal idEstudio As Integer, ByVal estado As String) As Integer
+        Return CInt(Escalar("SELECT ih.codigoEstado FROM ME_InstanciaHistorico ih JOIN ME_Estado e ON e.idEstado = ih.idEstadoActual " &
+                            "WHERE ih.idProceso = 1 AND ih.idInstancia = @i AND e.nombre = @n", New CmdParameter("@i", idEstudio), New CmdParameter("@n", estado)))
+    End Function
+
+    ''' <summary>Whether a step button's link is enabled (a disabled one carries the aspNetDisabled class).</summary>
+    Private Shared Function Habilitada(ByVal pagina As String, ByVal boton_ As String) As Boolean
+        Dim enlace As Match = Regex.Match(pagina, "<a id=""[^""]*" & boton_ & "_lnkUrlDestino""[^>]*>")
+        Assert.True(enlace.Success, "No step " & boton_)
+        Return Not enlace.Value.Contains("aspNetDisabled")
+    End Function
+
+    ''' <summary>The page and query a step button posts to.</summary>
+    Private Shared Function Destino(ByVal pagina As String, ByVal boton_ As String) As String
+        Dim enlace As Match = Regex.Match(pagina, "<a id=""[^""]*" & boton_ & "_lnkUrlDestino""[^>]*&quot;,&quot;&quot;,&quot;([^&]+\.aspx\?[^&]*(?:&amp;[^&]*)*)&quot;")
+        Assert.True(enlace.Success, "No link on " & boton_)
+        Return Net.WebUtility.HtmlDecode(enlace.Groups(1).Value)
+    End Function
+
+End Class
