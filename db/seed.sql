@@ -369,17 +369,17 @@ INSERT INTO ME_Estado (idEstado, nombre, idDescripcionDestino, destino, imagen, 
  (13, 'FichaTecnicaA', 1013, '', '', '1.1.2.1', 10, 14, 14, false, false),
  (14, 'FichaTecnicaB', 1014, '', '', '1.1.2.2', NULL, 15, 15, false, false),
  (15, 'FichaTecnicaC', 1015, '', '', '1.1.2.3', NULL, NULL, 0, false, false),
- (16, 'ClasesDeRiesgosAplicables', 1016, '', '', '1.2.1', 3, 17, 17, false, false),
+ (16, 'SeleccionRiesgosAplicables', 1025, 'SeleccionRiesgosAplicables.aspx', '', '1.2.1', 3, 17, 17, false, false),
  (17, 'PriorizarClasesRiesgo', 1017, 'SeleccionarMetPriorizacionCRiesgos.aspx', '', '1.2.2', NULL, 18, 18, true, false),
- (18, 'IdentificarRiesgosCriticos', 1018, '', '', '1.2.3', NULL, 19, 19, false, false),
- (19, 'AsignarAmenzasARiesgos', 1019, '', '', '1.2.4', NULL, 21, 21, false, false),
- (20, 'EstablecerRelacionAmenazasRiesgos', 1020, '', '', '1.19', NULL, 25, 25, false, false),
+ (18, 'SeleccionarRiesgosCriticos', 1026, 'SeleccionRiesgosCriticos.aspx', '', '1.2.3', NULL, 19, 19, false, false),
+ (19, 'AsignarAmenzasARiesgos', 1019, 'ListarRiesgosEstudio.aspx', '', '1.2.4', NULL, 21, 21, false, false),
+ (20, 'EstablecerRelacionAmenazasRiesgos', 1020, '', '', '1.2.4.1', 19, NULL, 21, false, false),
  (21, 'DocumentacionAmenazas', 1021, '', '', '1.2.5', NULL, 23, 23, false, false),
- (22, 'SeleccionarAlternativaTratamientoAmenaza', 1022, '', '', '1.2.8', NULL, NULL, 4, false, false),
+ (22, 'SeleccionarAlternativaTratamientoAmenaza', 1022, '', '', '1.21', NULL, 36, 36, false, false),
  (23, 'ReportesRiesgoInherente', 1023, 'SeleccionarReporteRI.aspx', '', '1.2.6', NULL, 24, 24, false, false),
- (24, 'PerfilRiesgoInherente', 1024, 'SeleccionarPerfilRI.aspx', '', '1.2.7', NULL, 22, 22, false, false),
- (25, 'SeleccionRiesgosAplicables', 1025, 'SistemaGestionRiesgos/SeleccionRiesgosAplicables.aspx', '', '1.24', NULL, 26, 26, false, false),
- (26, 'SeleccionarRiesgosCriticos', 1026, '', '', '1.25', NULL, 27, 27, false, false),
+ (24, 'PerfilRiesgoInherente', 1024, 'SeleccionarPerfilRI.aspx', '', '1.2.7', NULL, 35, 35, false, false),
+ (25, 'ClasesDeRiesgosAplicables', 1016, '', '', '1.15', NULL, 26, 26, false, false),
+ (26, 'IdentificarRiesgosCriticos', 1018, '', '', '1.17', NULL, 27, 27, false, false),
  (27, 'CategoriaRiesgo', 1027, '', '', '1.26', NULL, 28, 28, false, false),
  (28, 'AreaOrganizacional', 1028, '', '', '1.27', NULL, 29, 29, false, false),
  (29, 'Escenario', 1029, '', '', '1.28', NULL, 30, 30, false, false),
@@ -387,8 +387,8 @@ INSERT INTO ME_Estado (idEstado, nombre, idDescripcionDestino, destino, imagen, 
  (31, 'DependenciaPRI', 1031, 'PerfilRIAreaOrganizacional.aspx', '', '1.30', NULL, 32, 32, false, false),
  (32, 'EscenarioPRI', 1032, 'PerfilRIEscenario.aspx', '', '1.31', NULL, 33, 33, false, false),
  (33, 'RiesgoInherenteAgente', 1033, 'ReporteRIAgenteGenerador.aspx', '', '1.32', NULL, 34, 34, false, false),
- (34, 'Segmento', 1034, 'ReporteRiesgoInherenteSegmento.aspx', '', '1.33', NULL, 35, 35, false, false),
- (35, 'SeleccionAlternativaTratamientoAmenaza', 1035, '', '', '1.34', NULL, 36, 36, false, false),
+ (34, 'Segmento', 1034, 'ReporteRiesgoInherenteSegmento.aspx', '', '1.33', NULL, 22, 22, false, false),
+ (35, 'SeleccionAlternativaTratamientoAmenaza', 1035, 'SeleccionarAlternativaTratamientoEtapa2.aspx', '', '1.2.8', NULL, NULL, 4, false, false),
  (36, 'MatrizEscenariosVsAreasOrganizacionales', 1036, 'DocumentarMatrizEscenariosVsAreas.aspx', '', '1.35', NULL, 37, 37, false, false),
  (37, 'MatrizEscenariosVsCategoriasRiesgo', 1037, 'DocumentarMatrizEscenariosVsRiesgos.aspx', '', '1.36', NULL, 38, 38, false, false),
  (38, 'MatrizAreasOrganizacionalesVsCategoriasRiesgo', 1038, 'DocumentarMatrizAreasVsRiesgos.aspx', '', '1.37', NULL, 39, 39, false, false),
@@ -459,7 +459,7 @@ INSERT INTO ME_Estado (idEstado, nombre, idDescripcionDestino, destino, imagen, 
  (103, 'AnalisisDeIncumplimientos', 1103, '', '', '1.102', NULL, 104, 104, false, false),
  (104, 'ValorarPEyRRHistoricos', 1104, '', '', '1.103', NULL, 105, 105, false, false),
  (105, 'EjecutarSeguimiento7', 1105, '', '', '1.104', NULL, 107, 107, false, false),
- (106, 'GenerarManualAdminriesgos', 1106, '', '', '1.8', NULL, 20, 20, false, false),
+ (106, 'GenerarManualAdminriesgos', 1106, '', '', '1.8', NULL, 25, 25, false, false),
  (107, 'CompHistoricos', 1107, '', '', '1.106', NULL, 108, 108, false, false),
  (108, 'VerCompExpRiesgo', 1108, '', '', '1.107', NULL, 109, 109, false, false),
  (109, 'IngresarOpinionDelDisenador', 1109, '', '', '1.108', NULL, NULL, 0, false, false),
@@ -534,3 +534,20 @@ UPDATE ME_Estado SET destino = 'GuiasAutoaseguramiento.aspx' WHERE nombre = 'Sel
 UPDATE ME_Estado SET destino = 'ListarGuiasParaResponder.aspx' WHERE nombre = 'ResponderGuiaAutoaseguramiento';
 UPDATE ME_Estado SET destino = 'ImprimirGuiaDiligenciada.aspx' WHERE nombre = 'ImprimirGuiaDiligenciada';
 UPDATE ME_Estado SET destino = 'AnalizarIncumplimientos.aspx' WHERE nombre = 'AnalisisIncumplimientos';
+UPDATE ME_Estado SET destino = 'ConsultaMonitoreo.aspx' WHERE nombre = 'ConsultaMonitoreoSGR';
+UPDATE ME_Estado SET destino = 'PerfilPERRMonitoreo.aspx' WHERE nombre = 'ValorarPEyRR';
+UPDATE ME_Estado SET destino = 'VerAmenzazasSinControlesEtapa7.aspx' WHERE nombre = 'AmenazasSinControles';
+UPDATE ME_Estado SET destino = 'ValorarSADelRiesgo.aspx' WHERE nombre IN ('ValorarPEyRRPorDependencia', 'ValorarPEyRRPorOficinas', 'ValorarPEyRRPorEscenario', 'ValorarPEyRRPorRiesgo');
+UPDATE ME_Estado SET destino = 'PerfilRiesgoPorCategoriaEtapa7.aspx' WHERE nombre = 'ValorarPEyRRPErfileRiesgoPorCategorias';
+UPDATE ME_Estado SET destino = 'HistoricoMonitoreo.aspx' WHERE nombre = 'ValorarPEyRRHistoricos';
+
+-- Risk studies, stages 4 to 7 and the manual, work from the site: W43 to W50 (W43-W46: the stage buttons open their pages)
+UPDATE ME_Estado SET destino = 'IdentificarControlesNecesarios.aspx' WHERE nombre = 'IdentificarControlesNecesarios';
+UPDATE ME_Estado SET destino = 'PlanManejoRiesgoResidual.aspx' WHERE nombre = 'PlanManejoDelRiesgoResidual';
+UPDATE ME_Estado SET destino = 'DiseñarAccionesTratamiento.aspx' WHERE nombre = 'DefinicionDelPlan';
+UPDATE ME_Estado SET destino = 'PlanearSeguimientoAccionTratamiento.aspx' WHERE nombre = 'PlaneacionSeguimiento';
+UPDATE ME_Estado SET destino = 'EtapaSeis.aspx' WHERE nombre = 'ElaborarGuiasAutocontrol';
+UPDATE ME_Estado SET destino = 'DefinirEspecificacionesControlesEtapa5.aspx' WHERE nombre = 'DefinirEspecificacionesParaImplantarControles';
+UPDATE ME_Estado SET destino = 'ListarControlesDelEstudio.aspx' WHERE nombre = 'DefinirEspecificacionesDeControles';
+UPDATE ME_Estado SET destino = 'AlcanceControles.aspx' WHERE nombre = 'AlcanceDeControles';
+UPDATE ME_Estado SET destino = 'AlcanceControlesPorEstudio.aspx' WHERE nombre = 'ACPorEstudio';

@@ -44,6 +44,12 @@ Public Class BCPPaginasTests
     ''' <summary>Removes the company and every BCP row the screens made for it.</summary>
     Private Shared Sub BorrarEmpresa(ByVal idEmpresa As Integer)
         Dim e As New CmdParameter("@e", idEmpresa)
+        For Each tabla As String In {"ExpoRiesgoActividadCategoria", "ExpoRiesgoAreaCategoria", "ExpoRiesgoCategoriaEnActividad", "ExpoRiesgoCategoriaEnArea",
+                                      "ExpoRiesgoCategoriaEnTipoArea", "ExpoRiesgoReqActividad", "ExpoRiesgoReqArea", "ExpoRiesgoReqCategoriaActividad",
+                                      "ExpoRiesgoReqCategoriaArea", "ExpoRiesgoReqCategoriaEnActividad", "ExpoRiesgoReqCategoriaEnArea", "ExpoRiesgoReqCategoriaEnTipoArea",
+                                      "ExpoRiesgoReqTipoArea", "ExpoRiesgoRequerimientoEnTipoArea", "ExpoRiesgoTipoArea", "ExpoRiesgoTipoAreaCategoria"}
+            Escalar("DELETE FROM " & tabla & " WHERE idMonitoreoBcp IN (SELECT idMonitoreoBcp FROM MonitoreoBcp WHERE idEmpresa = @e)", e)
+        Next
         For Each sql As String In {
                 "DELETE FROM RequerimientoCategoria WHERE idRequerimientoBcp IN (SELECT idRequerimientoBcp FROM RequerimientoBcp WHERE idEmpresa = @e)",
                 "DELETE FROM ActividadRequerimiento WHERE idActividadCritica IN (SELECT idActividadCritica FROM ActividadCritica WHERE idEmpresa = @e)",
@@ -55,7 +61,30 @@ Public Class BCPPaginasTests
                 "DELETE FROM TipoArea WHERE idEmpresa = @e",
                 "DELETE FROM CategoriaBcp WHERE idEmpresa = @e",
                 "DELETE FROM CategoriaRiesgo WHERE idEmpresa = @e",
+                "DELETE FROM ModRiesgo WHERE idEmpresa = @e",
+                "DELETE FROM RecordatorioBcpFuncionario WHERE idAlertaBcp IN (SELECT r.idAlertaBcp FROM RecordatorioBcp r JOIN AccionMejoramientoBcp a ON a.idAccionMejoramientoBcp = r.idAccionMejoramientoBcp JOIN PlanMejoramientoBcp p ON p.idPlanMejoramientoBcp = a.idPlanMejoramientoBcp WHERE p.idEmpresa = @e)",
+                "DELETE FROM RecordatorioBcp WHERE idAccionMejoramientoBcp IN (SELECT a.idAccionMejoramientoBcp FROM AccionMejoramientoBcp a JOIN PlanMejoramientoBcp p ON p.idPlanMejoramientoBcp = a.idPlanMejoramientoBcp WHERE p.idEmpresa = @e)",
+                "DELETE FROM MotivoEstadoAccionBcp WHERE idAccionMejoramientoBcp IN (SELECT a.idAccionMejoramientoBcp FROM AccionMejoramientoBcp a JOIN PlanMejoramientoBcp p ON p.idPlanMejoramientoBcp = a.idPlanMejoramientoBcp WHERE p.idEmpresa = @e)",
+                "DELETE FROM AccionMejoramientoBcp WHERE idPlanMejoramientoBcp IN (SELECT idPlanMejoramientoBcp FROM PlanMejoramientoBcp WHERE idEmpresa = @e)",
+                "DELETE FROM PlanMejoramientoBcp WHERE idEmpresa = @e",
+                "DELETE FROM OficinaMotivoIncumplimientoBcp WHERE idMonitoreoBcp IN (SELECT idMonitoreoBcp FROM MonitoreoBcp WHERE idEmpresa = @e)",
+                "DELETE FROM MotivoIncumplimientoBcp WHERE idMonitoreoBcp IN (SELECT idMonitoreoBcp FROM MonitoreoBcp WHERE idEmpresa = @e)",
+                "DELETE FROM GuiaCumplimientoRequerimiento WHERE idMonitoreoBcp IN (SELECT idMonitoreoBcp FROM MonitoreoBcp WHERE idEmpresa = @e)",
+                "DELETE FROM OficinaCategoriaBcp WHERE idOficinaMonitoreoBcp IN (SELECT om.idOficinaMonitoreoBcp FROM OficinaMonitoreoBcp om JOIN MonitoreoBcp m ON m.idMonitoreoBcp = om.idMonitoreoBcp WHERE m.idEmpresa = @e)",
+                "DELETE FROM OficinaMonitoreoBcp WHERE idMonitoreoBcp IN (SELECT idMonitoreoBcp FROM MonitoreoBcp WHERE idEmpresa = @e)",
+                "DELETE FROM AreaMonitoreoBcp WHERE idMonitoreoBcp IN (SELECT idMonitoreoBcp FROM MonitoreoBcp WHERE idEmpresa = @e)",
+                "DELETE FROM ActividadMonitoreoBcp WHERE idMonitoreoBcp IN (SELECT idMonitoreoBcp FROM MonitoreoBcp WHERE idEmpresa = @e)",
+                "DELETE FROM TipoAreaMonitoreoBcp WHERE idMonitoreoBcp IN (SELECT idMonitoreoBcp FROM MonitoreoBcp WHERE idEmpresa = @e)",
+                "DELETE FROM CategoriaMonitoreoBcp WHERE idMonitoreoBcp IN (SELECT idMonitoreoBcp FROM MonitoreoBcp WHERE idEmpresa = @e)",
+                "DELETE FROM ActividadOficina WHERE idActividadCritica IN (SELECT idActividadCritica FROM ActividadCritica WHERE idEmpresa = @e)",
                 "DELETE FROM MonitoreoBcp WHERE idEmpresa = @e",
+                "DELETE FROM RespuestaEmpresa WHERE idEmpresa = @e",
+                "DELETE FROM PrioridadAccionTratamiento WHERE idEmpresa = @e",
+                "DELETE FROM EstadoRecomendacion WHERE idEmpresa = @e",
+                "DELETE FROM AlternativaTratamiento WHERE idEmpresa = @e",
+                "DELETE FROM DescripcionModificada WHERE idEmpresa = @e",
+                "DELETE FROM ProtExistenteRiesgoResidualEmpresa WHERE idEmpresa = @e",
+                "DELETE FROM ZonaGeografica WHERE idEmpresa = @e",
                 "DELETE FROM ME_InstanciaHistorico WHERE idInstancia = @e AND idProceso = 2",
                 "DELETE FROM Empresa WHERE idEmpresa = @e"}
             Escalar(sql, e)
@@ -82,6 +111,62 @@ Public Class BCPPaginasTests
         Boton(navegador, pagina, "btnGuardar", "drpFechaMonitoreo", hoy)
         Return CInt(Escalar("SELECT idMonitoreoBcp FROM MonitoreoBcp WHERE idEmpresa = @e AND estado = 1", New CmdParameter("@e", idEmpresa)))
     End Function
+
+    ''' <summary>
+    ''' A company ready for a compliance monitoring: its answer, protection, priority and action-state scales and logo copied from company 1, two treatment
+    ''' alternatives with their own wording, and one area of one
+    ''' type, in a zone, with its own office, one key activity and one requirement weighed 100 on one BCP category. Returns the area's name.
+    ''' </summary>
+    Private Shared Function ConfiguracionBcp(ByVal idEmpresa As Integer) As String
+        Dim e As New CmdParameter("@e", idEmpresa)
+        Dim area As String = Unico("Area")
+        Escalar("UPDATE Empresa SET logo = (SELECT logo FROM Empresa WHERE idEmpresa = 1) WHERE idEmpresa = @e", e)
+        Escalar("INSERT INTO RespuestaEmpresa (idDescripcion, idDescripcionA, idEmpresa, idRespuesta) SELECT idDescripcion, idDescripcionA, @e, idRespuesta FROM RespuestaEmpresa WHERE idEmpresa = 1", e)
+        Escalar("INSERT INTO ProtExistenteRiesgoResidualEmpresa (idEmpresa, idProteccion, idDescripcionPE, idDescripcionRR) SELECT @e, idProteccion, idDescripcionPE, idDescripcionRR FROM ProtExistenteRiesgoResidualEmpresa WHERE idEmpresa = 1", e)
+        Escalar("INSERT INTO PrioridadAccionTratamiento (idEmpresa, idDescripcion) SELECT @e, idDescripcion FROM PrioridadAccionTratamiento WHERE idEmpresa = 1", e)
+        Escalar("INSERT INTO EstadoRecomendacion (idEmpresa, idDescripcion, valorRecomendacion) SELECT @e, idDescripcion, valorRecomendacion FROM EstadoRecomendacion WHERE idEmpresa = 1", e)
+        For Each texto As String In {"Evitar", "Reducir"}
+            Dim idDescripcion As Integer = CInt(Escalar("INSERT INTO DescripcionModificada (texto, idEmpresa) VALUES (@t, @e); SELECT SCOPE_IDENTITY()", e, New CmdParameter("@t", texto)))
+            Escalar("INSERT INTO AlternativaTratamiento (idEmpresa, idDescripcion) VALUES (@e, @d)", e, New CmdParameter("@d", idDescripcion))
+        Next
+        Dim idZona As Integer = CInt(Escalar("INSERT INTO ZonaGeografica (nombreZona, idEmpresa, codigo) VALUES ('Zona', @e, 'Z'); SELECT SCOPE_IDENTITY()", e))
+        Dim idTipo As Integer = CInt(Escalar("INSERT INTO TipoArea (descripcionTipoArea, idEmpresa, detalleTipoArea) VALUES (@t, @e, 'd'); SELECT SCOPE_IDENTITY()", e, New CmdParameter("@t", Unico("Tipo"))))
+        Dim idArea As Integer = CInt(Escalar("INSERT INTO AreaOrganizacional (idEmpresa, nombreArea, descripcionArea, interna, codigo, tieneOficinas, idZona, idTipoArea) " &
+                                             "VALUES (@e, @n, 'd', true, 'A', false, @z, @t); SELECT SCOPE_IDENTITY()", e, New CmdParameter("@n", area), New CmdParameter("@z", idZona), New CmdParameter("@t", idTipo)))
+        Escalar("INSERT INTO Oficina (nombreOficina, idArea, idZona, codigo, descripcionOficina, creadaPorUsuario) VALUES (@n, @a, @z, 'A', 'd', false)",
+                New CmdParameter("@n", area), New CmdParameter("@a", idArea), New CmdParameter("@z", idZona))
+        Dim idActividad As Integer = CInt(Escalar("INSERT INTO ActividadCritica (descripcionActividad, idEmpresa, detalleActividad) VALUES (@d, @e, 'd'); SELECT SCOPE_IDENTITY()", e, New CmdParameter("@d", Unico("Actividad"))))
+        Dim idRequerimiento As Integer = CInt(Escalar("INSERT INTO RequerimientoBcp (descripcionRequerimiento, idEmpresa, detalleRequerimiento, codigo) VALUES (@d, @e, 'd', 'R'); SELECT SCOPE_IDENTITY()", e, New CmdParameter("@d", Unico("Requerimiento"))))
+        Dim idModelo As Integer = CInt(Escalar("INSERT INTO ModRiesgo (nombreModalidad, idEmpresa, descripcionModalidad, codigo, seleccionBcp) VALUES ('Modelo', @e, 'd', 'M', true); SELECT SCOPE_IDENTITY()", e))
+        Dim idCategoria As Integer = CInt(Escalar("INSERT INTO CategoriaRiesgo (idEmpresa, idModRiesgo, descripcionCategoria, detalleCategoria, codigo) VALUES (@e, @m, @d, 'd', 'C'); SELECT SCOPE_IDENTITY()", e, New CmdParameter("@m", idModelo), New CmdParameter("@d", Unico("Categoria"))))
+        Dim idCategoriaBcp As Integer = CInt(Escalar("INSERT INTO CategoriaBcp (idCategoriaRiesgo, idEmpresa, activo, codigoCategoria) VALUES (@c, @e, true, 'C'); SELECT SCOPE_IDENTITY()", e, New CmdParameter("@c", idCategoria)))
+        Escalar("INSERT INTO RequerimientoCategoria (idCategoriaBcp, idRequerimientoBcp, pesoCategoria) VALUES (@c, @r, 100)", New CmdParameter("@c", idCategoriaBcp), New CmdParameter("@r", idRequerimiento))
+        Escalar("INSERT INTO ActividadArea (idArea, idActividadCritica) VALUES (@a, @c)", New CmdParameter("@a", idArea), New CmdParameter("@c", idActividad))
+        Escalar("INSERT INTO ActividadRequerimiento (idRequerimientoBcp, idActividadCritica) VALUES (@r, @c)", New CmdParameter("@r", idRequerimiento), New CmdParameter("@c", idActividad))
+        Return area
+    End Function
+
+    ''' <summary>Adds the company's one office to today's monitoring on the guide page; returns the office's id.</summary>
+    Private Shared Function OficinaEnMonitoreo(ByVal navegador As SitioTests.Navegador, ByVal idEmpresa As Integer) As Integer
+        Dim pagina As String = navegador.Obtener("BCP/GenerarGuiasCumplimiento.aspx?IdEmpresa=" & idEmpresa)
+        Dim idArea As String = Regex.Match(pagina, "<option value=""(\d+)""").Groups(1).Value
+        pagina = navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {{"__EVENTTARGET", P & "drpAreas"}, {"__EVENTARGUMENT", ""}, {P & "drpAreas", idArea}})
+        Boton(navegador, pagina, "btnAgregar", "drpAreas", idArea)
+        Return CInt(Escalar("SELECT idOficina FROM Oficina WHERE idArea = @a", New CmdParameter("@a", CInt(idArea))))
+    End Function
+
+    ''' <summary>Answers the office's one requirement with <paramref name="respuesta"/> and gives a new reason for falling short.</summary>
+    Private Shared Sub ResponderConMotivo(ByVal navegador As SitioTests.Navegador, ByVal idOficina As Integer, ByVal idMonitoreo As Integer, ByVal respuesta As String)
+        Dim pagina As String = navegador.Obtener("BCP/ResponderGuiaBcp.aspx?IdOficina=" & idOficina & "&IdMonitoreoBcp=" & idMonitoreo)
+        pagina = Pulsar(navegador, pagina, EnFila(pagina, "Actividad", "lnkResponder"))
+        Dim lista As String = Regex.Match(pagina, "name=""([^""]*\$drpRespuestasMonitoreo)""").Groups(1).Value
+        Dim valor As String = Regex.Match(pagina, "<option value=""(\d+)"">" & respuesta & "</option>").Groups(1).Value
+        pagina = navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {{"__EVENTTARGET", lista}, {"__EVENTARGUMENT", ""}, {lista, valor}})
+        pagina = Boton(navegador, Boton(navegador, pagina, "btnAgregar"), "btnAgregarMotivo", "txtDescripcionMotivo", "Motivo")
+        pagina = Boton(navegador, pagina, "btnVolver")
+        Boton(navegador, pagina, "btnVolver", EnFila(pagina, "Motivo", "chkMotivo"), "on")
+        navegador.Obtener("BCP/ListarGuiasBcpParaResponder.aspx?IdEmpresa=" & CInt(Escalar("SELECT idEmpresa FROM MonitoreoBcp WHERE idMonitoreoBcp = @m", New CmdParameter("@m", idMonitoreo))))
+    End Sub
 
     <Fact>
     Public Sub MenuBcpLlevaAlMantenimientoYASusListas()
@@ -262,6 +347,160 @@ Public Class BCPPaginasTests
             Assert.Contains("GenerarGuiasCumplimiento.aspx?IdEmpresa=" & idEmpresa, pagina)
             Boton(navegador, pagina, "btnVolver")
             Assert.Equal("/BCP/MonitoreoCumplimientoBcp.aspx", navegador.Direccion.AbsolutePath)
+        Finally
+            BorrarEmpresa(idEmpresa)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub GuiaDeCumplimientoSeGeneraRespondeYAnaliza()
+        Dim idEmpresa As Integer = NuevaEmpresa()
+        Try
+            Dim area As String = ConfiguracionBcp(idEmpresa)
+            Dim navegador As SitioTests.Navegador = Ingresar()
+            Dim idMonitoreo As Integer = AbrirMonitoreo(navegador, idEmpresa)
+            Dim idOficina As Integer = OficinaEnMonitoreo(navegador, idEmpresa)
+            Dim monitoreo As New CmdParameter("@m", idMonitoreo)
+            Assert.Equal(1L, CLng(Escalar("SELECT COUNT(*) FROM GuiaCumplimientoRequerimiento WHERE idMonitoreoBcp = @m AND idOficina = @o", monitoreo, New CmdParameter("@o", idOficina))))
+
+            ' The office ticked for printing gives the blank guide: one question per requirement.
+            Dim pagina As String = navegador.Obtener("BCP/GenerarGuiasCumplimiento.aspx?IdEmpresa=" & idEmpresa)
+            Dim marca As String = Regex.Match(pagina, "name=""([^""]*\$chkSeleccion)""").Groups(1).Value
+            pagina = Boton(navegador, pagina, "btnGenerarGuia", marca, "on")
+            Assert.Equal("/Reportes/BCP/ReporteGuiaDeCumplimientoDeReqPorArea.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains(area, pagina)
+
+            pagina = navegador.Obtener("BCP/ListarGuiasBcpParaResponder.aspx?IdEmpresa=" & idEmpresa)
+            pagina = Pulsar(navegador, pagina, EnFila(pagina, area, "lnkResponder"))
+            Assert.Equal("/BCP/ResponderGuiaBcp.aspx", navegador.Direccion.AbsolutePath)
+            pagina = Pulsar(navegador, pagina, EnFila(pagina, "Actividad", "lnkResponder"))
+            Dim respuesta As String = Regex.Match(pagina, "name=""([^""]*\$drpRespuestasMonitoreo)""").Groups(1).Value
+            Dim noSeCumple As String = Regex.Match(pagina, "<option value=""(\d+)"">No se cumple</option>").Groups(1).Value
+            pagina = navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {{"__EVENTTARGET", respuesta}, {"__EVENTARGUMENT", ""}, {respuesta, noSeCumple}})
+            Assert.Equal("/BCP/SeleccionarMotIncumplimientoBcp.aspx", navegador.Direccion.AbsolutePath)
+
+            ' An unmet requirement needs a reason: leaving without one is refused.
+            pagina = Boton(navegador, pagina, "btnVolver")
+            Assert.Contains("Debe seleccionar al menos un motivo.", pagina)
+            pagina = Boton(navegador, pagina, "btnAgregar")
+            pagina = Boton(navegador, pagina, "btnAgregarMotivo", "txtDescripcionMotivo", "")
+            Assert.Contains(Obligatorio, pagina)
+            Dim motivo As String = Unico("Sin presupuesto")
+            pagina = Boton(navegador, pagina, "btnAgregarMotivo", "txtDescripcionMotivo", motivo)
+            Assert.Contains(Exito, pagina)
+            pagina = Boton(navegador, pagina, "btnVolver")
+            Assert.Contains(motivo, pagina)
+            pagina = Boton(navegador, pagina, "btnVolver", EnFila(pagina, motivo, "chkMotivo"), "on")
+            Assert.Equal("/BCP/ResponderGuiaBcp.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Equal(CInt(noSeCumple), CInt(Escalar("SELECT idRespuestaEmpresa FROM GuiaCumplimientoRequerimiento WHERE idMonitoreoBcp = @m", monitoreo)))
+            Assert.Equal(1L, CLng(Escalar("SELECT COUNT(*) FROM OficinaMotivoIncumplimientoBcp WHERE idMonitoreoBcp = @m AND idOficina = @o", monitoreo, New CmdParameter("@o", idOficina))))
+
+            Assert.Contains(motivo, navegador.Obtener("BCP/AnalisisIncumplimientosBcp.aspx?IdEmpresa=" & idEmpresa))
+            pagina = navegador.Obtener("Reportes/BCP/ReporteResumenReqPoIncAndArea.aspx?IdEmpresa=" & idEmpresa)
+            Assert.Contains(motivo, pagina)
+        Finally
+            BorrarEmpresa(idEmpresa)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub GuiaRespondidaDaProteccionYExposicionPorTipoDeArea()
+        Dim idEmpresa As Integer = NuevaEmpresa()
+        Try
+            Dim area As String = ConfiguracionBcp(idEmpresa)
+            Dim tipo As String = CStr(Escalar("SELECT t.descripcionTipoArea FROM TipoArea t JOIN AreaOrganizacional a ON a.idTipoArea = t.idTipoArea WHERE a.nombreArea = @n", New CmdParameter("@n", area)))
+            Dim navegador As SitioTests.Navegador = Ingresar()
+            Dim idMonitoreo As Integer = AbrirMonitoreo(navegador, idEmpresa)
+            Dim idOficina As Integer = OficinaEnMonitoreo(navegador, idEmpresa)
+
+            ' The requirement is met always: the answer is kept in place and the activity is fully protected.
+            Dim pagina As String = navegador.Obtener("BCP/ResponderGuiaBcp.aspx?IdOficina=" & idOficina & "&IdMonitoreoBcp=" & idMonitoreo)
+            pagina = Pulsar(navegador, pagina, EnFila(pagina, "Actividad", "lnkResponder"))
+            Dim respuesta As String = Regex.Match(pagina, "name=""([^""]*\$drpRespuestasMonitoreo)""").Groups(1).Value
+            Dim siempre As String = Regex.Match(pagina, "<option value=""(\d+)"">Se cumple siempre</option>").Groups(1).Value
+            pagina = navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {{"__EVENTTARGET", respuesta}, {"__EVENTARGUMENT", ""}, {respuesta, siempre}})
+            pagina = Boton(navegador, pagina, "btnVolverDos", respuesta, siempre)
+            Assert.Equal("/BCP/ResponderGuiaBcp.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Equal(100D, CDec(Escalar("SELECT proteccionExistenteMonitoreo FROM ActividadOficina WHERE idOficina = @o", New CmdParameter("@o", idOficina))))
+            navegador.Obtener("BCP/ListarGuiasBcpParaResponder.aspx?IdEmpresa=" & idEmpresa)
+
+            ' The step's menu averages the protection of the monitored area types; the drill-down then shows it.
+            Assert.Contains("VerPEyRRPorTipoArea.aspx", navegador.Obtener("BCP/VerPEyRRDeMonitoreoActual.aspx?IdEmpresa=" & idEmpresa))
+            pagina = navegador.Obtener("BCP/VerPEyRRPorTipoArea.aspx?IdEmpresa=" & idEmpresa)
+            Assert.Matches(tipo & "</td><td>\s*100[.,]00\s*</td>", pagina)
+            Assert.Contains(tipo, navegador.Obtener("Reportes/BCP/ReportePEPorTipoAreaBcp.aspx?IdEmpresa=" & idEmpresa & "&IdMonitoreoBcp=" & idMonitoreo))
+
+            pagina = navegador.Obtener("BCP/VerExpoRiesgoTipoArea.aspx?IdEmpresa=" & idEmpresa)
+            Assert.Contains(tipo, pagina)
+            Assert.Matches("100[.,]00%", pagina)
+            Assert.Contains(tipo, navegador.Obtener("Reportes/BCP/ReporteExpoRiesgoPorTipoArea.aspx?IdEmpresa=" & idEmpresa & "&IdMonitoreoBcp=" & idMonitoreo))
+        Finally
+            BorrarEmpresa(idEmpresa)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ReportesDeConfiguracionBcpMuestranLaEmpresa()
+        Dim idEmpresa As Integer = NuevaEmpresa()
+        Try
+            Dim area As String = ConfiguracionBcp(idEmpresa)
+            Dim navegador As SitioTests.Navegador = Ingresar()
+            Dim tipo As String = CStr(Escalar("SELECT t.descripcionTipoArea FROM TipoArea t JOIN AreaOrganizacional a ON a.idTipoArea = t.idTipoArea WHERE a.nombreArea = @n", New CmdParameter("@n", area)))
+            Assert.Contains(tipo, navegador.Obtener("Reportes/BCP/ReporteTiposDeArea.aspx?IdEmpresa=" & idEmpresa))
+            For Each reporte As String In {"ReporteRelacionTipoAreaArea", "ReporteRelacionActividadArea"}
+                Assert.Contains(area, navegador.Obtener("Reportes/BCP/" & reporte & ".aspx?IdEmpresa=" & idEmpresa))
+            Next
+            Dim requerimiento As String = CStr(Escalar("SELECT descripcionRequerimiento FROM RequerimientoBcp WHERE idEmpresa = @e", New CmdParameter("@e", idEmpresa)))
+            For Each reporte As String In {"ReporteRequerimientosAVerificar", "ReporteRelacionActividadRequerimiento", "ReporteRelacionCategoriaRequerimiento"}
+                Assert.Contains(requerimiento, navegador.Obtener("Reportes/BCP/" & reporte & ".aspx?IdEmpresa=" & idEmpresa))
+            Next
+            Assert.DoesNotContain(tipo, navegador.Obtener("Reportes/BCP/ReporteTiposDeArea.aspx?IdEmpresa=1"))
+        Finally
+            BorrarEmpresa(idEmpresa)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ActividadPocoProtegidaRecibeAccionesDeMejoramiento()
+        Dim idEmpresa As Integer = NuevaEmpresa()
+        Try
+            ConfiguracionBcp(idEmpresa)
+            Dim navegador As SitioTests.Navegador = Ingresar()
+            Dim idMonitoreo As Integer = AbrirMonitoreo(navegador, idEmpresa)
+            ResponderConMotivo(navegador, OficinaEnMonitoreo(navegador, idEmpresa), idMonitoreo, "Se cumple parcialmente")
+
+            ' Partly met, the activity's protection is medium: valued on the results page, the plan's page takes it in.
+            navegador.Obtener("BCP/VerPEyRRDeMonitoreoActual.aspx?IdEmpresa=" & idEmpresa)
+            navegador.Obtener("BCP/PlanMejoramientoBcp.aspx?IdEmpresa=" & idEmpresa)
+            Dim lista As String = "BCP/ListarActividadesQueRequierenPlanMejoramiento1.aspx?IdEmpresa=" & idEmpresa & "&IdMonitoreoBcp=" & idMonitoreo
+            Dim pagina As String = navegador.Obtener(lista)
+            Assert.Contains("Media", pagina)
+            pagina = Pulsar(navegador, pagina, EnFila(pagina, "Actividad", "lnkVerAcciones"))
+            Assert.Contains("No existen acciones de mejoramiento", pagina)
+            pagina = Boton(navegador, pagina, "btnAdicionarAT")
+            Assert.Equal("/BCP/EditarAccionMejoramiento.aspx", navegador.Direccion.AbsolutePath)
+            Dim alternativa As String = Regex.Match(pagina, "<option value=""(\d+)"">Reducir</option>").Groups(1).Value
+            Dim prioridad As String = Regex.Match(pagina, "<option value=""(\d+)"">Alta</option>").Groups(1).Value
+            pagina = Boton(navegador, pagina, "btnAceptar", "txtDescAccion", "", "txtDetalleAccion", "d", "drpAlternativaTratamiento", alternativa, "drpPrioridad", prioridad)
+            Assert.Contains(Obligatorio, pagina)
+            Dim accion As String = Unico("Planta de respaldo")
+            pagina = Boton(navegador, pagina, "btnAceptar", "txtDescAccion", accion, "txtDetalleAccion", "d", "drpAlternativaTratamiento", alternativa, "drpPrioridad", prioridad)
+            Assert.Contains(Exito, pagina)
+            Assert.Equal(CInt(prioridad), CInt(Escalar("SELECT a.idPrioridad FROM AccionMejoramientoBcp a JOIN PlanMejoramientoBcp p ON p.idPlanMejoramientoBcp = a.idPlanMejoramientoBcp " &
+                                                      "WHERE p.idEmpresa = @e AND a.descripcionAccion = @d", New CmdParameter("@e", idEmpresa), New CmdParameter("@d", accion))))
+
+            pagina = navegador.Obtener(lista)
+            pagina = Pulsar(navegador, pagina, EnFila(pagina, "Actividad", "lnkVerAcciones"))
+            Assert.Contains(accion, pagina)
+            Assert.Contains(accion, navegador.Obtener("Reportes/BCP/ReporteAccionesMejoramientoBcp.aspx?IdEmpresa=" & idEmpresa & "&IdMonitoreoBcp=" & idMonitoreo))
+
+            ' Planning its follow-up asks for the people in charge before anything is kept.
+            pagina = navegador.Obtener("BCP/ListarActividadesParaPlaneacionSeguimiento.aspx?IdEmpresa=" & idEmpresa & "&IdMonitoreoBcp=" & idMonitoreo)
+            pagina = Pulsar(navegador, pagina, EnFila(pagina, "Actividad", "lnkVerAcciones"))
+            pagina = Pulsar(navegador, pagina, EnFila(pagina, accion, "lnkPlanear"))
+            Assert.Equal("/BCP/IngresarPlaneacionSeguimiento.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains(Obligatorio, Boton(navegador, pagina, "btnGuardar"))
+            Assert.Equal(DBNull.Value, Escalar("SELECT idFuncionarioEjecutor FROM AccionMejoramientoBcp WHERE descripcionAccion = @d", New CmdParameter("@d", accion)))
         Finally
             BorrarEmpresa(idEmpresa)
         End Try

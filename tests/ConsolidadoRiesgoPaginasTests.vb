@@ -105,6 +105,88 @@ Public Class ConsolidadoRiesgoPaginasTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub SeleccionVistaConsolidadoRiesgoLlevaAlRiesgoInherentePorCategoriaProcesoYAmenaza()
+        Dim idEmpresa As Integer = NuevaEmpresa()
+        Try
+            CrearEstudio(idEmpresa, False)
+            Dim navegador As SitioTests.Navegador = Ingresar()
+            Dim vista As String = navegador.Obtener("ConsolidadoRiesgo/SeleccionVistaConsolidadoRiesgo.aspx?IdEmpresa=" & idEmpresa)
+            Dim sinTipo As String = Boton(navegador, vista, "btnContinuar", "rblClaseRiesgo", "1", "rblVista", "2", "ddlTipoProceso", "")
+            Assert.Contains("Seleccione el tipo de proceso que desea consolidar.", sinTipo)
+
+            Dim elemento As String = Boton(navegador, sinTipo, "btnContinuar", "rblClaseRiesgo", "1", "rblVista", "1", "ddlTipoProceso", "")
+            Assert.Equal("/ConsolidadoRiesgo/SeleccionDeElementoRiesgo.aspx", navegador.Direccion.AbsolutePath)
+            Dim categorias As String = Pulsar(navegador, elemento, P & "lnkCategoria")
+            Assert.Equal("/ConsolidadoRiesgo/ConsolidadoRIPorCategoria.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Matches("<td>Categoria\w+</td><td>1</td><td>3</td>", categorias)
+
+            Dim procesos As String = Pulsar(navegador, categorias, P & "gvRICategoria$ctl02$lnkVer")
+            Assert.Equal("/ConsolidadoRiesgo/ConsolidadoRIPorCategoriaYProceso.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Matches("<td>Estudio\w+</td><td>1</td><td>3</td>", procesos)
+            Dim amenazas As String = Pulsar(navegador, procesos, P & "gvRIProceso$ctl02$lnkVer")
+            Assert.Equal("/ConsolidadoRiesgo/ConsolidadoRIPorCategoriaYProcesoYAmenaza.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Matches("<td>Amenaza\w+</td><td>3</td>", amenazas)
+        Finally
+            BorrarEmpresa(idEmpresa)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ConsolidadoRiesgoResidualPorProcesoYCategoriaMuestraElMonitoreoDelEstudio()
+        Dim idEmpresa As Integer = NuevaEmpresa()
+        Try
+            CrearEstudio(idEmpresa, True)
+            ' The monitoring screen leaves each monitored threat's protection and residual risk.
+            Escalar("UPDATE EstudioAmenaza SET proteccionExistenteMonitoreo = 45, riesgoResidualMonitoreo = 55 WHERE idEmpresa = @e", New CmdParameter("@e", idEmpresa))
+            Dim navegador As SitioTests.Navegador = Ingresar()
+            Dim vista As String = navegador.Obtener("ConsolidadoRiesgo/SeleccionVistaConsolidadoRiesgo.aspx?IdEmpresa=" & idEmpresa)
+            Dim elemento As String = Boton(navegador, vista, "btnContinuar", "rblClaseRiesgo", "2", "rblVista", "1", "ddlTipoProceso", "")
+            Dim procesos As String = Pulsar(navegador, elemento, P & "lnkProceso")
+            Assert.Equal("/ConsolidadoRiesgo/ConsolidadoRRPorProceso.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Matches("<td>Estudio\w+</td><td>1</td><td>45</td><td>55</td>", procesos)
+
+            Dim categorias As String = Pulsar(navegador, Boton(navegador, procesos, "btnVolver"), P & "lnkCategoria")
+            Assert.Equal("/ConsolidadoRiesgo/ConsolidadoRRPorCategoria.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Matches("<td>Categoria\w+</td><td>1</td><td>30</td><td>70</td>", categorias)
+            Dim procesosCategoria As String = Pulsar(navegador, categorias, P & "gvRRGeneralCategoria$ctl02$lnkVer")
+            Assert.Equal("/ConsolidadoRiesgo/ConsolidadoRRPorCategoriaAndProceso.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Matches("<td>Estudio\w+</td><td>1</td><td>30</td><td>70</td>", procesosCategoria)
+        Finally
+            BorrarEmpresa(idEmpresa)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ReporteConsolidadoGeneralRiesgoInherenteCategoriasMuestraLaFilaDeLaCategoria()
+        Dim idEmpresa As Integer = NuevaEmpresa()
+        Try
+            CrearEstudio(idEmpresa, False)
+            Dim navegador As SitioTests.Navegador = Ingresar()
+            Dim consolidado As String = navegador.Obtener("ConsolidadoRiesgo/ConsolidadoRIPorCategoria.aspx?IdEmpresa=" & idEmpresa)
+            Dim reporte As String = Boton(navegador, consolidado, "btnReporte")
+            Assert.Equal("/Reportes/ConsolidadoRiesgo/ConsolidadoRiesgoInherente/ReporteConsolidadoGeneralRiesgoInherenteCategorias.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Matches("<td>Categoria\w+</td>(<td>[^<]*</td>){8}<td>1</td><td>3</td>", reporte)
+        Finally
+            BorrarEmpresa(idEmpresa)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ReporteConsolidadoGeneralRiesgoResidualCategoriaMuestraLaProteccionDeLaCategoria()
+        Dim idEmpresa As Integer = NuevaEmpresa()
+        Try
+            CrearEstudio(idEmpresa, True)
+            Dim navegador As SitioTests.Navegador = Ingresar()
+            Dim consolidado As String = navegador.Obtener("ConsolidadoRiesgo/ConsolidadoRRPorCategoria.aspx?IdEmpresa=" & idEmpresa)
+            Dim reporte As String = Boton(navegador, consolidado, "btnReporte")
+            Assert.Equal("/Reportes/ConsolidadoRiesgo/ConsolidadoRiesgoResidual/ReporteConsolidadoGeneralRiesgoResidualCategoria.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Matches("<td>Categoria\w+</td>(<td>[^<]*</td>){6}<td>30</td><td>70</td><td>1</td>", reporte)
+        Finally
+            BorrarEmpresa(idEmpresa)
+        End Try
+    End Sub
+
     Private Shared Function Insertar(ByVal sql As String, ByVal ParamArray parametros() As CmdParameter) As Integer
         Return CInt(Escalar(sql & "; SELECT SCOPE_IDENTITY()", parametros))
     End Function

@@ -158,6 +158,134 @@ Public Class EstudiosRiesgoPaginasTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub CategoriasSePriorizanPorChurchmanAckoff()
+        Dim navegador As SitioTests.Navegador = Ingresar()
+        Dim estudio As String = Unico("Estudio P")
+        Dim mayor As String = Unico("Categoria P1")
+        Dim menor As String = Unico("Categoria P2")
+        Dim idProceso As Integer = CrearProceso(Unico("Proceso P"))
+        Try
+            Dim idEstudio As Integer = CrearEstudio(navegador, estudio, idProceso, "2")
+            For Each categoria As String In {mayor, menor}
+                Ejecutar("INSERT INTO CategoriaRiesgo (descripcionCategoria, idEmpresa) VALUES (@n, @e)", New CmdParameter("@n", categoria), New CmdParameter("@e", Empresa))
+                Ejecutar("INSERT INTO EstudioCategoria (idCategoriaRiesgo, idEstudio, seleccionCategoria) SELECT idCategoriaRiesgo, @s, true FROM CategoriaRiesgo WHERE descripcionCategoria = @n",
+                         New CmdParameter("@s", idEstudio), New CmdParameter("@n", categoria))
+            Next
+            Dim seleccion As String = navegador.Obtener("SistemaGestionRiesgos/SeleccionarMetPriorizacionCRiesgos.aspx?IdEmpresa=" & Empresa & "&IdEstudio=" & idEstudio)
+            Dim metodo As String = Boton(navegador, seleccion, "btnAceptar", "rblMetodoPriorizacion", "2")
+            Assert.Equal("/SistemaGestionRiesgos/MetodoChurmanAckoff.aspx", navegador.Direccion.AbsolutePath)
+
+            Dim par As String = Boton(navegador, metodo, "btnAceptar", "txtNumeroParticipantes", "4")
+            Assert.Contains("El número de participantes debe ser impar.", par)
+            Dim votacion As String = Boton(navegador, par, "btnAceptar", "txtNumeroParticipantes", "3")
+            Dim casillas As List(Of String) = (From m As Match In Regex.Matches(votacion, "name=""ctl00\$ContenidoPrincipal\$(gvCategoriaSeleccionada\$ctl\d+\$ctl\d+)""") Select m.Groups(1).Value).ToList()
+            Assert.Equal(10, casillas.Count)
+            Dim votos As New List(Of String)
+            For i As Integer = 0 To 9
+                votos.Add(casillas(i))
+                votos.Add(If(i = 3 OrElse i = 6, "3", "0"))
+            Next
+            Dim incompleta As List(Of String) = New List(Of String)(votos)
+            incompleta(13) = "2"
+            Assert.Contains("Fila 2: la suma de los votos es menor que el número de participantes.", Boton(navegador, votacion, "btnGuardar", incompleta.ToArray()))
+            Assert.Equal(0L, Contar("SELECT COUNT(*) FROM Calificacion WHERE idEstudio = @e", New CmdParameter("@e", idEstudio)))
+
+            Dim guardada As String = Boton(navegador, votacion, "btnGuardar", votos.ToArray())
+            Assert.Contains(Exito, guardada)
+            Assert.Equal(18L, Contar("SELECT SUM(total) FROM Calificacion WHERE idEstudio = @e", New CmdParameter("@e", idEstudio)))
+            Assert.Equal(1, CInt(Escalar("SELECT ec.posicionCategoria FROM EstudioCategoria ec, CategoriaRiesgo c WHERE ec.idEstudio = @e AND c.idCategoriaRiesgo = ec.idCategoriaRiesgo AND c.descripcionCategoria = @n",
+                                         New CmdParameter("@e", idEstudio), New CmdParameter("@n", mayor))))
+            Assert.Equal(CInt(EstadoPosible.Terminado), CInt(Escalar("SELECT h.codigoEstado FROM ME_InstanciaHistorico h, ME_Estado s WHERE h.idInstancia = @e AND h.idProceso = 1 AND s.idEstado = h.idEstadoActual AND s.nombre = 'PriorizarClasesRiesgo'",
+                                                                  New CmdParameter("@e", idEstudio))))
+        Finally
+            Ejecutar("DELETE FROM Calificacion WHERE idEstudio IN (SELECT idEstudio FROM Estudio WHERE nombreEstudio = @n)", New CmdParameter("@n", estudio))
+            Ejecutar("DELETE FROM EstudioCategoria WHERE idEstudio IN (SELECT idEstudio FROM Estudio WHERE nombreEstudio = @n)", New CmdParameter("@n", estudio))
+            Ejecutar("DELETE FROM CategoriaRiesgo WHERE descripcionCategoria IN (@a, @b)", New CmdParameter("@a", mayor), New CmdParameter("@b", menor))
+            BorrarEstudios(estudio)
+            BorrarProceso(idProceso)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub EtapaDosSeleccionaLasCategoriasAplicables()
+        Dim navegador As SitioTests.Navegador = Ingresar()
+        Dim estudio As String = Unico("Estudio V")
+        Dim categoria As String = Unico("Categoria V")
+        Dim idProceso As Integer = CrearProceso(Unico("Proceso V"))
+        Ejecutar("INSERT INTO CategoriaRiesgo (descripcionCategoria, idEmpresa) VALUES (@n, @e)", New CmdParameter("@n", categoria), New CmdParameter("@e", Empresa))
+        Try
+            Dim idEstudio As Integer = CrearEstudio(navegador, estudio, idProceso, "2")
+            Terminar(idEstudio, "EstablecerMarcoReferencia")
+            Dim menu As String = navegador.Obtener("SistemaGestionRiesgos/ValorarRiesgosPotenciales.aspx?IdEmpresa=" & Empresa & "&IdEstudio=" & idEstudio)
+            Assert.False(Habilitada(menu, "bapIdentificarRiesgosCriticos"))
+            Dim seleccion As String = Etapa(navegador, menu, "bapClasesDeRiesgosAplicables")
+            Assert.Equal("/SistemaGestionRiesgos/SeleccionRiesgosAplicables.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains(Exito, Boton(navegador, seleccion, "btnGuardar", Casilla(seleccion, "gvListaCategoria", "chkCategoria", categoria), "on"))
+            Assert.Equal(1L, Contar("SELECT COUNT(*) FROM EstudioCategoria ec, CategoriaRiesgo c WHERE ec.idEstudio = @e AND c.idCategoriaRiesgo = ec.idCategoriaRiesgo AND c.descripcionCategoria = @n",
+                                    New CmdParameter("@e", idEstudio), New CmdParameter("@n", categoria)))
+
+            menu = navegador.Obtener("SistemaGestionRiesgos/ValorarRiesgosPotenciales.aspx?IdEmpresa=" & Empresa & "&IdEstudio=" & idEstudio)
+            Assert.Matches("bapClasesDeRiesgosAplicables_lblEstadoActividad""[^>]*>Terminada<", menu)
+            Assert.True(Habilitada(menu, "bapPriorizarClasesRiesgo"))
+            Assert.True(Habilitada(menu, "bapIdentificarRiesgosCriticos"))
+        Finally
+            Ejecutar("DELETE FROM EstudioCategoria WHERE idEstudio IN (SELECT idEstudio FROM Estudio WHERE nombreEstudio = @n)", New CmdParameter("@n", estudio))
+            Ejecutar("DELETE FROM CategoriaRiesgo WHERE descripcionCategoria = @n", New CmdParameter("@n", categoria))
+            BorrarEstudios(estudio)
+            BorrarProceso(idProceso)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AmenazasSeAsignanALaCategoriaCriticaYLaEtapaAvanza()
+        Dim navegador As SitioTests.Navegador = Ingresar()
+        Dim estudio As String = Unico("Estudio A")
+        Dim categoria As String = Unico("Categoria A")
+        Dim amenaza As String = Unico("Amenaza A")
+        Dim idProceso As Integer = CrearProceso(Unico("Proceso A"))
+        Ejecutar("INSERT INTO CategoriaRiesgo (descripcionCategoria, idEmpresa) VALUES (@n, @e)", New CmdParameter("@n", categoria), New CmdParameter("@e", Empresa))
+        Ejecutar("INSERT INTO Amenaza (idEmpresa, descripcionAmenaza, detalleAmenaza) VALUES (@e, @n, @n)", New CmdParameter("@e", Empresa), New CmdParameter("@n", amenaza))
+        Ejecutar("INSERT INTO RiesgoAmenaza (idAmenaza, idCategoriaRiesgo) SELECT a.idAmenaza, c.idCategoriaRiesgo FROM Amenaza a, CategoriaRiesgo c WHERE a.descripcionAmenaza = @a AND c.descripcionCategoria = @c",
+                 New CmdParameter("@a", amenaza), New CmdParameter("@c", categoria))
+        Try
+            Dim idEstudio As Integer = CrearEstudio(navegador, estudio, idProceso, "2")
+            Terminar(idEstudio, "EstablecerMarcoReferencia")
+            Dim aplicables As String = navegador.Obtener("SistemaGestionRiesgos/SeleccionRiesgosAplicables.aspx?IdEmpresa=" & Empresa & "&IdEstudio=" & idEstudio)
+            Assert.Contains(Exito, Boton(navegador, aplicables, "btnGuardar", Casilla(aplicables, "gvListaCategoria", "chkCategoria", categoria), "on"))
+            ' The category ranked first, as the Churchman-Ackoff prioritisation records it.
+            Ejecutar("UPDATE EstudioCategoria SET posicionCategoria = 1 WHERE idEstudio = @e", New CmdParameter("@e", idEstudio))
+            Ejecutar("UPDATE Estudio SET evaluacionDelphy = false WHERE idEstudio = @e", New CmdParameter("@e", idEstudio))
+            ' The critical-category page marks the top three positions as critical when it opens.
+            Assert.Contains(categoria, navegador.Obtener("SistemaGestionRiesgos/SeleccionRiesgosCriticos.aspx?IdEmpresa=" & Empresa & "&IdEstudio=" & idEstudio))
+
+            Dim menu As String = navegador.Obtener("SistemaGestionRiesgos/ValorarRiesgosPotenciales.aspx?IdEmpresa=" & Empresa & "&IdEstudio=" & idEstudio)
+            Dim riesgos As String = Etapa(navegador, menu, "bapAsignarAmenzasARiesgos")
+            Assert.Equal("/SistemaGestionRiesgos/ListarRiesgosEstudio.aspx", navegador.Direccion.AbsolutePath)
+            Dim relacion As String = Pulsar(navegador, riesgos, EnFila(riesgos, categoria, "lnkEditar"))
+            Assert.Equal("/SistemaGestionRiesgos/RelacionAmenazasRiesgosEstudio.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains("No hay elementos seleccionados.", Boton(navegador, relacion, "btnAsignarAmenaza"))
+            Assert.Contains("La relación se guardó correctamente.", Boton(navegador, relacion, "btnAsignarAmenaza", Casilla(relacion, "gvListaAmenazasRiesgo", "chkSeleccionarAmenaza", amenaza), "on"))
+            Assert.Equal(1L, Contar("SELECT COUNT(*) FROM RiesgoAmenazaEstudio rae, EstudioCategoria ec WHERE rae.idEstudioCategoria = ec.idEstudioCategoria AND ec.idEstudio = @e", New CmdParameter("@e", idEstudio)))
+
+            riesgos = navegador.Obtener("SistemaGestionRiesgos/ListarRiesgosEstudio.aspx?IdEmpresa=" & Empresa & "&IdEstudio=" & idEstudio)
+            Assert.Matches("lblTerminado_\d+""[^>]*>Terminado<", riesgos)
+            menu = navegador.Obtener("SistemaGestionRiesgos/ValorarRiesgosPotenciales.aspx?IdEmpresa=" & Empresa & "&IdEstudio=" & idEstudio)
+            Assert.Matches("bapIdentificarRiesgosCriticos_lblEstadoActividad""[^>]*>Terminada<", menu)
+            Assert.Matches("bapAsignarAmenzasARiesgos_lblEstadoActividad""[^>]*>Terminada<", menu)
+            Assert.True(Habilitada(menu, "bapDocumentacionAmenazas"))
+        Finally
+            Ejecutar("DELETE FROM RiesgoAmenazaEstudio WHERE idEstudioCategoria IN (SELECT ec.idEstudioCategoria FROM EstudioCategoria ec, Estudio e WHERE ec.idEstudio = e.idEstudio AND e.nombreEstudio = @n)", New CmdParameter("@n", estudio))
+            Ejecutar("DELETE FROM EstudioAmenaza WHERE idEstudio IN (SELECT idEstudio FROM Estudio WHERE nombreEstudio = @n)", New CmdParameter("@n", estudio))
+            Ejecutar("DELETE FROM EstudioCategoria WHERE idEstudio IN (SELECT idEstudio FROM Estudio WHERE nombreEstudio = @n)", New CmdParameter("@n", estudio))
+            Ejecutar("DELETE FROM RiesgoAmenaza WHERE idAmenaza IN (SELECT idAmenaza FROM Amenaza WHERE descripcionAmenaza = @n)", New CmdParameter("@n", amenaza))
+            Ejecutar("DELETE FROM Amenaza WHERE descripcionAmenaza = @n", New CmdParameter("@n", amenaza))
+            Ejecutar("DELETE FROM CategoriaRiesgo WHERE descripcionCategoria = @n", New CmdParameter("@n", categoria))
+            BorrarEstudios(estudio)
+            BorrarProceso(idProceso)
+        End Try
+    End Sub
+
     ''' <summary>Whether the stage button's link is enabled (a disabled one carries the aspNetDisabled class).</summary>
     Private Shared Function Habilitada(ByVal pagina As String, ByVal boton_ As String) As Boolean
         Dim enlace As Match = Regex.Match(pagina, "<a id=""[^""]*" & boton_ & "_lnkUrlDestino""[^>]*>")
@@ -194,6 +322,19 @@ Public Class EstudiosRiesgoPaginasTests
         Assert.True(fila.Success, "No row shows " & texto)
         Return fila.Groups(1).Value
     End Function
+
+    ''' <summary>Records a stage as finished, as the stage's own pages do through the state machine.</summary>
+    Private Shared Sub Terminar(ByVal idEstudio As Integer, ByVal estado As String)
+        ProcesadorMaquinaDeEstados.CargarMaquinaDeEstados()
+        Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
+        Try
+            db.BeginTran()
+            ProcesadorMaquinaDeEstados.ActualizarEstadoInstancia(idEstudio, Metodologia, estado, EstadoPosible.Terminado, db)
+            db.CommitTran()
+        Finally
+            db.Close()
+        End Try
+    End Sub
 
     Private Shared Function IdDe(ByVal estudio As String) As Integer
         Return CInt(Escalar("SELECT idEstudio FROM Estudio WHERE idEmpresa = @e AND nombreEstudio = @n", New CmdParameter("@e", Empresa), New CmdParameter("@n", estudio)))

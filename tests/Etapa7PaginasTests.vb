@@ -93,6 +93,183 @@ Public Class Etapa7PaginasTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub GuiaDeAutoaseguramientoSeGeneraRespondeYAnaliza()
+        Dim navegador As SitioTests.Navegador = Ingresar()
+        Dim estudio As New EstudioEtapa7(navegador)
+        Dim datos As DatosEtapas = Nothing
+        Try
+            datos = New DatosEtapas(estudio.Id)
+            Dim monitoreo As String = navegador.Obtener("SistemaGestionRiesgos/MonitoreoDeRiesgos.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id)
+            Assert.Contains("Fecha de apertura del monitoreo:", Boton(navegador, monitoreo, "btnGuardar", "drpFechaMonitoreo", Fecha(monitoreo)))
+
+            ' The office of the study's area joins the monitoring, and its guide is made from the area's threats and controls.
+            Dim oficinas As String = navegador.Obtener("SistemaGestionRiesgos/GuiasAutoaseguramiento.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id)
+            Dim area As String = Valor(oficinas, datos.Area)
+            oficinas = navegador.Enviar(Actual(navegador), oficinas, New Dictionary(Of String, String) From {
+                {"__EVENTTARGET", P & "drpAreas"}, {"__EVENTARGUMENT", ""}, {P & "drpAreas", area}})
+            oficinas = Boton(navegador, oficinas, "btnAgregar", "drpAreas", area, "drpOficinas", Valor(oficinas, datos.Oficina))
+            Assert.Contains(datos.Oficina, oficinas)
+            Assert.Equal(1L, Contar("SELECT COUNT(*) FROM GuiaAutoaseguramientoControl g JOIN EstudioOficina eo ON eo.idEstudioOficina = g.idEstudioOficina WHERE eo.idEstudio = @e",
+                                    New CmdParameter("@e", estudio.Id)))
+
+            Dim lista As String = navegador.Obtener("SistemaGestionRiesgos/ListarGuiasParaResponder.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id)
+            Dim guia As String = Pulsar(navegador, lista, EnFila(lista, datos.Oficina, "lnkResponder"))
+            Assert.EndsWith("/SistemaGestionRiesgos/ResponderGuia.aspx", navegador.Direccion.AbsolutePath)
+            Dim preguntas As String = Pulsar(navegador, guia, EnFila(guia, datos.Amenaza, "lnkResponder"))
+            Assert.Contains("¿El control " & datos.IdControl & " - " & datos.Control & " fue ejecutado por el cargo " & datos.Cargo, preguntas)
+            Dim respuesta As String = Regex.Match(preguntas, "name=""([^""]*drpRespuestasMonitoreo)""").Groups(1).Value
+            Dim pocoCumplida As String = CStr(Escalar("SELECT re.idRespuestaEmpresa FROM RespuestaEmpresa re JOIN Respuesta r ON r.idRespuesta = re.idRespuesta WHERE re.idEmpresa = 1 AND r.valorRespuesta = 1"))
+            Dim motivos As String = navegador.Enviar(Actual(navegador), preguntas, New Dictionary(Of String, String) From {
+                {"__EVENTTARGET", respuesta}, {"__EVENTARGUMENT", ""}, {respuesta, pocoCumplida}})
+            Assert.EndsWith("/SistemaGestionRiesgos/SeleccionarMotivoIncumplimiento.aspx", navegador.Direccion.AbsolutePath)
+
+            ' An answer short of full compliance needs a reason: going back with none is refused.
+            Assert.Contains("Debe seleccionar al menos un motivo.", Boton(navegador, motivos, "btnVolver"))
+            Dim edicion As String = Boton(navegador, motivos, "btnAgregar")
+            Assert.Contains("El motivo es obligatorio.", Boton(navegador, edicion, "btnAgregarMotivo", "txtDescripcionMotivo", ""))
+            Dim motivo As String = Unico("Motivo E7")
+            Assert.Contains("La información se guardó correctamente.", Boton(navegador, edicion, "btnAgregarMotivo", "txtDescripcionMotivo", motivo))
+            motivos = Boton(navegador, navegador.Obtener(Actual(navegador)), "btnVolver")
+            Assert.Contains(motivo, motivos)
+            Dim marca As String = Regex.Match(motivos, "name=""ctl00\$ContenidoPrincipal\$(gvListaMotivos\$ctl\d+\$chkMotivo)""").Groups(1).Value
+            guia = Boton(navegador, motivos, "btnVolver", marca, "on")
+            Assert.EndsWith("/SistemaGestionRiesgos/ResponderGuia.aspx", navegador.Direccion.AbsolutePath)
+            Dim volverDos As String = Regex.Match(guia, "name=""([^""]*btnVolverDos)""").Groups(1).Value
+            guia = navegador.Enviar(Actual(navegador), guia, New Dictionary(Of String, String) From {{volverDos, "Guardar"}, {respuesta, pocoCumplida}})
+            Assert.Matches(datos.Amenaza & "</td><td>\s*<span[^>]*>Si</span>", guia)
+            Assert.Equal(1L, Contar("SELECT COUNT(*) FROM GuiaAutoaseguramientoControl g JOIN EstudioOficina eo ON eo.idEstudioOficina = g.idEstudioOficina WHERE eo.idEstudio = @e AND g.idRespuestaEmpresa = @r",
+                                    New CmdParameter("@e", estudio.Id), New CmdParameter("@r", CInt(pocoCumplida))))
+            Assert.Equal(1L, Contar("SELECT COUNT(*) FROM OficinaMotivoIncumplimiento o JOIN MotivoIncumplimiento m ON m.idMotivoIncumplimiento = o.idMotivoIncumplimiento WHERE m.motivo = @m",
+                                    New CmdParameter("@m", motivo)))
+
+            Dim analisis As String = navegador.Obtener("SistemaGestionRiesgos/AnalizarIncumplimientos.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id)
+            Assert.Contains(motivo, analisis)
+            Assert.Matches(datos.Oficina & "</a></td><td[^>]*><span[^>]*>1</span>", analisis)
+        Finally
+            If datos IsNot Nothing Then datos.Dispose()
+            estudio.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ResultadosDelMonitoreoMuestranProteccionYRiesgoResidual()
+        Dim navegador As SitioTests.Navegador = Ingresar()
+        Dim estudio As New EstudioEtapa7(navegador)
+        Dim datos As DatosEtapas = Nothing
+        Try
+            datos = New DatosEtapas(estudio.Id)
+            Dim monitoreo As String = navegador.Obtener("SistemaGestionRiesgos/MonitoreoDeRiesgos.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id)
+            Boton(navegador, monitoreo, "btnGuardar", "drpFechaMonitoreo", Fecha(monitoreo))
+            ' The office answers its guide in full: the control is always carried out (answer value 5 of 5).
+            Dim oficinas As String = navegador.Obtener("SistemaGestionRiesgos/GuiasAutoaseguramiento.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id)
+            Dim area As String = Valor(oficinas, datos.Area)
+            oficinas = navegador.Enviar(Actual(navegador), oficinas, New Dictionary(Of String, String) From {
+                {"__EVENTTARGET", P & "drpAreas"}, {"__EVENTARGUMENT", ""}, {P & "drpAreas", area}})
+            Boton(navegador, oficinas, "btnAgregar", "drpAreas", area, "drpOficinas", Valor(oficinas, datos.Oficina))
+            Dim lista As String = navegador.Obtener("SistemaGestionRiesgos/ListarGuiasParaResponder.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id)
+            Dim guia As String = Pulsar(navegador, lista, EnFila(lista, datos.Oficina, "lnkResponder"))
+            Dim preguntas As String = Pulsar(navegador, guia, EnFila(guia, datos.Amenaza, "lnkResponder"))
+            Dim respuesta As String = Regex.Match(preguntas, "name=""([^""]*drpRespuestasMonitoreo)""").Groups(1).Value
+            Dim siempre As String = CStr(Escalar("SELECT re.idRespuestaEmpresa FROM RespuestaEmpresa re JOIN Respuesta r ON r.idRespuesta = re.idRespuesta WHERE re.idEmpresa = 1 AND r.valorRespuesta = 5"))
+            preguntas = navegador.Enviar(Actual(navegador), preguntas, New Dictionary(Of String, String) From {{"__EVENTTARGET", respuesta}, {"__EVENTARGUMENT", ""}, {respuesta, siempre}})
+            Dim volverDos As String = Regex.Match(preguntas, "name=""([^""]*btnVolverDos)""").Groups(1).Value
+            navegador.Enviar(Actual(navegador), preguntas, New Dictionary(Of String, String) From {{volverDos, "Guardar"}, {respuesta, siempre}})
+
+            Dim perfil As String = navegador.Obtener("SistemaGestionRiesgos/PerfilPERRMonitoreo.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id)
+            Assert.Contains(estudio.Nombre, perfil)
+            Dim porArea As String = navegador.Obtener("SistemaGestionRiesgos/ValorarSADelRiesgo.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id & "&IdPagina=0")
+            Dim fila As String = Regex.Match(porArea, "<tr>(?:(?!</tr>).)*" & datos.Amenaza & "(?:(?!</tr>).)*</tr>", RegexOptions.Singleline).Value
+            Assert.Contains(datos.Escenario, fila)
+            Assert.Matches("PE 100[,.]00 %", fila)
+            Assert.Matches("RR 0[,.]00 %", fila)
+            Dim porOficina As String = navegador.Obtener("SistemaGestionRiesgos/ValorarSADelRiesgo.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id & "&IdPagina=3")
+            Assert.Contains(datos.Oficina, porOficina)
+            Assert.Matches("Promedio</td><td[^>]*><span[^>]*>PE 100[,.]00 %", porOficina)
+        Finally
+            If datos IsNot Nothing Then datos.Dispose()
+            estudio.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>The value of the drop-down item that shows <paramref name="texto"/>.</summary>
+    Private Shared Function Valor(ByVal pagina As String, ByVal texto As String) As String
+        Dim opcion As Match = Regex.Match(pagina, "<option[^>]*value=""([^""]+)""[^>]*>[^<]*" & Regex.Escape(texto) & "<")
+        Assert.True(opcion.Success, "No item " & texto)
+        Return opcion.Groups(1).Value
+    End Function
+
+    ''' <summary>
+    ''' What stages 2 to 6 leave in the study for its guides, as their screens save it: one area with one office of its own
+    ''' and one job position, one threat of the area evaluated with one selected control, the control run and supervised
+    ''' by that position in the area. Catalogue rows carry unique names; everything is removed with the monitoring's rows.
+    ''' </summary>
+    Private Class DatosEtapas
+        Implements IDisposable
+        Public ReadOnly Area As String = Unico("Area E7")
+        Public ReadOnly Oficina As String = Unico("Oficina E7")
+        Public ReadOnly Cargo As String = Unico("Cargo E7")
+        Public ReadOnly Amenaza As String = Unico("Amenaza E7")
+        Public ReadOnly Control As String = Unico("Control E7")
+        Public ReadOnly Escenario As String = Unico("Escenario E7")
+        Public ReadOnly IdControl As Integer
+        Private ReadOnly idEstudio, idArea, idAmenaza, idEscenario As Integer
+
+        Public Sub New(ByVal idEstudio As Integer)
+            Me.idEstudio = idEstudio
+            Dim e As New CmdParameter("@e", idEstudio)
+            idArea = Insertar("INSERT INTO AreaOrganizacional (idEmpresa, nombreArea, descripcionArea, tieneOficinas) VALUES (1, @n, @n, 1)", New CmdParameter("@n", Area))
+            Insertar("INSERT INTO Oficina (nombreOficina, idArea, creadaPorUsuario) VALUES (@n, @a, 1)", New CmdParameter("@n", Oficina), New CmdParameter("@a", idArea))
+            Dim idCargo As Integer = Insertar("INSERT INTO Cargo (idEmpresa, idArea, nombreCargo) VALUES (1, @a, @n)", New CmdParameter("@a", idArea), New CmdParameter("@n", Cargo))
+            idAmenaza = Insertar("INSERT INTO Amenaza (idEmpresa, descripcionAmenaza, detalleAmenaza, eventoOperativo) VALUES (1, @n, 'Detalle', 0)", New CmdParameter("@n", Amenaza))
+            IdControl = Insertar("INSERT INTO Control (descripcionControl, detalleControl, idClase, idTipo, idEmpresa) VALUES (@n, 'Revision', 1, 1, 1)", New CmdParameter("@n", Control))
+            Dim idAmenazaControl As Integer = Insertar("INSERT INTO AmenazaControl (idAmenaza, idControl) VALUES (@a, @c)", New CmdParameter("@a", idAmenaza), New CmdParameter("@c", IdControl))
+            Dim idEstudioArea As Integer = Insertar("INSERT INTO EstudioArea (idArea, idEstudio) VALUES (@a, @e)", New CmdParameter("@a", idArea), e)
+            Dim idEstudioAmenaza As Integer = Insertar("INSERT INTO EstudioAmenaza (idAmenaza, idEmpresa, idEstudio, seleccion, tieneControl, idRiesgoInherente, idRiesgoDDControles, idProteccionEmpresa) VALUES (@a, 1, @e, 1, 1, 4, 2, 3)",
+                                                       New CmdParameter("@a", idAmenaza), e)
+            Insertar("INSERT INTO EstudioAmenazaArea (idEstudioAmenaza, idEstudioArea) VALUES (@m, @a)", New CmdParameter("@m", idEstudioAmenaza), New CmdParameter("@a", idEstudioArea))
+            Dim idEstudioControl As Integer = Insertar("INSERT INTO EstudioControl (idControl, idEstudio) VALUES (@c, @e)", New CmdParameter("@c", IdControl), e)
+            idEscenario = Insertar("INSERT INTO Escenario (idEmpresa, descripcionEscenario) VALUES (1, @n)", New CmdParameter("@n", Escenario))
+            Dim idEstudioEscenario As Integer = Insertar("INSERT INTO EstudioEscenario (idEstudio, idEscenario) VALUES (@e, @s)", e, New CmdParameter("@s", idEscenario))
+            Dim idEstudioAmenazaEscenario As Integer = Insertar("INSERT INTO EstudioAmenazaEscenario (idEstudioAmenaza, idEstudioEscenario) VALUES (@m, @s)",
+                                                                New CmdParameter("@m", idEstudioAmenaza), New CmdParameter("@s", idEstudioEscenario))
+            Insertar("INSERT INTO EstudioEscenarioAmenazaControl (idEstudioAmenazaEscenario, idControl) VALUES (@s, @c)", New CmdParameter("@s", idEstudioAmenazaEscenario), New CmdParameter("@c", IdControl))
+            Insertar("INSERT INTO EstudioAmenazaControl (idAmenazaControl, idEstudioAmenaza, seleccion, idEstudioControl, idEstudioEscenario) VALUES (@ac, @m, 1, @c, @s)",
+                     New CmdParameter("@ac", idAmenazaControl), New CmdParameter("@m", idEstudioAmenaza), New CmdParameter("@c", idEstudioControl), New CmdParameter("@s", idEstudioEscenario))
+            Insertar("INSERT INTO EstudioAreaControl (idCargoSupervisor, idEstudioControl, idEstudioArea, idCargoEjecutor) VALUES (@g, @c, @a, @g)",
+                     New CmdParameter("@g", idCargo), New CmdParameter("@c", idEstudioControl), New CmdParameter("@a", idEstudioArea))
+        End Sub
+
+        Private Shared Function Insertar(ByVal sql As String, ByVal ParamArray parametros() As CmdParameter) As Integer
+            Return CInt(Escalar(sql & "; SELECT SCOPE_IDENTITY()", parametros))
+        End Function
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Dim e As New CmdParameter("@e", idEstudio)
+            Ejecutar("DELETE FROM OficinaMotivoIncumplimiento WHERE idEstudioOficina IN (SELECT idEstudioOficina FROM EstudioOficina WHERE idEstudio = @e)", e)
+            Ejecutar("DELETE FROM MotivoIncumplimiento WHERE idMonitoreoActual IN (SELECT idMonitoreo FROM Monitoreo WHERE idEstudio = @e)", e)
+            Ejecutar("DELETE FROM GuiaAutoaseguramientoControl WHERE idEstudioOficina IN (SELECT idEstudioOficina FROM EstudioOficina WHERE idEstudio = @e)", e)
+            Ejecutar("DELETE FROM EstudioAmenazaOficina WHERE idEstudioOficina IN (SELECT idEstudioOficina FROM EstudioOficina WHERE idEstudio = @e)", e)
+            Ejecutar("DELETE FROM EstudioOficina WHERE idEstudio = @e", e)
+            Ejecutar("DELETE FROM EstudioAreaControl WHERE idEstudioArea IN (SELECT idEstudioArea FROM EstudioArea WHERE idEstudio = @e)", e)
+            Ejecutar("DELETE FROM EstudioAmenazaControl WHERE idEstudioAmenaza IN (SELECT idEstudioAmenaza FROM EstudioAmenaza WHERE idEstudio = @e)", e)
+            Ejecutar("DELETE FROM EstudioControl WHERE idEstudio = @e", e)
+            Ejecutar("DELETE FROM EstudioEscenarioAmenazaControl WHERE idEstudioAmenazaEscenario IN (SELECT s.idEstudioAmenazaEscenario FROM EstudioAmenazaEscenario s JOIN EstudioAmenaza a ON a.idEstudioAmenaza = s.idEstudioAmenaza WHERE a.idEstudio = @e)", e)
+            Ejecutar("DELETE FROM EstudioAmenazaEscenario WHERE idEstudioAmenaza IN (SELECT idEstudioAmenaza FROM EstudioAmenaza WHERE idEstudio = @e)", e)
+            Ejecutar("DELETE FROM EstudioEscenario WHERE idEstudio = @e", e)
+            Ejecutar("DELETE FROM Escenario WHERE idEscenario = @s", New CmdParameter("@s", idEscenario))
+            Ejecutar("DELETE FROM EstudioAmenazaArea WHERE idEstudioAmenaza IN (SELECT idEstudioAmenaza FROM EstudioAmenaza WHERE idEstudio = @e)", e)
+            Ejecutar("DELETE FROM EstudioAmenaza WHERE idEstudio = @e", e)
+            Ejecutar("DELETE FROM EstudioArea WHERE idEstudio = @e", e)
+            Ejecutar("DELETE FROM AmenazaControl WHERE idAmenaza = @a", New CmdParameter("@a", idAmenaza))
+            Ejecutar("DELETE FROM Control WHERE idControl = @c", New CmdParameter("@c", IdControl))
+            Ejecutar("DELETE FROM Amenaza WHERE idAmenaza = @a", New CmdParameter("@a", idAmenaza))
+            Ejecutar("DELETE FROM Cargo WHERE idArea = @a", New CmdParameter("@a", idArea))
+            Ejecutar("DELETE FROM Oficina WHERE idArea = @a", New CmdParameter("@a", idArea))
+            Ejecutar("DELETE FROM AreaOrganizacional WHERE idArea = @a", New CmdParameter("@a", idArea))
+        End Sub
+    End Class
+
     ''' <summary>The date the monitoring drop-down offers (its one non-empty item).</summary>
     Private Shared Function Fecha(ByVal pagina As String) As String
         Dim opcion As Match = Regex.Match(pagina, "<option[^>]*value=""([^""]+)""")

@@ -19,7 +19,7 @@ Public Class MapasRiesgoPaginasTests
         Dim navegador As SitioTests.Navegador = Ingresar()
         Dim datos As Estudio = CrearEstudio(navegador)
         Try
-            Terminar(datos.Id, "Escenario")
+            Abrir(datos.Id, "CategoriaRiesgoPRI")
             Dim seleccion As String = navegador.Obtener(Carpeta & "SeleccionarPerfilRI.aspx?IdEmpresa=1&IdEstudio=" & datos.Id)
             Assert.Contains(datos.Nombre, seleccion)
             Assert.True(Habilitada(seleccion, "bapCategoria"))
@@ -51,6 +51,123 @@ Public Class MapasRiesgoPaginasTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub ReportesRiesgoInherenteSeEligenYMuestranLasAmenazas()
+        Dim navegador As SitioTests.Navegador = Ingresar()
+        Dim datos As Estudio = CrearEstudio(navegador)
+        Try
+            Dim seleccion As String = navegador.Obtener(Carpeta & "SeleccionarReporteRI.aspx?IdEmpresa=1&IdEstudio=" & datos.Id)
+            Assert.Contains(datos.Nombre, seleccion)
+            Dim sinEleccion As String = Boton(navegador, seleccion, "btnAceptar")
+            Assert.EndsWith("/SeleccionarReporteRI.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains("Debe seleccionar un reporte", sinEleccion)
+
+            Dim lista As String = Boton(navegador, sinEleccion, "btnAceptar", "rblReporteRI", "1")
+            Assert.EndsWith("/ListarElementosReporteRI.aspx", navegador.Direccion.AbsolutePath)
+            Dim reporte As String = Pulsar(navegador, lista, EnFila(lista, datos.Categoria, "lnkVerReporte"))
+            Assert.EndsWith("/ReportesRiesgoInherente.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains(datos.Categoria, reporte)
+            Dim idA As String = CStr(Escalar("SELECT idAmenaza FROM Amenaza WHERE descripcionAmenaza = @a", New CmdParameter("@a", datos.Amenaza & " a")))
+            Assert.Contains("<td>" & idA & "</td><td>" & datos.Amenaza & " a</td>", reporte)
+            Assert.Contains(datos.Amenaza & " b</td>", reporte)
+            ' The risk-light cell of probability 5 and impact 4 holds the threat valued there.
+            Assert.Matches("<textarea[^>]*>\s*" & idA & "</textarea>", reporte)
+
+            Dim otraVista As String = Boton(navegador, navegador.Obtener(Carpeta & "ListarElementosReporteRI.aspx?IdEstudio=" & datos.Id & "&VistaReporte=3"), "btnVolver")
+            Assert.EndsWith("/SeleccionarReporteRI.aspx", navegador.Direccion.AbsolutePath)
+            Dim porAmenaza As String = Boton(navegador, otraVista, "btnAceptar", "rblReporteRI", "4")
+            Assert.EndsWith("/ReportesRiesgoInherenteAmenaza.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains("<td>" & idA & "</td><td>" & datos.Amenaza & " a</td>", porAmenaza)
+            Assert.Contains(datos.Amenaza & " b</td>", porAmenaza)
+        Finally
+            Borrar(datos)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub MatrizEscenariosVsAreasDocumentaLaOcurrencia()
+        Dim navegador As SitioTests.Navegador = Ingresar()
+        Dim datos As Estudio = CrearEstudio(navegador)
+        Try
+            Abrir(datos.Id, "MatrizEscenariosVsAreasOrganizacionales")
+            Dim mapa As String = navegador.Obtener(Carpeta & "ElaborarMapaDeRiesgos.aspx?IdEmpresa=1&IdEstudio=" & datos.Id)
+            Assert.Contains(datos.Nombre, mapa)
+            Assert.True(Habilitada(mapa, "bapMatrizEscenariosVsAreasOrganizacionales"))
+            Assert.False(Habilitada(mapa, "bapMatrizEscenariosVsCategoriasRiesgo"))
+
+            Dim matriz As String = navegador.Obtener(Carpeta & Destino(mapa, "bapMatrizEscenariosVsAreasOrganizacionales"))
+            Assert.EndsWith("/DocumentarMatrizEscenariosVsAreas.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains(datos.Area & "</th>", matriz)
+            Assert.Contains(datos.Escenario & "</td>", matriz)
+            Assert.Equal(3, EstadoDe(datos.Id, "MatrizEscenariosVsAreasOrganizacionales"))
+            Dim celda As Match = Regex.Match(matriz, "&quot;(DocumentarOcurrenciaEscenarioArea\.aspx\?[^&]*&amp;[^&]*)&quot;")
+            Assert.True(celda.Success, "No cell to document")
+
+            Dim ocurrencia As String = navegador.Obtener(Carpeta & Net.WebUtility.HtmlDecode(celda.Groups(1).Value))
+            Assert.Contains(datos.Escenario, ocurrencia)
+            Dim largo As String = Boton(navegador, ocurrencia, "btnAgregar", "txtOcurrencia", New String("x"c, 501))
+            Assert.Contains("El texto no puede superar 500 caracteres.", largo)
+            Dim sql As String = "SELECT COUNT(*) FROM EscenarioArea ea JOIN EstudioEscenario ee ON ee.idEstudioEscenario = ea.idEstudioEscenario WHERE ee.idEstudio = @e AND ea.ocurrencia = @o"
+            Assert.Equal(0L, Contar(sql, New CmdParameter("@e", datos.Id), New CmdParameter("@o", New String("x"c, 501))))
+
+            Dim guardado As String = Boton(navegador, largo, "btnAgregar", "txtOcurrencia", "Ocurrio dos veces en el periodo")
+            Assert.Contains("La información se guardó correctamente.", guardado)
+            Assert.Equal(1L, Contar(sql, New CmdParameter("@e", datos.Id), New CmdParameter("@o", "Ocurrio dos veces en el periodo")))
+            Boton(navegador, guardado, "btnVolver")
+            Assert.EndsWith("/DocumentarMatrizEscenariosVsAreas.aspx", navegador.Direccion.AbsolutePath)
+            Dim otraVez As String = navegador.Obtener(Carpeta & Net.WebUtility.HtmlDecode(celda.Groups(1).Value))
+            Assert.Contains("Ocurrio dos veces en el periodo</textarea>", otraVez)
+        Finally
+            Borrar(datos)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ObjetivosDeControlSeAsignanAlEscenarioYASusAmenazas()
+        Dim navegador As SitioTests.Navegador = Ingresar()
+        Dim datos As Estudio = CrearEstudio(navegador)
+        Dim objetivo As String = Unico("Objetivo M")
+        Try
+            Ejecutar("INSERT INTO ObjetivoControl (descripcionObjetivo, detalleObjetivo, idEmpresa) VALUES (@o, @o, 1)", New CmdParameter("@o", objetivo))
+            Ejecutar("INSERT INTO EscenarioObjetivo (idEscenario, idObjetivo) SELECT s.idEscenario, o.idObjetivo FROM Escenario s, ObjetivoControl o WHERE s.descripcionEscenario = @s AND o.descripcionObjetivo = @o",
+                     New CmdParameter("@s", datos.Escenario), New CmdParameter("@o", objetivo))
+
+            Dim escenarios As String = navegador.Obtener(Carpeta & "ListarEscenariosEstudio.aspx?IdEmpresa=1&IdEstudio=" & datos.Id)
+            Assert.Contains("lblRelacionado_0"">No<", escenarios)
+            Dim relacion As String = Pulsar(navegador, escenarios, EnFila(escenarios, datos.Escenario, "lnkRelacionar"))
+            Assert.EndsWith("/EstablecerRelacionObjetivosControlConEscenarios.aspx", navegador.Direccion.AbsolutePath)
+            Dim sinMarcar As String = Boton(navegador, relacion, "btnAsignarObjetivo")
+            Assert.Contains("No hay elementos seleccionados.", sinMarcar)
+            Dim asignado As String = Boton(navegador, sinMarcar, "btnAsignarObjetivo", Casilla(sinMarcar, "chkSeleccionarObjetivo"), "on")
+            Assert.Contains("La relación se guardó correctamente.", asignado)
+            Dim e As New CmdParameter("@e", datos.Id)
+            Assert.Equal(1L, Contar("SELECT COUNT(*) FROM EscenarioObjetivoEstudio eoe JOIN EstudioEscenario ee ON ee.idEstudioEscenario = eoe.idEstudioEscenario WHERE ee.idEstudio = @e", e))
+            escenarios = Boton(navegador, asignado, "btnVolver")
+            Assert.Contains("lblRelacionado_0"">Si<", escenarios)
+
+            Dim objetivos As String = navegador.Obtener(Carpeta & "ListarEscenariosObjetivosEstudio.aspx?IdEmpresa=1&IdEstudio=" & datos.Id)
+            Assert.Contains(objetivo & "</td>", objetivos)
+            Dim amenazas As String = Pulsar(navegador, objetivos, EnFila(objetivos, objetivo, "lnkRelacionar"))
+            Assert.EndsWith("/EstablecerRelacionObjetivosControlConAmenazas.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains(datos.Amenaza & " a</td>", amenazas)
+            Dim una As String = Boton(navegador, amenazas, "btnAsignarAmenaza", Casilla(amenazas, "chkSeleccionarAmenaza"), "on")
+            Assert.Contains("La relación se guardó correctamente.", una)
+            Assert.Equal(1L, Contar("SELECT COUNT(*) FROM EstudioAmenazaObjetivo eao JOIN EstudioAmenazaEscenario eae ON eae.idEstudioAmenazaEscenario = eao.idEstudioAmenazaEscenario " &
+                                    "JOIN EstudioEscenario ee ON ee.idEstudioEscenario = eae.idEstudioEscenario WHERE ee.idEstudio = @e", e))
+        Finally
+            Borrar(datos)
+            Ejecutar("DELETE FROM EscenarioObjetivo WHERE idObjetivo IN (SELECT idObjetivo FROM ObjetivoControl WHERE descripcionObjetivo = @o)", New CmdParameter("@o", objetivo))
+            Ejecutar("DELETE FROM ObjetivoControl WHERE descripcionObjetivo = @o", New CmdParameter("@o", objetivo))
+        End Try
+    End Sub
+
+    ''' <summary>The field name (without the content prefix) of the first check box <paramref name="id"/> in a grid.</summary>
+    Private Shared Function Casilla(ByVal pagina As String, ByVal id As String) As String
+        Dim casilla_ As Match = Regex.Match(pagina, "name=""ctl00\$ContenidoPrincipal\$([^""]*\$" & id & ")""")
+        Assert.True(casilla_.Success, "No check box " & id)
+        Return casilla_.Groups(1).Value
+    End Function
+
     ''' <summary>What a test study holds: its id and the names of its rows.</summary>
     Private Class Estudio
         Public Id As Integer
@@ -81,7 +198,7 @@ Public Class MapasRiesgoPaginasTests
 
         Dim e As New CmdParameter("@e", datos.Id)
         Ejecutar("INSERT INTO CategoriaRiesgo (idEmpresa, descripcionCategoria, detalleCategoria) VALUES (1, @c, @c)", New CmdParameter("@c", datos.Categoria))
-        Ejecutar("INSERT INTO Amenaza (idEmpresa, descripcionAmenaza) VALUES (1, @a), (1, @b)", New CmdParameter("@a", datos.Amenaza & " a"), New CmdParameter("@b", datos.Amenaza & " b"))
+        Ejecutar("INSERT INTO Amenaza (idEmpresa, descripcionAmenaza, detalleAmenaza) VALUES (1, @a, @a), (1, @b, @b)", New CmdParameter("@a", datos.Amenaza & " a"), New CmdParameter("@b", datos.Amenaza & " b"))
         Ejecutar("INSERT INTO RiesgoAmenaza (idAmenaza, idCategoriaRiesgo) SELECT a.idAmenaza, c.idCategoriaRiesgo FROM Amenaza a, CategoriaRiesgo c WHERE a.descripcionAmenaza LIKE @a AND c.descripcionCategoria = @c",
                  New CmdParameter("@a", datos.Amenaza & " %"), New CmdParameter("@c", datos.Categoria))
         Ejecutar("INSERT INTO EstudioCategoria (idCategoriaRiesgo, seleccionCategoria, idEstudio) SELECT idCategoriaRiesgo, true, @e FROM CategoriaRiesgo WHERE descripcionCategoria = @c",
@@ -107,6 +224,11 @@ Public Class MapasRiesgoPaginasTests
                 "DELETE FROM ME_InstanciaHistorico WHERE idProceso = 1 AND idInstancia = @e",
                 "DELETE FROM EstudioAmenazaEscenario WHERE idEstudioEscenario IN (SELECT idEstudioEscenario FROM EstudioEscenario WHERE idEstudio = @e)",
                 "DELETE FROM EstudioAmenazaArea WHERE idEstudioArea IN (SELECT idEstudioArea FROM EstudioArea WHERE idEstudio = @e)",
+                "DELETE FROM EstudioAmenazaObjetivo WHERE idEscenarioObjetivoEstudio IN (SELECT eoe.idEscenarioObjetivoEstudio FROM EscenarioObjetivoEstudio eoe JOIN EstudioEscenario ee ON ee.idEstudioEscenario = eoe.idEstudioEscenario WHERE ee.idEstudio = @e)",
+                "DELETE FROM EscenarioObjetivoEstudio WHERE idEstudioEscenario IN (SELECT idEstudioEscenario FROM EstudioEscenario WHERE idEstudio = @e)",
+                "DELETE FROM EscenarioArea WHERE idEstudioEscenario IN (SELECT idEstudioEscenario FROM EstudioEscenario WHERE idEstudio = @e)",
+                "DELETE FROM EscenarioCategoria WHERE idEstudioEscenario IN (SELECT idEstudioEscenario FROM EstudioEscenario WHERE idEstudio = @e)",
+                "DELETE FROM AreaCategoria WHERE idEstudioArea IN (SELECT idEstudioArea FROM EstudioArea WHERE idEstudio = @e)",
                 "DELETE FROM EstudioEscenario WHERE idEstudio = @e",
                 "DELETE FROM EstudioArea WHERE idEstudio = @e",
                 "DELETE FROM RiesgoAmenazaEstudio WHERE idEstudioCategoria IN (SELECT idEstudioCategoria FROM EstudioCategoria WHERE idEstudio = @e)",
@@ -125,13 +247,13 @@ Public Class MapasRiesgoPaginasTests
         Ejecutar("DELETE FROM ProcesoEmpresa WHERE idProcesoEmpresa = @p", New CmdParameter("@p", datos.IdProceso))
     End Sub
 
-    ''' <summary>Records a step of the study as finished, as the page of that step does.</summary>
-    Private Shared Sub Terminar(ByVal idEstudio As Integer, ByVal estado As String)
+    ''' <summary>Opens a step of the study (Pendiente), as finishing the step before it does.</summary>
+    Private Shared Sub Abrir(ByVal idEstudio As Integer, ByVal estado As String)
         ProcesadorMaquinaDeEstados.CargarMaquinaDeEstados()
         Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
         Try
             db.BeginTran()
-            ProcesadorMaquinaDeEstados.ActualizarEstadoInstancia(idEstudio, Metodologia, estado, EstadoPosible.Terminado, db)
+            ProcesadorMaquinaDeEstados.ActualizarEstadoInstancia(idEstudio, Metodologia, estado, EstadoPosible.Pendiente, db)
             db.CommitTran()
         Finally
             db.Close()

@@ -253,5 +253,197 @@ Public Class REROPaginasTests
             Escalar("DELETE FROM CategoriaRiesgo WHERE idCategoriaRiesgo = @id", New CmdParameter("@id", idCategoria))
         End Try
     End Sub
+    <Fact>
+    Public Sub AnalisisDeEventoRelacionaAmenazaYControlesYCreaUnControl()
+        Dim control As String = Unico("Control")
+        Dim nuevo As String = Unico("Control")
+        Dim idCategoria As Integer = CInt(Escalar("INSERT INTO CategoriaRiesgo (idEmpresa, descripcionCategoria, detalleCategoria) VALUES (1, @n, 'Fraude'); SELECT SCOPE_IDENTITY()", New CmdParameter("@n", Unico("Categoria"))))
+        Dim idProceso As Integer = CInt(Escalar("INSERT INTO ProcesoEmpresa (idEmpresa, descripcionProceso) VALUES (1, @n); SELECT SCOPE_IDENTITY()", New CmdParameter("@n", Unico("Proceso"))))
+        Dim idAmenaza As Integer = CInt(Escalar("INSERT INTO Amenaza (idEmpresa, descripcionAmenaza) VALUES (1, @n); SELECT SCOPE_IDENTITY()", New CmdParameter("@n", Unico("Amenaza"))))
+        Ejecutar("INSERT INTO RiesgoAmenaza (idAmenaza, idCategoriaRiesgo) VALUES (@a, @c)", New CmdParameter("@a", idAmenaza), New CmdParameter("@c", idCategoria))
+        Dim idControl As Integer = CInt(Escalar("INSERT INTO Control (idEmpresa, descripcionControl) VALUES (1, @n); SELECT SCOPE_IDENTITY()", New CmdParameter("@n", control)))
+        Ejecutar("INSERT INTO AmenazaControl (idAmenaza, idControl) VALUES (@a, @c)", New CmdParameter("@a", idAmenaza), New CmdParameter("@c", idControl))
+        Dim id As Integer = CInt(Escalar("INSERT INTO EventoOperativo (idEmpresa, descripcionEvento, idCategoriaRiesgo, idProcesoEmpresa, cuantiaMonedaLegal) VALUES (1, @n, @c, @p, 100); SELECT SCOPE_IDENTITY()",
+                                         New CmdParameter("@n", Unico("Evento")), New CmdParameter("@c", idCategoria), New CmdParameter("@p", idProceso)))
+        Try
+            Dim navegador As SitioTests.Navegador = Ingresar()
+            Dim analisis As String = navegador.Obtener("RERO/AnalisisEventoOperativo.aspx?IdEmpresa=1&IdEventoOperativo=" & id)
+            Dim amenazas As String = Boton(navegador, analisis, "btnSeleccionarAmenaza")
+            Assert.Equal("/RERO/SeleccionAmenazaAsociadaEvento.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains("value=""" & idAmenaza & """", amenazas)
+
+            Dim sinAmenaza As String = Boton(navegador, amenazas, "btnAceptar")
+            Assert.Contains("Debe seleccionar un proceso.", sinAmenaza)
+            Assert.Equal(0, CInt(Escalar("SELECT ISNULL(idAmenaza, 0) FROM EventoOperativo WHERE idEventoOperativo = @id", New CmdParameter("@id", id))))
+            Dim guardada As String = navegador.Enviar(Actual(navegador), sinAmenaza, New Dictionary(Of String, String) From {
+                {"rbtSeleccionAmenaza", CStr(idAmenaza)}, {P & "btnAceptar", "Guardar"}})
+            Assert.Contains("La información se guardó correctamente.", guardada)
+            Assert.Equal(idAmenaza, CInt(Escalar("SELECT idAmenaza FROM EventoOperativo WHERE idEventoOperativo = @id", New CmdParameter("@id", id))))
+
+            analisis = Boton(navegador, guardada, "btnVolver")
+            Assert.Equal("/RERO/AnalisisEventoOperativo.aspx", navegador.Direccion.AbsolutePath)
+            Dim controles As String = Boton(navegador, analisis, "btnSeleccionControl")
+            Assert.Equal("/RERO/SeleccionControlesAsociadosAEvento.aspx", navegador.Direccion.AbsolutePath)
+            Dim casilla As Match = Regex.Match(controles, "name=""([^""]*chkControl)""(?:(?!</tr>).)*<td>" & idControl & "</td>", RegexOptions.Singleline)
+            Assert.True(casilla.Success)
+            controles = navegador.Enviar(Actual(navegador), controles, New Dictionary(Of String, String) From {{casilla.Groups(1).Value, "on"}, {P & "btnAceptar", "Guardar"}})
+            Assert.Contains("La información se guardó correctamente.", controles)
+            Assert.Equal(1, Contar("SELECT COUNT(*) FROM EventoControl WHERE idEventoOperativo = @id AND idControl = @c", New CmdParameter("@id", id), New CmdParameter("@c", idControl)))
+
+            Dim edicion As String = Boton(navegador, controles, "btnMantenimientoControl")
+            Assert.Equal("/RERO/EditarControlRERO.aspx", navegador.Direccion.AbsolutePath)
+            Dim campos As New Dictionary(Of String, String) From {
+                {P & "txtControl", ""}, {P & "txtDetalleControl", "Doble firma"}, {P & "drpTipoControl", "1"}, {P & "drpClaseControl", "1"},
+                {P & "drpEfectividadControl", "1"}, {P & "btnAceptar", "Guardar"}}
+            Dim sinNombre As String = navegador.Enviar(Actual(navegador), edicion, campos)
+            Assert.Contains("Escriba el nombre del control.", sinNombre)
+            campos(P & "txtControl") = nuevo
+            Assert.Contains("La información se guardó correctamente.", navegador.Enviar(Actual(navegador), sinNombre, campos))
+            Assert.Equal(1, Contar("SELECT COUNT(*) FROM Control c JOIN EventoControl ec ON ec.idControl = c.idControl WHERE c.descripcionControl = @n AND ec.idEventoOperativo = @id AND c.idEmpresa = 1",
+                                   New CmdParameter("@n", nuevo), New CmdParameter("@id", id)))
+        Finally
+            Ejecutar("DELETE FROM AmenazaControl WHERE idAmenaza = @a", New CmdParameter("@a", idAmenaza))
+            Ejecutar("DELETE FROM EventoControl WHERE idEventoOperativo = @id", New CmdParameter("@id", id))
+            Ejecutar("DELETE FROM Control WHERE descripcionControl IN (@c, @n)", New CmdParameter("@c", control), New CmdParameter("@n", nuevo))
+            Ejecutar("DELETE FROM EventoOperativo WHERE idEventoOperativo = @id", New CmdParameter("@id", id))
+            Ejecutar("DELETE FROM RiesgoAmenaza WHERE idAmenaza = @a", New CmdParameter("@a", idAmenaza))
+            Ejecutar("DELETE FROM Amenaza WHERE idAmenaza = @a", New CmdParameter("@a", idAmenaza))
+            Ejecutar("DELETE FROM ProcesoEmpresa WHERE idProcesoEmpresa = @p", New CmdParameter("@p", idProceso))
+            Ejecutar("DELETE FROM CategoriaRiesgo WHERE idCategoriaRiesgo = @c", New CmdParameter("@c", idCategoria))
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AnalisisConsultadoPorAmenazaMuestraSusTresPartes()
+        Dim proceso As String = Unico("Proceso")
+        Dim control As String = Unico("Control")
+        Dim agente As String = Unico("Agente")
+        Dim idCategoria As Integer = CInt(Escalar("INSERT INTO CategoriaRiesgo (idEmpresa, descripcionCategoria, detalleCategoria) VALUES (1, @n, 'Fraude'); SELECT SCOPE_IDENTITY()", New CmdParameter("@n", Unico("Categoria"))))
+        Dim idProceso As Integer = CInt(Escalar("INSERT INTO ProcesoEmpresa (idEmpresa, descripcionProceso) VALUES (1, @n); SELECT SCOPE_IDENTITY()", New CmdParameter("@n", proceso)))
+        Dim idAmenaza As Integer = CInt(Escalar("INSERT INTO Amenaza (idEmpresa, descripcionAmenaza) VALUES (1, @n); SELECT SCOPE_IDENTITY()", New CmdParameter("@n", Unico("Amenaza"))))
+        Dim idControl As Integer = CInt(Escalar("INSERT INTO Control (idEmpresa, descripcionControl) VALUES (1, @n); SELECT SCOPE_IDENTITY()", New CmdParameter("@n", control)))
+        Dim idAgente As Integer = CInt(Escalar("INSERT INTO AgenteGenerador (idEmpresa, nombreAgente, interno) VALUES (1, @n, @i); SELECT SCOPE_IDENTITY()", New CmdParameter("@n", agente), New CmdParameter("@i", True)))
+        Dim eventos As New List(Of Integer)
+        Try
+            Dim consultado As String = Unico("Evento")
+            For Each nombre As String In {Unico("Evento"), consultado}
+                eventos.Add(CInt(Escalar("INSERT INTO EventoOperativo (idEmpresa, descripcionEvento, idCategoriaRiesgo, idProcesoEmpresa, idAmenaza, cuantiaMonedaLegal, intervencionTerceros, descripcionIntervencion, recomendaciones) " &
+                                         "VALUES (1, @n, @c, @p, @a, 100, @t, 'Un proveedor', 'Revisar las firmas'); SELECT SCOPE_IDENTITY()",
+                                         New CmdParameter("@n", nombre), New CmdParameter("@c", idCategoria), New CmdParameter("@p", idProceso), New CmdParameter("@a", idAmenaza), New CmdParameter("@t", True))))
+            Next
+            Ejecutar("INSERT INTO EventoControl (idControl, idEventoOperativo) VALUES (@c, @e)", New CmdParameter("@c", idControl), New CmdParameter("@e", eventos(1)))
+            Ejecutar("INSERT INTO EventoAgente (idAgente, idEventoOperativo) VALUES (@a, @e)", New CmdParameter("@a", idAgente), New CmdParameter("@e", eventos(1)))
+
+            Dim navegador As SitioTests.Navegador = Ingresar()
+            Dim lista As String = navegador.Obtener("RERO/ListarEventosOcurridosPorAmenaza.aspx?IdEventoOperativo=" & eventos(0) & "&IdAmenaza=" & idAmenaza)
+            Dim partes As String = Pulsar(navegador, lista, EnFila(lista, consultado, "lnkVer"))
+            Dim primera As String = Pulsar(navegador, partes, P & "lnkSeleccionProceso")
+            Assert.Equal("/RERO/VerAnalisisEventoOperativoPorBusqueda.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Matches("<option selected=""selected"" value=""" & idProceso & """>" & proceso, primera)
+            Assert.Contains(control, primera)
+
+            partes = Boton(navegador, primera, "btnVolver")
+            Dim segunda As String = Pulsar(navegador, partes, P & "lnkIntervencionTerceros")
+            Assert.Equal("/RERO/VerAnalisisEventoOperativoParteDosPorBusqueda.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains("Un proveedor", segunda)
+            Assert.Contains(agente, segunda)
+
+            partes = Boton(navegador, segunda, "btnVolver")
+            Dim tercera As String = Pulsar(navegador, partes, P & "lnkRecomendaciones")
+            Assert.Equal("/RERO/VerAnalisisEventoOperativoParteTresPorBusqueda.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains("Revisar las firmas", tercera)
+            Assert.Contains(control, tercera)
+        Finally
+            For Each id As Integer In eventos
+                Ejecutar("DELETE FROM EventoControl WHERE idEventoOperativo = @id", New CmdParameter("@id", id))
+                Ejecutar("DELETE FROM EventoAgente WHERE idEventoOperativo = @id", New CmdParameter("@id", id))
+                Ejecutar("DELETE FROM EventoOperativo WHERE idEventoOperativo = @id", New CmdParameter("@id", id))
+            Next
+            Ejecutar("DELETE FROM AgenteGenerador WHERE idAgente = @id", New CmdParameter("@id", idAgente))
+            Ejecutar("DELETE FROM Control WHERE idControl = @id", New CmdParameter("@id", idControl))
+            Ejecutar("DELETE FROM Amenaza WHERE idAmenaza = @id", New CmdParameter("@id", idAmenaza))
+            Ejecutar("DELETE FROM ProcesoEmpresa WHERE idProcesoEmpresa = @id", New CmdParameter("@id", idProceso))
+            Ejecutar("DELETE FROM CategoriaRiesgo WHERE idCategoriaRiesgo = @id", New CmdParameter("@id", idCategoria))
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub MenuDeReportesListaLasAreasYValidaElPeriodo()
+        Dim area As String = Unico("Area")
+        Dim nombre As String = Unico("Evento")
+        Dim idCategoria As Integer = CInt(Escalar("INSERT INTO CategoriaRiesgo (idEmpresa, descripcionCategoria, detalleCategoria) VALUES (1, @n, 'Fraude'); SELECT SCOPE_IDENTITY()", New CmdParameter("@n", Unico("Categoria"))))
+        Dim idArea As Integer = CInt(Escalar("INSERT INTO AreaOrganizacional (idEmpresa, nombreArea) VALUES (1, @n); SELECT SCOPE_IDENTITY()", New CmdParameter("@n", area)))
+        Dim idControl As Integer = CInt(Escalar("INSERT INTO Control (idEmpresa, descripcionControl) VALUES (1, @n); SELECT SCOPE_IDENTITY()", New CmdParameter("@n", Unico("Control"))))
+        Dim id As Integer = CInt(Escalar("INSERT INTO EventoOperativo (idEmpresa, descripcionEvento, idCategoriaRiesgo, idArea, cuantiaMonedaLegal, fechaDescubrimiento) VALUES (1, @n, @c, @a, 100, GETDATE()); SELECT SCOPE_IDENTITY()",
+                                         New CmdParameter("@n", nombre), New CmdParameter("@c", idCategoria), New CmdParameter("@a", idArea)))
+        Ejecutar("INSERT INTO EventoControl (idControl, idEventoOperativo) VALUES (@c, @e)", New CmdParameter("@c", idControl), New CmdParameter("@e", id))
+        Try
+            Dim navegador As SitioTests.Navegador = Ingresar()
+            Dim resumen As String = navegador.Enviar("RERO/ReportesRERO.aspx?IdEmpresa=1", navegador.Obtener("RERO/ReportesRERO.aspx?IdEmpresa=1"), New Dictionary(Of String, String) From {
+                {"__EVENTTARGET", P & "drpDetalleEPRO"}, {"__EVENTARGUMENT", ""}, {P & "drpDetalleEPRO", "8"}})
+            Assert.Equal("/Reportes/RERO/ReporteCantidadCuantiaPerdidasAreaOrganizacional_Resumen.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Matches("<tr><td>" & idArea & "</td><td>" & area & "</td><td>1</td><td>[^<]*</td><td>100(\.|,)00</td>", resumen)
+
+            Dim reportes As String = navegador.Obtener("RERO/ReportesRERO.aspx?IdEmpresa=1")
+            Dim periodo As String = navegador.Enviar(Actual(navegador), reportes, New Dictionary(Of String, String) From {
+                {"__EVENTTARGET", P & "drpDetalleEPROPorPeriodo"}, {"__EVENTARGUMENT", ""}, {P & "drpDetalleEPROPorPeriodo", "8"}})
+            Assert.Contains("name=""" & P & "txtDe""", periodo)
+            Dim alReves As String = Boton(navegador, periodo, "btnAceptar", "drpDetalleEPROPorPeriodo", "8", "txtDe", "31/12/2026", "txtHasta", "01/01/2026")
+            Assert.Contains("La fecha inicial no puede ser posterior a la fecha final.", alReves)
+            Assert.Equal("/RERO/ReportesRERO.aspx", navegador.Direccion.AbsolutePath)
+
+            Dim porArea As String = navegador.Enviar(Actual(navegador), alReves, New Dictionary(Of String, String) From {
+                {"__EVENTTARGET", P & "rblSelTipoReporte$0"}, {"__EVENTARGUMENT", ""}, {P & "rblSelTipoReporte", "1"}})
+            Assert.Contains("<option value=""" & idArea & """>" & area & "</option>", porArea)
+            Dim reporte As String = navegador.Enviar(Actual(navegador), porArea, New Dictionary(Of String, String) From {
+                {"__EVENTTARGET", P & "drpElemento"}, {"__EVENTARGUMENT", ""}, {P & "rblSelTipoReporte", "1"}, {P & "drpElemento", CStr(idArea)}})
+            Assert.Equal("/Reportes/RERO/ReporteAnalisisEventoPorArea.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains("<td>" & id & "</td><td>" & nombre & "</td>", reporte)
+        Finally
+            Ejecutar("DELETE FROM EventoControl WHERE idEventoOperativo = @id", New CmdParameter("@id", id))
+            Ejecutar("DELETE FROM EventoOperativo WHERE idEventoOperativo = @id", New CmdParameter("@id", id))
+            Ejecutar("DELETE FROM Control WHERE idControl = @id", New CmdParameter("@id", idControl))
+            Ejecutar("DELETE FROM AreaOrganizacional WHERE idArea = @id", New CmdParameter("@id", idArea))
+            Ejecutar("DELETE FROM CategoriaRiesgo WHERE idCategoriaRiesgo = @id", New CmdParameter("@id", idCategoria))
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ReportePorRangoDeCuantiaCuentaSoloLosEventosActivosDelArea()
+        Dim area As String = Unico("Area")
+        Dim idCategoria As Integer = CInt(Escalar("INSERT INTO CategoriaRiesgo (idEmpresa, descripcionCategoria, detalleCategoria) VALUES (1, @n, 'Fraude'); SELECT SCOPE_IDENTITY()", New CmdParameter("@n", Unico("Categoria"))))
+        Dim idArea As Integer = CInt(Escalar("INSERT INTO AreaOrganizacional (idEmpresa, nombreArea) VALUES (1, @n); SELECT SCOPE_IDENTITY()", New CmdParameter("@n", area)))
+        Dim activo As Integer = CInt(Escalar("INSERT INTO EventoOperativo (idEmpresa, descripcionEvento, idCategoriaRiesgo, idArea, cuantiaMonedaLegal, fechaDescubrimiento) VALUES (1, @n, @c, @a, 1500, GETDATE()); SELECT SCOPE_IDENTITY()",
+                                             New CmdParameter("@n", Unico("Evento")), New CmdParameter("@c", idCategoria), New CmdParameter("@a", idArea)))
+        Dim inactivo As Integer = CInt(Escalar("INSERT INTO EventoOperativo (idEmpresa, descripcionEvento, idCategoriaRiesgo, idArea, cuantiaMonedaLegal, inactivo) VALUES (1, @n, @c, @a, 1200, @i); SELECT SCOPE_IDENTITY()",
+                                               New CmdParameter("@n", Unico("Evento")), New CmdParameter("@c", idCategoria), New CmdParameter("@a", idArea), New CmdParameter("@i", True)))
+        Try
+            Dim navegador As SitioTests.Navegador = Ingresar()
+            Dim reportes As String = navegador.Obtener("RERO/ReportesRERO.aspx?IdEmpresa=1")
+            Dim cuantias As String = navegador.Enviar(Actual(navegador), reportes, New Dictionary(Of String, String) From {
+                {"__EVENTTARGET", P & "drpDetalleEPROPorRangosCuantias"}, {"__EVENTARGUMENT", ""}, {P & "drpDetalleEPROPorRangosCuantias", "7"}})
+            Dim errado As String = Boton(navegador, cuantias, "btnAceptar", "drpDetalleEPROPorRangosCuantias", "7", "txtDe", "mil", "txtHasta", "2000")
+            Assert.Contains("Escriba valores numéricos válidos.", errado)
+
+            Dim reporte As String = Boton(navegador, errado, "btnAceptar", "drpDetalleEPROPorRangosCuantias", "7", "txtDe", "1000", "txtHasta", "2000")
+            Assert.Equal("/Reportes/RERO/ReporteCantCuantiaPerdidasAreaPorRango_Resumen.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Matches("<tr><td>" & idArea & "</td><td>" & area & "</td><td>1</td><td>[^<]*</td><td>1500(\.|,)00</td>", reporte)
+        Finally
+            Ejecutar("DELETE FROM EventoOperativo WHERE idEventoOperativo IN (@a, @b)", New CmdParameter("@a", activo), New CmdParameter("@b", inactivo))
+            Ejecutar("DELETE FROM AreaOrganizacional WHERE idArea = @id", New CmdParameter("@id", idArea))
+            Ejecutar("DELETE FROM CategoriaRiesgo WHERE idCategoriaRiesgo = @id", New CmdParameter("@id", idCategoria))
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ImportacionRERODescribeLosCamposYPideLaHoja()
+        Dim navegador As SitioTests.Navegador = Ingresar()
+        Dim rero As String = navegador.Obtener("RERO/PaginaRERO.aspx?IdEmpresa=1")
+        Dim importar As String = Pulsar(navegador, rero, P & "lnkImportacionDatosRERO")
+        Assert.Equal("/RERO/ImportarRERO.aspx", navegador.Direccion.AbsolutePath)
+        Assert.Contains("<td>codigoEvento</td>", importar)
+        Dim sinHoja As String = Boton(navegador, importar, "btnCargar", "txtNombreHoja", "")
+        Assert.Contains("Debe indicar el nombre de la hoja del archivo de Excel.", sinHoja)
+    End Sub
 
 End Class

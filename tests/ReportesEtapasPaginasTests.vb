@@ -126,6 +126,50 @@ Public Class ReportesEtapasPaginasTests
         End Using
     End Sub
 
+    ''' <summary>Values the study's threat as the stage-2 valuation screen leaves it (loss range of impact 3 and frequency of
+    ''' probability 5 of company 1, so inherent risk 4 "Alto") and its area's inherent risk; returns the id of the study-area row.</summary>
+    Private Shared Function ValorarAmenaza(ByVal estudio As EstudioEtapa4) As Integer
+        Dim s As New CmdParameter("@s", estudio.IdEstudio)
+        Escalar("UPDATE EstudioAmenaza SET idRango = (SELECT MIN(idRango) FROM RangoPerdidaEmpresa WHERE idEmpresa = 1 AND idImpacto = 3), " &
+                "idFrecuencia = (SELECT MIN(idFrecuencia) FROM FrecuenciaOcurrenciaEmpresa WHERE idEmpresa = 1 AND idProbabilidad = 5) WHERE idEstudio = @s", s)
+        Escalar("UPDATE EstudioArea SET idRiesgo = 4 WHERE idEstudio = @s", s)
+        Return CInt(Escalar("SELECT idEstudioArea FROM EstudioArea WHERE idEstudio = @s", s))
+    End Function
+
+    <Fact>
+    Public Sub Etapa2RiesgoInherentePorAreaMuestraLasAmenazasValoradasDelArea()
+        Using estudio As New EstudioEtapa4()
+            Dim idEstudioArea As Integer = ValorarAmenaza(estudio)
+            ' The threat belongs to the study's selected category, as the stage-2 selection screens relate them.
+            Dim s As New CmdParameter("@s", estudio.IdEstudio)
+            Dim idRiesgoAmenaza As Integer = Insertar("INSERT INTO RiesgoAmenaza (idAmenaza, idCategoriaRiesgo) SELECT ea.idAmenaza, ec.idCategoriaRiesgo FROM EstudioAmenaza ea, EstudioCategoria ec WHERE ea.idEstudio = @s AND ec.idEstudio = @s", s)
+            Insertar("INSERT INTO RiesgoAmenazaEstudio (idRiesgoAmenaza, idEstudioCategoria) SELECT @r, idEstudioCategoria FROM EstudioCategoria WHERE idEstudio = @s", New CmdParameter("@r", idRiesgoAmenaza), s)
+            Try
+                Dim pagina As String = Ingresar().Obtener("Reportes/Etapa2/ReporteRiesgoInherentePorCategoriaRiesgo.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio &
+                                                          "&IdEstudioRelacionado=" & idEstudioArea & "&VistaReporte=2")
+                Dim fila As String = System.Text.RegularExpressions.Regex.Match(pagina, "<tr>(?:(?!</tr>).)*<td>" & estudio.Amenaza & "</td>(?:(?!</tr>).)*</tr>", System.Text.RegularExpressions.RegexOptions.Singleline).Value
+                Assert.Contains("<td>Alto</td>", fila)
+                Assert.Contains("<td>" & estudio.Area & "</td>", fila)
+            Finally
+                Borrar("DELETE FROM RiesgoAmenazaEstudio WHERE idRiesgoAmenaza = @id", idRiesgoAmenaza)
+                Borrar("DELETE FROM RiesgoAmenaza WHERE idRiesgoAmenaza = @id", idRiesgoAmenaza)
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Etapa2PerfilRiesgoInherentePorAreaNivel3CuentaLasAmenazasDelNivelPorRangoDePerdida()
+        Using estudio As New EstudioEtapa4()
+            ValorarAmenaza(estudio)
+            Dim idArea As Integer = CInt(Escalar("SELECT idArea FROM AreaOrganizacional WHERE nombreArea = @n", New CmdParameter("@n", estudio.Area)))
+            Dim navegador As SitioTests.Navegador = Ingresar()
+            Dim url As String = "Reportes/Etapa2/ReportePerfileriesgoInherentePorAreaNivel3.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio & "&IdArea=" & idArea & "&IdNivel="
+            ' Level 4 (naranja) holds the threat in the range 50-200; level 1 (rojo) holds none.
+            Assert.Matches("<td>50,00</td><td>200,00</td><td>1</td><td>naranja</td>", navegador.Obtener(url & "4"))
+            Assert.DoesNotMatch("<td>200,00</td><td>1</td>", navegador.Obtener(url & "1"))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Etapa4ListaDeControlesDelEstudioMuestraSusControles()
         Dim control As String = Unico("Control reporte")

@@ -186,7 +186,7 @@ Public Class ConsolidadoReportesEtapa4
 
         ElseIf valor = "5" Then
 
-            Response.Redirect("../Reportes/Etapa4/ReporteResumenPEyRRCategoriasAgrupadosPorEscenariosa.aspx?IdEmpresa=" & idEmpresa & "&IdEstudio=" & idEstudio)
+            Response.Redirect("../Reportes/Etapa4/ReporteResumenPEyRRCategoriasAgrupadosPorEscenarios.aspx?IdEmpresa=" & idEmpresa & "&IdEstudio=" & idEstudio)
 
         ElseIf valor = "6" Then
 

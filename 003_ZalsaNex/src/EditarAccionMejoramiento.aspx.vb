@@ -130,7 +130,7 @@ Public Class EditarAccionMejoramiento
     End Sub
 
     Protected Sub btnVolver_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnVolver.Click
-        Response.Redirect("ListarActividadesQueRequierenPlanMejoramiento.aspx?IdEmpresa=" & idEmpresa & "&IdMonitoreoBcp=" & idMonitoreoBcp)
+        Response.Redirect("ListarActividadesQueRequierenPlanMejoramiento1.aspx?IdEmpresa=" & idEmpresa & "&IdMonitoreoBcp=" & idMonitoreoBcp)
 
     End Sub
 

@@ -113,6 +113,10 @@ Public Class EditarEspecificacionesDeControl
         WebCambios.adicionaVacioADropDown(drpCargo)
     End Sub
 
+    Protected Sub drpAreas_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles drpAreas.SelectedIndexChanged
+        cargarCargo()
+    End Sub
+
     Protected Sub consultarEspecificacionesDelControl(ByVal idEstudioControl As Integer)
         Dim servicio As ISistemaGestionRiesgosEtapaCinco = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaCinco)
         Dim ds As DsAreaImplantaControl = servicio.ConsultarEspecificacionesDelControl(idEstudioControl)

@@ -87,8 +87,8 @@ Public Class ValorarRiesgosPotenciales
          parametros.Add("IdEmpresa", idEmpresa)
          parametros.Add("IdEstudio", idEstudio)
 
-         estadoClasesDeRiesgosAplicables = ProcesadorMaquinaDeEstados.ObtenerEstadoInstancia(idEstudio, "MetodologiaSistemaGestionDeRiesgos", "ClasesDeRiesgosAplicables", dataBase)
-         bapClasesDeRiesgosAplicables.FijarEstado("ClasesDeRiesgosAplicables", estadoClasesDeRiesgosAplicables, parametros)
+         estadoClasesDeRiesgosAplicables = ProcesadorMaquinaDeEstados.ObtenerEstadoInstancia(idEstudio, "MetodologiaSistemaGestionDeRiesgos", "SeleccionRiesgosAplicables", dataBase)
+         bapClasesDeRiesgosAplicables.FijarEstado("SeleccionRiesgosAplicables", estadoClasesDeRiesgosAplicables, parametros)
 
          estadoPriorizarClasesRiesgo = ProcesadorMaquinaDeEstados.ObtenerEstadoInstancia(idEstudio, "MetodologiaSistemaGestionDeRiesgos", "PriorizarClasesRiesgo", dataBase)
          bapPriorizarClasesRiesgo.FijarEstado("PriorizarClasesRiesgo", estadoPriorizarClasesRiesgo, parametros)
@@ -101,8 +101,8 @@ Public Class ValorarRiesgosPotenciales
             bapPriorizarClasesRiesgo.Habilitar(False)
          End If
 
-         estadoIdentifcarRiesgosCriticos = ProcesadorMaquinaDeEstados.ObtenerEstadoInstancia(idEstudio, "MetodologiaSistemaGestionDeRiesgos", "IdentificarRiesgosCriticos", dataBase)
-         bapIdentificarRiesgosCriticos.FijarEstado("IdentificarRiesgosCriticos", estadoIdentifcarRiesgosCriticos, parametros)
+         estadoIdentifcarRiesgosCriticos = ProcesadorMaquinaDeEstados.ObtenerEstadoInstancia(idEstudio, "MetodologiaSistemaGestionDeRiesgos", "SeleccionarRiesgosCriticos", dataBase)
+         bapIdentificarRiesgosCriticos.FijarEstado("SeleccionarRiesgosCriticos", estadoIdentifcarRiesgosCriticos, parametros)
 
          ' En caso de ser diferente a finalizada
          If estadoClasesDeRiesgosAplicables <> Com.Alvozo.Core.MaquinaDeEstados.EstadoPosible.Finalizada Then
@@ -140,8 +140,8 @@ Public Class ValorarRiesgosPotenciales
             bapPerfilRiesgoInherente.Habilitar(False)
          End If
 
-         estadoSeleccionarAlternativaTratamientoAmenaza = ProcesadorMaquinaDeEstados.ObtenerEstadoInstancia(idEstudio, "MetodologiaSistemaGestionDeRiesgos", "SeleccionarAlternativaTratamientoAmenaza", dataBase)
-         bapSeleccionarAlternativaTratamientoAmenaza.FijarEstado("SeleccionarAlternativaTratamientoAmenaza", estadoSeleccionarAlternativaTratamientoAmenaza, parametros)
+         estadoSeleccionarAlternativaTratamientoAmenaza = ProcesadorMaquinaDeEstados.ObtenerEstadoInstancia(idEstudio, "MetodologiaSistemaGestionDeRiesgos", "SeleccionAlternativaTratamientoAmenaza", dataBase)
+         bapSeleccionarAlternativaTratamientoAmenaza.FijarEstado("SeleccionAlternativaTratamientoAmenaza", estadoSeleccionarAlternativaTratamientoAmenaza, parametros)
 
          'En caso de ser diferente a finalizada
          If estadoPerfilRiesgoInherente <> Com.Alvozo.Core.MaquinaDeEstados.EstadoPosible.Finalizada Then

@@ -12,8 +12,28 @@
     <asp:Label ID="lblTituloActividad" runat="server" Visible="false" Text="Titulo Actividad" />
     <asp:Label ID="lblTituloCategoria" runat="server" Visible="false" Text="Titulo Categoria" />
     <uc:UCErroresLogicaNegocio ID="ucErroresLN" runat="server" Visible="false" />
-    <asp:GridView ID="gvProtExistenteActividad" runat="server" Visible="false" AutoGenerateColumns="true" CssClass="grilla" />
-    <asp:GridView ID="gvProtExistenteCategoria" runat="server" Visible="false" AutoGenerateColumns="true" CssClass="grilla" />
+    <asp:GridView ID="gvProtExistenteActividad" runat="server" Visible="false" AutoGenerateColumns="false" CssClass="grilla">
+        <Columns>
+            <asp:BoundField DataField="idActividadCritica" HeaderText="Id" />
+            <asp:BoundField DataField="descripcionActividad" HeaderText="Actividad clave" />
+            <asp:BoundField DataField="porcentajePE" HeaderText="% protección existente" DataFormatString="{0:N2}" />
+            <asp:BoundField DataField="protExistente" HeaderText="Protección existente" />
+            <asp:BoundField DataField="porcentajeRR" HeaderText="% riesgo residual" DataFormatString="{0:N2}" />
+            <asp:BoundField DataField="riesResidual" HeaderText="Riesgo residual" />
+            <asp:TemplateField><ItemTemplate><asp:Label ID="lblColor" runat="server" Text='<%# Eval("colorNivel") %>' Style="display:none" /><asp:LinkButton ID="lnkVer" runat="server" CommandName="VER" CommandArgument='<%# Eval("idActividadCritica") %>' Text="Ver requerimientos" /></ItemTemplate></asp:TemplateField>
+        </Columns>
+    </asp:GridView>
+    <asp:GridView ID="gvProtExistenteCategoria" runat="server" Visible="false" AutoGenerateColumns="false" CssClass="grilla">
+        <Columns>
+            <asp:BoundField DataField="idCategoriaBcp" HeaderText="Id" />
+            <asp:BoundField DataField="descripcionCategoria" HeaderText="Categoría" />
+            <asp:BoundField DataField="porcentajePE" HeaderText="% protección existente" DataFormatString="{0:N2}" />
+            <asp:BoundField DataField="protExistente" HeaderText="Protección existente" />
+            <asp:BoundField DataField="porcentajeRR" HeaderText="% riesgo residual" DataFormatString="{0:N2}" />
+            <asp:BoundField DataField="riesResidual" HeaderText="Riesgo residual" />
+            <asp:TemplateField><ItemTemplate><asp:Label ID="lblColor" runat="server" Text='<%# Eval("colorNivel") %>' Style="display:none" /><asp:LinkButton ID="lnkVer" runat="server" CommandName="VER" CommandArgument='<%# Eval("idCategoriaBcp") %>' Text="Ver requerimientos" /></ItemTemplate></asp:TemplateField>
+        </Columns>
+    </asp:GridView>
     <asp:GridView ID="gvRequerimiento" runat="server" Visible="false" AutoGenerateColumns="true" CssClass="grilla" />
     <telerik:ReportViewer ID="rvReporteGraficaPEPorTipoArea2doNivel" runat="server" Visible="false" ReportSourceUrl="Com.Alvozo.Reportes.ReporteGraficaPEPorTipoArea2doNivel" />
     <asp:Button ID="btnReporte" runat="server" Text="Reporte" />

@@ -9,11 +9,23 @@
     <div><asp:Label ID="lblEstudio" runat="server" Text="Estudio:" /></div>
     <div><asp:Label ID="lblNombreEstudio" runat="server" Text="" /></div>
     <div><asp:Label ID="lblPaso" runat="server" Text="Etapa 2: valorar riesgos potenciales" /></div>
-    <div><asp:Label ID="lblPerfilRIAgente" runat="server" Text="Perfil riagente" /></div>
+    <div><asp:Label ID="lblPerfilRIAgente" runat="server" Text="Riesgo inherente por agente generador" /></div>
     <div><uc:UCErroresLogicaNegocio ID="ucErroresLN" runat="server" /></div>
-    <div><asp:GridView ID="gvPerfilRIAgente" runat="server" AutoGenerateColumns="false" CssClass="grilla" EmptyDataText="No hay datos para mostrar">
+    <div><asp:GridView ID="gvPerfilRIAgente" runat="server" AutoGenerateColumns="false" CssClass="grilla" DataKeyNames="idAgente" EmptyDataText="No hay agentes generadores con amenazas en el estudio">
         <Columns>
-            TODO
+            <asp:BoundField DataField="nombreAgente" HeaderText="Agente generador" />
+            <asp:BoundField DataField="TotalAmenazas" HeaderText="Total amenazas" />
+            <asp:BoundField DataField="RiesgoInherente" HeaderText="Riesgo inherente" />
+            <asp:BoundField DataField="significadoRiesgo" HeaderText="Significado" />
+            <asp:TemplateField>
+                <ItemTemplate>
+                    <asp:LinkButton ID="lnkVer" runat="server" CommandName="VER" CommandArgument='<%# Eval("idAgente") %>' Text="Ver amenazas" CausesValidation="false" />
+                </ItemTemplate>
+            </asp:TemplateField>
+            <asp:BoundField DataField="TotalAmenazasMuyAlto" HeaderText="Muy alto" />
+            <asp:BoundField DataField="TotalAmenazasGrave" HeaderText="Alto" />
+            <asp:BoundField DataField="TotalAmenazasAlto" HeaderText="Medio" />
+            <asp:BoundField DataField="TotalAmenazasAceptable" HeaderText="Aceptable" />
         </Columns>
     </asp:GridView></div>
     <div><telerik:ReportViewer ID="rvReporteGraficaRiesgoInherentePorAgente" runat="server" Width="100%" ReportSourceUrl="Com.Alvozo.Reportes.ReporteGraficaRiesgoInherentePorAgente"></telerik:ReportViewer></div>

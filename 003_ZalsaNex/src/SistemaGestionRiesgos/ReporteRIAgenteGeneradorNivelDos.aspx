@@ -1,19 +1,19 @@
-<%@ Page Language="vb" AutoEventWireup="false" CodeBehind="ReporteRIAgenteGeneradorNivelDos.aspx.vb" Inherits="ZalsaNex.ReporteRIAgenteGeneradorNivelDos" MasterPageFile="~/LayoutInterno.Master" %>
+<%@ Page Language="vb" AutoEventWireup="false" CodeBehind="ReporteRIAgenteGeneradorNivelDos.aspx.vb" Inherits="ZalsaNex.ReporteRIAgenteGeneradorNivelDos" MasterPageFile="~/MenuSGR.master" %>
 <asp:Content ID="cReporteRIAgenteGeneradorNivelDos" ContentPlaceHolderID="ContenidoPrincipal" runat="server">
     <div><asp:Label ID="lblIdEmpresa" runat="server" Text="" Style="display:none" /></div>
     <div><asp:Label ID="lblIdEstudio" runat="server" Text="" Style="display:none" /></div>
     <div><asp:Label ID="lblIdAgente" runat="server" Text="" Style="display:none" /></div>
     <div><asp:Label ID="lblIdSegmento" runat="server" Text="" Style="display:none" /></div>
     <div><asp:Label ID="lblOpcion" runat="server" Text="" /></div>
-    <div><asp:Label ID="lblRuta1" runat="server" Text="Ruta1" /></div>
-    <div><asp:Label ID="lblRuta2" runat="server" Text="Ruta2" /></div>
+    <div><asp:Label ID="lblRuta1" runat="server" Text="Perfil de riesgo inherente &gt; Por agente generador" Visible="false" /></div>
+    <div><asp:Label ID="lblRuta2" runat="server" Text="Perfil de riesgo inherente &gt; Por segmento" Visible="false" /></div>
     <div><asp:Label ID="lblEmpresa" runat="server" Text="Empresa:" /></div>
     <div><asp:Label ID="lblNombreEmpresa" runat="server" Text="" /></div>
     <div><asp:Label ID="lblEstudio" runat="server" Text="Estudio:" /></div>
     <div><asp:Label ID="lblNombreEstudio" runat="server" Text="" /></div>
     <div><asp:Label ID="lblPaso" runat="server" Text="Etapa 2: valorar riesgos potenciales" /></div>
-    <div><asp:Label ID="lblPerfilRIAgente" runat="server" Text="Perfil riagente" /></div>
-    <div><asp:Label ID="lblPerfilRISegmento" runat="server" Text="Perfil risegmento" /></div>
+    <div><asp:Label ID="lblPerfilRIAgente" runat="server" Text="Amenazas del agente generador" Visible="false" /></div>
+    <div><asp:Label ID="lblPerfilRISegmento" runat="server" Text="Amenazas del segmento" Visible="false" /></div>
     <div><asp:GridView ID="gvListaAmenaza" runat="server" AutoGenerateColumns="false" CssClass="grilla" EmptyDataText="No hay datos para mostrar">
         <Columns>
             <asp:BoundField DataField="idAmenaza" HeaderText="Código" />

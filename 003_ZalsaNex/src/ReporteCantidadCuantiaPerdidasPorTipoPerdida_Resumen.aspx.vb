@@ -1,0 +1,22 @@
+Imports Com.Alvozo.Reportes
+Imports System.Web.UI.WebControls
+
+''' <summary>
+''' Página del reporte ReporteCantidadCuantiaPerdidasPorTipoPerdida_Resumen de RERO, abierta desde ReportesRERO con el IdEmpresa en la consulta.
+''' </summary>
+Public Class ReporteCantidadCuantiaPerdidasPorTipoPerdida_Resumen
+    Inherits BasePage
+
+    Protected WithEvents rvReporteCantidadCuantiaPerdidasPorTipoPerdida_Resumen As Global.Telerik.ReportViewer.WebForms.ReportViewer
+
+    Protected Sub Page_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+        Dim report As Com.Alvozo.Reportes.ReporteCantidadCuantiaPerdidasPorTipoPerdida_Resumen = _
+            CType(rvReporteCantidadCuantiaPerdidasPorTipoPerdida_Resumen.Report, Com.Alvozo.Reportes.ReporteCantidadCuantiaPerdidasPorTipoPerdida_Resumen)
+
+        If Not IsNothing(Request.Item("IdEmpresa")) Then
+            report.IdEmpresa = CType(Request.Item("IdEmpresa"), Integer)
+        End If
+
+    End Sub
+
+End Class

@@ -1,0 +1,298 @@
+Imports System.Text.RegularExpressions
+Imports Com.Alvozo.AccesoDatos
+
+''' <summary>
+''' The study pages of stages 4 to 6 (SistemaGestionRiesgos) on the running site, as the administrator uses them on
+''' company 1, on a study carried to stage 4: one scenario, one selected threat evaluated in it with protection Media,
+''' one treatment alternative, and one area with a post and an employee. Every row a test makes is removed at its end.
+''' </summary>
+<Collection("BaseDeDatos")>
+Public Class Etapas4a6PaginasTests
+
+    Private Const Exito As String = "La información se guardó correctamente."
+
+    Private Shared Function Insertar(ByVal sql As String, ByVal ParamArray parametros() As CmdParameter) As Integer
+        Return CInt(Escalar(sql & "; SELECT SCOPE_IDENTITY()", parametros))
+    End Function
+
+    Private Shared Sub Borrar(ByVal sql As String, ByVal id As Integer)
+        Ejecutar(sql, New CmdParameter("@id", id))
+    End Sub
+
+    ''' <summary>The value of the option showing <paramref name="texto"/> in the select <paramref name="control"/>.</summary>
+    Private Shared Function Opcion(ByVal pagina As String, ByVal control As String, ByVal texto As String) As String
+        Dim lista As Match = Regex.Match(pagina, "<select[^>]*name=""" & Regex.Escape(P & control) & """[^>]*>(.*?)</select>", RegexOptions.Singleline)
+        Assert.True(lista.Success, "No list " & control)
+        Dim opcion_ As Match = Regex.Match(lista.Groups(1).Value, "<option[^>]*value=""([^""]*)""[^>]*>" & Regex.Escape(Net.WebUtility.HtmlEncode(texto)) & "<")
+        Assert.True(opcion_.Success, "No option " & texto)
+        Return opcion_.Groups(1).Value
+    End Function
+
+    Private Shared Function Seleccionar(ByVal navegador As SitioTests.Navegador, ByVal pagina As String, ByVal control As String, ByVal valor As String) As String
+        Return navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {
+            {"__EVENTTARGET", P & control}, {"__EVENTARGUMENT", ""}, {P & control, valor}})
+    End Function
+
+    Private Class EstudioEtapa4
+        Implements IDisposable
+        Public ReadOnly Amenaza As String = Unico("Amenaza E4")
+        Public ReadOnly Area As String = Unico("Area E4")
+        Public ReadOnly Cargo As String = Unico("Cargo E4")
+        Public ReadOnly Funcionario As String = Unico("Funcionario E4")
+        Public ReadOnly Control As String = Unico("Control E4")
+        Public ReadOnly Escenario As String = Unico("Escenario E4")
+        Public ReadOnly IdEstudio, IdEstudioAmenaza, IdFuncionario, IdControl As Integer
+        Public ReadOnly IdCargo As Integer
+        Private ReadOnly idEscenario, idAmenaza, idEstudioEscenario, idArea, idEstudioArea As Integer
+
+        Private ReadOnly idProceso As Integer
+
+        ''' <summary>The study is made on its own screen (with the administrator as its user); what stages 1 to 3 leave
+        ''' is then written as their screens store it.</summary>
+        Public Sub New(ByVal navegador As SitioTests.Navegador)
+            Dim proceso As String = Unico("Proceso E4")
+            Ejecutar("INSERT INTO TipoMacroproceso (nombreTipo, idEmpresa) VALUES (@n, 1)", New CmdParameter("@n", proceso))
+            idProceso = Insertar("INSERT INTO ProcesoEmpresa (idEmpresa, descripcionProceso, idTipoMacroproceso) SELECT 1, @n, idTipoMacro FROM TipoMacroproceso WHERE nombreTipo = @n", New CmdParameter("@n", proceso))
+            Dim nombre As String = Unico("Estudio E4")
+            Dim edicion As String = navegador.Obtener("Configuracion/EditarEstudio.aspx?IdEmpresa=1")
+            Dim administrador As Match = Regex.Match(edicion, "name=""ctl00\$ContenidoPrincipal\$(gvUsuario\$ctl\d+\$chkUsuario)""[^<]*</td><td>1</td>")
+            Assert.True(administrador.Success, "No administrator row")
+            Assert.Contains(Exito, Boton(navegador, edicion, "btnGuardar", "rbtnTipoEstudio", "1", "txtEstudio", nombre, "drpTipoProceso", CStr(idProceso), administrador.Groups(1).Value, "on"))
+            IdEstudio = CInt(Escalar("SELECT idEstudio FROM Estudio WHERE idEmpresa = 1 AND nombreEstudio = @n", New CmdParameter("@n", nombre)))
+            idEscenario = Insertar("INSERT INTO Escenario (idEmpresa, descripcionEscenario, detalleEscenario) VALUES (1, @n, @n)", New CmdParameter("@n", Escenario))
+            idAmenaza = Insertar("INSERT INTO Amenaza (idEmpresa, descripcionAmenaza, detalleAmenaza, eventoOperativo) VALUES (1, @n, 'Detalle', 0)", New CmdParameter("@n", Amenaza))
+            idEstudioEscenario = Insertar("INSERT INTO EstudioEscenario (idEscenario, idEstudio) VALUES (@s, @e)", New CmdParameter("@s", idEscenario), New CmdParameter("@e", IdEstudio))
+            IdEstudioAmenaza = Insertar("INSERT INTO EstudioAmenaza (idAmenaza, idEmpresa, idEstudio, seleccion, idRiesgoInherente, idRiesgoDDControles, idProteccionEmpresa) VALUES (@a, 1, @e, 1, 4, 2, 3)",
+                                        New CmdParameter("@a", idAmenaza), New CmdParameter("@e", IdEstudio))
+            ' Protection 3 of company 1 (Media): the threat needs a risk-management plan.
+            Insertar("INSERT INTO EstudioAmenazaEscenario (idEstudioEscenario, idEstudioAmenaza, idProteccionEmpresa) VALUES (@s, @a, 3)", New CmdParameter("@s", idEstudioEscenario), New CmdParameter("@a", IdEstudioAmenaza))
+            Insertar("INSERT INTO EstudioAmenazaAlternativa (idAlternativa, idEstudioAmenaza) VALUES (1, @a)", New CmdParameter("@a", IdEstudioAmenaza))
+            idArea = Insertar("INSERT INTO AreaOrganizacional (idEmpresa, nombreArea, descripcionArea) VALUES (1, @n, @n)", New CmdParameter("@n", Area))
+            IdCargo = Insertar("INSERT INTO Cargo (idEmpresa, idArea, nombreCargo) VALUES (1, @a, @n)", New CmdParameter("@a", idArea), New CmdParameter("@n", Cargo))
+            IdFuncionario = Insertar("INSERT INTO Funcionario (idCargo, nombreFuncionario, idEmpresa) VALUES (@c, @n, 1)", New CmdParameter("@c", idCargo), New CmdParameter("@n", Funcionario))
+            idEstudioArea = Insertar("INSERT INTO EstudioArea (idArea, idEstudio) VALUES (@a, @e)", New CmdParameter("@a", idArea), New CmdParameter("@e", IdEstudio))
+            Insertar("INSERT INTO EstudioAmenazaArea (idEstudioAmenaza, idEstudioArea) VALUES (@m, @a)", New CmdParameter("@m", IdEstudioAmenaza), New CmdParameter("@a", idEstudioArea))
+            IdControl = Insertar("INSERT INTO Control (descripcionControl, detalleControl, idClase, idTipo, idEmpresa, idEfectividadControl) VALUES (@n, 'Revision mensual', 1, 1, 1, 2)", New CmdParameter("@n", Control))
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Const Acciones As String = "SELECT idAccionTratamiento FROM AccionTratamiento WHERE idPlanMejoramientoAmenaza IN (SELECT idPlanMejoramientoAmenaza FROM PlanMejoramientoAmenaza WHERE idEstudioAmenaza = @id)"
+            Borrar("DELETE FROM AlertaFuncionario WHERE idAlerta IN (SELECT idAlerta FROM Alerta WHERE idAccionTratamiento IN (" & Acciones & "))", IdEstudioAmenaza)
+            Borrar("DELETE FROM Alerta WHERE idAccionTratamiento IN (" & Acciones & ")", IdEstudioAmenaza)
+            Borrar("DELETE FROM MotivoEstadoRecomendacion WHERE idAccionTratamiento IN (" & Acciones & ")", IdEstudioAmenaza)
+            Borrar("DELETE FROM AccionTratamiento WHERE idAccionTratamiento IN (" & Acciones & ")", IdEstudioAmenaza)
+            Borrar("DELETE FROM PlanMejoramientoAmenaza WHERE idEstudioAmenaza = @id", IdEstudioAmenaza)
+            Borrar("DELETE FROM EstudioAmenazaControl WHERE idEstudioAmenaza = @id", IdEstudioAmenaza)
+            Borrar("DELETE FROM EstudioAreaControl WHERE idEstudioArea IN (SELECT idEstudioArea FROM EstudioArea WHERE idEstudio = @id)", IdEstudio)
+            Borrar("DELETE FROM AreaImplantaControl WHERE idEstudioControl IN (SELECT idEstudioControl FROM EstudioControl WHERE idEstudio = @id)", IdEstudio)
+            Borrar("DELETE FROM EstudioControl WHERE idEstudio = @id", IdEstudio)
+            Borrar("DELETE FROM EstudioAmenazaArea WHERE idEstudioAmenaza = @id", IdEstudioAmenaza)
+            Borrar("DELETE FROM EstudioArea WHERE idEstudio = @id", IdEstudio)
+            Borrar("DELETE FROM AmenazaControl WHERE idControl = @id", IdControl)
+            Borrar("DELETE FROM Control WHERE idControl = @id", IdControl)
+            Borrar("DELETE FROM PlanMejoramientoGeneral WHERE idEstudio = @id", IdEstudio)
+            Borrar("DELETE FROM EstudioAmenazaAlternativa WHERE idEstudioAmenaza = @id", IdEstudioAmenaza)
+            Borrar("DELETE FROM EstudioAmenazaEscenario WHERE idEstudioAmenaza = @id", IdEstudioAmenaza)
+            Borrar("DELETE FROM EstudioAmenaza WHERE idEstudio = @id", IdEstudio)
+            Borrar("DELETE FROM EstudioEscenario WHERE idEstudio = @id", IdEstudio)
+            Borrar("DELETE FROM Escenario WHERE idEscenario = @id", idEscenario)
+            Borrar("DELETE FROM Amenaza WHERE idAmenaza = @id", idAmenaza)
+            Borrar("DELETE FROM Funcionario WHERE idFuncionario = @id", IdFuncionario)
+            Borrar("DELETE FROM Cargo WHERE idCargo = @id", idCargo)
+            Borrar("DELETE FROM AreaOrganizacional WHERE idArea = @id", idArea)
+            Borrar("DELETE FROM ME_InstanciaHistorico WHERE idProceso = 1 AND idInstancia = @id", IdEstudio)
+            Borrar("DELETE FROM UsuarioEstudio WHERE idEstudio = @id", IdEstudio)
+            Borrar("DELETE FROM Estudio WHERE idEstudio = @id", IdEstudio)
+            Borrar("DELETE FROM TipoMacroproceso WHERE idTipoMacro IN (SELECT idTipoMacroproceso FROM ProcesoEmpresa WHERE idProcesoEmpresa = @id)", idProceso)
+            Borrar("DELETE FROM ProcesoEmpresa WHERE idProcesoEmpresa = @id", idProceso)
+        End Sub
+    End Class
+
+    ''' <summary>W43: the needed controls of the threat in its scenario are chosen among the company's controls; a
+    ''' search by a code that is no number is refused.</summary>
+    <Fact>
+    Public Sub ControlNecesarioSeIdentificaParaLaAmenazaDelEscenario()
+        Dim navegador As SitioTests.Navegador = Ingresar()
+        Using estudio As New EstudioEtapa4(navegador)
+            Dim identificar As String = navegador.Obtener("SistemaGestionRiesgos/IdentificarControlesNecesarios.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio)
+            Assert.Contains(estudio.Amenaza, identificar)
+            Assert.Contains(estudio.Control, identificar)
+            Assert.Contains(" - En estudio<", identificar)
+
+            Dim busqueda As String = Boton(navegador, identificar, "btnBuscarControles", "rblCriterio", "codigo", "txtCriterio", "abc")
+            Assert.Contains("El código no es válido.", busqueda)
+
+            Dim guardado As String = MarcarControl(navegador, identificar, estudio)
+            Assert.Contains(Exito, guardado)
+            Assert.Contains(" - Terminado<", guardado)
+            Assert.Equal(1L, Contar("SELECT COUNT(*) FROM EstudioAmenazaControl eac, AmenazaControl ac WHERE eac.idEstudioAmenaza = @a AND ac.idAmenazaControl = eac.idAmenazaControl AND ac.idControl = @c",
+                                    New CmdParameter("@a", estudio.IdEstudioAmenaza), New CmdParameter("@c", estudio.IdControl)))
+            Assert.Equal(1L, Contar("SELECT COUNT(*) FROM EstudioControl WHERE idEstudio = @e AND idControl = @c", New CmdParameter("@e", estudio.IdEstudio), New CmdParameter("@c", estudio.IdControl)))
+
+            ' Step 4.2 lists the study's scenarios and, for the chosen one, its threats to evaluate.
+            Dim escenarios As String = navegador.Obtener("SistemaGestionRiesgos/ListarAmenazasPorEscenario.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio)
+            Dim amenazas As String = Pulsar(navegador, escenarios, EnFila(escenarios, estudio.Escenario, "lnkVer"))
+            Assert.Contains("lnkEvaluar", EnFila(amenazas, estudio.Amenaza, "lnkEvaluar"))
+        End Using
+    End Sub
+
+    ''' <summary>Checks the study's control in the grid of IdentificarControlesNecesarios and saves.</summary>
+    Private Shared Function MarcarControl(ByVal navegador As SitioTests.Navegador, ByVal pagina As String, ByVal estudio As EstudioEtapa4) As String
+        Dim fila As Match = Regex.Match(pagina, "name=""([^""]*\$chkControl)""(?:(?!</tr>).)*>" & Regex.Escape(estudio.Control) & "<", RegexOptions.Singleline)
+        Assert.True(fila.Success, "No row of the control")
+        Return navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {{fila.Groups(1).Value, "on"}, {P & "btnGuardar", "Guardar"}})
+    End Function
+
+    ''' <summary>W45: the control identified for the study gets its specification (point, responsible post, date and
+    ''' activation criteria); a date that does not exist is refused.</summary>
+    <Fact>
+    Public Sub EspecificacionDelControlSeDefineYSeConserva()
+        Dim navegador As SitioTests.Navegador = Ingresar()
+        Using estudio As New EstudioEtapa4(navegador)
+            Assert.Contains(Exito, MarcarControl(navegador, navegador.Obtener("SistemaGestionRiesgos/IdentificarControlesNecesarios.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio), estudio))
+            ' Step 4.2 as it leaves the study: the company has the control identified for the threat.
+            Ejecutar("UPDATE EstudioAmenazaControl SET seleccion = @s WHERE idEstudioAmenaza = @a", New CmdParameter("@s", True), New CmdParameter("@a", estudio.IdEstudioAmenaza))
+            Dim idEstudioControl As Integer = CInt(Escalar("SELECT idEstudioControl FROM EstudioControl WHERE idEstudio = @e AND idControl = @c", New CmdParameter("@e", estudio.IdEstudio), New CmdParameter("@c", estudio.IdControl)))
+
+            Dim etapa As String = navegador.Obtener("SistemaGestionRiesgos/DefinirEspecificacionesControlesEtapa5.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio)
+            Assert.Contains("ListarControlesDelEstudio.aspx?IdEmpresa=1&amp;IdEstudio=" & estudio.IdEstudio, etapa)
+            ' Scope of the study's controls: the control reaches the study's one threat.
+            Assert.Contains("AlcanceControles.aspx?IdEmpresa=1&amp;IdEstudio=" & estudio.IdEstudio, etapa)
+            Assert.Contains("bapACPorEstudio", navegador.Obtener("SistemaGestionRiesgos/AlcanceControles.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio))
+            Dim alcance As String = navegador.Obtener("SistemaGestionRiesgos/AlcanceControlesPorEstudio.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio)
+            Dim amenazas As String = Pulsar(navegador, alcance, EnFila(alcance, estudio.Control, "lnkVERAMENAZAS"))
+            Assert.Contains("<td>" & estudio.Amenaza & "</td>", amenazas)
+
+            Dim lista As String = navegador.Obtener("SistemaGestionRiesgos/ListarControlesDelEstudio.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio)
+            Dim especificacion As String = Pulsar(navegador, lista, EnFila(lista, estudio.Control, "lnkEspecificar"))
+            Assert.EndsWith("/SistemaGestionRiesgos/EditarEspecificacionesDeControl.aspx", navegador.Direccion.AbsolutePath)
+            Dim pagina As String = Actual(navegador)
+            Assert.Contains(estudio.Control, especificacion)
+            especificacion = Seleccionar(navegador, especificacion, "drpAreas", Opcion(especificacion, "drpAreas", estudio.Area))
+            Dim idCargo As String = Opcion(especificacion, "drpCargo", estudio.Cargo)
+            Dim errada As String = Boton(navegador, especificacion, "btnGuardar", "txtPuntoActivacion", "Servidor de respaldos", "drpCargo", idCargo, "txtFecha", "31/31/2026")
+            Assert.Contains("El formato de la fecha es dd/mm/aaaa", errada)
+            Assert.Equal(0L, Contar("SELECT COUNT(*) FROM AreaImplantaControl WHERE idEstudioControl = @c", New CmdParameter("@c", idEstudioControl)))
+
+            Dim guardada As String = Boton(navegador, especificacion, "btnGuardar", "txtPuntoActivacion", "Servidor de respaldos", "drpCargo", idCargo, "txtFecha", "14/12/2026",
+                                           "txtCriterioA", "Falla de la copia", "txtMensaje", "Copia fallida", "txtAccionesC", "Repetir la copia", "txtEvidencias", "Bitacora")
+            Assert.Contains(Exito, guardada)
+            Assert.Equal(1L, Contar("SELECT COUNT(*) FROM AreaImplantaControl WHERE idEstudioControl = @c AND idCargo = @g AND puntoInstalacion = 'Servidor de respaldos' AND criterioActivacion = 'Falla de la copia' AND fechaDefinicion = @f",
+                                    New CmdParameter("@c", idEstudioControl), New CmdParameter("@g", CInt(idCargo)), New CmdParameter("@f", New Date(2026, 12, 14))))
+            Assert.Contains("Servidor de respaldos", navegador.Obtener(pagina))
+            lista = Boton(navegador, navegador.Obtener(pagina), "btnVolver")
+            Assert.EndsWith("/SistemaGestionRiesgos/ListarControlesDelEstudio.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Matches(">" & Regex.Escape(estudio.Control) & "</td><td>S", lista)
+        End Using
+    End Sub
+
+    ''' <summary>W46: the self-control guide of the area's automatic control names the post that supervises it; saving
+    ''' with no control chosen is refused.</summary>
+    <Fact>
+    Public Sub GuiaDeAutocontrolAsignaElCargoQueSupervisaElControl()
+        Dim navegador As SitioTests.Navegador = Ingresar()
+        Using estudio As New EstudioEtapa4(navegador)
+            Assert.Contains(Exito, MarcarControl(navegador, navegador.Obtener("SistemaGestionRiesgos/IdentificarControlesNecesarios.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio), estudio))
+            ' Step 4.2 as it leaves the study: the company has the control identified for the threat.
+            Ejecutar("UPDATE EstudioAmenazaControl SET seleccion = @s WHERE idEstudioAmenaza = @a", New CmdParameter("@s", True), New CmdParameter("@a", estudio.IdEstudioAmenaza))
+
+            Dim etapa As String = navegador.Obtener("SistemaGestionRiesgos/EtapaSeis.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio)
+            Dim guias As String = Pulsar(navegador, etapa, P & "lnkUrlGenerarGuias")
+            Assert.EndsWith("/SistemaGestionRiesgos/GenerarGuiasAutocontrol.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains(estudio.Control, guias)
+            Assert.Contains("Debe seleccionar un control.", Boton(navegador, guias, "btnGuardar"))
+
+            Dim fila As Match = Regex.Match(guias, "name=""([^""]*\$chkControl)""(?:(?!</tr>).)*>" & Regex.Escape(estudio.Control) & "<", RegexOptions.Singleline)
+            Assert.True(fila.Success, "No row of the control")
+            guias = navegador.Enviar(Actual(navegador), guias, New Dictionary(Of String, String) From {{"__EVENTTARGET", fila.Groups(1).Value}, {"__EVENTARGUMENT", ""}, {fila.Groups(1).Value, "on"}})
+            guias = Seleccionar(navegador, guias, "drpAreaSupervisora", Opcion(guias, "drpAreaSupervisora", estudio.Area))
+            Assert.Contains("name=""rbtCargoSupervisor"" value='" & estudio.IdCargo & "'", guias)
+            Dim guardada As String = navegador.Enviar(Actual(navegador), guias, New Dictionary(Of String, String) From {{"rbtCargoSupervisor", CStr(estudio.IdCargo)}, {P & "btnGuardar", "Guardar"}})
+            Assert.Contains(Exito, guardada)
+            Assert.Equal(1L, Contar("SELECT COUNT(*) FROM EstudioAreaControl eac, EstudioControl ec WHERE eac.idEstudioControl = ec.idEstudioControl AND ec.idEstudio = @e AND ec.idControl = @c AND eac.idCargoSupervisor = @g",
+                                    New CmdParameter("@e", estudio.IdEstudio), New CmdParameter("@c", estudio.IdControl), New CmdParameter("@g", estudio.IdCargo)))
+        End Using
+    End Sub
+
+    ''' <summary>W44: the plan of stage 4 lists the threat; a treatment action is designed for it, its responsibles and
+    ''' dates are planned, and an alert for today is sent to the employee, which the mail job then mails.</summary>
+    <Fact>
+    Public Sub AccionDeTratamientoSeDisenaPlaneaYAlertaAlFuncionario()
+        Dim navegador As SitioTests.Navegador = Ingresar()
+        Using estudio As New EstudioEtapa4(navegador)
+            Dim consulta As String = "?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio & "&TipoPlan=4"
+            Assert.Contains("Plan de manejo del riesgo residual", navegador.Obtener("SistemaGestionRiesgos/PlanManejoRiesgoResidual.aspx" & consulta))
+            Dim idPlanAmenaza As Integer = CInt(Escalar("SELECT idPlanMejoramientoAmenaza FROM PlanMejoramientoAmenaza WHERE idEstudioAmenaza = @a", New CmdParameter("@a", estudio.IdEstudioAmenaza)))
+
+            ' Design: the threat's actions, none yet; a new action, first without its fields.
+            Dim disenar As String = navegador.Obtener("SistemaGestionRiesgos/DiseñarAccionesTratamiento.aspx" & consulta)
+            disenar = Pulsar(navegador, disenar, EnFila(disenar, estudio.Amenaza, "lnkVerAcciones"))
+            Assert.Contains("No existen acciones de tratamiento.", disenar)
+            Dim accion As String = Boton(navegador, disenar, "btnAdicionarAT")
+            Assert.EndsWith("/SistemaGestionRiesgos/EditarAccionTratamiento.aspx", navegador.Direccion.AbsolutePath)
+            Dim vacia As String = Boton(navegador, accion, "btnAceptar")
+            Assert.Contains("Campo obligatorio", vacia)
+            Assert.DoesNotContain(Exito, vacia)
+            Dim idArea As String = Opcion(accion, "drpAreaSupervisora", estudio.Area)
+            accion = Seleccionar(navegador, accion, "drpAreaSupervisora", idArea)
+            Dim guardada As String = Boton(navegador, accion, "btnAceptar", "txtDescAccionTratamiento", "Respaldar la base", "txtDetalleAccionTratamiento", "Copia diaria",
+                                           "drpAlternativaTratamiento", Opcion(accion, "drpAlternativaTratamiento", "Evitar"), "drpPrioridad", "2",
+                                           "drpAreaSupervisora", idArea, "drpCargoSupervisor", Opcion(accion, "drpCargoSupervisor", estudio.Cargo))
+            Assert.Contains(Exito, guardada)
+            Dim idAccion As Integer = CInt(Escalar("SELECT idAccionTratamiento FROM AccionTratamiento WHERE idPlanMejoramientoAmenaza = @p AND descripcionAccion = 'Respaldar la base'", New CmdParameter("@p", idPlanAmenaza)))
+            disenar = navegador.Obtener("SistemaGestionRiesgos/DiseñarAccionesTratamiento.aspx" & consulta)
+            Assert.Contains("Respaldar la base", Pulsar(navegador, disenar, EnFila(disenar, estudio.Amenaza, "lnkVerAcciones")))
+
+            ' Follow-up: responsibles and dates, first without dates.
+            Dim planear As String = navegador.Obtener("SistemaGestionRiesgos/PlanearSeguimientoAccionTratamiento.aspx" & consulta)
+            planear = Pulsar(navegador, planear, EnFila(planear, estudio.Amenaza, "lnkVerPlanSeguimiento"))
+            Dim configurar As String = Pulsar(navegador, planear, EnFila(planear, "Respaldar la base", "lnkEditarPlanSeguimiento"))
+            Assert.EndsWith("/SistemaGestionRiesgos/ConfiguracionFuncionariosAT.aspx", navegador.Direccion.AbsolutePath)
+            idArea = Opcion(configurar, "drpAreaOrgSupervisora", estudio.Area)
+            configurar = Seleccionar(navegador, configurar, "drpAreaOrgSupervisora", idArea)
+            configurar = Seleccionar(navegador, configurar, "drpCargoSupervisor", Opcion(configurar, "drpCargoSupervisor", estudio.Cargo))
+            Dim funcionario As String = CStr(estudio.IdFuncionario)
+            Dim sinFecha As String = Boton(navegador, configurar, "btnGuardar", "drpFuncionarioEjecutor", funcionario, "drpFuncionarioSupervisor", funcionario)
+            Assert.Contains("La fecha de compromiso es obligatoria.", sinFecha)
+            Dim seguimiento As Date = Date.Today.AddDays(10)
+            Dim planeada As String = Boton(navegador, configurar, "btnGuardar", "drpFuncionarioEjecutor", funcionario, "drpFuncionarioSupervisor", funcionario,
+                                           "txtFechaCompromiso", Date.Today.AddDays(30).ToString("dd/MM/yyyy"), "txtFechaDeSeguimiento", seguimiento.ToString("dd/MM/yyyy"))
+            Assert.Contains(Exito, planeada)
+            Assert.Equal(seguimiento, CDate(Escalar("SELECT fechaSeguimiento FROM AccionTratamiento WHERE idAccionTratamiento = @a", New CmdParameter("@a", idAccion))))
+            Assert.Equal(estudio.IdFuncionario, CInt(Escalar("SELECT idFuncionarioEjecutor FROM AccionTratamiento WHERE idAccionTratamiento = @a", New CmdParameter("@a", idAccion))))
+
+            ' Alert for today, first without the employee to alert.
+            Dim alerta As String = Boton(navegador, planeada, "btnAlertas")
+            Assert.EndsWith("/SistemaGestionRiesgos/EditarAlertas.aspx", navegador.Direccion.AbsolutePath)
+            Dim asunto As String = Unico("Alerta E4")
+            Dim sinFuncionario As String = Boton(navegador, alerta, "btnGuardarAlerta", "drpTipoAlerta", "1", "txtFechaAlerta", Date.Today.ToString("dd/MM/yyyy"),
+                                                 "txtAsunto", asunto, "txtMensajeAlerta", "Revise la copia")
+            Assert.Contains("Debe seleccionar un funcionario.", sinFuncionario)
+            Assert.Equal(0L, Contar("SELECT COUNT(*) FROM Alerta WHERE asuntoAlerta = @s", New CmdParameter("@s", asunto)))
+            alerta = Seleccionar(navegador, alerta, "drpArea", Opcion(alerta, "drpArea", estudio.Area))
+            alerta = Seleccionar(navegador, alerta, "drpCargo", Opcion(alerta, "drpCargo", estudio.Cargo))
+            Dim alertada As String = Boton(navegador, alerta, "btnGuardarAlerta", "drpTipoAlerta", "1", "txtFechaAlerta", Date.Today.ToString("dd/MM/yyyy"),
+                                           "txtAsunto", asunto, "txtMensajeAlerta", "Revise la copia", "drpFuncionario", funcionario)
+            Assert.Contains(Exito, alertada)
+            Assert.Contains(estudio.Funcionario, alertada)
+            ' What the mail job sends: today's unsent alert of the action, addressed to the employee.
+            Assert.Equal(1L, Contar("SELECT COUNT(*) FROM Alerta a, AlertaFuncionario af WHERE a.asuntoAlerta = @s AND a.idAccionTratamiento = @t AND a.fechaAlerta = @f AND a.enviada = @e AND af.idAlerta = a.idAlerta AND af.idFuncionario = @u",
+                                    New CmdParameter("@s", asunto), New CmdParameter("@t", idAccion), New CmdParameter("@f", Date.Today), New CmdParameter("@e", False), New CmdParameter("@u", estudio.IdFuncionario)))
+
+            ' Action status: the reasons of the new state, first saved without any chosen.
+            Dim idEstado As Integer = CInt(Escalar("SELECT idEstadoAccion FROM EstadoRecomendacion WHERE idEmpresa = 1 AND valorRecomendacion = 2"))
+            Dim motivos As String = navegador.Obtener("SistemaGestionRiesgos/SeleccionarMotivoEstadoAccion.aspx?IdAccionTratamiento=" & idAccion & "&IdEstudio=" & estudio.IdEstudio & "&IdEstadoAccion=" & idEstado)
+            Assert.Contains("Respaldar la base", motivos)
+            Dim motivo As String = Boton(navegador, motivos, "btnAgregar")
+            Assert.EndsWith("/SistemaGestionRiesgos/EditarMotivoEstadoAccionTratamiento.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains("Campo obligatorio", Boton(navegador, motivo, "btnAgregarMotivo"))
+            Assert.Contains(Exito, Boton(navegador, motivo, "btnAgregarMotivo", "txtDescripcionMotivo", "Falta de presupuesto"))
+            Assert.Equal(1L, Contar("SELECT COUNT(*) FROM MotivoEstadoRecomendacion WHERE idAccionTratamiento = @a AND motivo = 'Falta de presupuesto'", New CmdParameter("@a", idAccion)))
+            motivos = Boton(navegador, navegador.Obtener(Actual(navegador)), "btnVolver")
+            Assert.EndsWith("/SistemaGestionRiesgos/SeleccionarMotivoEstadoAccion.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains("Falta de presupuesto", motivos)
+            Assert.Contains("Debe seleccionar al menos un motivo", Boton(navegador, motivos, "btnVolver"))
+        End Using
+    End Sub
+
+End Class
