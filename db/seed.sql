@@ -145,9 +145,9 @@ INSERT INTO ProtExistenteRiesgoResidualEmpresa (idProteccionEmpresa, idEmpresa, 
 SELECT n, 1, n, 136 - n, 146 - n FROM generate_series(1, 5) n;
 INSERT INTO FrecuenciaOcurrenciaEmpresa (idFrecuencia, idEmpresa, idProbabilidad, idDescripcion, numeroVecesAno) VALUES
  (1, 1, 1, 151, 0.2), (2, 1, 2, 152, 1), (3, 1, 3, 153, 2), (4, 1, 4, 154, 12), (5, 1, 5, 155, 52);
--- Control classes (clase 1 manual, 2 automatic, as DaoEstudioAmenazaControl.5 tests) and effectiveness.
+-- Control classes (clase 1 automatic, 2 manual, as the DAOs' automatic/manual control lists filter) and effectiveness.
 INSERT INTO ClaseControl (idClase, idEmpresa, idDescripcion, clase, valorClase) VALUES
- (1, 1, 161, 1, 1), (2, 1, 162, 2, 2), (3, 1, 163, 2, 3);
+ (1, 1, 161, 2, 1), (2, 1, 162, 2, 2), (3, 1, 163, 1, 3);
 INSERT INTO EfectividadControl (idEfectividadControl, idEmpresa, idDescripcion, valorEfectividad) VALUES
  (1, 1, 171, 1), (2, 1, 172, 2), (3, 1, 173, 3);
 INSERT INTO EstadoRecomendacion (idEstadoAccion, idEmpresa, idDescripcion, valorRecomendacion) VALUES
@@ -374,7 +374,7 @@ INSERT INTO ME_Estado (idEstado, nombre, idDescripcionDestino, destino, imagen, 
  (18, 'SeleccionarRiesgosCriticos', 1026, 'SeleccionRiesgosCriticos.aspx', '', '1.2.3', NULL, 19, 19, false, false),
  (19, 'AsignarAmenzasARiesgos', 1019, 'ListarRiesgosEstudio.aspx', '', '1.2.4', NULL, 21, 21, false, false),
  (20, 'EstablecerRelacionAmenazasRiesgos', 1020, '', '', '1.2.4.1', 19, NULL, 21, false, false),
- (21, 'DocumentacionAmenazas', 1021, '', '', '1.2.5', NULL, 23, 23, false, false),
+ (21, 'DocumentacionAmenazas', 1021, 'ListarAmenazasEstudio.aspx', '', '1.2.5', NULL, 23, 23, false, false),
  (22, 'SeleccionarAlternativaTratamientoAmenaza', 1022, '', '', '1.21', NULL, 36, 36, false, false),
  (23, 'ReportesRiesgoInherente', 1023, 'SeleccionarReporteRI.aspx', '', '1.2.6', NULL, 24, 24, false, false),
  (24, 'PerfilRiesgoInherente', 1024, 'SeleccionarPerfilRI.aspx', '', '1.2.7', NULL, 35, 35, false, false),

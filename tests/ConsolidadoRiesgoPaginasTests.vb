@@ -145,13 +145,21 @@ Public Class ConsolidadoRiesgoPaginasTests
             Dim procesos As String = Pulsar(navegador, elemento, P & "lnkProceso")
             Assert.Equal("/ConsolidadoRiesgo/ConsolidadoRRPorProceso.aspx", navegador.Direccion.AbsolutePath)
             Assert.Matches("<td>Estudio\w+</td><td>1</td><td>45</td><td>55</td>", procesos)
+            Dim categoriasProceso As String = Pulsar(navegador, procesos, P & "gvRRGeneralProceso$ctl02$lnkVer")
+            Assert.Equal("/ConsolidadoRiesgo/ConsolidadoRRPorProcesoAndCategoriaRiesgo.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Matches("<td>Categoria\w+</td><td>1</td><td>45</td><td>55</td>", categoriasProceso)
 
+            procesos = Boton(navegador, categoriasProceso, "btnVolver")
+            Assert.Equal("/ConsolidadoRiesgo/ConsolidadoRRPorProceso.aspx", navegador.Direccion.AbsolutePath)
             Dim categorias As String = Pulsar(navegador, Boton(navegador, procesos, "btnVolver"), P & "lnkCategoria")
             Assert.Equal("/ConsolidadoRiesgo/ConsolidadoRRPorCategoria.aspx", navegador.Direccion.AbsolutePath)
             Assert.Matches("<td>Categoria\w+</td><td>1</td><td>30</td><td>70</td>", categorias)
             Dim procesosCategoria As String = Pulsar(navegador, categorias, P & "gvRRGeneralCategoria$ctl02$lnkVer")
             Assert.Equal("/ConsolidadoRiesgo/ConsolidadoRRPorCategoriaAndProceso.aspx", navegador.Direccion.AbsolutePath)
             Assert.Matches("<td>Estudio\w+</td><td>1</td><td>30</td><td>70</td>", procesosCategoria)
+            Dim amenazas As String = Pulsar(navegador, procesosCategoria, P & "gvRRGeneralCategoria$ctl02$lnkVer")
+            Assert.Equal("/ConsolidadoRiesgo/ConsolidadoRRPorCategoriaAndProcesoAndAmenaza.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Matches("<td>Amenaza\w+</td><td>45</td><td>55</td>", amenazas)
         Finally
             BorrarEmpresa(idEmpresa)
         End Try
@@ -183,6 +191,77 @@ Public Class ConsolidadoRiesgoPaginasTests
             Assert.Equal("/Reportes/ConsolidadoRiesgo/ConsolidadoRiesgoResidual/ReporteConsolidadoGeneralRiesgoResidualCategoria.aspx", navegador.Direccion.AbsolutePath)
             Assert.Matches("<td>Categoria\w+</td>(<td>[^<]*</td>){6}<td>30</td><td>70</td><td>1</td>", reporte)
         Finally
+            BorrarEmpresa(idEmpresa)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ConsolidadoRiesgoResidualPerfilPorCategoriaCuentaLaAmenazaEnSuNivel()
+        Dim idEmpresa As Integer = NuevaEmpresa()
+        Try
+            CrearEstudio(idEmpresa, True)
+            Dim navegador As SitioTests.Navegador = Ingresar()
+            ' The monitoring screen leaves each threat's protection level: here the lowest one of the company (muy alto).
+            Escalar("UPDATE EstudioAmenaza SET idProteccionEmpresaMonitoreo = (SELECT MIN(idProteccionEmpresa) FROM ProtExistenteRiesgoResidualEmpresa WHERE idEmpresa = @e) WHERE idEmpresa = @e",
+                    New CmdParameter("@e", idEmpresa))
+            Dim consolidado As String = navegador.Obtener("ConsolidadoRiesgo/ConsolidadoRRPorCategoria.aspx?IdEmpresa=" & idEmpresa)
+            Dim perfil As String = Boton(navegador, consolidado, "btnPerfilRiesgo")
+            Assert.Equal("/ConsolidadoRiesgo/ConsolidadoRRPorCategoriaPerfilDeRiesgo.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Matches("<td>Categoria\w+</td><td>1</td><td><a [^>]*lnkMuyAlto[^>]*>1</a></td><td><a [^>]*>0</a></td><td><a [^>]*>0</a></td>", perfil)
+            Dim rangos As String = Pulsar(navegador, perfil, P & "gvPerfilRRPorCategoria$ctl02$lnkMuyAlto")
+            Assert.Contains("Amenazas del nivel por rango de pérdida", rangos)
+            Boton(navegador, rangos, "btnVolver")
+            Assert.Equal("/ConsolidadoRiesgo/ConsolidadoRRPorCategoria.aspx", navegador.Direccion.AbsolutePath)
+        Finally
+            BorrarEmpresa(idEmpresa)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ConsolidadoRiesgoResidualPerfilPorAreaCuentaLaAmenazaDelMonitoreoCerrado()
+        Dim idEmpresa As Integer = NuevaEmpresa()
+        Try
+            Dim area As String = CrearEstudio(idEmpresa, True)
+            Dim navegador As SitioTests.Navegador = Ingresar()
+            Escalar("UPDATE EstudioAmenaza SET idProteccionEmpresaMonitoreo = (SELECT MIN(idProteccionEmpresa) FROM ProtExistenteRiesgoResidualEmpresa WHERE idEmpresa = @e) WHERE idEmpresa = @e",
+                    New CmdParameter("@e", idEmpresa))
+            Dim perfil As String = Boton(navegador, navegador.Obtener("ConsolidadoRiesgo/ConsolidadoRRPorArea.aspx?IdEmpresa=" & idEmpresa), "btnPerfilRiesgo")
+            Assert.Equal("/ConsolidadoRiesgo/ConsolidadoRRPorAreaPerfilDeRiesgo.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Matches("<td>" & area & "</td><td>1</td><td><a [^>]*lnkMuyAlto[^>]*>1</a></td>", perfil)
+        Finally
+            BorrarEmpresa(idEmpresa)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PerfilDeRiesgoInherentePorAreaLlevaALasAmenazasDelNivelPorRangoDePerdida()
+        Dim idEmpresa As Integer = NuevaEmpresa()
+        Dim e As New CmdParameter("@e", idEmpresa)
+        Try
+            Dim area As String = CrearEstudio(idEmpresa, False)
+            ' The company's method parameters as its configuration screens leave them (those of company 1), and the
+            ' threat valued in the loss range of impact 3.
+            Escalar("INSERT INTO RiesgoInherenteEmpresa (idEmpresa, idRiesgo, idDescripcion) SELECT @e, idRiesgo, idDescripcion FROM RiesgoInherenteEmpresa WHERE idEmpresa = 1 AND idRiesgo <> 3", e)
+            Escalar("INSERT INTO ImpactoEmpresa (idEmpresa, idImpacto, idDescripcion) SELECT @e, idImpacto, idDescripcion FROM ImpactoEmpresa WHERE idEmpresa = 1", e)
+            Escalar("INSERT INTO RangoPerdidaEmpresa (seleccion, idTipoImpacto, idEmpresa, descripcion, idImpacto, valorInicial, valorFinal, puntoMedio) " &
+                    "SELECT seleccion, idTipoImpacto, @e, descripcion, idImpacto, valorInicial, valorFinal, puntoMedio FROM RangoPerdidaEmpresa WHERE idEmpresa = 1", e)
+            Escalar("UPDATE EstudioAmenaza SET idRango = (SELECT MIN(idRango) FROM RangoPerdidaEmpresa WHERE idEmpresa = @e AND idImpacto = 3) WHERE idEmpresa = @e", e)
+            Dim navegador As SitioTests.Navegador = Ingresar()
+            Dim consolidado As String = navegador.Obtener("ConsolidadoRiesgo/ConsolidadoRIPorArea.aspx?IdEmpresa=" & idEmpresa)
+            Dim perfil As String = Boton(navegador, consolidado, "btnPerfilRiesgo")
+            Assert.Equal("/ConsolidadoRiesgo/ConsolidadoPerfilDeRiesgoInherentePorArea.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Matches("<td>" & area & "</td><td>1</td>", perfil)
+
+            ' Inherent risk 3 is level 2 (amarillo), the third column of levels.
+            Dim rangos As String = Pulsar(navegador, perfil, P & "gvPerfilRiesgoPorArea$ctl02$lnkVerAlto")
+            Assert.Equal("/ConsolidadoRiesgo/ConsolidadoPerfilDeRiesgoInherenteRangosPerdida.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Matches("<td>50,00</td><td>200,00</td><td>1</td>", rangos)
+            Dim amenazas As String = Pulsar(navegador, rangos, EnFila(rangos, "<td>50,00</td><td>200,00</td>", "lnkVer"))
+            Assert.Matches("<td>Amenaza\w+</td>", amenazas)
+        Finally
+            Escalar("UPDATE EstudioAmenaza SET idRango = NULL WHERE idEmpresa = @e", e)
+            Escalar("DELETE FROM RangoPerdidaEmpresa WHERE idEmpresa = @e", e)
+            Escalar("DELETE FROM ImpactoEmpresa WHERE idEmpresa = @e", e)
             BorrarEmpresa(idEmpresa)
         End Try
     End Sub

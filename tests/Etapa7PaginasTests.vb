@@ -161,20 +161,7 @@ Public Class Etapa7PaginasTests
             datos = New DatosEtapas(estudio.Id)
             Dim monitoreo As String = navegador.Obtener("SistemaGestionRiesgos/MonitoreoDeRiesgos.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id)
             Boton(navegador, monitoreo, "btnGuardar", "drpFechaMonitoreo", Fecha(monitoreo))
-            ' The office answers its guide in full: the control is always carried out (answer value 5 of 5).
-            Dim oficinas As String = navegador.Obtener("SistemaGestionRiesgos/GuiasAutoaseguramiento.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id)
-            Dim area As String = Valor(oficinas, datos.Area)
-            oficinas = navegador.Enviar(Actual(navegador), oficinas, New Dictionary(Of String, String) From {
-                {"__EVENTTARGET", P & "drpAreas"}, {"__EVENTARGUMENT", ""}, {P & "drpAreas", area}})
-            Boton(navegador, oficinas, "btnAgregar", "drpAreas", area, "drpOficinas", Valor(oficinas, datos.Oficina))
-            Dim lista As String = navegador.Obtener("SistemaGestionRiesgos/ListarGuiasParaResponder.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id)
-            Dim guia As String = Pulsar(navegador, lista, EnFila(lista, datos.Oficina, "lnkResponder"))
-            Dim preguntas As String = Pulsar(navegador, guia, EnFila(guia, datos.Amenaza, "lnkResponder"))
-            Dim respuesta As String = Regex.Match(preguntas, "name=""([^""]*drpRespuestasMonitoreo)""").Groups(1).Value
-            Dim siempre As String = CStr(Escalar("SELECT re.idRespuestaEmpresa FROM RespuestaEmpresa re JOIN Respuesta r ON r.idRespuesta = re.idRespuesta WHERE re.idEmpresa = 1 AND r.valorRespuesta = 5"))
-            preguntas = navegador.Enviar(Actual(navegador), preguntas, New Dictionary(Of String, String) From {{"__EVENTTARGET", respuesta}, {"__EVENTARGUMENT", ""}, {respuesta, siempre}})
-            Dim volverDos As String = Regex.Match(preguntas, "name=""([^""]*btnVolverDos)""").Groups(1).Value
-            navegador.Enviar(Actual(navegador), preguntas, New Dictionary(Of String, String) From {{volverDos, "Guardar"}, {respuesta, siempre}})
+            ResponderGuiaCompleta(navegador, estudio.Id, datos)
 
             Dim perfil As String = navegador.Obtener("SistemaGestionRiesgos/PerfilPERRMonitoreo.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id)
             Assert.Contains(estudio.Nombre, perfil)
@@ -190,6 +177,65 @@ Public Class Etapa7PaginasTests
             If datos IsNot Nothing Then datos.Dispose()
             estudio.Dispose()
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub ReporteDeRiesgoResidualPorAreaMuestraElMonitoreoActual()
+        Dim navegador As SitioTests.Navegador = Ingresar()
+        Dim estudio As New EstudioEtapa7(navegador)
+        Dim datos As DatosEtapas = Nothing
+        Try
+            datos = New DatosEtapas(estudio.Id)
+            Dim monitoreo As String = navegador.Obtener("SistemaGestionRiesgos/MonitoreoDeRiesgos.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id)
+            Boton(navegador, monitoreo, "btnGuardar", "drpFechaMonitoreo", Fecha(monitoreo))
+            ResponderGuiaCompleta(navegador, estudio.Id, datos)
+            Dim porArea As String = navegador.Obtener("SistemaGestionRiesgos/ValorarSADelRiesgo.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id & "&IdPagina=0")
+            Dim reporte As String = Boton(navegador, porArea, "btnReporteRR")
+            Assert.Equal("/Reportes/Etapa7/ReporteRiesgoResidualYProteccionExistentePorArea.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains("<td>" & datos.Area & "</td>", reporte)
+        Finally
+            If datos IsNot Nothing Then datos.Dispose()
+            estudio.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub GuiaDiligenciadaSeImprimeConLasRespuestasDeLaOficina()
+        Dim navegador As SitioTests.Navegador = Ingresar()
+        Dim estudio As New EstudioEtapa7(navegador)
+        Dim datos As DatosEtapas = Nothing
+        Try
+            datos = New DatosEtapas(estudio.Id)
+            Dim monitoreo As String = navegador.Obtener("SistemaGestionRiesgos/MonitoreoDeRiesgos.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id)
+            Boton(navegador, monitoreo, "btnGuardar", "drpFechaMonitoreo", Fecha(monitoreo))
+            ResponderGuiaCompleta(navegador, estudio.Id, datos)
+            Dim imprimir As String = navegador.Obtener("SistemaGestionRiesgos/ImprimirGuiaDiligenciada.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id)
+            Dim marca As String = Regex.Match(imprimir, "name=""ctl00\$ContenidoPrincipal\$(gvAreasYOficinasMonitoreo\$ctl\d+\$chkSeleccion)""").Groups(1).Value
+            Dim reporte As String = Boton(navegador, imprimir, "btnGenerarGuia", marca, "on")
+            Assert.Equal("/Reportes/Etapa7/ReporteGuiaDeAutoaseguramientoControlesDiligenciadaPorArea.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains(datos.Oficina, reporte)
+            Assert.Contains(datos.Control, reporte)
+        Finally
+            If datos IsNot Nothing Then datos.Dispose()
+            estudio.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>The office of the study's area joins the monitoring and answers its guide in full through the guide screens: the control is always carried out (answer value 5 of 5).</summary>
+    Private Shared Sub ResponderGuiaCompleta(ByVal navegador As SitioTests.Navegador, ByVal idEstudio As Integer, ByVal datos As DatosEtapas)
+        Dim oficinas As String = navegador.Obtener("SistemaGestionRiesgos/GuiasAutoaseguramiento.aspx?IdEmpresa=1&IdEstudio=" & idEstudio)
+        Dim area As String = Valor(oficinas, datos.Area)
+        oficinas = navegador.Enviar(Actual(navegador), oficinas, New Dictionary(Of String, String) From {
+            {"__EVENTTARGET", P & "drpAreas"}, {"__EVENTARGUMENT", ""}, {P & "drpAreas", area}})
+        Boton(navegador, oficinas, "btnAgregar", "drpAreas", area, "drpOficinas", Valor(oficinas, datos.Oficina))
+        Dim lista As String = navegador.Obtener("SistemaGestionRiesgos/ListarGuiasParaResponder.aspx?IdEmpresa=1&IdEstudio=" & idEstudio)
+        Dim guia As String = Pulsar(navegador, lista, EnFila(lista, datos.Oficina, "lnkResponder"))
+        Dim preguntas As String = Pulsar(navegador, guia, EnFila(guia, datos.Amenaza, "lnkResponder"))
+        Dim respuesta As String = Regex.Match(preguntas, "name=""([^""]*drpRespuestasMonitoreo)""").Groups(1).Value
+        Dim siempre As String = CStr(Escalar("SELECT re.idRespuestaEmpresa FROM RespuestaEmpresa re JOIN Respuesta r ON r.idRespuesta = re.idRespuesta WHERE re.idEmpresa = 1 AND r.valorRespuesta = 5"))
+        preguntas = navegador.Enviar(Actual(navegador), preguntas, New Dictionary(Of String, String) From {{"__EVENTTARGET", respuesta}, {"__EVENTARGUMENT", ""}, {respuesta, siempre}})
+        Dim volverDos As String = Regex.Match(preguntas, "name=""([^""]*btnVolverDos)""").Groups(1).Value
+        navegador.Enviar(Actual(navegador), preguntas, New Dictionary(Of String, String) From {{volverDos, "Guardar"}, {respuesta, siempre}})
     End Sub
 
     ''' <summary>The value of the drop-down item that shows <paramref name="texto"/>.</summary>

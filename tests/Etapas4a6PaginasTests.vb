@@ -72,7 +72,7 @@ Public Class Etapas4a6PaginasTests
             IdFuncionario = Insertar("INSERT INTO Funcionario (idCargo, nombreFuncionario, idEmpresa) VALUES (@c, @n, 1)", New CmdParameter("@c", idCargo), New CmdParameter("@n", Funcionario))
             idEstudioArea = Insertar("INSERT INTO EstudioArea (idArea, idEstudio) VALUES (@a, @e)", New CmdParameter("@a", idArea), New CmdParameter("@e", IdEstudio))
             Insertar("INSERT INTO EstudioAmenazaArea (idEstudioAmenaza, idEstudioArea) VALUES (@m, @a)", New CmdParameter("@m", IdEstudioAmenaza), New CmdParameter("@a", idEstudioArea))
-            IdControl = Insertar("INSERT INTO Control (descripcionControl, detalleControl, idClase, idTipo, idEmpresa, idEfectividadControl) VALUES (@n, 'Revision mensual', 1, 1, 1, 2)", New CmdParameter("@n", Control))
+            IdControl = Insertar("INSERT INTO Control (descripcionControl, detalleControl, idClase, idTipo, idEmpresa, idEfectividadControl) VALUES (@n, 'Revision mensual', 3, 1, 1, 2)", New CmdParameter("@n", Control))
         End Sub
 
         Public Sub Dispose() Implements IDisposable.Dispose
@@ -211,6 +211,15 @@ Public Class Etapas4a6PaginasTests
             Assert.Contains(Exito, guardada)
             Assert.Equal(1L, Contar("SELECT COUNT(*) FROM EstudioAreaControl eac, EstudioControl ec WHERE eac.idEstudioControl = ec.idEstudioControl AND ec.idEstudio = @e AND ec.idControl = @c AND eac.idCargoSupervisor = @g",
                                     New CmdParameter("@e", estudio.IdEstudio), New CmdParameter("@c", estudio.IdControl), New CmdParameter("@g", estudio.IdCargo)))
+
+            ' The stage's reports: the area is chosen for printing and the responsibilities report opens.
+            Dim reportes As String = Pulsar(navegador, navegador.Obtener("SistemaGestionRiesgos/EtapaSeis.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio), P & "lnkUrlReporteEtapaSeis")
+            Assert.EndsWith("/SistemaGestionRiesgos/ReportesEtapaSeis.aspx", navegador.Direccion.AbsolutePath)
+            Dim area As Match = Regex.Match(reportes, "name=""([^""]*\$chkSeleccion)""(?:(?!</tr>).)*" & Regex.Escape(estudio.Area) & "<", RegexOptions.Singleline)
+            Assert.True(area.Success, "No row of the area")
+            Dim reporte As String = navegador.Enviar(Actual(navegador), reportes, New Dictionary(Of String, String) From {{area.Groups(1).Value, "on"}, {P & "drpReportes", "3"}, {P & "btnReporte", "Ver reporte"}})
+            Assert.EndsWith("/Reportes/Etapa6/ReporteAsignacionResponsabilidadesPorEjecucionYSupervisionControles.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains(estudio.Control, reporte)
         End Using
     End Sub
 

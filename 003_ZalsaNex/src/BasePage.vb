@@ -28,9 +28,7 @@ Public Class BasePage
         ' it.
         If sesiones.ObtenerModoLicencia() = ListaSesiones.ModoLicencia.ModoLicenciamiento Then
             If Not ManejadorLlave.Licenciar() Then
-                ' The relative URL resolves against the current page's folder, so this only
-                ' reaches Public from pages one folder below the site root.
-                Response.Redirect("../Public/LimiteSesionesAlcanzado.aspx")
+                Response.Redirect("~/Public/LimiteSesionesAlcanzado.aspx")
             End If
         End If
     End Sub

@@ -105,7 +105,7 @@ Public Class Contrasena
         ' Response.Redirect ends the request here, so an inactive user never reaches the password
         ' comparison.
         If usuario.TblUsuario.Item(0).activo = False Then
-            Response.Redirect("Login.aspx?Error=1")
+            Response.Redirect("../Login.aspx?Error=1")
         End If
 
         'Comparar contraseña en base de datos 

@@ -193,7 +193,7 @@ Namespace ConsolidadoRiesgoResidual
                                 "AND eao.idEstudio = e.idEstudio " &
                                 "AND eao.idArea = ao.idArea " &
                                 "AND eao.idEstudioArea = eam.idEstudioArea " &
-                                "AND eam.idMonitoreo = m.idEstudio " &
+                                "AND eam.idMonitoreo = m.idMonitoreo " &
                                 "AND eao.idEstudioArea = eaa.idEstudioArea " &
                                 "AND eaa.idEstudioAmenaza = ea.idEstudioAmenaza " &
                                 "AND ea.tieneControl = 1 " &
@@ -223,7 +223,7 @@ Namespace ConsolidadoRiesgoResidual
                                 "AND eao.idEstudio = e.idEstudio " & _
                                 "AND eao.idArea = ao.idArea " & _
                                 "AND eao.idEstudioArea = eam.idEstudioArea " & _
-                                "AND eam.idMonitoreo = m.idEstudio " & _
+                                "AND eam.idMonitoreo = m.idMonitoreo " & _
                                 "AND eao.idEstudioArea = eaa.idEstudioArea " & _
                                 "AND eaa.idEstudioAmenaza = ea.idEstudioAmenaza " & _
                                 "AND ea.tieneControl = 1 " & _
@@ -296,7 +296,7 @@ Namespace ConsolidadoRiesgoResidual
                                 "WHERE ao.idArea = @idArea AND m.estadoMonitoreo = 3 AND nr.idNivel = @idNivel AND rpe.idRango = @idRango " & _
                                 "AND emp.idEmpresa = ao.idEmpresa AND e.idEmpresa = ao.idEmpresa " & _
                                 "AND eao.idEstudio = e.idEstudio AND eao.idArea = ao.idArea AND eao.idEstudioArea = eam.idEstudioArea " & _
-                                "AND eam.idMonitoreo = m.idEstudio " & _
+                                "AND eam.idMonitoreo = m.idMonitoreo " & _
                                 "AND eao.idEstudioArea = eaa.idEstudioArea AND eaa.idEstudioAmenaza = ea.idEstudioAmenaza AND ea.tieneControl = 1 " & _
                                 "AND ea.idAmenaza = a.idAmenaza " & _
                                 "AND ea.idProteccionEmpresaMonitoreo = pee.idProteccionEmpresa AND pee.idProteccion = pe.idProteccion " & _

@@ -226,7 +226,7 @@ Namespace ConsolidadoRiesgoResidual
                        "WHERE emp.idEmpresa = @idEmpresa AND e.idTipoMacroproceso = @idTipoMacroproceso " & _
                        "AND m.estadoMonitoreo = 3 AND emp.idEmpresa = ao.idEmpresa AND e.idEmpresa = ao.idEmpresa " & _
                        "AND eao.idEstudio = e.idEstudio AND eao.idArea = ao.idArea AND eao.idEstudioArea = eam.idEstudioArea " & _
-                       "AND eam.idMonitoreo = m.idEstudio " & _
+                       "AND eam.idMonitoreo = m.idMonitoreo " & _
                        "AND eao.idEstudioArea = eaa.idEstudioArea AND eaa.idEstudioAmenaza = ea.idEstudioAmenaza " & _
                        "AND ea.tieneControl = 1 " & _
                        "GROUP BY emp.idEmpresa, ao.idArea, ao.nombreArea"
@@ -256,7 +256,7 @@ Namespace ConsolidadoRiesgoResidual
                         "EstudioAreaMonitoreo eam, Monitoreo m, EstudioAmenaza ea, EstudioAmenazaArea eaa, Amenaza a " & _
                         "WHERE ao.idArea = @idArea AND e.idTipoMacroproceso = @idTipoMacroproceso AND m.estadoMonitoreo = 3 " & _
                         "AND emp.idEmpresa = ao.idEmpresa AND e.idEmpresa = ao.idEmpresa AND eao.idEstudio = e.idEstudio " & _
-                        "AND eao.idArea = ao.idArea AND eao.idEstudioArea = eam.idEstudioArea AND eam.idMonitoreo = m.idEstudio " & _
+                        "AND eao.idArea = ao.idArea AND eao.idEstudioArea = eam.idEstudioArea AND eam.idMonitoreo = m.idMonitoreo " & _
                         "AND eao.idEstudioArea = eaa.idEstudioArea AND eaa.idEstudioAmenaza = ea.idEstudioAmenaza AND ea.tieneControl = 1 " & _
                         "AND ea.idAmenaza = a.idAmenaza AND ea.idProteccionEmpresaMonitoreo IS NOT NULL "
             ds = New DsEstudioAmenazaArea
@@ -331,7 +331,7 @@ Namespace ConsolidadoRiesgoResidual
                        "AND eao.idEstudio = e.idEstudio " & _
                        "AND eao.idArea = ao.idArea " & _
                        "AND eao.idEstudioArea = eam.idEstudioArea " & _
-                       "AND eam.idMonitoreo = m.idEstudio " & _
+                       "AND eam.idMonitoreo = m.idMonitoreo " & _
                        "AND eao.idEstudioArea = eaa.idEstudioArea " & _
                        "AND eaa.idEstudioAmenaza = ea.idEstudioAmenaza " & _
                        "AND ea.tieneControl = 1 AND ea.idAmenaza = a.idAmenaza " & _

@@ -369,7 +369,7 @@ Namespace PlanContinuidadNegocio
             ' collapses those repeats into one row per category and protection value. Categories
             ' without a CategoriaMonitoreoBcp row in this monitoring are left out.
             Dim strQuery As String = _
-            "SELECT DISTINCT cr.idCategoriaRiesgo, cr.descripcionCategoria, cm.proteccionExistenteMonitoreo as porcentajePE, (CONVERT(VARCHAR,p.valorProteccion) + '-'+ dpe.texto) as protExistente, " & _
+            "SELECT DISTINCT cb.idCategoriaBcp, cr.idCategoriaRiesgo, cr.descripcionCategoria, cm.proteccionExistenteMonitoreo as porcentajePE, (CONVERT(VARCHAR,p.valorProteccion) + '-'+ dpe.texto) as protExistente, " & _
             "cm.riesgoResidualMonitoreo as porcentajeRR, (CONVERT(VARCHAR,p.valorProteccion) + '-'+ drr.texto) as riesResidual, dn.texto as nivel, n.colorNivel " & _
             "FROM CategoriaMonitoreoBcp cm, ActividadArea aa, AreaMonitoreoBcp am, ActividadMonitoreoBcp ma, " & _
             "ActividadRequerimiento ar, RequerimientoCategoria rc, CategoriaBcp cb, CategoriaRiesgo cr, " & _

@@ -1,0 +1,32 @@
+<%@ Page Language="vb" AutoEventWireup="false" CodeBehind="ConsolidadoRRPorCategoriaPerfilDeRiesgo.aspx.vb" Inherits="ZalsaNex.ConsolidadoRRPorCategoriaPerfilDeRiesgo" MasterPageFile="~/LayoutInterno.Master" %>
+<asp:Content ID="cConsolidadoRRPorCategoriaPerfilDeRiesgo" ContentPlaceHolderID="ContenidoPrincipal" runat="server">
+    <div><asp:Label ID="lblIdEmpresa" runat="server" Text="" Style="display:none" />
+        <asp:Label ID="lblIdTipoProceso" runat="server" Text="" Style="display:none" /></div>
+    <h2>Perfil de riesgo residual por categoría de riesgo</h2>
+    <div>Empresa: <asp:Label ID="lblNombreEmpresa" runat="server" Text="" /></div>
+    <div><asp:Label ID="lblNombreTipoProceso" runat="server" Text="" /></div>
+    <div><asp:GridView ID="gvPerfilRRPorCategoria" runat="server" AutoGenerateColumns="false" CssClass="grilla" DataKeyNames="idCategoriaRiesgo" EmptyDataText="No hay categorías con riesgo residual monitoreado">
+        <Columns>
+            <asp:BoundField DataField="descripcionCategoria" HeaderText="Categoría de riesgo" />
+            <asp:BoundField DataField="totalAmenazas" HeaderText="Total amenazas" />
+            <asp:TemplateField HeaderText="Muy alto">
+                <ItemTemplate><asp:LinkButton ID="lnkMuyAlto" runat="server" CommandName="VERMUYALTO" CommandArgument='<%# Eval("idCategoriaRiesgo") %>' Text='<%# Eval("totalAmenazasMuyAlto") %>' CausesValidation="false" /></ItemTemplate>
+            </asp:TemplateField>
+            <asp:TemplateField HeaderText="Alto">
+                <ItemTemplate><asp:LinkButton ID="lnkAlto" runat="server" CommandName="VERALTO" CommandArgument='<%# Eval("idCategoriaRiesgo") %>' Text='<%# Eval("totalAmenazasAlto") %>' CausesValidation="false" /></ItemTemplate>
+            </asp:TemplateField>
+            <asp:TemplateField HeaderText="Aceptable">
+                <ItemTemplate><asp:LinkButton ID="lnkAceptable" runat="server" CommandName="VERACEPTABLE" CommandArgument='<%# Eval("idCategoriaRiesgo") %>' Text='<%# Eval("totalAmenazasAceptable") %>' CausesValidation="false" /></ItemTemplate>
+            </asp:TemplateField>
+        </Columns>
+    </asp:GridView></div>
+    <div><asp:Label ID="lblRangos" runat="server" Text="Amenazas del nivel por rango de pérdida" Visible="false" /></div>
+    <div><asp:GridView ID="gvRangosPerdida" runat="server" AutoGenerateColumns="false" CssClass="grilla">
+        <Columns>
+            <asp:BoundField DataField="valorInicial" HeaderText="Valor inicial" />
+            <asp:BoundField DataField="valorFinal" HeaderText="Valor final" />
+            <asp:BoundField DataField="totalAmenazasPorNivel" HeaderText="Amenazas" />
+        </Columns>
+    </asp:GridView></div>
+    <div><asp:Button ID="btnVolver" runat="server" Text="Volver" CausesValidation="false" /></div>
+</asp:Content>
