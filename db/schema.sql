@@ -2477,3 +2477,36 @@ BEGIN
     END LOOP;
 END
 $$;
+
+-- Change trails of a risk study (RastrosCambiosEGR, DaoRastrosCambiosEGR: the same query filtered by idEstudio). The
+-- study comes from the row (for a treatment action through its threat alternative), the company from the study.
+CREATE FUNCTION fn_RegistrarCambioEstudio() RETURNS trigger
+LANGUAGE plpgsql AS $$
+DECLARE
+    v_fila jsonb := to_jsonb(CASE WHEN TG_OP = 'DELETE' THEN OLD ELSE NEW END);
+    v_idEstudio integer := (v_fila ->> 'idestudio')::integer;
+BEGIN
+    IF v_idEstudio IS NULL THEN
+        SELECT ea.idEstudio INTO v_idEstudio FROM EstudioAmenazaAlternativa eaa
+            JOIN EstudioAmenaza ea ON ea.idEstudioAmenaza = eaa.idEstudioAmenaza
+            WHERE eaa.idEstudioAmenazaAlternativa = (v_fila ->> 'idestudioamenazaalternativa')::integer;
+    END IF;
+    EXECUTE format('INSERT INTO %I (idEmpresa, idEstudio, idUsuario, fecha, tipoOperacion) '
+                   'SELECT idEmpresa, idEstudio, $1, localtimestamp, $2 FROM Estudio WHERE idEstudio = $3', TG_TABLE_NAME || '_aud')
+    USING nullif(current_setting('zalsanex.idusuario', true), '')::integer, TG_OP, v_idEstudio;
+    RETURN NULL;
+END
+$$;
+
+DO $$
+DECLARE
+    t text;
+BEGIN
+    FOREACH t IN ARRAY ARRAY['EstudioArea', 'EstudioOficina', 'EstudioCategoria', 'EstudioEscenario', 'EstudioAmenaza',
+                             'EstudioControl', 'AccionTratamiento']
+    LOOP
+        EXECUTE format('CREATE TABLE %I (idEmpresa integer, idEstudio integer, idUsuario integer, fecha timestamp, tipoOperacion text)', lower(t) || '_aud');
+        EXECUTE format('CREATE TRIGGER %I AFTER INSERT OR UPDATE OR DELETE ON %I FOR EACH ROW EXECUTE FUNCTION fn_RegistrarCambioEstudio()', 'tr_' || lower(t) || '_aud', lower(t));
+    END LOOP;
+END
+$$;

@@ -181,7 +181,7 @@ INSERT INTO Pagina (idPagina, nombre, rutaCompleta) VALUES
  (8, 'Mantenimiento BCP', '/BCP/MantenimientoBCP.aspx'),
  (9, 'Responder guías BCP', '/BCP/ResponderGuiaBcp.aspx'),
  (10, 'Consolidado de riesgo', '/ConsolidadoRiesgo/SeleccionVistaConsolidadoRiesgo.aspx'),
- (11, 'Auditoría', '/AdminAuditoria.aspx'),
+ (11, 'Auditoría', '/PlaneacionAuditoria/PaginaPrincipalAuditoria.aspx'),
  (12, 'Pistas de cambios', '/Configuracion/RastrosCambiosBD.aspx'),
  (13, 'Copias de seguridad', '/Configuracion/Backups.aspx'),
  (14, 'Temas de ayuda', '/Configuracion/ListarTemasAyuda.aspx'),
@@ -551,3 +551,8 @@ UPDATE ME_Estado SET destino = 'DefinirEspecificacionesControlesEtapa5.aspx' WHE
 UPDATE ME_Estado SET destino = 'ListarControlesDelEstudio.aspx' WHERE nombre = 'DefinirEspecificacionesDeControles';
 UPDATE ME_Estado SET destino = 'AlcanceControles.aspx' WHERE nombre = 'AlcanceDeControles';
 UPDATE ME_Estado SET destino = 'AlcanceControlesPorEstudio.aspx' WHERE nombre = 'ACPorEstudio';
+UPDATE ME_Estado SET destino = 'ListarAmenazasPorEscenario.aspx' WHERE nombre = 'EvaluarProteccionOfrecida';
+UPDATE ME_Estado SET destino = 'AlcanceControlesPorEscenario.aspx' WHERE nombre = 'ACPorEscenario';
+UPDATE ME_Estado SET destino = 'AlcanceControlesPorAreas.aspx' WHERE nombre = 'ACPorArea';
+UPDATE ME_Estado SET destino = 'VerAmenazasAnalisisCostoBeneficio.aspx' WHERE nombre = 'AnalisisCostoBeneficio';
+UPDATE ME_Estado SET destino = 'CostoEfectividadDeControles.aspx' WHERE nombre = 'AnalisisCostoEfectividad';

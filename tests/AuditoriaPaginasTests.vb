@@ -958,4 +958,34 @@ Public Class AuditoriaPaginasTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub W8_PistasDeUnEstudioMuestranLosCambiosDeSusAreasYLaFechaFuturaSeRechaza()
+        Dim idEmpresa As Integer = NuevaEmpresa()
+        Try
+            Dim estudio As String = Unico("Estudio pistas")
+            Dim idEstudio As Integer = CInt(Escalar("INSERT INTO Estudio (idEmpresa, nombreEstudio, idTipoEstudio, fechaCreacion) SELECT @e, @n, MIN(idTipoEstudio), GETDATE() FROM TipoEstudio; SELECT SCOPE_IDENTITY()",
+                                                    New CmdParameter("@e", idEmpresa), New CmdParameter("@n", estudio)))
+            Dim idArea As Integer = CInt(Escalar("INSERT INTO AreaOrganizacional (idEmpresa, nombreArea) VALUES (@e, @n); SELECT SCOPE_IDENTITY()",
+                                                 New CmdParameter("@e", idEmpresa), New CmdParameter("@n", Unico("Area pistas"))))
+            Escalar("INSERT INTO EstudioArea (idEstudio, idArea) VALUES (@s, @a)", New CmdParameter("@s", idEstudio), New CmdParameter("@a", idArea))
+            Dim navegador As SitioTests.Navegador = Ingresar()
+            Dim pagina As String = navegador.Obtener("Configuracion/RastrosCambiosBD.aspx?IdEmpresa=" & idEmpresa)
+            pagina = Pulsar(navegador, pagina, "lnkUrlPistasAuditoriaEstudio")
+            pagina = navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {{"__EVENTTARGET", EnFila(pagina, estudio, "lnkConsultar")}, {"__EVENTARGUMENT", ""}})
+            Assert.Equal("/Configuracion/RastrosCambiosEGR.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains(estudio, pagina)
+            pagina = Boton(navegador, pagina, "btnAceptar", "drpElementos", "EstudioArea", "drpCriteriosRelacion", "INSERT")
+            Assert.Matches("<td>INSERT</td>", pagina)
+            Assert.DoesNotContain("No se encontraron cambios", pagina)
+            pagina = Pulsar(navegador, pagina, "rbnPorPeriodo", "", New Dictionary(Of String, String) From {{"rbnPorPeriodo", "rbnPorPeriodo"}})
+            pagina = Boton(navegador, pagina, "btnAceptar", "drpElementos", "EstudioArea", "drpCriteriosRelacion", "INSERT", "rbnPorPeriodo", "rbnPorPeriodo",
+                           "txtDe", "01/01/2020", "txtHasta", Date.Today.AddDays(1).ToString("dd/MM/yyyy"))
+            Assert.Contains("La fecha final no puede ser posterior a hoy.", pagina)
+        Finally
+            BorrarEmpresa(idEmpresa)
+            Escalar("DELETE FROM EstudioArea_AUD WHERE idEmpresa = @e", New CmdParameter("@e", idEmpresa))
+            Escalar("DELETE FROM AreaOrganizacional_AUD WHERE idEmpresa = @e", New CmdParameter("@e", idEmpresa))
+        End Try
+    End Sub
+
 End Class

@@ -86,6 +86,9 @@ Public Class BCPPaginasTests
                 "DELETE FROM ProtExistenteRiesgoResidualEmpresa WHERE idEmpresa = @e",
                 "DELETE FROM ZonaGeografica WHERE idEmpresa = @e",
                 "DELETE FROM ME_InstanciaHistorico WHERE idInstancia = @e AND idProceso = 2",
+                "DELETE FROM EfectividadTratamiento WHERE idEmpresa = @e",
+                "DELETE FROM Funcionario WHERE idEmpresa = @e",
+                "DELETE FROM Cargo WHERE idEmpresa = @e",
                 "DELETE FROM Empresa WHERE idEmpresa = @e"}
             Escalar(sql, e)
         Next
@@ -551,6 +554,222 @@ Public Class BCPPaginasTests
             navegador.Obtener("BCP/VerPEyRRPorTipoArea.aspx?IdEmpresa=" & idEmpresa)
             Assert.Equal("/BCP/VerPEyRRPorTipoArea.aspx", navegador.Direccion.AbsolutePath)
             Assert.Contains("Terminada", navegador.Obtener("BCP/VerPEyRRDeMonitoreoActual.aspx?IdEmpresa=" & idEmpresa))
+        Finally
+            BorrarEmpresa(idEmpresa)
+        End Try
+    End Sub
+
+    ''' <summary>Adds an improvement action to the company's one activity on its page; returns the action's text.</summary>
+    Private Shared Function NuevaAccion(ByVal navegador As SitioTests.Navegador, ByVal idEmpresa As Integer, ByVal idMonitoreo As Integer) As String
+        navegador.Obtener("BCP/VerPEyRRDeMonitoreoActual.aspx?IdEmpresa=" & idEmpresa)
+        navegador.Obtener("BCP/PlanMejoramientoBcp.aspx?IdEmpresa=" & idEmpresa)
+        Dim pagina As String = navegador.Obtener("BCP/ListarActividadesQueRequierenPlanMejoramiento1.aspx?IdEmpresa=" & idEmpresa & "&IdMonitoreoBcp=" & idMonitoreo)
+        pagina = Boton(navegador, Pulsar(navegador, pagina, EnFila(pagina, "Actividad", "lnkVerAcciones")), "btnAdicionarAT")
+        Dim accion As String = Unico("Planta de respaldo")
+        pagina = Boton(navegador, pagina, "btnAceptar", "txtDescAccion", accion, "txtDetalleAccion", "d",
+                       "drpAlternativaTratamiento", Regex.Match(pagina, "<option value=""(\d+)"">Reducir</option>").Groups(1).Value,
+                       "drpPrioridad", Regex.Match(pagina, "<option value=""(\d+)"">Alta</option>").Groups(1).Value)
+        Assert.Contains(Exito, pagina)
+        Return accion
+    End Function
+
+    <Fact>
+    Public Sub PlaneacionDelSeguimientoGuardaEncargadosYFechas()
+        Dim idEmpresa As Integer = NuevaEmpresa()
+        Try
+            Dim area As String = ConfiguracionBcp(idEmpresa)
+            Dim e As New CmdParameter("@e", idEmpresa)
+            Dim idArea As String = CStr(Escalar("SELECT idArea FROM AreaOrganizacional WHERE nombreArea = @n", New CmdParameter("@n", area)))
+            Dim idCargo As String = CStr(Escalar("INSERT INTO Cargo (idEmpresa, idArea, nombreCargo, descripcionCargo, codigo) VALUES (@e, @a, 'Jefe', 'd', 'J'); SELECT SCOPE_IDENTITY()", e, New CmdParameter("@a", CInt(idArea))))
+            Dim funcionarios As New List(Of String)
+            For Each nombre As String In {"Ana", "Luis"}
+                funcionarios.Add(CStr(Escalar("INSERT INTO Funcionario (idCargo, nombreFuncionario, idEmpresa, codigo) VALUES (@c, @n, @e, @n); SELECT SCOPE_IDENTITY()", e, New CmdParameter("@c", CInt(idCargo)), New CmdParameter("@n", nombre))))
+            Next
+            Dim navegador As SitioTests.Navegador = Ingresar()
+            Dim idMonitoreo As Integer = AbrirMonitoreo(navegador, idEmpresa)
+            ResponderConMotivo(navegador, OficinaEnMonitoreo(navegador, idEmpresa), idMonitoreo, "Se cumple parcialmente")
+            Dim accion As String = NuevaAccion(navegador, idEmpresa, idMonitoreo)
+
+            Dim pagina As String = navegador.Obtener("BCP/ListarActividadesParaPlaneacionSeguimiento.aspx?IdEmpresa=" & idEmpresa & "&IdMonitoreoBcp=" & idMonitoreo)
+            pagina = Pulsar(navegador, pagina, EnFila(pagina, "Actividad", "lnkVerAcciones"))
+            pagina = Pulsar(navegador, pagina, EnFila(pagina, accion, "lnkPlanear"))
+            ' Each area and position chosen fills the next list, as the lists post back in the browser.
+            Dim campos As New Dictionary(Of String, String) From {{"__EVENTARGUMENT", ""}}
+            For Each paso As String() In {({"drpAreaOrgEjecutora", idArea}), ({"drpCargoEjecutor", idCargo}), ({"drpAreaOrgSupervisora", idArea}), ({"drpCargoSupervisor", idCargo})}
+                campos(P & paso(0)) = paso(1)
+                campos("__EVENTTARGET") = P & paso(0)
+                pagina = navegador.Enviar(Actual(navegador), pagina, campos)
+            Next
+            Assert.Contains(">Luis</option>", pagina)
+            campos("__EVENTTARGET") = ""
+            campos(P & "btnGuardar") = "Guardar"
+            campos(P & "txtFechaCompromiso") = Date.Today.AddDays(30).ToString("dd/MM/yyyy")
+            campos(P & "txtFechaDeSeguimiento") = Date.Today.AddDays(20).ToString("dd/MM/yyyy")
+            campos(P & "drpFuncionarioEjecutor") = funcionarios(0)
+            campos(P & "drpFuncionarioSupervisor") = funcionarios(0)
+            Assert.Contains("El funcionario ejecutor y el funcionario supervisor no pueden ser el mismo.", navegador.Enviar(Actual(navegador), pagina, campos))
+            Assert.Equal(DBNull.Value, Escalar("SELECT idFuncionarioEjecutor FROM AccionMejoramientoBcp WHERE descripcionAccion = @d", New CmdParameter("@d", accion)))
+
+            campos(P & "drpFuncionarioSupervisor") = funcionarios(1)
+            pagina = navegador.Enviar(Actual(navegador), pagina, campos)
+            Assert.Contains(Exito, pagina)
+            Assert.Equal(CInt(funcionarios(0)), CInt(Escalar("SELECT idFuncionarioEjecutor FROM AccionMejoramientoBcp WHERE descripcionAccion = @d", New CmdParameter("@d", accion))))
+            Assert.Equal(CInt(funcionarios(1)), CInt(Escalar("SELECT idFuncionarioSupervisor FROM AccionMejoramientoBcp WHERE descripcionAccion = @d", New CmdParameter("@d", accion))))
+            Assert.Equal(Date.Today.AddDays(20), CDate(Escalar("SELECT fechaSeguimiento FROM AccionMejoramientoBcp WHERE descripcionAccion = @d", New CmdParameter("@d", accion))))
+            Dim planeacion As String = Actual(navegador)
+            Assert.Contains(accion, navegador.Obtener("Reportes/BCP/ReportePlaneacionSeguimientoAccionesBcp.aspx?IdEmpresa=" & idEmpresa & "&IdMonitoreoBcp=" & idMonitoreo))
+
+            ' A reminder for the action needs its subject; with it and one person alerted it is kept and listed.
+            campos.Remove(P & "btnGuardar")
+            campos(P & "btnAlertas") = "Alertas"
+            pagina = navegador.Enviar(planeacion, pagina, campos)
+            Assert.Equal("/BCP/EditarRecordatorioBcp.aspx", navegador.Direccion.AbsolutePath)
+            Dim recordatorio As New Dictionary(Of String, String) From {{"__EVENTTARGET", P & "drpArea"}, {"__EVENTARGUMENT", ""}, {P & "drpArea", idArea},
+                {P & "txtFechaAlerta", Date.Today.AddDays(10).ToString("dd/MM/yyyy")}, {P & "txtMensajeAlerta", "Revisar la planta"}}
+            pagina = navegador.Enviar(Actual(navegador), pagina, recordatorio)
+            recordatorio("__EVENTTARGET") = ""
+            recordatorio(EnFila(pagina, "Ana", "chkFuncionario")) = "on"
+            recordatorio(P & "btnGuardar") = "Guardar"
+            Assert.Contains("El asunto es obligatorio", navegador.Enviar(Actual(navegador), pagina, recordatorio))
+            recordatorio(P & "txtAsunto") = "Recordar la revisión"
+            pagina = navegador.Enviar(Actual(navegador), pagina, recordatorio)
+            Assert.Contains(Exito, pagina)
+            Assert.Equal(CInt(funcionarios(0)), CInt(Escalar("SELECT MAX(f.idFuncionario) FROM RecordatorioBcpFuncionario f JOIN RecordatorioBcp r ON r.idAlertaBcp = f.idAlertaBcp " &
+                                                            "JOIN AccionMejoramientoBcp a ON a.idAccionMejoramientoBcp = r.idAccionMejoramientoBcp WHERE a.descripcionAccion = @d AND r.asuntoAlerta = 'Recordar la revisión'", New CmdParameter("@d", accion))))
+            Assert.Contains("Recordar la revisi", Boton(navegador, pagina, "btnVolver"))
+
+            ' With every action planned the round can close: a new one leaves this round's actions as the previous ones.
+            navegador.Obtener("BCP/ListarActividadesParaPlaneacionSeguimiento.aspx?IdEmpresa=" & idEmpresa & "&IdMonitoreoBcp=" & idMonitoreo)
+            AbrirMonitoreo(navegador, idEmpresa)
+            Assert.Contains(accion, navegador.Obtener("BCP/VerAccionesMejMonitoreoAnterior.aspx?IdEmpresa=" & idEmpresa))
+        Finally
+            BorrarEmpresa(idEmpresa)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SeguimientoGuardaEfectividadYEstadoDeLaAccionConSuMotivo()
+        Dim idEmpresa As Integer = NuevaEmpresa()
+        Try
+            ConfiguracionBcp(idEmpresa)
+            Escalar("INSERT INTO EfectividadTratamiento (idDescripcion, idEmpresa) SELECT idDescripcion, @e FROM EfectividadTratamiento WHERE idEmpresa = 1", New CmdParameter("@e", idEmpresa))
+            Dim navegador As SitioTests.Navegador = Ingresar()
+            Dim idMonitoreo As Integer = AbrirMonitoreo(navegador, idEmpresa)
+            ResponderConMotivo(navegador, OficinaEnMonitoreo(navegador, idEmpresa), idMonitoreo, "Se cumple parcialmente")
+            Dim accion As String = NuevaAccion(navegador, idEmpresa, idMonitoreo)
+            Dim d As New CmdParameter("@d", accion)
+
+            ' The activity's effectiveness is kept on the execution page.
+            Dim pagina As String = navegador.Obtener("BCP/EjecutarSeguimientoBcp.aspx?IdEmpresa=" & idEmpresa)
+            Dim efectivo As String = Regex.Match(pagina, "<option value=""(\d+)"">Parcialmente efectivo</option>").Groups(1).Value
+            pagina = Boton(navegador, pagina, "btnGuardar", EnFila(pagina, "Actividad", "drpEfectividad"), efectivo)
+            Assert.Contains(Exito, pagina)
+            Assert.Equal(CInt(efectivo), CInt(Escalar("SELECT idEfectividad FROM PlanMejoramientoBcp WHERE idMonitoreoBcp = @m", New CmdParameter("@m", idMonitoreo))))
+
+            ' Choosing a state for the action keeps it and asks for its reasons; none chosen is refused.
+            pagina = Pulsar(navegador, pagina, EnFila(pagina, "Actividad", "lnkVerAcciones"))
+            Assert.Equal("/BCP/SeleccionarEstadoAccionMejBcp.aspx", navegador.Direccion.AbsolutePath)
+            Dim lista As String = EnFila(pagina, accion, "drpEstadoAccion")
+            Dim enEjecucion As String = Regex.Match(pagina, "<option value=""(\d+)"">En ejecuci").Groups(1).Value
+            pagina = navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {{"__EVENTTARGET", lista}, {"__EVENTARGUMENT", ""}, {lista, enEjecucion}})
+            Assert.Equal("/BCP/SeleccionarMotivosEstadoAccion.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Equal(CInt(enEjecucion), CInt(Escalar("SELECT idEstadoAccion FROM AccionMejoramientoBcp WHERE descripcionAccion = @d", d)))
+            Assert.Contains("Debe seleccionar al menos un motivo.", Boton(navegador, pagina, "btnVolver"))
+
+            pagina = Boton(navegador, navegador.Obtener(Actual(navegador)), "btnAgregar")
+            pagina = Boton(navegador, pagina, "btnAgregarMotivo", "txtDescripcionMotivo", "Proveedor demorado")
+            Assert.Contains(Exito, pagina)
+            pagina = Boton(navegador, pagina, "btnVolver")
+            Boton(navegador, pagina, "btnVolver", EnFila(pagina, "Proveedor demorado", "chkMotivo"), "on")
+            Assert.Equal("/BCP/SeleccionarEstadoAccionMejBcp.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Equal(True, CBool(Escalar("SELECT m.seleccionado FROM MotivoEstadoAccionBcp m JOIN AccionMejoramientoBcp a ON a.idAccionMejoramientoBcp = m.idAccionMejoramientoBcp " &
+                                             "WHERE a.descripcionAccion = @d AND m.motivo = 'Proveedor demorado'", d)))
+
+            ' The statistics count the action under its state and lead to the follow-up reports.
+            pagina = Boton(navegador, navegador.Obtener("BCP/EjecutarSeguimientoBcp.aspx?IdEmpresa=" & idEmpresa), "btnEstadisticasAT")
+            Assert.Equal("/BCP/VerEstadisticasEstAccBcp.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains("En ejecuci", pagina)
+            Assert.Contains(accion, Boton(navegador, pagina, "btnReporte", "drpReportes", "1"))
+            Assert.Equal("/Reportes/BCP/ReporteSegAccionesMejBcpPorEstado.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains("En ejecuci", Boton(navegador, navegador.Obtener("BCP/VerEstadisticasEstAccBcp.aspx?IdEmpresa=" & idEmpresa), "btnReporte", "drpReportes", "2"))
+            Assert.Equal("/Reportes/BCP/ReporteEstPorEstadoAccionesMejBcp.aspx", navegador.Direccion.AbsolutePath)
+        Finally
+            BorrarEmpresa(idEmpresa)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PEyRRDeUnAreaSeAbrePorSusCategorias()
+        Dim idEmpresa As Integer = NuevaEmpresa()
+        Try
+            Dim area As String = ConfiguracionBcp(idEmpresa)
+            Dim e As New CmdParameter("@e", idEmpresa)
+            Dim idArea As Integer = CInt(Escalar("SELECT idArea FROM AreaOrganizacional WHERE idEmpresa = @e", e))
+            Dim categoria As String = CStr(Escalar("SELECT descripcionCategoria FROM CategoriaRiesgo WHERE idEmpresa = @e", e))
+            Dim navegador As SitioTests.Navegador = Ingresar()
+            Dim idMonitoreo As Integer = AbrirMonitoreo(navegador, idEmpresa)
+            ResponderConMotivo(navegador, OficinaEnMonitoreo(navegador, idEmpresa), idMonitoreo, "Se cumple parcialmente")
+            navegador.Obtener("BCP/VerPEyRRDeMonitoreoActual.aspx?IdEmpresa=" & idEmpresa)
+            Assert.Contains(area, navegador.Obtener("BCP/VerPEyRRPorArea.aspx?IdEmpresa=" & idEmpresa))
+
+            ' The second level lists the area's categories with their requirement count, then the category's requirements.
+            Dim pagina As String = navegador.Obtener("BCP/VerPEyRRPorArea2doNivel.aspx?IdEmpresa=" & idEmpresa & "&IdArea=" & idArea & "&Pagina=2")
+            Assert.Contains(categoria, pagina)
+            Assert.Equal(1, Regex.Matches(pagina, Regex.Escape(categoria)).Count)
+            pagina = Boton(navegador, pagina, "btnReporte")
+            Assert.Equal("/Reportes/BCP/ReportePEPorAreaAndCategoria.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains(categoria, pagina)
+            pagina = navegador.Obtener("BCP/VerPEyRRPorArea2doNivel.aspx?IdEmpresa=" & idEmpresa & "&IdArea=" & idArea & "&Pagina=1")
+            Assert.Contains("Actividad", Boton(navegador, pagina, "btnReporte"))
+            Assert.Equal("/Reportes/BCP/ReportePEPorAreaAndActividad.aspx", navegador.Direccion.AbsolutePath)
+        Finally
+            BorrarEmpresa(idEmpresa)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ReportesDelMonitoreoBcpMuestranRequerimientosYProteccion()
+        Dim idEmpresa As Integer = NuevaEmpresa()
+        Try
+            Dim area As String = ConfiguracionBcp(idEmpresa)
+            Dim e As New CmdParameter("@e", idEmpresa)
+            Dim idArea As Integer = CInt(Escalar("SELECT idArea FROM AreaOrganizacional WHERE idEmpresa = @e", e))
+            Dim idTipo As Integer = CInt(Escalar("SELECT idTipoArea FROM TipoArea WHERE idEmpresa = @e", e))
+            Dim idActividad As Integer = CInt(Escalar("SELECT idActividadCritica FROM ActividadCritica WHERE idEmpresa = @e", e))
+            Dim idCategoriaBcp As Integer = CInt(Escalar("SELECT idCategoriaBcp FROM CategoriaBcp WHERE idEmpresa = @e", e))
+            Dim requerimiento As String = CStr(Escalar("SELECT descripcionRequerimiento FROM RequerimientoBcp WHERE idEmpresa = @e", e))
+            Dim categoria As String = CStr(Escalar("SELECT descripcionCategoria FROM CategoriaRiesgo WHERE idEmpresa = @e", e))
+            Dim actividad As String = CStr(Escalar("SELECT descripcionActividad FROM ActividadCritica WHERE idEmpresa = @e", e))
+            Dim navegador As SitioTests.Navegador = Ingresar()
+            Dim idMonitoreo As Integer = AbrirMonitoreo(navegador, idEmpresa)
+            Dim idOficina As Integer = OficinaEnMonitoreo(navegador, idEmpresa)
+            ResponderConMotivo(navegador, idOficina, idMonitoreo, "Se cumple parcialmente")
+            navegador.Obtener("BCP/VerPEyRRDeMonitoreoActual.aspx?IdEmpresa=" & idEmpresa)
+            Dim m As String = "?IdEmpresa=" & idEmpresa & "&IdMonitoreoBcp=" & idMonitoreo
+
+            ' Each per-requirement exposure page computes its figures and leads to its report.
+            For Each nivel As String() In {({"Actividad", "Actividad", "IdActividadCritica=" & idActividad}), ({"Area", "Area", "IdArea=" & idArea}), ({"TipoArea", "TipoArea", "IdTipoArea=" & idTipo})}
+                navegador.Obtener("BCP/VerExpoRiesgo" & nivel(0) & ".aspx?IdEmpresa=" & idEmpresa)
+                Dim pagina As String = navegador.Obtener("BCP/VerExpoRiesgoReq" & nivel(0) & ".aspx?IdEmpresa=" & idEmpresa & "&" & nivel(2))
+                Assert.Contains(requerimiento, pagina)
+                pagina = Boton(navegador, pagina, "btnReporte")
+                Assert.Equal("/Reportes/BCP/ReporteExpoRiesgoReqPor" & nivel(1) & ".aspx", navegador.Direccion.AbsolutePath)
+                Assert.Contains(requerimiento, pagina)
+            Next
+
+            ' The protection reports of the second-level pages, by each pair of views.
+            For Each reporte As String() In {({"ActividadAndArea", "IdActividadCritica=" & idActividad, area}), ({"ActividadAndCategoria", "IdActividadCritica=" & idActividad, categoria}),
+                                              ({"AreaAndActividad", "IdArea=" & idArea, actividad}), ({"CategoriaAndActividad", "IdCategoriaBcp=" & idCategoriaBcp, actividad}),
+                                              ({"CategoriaAndArea", "IdCategoriaBcp=" & idCategoriaBcp, area}), ({"OficinaAndActividad", "IdOficina=" & idOficina, actividad}),
+                                              ({"OficinaAndCategoria", "IdOficina=" & idOficina, categoria}), ({"TipoAreaAndActividad", "IdTipoArea=" & idTipo, actividad}),
+                                              ({"TipoAreaAndCategoria", "IdTipoArea=" & idTipo, categoria})}
+                Assert.Contains(reporte(2), navegador.Obtener("Reportes/BCP/ReportePEPor" & reporte(0) & ".aspx" & m & "&" & reporte(1)))
+            Next
+
+            ' The analysis page leads to the report of reasons by area.
+            Dim analisis As String = navegador.Obtener("BCP/AnalisisIncumplimientosBcp.aspx?IdEmpresa=" & idEmpresa)
+            Assert.Contains(area, Boton(navegador, analisis, "btnReporte", "drpReportes", "1"))
+            Assert.Equal("/Reportes/BCP/ReporteIncumplimientosBcpPorArea.aspx", navegador.Direccion.AbsolutePath)
         Finally
             BorrarEmpresa(idEmpresa)
         End Try

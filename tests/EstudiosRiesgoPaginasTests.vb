@@ -238,7 +238,7 @@ Public Class EstudiosRiesgoPaginasTests
     End Sub
 
     <Fact>
-    Public Sub AmenazasSeAsignanALaCategoriaCriticaYLaEtapaAvanza()
+    Public Sub AmenazasSeAsignanYSeDocumentan()
         Dim navegador As SitioTests.Navegador = Ingresar()
         Dim estudio As String = Unico("Estudio A")
         Dim categoria As String = Unico("Categoria A")
@@ -248,8 +248,20 @@ Public Class EstudiosRiesgoPaginasTests
         Ejecutar("INSERT INTO Amenaza (idEmpresa, descripcionAmenaza, detalleAmenaza) VALUES (@e, @n, @n)", New CmdParameter("@e", Empresa), New CmdParameter("@n", amenaza))
         Ejecutar("INSERT INTO RiesgoAmenaza (idAmenaza, idCategoriaRiesgo) SELECT a.idAmenaza, c.idCategoriaRiesgo FROM Amenaza a, CategoriaRiesgo c WHERE a.descripcionAmenaza = @a AND c.descripcionCategoria = @c",
                  New CmdParameter("@a", amenaza), New CmdParameter("@c", categoria))
+        ' What a threat is documented with: the company's agent, asset and vulnerability, and the study's area and scenario.
+        Dim elemento As String = Unico("Elemento A")
+        Dim e As New CmdParameter("@e", Empresa), n As New CmdParameter("@n", elemento)
+        Ejecutar("INSERT INTO AgenteGenerador (idEmpresa, nombreAgente) VALUES (@e, @n)", e, n)
+        Ejecutar("INSERT INTO Segmento (idAgente, nombreSegmento) SELECT idAgente, @n FROM AgenteGenerador WHERE nombreAgente = @n", n)
+        Ejecutar("INSERT INTO ActivoImpactado (idEmpresa, descripcionActivo, valorActivo) VALUES (@e, @n, 20000000)", e, n)
+        Ejecutar("INSERT INTO Vulnerabilidad (idEmpresa, descripcionVulnerabilidad) VALUES (@e, @n)", e, n)
+        Ejecutar("INSERT INTO AreaOrganizacional (idEmpresa, nombreArea) VALUES (@e, @n)", e, n)
+        Ejecutar("INSERT INTO Escenario (idEmpresa, descripcionEscenario, idTipoEscenario) VALUES (@e, @n, 2)", e, n)
         Try
             Dim idEstudio As Integer = CrearEstudio(navegador, estudio, idProceso, "2")
+            Dim s As New CmdParameter("@s", idEstudio)
+            Ejecutar("INSERT INTO EstudioArea (idArea, idEstudio) SELECT idArea, @s FROM AreaOrganizacional WHERE nombreArea = @n", s, n)
+            Ejecutar("INSERT INTO EstudioEscenario (idEscenario, idEstudio) SELECT idEscenario, @s FROM Escenario WHERE descripcionEscenario = @n", s, n)
             Terminar(idEstudio, "EstablecerMarcoReferencia")
             Dim aplicables As String = navegador.Obtener("SistemaGestionRiesgos/SeleccionRiesgosAplicables.aspx?IdEmpresa=" & Empresa & "&IdEstudio=" & idEstudio)
             Assert.Contains(Exito, Boton(navegador, aplicables, "btnGuardar", Casilla(aplicables, "gvListaCategoria", "chkCategoria", categoria), "on"))
@@ -274,7 +286,57 @@ Public Class EstudiosRiesgoPaginasTests
             Assert.Matches("bapIdentificarRiesgosCriticos_lblEstadoActividad""[^>]*>Terminada<", menu)
             Assert.Matches("bapAsignarAmenzasARiesgos_lblEstadoActividad""[^>]*>Terminada<", menu)
             Assert.True(Habilitada(menu, "bapDocumentacionAmenazas"))
+
+            Dim amenazas As String = Etapa(navegador, menu, "bapDocumentacionAmenazas")
+            Assert.Equal("/SistemaGestionRiesgos/ListarAmenazasEstudio.aspx", navegador.Direccion.AbsolutePath)
+            Dim documentacion As String = Pulsar(navegador, amenazas, EnFila(amenazas, amenaza, "lnkDocumentar"))
+            Assert.Equal("/SistemaGestionRiesgos/DocumentarAmenaza.aspx", navegador.Direccion.AbsolutePath)
+            ' The seeded economic loss range 2 runs from 10 to 50 million; the asset is worth 20 million.
+            Dim criterio As Match = Regex.Match(documentacion, "name=""ctl00\$ContenidoPrincipal\$(gvTipoImpacto\$ctl\d+\$drpCriterio)""(?:(?!</select>).)*?<option value=""2""", RegexOptions.Singleline)
+            Assert.True(criterio.Success, "No loss range to choose")
+            Dim campos As New List(Of String) From {"txtConsecuencia", "Pérdida de datos", "drpFrecuencia", "2", criterio.Groups(1).Value, "2"}
+            Assert.Contains("Documentacion sin agente.", Boton(navegador, documentacion, "btnGuardar", campos.ToArray()))
+            For Each casilla_ As String() In {New String() {"gvListaAgentes", "chkAgente"}, New String() {"gvListaActivos", "chkActivo"}, New String() {"gvListaVulnerabilidades", "chkVulnerabilidad"},
+                                              New String() {"gvListaAreas", "chkArea"}, New String() {"gvListaEscenarios", "chkEscenario"}}
+                campos.Add(Casilla(documentacion, casilla_(0), casilla_(1), elemento))
+                campos.Add("on")
+            Next
+            Assert.Contains(Exito, Boton(navegador, documentacion, "btnGuardar", campos.ToArray()))
+            Assert.Equal("Pérdida de datos", CStr(Escalar("SELECT ea.consecuenciaOrganizacion FROM EstudioAmenaza ea WHERE ea.idEstudio = @s", s)))
+            Assert.Equal(2, CInt(Escalar("SELECT ea.idFrecuencia FROM EstudioAmenaza ea WHERE ea.idEstudio = @s", s)))
+
+            documentacion = navegador.Obtener(Actual(navegador))
+            Dim incidente As String = Boton(navegador, documentacion, "btnIncidente")
+            Assert.Equal("/SistemaGestionRiesgos/EditarIncidente.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Matches("id=""ctl00_ContenidoPrincipal_rfvDescripcionIncidente""[^>]*style=""color:Red;"">Campo obligatorio<", Boton(navegador, incidente, "btnAgregarIncidente", "txtDescripcionIncidente", ""))
+            Assert.Contains(Exito, Boton(navegador, incidente, "btnAgregarIncidente", "txtDescripcionIncidente", "Servidor caido"))
+            documentacion = Boton(navegador, navegador.Obtener(Actual(navegador)), "btnVolver")
+            Assert.Contains("Servidor caido", documentacion)
+
+            Dim segmentos As String = Pulsar(navegador, documentacion, EnFila(documentacion, elemento, "lnkSegmento"))
+            Assert.Equal("/SistemaGestionRiesgos/AsociarSegmentoAmenaza.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains(Exito, Boton(navegador, segmentos, "btnGuardar", Casilla(segmentos, "gvListaSegmentos", "chkSegmento", elemento), "on"))
+            Assert.Equal(1L, Contar("SELECT COUNT(*) FROM EstudioAmenazaSegmento eas, EstudioAmenaza ea WHERE eas.idEstudioAmenaza = ea.idEstudioAmenaza AND ea.idEstudio = @s", s))
+
+            Dim tratamiento As String = navegador.Obtener("SistemaGestionRiesgos/SeleccionarAlternativaTratamientoEtapa2.aspx?IdEmpresa=" & Empresa & "&IdEstudio=" & idEstudio)
+            Dim alternativas As String = Pulsar(navegador, tratamiento, EnFila(tratamiento, amenaza, "lnkEditar"))
+            ' A check box list item posts its own value.
+            Dim primera As Match = Regex.Match(alternativas, "name=""ctl00\$ContenidoPrincipal\$chkAlternativa\$0"" value=""([^""]*)""")
+            Assert.True(primera.Success, "No treatment alternative")
+            Assert.Contains(Exito, Boton(navegador, alternativas, "btnGuardarAlternativa", "chkAlternativa$0", primera.Groups(1).Value))
+            Assert.Equal(1L, Contar("SELECT COUNT(*) FROM EstudioAmenazaAlternativa eaa, EstudioAmenaza ea WHERE eaa.idEstudioAmenaza = ea.idEstudioAmenaza AND ea.idEstudio = @s", s))
         Finally
+            Ejecutar("DELETE FROM IncidenteSeguridad WHERE idEstudioAmenaza IN (SELECT ea.idEstudioAmenaza FROM EstudioAmenaza ea, Estudio e WHERE ea.idEstudio = e.idEstudio AND e.nombreEstudio = @n)", New CmdParameter("@n", estudio))
+            Ejecutar("DELETE FROM CriterioImpactoEstudioAmenaza WHERE idEstudioAmenaza IN (SELECT ea.idEstudioAmenaza FROM EstudioAmenaza ea, Estudio e WHERE ea.idEstudio = e.idEstudio AND e.nombreEstudio = @n)", New CmdParameter("@n", estudio))
+            For Each tabla As String In {"EstudioAmenazaAlternativa", "EstudioAmenazaSegmento", "EstudioAmenazaAgente", "EstudioAmenazaActivo", "EstudioAmenazaVulnerabilidad", "EstudioAmenazaArea", "EstudioAmenazaEscenario", "EstudioAmenazaControl"}
+                Ejecutar("DELETE FROM " & tabla & " WHERE idEstudioAmenaza IN (SELECT ea.idEstudioAmenaza FROM EstudioAmenaza ea, Estudio e WHERE ea.idEstudio = e.idEstudio AND e.nombreEstudio = @n)", New CmdParameter("@n", estudio))
+            Next
+            Ejecutar("DELETE FROM EstudioArea WHERE idEstudio IN (SELECT idEstudio FROM Estudio WHERE nombreEstudio = @n)", New CmdParameter("@n", estudio))
+            Ejecutar("DELETE FROM EstudioEscenario WHERE idEstudio IN (SELECT idEstudio FROM Estudio WHERE nombreEstudio = @n)", New CmdParameter("@n", estudio))
+            For Each tabla As String() In {New String() {"Segmento", "nombreSegmento"}, New String() {"AgenteGenerador", "nombreAgente"}, New String() {"ActivoImpactado", "descripcionActivo"}, New String() {"Vulnerabilidad", "descripcionVulnerabilidad"},
+                                           New String() {"AreaOrganizacional", "nombreArea"}, New String() {"Escenario", "descripcionEscenario"}}
+                Ejecutar("DELETE FROM " & tabla(0) & " WHERE " & tabla(1) & " = @n", New CmdParameter("@n", elemento))
+            Next
             Ejecutar("DELETE FROM RiesgoAmenazaEstudio WHERE idEstudioCategoria IN (SELECT ec.idEstudioCategoria FROM EstudioCategoria ec, Estudio e WHERE ec.idEstudio = e.idEstudio AND e.nombreEstudio = @n)", New CmdParameter("@n", estudio))
             Ejecutar("DELETE FROM EstudioAmenaza WHERE idEstudio IN (SELECT idEstudio FROM Estudio WHERE nombreEstudio = @n)", New CmdParameter("@n", estudio))
             Ejecutar("DELETE FROM EstudioCategoria WHERE idEstudio IN (SELECT idEstudio FROM Estudio WHERE nombreEstudio = @n)", New CmdParameter("@n", estudio))
@@ -318,9 +380,11 @@ Public Class EstudiosRiesgoPaginasTests
 
     ''' <summary>The name of the check box in the grid row that shows <paramref name="texto"/>.</summary>
     Private Shared Function Casilla(ByVal pagina As String, ByVal grilla As String, ByVal casilla_ As String, ByVal texto As String) As String
-        Dim fila As Match = Regex.Match(pagina, "name=""ctl00\$ContenidoPrincipal\$(" & grilla & "\$ctl\d+\$" & casilla_ & ")""(?:(?!</tr>).)*" & Regex.Escape(texto), RegexOptions.Singleline)
-        Assert.True(fila.Success, "No row shows " & texto)
-        Return fila.Groups(1).Value
+        For Each fila As Match In Regex.Matches(pagina, "<tr[^>]*>(?:(?!</tr>).)*</tr>", RegexOptions.Singleline)
+            Dim nombre As Match = Regex.Match(fila.Value, "name=""ctl00\$ContenidoPrincipal\$(" & grilla & "\$ctl\d+\$" & casilla_ & ")""")
+            If nombre.Success AndAlso fila.Value.Contains(texto) Then Return nombre.Groups(1).Value
+        Next
+        Throw New Xunit.Sdk.XunitException("No row shows " & texto)
     End Function
 
     ''' <summary>Records a stage as finished, as the stage's own pages do through the state machine.</summary>

@@ -136,6 +136,124 @@ Public Class Etapas4a6PaginasTests
         End Using
     End Sub
 
+    ''' <summary>W43 step 4.2: the protection the company's existing control gives the threat in the scenario is
+    ''' evaluated (the control is marked as existing, with its frequency, cost and benefit); a control marked without
+    ''' its frequency is refused.</summary>
+    <Fact>
+    Public Sub ProteccionOfrecidaSeEvaluaConElControlExistente()
+        Dim navegador As SitioTests.Navegador = Ingresar()
+        Using estudio As New EstudioEtapa4(navegador)
+            Dim frecuencia As String = Unico("Mensual")
+            Dim idFrecuencia As Integer = Insertar("INSERT INTO FrecuenciaAplicacionControl (idEmpresa, valorFrecuencia, nombreFrecuencia) VALUES (1, 3, @n)", New CmdParameter("@n", frecuencia))
+            Try
+                Assert.Contains(Exito, MarcarControl(navegador, navegador.Obtener("SistemaGestionRiesgos/IdentificarControlesNecesarios.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio), estudio))
+                Dim escenarios As String = navegador.Obtener("SistemaGestionRiesgos/ListarAmenazasPorEscenario.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio)
+                Dim amenazas As String = Pulsar(navegador, escenarios, EnFila(escenarios, estudio.Escenario, "lnkVer"))
+                Dim evaluar As String = Pulsar(navegador, amenazas, EnFila(amenazas, estudio.Amenaza, "lnkEvaluar"))
+                Assert.EndsWith("/SistemaGestionRiesgos/EvaluarProteccionOfrecida.aspx", navegador.Direccion.AbsolutePath)
+                Assert.Contains(estudio.Control, evaluar)
+
+                Dim fila As Match = Regex.Match(evaluar, "name=""([^""]*)\$chkControl""", RegexOptions.Singleline)
+                Assert.True(fila.Success, "No row of the control")
+                Dim campos As New Dictionary(Of String, String) From {{fila.Groups(1).Value & "$chkControl", "on"}, {P & "rblCosto", "1"}, {P & "rblBeneficio", "3"}, {P & "btnGuardar", "Guardar"}}
+                Assert.Contains("Debe seleccionar una frecuencia.", navegador.Enviar(Actual(navegador), evaluar, campos))
+                Assert.Equal(0L, Contar("SELECT COUNT(*) FROM EstudioEscenarioAmenazaControl WHERE idControl = @c", New CmdParameter("@c", estudio.IdControl)))
+
+                campos(fila.Groups(1).Value & "$drpFrecuencia") = CStr(idFrecuencia)
+                Dim guardada As String = navegador.Enviar(Actual(navegador), evaluar, campos)
+                Assert.Contains(Exito, guardada)
+                Assert.Equal(1L, Contar("SELECT COUNT(*) FROM EstudioEscenarioAmenazaControl WHERE idControl = @c AND idFrecuenciaAplicacion = @f", New CmdParameter("@c", estudio.IdControl), New CmdParameter("@f", idFrecuencia)))
+                Assert.Equal(1L, Contar("SELECT COUNT(*) FROM EstudioAmenazaControl WHERE idEstudioAmenaza = @a AND seleccion = @s", New CmdParameter("@a", estudio.IdEstudioAmenaza), New CmdParameter("@s", True)))
+            Finally
+                Borrar("DELETE FROM EstudioEscenarioAmenazaControl WHERE idControl = @id", estudio.IdControl)
+                Borrar("DELETE FROM FrecuenciaAplicacionControl WHERE idFrecuenciaAplicacion = @id", idFrecuencia)
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>W45: the scope of the controls per scenario: the control the company has for the threat in the
+    ''' scenario (evaluated in step 4.2) is listed with the threat it reaches.</summary>
+    <Fact>
+    Public Sub AlcanceDelControlSeVePorEscenario()
+        Dim navegador As SitioTests.Navegador = Ingresar()
+        Using estudio As New EstudioEtapa4(navegador)
+            Dim idFrecuencia As Integer = Insertar("INSERT INTO FrecuenciaAplicacionControl (idEmpresa, valorFrecuencia, nombreFrecuencia) VALUES (1, 3, @n)", New CmdParameter("@n", Unico("Mensual")))
+            Try
+                Assert.Contains(Exito, MarcarControl(navegador, navegador.Obtener("SistemaGestionRiesgos/IdentificarControlesNecesarios.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio), estudio))
+                Dim escenarios As String = navegador.Obtener("SistemaGestionRiesgos/ListarAmenazasPorEscenario.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio)
+                Dim amenazas As String = Pulsar(navegador, escenarios, EnFila(escenarios, estudio.Escenario, "lnkVer"))
+                Dim evaluar As String = Pulsar(navegador, amenazas, EnFila(amenazas, estudio.Amenaza, "lnkEvaluar"))
+                Dim fila As String = Regex.Match(evaluar, "name=""([^""]*)\$chkControl""").Groups(1).Value
+                Assert.Contains(Exito, navegador.Enviar(Actual(navegador), evaluar, New Dictionary(Of String, String) From {
+                    {fila & "$chkControl", "on"}, {fila & "$drpFrecuencia", CStr(idFrecuencia)}, {P & "rblCosto", "1"}, {P & "rblBeneficio", "3"}, {P & "btnGuardar", "Guardar"}}))
+
+                Dim alcance As String = navegador.Obtener("SistemaGestionRiesgos/AlcanceControlesPorEscenario.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio)
+                alcance = Seleccionar(navegador, alcance, "drpEscenarios", Opcion(alcance, "drpEscenarios", estudio.Escenario))
+                Dim alcanceAmenazas As String = Pulsar(navegador, alcance, EnFila(alcance, estudio.Control, "lnkVERAMENAZAS"))
+                Assert.Contains("<td>" & estudio.Amenaza & "</td>", alcanceAmenazas)
+            Finally
+                Borrar("DELETE FROM EstudioEscenarioAmenazaControl WHERE idControl = @id", estudio.IdControl)
+                Borrar("DELETE FROM FrecuenciaAplicacionControl WHERE idFrecuenciaAplicacion = @id", idFrecuencia)
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>W45: cost/benefit analysis: the costs of the threat's control are entered and kept; back on the list
+    ''' the threat's total is summed, and as the total passes 10% of the threat's asset value (none valued here) the
+    ''' cost page warns.</summary>
+    <Fact>
+    Public Sub CostoDelControlSeRegistraYAdvierteSiExcedeElValorDeLosActivos()
+        Dim navegador As SitioTests.Navegador = Ingresar()
+        Using estudio As New EstudioEtapa4(navegador)
+            Assert.Contains(Exito, MarcarControl(navegador, navegador.Obtener("SistemaGestionRiesgos/IdentificarControlesNecesarios.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio), estudio))
+            ' Step 4.2 as it leaves the study: the company has the control identified for the threat.
+            Ejecutar("UPDATE EstudioAmenazaControl SET seleccion = @s WHERE idEstudioAmenaza = @a", New CmdParameter("@s", True), New CmdParameter("@a", estudio.IdEstudioAmenaza))
+
+            Dim amenazas As String = navegador.Obtener("SistemaGestionRiesgos/VerAmenazasAnalisisCostoBeneficio.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio)
+            Dim costos As String = Pulsar(navegador, amenazas, EnFila(amenazas, estudio.Amenaza, "lnkVerControles"))
+            Assert.EndsWith("/SistemaGestionRiesgos/AnalisisCostoControlPorAmenaza.aspx", navegador.Direccion.AbsolutePath)
+            Assert.DoesNotContain("excede", costos)
+            costos = Pulsar(navegador, costos, EnFila(costos, estudio.Control, "lnkVerControles"))
+            Dim guardado As String = Boton(navegador, costos, "btnGuardar", "txtAdquisicion", "100", "txtInstalacion", "50", "txtOperacion", "30", "txtMantenimiento", "20")
+            Assert.Contains(Exito, guardado)
+            Assert.Equal(200D, CDec(Escalar("SELECT costoTotControl FROM EstudioAmenazaControl WHERE idEstudioAmenaza = @a", New CmdParameter("@a", estudio.IdEstudioAmenaza))))
+
+            amenazas = Boton(navegador, guardado, "btnVolver")
+            Assert.EndsWith("/SistemaGestionRiesgos/VerAmenazasAnalisisCostoBeneficio.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Equal(200D, CDec(Escalar("SELECT costoTotalControl FROM EstudioAmenaza WHERE idEstudioAmenaza = @a", New CmdParameter("@a", estudio.IdEstudioAmenaza))))
+            Assert.Contains("excede el 10% del valor de los activos", Pulsar(navegador, amenazas, EnFila(amenazas, estudio.Amenaza, "lnkVerControles")))
+        End Using
+    End Sub
+
+    ''' <summary>W45: cost-effectiveness: the threat's controls are shown with their reduction and cost once their
+    ''' costs are entered; before that the page says the cost/benefit analysis is missing.</summary>
+    <Fact>
+    Public Sub CostoEfectividadMuestraLosControlesCosteadosDeLaAmenaza()
+        Dim navegador As SitioTests.Navegador = Ingresar()
+        Using estudio As New EstudioEtapa4(navegador)
+            Assert.Contains(Exito, MarcarControl(navegador, navegador.Obtener("SistemaGestionRiesgos/IdentificarControlesNecesarios.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio), estudio))
+            ' Step 4.2 as it leaves the study: the company has the control identified for the threat.
+            Ejecutar("UPDATE EstudioAmenazaControl SET seleccion = @s WHERE idEstudioAmenaza = @a", New CmdParameter("@s", True), New CmdParameter("@a", estudio.IdEstudioAmenaza))
+            Dim consulta As String = "?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio
+
+            Dim efectividad As String = navegador.Obtener("SistemaGestionRiesgos/CostoEfectividadDeControles.aspx" & consulta)
+            Assert.Contains("No se ha realizado el análisis costo beneficio", Pulsar(navegador, efectividad, EnFila(efectividad, estudio.Amenaza, "lnkVerControles")))
+
+            Dim amenazas As String = navegador.Obtener("SistemaGestionRiesgos/VerAmenazasAnalisisCostoBeneficio.aspx" & consulta)
+            Dim costos As String = Pulsar(navegador, amenazas, EnFila(amenazas, estudio.Amenaza, "lnkVerControles"))
+            costos = Pulsar(navegador, costos, EnFila(costos, estudio.Control, "lnkVerControles"))
+            Dim guardado As String = Boton(navegador, costos, "btnGuardar", "txtAdquisicion", "100", "txtInstalacion", "50", "txtOperacion", "30", "txtMantenimiento", "20")
+            Assert.Contains(Exito, guardado)
+            ' Back on the list of the cost/benefit analysis the threat's total is summed.
+            Boton(navegador, guardado, "btnVolver")
+
+            efectividad = navegador.Obtener("SistemaGestionRiesgos/CostoEfectividadDeControles.aspx" & consulta)
+            Dim controles As String = Pulsar(navegador, efectividad, EnFila(efectividad, estudio.Amenaza, "lnkVerControles"))
+            Assert.DoesNotContain("No se ha realizado el análisis costo beneficio", controles)
+            Assert.Matches(">" & Regex.Escape(estudio.Control) & "</td>(?:(?!</tr>).)*>200", controles)
+        End Using
+    End Sub
+
     ''' <summary>Checks the study's control in the grid of IdentificarControlesNecesarios and saves.</summary>
     Private Shared Function MarcarControl(ByVal navegador As SitioTests.Navegador, ByVal pagina As String, ByVal estudio As EstudioEtapa4) As String
         Dim fila As Match = Regex.Match(pagina, "name=""([^""]*\$chkControl)""(?:(?!</tr>).)*>" & Regex.Escape(estudio.Control) & "<", RegexOptions.Singleline)

@@ -79,6 +79,18 @@ Public Class MapasRiesgoPaginasTests
             Assert.EndsWith("/ReportesRiesgoInherenteAmenaza.aspx", navegador.Direccion.AbsolutePath)
             Assert.Contains("<td>" & idA & "</td><td>" & datos.Amenaza & " a</td>", porAmenaza)
             Assert.Contains(datos.Amenaza & " b</td>", porAmenaza)
+
+            Dim agentes As String = navegador.Obtener(Carpeta & "ReporteRIAgenteGenerador.aspx?IdEmpresa=1&IdEstudio=" & datos.Id)
+            Assert.Contains("<td>" & datos.Agente & "</td><td>2</td><td>4</td><td>Alto</td>", agentes)
+            Dim delAgente As String = Pulsar(navegador, agentes, EnFila(agentes, datos.Agente, "lnkVer"))
+            Assert.EndsWith("/ReporteRIAgenteGeneradorNivelDos.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains("<td>" & idA & "</td><td>" & datos.Amenaza & " a</td>", delAgente)
+            Dim idAgente As String = CStr(Escalar("SELECT idAgente FROM AgenteGenerador WHERE nombreAgente = @n", New CmdParameter("@n", datos.Agente)))
+            Dim segmentos As String = navegador.Obtener(Carpeta & "ReporteRiesgoInherenteSegmento.aspx?IdAgente=" & idAgente & "&IdEstudio=" & datos.Id)
+            Assert.Contains("<td>" & datos.Agente & " s</td><td>2</td>", segmentos)
+            Dim delSegmento As String = Pulsar(navegador, segmentos, EnFila(segmentos, datos.Agente & " s", "lnkVer"))
+            Assert.EndsWith("/ReporteRIAgenteGeneradorNivelDos.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains(datos.Amenaza & " b</td>", delSegmento)
         Finally
             Borrar(datos)
         End Try
@@ -171,18 +183,18 @@ Public Class MapasRiesgoPaginasTests
     ''' <summary>What a test study holds: its id and the names of its rows.</summary>
     Private Class Estudio
         Public Id As Integer
-        Public Nombre, Categoria, Amenaza, Area, Escenario As String
+        Public Nombre, Categoria, Amenaza, Area, Escenario, Agente As String
         Public IdProceso As Integer
     End Class
 
     ''' <summary>
     ''' A study made through the study screen, then given what stage 2 leaves on it: one selected category with two
-    ''' threats (frequency and inherent risk 5 "muy alto", and 3 "alto", both in the 200-1000 loss range), one area and one scenario
+    ''' threats (frequency and inherent risk 5 "muy alto", and 3 "alto", both in the 200-1000 loss range), one area, one scenario and one threat agent (with one segment)
     ''' holding both threats.
     ''' </summary>
     Private Shared Function CrearEstudio(ByVal navegador As SitioTests.Navegador) As Estudio
         Dim datos As New Estudio With {.Nombre = Unico("Estudio M"), .Categoria = Unico("Categoria M"), .Amenaza = Unico("Amenaza M"),
-                                       .Area = Unico("Area M"), .Escenario = Unico("Escenario M")}
+                                       .Area = Unico("Area M"), .Escenario = Unico("Escenario M"), .Agente = Unico("Agente M")}
         Dim proceso As String = Unico("Proceso M")
         Ejecutar("INSERT INTO TipoMacroproceso (nombreTipo, idEmpresa) VALUES (@n, @e)", New CmdParameter("@n", proceso), New CmdParameter("@e", Empresa))
         Ejecutar("INSERT INTO ProcesoEmpresa (idEmpresa, descripcionProceso, idTipoMacroproceso) SELECT @e, @n, idTipoMacro FROM TipoMacroproceso WHERE nombreTipo = @n",
@@ -215,6 +227,13 @@ Public Class MapasRiesgoPaginasTests
         Ejecutar("INSERT INTO Escenario (idEmpresa, descripcionEscenario, detalleEscenario) VALUES (1, @n, @n)", New CmdParameter("@n", datos.Escenario))
         Ejecutar("INSERT INTO EstudioEscenario (idEscenario, idEstudio) SELECT idEscenario, @e FROM Escenario WHERE descripcionEscenario = @n", e, New CmdParameter("@n", datos.Escenario))
         Ejecutar("INSERT INTO EstudioAmenazaEscenario (idEstudioEscenario, idEstudioAmenaza) SELECT es.idEstudioEscenario, ea.idEstudioAmenaza FROM EstudioAmenaza ea JOIN EstudioEscenario es ON es.idEstudio = ea.idEstudio WHERE ea.idEstudio = @e", e)
+        Ejecutar("INSERT INTO AgenteGenerador (idEmpresa, nombreAgente, descripcionAgente, interno) VALUES (1, @n, @n, true)", New CmdParameter("@n", datos.Agente))
+        Ejecutar("INSERT INTO Segmento (idAgente, nombreSegmento, descripcionSegmento) SELECT idAgente, @s, @s FROM AgenteGenerador WHERE nombreAgente = @n",
+                 New CmdParameter("@n", datos.Agente), New CmdParameter("@s", datos.Agente & " s"))
+        Ejecutar("INSERT INTO EstudioAmenazaAgente (idAgente, idEstudioAmenaza) SELECT g.idAgente, ea.idEstudioAmenaza FROM AgenteGenerador g, EstudioAmenaza ea WHERE g.nombreAgente = @n AND ea.idEstudio = @e",
+                 New CmdParameter("@n", datos.Agente), e)
+        Ejecutar("INSERT INTO EstudioAmenazaSegmento (idEstudioAmenaza, idSegmento, idAgente) SELECT ea.idEstudioAmenaza, s.idSegmento, s.idAgente FROM Segmento s, EstudioAmenaza ea WHERE s.nombreSegmento = @s AND ea.idEstudio = @e",
+                 New CmdParameter("@s", datos.Agente & " s"), e)
         Return datos
     End Function
 
@@ -233,11 +252,15 @@ Public Class MapasRiesgoPaginasTests
                 "DELETE FROM EstudioArea WHERE idEstudio = @e",
                 "DELETE FROM RiesgoAmenazaEstudio WHERE idEstudioCategoria IN (SELECT idEstudioCategoria FROM EstudioCategoria WHERE idEstudio = @e)",
                 "DELETE FROM EstudioCategoria WHERE idEstudio = @e",
+                "DELETE FROM EstudioAmenazaAgente WHERE idEstudioAmenaza IN (SELECT idEstudioAmenaza FROM EstudioAmenaza WHERE idEstudio = @e)",
+                "DELETE FROM EstudioAmenazaSegmento WHERE idEstudioAmenaza IN (SELECT idEstudioAmenaza FROM EstudioAmenaza WHERE idEstudio = @e)",
                 "DELETE FROM EstudioAmenaza WHERE idEstudio = @e",
                 "DELETE FROM UsuarioEstudio WHERE idEstudio = @e",
                 "DELETE FROM Estudio WHERE idEstudio = @e"}
             Ejecutar(sql, e)
         Next
+        Ejecutar("DELETE FROM Segmento WHERE idAgente IN (SELECT idAgente FROM AgenteGenerador WHERE nombreAgente = @n)", New CmdParameter("@n", datos.Agente))
+        Ejecutar("DELETE FROM AgenteGenerador WHERE nombreAgente = @n", New CmdParameter("@n", datos.Agente))
         Ejecutar("DELETE FROM Escenario WHERE descripcionEscenario = @n", New CmdParameter("@n", datos.Escenario))
         Ejecutar("DELETE FROM AreaOrganizacional WHERE nombreArea = @n", New CmdParameter("@n", datos.Area))
         Ejecutar("DELETE FROM RiesgoAmenaza WHERE idCategoriaRiesgo IN (SELECT idCategoriaRiesgo FROM CategoriaRiesgo WHERE descripcionCategoria = @n)", New CmdParameter("@n", datos.Categoria))

@@ -13,7 +13,7 @@
     <asp:Label ID="lblMotivosIncumplimiento" runat="server" Text="Motivos Incumplimiento" />
     <asp:GridView ID="gvListaMotivos" runat="server" AutoGenerateColumns="true" CssClass="grilla" />
     <telerik:ReportViewer ID="rvReporteTortaMotIncBcpPorArea" runat="server" ReportSourceUrl="Com.Alvozo.Reportes.ReporteTortaMotIncBcpPorArea" />
-    <asp:DropDownList ID="drpReportes" runat="server" />
+    <asp:DropDownList ID="drpReportes" runat="server"><asp:ListItem Value="1" Text="Incumplimientos por área" /><asp:ListItem Value="2" Text="Resumen de requerimientos por incumplimiento y área" /></asp:DropDownList>
     <asp:Button ID="btnReporte" runat="server" Text="Reporte" />
     <asp:Button ID="btnVolver" runat="server" Text="Volver" />
 </asp:Content>

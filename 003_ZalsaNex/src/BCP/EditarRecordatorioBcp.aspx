@@ -29,13 +29,25 @@
     <asp:CustomValidator ID="cvMensajeAlerta" runat="server" ControlToValidate="txtMensajeAlerta" Display="Dynamic" />
     <asp:Label ID="lblMaximoCaracterMensaje" runat="server" Text="Maximo Caracter Mensaje" />
     <asp:Label ID="lblEditarFuncionario" runat="server" Text="Editar Funcionario" />
-    <asp:GridView ID="gvListaFuncionarioAlertados" runat="server" Visible="false" AutoGenerateColumns="true" CssClass="grilla" />
+    <asp:GridView ID="gvListaFuncionarioAlertados" runat="server" Visible="false" AutoGenerateColumns="false" CssClass="grilla">
+        <Columns>
+            <asp:BoundField DataField="nombreFuncionario" HeaderText="Funcionario" />
+            <asp:BoundField DataField="nombreCargo" HeaderText="Cargo" />
+            <asp:BoundField DataField="nombreArea" HeaderText="Área" />
+            <asp:TemplateField><ItemTemplate><asp:LinkButton ID="lnkEliminar" runat="server" CommandName="ELIMINARFUNCIONARIOALERTA" CommandArgument='<%# Eval("idFuncionario") %>' Text="Eliminar" /></ItemTemplate></asp:TemplateField>
+        </Columns>
+    </asp:GridView>
     <asp:Label ID="lblAdicionarFuncionarios" runat="server" Text="Adicionar Funcionarios" />
     <asp:Label ID="lblArea" runat="server" Text="Area" />
     <asp:DropDownList ID="drpArea" runat="server" AutoPostBack="true" />
     <asp:Label ID="lblFuncionario" runat="server" Text="Funcionario" />
     <asp:Label ID="lblAsteriscoFuncionario" runat="server" Text="Asterisco Funcionario" />
-    <asp:GridView ID="gvNuevosFuncionarios" runat="server" Visible="false" AutoGenerateColumns="true" CssClass="grilla" />
+    <asp:GridView ID="gvNuevosFuncionarios" runat="server" Visible="false" AutoGenerateColumns="false" CssClass="grilla">
+        <Columns>
+            <asp:TemplateField><ItemTemplate><asp:CheckBox ID="chkFuncionario" runat="server" /><asp:Label ID="lblIdFuncionario" runat="server" Text='<%# Eval("idFuncionario") %>' Style="display:none" /></ItemTemplate></asp:TemplateField>
+            <asp:BoundField DataField="nombreFuncionario" HeaderText="Funcionario" />
+        </Columns>
+    </asp:GridView>
     <asp:Button ID="btnAdicionar" runat="server" Visible="false" Text="Adicionar" />
     <asp:Button ID="btnGuardar" runat="server" Text="Guardar" />
     <asp:Button ID="btnCancelar" runat="server" Text="Cancelar" />

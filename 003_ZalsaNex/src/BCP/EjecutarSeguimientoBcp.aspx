@@ -21,6 +21,6 @@
         </Columns>
     </asp:GridView>
     <asp:Button ID="btnEstadisticasAT" runat="server" Text="Estadisticas AT" />
-    <asp:Button ID="btnGuardar" runat="server" Visible="false" Text="Guardar" />
+    <asp:Button ID="btnGuardar" runat="server" Text="Guardar" />
     <asp:Button ID="btnVolver" runat="server" Visible="false" Text="Volver" />
 </asp:Content>

@@ -43,11 +43,11 @@
     <asp:Label ID="lblFechas" runat="server" Text="Fechas" />
     <asp:Label ID="lblFechaCompromiso" runat="server" Text="Fecha Compromiso" />
     <asp:Label ID="lblAsterisco5" runat="server" Text="Asterisco5" />
-    <asp:CustomValidator ID="cvValidadorFechaCompromiso" runat="server" ControlToValidate="drpFuncionarioSupervisor" Display="Dynamic" />
+    <asp:CustomValidator ID="cvValidadorFechaCompromiso" runat="server" ControlToValidate="txtFechaCompromiso" Display="Dynamic" />
     <asp:Label ID="lblFormatoFechaCompromiso" runat="server" Visible="false" Text="Formato Fecha Compromiso" />
     <asp:Label ID="lblFechaSeguimiento" runat="server" Text="Fecha Seguimiento" />
     <asp:Label ID="lblAsterisco6" runat="server" Text="Asterisco6" />
-    <asp:CustomValidator ID="cvFechaDeSeguimiento" runat="server" ControlToValidate="drpFuncionarioSupervisor" Display="Dynamic" />
+    <asp:CustomValidator ID="cvFechaDeSeguimiento" runat="server" ControlToValidate="txtFechaDeSeguimiento" Display="Dynamic" />
     <asp:Label ID="lblFechaDeSeguimiento" runat="server" Visible="false" Text="Fecha De Seguimiento" />
     <asp:TextBox ID="txtFechaCompromiso" runat="server" />
     <asp:Button ID="btnSeleccionarFechaCompromiso" runat="server" Text="Seleccionar Fecha Compromiso" />
@@ -57,7 +57,13 @@
     <asp:Calendar ID="cdFechaSeguimiento" runat="server" Visible="false" />
     <asp:Label ID="lblAlertas" runat="server" Text="Alertas" />
     <asp:Label ID="lblNoAlertas" runat="server" Visible="false" />
-    <asp:GridView ID="gvAlertas" runat="server" AutoGenerateColumns="true" CssClass="grilla" />
+    <asp:GridView ID="gvAlertas" runat="server" AutoGenerateColumns="false" CssClass="grilla">
+        <Columns>
+            <asp:BoundField DataField="asuntoAlerta" HeaderText="Asunto" />
+            <asp:BoundField DataField="fechaAlerta" HeaderText="Fecha" DataFormatString="{0:dd/MM/yyyy}" />
+            <asp:TemplateField><ItemTemplate><asp:LinkButton ID="lnkEditar" runat="server" CommandName="EDITARALERTA" CommandArgument='<%# Eval("idAlertaBcp") %>' Text="Editar" /> <asp:LinkButton ID="lnkEliminar" runat="server" CommandName="ELIMINARALERTA" CommandArgument='<%# Eval("idAlertaBcp") %>' Text="Eliminar" /></ItemTemplate></asp:TemplateField>
+        </Columns>
+    </asp:GridView>
     <asp:Button ID="btnAlertas" runat="server" Text="Alertas" />
     <asp:Button ID="btnGuardar" runat="server" Text="Guardar" />
     <asp:Button ID="btnCancelar" runat="server" Text="Cancelar" />

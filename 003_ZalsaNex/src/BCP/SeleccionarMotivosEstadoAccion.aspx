@@ -13,7 +13,14 @@
     <asp:Label ID="lblDatosAccion" runat="server" Visible="false" />
     <asp:Label ID="lblMotivosEstado" runat="server" Text="Motivos Estado" />
     <asp:Label ID="lblNoMotivo" runat="server" Visible="false" />
-    <asp:GridView ID="gvListaMotivos" runat="server" AutoGenerateColumns="true" CssClass="grilla" />
+    <asp:GridView ID="gvListaMotivos" runat="server" AutoGenerateColumns="false" CssClass="grilla">
+        <Columns>
+            <asp:TemplateField><ItemTemplate><asp:CheckBox ID="chkMotivo" runat="server" /><asp:Label ID="lblIdMotivoEstadoAccionBcp" runat="server" Text='<%# Eval("idMotivoEstadoAccionBcp") %>' Style="display:none" /><asp:Label ID="lblSeleccionado" runat="server" Text='<%# Eval("seleccionado") %>' Style="display:none" /></ItemTemplate></asp:TemplateField>
+            <asp:BoundField DataField="idMotivoEstadoAccionBcp" HeaderText="Id" />
+            <asp:BoundField DataField="motivo" HeaderText="Motivo" />
+            <asp:TemplateField><ItemTemplate><asp:LinkButton ID="lnkEditar" runat="server" CommandName="EDITAR" CommandArgument='<%# Eval("idMotivoEstadoAccionBcp") %>' Text="Editar" /> <asp:LinkButton ID="lnkEliminar" runat="server" CommandName="ELIMINAR" CommandArgument='<%# Eval("idMotivoEstadoAccionBcp") %>' Text="Eliminar" /></ItemTemplate></asp:TemplateField>
+        </Columns>
+    </asp:GridView>
     <asp:Button ID="btnAgregar" runat="server" Text="Agregar" />
     <asp:Button ID="btnVolver" runat="server" Text="Volver" />
 </asp:Content>

@@ -3,7 +3,7 @@
     <asp:Label ID="lblIdEmpresa" runat="server" Style="display:none" />
     <asp:Label ID="lblIdMonitoreoBcp" runat="server" Style="display:none" />
     <asp:Label ID="lblIdPlanMejoramientoBcp" runat="server" Style="display:none" />
-    <asp:Label ID="lblAnterior" runat="server" />
+    <asp:Label ID="lblAnterior" runat="server" Style="display:none" />
     <asp:Label ID="lblRuta" runat="server" />
     <asp:Label ID="lblEmpresa" runat="server" Text="Empresa" />
     <asp:Label ID="lblNombreEmpresa" runat="server" />
@@ -12,7 +12,7 @@
     <uc:UCErroresLogicaNegocio ID="ucErroresLN" runat="server" />
     <asp:GridView ID="gvMatriz" runat="server" AutoGenerateColumns="true" CssClass="grilla" />
     <telerik:ReportViewer ID="rvReporteGraficaEstadistEstadosAccMejBcp" runat="server" ReportSourceUrl="Com.Alvozo.Reportes.ReporteGraficaEstadistEstadosAccMejBcp" />
-    <asp:DropDownList ID="drpReportes" runat="server" />
+    <asp:DropDownList ID="drpReportes" runat="server"><asp:ListItem Value="1" Text="Seguimiento de las acciones de mejoramiento por estado" /><asp:ListItem Value="2" Text="Estadísticas por estado de las acciones de mejoramiento" /></asp:DropDownList>
     <asp:Button ID="btnReporte" runat="server" Text="Reporte" />
     <asp:Button ID="btnVolver" runat="server" Text="Volver" />
 </asp:Content>

@@ -1,0 +1,21 @@
+Imports Telerik.Reporting
+Imports Telerik.Reporting.Processing
+Imports Telerik.ReportViewer.WebForms
+
+Public Class ReporteIncumplimientosBcpPorArea
+    Inherits BasePage
+
+    Protected WithEvents rvReporteIncumplimientosBcpPorArea As Global.Telerik.ReportViewer.WebForms.ReportViewer
+
+    Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        'Obtiene una instancia del reporte
+        Dim reporte As Com.Alvozo.Reportes.ReporteIncumplimientosBcpPorArea = CType(Me.rvReporteIncumplimientosBcpPorArea.Report, Com.Alvozo.Reportes.ReporteIncumplimientosBcpPorArea)
+
+        'Asigna los parámetros por URL (si es que existen) al reporte
+        If Not IsNothing(Request("IdEmpresa")) Then
+            reporte.IdEmpresa = Request("IdEmpresa")
+            reporte.IdMonitoreoBcp = Request("IdMonitoreoBcp")
+        End If
+    End Sub
+
+End Class

@@ -1,0 +1,22 @@
+Imports Telerik.Reporting
+Imports Telerik.Reporting.Processing
+Imports Telerik.ReportViewer.WebForms
+
+Public Class ReportePEPorTipoAreaAndActividad
+    Inherits BasePage
+
+    Protected WithEvents rvReportePEPorTipoAreaAndActividad As Global.Telerik.ReportViewer.WebForms.ReportViewer
+
+    Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        'Obtiene una instancia del reporte
+        Dim reporte As Com.Alvozo.Reportes.ReportePEPorTipoAreaAndActividad = CType(Me.rvReportePEPorTipoAreaAndActividad.Report, Com.Alvozo.Reportes.ReportePEPorTipoAreaAndActividad)
+
+        'Asigna los parámetros por URL (si es que existen) al reporte
+        If Not IsNothing(Request("IdEmpresa")) Then
+            reporte.IdEmpresa = Request("IdEmpresa")
+            reporte.IdMonitoreoBcp = Request("IdMonitoreoBcp")
+            reporte.IdTipoArea = Request("IdTipoArea")
+        End If
+    End Sub
+
+End Class
