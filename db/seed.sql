@@ -556,3 +556,4 @@ UPDATE ME_Estado SET destino = 'AlcanceControlesPorEscenario.aspx' WHERE nombre 
 UPDATE ME_Estado SET destino = 'AlcanceControlesPorAreas.aspx' WHERE nombre = 'ACPorArea';
 UPDATE ME_Estado SET destino = 'VerAmenazasAnalisisCostoBeneficio.aspx' WHERE nombre = 'AnalisisCostoBeneficio';
 UPDATE ME_Estado SET destino = 'CostoEfectividadDeControles.aspx' WHERE nombre = 'AnalisisCostoEfectividad';
+UPDATE ME_Estado SET destino = 'EvaluarAmenazasDespuesDeControles.aspx' WHERE nombre = 'EvaluacionAmenazasDespuesDeControles';

@@ -240,6 +240,80 @@ Public Class ConfiguracionEmpresaPaginasTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub FuncionarioGuardadoSeListaBuscaYElimina()
+        Dim navegador As SitioTests.Navegador = Ingresar()
+        Dim funcionario As String = Unico("Funcionario L")
+        Dim idArea As Integer = CrearArea(Unico("Area L"))
+        Dim cargo As String = Unico("Cargo L")
+        Ejecutar("INSERT INTO Cargo (idEmpresa, idArea, nombreCargo, descripcionCargo) VALUES (@e, @a, @n, 'Cargo de prueba')",
+                 New CmdParameter("@e", Empresa), New CmdParameter("@a", idArea), New CmdParameter("@n", cargo))
+        Dim idCargo As Integer = CInt(Escalar("SELECT idCargo FROM Cargo WHERE nombreCargo = @n", New CmdParameter("@n", cargo)))
+        Try
+            Dim lista As String = navegador.Obtener("Configuracion/ListarFuncionario.aspx?IdEmpresa=" & Empresa)
+            Dim pagina As String = Boton(navegador, lista, "btnAgregarFuncionario")
+            Assert.EndsWith("/Configuracion/EditarFuncionario.aspx", navegador.Direccion.AbsolutePath)
+            pagina = navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {
+                {"__EVENTTARGET", P & "drpDepenedencia"}, {"__EVENTARGUMENT", ""}, {P & "drpDepenedencia", CStr(idArea)}})
+            Dim sinCorreo As String = Boton(navegador, pagina, "btnAceptar", "drpDepenedencia", CStr(idArea), "drpCargo", CStr(idCargo), "txtFuncionario", funcionario)
+            Assert.Contains("El funcionario no tiene un correo electrónico registrado.", sinCorreo)
+            Dim guardado As String = Boton(navegador, sinCorreo, "btnAceptar", "drpDepenedencia", CStr(idArea), "drpCargo", CStr(idCargo),
+                                           "txtFuncionario", funcionario, "txtCorreo", "l" & Guid.NewGuid().ToString("N").Substring(0, 10) & "@ejemplo.com")
+            Assert.Contains(Exito, guardado)
+
+            lista = Boton(navegador, guardado, "btnVolver")
+            Assert.EndsWith("/Configuracion/ListarFuncionario.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains(funcionario, lista)
+            Dim invalido As String = Boton(navegador, lista, "btnBuscar", "rblCriterio", "codigo", "txtCriterio", "abc")
+            Assert.Contains("El código no es válido.", invalido)
+            Assert.DoesNotContain(funcionario, invalido)
+            Dim hallado As String = Boton(navegador, invalido, "btnBuscar", "rblCriterio", "nombre", "txtCriterio", funcionario)
+            Assert.Contains(funcionario, hallado)
+            Assert.Contains(funcionario, Pulsar(navegador, hallado, EnFila(hallado, funcionario, "lnkEditar")))
+            Assert.EndsWith("/Configuracion/EditarFuncionario.aspx", navegador.Direccion.AbsolutePath)
+
+            lista = navegador.Obtener("Configuracion/ListarFuncionario.aspx?IdEmpresa=" & Empresa)
+            Assert.DoesNotContain(funcionario, Pulsar(navegador, lista, EnFila(lista, funcionario, "lnkEliminar")))
+            Assert.Equal(0L, Contar("SELECT COUNT(*) FROM Funcionario WHERE idCargo = @c", New CmdParameter("@c", idCargo)))
+        Finally
+            Ejecutar("DELETE FROM Correo WHERE idFuncionario IN (SELECT idFuncionario FROM Funcionario WHERE idCargo = @c)", New CmdParameter("@c", idCargo))
+            Ejecutar("DELETE FROM Funcionario WHERE idCargo = @c", New CmdParameter("@c", idCargo))
+            Ejecutar("DELETE FROM Cargo WHERE idCargo = @c", New CmdParameter("@c", idCargo))
+            BorrarArea(idArea)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub MacroprocesoGuardadoSeListaEditaYElimina()
+        Dim navegador As SitioTests.Navegador = Ingresar()
+        Dim macro As String = Unico("Macroproceso")
+        Try
+            Dim lista As String = navegador.Obtener("Configuracion/ListarMacroprocesos.aspx?IdEmpresa=" & Empresa)
+            Dim pagina As String = Boton(navegador, lista, "btnAgregarMacroproceso")
+            Assert.EndsWith("/Configuracion/EditarMacroproceso.aspx", navegador.Direccion.AbsolutePath)
+            Dim guardado As String = Boton(navegador, pagina, "btnAgregarMacroproceso", "txtDescripcionMacroproceso", macro, "txtDetalleMacroproceso", "Detalle de prueba")
+            Assert.Contains(Exito, guardado)
+            Dim repetido As String = Boton(navegador, navegador.Obtener("Configuracion/EditarMacroproceso.aspx?IdEmpresa=" & Empresa), "btnAgregarMacroproceso",
+                                           "txtDescripcionMacroproceso", macro, "txtDetalleMacroproceso", "Otro")
+            Assert.DoesNotContain(Exito, repetido)
+            Assert.Contains("class=""error""", repetido)
+
+            lista = navegador.Obtener("Configuracion/EditarMacroproceso.aspx?IdEmpresa=" & Empresa)
+            lista = Boton(navegador, Boton(navegador, lista, "btnAgregarMacroproceso", "txtDescripcionMacroproceso", macro & " 2", "txtDetalleMacroproceso", "Otro"), "btnVolver")
+            Assert.EndsWith("/Configuracion/ListarMacroprocesos.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains(macro, lista)
+            Dim edicion As String = Pulsar(navegador, lista, EnFila(lista, ">" & macro & "<", "lnkEditar"))
+            Assert.Contains(Exito, Boton(navegador, edicion, "btnAgregarMacroproceso", "txtDescripcionMacroproceso", macro & " editado", "txtDetalleMacroproceso", "Detalle editado"))
+            Assert.Equal(1L, Contar("SELECT COUNT(*) FROM Macroproceso WHERE idEmpresa = @e AND descripcionMacroproceso = @n", New CmdParameter("@e", Empresa), New CmdParameter("@n", macro & " editado")))
+
+            lista = navegador.Obtener("Configuracion/ListarMacroprocesos.aspx?IdEmpresa=" & Empresa)
+            Assert.DoesNotContain(macro & " editado", Pulsar(navegador, lista, EnFila(lista, macro & " editado", "lnkEliminar")))
+            Assert.Equal(1L, Contar("SELECT COUNT(*) FROM Macroproceso WHERE descripcionMacroproceso LIKE @n", New CmdParameter("@n", macro & "%")))
+        Finally
+            Ejecutar("DELETE FROM Macroproceso WHERE descripcionMacroproceso LIKE @n", New CmdParameter("@n", macro & "%"))
+        End Try
+    End Sub
+
     ''' <summary>Clicks a LinkButton (or grid command) as __doPostBack does.</summary>
 
     ''' <summary>Posts the form with the given fields (names without the content prefix) and the button pressed.</summary>

@@ -221,8 +221,145 @@ Public Class Etapa7PaginasTests
         End Try
     End Sub
 
-    ''' <summary>The office of the study's area joins the monitoring and answers its guide in full through the guide screens: the control is always carried out (answer value 5 of 5).</summary>
-    Private Shared Sub ResponderGuiaCompleta(ByVal navegador As SitioTests.Navegador, ByVal idEstudio As Integer, ByVal datos As DatosEtapas)
+    <Fact>
+    Public Sub HistoricoYPerfilPorCategoriaMuestranElMonitoreo()
+        Dim navegador As SitioTests.Navegador = Ingresar()
+        Dim estudio As New EstudioEtapa7(navegador)
+        Dim datos As DatosEtapas = Nothing
+        Dim categoria As CategoriaEtapas = Nothing
+        Try
+            datos = New DatosEtapas(estudio.Id)
+            Dim monitoreo As String = navegador.Obtener("SistemaGestionRiesgos/MonitoreoDeRiesgos.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id)
+            Boton(navegador, monitoreo, "btnGuardar", "drpFechaMonitoreo", Fecha(monitoreo))
+            ResponderGuiaCompleta(navegador, estudio.Id, datos)
+            ' The area results page records the area's averages for the current monitoring, which the history reads.
+            navegador.Obtener("SistemaGestionRiesgos/ValorarSADelRiesgo.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id & "&IdPagina=0")
+            ' That monitoring is closed (state 2, which the monitoring page reads as closed; no stage-7 screen stores it
+            ' yet) and a second one is opened on the monitoring page, where the control is seldom carried out (1 of 5).
+            Ejecutar("UPDATE Monitoreo SET estadoMonitoreo = 2 WHERE idMonitoreo = (SELECT idMonitoreoActual FROM Estudio WHERE idEstudio = @e)", New CmdParameter("@e", estudio.Id))
+            monitoreo = navegador.Obtener("SistemaGestionRiesgos/MonitoreoDeRiesgos.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id)
+            Boton(navegador, monitoreo, "btnGuardar", "drpFechaMonitoreo", Fecha(monitoreo))
+            Assert.Equal(2L, Contar("SELECT COUNT(*) FROM Monitoreo WHERE idEstudio = @e", New CmdParameter("@e", estudio.Id)))
+            ResponderGuiaCompleta(navegador, estudio.Id, datos, 1)
+            navegador.Obtener("SistemaGestionRiesgos/ValorarSADelRiesgo.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id & "&IdPagina=0")
+            Dim hoy As String = Date.Today.ToString("dd/MM/yyyy")
+
+            Dim historico As String = navegador.Obtener("SistemaGestionRiesgos/HistoricoMonitoreo.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id)
+            Assert.Contains(datos.Area, historico)
+            ' Asking for the report with no element ticked is refused.
+            Assert.Contains("Seleccione un elemento para ver el reporte.", Boton(navegador, historico, "btnReporte"))
+            Dim marca As String = Regex.Match(historico, "name=""(ctl00\$ContenidoPrincipal\$gvAreas\$ctl\d+\$chkArea)""").Groups(1).Value
+            Dim area As String = navegador.Enviar(Actual(navegador), historico, New Dictionary(Of String, String) From {
+                {"__EVENTTARGET", marca}, {"__EVENTARGUMENT", ""}, {marca, "on"}, {P & "rblElemento", "areas"}})
+            Assert.Matches(hoy & "</span>\s*</td><td>100[,.]00</td><td>0[,.]00</td>", area)
+            Assert.Matches(hoy & "</span>\s*</td><td>20[,.]00</td><td>80[,.]00</td>", area)
+            Dim oficinas As String = Pulsar(navegador, historico, EnFila(historico, datos.Area, "lnkVerOficinas"))
+            Assert.Equal("/SistemaGestionRiesgos/HistoricoMonitoreoOficinas.aspx", navegador.Direccion.AbsolutePath)
+            Dim oficina As String = Regex.Match(oficinas, "name=""(ctl00\$ContenidoPrincipal\$gvOficinas\$ctl\d+\$chkOficina)""").Groups(1).Value
+            Dim porOficina As String = navegador.Enviar(Actual(navegador), oficinas, New Dictionary(Of String, String) From {
+                {"__EVENTTARGET", oficina}, {"__EVENTARGUMENT", ""}, {oficina, "on"}})
+            Assert.Contains(datos.Oficina, porOficina)
+            Assert.Matches(hoy & "</span>\s*</td><td>100[,.]00</td><td>0[,.]00</td>", porOficina)
+            Assert.Matches(hoy & "</span>\s*</td><td>20[,.]00</td><td>80[,.]00</td>", porOficina)
+
+            ' The manual's history report by area asks for the area first (the manual reads the mitigation plan the plan page makes).
+            navegador.Obtener("SistemaGestionRiesgos/PlanMitigacionRiesgos.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id)
+            Dim manual As String = navegador.Obtener("SistemaGestionRiesgos/ReportesManualEtapaSiete.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id)
+            Dim seleccion As String = Pulsar(navegador, manual, P & "lnkUrlReporteHistoricoPorArea")
+            Assert.Equal("/SistemaGestionRiesgos/SeleccionElementoParaVerReporte.aspx", navegador.Direccion.AbsolutePath)
+            Boton(navegador, seleccion, "btnAceptar", "drpElemento", "")
+            Assert.Equal("/SistemaGestionRiesgos/SeleccionElementoParaVerReporte.aspx", navegador.Direccion.AbsolutePath)
+            Dim reporte As String = Boton(navegador, seleccion, "btnAceptar", "drpElemento", Valor(seleccion, datos.Area))
+            Assert.Equal("/Reportes/Etapa7/ReporteHistoricoMonitoreosPorAreas.aspx", navegador.Direccion.AbsolutePath)
+            Dim idEstudioArea As Integer = CInt(Escalar("SELECT idEstudioArea FROM EstudioArea WHERE idEstudio = @e", New CmdParameter("@e", estudio.Id)))
+            Assert.Contains("IdEstudioArea</th><td>" & idEstudioArea & "</td>", reporte)
+            Assert.Matches("<td>100[,.]00</td><td>0[,.]00</td><td>" & hoy, reporte)
+            Assert.Matches("<td>20[,.]00</td><td>80[,.]00</td><td>" & hoy, reporte)
+
+            ' The residual-risk profile of the current monitoring groups the threat under its category, and lists it by area.
+            categoria = New CategoriaEtapas(estudio.Id, datos)
+            Dim perfil As String = navegador.Obtener("SistemaGestionRiesgos/PerfilRiesgoPorCategoriaEtapa7.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id)
+            Dim fila As String = Regex.Match(perfil, "<tr>(?:(?!</tr>).)*" & categoria.Nombre & "(?:(?!</tr>).)*</tr>", RegexOptions.Singleline).Value
+            Assert.Matches("<td>20[,.]00</td><td[^>]*>[^<]+</td><td>80[,.]00</td>", fila)
+            Dim amenazas As String = Pulsar(navegador, perfil, EnFila(perfil, categoria.Nombre, "lnkVer"))
+            Assert.Matches(datos.Amenaza & "</td><td>\d+ - " & datos.Area & "</td><td>20[,.]00</td>", amenazas)
+            Dim rangos As String = Boton(navegador, perfil, "AmenazaRangoNivel")
+            Assert.Equal("/SistemaGestionRiesgos/VerAmenazasPorRangoYNivel.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains("Total de amenazas", rangos)
+        Finally
+            If categoria IsNot Nothing Then categoria.Dispose()
+            If datos IsNot Nothing Then datos.Dispose()
+            estudio.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AccionDeMejoramientoDelMonitoreoSaleEnLosReportesDeSeguimiento()
+        Dim navegador As SitioTests.Navegador = Ingresar()
+        Dim estudio As New EstudioEtapa7(navegador)
+        Dim datos As DatosEtapas = Nothing
+        Try
+            datos = New DatosEtapas(estudio.Id)
+            Dim monitoreo As String = navegador.Obtener("SistemaGestionRiesgos/MonitoreoDeRiesgos.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id)
+            Boton(navegador, monitoreo, "btnGuardar", "drpFechaMonitoreo", Fecha(monitoreo))
+            ' The control is seldom carried out (answer value 1 of 5), so the threat needs an improvement action.
+            ResponderGuiaCompleta(navegador, estudio.Id, datos, 1)
+            navegador.Obtener("SistemaGestionRiesgos/PlanMitigacionRiesgos.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id)
+            ' Stage 4 chose "avoid" (the company's first alternative) as the threat's treatment alternative.
+            Ejecutar("INSERT INTO EstudioAmenazaAlternativa (idAlternativa, idEstudioAmenaza) SELECT 1, idEstudioAmenaza FROM EstudioAmenaza WHERE idEstudio = @e",
+                     New CmdParameter("@e", estudio.Id))
+
+            Dim diseno As String = navegador.Obtener("SistemaGestionRiesgos/DiseñarAccionesTratamiento.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id & "&TipoPlan=7")
+            Assert.Contains(datos.Amenaza, diseno)
+            Dim manejabilidad As String = Regex.Match(diseno, "name=""ctl00\$ContenidoPrincipal\$(gvListaAmenazas\$ctl\d+\$drpManejabilidadRiesgo)""").Groups(1).Value
+            diseno = Boton(navegador, diseno, "btnGuardar", manejabilidad, "1")
+            Assert.Contains("La información se guardó correctamente.", diseno)
+            Dim acciones As String = Pulsar(navegador, diseno, EnFila(diseno, datos.Amenaza, "lnkVerAcciones"))
+            Assert.Contains("No existen acciones de mejoramiento.", acciones)
+            Dim edicion As String = Boton(navegador, acciones, "btnAdicionarAT")
+            Assert.Equal("/SistemaGestionRiesgos/EditarAccionTratamiento.aspx", navegador.Direccion.AbsolutePath)
+
+            ' An action with no description is refused.
+            Assert.Contains("Campo obligatorio", Boton(navegador, edicion, "btnAceptar", "txtDescAccionTratamiento", ""))
+            Assert.Equal(0L, Contar("SELECT COUNT(*) FROM AccionTratamiento a JOIN PlanMejoramientoAmenaza p ON p.idPlanMejoramientoAmenaza = a.idPlanMejoramientoAmenaza JOIN PlanMejoramientoGeneral g ON g.idPlanMejoramientoGeneral = p.idPlanMejoramientoGeneral WHERE g.idEstudio = @e",
+                                    New CmdParameter("@e", estudio.Id)))
+            Dim area As String = Valor(edicion, datos.Area)
+            edicion = navegador.Enviar(Actual(navegador), edicion, New Dictionary(Of String, String) From {
+                {"__EVENTTARGET", P & "drpAreaSupervisora"}, {"__EVENTARGUMENT", ""}, {P & "drpAreaSupervisora", area}})
+            Dim accion As String = Unico("Accion E7")
+            Assert.Contains("La información se guardó correctamente.", Boton(navegador, edicion, "btnAceptar", "txtDescAccionTratamiento", accion, "txtDetalleAccionTratamiento", "Capacitar al cargo",
+                                                                            "drpAlternativaTratamiento", Valor(edicion, "Evitar"), "drpPrioridad", "2", "drpAreaSupervisora", area,
+                                                                            "drpCargoSupervisor", Valor(edicion, datos.Cargo)))
+            Assert.Equal(1L, Contar("SELECT COUNT(*) FROM AccionTratamiento a JOIN PlanMejoramientoAmenaza p ON p.idPlanMejoramientoAmenaza = a.idPlanMejoramientoAmenaza JOIN PlanMejoramientoGeneral g ON g.idPlanMejoramientoGeneral = p.idPlanMejoramientoGeneral WHERE g.idEstudio = @e AND g.tipoPlan = 7 AND a.descripcionAccion = @a",
+                                    New CmdParameter("@e", estudio.Id), New CmdParameter("@a", accion)))
+
+            ' The stage-7 manual's follow-up reports show the action and count it by state.
+            Dim manual As String = navegador.Obtener("SistemaGestionRiesgos/ReportesManualEtapaSiete.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id)
+            Dim reporte As String = Pulsar(navegador, manual, P & "lnkUrlAccionesMejoramiento")
+            Assert.Equal("/Reportes/Etapa7/ReporteAccionesTratamientoEtapa7.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Matches(datos.Amenaza & "</td>.*<td>" & accion & "</td><td>Evitar</td><td>Manejable</td><td>" & datos.Cargo & "</td>", reporte)
+            Dim estadisticas As String = Pulsar(navegador, navegador.Obtener("SistemaGestionRiesgos/ReportesManualEtapaSiete.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id), P & "lnkUrlEstadisticasPorEstado")
+            Assert.Equal("/Reportes/Etapa7/ReporteEstadisticasPorEstadoAccionDeMejoramieno.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Matches("<td>1</td><td>100</td>", estadisticas)
+            ' The design page's reports: the action grouped by the area that carries it out, and the threats that need actions.
+            Dim porArea As String = Boton(navegador, navegador.Obtener("SistemaGestionRiesgos/DiseñarAccionesTratamiento.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id & "&TipoPlan=7"), "btnReporte", "drpReportes", "3")
+            IO.File.WriteAllText("/tmp/e7_r1.html", porArea)
+            Dim relacion As String = Boton(navegador, navegador.Obtener("SistemaGestionRiesgos/DiseñarAccionesTratamiento.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id & "&TipoPlan=7"), "btnReporteRelacion")
+            IO.File.WriteAllText("/tmp/e7_r2.html", relacion)
+        Finally
+            Ejecutar("DELETE FROM AccionTratamiento WHERE idPlanMejoramientoAmenaza IN (SELECT p.idPlanMejoramientoAmenaza FROM PlanMejoramientoAmenaza p JOIN PlanMejoramientoGeneral g ON g.idPlanMejoramientoGeneral = p.idPlanMejoramientoGeneral WHERE g.idEstudio = @e)",
+                     New CmdParameter("@e", estudio.Id))
+            Ejecutar("DELETE FROM EstudioAmenazaAlternativa WHERE idEstudioAmenaza IN (SELECT idEstudioAmenaza FROM EstudioAmenaza WHERE idEstudio = @e)", New CmdParameter("@e", estudio.Id))
+            If datos IsNot Nothing Then datos.Dispose()
+            estudio.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The office of the study's area joins the monitoring and answers its guide through the guide screens, by default in
+    ''' full: the control is always carried out (answer value 5 of 5). A lower answer is given with a new reason of non-compliance.
+    ''' </summary>
+    Private Shared Sub ResponderGuiaCompleta(ByVal navegador As SitioTests.Navegador, ByVal idEstudio As Integer, ByVal datos As DatosEtapas, Optional ByVal puntaje As Integer = 5)
         Dim oficinas As String = navegador.Obtener("SistemaGestionRiesgos/GuiasAutoaseguramiento.aspx?IdEmpresa=1&IdEstudio=" & idEstudio)
         Dim area As String = Valor(oficinas, datos.Area)
         oficinas = navegador.Enviar(Actual(navegador), oficinas, New Dictionary(Of String, String) From {
@@ -232,10 +369,17 @@ Public Class Etapa7PaginasTests
         Dim guia As String = Pulsar(navegador, lista, EnFila(lista, datos.Oficina, "lnkResponder"))
         Dim preguntas As String = Pulsar(navegador, guia, EnFila(guia, datos.Amenaza, "lnkResponder"))
         Dim respuesta As String = Regex.Match(preguntas, "name=""([^""]*drpRespuestasMonitoreo)""").Groups(1).Value
-        Dim siempre As String = CStr(Escalar("SELECT re.idRespuestaEmpresa FROM RespuestaEmpresa re JOIN Respuesta r ON r.idRespuesta = re.idRespuesta WHERE re.idEmpresa = 1 AND r.valorRespuesta = 5"))
-        preguntas = navegador.Enviar(Actual(navegador), preguntas, New Dictionary(Of String, String) From {{"__EVENTTARGET", respuesta}, {"__EVENTARGUMENT", ""}, {respuesta, siempre}})
+        Dim elegida As String = CStr(Escalar("SELECT re.idRespuestaEmpresa FROM RespuestaEmpresa re JOIN Respuesta r ON r.idRespuesta = re.idRespuesta WHERE re.idEmpresa = 1 AND r.valorRespuesta = @v",
+                                             New CmdParameter("@v", puntaje)))
+        preguntas = navegador.Enviar(Actual(navegador), preguntas, New Dictionary(Of String, String) From {{"__EVENTTARGET", respuesta}, {"__EVENTARGUMENT", ""}, {respuesta, elegida}})
+        If puntaje < 5 Then
+            Boton(navegador, Boton(navegador, preguntas, "btnAgregar"), "btnAgregarMotivo", "txtDescripcionMotivo", Unico("Motivo E7"))
+            Dim motivos As String = Boton(navegador, navegador.Obtener(Actual(navegador)), "btnVolver")
+            Dim marca As String = Regex.Match(motivos, "name=""ctl00\$ContenidoPrincipal\$(gvListaMotivos\$ctl\d+\$chkMotivo)""").Groups(1).Value
+            preguntas = Boton(navegador, motivos, "btnVolver", marca, "on")
+        End If
         Dim volverDos As String = Regex.Match(preguntas, "name=""([^""]*btnVolverDos)""").Groups(1).Value
-        navegador.Enviar(Actual(navegador), preguntas, New Dictionary(Of String, String) From {{volverDos, "Guardar"}, {respuesta, siempre}})
+        navegador.Enviar(Actual(navegador), preguntas, New Dictionary(Of String, String) From {{volverDos, "Guardar"}, {respuesta, elegida}})
     End Sub
 
     ''' <summary>The value of the drop-down item that shows <paramref name="texto"/>.</summary>
@@ -313,6 +457,31 @@ Public Class Etapa7PaginasTests
             Ejecutar("DELETE FROM Cargo WHERE idArea = @a", New CmdParameter("@a", idArea))
             Ejecutar("DELETE FROM Oficina WHERE idArea = @a", New CmdParameter("@a", idArea))
             Ejecutar("DELETE FROM AreaOrganizacional WHERE idArea = @a", New CmdParameter("@a", idArea))
+        End Sub
+    End Class
+
+    ''' <summary>The risk category stage 2 gives the study's threat, selected in the study.</summary>
+    Private Class CategoriaEtapas
+        Implements IDisposable
+        Public ReadOnly Nombre As String = Unico("Categoria E7")
+        Private ReadOnly idCategoria As Integer
+
+        Public Sub New(ByVal idEstudio As Integer, ByVal datos As DatosEtapas)
+            idCategoria = CInt(Escalar("INSERT INTO CategoriaRiesgo (idEmpresa, descripcionCategoria, detalleCategoria) VALUES (1, @n, @n); SELECT SCOPE_IDENTITY()", New CmdParameter("@n", Nombre)))
+            Dim idRiesgoAmenaza As Integer = CInt(Escalar("INSERT INTO RiesgoAmenaza (idAmenaza, idCategoriaRiesgo) SELECT idAmenaza, @c FROM Amenaza WHERE descripcionAmenaza = @a; SELECT SCOPE_IDENTITY()",
+                                                          New CmdParameter("@c", idCategoria), New CmdParameter("@a", datos.Amenaza)))
+            Dim idEstudioCategoria As Integer = CInt(Escalar("INSERT INTO EstudioCategoria (idCategoriaRiesgo, seleccionCategoria, idEstudio) VALUES (@c, 1, @e); SELECT SCOPE_IDENTITY()",
+                                                             New CmdParameter("@c", idCategoria), New CmdParameter("@e", idEstudio)))
+            Ejecutar("INSERT INTO RiesgoAmenazaEstudio (idRiesgoAmenaza, idEstudioCategoria) VALUES (@r, @c)", New CmdParameter("@r", idRiesgoAmenaza), New CmdParameter("@c", idEstudioCategoria))
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Dim c As New CmdParameter("@c", idCategoria)
+            Ejecutar("DELETE FROM RiesgoAmenazaEstudio WHERE idRiesgoAmenaza IN (SELECT idRiesgoAmenaza FROM RiesgoAmenaza WHERE idCategoriaRiesgo = @c)", c)
+            Ejecutar("DELETE FROM EstudioCategoriaMonitoreo WHERE idEstudioCategoria IN (SELECT idEstudioCategoria FROM EstudioCategoria WHERE idCategoriaRiesgo = @c)", c)
+            Ejecutar("DELETE FROM EstudioCategoria WHERE idCategoriaRiesgo = @c", c)
+            Ejecutar("DELETE FROM RiesgoAmenaza WHERE idCategoriaRiesgo = @c", c)
+            Ejecutar("DELETE FROM CategoriaRiesgo WHERE idCategoriaRiesgo = @c", c)
         End Sub
     End Class
 

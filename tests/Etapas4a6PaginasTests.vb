@@ -147,6 +147,8 @@ Public Class Etapas4a6PaginasTests
             Dim idFrecuencia As Integer = Insertar("INSERT INTO FrecuenciaAplicacionControl (idEmpresa, valorFrecuencia, nombreFrecuencia) VALUES (1, 3, @n)", New CmdParameter("@n", frecuencia))
             Try
                 Assert.Contains(Exito, MarcarControl(navegador, navegador.Obtener("SistemaGestionRiesgos/IdentificarControlesNecesarios.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio), estudio))
+                ' The stage's button of step 4.2 opens the list of threats per scenario.
+                Assert.Matches("ListarAmenazasPorEscenario\.aspx\?IdEmpresa=1(&amp;)+IdEstudio=" & estudio.IdEstudio & "&quot;", navegador.Obtener("SistemaGestionRiesgos/SeleccionControlesNecesarios.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio))
                 Dim escenarios As String = navegador.Obtener("SistemaGestionRiesgos/ListarAmenazasPorEscenario.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio)
                 Dim amenazas As String = Pulsar(navegador, escenarios, EnFila(escenarios, estudio.Escenario, "lnkVer"))
                 Dim evaluar As String = Pulsar(navegador, amenazas, EnFila(amenazas, estudio.Amenaza, "lnkEvaluar"))
@@ -191,6 +193,10 @@ Public Class Etapas4a6PaginasTests
                 alcance = Seleccionar(navegador, alcance, "drpEscenarios", Opcion(alcance, "drpEscenarios", estudio.Escenario))
                 Dim alcanceAmenazas As String = Pulsar(navegador, alcance, EnFila(alcance, estudio.Control, "lnkVERAMENAZAS"))
                 Assert.Contains("<td>" & estudio.Amenaza & "</td>", alcanceAmenazas)
+                ' Per area: the study's area is offered; no scenario is placed in it, so it reaches no control.
+                Dim porArea As String = navegador.Obtener("SistemaGestionRiesgos/AlcanceControlesPorAreas.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio)
+                Opcion(porArea, "drpAreaOrganizacional", estudio.Area)
+                Assert.Contains("El área no tiene controles.", porArea)
             Finally
                 Borrar("DELETE FROM EstudioEscenarioAmenazaControl WHERE idControl = @id", estudio.IdControl)
                 Borrar("DELETE FROM FrecuenciaAplicacionControl WHERE idFrecuenciaAplicacion = @id", idFrecuencia)
@@ -251,6 +257,98 @@ Public Class Etapas4a6PaginasTests
             Dim controles As String = Pulsar(navegador, efectividad, EnFila(efectividad, estudio.Amenaza, "lnkVerControles"))
             Assert.DoesNotContain("No se ha realizado el análisis costo beneficio", controles)
             Assert.Matches(">" & Regex.Escape(estudio.Control) & "</td>(?:(?!</tr>).)*>200", controles)
+        End Using
+    End Sub
+
+    ''' <summary>What stage 2 leaves for the fixture's threat: its risk category selected in the study, its frequency
+    ''' and loss range (range 3 of company 1), and one impacted asset worth 100, the threat's asset value. Removed at its end.</summary>
+    Private Class EtapaDosEvaluada
+        Implements IDisposable
+        Private ReadOnly idEstudioAmenaza, categoria, riesgoAmenaza, estudioCategoria, activo As Integer
+
+        Public Sub New(ByVal estudio As EstudioEtapa4)
+            idEstudioAmenaza = estudio.IdEstudioAmenaza
+            categoria = Insertar("INSERT INTO CategoriaRiesgo (idEmpresa, descripcionCategoria, detalleCategoria) VALUES (1, @n, @n)", New CmdParameter("@n", Unico("Categoria E4")))
+            riesgoAmenaza = Insertar("INSERT INTO RiesgoAmenaza (idAmenaza, idCategoriaRiesgo) SELECT idAmenaza, @c FROM EstudioAmenaza WHERE idEstudioAmenaza = @a", New CmdParameter("@c", categoria), New CmdParameter("@a", idEstudioAmenaza))
+            estudioCategoria = Insertar("INSERT INTO EstudioCategoria (idCategoriaRiesgo, seleccionCategoria, idEstudio) VALUES (@c, @s, @e)", New CmdParameter("@c", categoria), New CmdParameter("@s", True), New CmdParameter("@e", estudio.IdEstudio))
+            Insertar("INSERT INTO RiesgoAmenazaEstudio (idRiesgoAmenaza, idEstudioCategoria) VALUES (@r, @c)", New CmdParameter("@r", riesgoAmenaza), New CmdParameter("@c", estudioCategoria))
+            Ejecutar("UPDATE EstudioAmenaza SET idFrecuencia = 3, idRango = 3, valorTotalActivo = 100 WHERE idEstudioAmenaza = @a", New CmdParameter("@a", idEstudioAmenaza))
+            activo = Insertar("INSERT INTO ActivoImpactado (idEmpresa, valorActivo, descripcionActivo) VALUES (1, 100, @n)", New CmdParameter("@n", Unico("Activo E4")))
+            Insertar("INSERT INTO EstudioAmenazaActivo (idActivo, idEstudioAmenaza) VALUES (@v, @a)", New CmdParameter("@v", activo), New CmdParameter("@a", idEstudioAmenaza))
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Borrar("DELETE FROM CriterioImpactoEstudioAmenaza WHERE idEstudioAmenaza = @id", idEstudioAmenaza)
+            Borrar("DELETE FROM EstudioAmenazaActivo WHERE idActivo = @id", activo)
+            Borrar("DELETE FROM ActivoImpactado WHERE idActivo = @id", activo)
+            Borrar("DELETE FROM RiesgoAmenazaEstudio WHERE idEstudioCategoria = @id", estudioCategoria)
+            Borrar("DELETE FROM EstudioCategoria WHERE idEstudioCategoria = @id", estudioCategoria)
+            Borrar("DELETE FROM RiesgoAmenaza WHERE idRiesgoAmenaza = @id", riesgoAmenaza)
+            Borrar("DELETE FROM CategoriaRiesgo WHERE idCategoriaRiesgo = @id", categoria)
+        End Sub
+    End Class
+
+    ''' <summary>W43 step 4.4: the threat is evaluated again after the controls (frequency and economic impact); a
+    ''' save without the economic criterion, and a loss range above the threat's impacted assets, are refused.</summary>
+    <Fact>
+    Public Sub AmenazaSeEvaluaDespuesDeLosControles()
+        Dim navegador As SitioTests.Navegador = Ingresar()
+        Using estudio As New EstudioEtapa4(navegador)
+            Using etapaDos As New EtapaDosEvaluada(estudio)
+                Dim lista As String = navegador.Obtener("SistemaGestionRiesgos/EvaluarAmenazasDespuesDeControles.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio)
+                Dim evaluar As String = Pulsar(navegador, lista, EnFila(lista, estudio.Amenaza, "lnkEvaluar"))
+                Dim criterio As String = Regex.Match(evaluar, "name=""([^""]*\$drpCriterio)""").Groups(1).Value
+                Assert.NotEqual("", criterio)
+
+                Dim sinImpacto As String = navegador.Enviar(Actual(navegador), evaluar, New Dictionary(Of String, String) From {{P & "drpFrecuencia", "2"}, {P & "btnGuardar", "Guardar"}})
+                Assert.Contains("Debe seleccionar el criterio del impacto económico.", sinImpacto)
+                Dim mayor As String = navegador.Enviar(Actual(navegador), evaluar, New Dictionary(Of String, String) From {{P & "drpFrecuencia", "2"}, {criterio, "4"}, {P & "btnGuardar", "Guardar"}})
+                Assert.Contains("La suma de los activos impactados es menor que el rango de pérdida seleccionado", mayor)
+                Assert.Equal(0L, Contar("SELECT COUNT(*) FROM EstudioAmenaza WHERE idEstudioAmenaza = @a AND idFrecuenciaDDControles = 2", New CmdParameter("@a", estudio.IdEstudioAmenaza)))
+
+                Dim guardada As String = navegador.Enviar(Actual(navegador), evaluar, New Dictionary(Of String, String) From {{P & "drpFrecuencia", "2"}, {criterio, "2"}, {P & "btnGuardar", "Guardar"}})
+                Assert.Contains(Exito, guardada)
+                Assert.Equal(1L, Contar("SELECT COUNT(*) FROM EstudioAmenaza WHERE idEstudioAmenaza = @a AND idFrecuenciaDDControles = 2 AND idRangoDDControles = 2 AND idRiesgoDDControles IS NOT NULL", New CmdParameter("@a", estudio.IdEstudioAmenaza)))
+                lista = Boton(navegador, guardada, "btnVolver")
+                Assert.Matches("(?s)>" & Regex.Escape(estudio.Amenaza) & "</td><td>(?:(?!</tr>).)*>Si<", lista)
+            End Using
+        End Using
+    End Sub
+
+    ''' <summary>W45: cost/benefit analysis of the threat: with the threat evaluated after the controls and its
+    ''' controls' costs entered, the exposure factors give the losses and the security benefit; a factor whose loss
+    ''' falls outside the threat's loss range is refused.</summary>
+    <Fact>
+    Public Sub AnalisisCostoBeneficioCalculaElBeneficioDeSeguridad()
+        Dim navegador As SitioTests.Navegador = Ingresar()
+        Using estudio As New EstudioEtapa4(navegador)
+            Using etapaDos As New EtapaDosEvaluada(estudio)
+                Assert.Contains(Exito, MarcarControl(navegador, navegador.Obtener("SistemaGestionRiesgos/IdentificarControlesNecesarios.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio), estudio))
+                ' Step 4.2 as it leaves the study: the company has the control identified for the threat.
+                Ejecutar("UPDATE EstudioAmenazaControl SET seleccion = @s WHERE idEstudioAmenaza = @a", New CmdParameter("@s", True), New CmdParameter("@a", estudio.IdEstudioAmenaza))
+                Dim consulta As String = "?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio
+                Dim lista As String = navegador.Obtener("SistemaGestionRiesgos/EvaluarAmenazasDespuesDeControles.aspx" & consulta)
+                Dim evaluar As String = Pulsar(navegador, lista, EnFila(lista, estudio.Amenaza, "lnkEvaluar"))
+                Dim criterio As String = Regex.Match(evaluar, "name=""([^""]*\$drpCriterio)""").Groups(1).Value
+                Assert.Contains(Exito, navegador.Enviar(Actual(navegador), evaluar, New Dictionary(Of String, String) From {{P & "drpFrecuencia", "2"}, {criterio, "2"}, {P & "btnGuardar", "Guardar"}}))
+
+                Dim amenazas As String = navegador.Obtener("SistemaGestionRiesgos/VerAmenazasAnalisisCostoBeneficio.aspx" & consulta)
+                Dim costos As String = Pulsar(navegador, amenazas, EnFila(amenazas, estudio.Amenaza, "lnkVerControles"))
+                costos = Pulsar(navegador, costos, EnFila(costos, estudio.Control, "lnkVerControles"))
+                amenazas = Boton(navegador, Boton(navegador, costos, "btnGuardar", "txtAdquisicion", "5"), "btnVolver")
+
+                Dim analisis As String = Pulsar(navegador, amenazas, EnFila(amenazas, estudio.Amenaza, "lnkVerAnalisis"))
+                Assert.EndsWith("/SistemaGestionRiesgos/CostoBeneficioDeControles.aspx", navegador.Direccion.AbsolutePath)
+                ' Range 3 (50 to 200) before the controls: 30% of the assets' 100 is a loss of 30.
+                Dim fuera As String = Boton(navegador, analisis, "btnCalcularAnalisis", "txtFactorAC", "30", "txtFactorDC", "20")
+                Assert.Contains("El factor de exposición antes de controles no está dentro del rango permitido.", fuera)
+                Assert.Equal(0L, Contar("SELECT COUNT(*) FROM EstudioAmenaza WHERE idEstudioAmenaza = @a AND factorExposicionAntesControl IS NOT NULL", New CmdParameter("@a", estudio.IdEstudioAmenaza)))
+
+                Dim calculado As String = Boton(navegador, analisis, "btnCalcularAnalisis", "txtFactorAC", "80", "txtFactorDC", "20")
+                Assert.Contains(Exito, calculado)
+                Assert.Equal(1L, Contar("SELECT COUNT(*) FROM EstudioAmenaza WHERE idEstudioAmenaza = @a AND factorExposicionAntesControl = 80 AND factorExposicionDespuesControl = 20 AND perdidaSimpleAdCtrl = 80 AND perdidaSimpleDdCtrl = 20",
+                                        New CmdParameter("@a", estudio.IdEstudioAmenaza)))
+            End Using
         End Using
     End Sub
 
@@ -342,7 +440,8 @@ Public Class Etapas4a6PaginasTests
     End Sub
 
     ''' <summary>W44: the plan of stage 4 lists the threat; a treatment action is designed for it, its responsibles and
-    ''' dates are planned, and an alert for today is sent to the employee, which the mail job then mails.</summary>
+    ''' dates are planned, an alert for today is sent to the employee, which the mail job then mails, and its state is
+    ''' changed with a reason.</summary>
     <Fact>
     Public Sub AccionDeTratamientoSeDisenaPlaneaYAlertaAlFuncionario()
         Dim navegador As SitioTests.Navegador = Ingresar()
@@ -408,7 +507,10 @@ Public Class Etapas4a6PaginasTests
 
             ' Action status: the reasons of the new state, first saved without any chosen.
             Dim idEstado As Integer = CInt(Escalar("SELECT idEstadoAccion FROM EstadoRecomendacion WHERE idEmpresa = 1 AND valorRecomendacion = 2"))
-            Dim motivos As String = navegador.Obtener("SistemaGestionRiesgos/SeleccionarMotivoEstadoAccion.aspx?IdAccionTratamiento=" & idAccion & "&IdEstudio=" & estudio.IdEstudio & "&IdEstadoAccion=" & idEstado)
+            Dim estado As String = navegador.Obtener("SistemaGestionRiesgos/SeleccionarEstadoAccionTratamiento.aspx?IdAccionTratamiento=" & idAccion & "&IdEstudio=" & estudio.IdEstudio)
+            Assert.Contains("Respaldar la base", estado)
+            Dim motivos As String = Seleccionar(navegador, estado, "drpEstadosAT", CStr(idEstado))
+            Assert.EndsWith("/SistemaGestionRiesgos/SeleccionarMotivoEstadoAccion.aspx", navegador.Direccion.AbsolutePath)
             Assert.Contains("Respaldar la base", motivos)
             Dim motivo As String = Boton(navegador, motivos, "btnAgregar")
             Assert.EndsWith("/SistemaGestionRiesgos/EditarMotivoEstadoAccionTratamiento.aspx", navegador.Direccion.AbsolutePath)
@@ -419,6 +521,18 @@ Public Class Etapas4a6PaginasTests
             Assert.EndsWith("/SistemaGestionRiesgos/SeleccionarMotivoEstadoAccion.aspx", navegador.Direccion.AbsolutePath)
             Assert.Contains("Falta de presupuesto", motivos)
             Assert.Contains("Debe seleccionar al menos un motivo", Boton(navegador, motivos, "btnVolver"))
+            ' With the reason chosen, the state is kept and the action's state page shows it.
+            Dim chkMotivo As String = Regex.Match(motivos, "name=""([^""]*\$chkMotivo)""").Groups(1).Value
+            estado = navegador.Enviar(Actual(navegador), motivos, New Dictionary(Of String, String) From {{chkMotivo, "on"}, {P & "btnVolver", "Guardar y volver"}})
+            Assert.EndsWith("/SistemaGestionRiesgos/SeleccionarEstadoAccionTratamiento.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains("<option selected=""selected"" value=""" & idEstado & """>", estado)
+            Assert.Equal(idEstado, CInt(Escalar("SELECT idEstadoAccion FROM AccionTratamiento WHERE idAccionTratamiento = @a", New CmdParameter("@a", idAccion))))
+
+            ' Statistics of the plan: the action is marked under its state, and the state's total counts it.
+            Dim idPlanGeneral As Integer = CInt(Escalar("SELECT idPlanMejoramientoGeneral FROM PlanMejoramientoAmenaza WHERE idPlanMejoramientoAmenaza = @p", New CmdParameter("@p", idPlanAmenaza)))
+            Dim estadisticas As String = navegador.Obtener("SistemaGestionRiesgos/VerEstadisticasAT.aspx?IdEstudio=" & estudio.IdEstudio & "&IdPlanMejoramientoGeneral=" & idPlanGeneral)
+            Assert.Contains("Estadísticas del estado de las acciones de tratamiento", estadisticas)
+            Assert.Matches("<td>" & idAccion & "</td><td>Respaldar la base</td>(?:(?!</tr>).)*<span[^>]*>X</span>", estadisticas)
         End Using
     End Sub
 

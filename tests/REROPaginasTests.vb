@@ -436,6 +436,44 @@ Public Class REROPaginasTests
     End Sub
 
     <Fact>
+    Public Sub DetallesPorLineaYPorTipoDePerdidaListanElEventoActivo()
+        Dim nombre As String = Unico("Evento")
+        Dim linea As String = Unico("Linea")
+        Dim tipo As String = Unico("Tipo")
+        Dim idCategoria As Integer = CInt(Escalar("INSERT INTO CategoriaRiesgo (idEmpresa, descripcionCategoria, detalleCategoria) VALUES (1, @n, 'Fraude'); SELECT SCOPE_IDENTITY()", New CmdParameter("@n", Unico("Categoria"))))
+        Dim idDivisa As Integer = CInt(Escalar("INSERT INTO Divisa (idEmpresa, nombreDivisa) VALUES (1, @n); SELECT SCOPE_IDENTITY()", New CmdParameter("@n", Unico("Divisa"))))
+        Dim idTipo As Integer = CInt(Escalar("INSERT INTO TipoPerdida (idEmpresa, descripcionTipo) VALUES (1, @n); SELECT SCOPE_IDENTITY()", New CmdParameter("@n", tipo)))
+        Dim idLinea As Integer = CInt(Escalar("INSERT INTO LineaOperativa (idEmpresa, nombreLinea, descripcionLinea) VALUES (1, @n, 'Banca'); SELECT SCOPE_IDENTITY()", New CmdParameter("@n", linea)))
+        Dim idArea As Integer = CInt(Escalar("INSERT INTO AreaOrganizacional (idEmpresa, nombreArea) VALUES (1, @n); SELECT SCOPE_IDENTITY()", New CmdParameter("@n", Unico("Area"))))
+        Dim id As Integer = CInt(Escalar("INSERT INTO EventoOperativo (idEmpresa, descripcionEvento, idCategoriaRiesgo, idDivisa, idTipoPerdida, idLineaOperativa, idArea, cuantiaMonedaLegal, fechaDescubrimiento) VALUES (1, @n, @c, @d, @t, @l, @a, 1500, GETDATE()); SELECT SCOPE_IDENTITY()",
+                                         New CmdParameter("@n", nombre), New CmdParameter("@c", idCategoria), New CmdParameter("@d", idDivisa), New CmdParameter("@t", idTipo), New CmdParameter("@l", idLinea), New CmdParameter("@a", idArea)))
+        Try
+            Dim navegador As SitioTests.Navegador = Ingresar()
+            Dim porLinea As String = navegador.Enviar("RERO/ReportesRERO.aspx?IdEmpresa=1", navegador.Obtener("RERO/ReportesRERO.aspx?IdEmpresa=1"), New Dictionary(Of String, String) From {
+                {"__EVENTTARGET", P & "drpDetalleEPRO"}, {"__EVENTARGUMENT", ""}, {P & "drpDetalleEPRO", "5"}})
+            Assert.Equal("/Reportes/RERO/ReporteCantidadCuantiaPerdidasPorLineaOperativa_Detalle.aspx", navegador.Direccion.AbsolutePath)
+            Dim fila As Match = Regex.Match(porLinea, "<tr><td>" & id & "</td><td>" & nombre & "</td>(?:(?!</tr>).)*</tr>", RegexOptions.Singleline)
+            Assert.True(fila.Success)
+            Assert.Contains("<td>" & linea & "</td>", fila.Value)
+            Assert.Contains("<td>" & tipo & "</td>", fila.Value)
+
+            Dim porTipo As String = navegador.Enviar("RERO/ReportesRERO.aspx?IdEmpresa=1", navegador.Obtener("RERO/ReportesRERO.aspx?IdEmpresa=1"), New Dictionary(Of String, String) From {
+                {"__EVENTTARGET", P & "drpDetalleEPRO"}, {"__EVENTARGUMENT", ""}, {P & "drpDetalleEPRO", "7"}})
+            Assert.Equal("/Reportes/RERO/ReporteCantidadCuantiaPerdidasTipoPerdida_Detalle.aspx", navegador.Direccion.AbsolutePath)
+            fila = Regex.Match(porTipo, "<tr><td>" & id & "</td><td>" & nombre & "</td>(?:(?!</tr>).)*</tr>", RegexOptions.Singleline)
+            Assert.True(fila.Success)
+            Assert.Matches("<td>" & idTipo & "</td>.*<td>" & tipo & "</td>", fila.Value)
+        Finally
+            Ejecutar("DELETE FROM EventoOperativo WHERE idEventoOperativo = @id", New CmdParameter("@id", id))
+            Ejecutar("DELETE FROM AreaOrganizacional WHERE idArea = @id", New CmdParameter("@id", idArea))
+            Ejecutar("DELETE FROM LineaOperativa WHERE idLineaOperativa = @id", New CmdParameter("@id", idLinea))
+            Ejecutar("DELETE FROM TipoPerdida WHERE idTipoPerdida = @id", New CmdParameter("@id", idTipo))
+            Ejecutar("DELETE FROM Divisa WHERE idDivisa = @id", New CmdParameter("@id", idDivisa))
+            Ejecutar("DELETE FROM CategoriaRiesgo WHERE idCategoriaRiesgo = @id", New CmdParameter("@id", idCategoria))
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ImportacionRERODescribeLosCamposYPideLaHoja()
         Dim navegador As SitioTests.Navegador = Ingresar()
         Dim rero As String = navegador.Obtener("RERO/PaginaRERO.aspx?IdEmpresa=1")
