@@ -286,6 +286,11 @@ Public Class Etapa7PaginasTests
             Dim rangos As String = Boton(navegador, perfil, "AmenazaRangoNivel")
             Assert.Equal("/SistemaGestionRiesgos/VerAmenazasPorRangoYNivel.aspx", navegador.Direccion.AbsolutePath)
             Assert.Contains("Total de amenazas", rangos)
+            perfil = Boton(navegador, rangos, "btnVolver")
+            Assert.Equal("/SistemaGestionRiesgos/PerfilRiesgoPorCategoriaEtapa7.aspx", navegador.Direccion.AbsolutePath)
+            Dim perfilReporte As String = Boton(navegador, perfil, "btnReporte")
+            Assert.Equal("/Reportes/Etapa7/ReportePerfilDeRiesgoResidualPorCategoriaDeRiesgo.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains("<td>" & categoria.Nombre & "</td>", perfilReporte)
         Finally
             If categoria IsNot Nothing Then categoria.Dispose()
             If datos IsNot Nothing Then datos.Dispose()
@@ -343,9 +348,11 @@ Public Class Etapa7PaginasTests
             Assert.Matches("<td>1</td><td>100</td>", estadisticas)
             ' The design page's reports: the action grouped by the area that carries it out, and the threats that need actions.
             Dim porArea As String = Boton(navegador, navegador.Obtener("SistemaGestionRiesgos/DiseñarAccionesTratamiento.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id & "&TipoPlan=7"), "btnReporte", "drpReportes", "3")
-            IO.File.WriteAllText("/tmp/e7_r1.html", porArea)
+            Assert.Equal("/Reportes/Etapa7/ReporteAccionesMejoraAgrupadasPorArea.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Matches("<td>" & accion & "</td><td>Evitar</td><td>Manejable</td><td>" & datos.Cargo & "</td><td>\d+</td><td>" & datos.Area & "</td>", porArea)
             Dim relacion As String = Boton(navegador, navegador.Obtener("SistemaGestionRiesgos/DiseñarAccionesTratamiento.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id & "&TipoPlan=7"), "btnReporteRelacion")
-            IO.File.WriteAllText("/tmp/e7_r2.html", relacion)
+            Assert.Equal("/Reportes/Etapa7/ReporteAmenazasQueRequierenAccionesDeMejoramiento.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains("<td>" & datos.Amenaza & "</td>", relacion)
         Finally
             Ejecutar("DELETE FROM AccionTratamiento WHERE idPlanMejoramientoAmenaza IN (SELECT p.idPlanMejoramientoAmenaza FROM PlanMejoramientoAmenaza p JOIN PlanMejoramientoGeneral g ON g.idPlanMejoramientoGeneral = p.idPlanMejoramientoGeneral WHERE g.idEstudio = @e)",
                      New CmdParameter("@e", estudio.Id))

@@ -232,7 +232,8 @@ Public Class Etapas4a6PaginasTests
     End Sub
 
     ''' <summary>W45: cost-effectiveness: the threat's controls are shown with their reduction and cost once their
-    ''' costs are entered; before that the page says the cost/benefit analysis is missing.</summary>
+    ''' costs are entered (before that the page says the cost/benefit analysis is missing); the controls' cost factor
+    ''' is then chosen, and only then the study's cost factors can be seen.</summary>
     <Fact>
     Public Sub CostoEfectividadMuestraLosControlesCosteadosDeLaAmenaza()
         Dim navegador As SitioTests.Navegador = Ingresar()
@@ -248,15 +249,27 @@ Public Class Etapas4a6PaginasTests
             Dim amenazas As String = navegador.Obtener("SistemaGestionRiesgos/VerAmenazasAnalisisCostoBeneficio.aspx" & consulta)
             Dim costos As String = Pulsar(navegador, amenazas, EnFila(amenazas, estudio.Amenaza, "lnkVerControles"))
             costos = Pulsar(navegador, costos, EnFila(costos, estudio.Control, "lnkVerControles"))
-            Dim guardado As String = Boton(navegador, costos, "btnGuardar", "txtAdquisicion", "100", "txtInstalacion", "50", "txtOperacion", "30", "txtMantenimiento", "20")
-            Assert.Contains(Exito, guardado)
+            Dim costeado As String = Boton(navegador, costos, "btnGuardar", "txtAdquisicion", "100", "txtInstalacion", "50", "txtOperacion", "30", "txtMantenimiento", "20")
+            Assert.Contains(Exito, costeado)
             ' Back on the list of the cost/benefit analysis the threat's total is summed.
-            Boton(navegador, guardado, "btnVolver")
+            Boton(navegador, costeado, "btnVolver")
 
             efectividad = navegador.Obtener("SistemaGestionRiesgos/CostoEfectividadDeControles.aspx" & consulta)
             Dim controles As String = Pulsar(navegador, efectividad, EnFila(efectividad, estudio.Amenaza, "lnkVerControles"))
             Assert.DoesNotContain("No se ha realizado el análisis costo beneficio", controles)
             Assert.Matches(">" & Regex.Escape(estudio.Control) & "</td>(?:(?!</tr>).)*>200", controles)
+
+            ' The cost factor: the analysis waits until every control of the study has its cost.
+            Dim factor As String = Pulsar(navegador, controles, P & "lnkFactorCosto")
+            Assert.EndsWith("/SistemaGestionRiesgos/CalcularFactorCostoDelControl.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Matches("<input type=""submit"" name=""" & Regex.Escape(P & "btnVerAnalisis") & """[^>]*disabled", factor)
+            Dim costo As String = Regex.Match(factor, "name=""([^""]*\$drpCosto)""").Groups(1).Value
+            Dim guardado As String = navegador.Enviar(Actual(navegador), factor, New Dictionary(Of String, String) From {{costo, "2"}, {P & "btnGuardar", "Guardar"}})
+            Assert.Contains(Exito, guardado)
+            Assert.Equal(2, CInt(Escalar("SELECT idCosto FROM EstudioControl WHERE idEstudio = @e AND idControl = @c", New CmdParameter("@e", estudio.IdEstudio), New CmdParameter("@c", estudio.IdControl))))
+            Dim costosEstudio As String = Boton(navegador, guardado, "btnVerAnalisis")
+            Assert.EndsWith("/SistemaGestionRiesgos/CostoControlesEnEstudio.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Matches(">" & Regex.Escape(estudio.Control) & "</td><td>2-Medio</td>", costosEstudio)
         End Using
     End Sub
 

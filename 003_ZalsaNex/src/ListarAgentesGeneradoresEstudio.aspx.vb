@@ -91,7 +91,7 @@ Public Class ListarAgentesGeneradoresEstudio
                 Dim registro As Integer = CInt(e.CommandArgument)
 
                 'Redireccionamos a la página del reporte RI por segmento
-                Response.Redirect("ReporteRISegmento.aspx?IdAgente=" & registro & "&IdEstudio=" & idEstudio)
+                Response.Redirect("ReporteRiesgoInherenteSegmento.aspx?IdAgente=" & registro & "&IdEstudio=" & idEstudio)
 
             End If
 

@@ -304,7 +304,7 @@ Partial Public Class ReporteRIAgenteGeneradorNivelDos
         ElseIf opcion = 2 Then
             idEstudio = CInt(Me.lblIdEstudio.Text)
             idAgente = CInt(Me.lblIdAgente.Text)
-            Response.Redirect("ReporteRISegmento.aspx?IdEstudio=" & idEstudio & "&IdAgente=" & idAgente)
+            Response.Redirect("ReporteRiesgoInherenteSegmento.aspx?IdEstudio=" & idEstudio & "&IdAgente=" & idAgente)
         End If
 
     End Sub
