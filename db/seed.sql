@@ -356,7 +356,7 @@ INSERT INTO DescripcionModificada (idDescripcion, idEmpresa, texto) VALUES
 INSERT INTO ME_Estado (idEstado, nombre, idDescripcionDestino, destino, imagen, cadenaJerarquia, idEstadoPadre, idEstadoSiguiente, idSiguientePendiente, opcional, opcionalPeroSiIngresaObliatorio) VALUES
  (1, 'EtapasMetodologiaGestionRiesgos', 1001, '', '', '1', NULL, NULL, 0, false, false),
  (2, 'EstablecerMarcoReferencia', 1002, 'EstablecerMarcoReferencia.aspx', '', '1.1', 1, 3, 16, false, false),
- (3, 'ValorarRiesgosPotenciales', 1003, 'ValorarRiesgosPotenciales.aspx', '', '1.2', NULL, 4, 4, false, false),
+ (3, 'ValorarRiesgosPotenciales', 1003, 'ValorarRiesgosPotenciales.aspx', '', '1.2', NULL, 4, 36, false, false),
  (4, 'ElaborarMapaDeRiesgos', 1004, 'ElaborarMapaDeRiesgos.aspx', '', '1.3', NULL, 5, 5, false, false),
  (5, 'SeleccionControlesNecesarios', 1005, 'SeleccionControlesNecesarios.aspx', '', '1.4', NULL, 6, 6, false, false),
  (6, 'DefinirEspecificacionesParaImplantarControles', 1006, '', '', '1.5', NULL, 7, 7, false, false),
@@ -375,7 +375,7 @@ INSERT INTO ME_Estado (idEstado, nombre, idDescripcionDestino, destino, imagen, 
  (19, 'AsignarAmenzasARiesgos', 1019, 'ListarRiesgosEstudio.aspx', '', '1.2.4', NULL, 21, 21, false, false),
  (20, 'EstablecerRelacionAmenazasRiesgos', 1020, '', '', '1.2.4.1', 19, NULL, 21, false, false),
  (21, 'DocumentacionAmenazas', 1021, 'ListarAmenazasEstudio.aspx', '', '1.2.5', NULL, 23, 23, false, false),
- (22, 'SeleccionarAlternativaTratamientoAmenaza', 1022, '', '', '1.21', NULL, 36, 36, false, false),
+ (22, 'SeleccionarAlternativaTratamientoAmenaza', 1022, '', '', '1.21', NULL, 47, 36, false, false),
  (23, 'ReportesRiesgoInherente', 1023, 'SeleccionarReporteRI.aspx', '', '1.2.6', NULL, 24, 30, false, false),
  (24, 'PerfilRiesgoInherente', 1024, 'SeleccionarPerfilRI.aspx', '', '1.2.7', NULL, 35, 35, false, false),
  (25, 'ClasesDeRiesgosAplicables', 1016, '', '', '1.15', NULL, 26, 26, false, false),
@@ -389,17 +389,17 @@ INSERT INTO ME_Estado (idEstado, nombre, idDescripcionDestino, destino, imagen, 
  (33, 'RiesgoInherenteAgente', 1033, 'ReporteRIAgenteGenerador.aspx', '', '1.2.7.4', NULL, 34, 34, false, false),
  (34, 'Segmento', 1034, 'ReporteRiesgoInherenteSegmento.aspx', '', '1.2.7.5', NULL, NULL, 35, true, false),
  (35, 'SeleccionAlternativaTratamientoAmenaza', 1035, 'SeleccionarAlternativaTratamientoEtapa2.aspx', '', '1.2.8', NULL, NULL, 4, false, false),
- (36, 'MatrizEscenariosVsAreasOrganizacionales', 1036, 'DocumentarMatrizEscenariosVsAreas.aspx', '', '1.35', NULL, 37, 37, false, false),
- (37, 'MatrizEscenariosVsCategoriasRiesgo', 1037, 'DocumentarMatrizEscenariosVsRiesgos.aspx', '', '1.36', NULL, 38, 38, false, false),
- (38, 'MatrizAreasOrganizacionalesVsCategoriasRiesgo', 1038, 'DocumentarMatrizAreasVsRiesgos.aspx', '', '1.37', NULL, 39, 39, false, false),
- (39, 'MatricesDeRiesgo', 1039, 'LocalizarAmenazasEnMatrices.aspx', '', '1.38', NULL, 40, 40, false, false),
- (40, 'ObjetivosControlEscenarios', 1040, 'ListarEscenariosEstudio.aspx', '', '1.39', NULL, 41, 41, false, false),
- (41, 'ObjetivosControlAmenazas', 1041, 'ListarEscenariosObjetivosEstudio.aspx', '', '1.40', NULL, 42, 42, false, false),
- (42, 'EscenariosDependencias', 1042, 'VerMatrizEscenariosVsAreas.aspx', '', '1.41', NULL, 43, 43, false, false),
- (43, 'EscenariosRiesgos', 1043, 'VerMatrizEscenariosVsRiesgos.aspx', '', '1.42', NULL, 44, 44, false, false),
- (44, 'DependenciasRiesgos', 1044, 'VerMatrizAreasVsRiesgos.aspx', '', '1.43', NULL, 45, 45, false, false),
- (45, 'EstablecerRelacionObjetivosControlConEscenarios', 1045, 'EstablecerRelacionObjetivosControlConEscenarios.aspx', '', '1.44', NULL, 46, 46, false, false),
- (46, 'EstablecerRelacionObjetivosControlConAmenazas', 1046, 'EstablecerRelacionObjetivosControlConAmenazas.aspx', '', '1.45', NULL, 47, 47, false, false),
+ (36, 'MatrizEscenariosVsAreasOrganizacionales', 1036, 'DocumentarMatrizEscenariosVsAreas.aspx', '', '1.3.1', 4, 37, 37, false, false),
+ (37, 'MatrizEscenariosVsCategoriasRiesgo', 1037, 'DocumentarMatrizEscenariosVsRiesgos.aspx', '', '1.3.2', NULL, 38, 38, false, false),
+ (38, 'MatrizAreasOrganizacionalesVsCategoriasRiesgo', 1038, 'DocumentarMatrizAreasVsRiesgos.aspx', '', '1.3.3', NULL, 39, 42, false, false),
+ (39, 'MatricesDeRiesgo', 1039, 'LocalizarAmenazasEnMatrices.aspx', '', '1.3.4', NULL, 40, 40, false, false),
+ (40, 'ObjetivosControlEscenarios', 1040, 'ListarEscenariosEstudio.aspx', '', '1.3.5', NULL, 41, 41, false, false),
+ (41, 'ObjetivosControlAmenazas', 1041, 'ListarEscenariosObjetivosEstudio.aspx', '', '1.3.6', NULL, NULL, 42, false, false),
+ (42, 'EscenariosDependencias', 1042, 'VerMatrizEscenariosVsAreas.aspx', '', '1.3.4.1', 39, 43, 43, false, false),
+ (43, 'EscenariosRiesgos', 1043, 'VerMatrizEscenariosVsRiesgos.aspx', '', '1.3.4.2', NULL, 44, 44, false, false),
+ (44, 'DependenciasRiesgos', 1044, 'VerMatrizAreasVsRiesgos.aspx', '', '1.3.4.3', NULL, NULL, 45, false, false),
+ (45, 'EstablecerRelacionObjetivosControlConEscenarios', 1045, 'EstablecerRelacionObjetivosControlConEscenarios.aspx', '', '1.3.5.1', 40, NULL, 46, false, false),
+ (46, 'EstablecerRelacionObjetivosControlConAmenazas', 1046, 'EstablecerRelacionObjetivosControlConAmenazas.aspx', '', '1.3.6.1', 41, NULL, 47, false, false),
  (47, 'IdentificarControlesNecesarios', 1047, 'SistemaGestionRiesgos/IdentificarControlesNecesarios.aspx', '', '1.46', NULL, 48, 48, false, false),
  (48, 'EvaluarProteccionOfrecida', 1048, 'EvaluarProteccionOfrecida.aspx', '', '1.47', NULL, 49, 49, false, false),
  (49, 'EvaluarControlesEnDependencias', 1049, '', '', '1.48', NULL, 50, 50, false, false),
@@ -557,3 +557,8 @@ UPDATE ME_Estado SET destino = 'AlcanceControlesPorAreas.aspx' WHERE nombre = 'A
 UPDATE ME_Estado SET destino = 'VerAmenazasAnalisisCostoBeneficio.aspx' WHERE nombre = 'AnalisisCostoBeneficio';
 UPDATE ME_Estado SET destino = 'CostoEfectividadDeControles.aspx' WHERE nombre = 'AnalisisCostoEfectividad';
 UPDATE ME_Estado SET destino = 'EvaluarAmenazasDespuesDeControles.aspx' WHERE nombre = 'EvaluacionAmenazasDespuesDeControles';
+
+-- Issue 14 W43 stage 4: designer opinion, SAPE and stage 4 reports
+UPDATE ME_Estado SET destino = 'OpinionDiseñador.aspx' WHERE nombre = 'OpinionDisenador';
+UPDATE ME_Estado SET destino = 'VerSAPE.aspx' WHERE nombre = 'SituacionActualProteccionOfrecida';
+UPDATE ME_Estado SET destino = 'CRG3.aspx' WHERE nombre = 'ReportesEtapaCuatro';

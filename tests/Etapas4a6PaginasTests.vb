@@ -166,7 +166,28 @@ Public Class Etapas4a6PaginasTests
                 Assert.Contains(Exito, guardada)
                 Assert.Equal(1L, Contar("SELECT COUNT(*) FROM EstudioEscenarioAmenazaControl WHERE idControl = @c AND idFrecuenciaAplicacion = @f", New CmdParameter("@c", estudio.IdControl), New CmdParameter("@f", idFrecuencia)))
                 Assert.Equal(1L, Contar("SELECT COUNT(*) FROM EstudioAmenazaControl WHERE idEstudioAmenaza = @a AND seleccion = @s", New CmdParameter("@a", estudio.IdEstudioAmenaza), New CmdParameter("@s", True)))
+
+                ' With the area's protection in the scenario (stage 3), the distribution of controls shows the area and its control.
+                Ejecutar("INSERT INTO EscenarioArea (idEstudioEscenario, idEstudioArea, idProteccionEmpresa) SELECT ee.idEstudioEscenario, ea.idEstudioArea, 3 FROM EstudioEscenario ee, EstudioArea ea WHERE ee.idEstudio = @e AND ea.idEstudio = @e", New CmdParameter("@e", estudio.IdEstudio))
+                Dim distribucion As String = navegador.Obtener("SistemaGestionRiesgos/VerDistribucionDeControlesEnAreasOrganizacionales.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio)
+                Assert.Contains("<td>" & estudio.Area & "</td>", distribucion)
+                Assert.Contains("<td>" & estudio.Control & "</td>", distribucion)
+
+                ' Likewise for a control objective of the scenario that the threat touches.
+                Dim objetivo As String = Unico("Objetivo E4")
+                Ejecutar("INSERT INTO ObjetivoControl (descripcionObjetivo, detalleObjetivo, idEmpresa) VALUES (@n, @n, 1)", New CmdParameter("@n", objetivo))
+                Ejecutar("INSERT INTO EscenarioObjetivo (idEscenario, idObjetivo) SELECT ee.idEscenario, o.idObjetivo FROM EstudioEscenario ee, ObjetivoControl o WHERE ee.idEstudio = @e AND o.descripcionObjetivo = @n", New CmdParameter("@e", estudio.IdEstudio), New CmdParameter("@n", objetivo))
+                Ejecutar("INSERT INTO EscenarioObjetivoEstudio (idEscenarioObjetivo, idEstudioEscenario, idProteccionEmpresa) SELECT eo.idEscenarioObjetivo, ee.idEstudioEscenario, 3 FROM EstudioEscenario ee, EscenarioObjetivo eo, ObjetivoControl o WHERE ee.idEstudio = @e AND eo.idObjetivo = o.idObjetivo AND o.descripcionObjetivo = @n", New CmdParameter("@e", estudio.IdEstudio), New CmdParameter("@n", objetivo))
+                Ejecutar("INSERT INTO EstudioAmenazaObjetivo (idEstudioAmenazaEscenario, idEscenarioObjetivoEstudio) SELECT eae.idEstudioAmenazaEscenario, eoe.idEscenarioObjetivoEstudio FROM EstudioAmenazaEscenario eae, EscenarioObjetivoEstudio eoe WHERE eae.idEstudioAmenaza = @a AND eoe.idEstudioEscenario = eae.idEstudioEscenario", New CmdParameter("@a", estudio.IdEstudioAmenaza))
+                Dim objetivos As String = navegador.Obtener("SistemaGestionRiesgos/DistribucionDeControlesEnObjetivos.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio)
+                Assert.Contains("<td>" & objetivo & "</td>", objetivos)
+                Assert.Contains("<td>" & estudio.Control & "</td>", objetivos)
             Finally
+                Borrar("DELETE FROM EscenarioArea WHERE idEstudioArea IN (SELECT idEstudioArea FROM EstudioArea WHERE idEstudio = @id)", estudio.IdEstudio)
+                Borrar("DELETE FROM EstudioAmenazaObjetivo WHERE idEscenarioObjetivoEstudio IN (SELECT idEscenarioObjetivoEstudio FROM EscenarioObjetivoEstudio WHERE idEstudioEscenario IN (SELECT idEstudioEscenario FROM EstudioEscenario WHERE idEstudio = @id))", estudio.IdEstudio)
+                Borrar("DELETE FROM EscenarioObjetivoEstudio WHERE idEstudioEscenario IN (SELECT idEstudioEscenario FROM EstudioEscenario WHERE idEstudio = @id)", estudio.IdEstudio)
+                Borrar("DELETE FROM ObjetivoControl WHERE idObjetivo IN (SELECT eo.idObjetivo FROM EscenarioObjetivo eo, EstudioEscenario ee WHERE eo.idEscenario = ee.idEscenario AND ee.idEstudio = @id)", estudio.IdEstudio)
+                Borrar("DELETE FROM EscenarioObjetivo WHERE idEscenario IN (SELECT idEscenario FROM EstudioEscenario WHERE idEstudio = @id)", estudio.IdEstudio)
                 Borrar("DELETE FROM EstudioEscenarioAmenazaControl WHERE idControl = @id", estudio.IdControl)
                 Borrar("DELETE FROM FrecuenciaAplicacionControl WHERE idFrecuenciaAplicacion = @id", idFrecuencia)
             End Try
@@ -324,6 +345,12 @@ Public Class Etapas4a6PaginasTests
                 Assert.Equal(1L, Contar("SELECT COUNT(*) FROM EstudioAmenaza WHERE idEstudioAmenaza = @a AND idFrecuenciaDDControles = 2 AND idRangoDDControles = 2 AND idRiesgoDDControles IS NOT NULL", New CmdParameter("@a", estudio.IdEstudioAmenaza)))
                 lista = Boton(navegador, guardada, "btnVolver")
                 Assert.Matches("(?s)>" & Regex.Escape(estudio.Amenaza) & "</td><td>(?:(?!</tr>).)*>Si<", lista)
+
+                ' The general report compares the risk before and after the controls, each cell in its level's colour.
+                Dim general As String = navegador.Obtener("SistemaGestionRiesgos/VerReporteGeneralEvalAmenazasDDControles.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio)
+                Assert.Matches("(?s)<td>" & Regex.Escape(estudio.Amenaza) & "</td>(?:(?!</tr>).)*background-color:(?:(?!</tr>).)*background-color:", general)
+                Dim categorias As String = navegador.Obtener("SistemaGestionRiesgos/VerReporteEvalAmenazasDDControlesPorCategorias.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio)
+                Assert.Matches("(?s)<td>" & Regex.Escape(estudio.Amenaza) & "</td>(?:(?!</tr>).)*background-color:", categorias)
             End Using
         End Using
     End Sub
@@ -546,6 +573,51 @@ Public Class Etapas4a6PaginasTests
             Dim estadisticas As String = navegador.Obtener("SistemaGestionRiesgos/VerEstadisticasAT.aspx?IdEstudio=" & estudio.IdEstudio & "&IdPlanMejoramientoGeneral=" & idPlanGeneral)
             Assert.Contains("Estadísticas del estado de las acciones de tratamiento", estadisticas)
             Assert.Matches("<td>" & idAccion & "</td><td>Respaldar la base</td>(?:(?!</tr>).)*<span[^>]*>X</span>", estadisticas)
+        End Using
+    End Sub
+
+    ''' <summary>W43 step 4.5: the designer's opinion on the existing protection of the scenario is kept, with the
+    ''' evaluated threat of the scenario listed; an opinion longer than the field allows is refused.</summary>
+    <Fact>
+    Public Sub OpinionDelDisenadorSeGuardaParaElEscenario()
+        Dim navegador As SitioTests.Navegador = Ingresar()
+        Using estudio As New EstudioEtapa4(navegador)
+            ' Step 4.2 leaves the threat evaluated in the scenario (efficiency and the first criterion).
+            Ejecutar("UPDATE EstudioAmenazaEscenario SET idEficiencia = 1, criterio1 = @s WHERE idEstudioAmenaza = @a", New CmdParameter("@s", True), New CmdParameter("@a", estudio.IdEstudioAmenaza))
+            Dim idEstudioEscenario As String = CStr(Escalar("SELECT idEstudioEscenario FROM EstudioEscenario WHERE idEstudio = @e", New CmdParameter("@e", estudio.IdEstudio)))
+            Dim opinion As String = navegador.Obtener("SistemaGestionRiesgos/OpinionDiseñador.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio)
+            Assert.Contains(estudio.Escenario & " - En estudio<", opinion)
+            Assert.Contains(estudio.Amenaza, opinion)
+
+            Dim larga As String = Boton(navegador, opinion, "btnGuardar", "drpEscenarios", idEstudioEscenario, "txtOpinionDiseñador", New String("x"c, 1000))
+            Assert.Contains("El texto no puede superar 1000 caracteres.", larga)
+            Assert.Equal(0L, Contar("SELECT COUNT(*) FROM EstudioEscenario WHERE idEstudio = @e AND opinionDisenador IS NOT NULL", New CmdParameter("@e", estudio.IdEstudio)))
+
+            Dim texto As String = Unico("Proteccion suficiente")
+            Dim guardada As String = Boton(navegador, opinion, "btnGuardar", "drpEscenarios", idEstudioEscenario, "txtOpinionDiseñador", texto)
+            Assert.Contains(Exito, guardada)
+            Assert.Contains(estudio.Escenario & " - Terminado<", guardada)
+            Assert.Equal(1L, Contar("SELECT COUNT(*) FROM EstudioEscenario WHERE idEstudio = @e AND opinionDisenador = @o", New CmdParameter("@e", estudio.IdEstudio), New CmdParameter("@o", texto)))
+        End Using
+    End Sub
+
+    ''' <summary>W43 step 4.6: the current state of the existing protection (SAPE) lists, for the study's critical
+    ''' category, the selected threat evaluated in its scenario with its inherent risk and existing protection.</summary>
+    <Fact>
+    Public Sub SituacionActualMuestraLaAmenazaEvaluadaDeLaCategoria()
+        Dim navegador As SitioTests.Navegador = Ingresar()
+        Using estudio As New EstudioEtapa4(navegador)
+            Using etapaDos As New EtapaDosEvaluada(estudio)
+                Dim sape As String = navegador.Obtener("SistemaGestionRiesgos/VerSAPE.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio)
+                Assert.Matches("<option[^>]*>\d+   Categoria E4", sape)
+                Assert.Matches("<td>" & Regex.Escape(estudio.Amenaza) & "</td><td>" & Regex.Escape(estudio.Escenario) & "</td>", sape)
+
+                ' The stage's reports (step 4.9) open the existing protection per scenario and threat.
+                Dim reportes As String = navegador.Obtener("SistemaGestionRiesgos/CRG3.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio)
+                Dim escenarios As String = Boton(navegador, reportes, "btnVer", "drpReportes", "4")
+                Boton(navegador, escenarios, "btnReporteEscenario", "drpReportes", "4", "rblEscenarios", "2")
+                Assert.EndsWith("/Reportes/Etapa4/ReporteProteccionExistentePorEscenarioAmenaza.aspx", navegador.Direccion.AbsolutePath)
+            End Using
         End Using
     End Sub
 
