@@ -562,3 +562,6 @@ UPDATE ME_Estado SET destino = 'EvaluarAmenazasDespuesDeControles.aspx' WHERE no
 UPDATE ME_Estado SET destino = 'OpinionDiseñador.aspx' WHERE nombre = 'OpinionDisenador';
 UPDATE ME_Estado SET destino = 'VerSAPE.aspx' WHERE nombre = 'SituacionActualProteccionOfrecida';
 UPDATE ME_Estado SET destino = 'CRG3.aspx' WHERE nombre = 'ReportesEtapaCuatro';
+
+-- Issue 14 W44/W47: follow-up execution page
+UPDATE ME_Estado SET destino = 'EjecutarSeguimiento.aspx' WHERE nombre IN ('EjecutarSeguimiento', 'EjecutarSeguimiento7', 'EjecutarSeguimientoMonitoreo');

@@ -1,6 +1,5 @@
 Imports System.Text.RegularExpressions
 Imports Com.Alvozo.AccesoDatos
-Imports Com.Alvozo.Core.MaquinaDeEstados
 
 ''' <summary>
 ''' The stage 2 inherent-risk profile and report pages and the stage 3 risk-map pages of the running site, on a study
@@ -19,7 +18,8 @@ Public Class MapasRiesgoPaginasTests
         Dim navegador As SitioTests.Navegador = Ingresar()
         Dim datos As Estudio = CrearEstudio(navegador)
         Try
-            Abrir(datos.Id, "CategoriaRiesgoPRI")
+            ' The report by threat, the step before the profile, opens the profile's first step.
+            Boton(navegador, navegador.Obtener(Carpeta & "SeleccionarReporteRI.aspx?IdEmpresa=1&IdEstudio=" & datos.Id), "btnAceptar", "rblReporteRI", "4")
             Dim seleccion As String = navegador.Obtener(Carpeta & "SeleccionarPerfilRI.aspx?IdEmpresa=1&IdEstudio=" & datos.Id)
             Assert.Contains(datos.Nombre, seleccion)
             Assert.True(Habilitada(seleccion, "bapCategoria"))
@@ -97,11 +97,115 @@ Public Class MapasRiesgoPaginasTests
     End Sub
 
     <Fact>
+    Public Sub AgentesGeneradoresDelEstudioLlevanASusSegmentosYVuelven()
+        Dim navegador As SitioTests.Navegador = Ingresar()
+        Dim datos As Estudio = CrearEstudio(navegador)
+        Try
+            Dim idAgente As String = CStr(Escalar("SELECT idAgente FROM AgenteGenerador WHERE nombreAgente = @n", New CmdParameter("@n", datos.Agente)))
+            Dim segmentos As String = navegador.Obtener(Carpeta & "ReporteRiesgoInherenteSegmento.aspx?IdAgente=" & idAgente & "&IdEstudio=" & datos.Id)
+            Dim agentes As String = Boton(navegador, segmentos, "btnVolver")
+            Assert.EndsWith("/ListarAgentesGeneradoresEstudio.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains(datos.Nombre, agentes)
+            Assert.Contains("<td>" & datos.Agente & "</td><td>2</td><td>4</td><td>Alto</td>", agentes)
+
+            segmentos = Pulsar(navegador, agentes, EnFila(agentes, datos.Agente, "lnkVer"))
+            Assert.EndsWith("/ReporteRiesgoInherenteSegmento.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains("<td>" & datos.Agente & " s</td><td>2</td>", segmentos)
+
+            agentes = Boton(navegador, navegador.Obtener(Carpeta & "ListarAgentesGeneradoresEstudio.aspx?IdEmpresa=1&IdEstudio=" & datos.Id), "btnVolver")
+            Assert.EndsWith("/SeleccionarPerfilRI.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains(datos.Nombre, agentes)
+        Finally
+            Borrar(datos)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub EtapaDosTerminaConElPerfilYLaAlternativaYAbreLaEtapaTres()
+        Dim navegador As SitioTests.Navegador = Ingresar()
+        Dim datos As Estudio = CrearEstudio(navegador)
+        Try
+            TerminarEtapaDos(navegador, datos)
+            For Each paso As String In {"ReportesRiesgoInherente", "CategoriaRiesgoPRI", "DependenciaPRI", "EscenarioPRI", "RiesgoInherenteAgente", "PerfilRiesgoInherente"}
+                Assert.True(3 = EstadoDe(datos.Id, paso), paso)
+            Next
+            Dim menu As String = navegador.Obtener(Carpeta & "ValorarRiesgosPotenciales.aspx?IdEmpresa=1&IdEstudio=" & datos.Id)
+            Assert.Matches("bapPerfilRiesgoInherente_lblEstadoActividad""[^>]*>Terminada<", menu)
+
+            Dim tablero As String = navegador.Obtener(Carpeta & "PaginaSGR.aspx?IdEmpresa=1&IdEstudio=" & datos.Id)
+            Assert.Matches("bapValorarRiesgosPotenciales_lblEstadoActividad""[^>]*>Terminada<", tablero)
+            Assert.True(Habilitada(tablero, "bapElaborarMapaDeRiesgos"))
+            Assert.Matches("bapElaborarMapaDeRiesgos_lblEstadoActividad""[^>]*>Pendiente<", tablero)
+            Assert.False(Habilitada(tablero, "bapSeleccionControlesNecesarios"))
+        Finally
+            Borrar(datos)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub EtapaTresTerminaConLasMatricesYLosObjetivosYAbreLaCuatro()
+        Dim navegador As SitioTests.Navegador = Ingresar()
+        Dim datos As Estudio = CrearEstudio(navegador)
+        Dim objetivo As String = Unico("Objetivo M")
+        Try
+            Ejecutar("INSERT INTO ObjetivoControl (descripcionObjetivo, detalleObjetivo, idEmpresa) VALUES (@o, @o, 1)", New CmdParameter("@o", objetivo))
+            Ejecutar("INSERT INTO EscenarioObjetivo (idEscenario, idObjetivo) SELECT s.idEscenario, o.idObjetivo FROM Escenario s, ObjetivoControl o WHERE s.descripcionEscenario = @s AND o.descripcionObjetivo = @o",
+                     New CmdParameter("@s", datos.Escenario), New CmdParameter("@o", objetivo))
+            TerminarEtapaDos(navegador, datos)
+            Dim pasos As String() = {"bapMatrizEscenariosVsAreasOrganizacionales", "bapMatrizEscenariosVsCategoriasRiesgo", "bapMatrizAreasOrganizacionalesVsCategoriasRiesgo", "bapMatricesDeRiesgo"}
+            Dim estados As String() = {"MatrizEscenariosVsAreasOrganizacionales", "MatrizEscenariosVsCategoriasRiesgo", "MatrizAreasOrganizacionalesVsCategoriasRiesgo", "EscenariosDependencias"}
+            For i As Integer = 0 To pasos.Length - 1
+                Dim mapa As String = navegador.Obtener(Carpeta & "ElaborarMapaDeRiesgos.aspx?IdEmpresa=1&IdEstudio=" & datos.Id)
+                Assert.True(Habilitada(mapa, pasos(i)), pasos(i))
+                Dim paso As String = navegador.Obtener(Carpeta & Destino(mapa, pasos(i)))
+                If i = 3 Then
+                    ' The risk matrices page lists the three views; the first one seen records all three.
+                    paso = navegador.Obtener(Carpeta & Destino(paso, "bapEscenariosDependencias"))
+                End If
+                Assert.Contains(datos.Nombre, paso)
+                Assert.True(3 = EstadoDe(datos.Id, estados(i)), estados(i))
+            Next
+            Assert.Equal(3, EstadoDe(datos.Id, "MatricesDeRiesgo"))
+
+            Dim mapa_ As String = navegador.Obtener(Carpeta & "ElaborarMapaDeRiesgos.aspx?IdEmpresa=1&IdEstudio=" & datos.Id)
+            Dim escenarios As String = navegador.Obtener(Carpeta & Destino(mapa_, "bapObjetivosControlEscenarios"))
+            Dim relacion As String = Pulsar(navegador, escenarios, EnFila(escenarios, datos.Escenario, "lnkRelacionar"))
+            Dim asignado As String = Boton(navegador, relacion, "btnAsignarObjetivo", Casilla(relacion, "chkSeleccionarObjetivo"), "on")
+            Assert.Contains("La relación se guardó correctamente.", asignado)
+            ' Back on the scenario list, every scenario related finishes the step.
+            Assert.Contains("lblRelacionado_0"">Si<", Boton(navegador, asignado, "btnVolver"))
+            mapa_ = navegador.Obtener(Carpeta & "ElaborarMapaDeRiesgos.aspx?IdEmpresa=1&IdEstudio=" & datos.Id)
+            Assert.True(Habilitada(mapa_, "bapObjetivosControlAmenazas"))
+            Dim objetivos As String = navegador.Obtener(Carpeta & Destino(mapa_, "bapObjetivosControlAmenazas"))
+            Dim amenazas As String = Pulsar(navegador, objetivos, EnFila(objetivos, objetivo, "lnkRelacionar"))
+            ' Both threats of the scenario go to the objective; back on the objective list the step is finished.
+            Dim campos As New List(Of String)
+            For Each casilla_ As Match In Regex.Matches(amenazas, "name=""ctl00\$ContenidoPrincipal\$([^""]*\$chkSeleccionarAmenaza)""")
+                campos.AddRange({casilla_.Groups(1).Value, "on"})
+            Next
+            Assert.Equal(4, campos.Count)
+            Dim relacionadas As String = Boton(navegador, amenazas, "btnAsignarAmenaza", campos.ToArray())
+            Assert.Contains("La relación se guardó correctamente.", relacionadas)
+            Assert.Contains(objetivo, Boton(navegador, relacionadas, "btnVolver"))
+            Assert.Equal(3, EstadoDe(datos.Id, "EstablecerRelacionObjetivosControlConAmenazas"))
+
+            Dim tablero As String = navegador.Obtener(Carpeta & "PaginaSGR.aspx?IdEmpresa=1&IdEstudio=" & datos.Id)
+            Assert.Matches("bapElaborarMapaDeRiesgos_lblEstadoActividad""[^>]*>Terminada<", tablero)
+            ' The first step of stage 4 is opened.
+            Assert.Equal(1, EstadoDe(datos.Id, "IdentificarControlesNecesarios"))
+        Finally
+            Borrar(datos)
+            Ejecutar("DELETE FROM EscenarioObjetivo WHERE idObjetivo IN (SELECT idObjetivo FROM ObjetivoControl WHERE descripcionObjetivo = @o)", New CmdParameter("@o", objetivo))
+            Ejecutar("DELETE FROM ObjetivoControl WHERE descripcionObjetivo = @o", New CmdParameter("@o", objetivo))
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub MatrizEscenariosVsAreasDocumentaLaOcurrencia()
         Dim navegador As SitioTests.Navegador = Ingresar()
         Dim datos As Estudio = CrearEstudio(navegador)
         Try
-            Abrir(datos.Id, "MatrizEscenariosVsAreasOrganizacionales")
+            TerminarEtapaDos(navegador, datos)
             Dim mapa As String = navegador.Obtener(Carpeta & "ElaborarMapaDeRiesgos.aspx?IdEmpresa=1&IdEstudio=" & datos.Id)
             Assert.Contains(datos.Nombre, mapa)
             Assert.True(Habilitada(mapa, "bapMatrizEscenariosVsAreasOrganizacionales"))
@@ -254,6 +358,7 @@ Public Class MapasRiesgoPaginasTests
                 "DELETE FROM EstudioCategoria WHERE idEstudio = @e",
                 "DELETE FROM EstudioAmenazaAgente WHERE idEstudioAmenaza IN (SELECT idEstudioAmenaza FROM EstudioAmenaza WHERE idEstudio = @e)",
                 "DELETE FROM EstudioAmenazaSegmento WHERE idEstudioAmenaza IN (SELECT idEstudioAmenaza FROM EstudioAmenaza WHERE idEstudio = @e)",
+                "DELETE FROM EstudioAmenazaAlternativa WHERE idEstudioAmenaza IN (SELECT idEstudioAmenaza FROM EstudioAmenaza WHERE idEstudio = @e)",
                 "DELETE FROM EstudioAmenaza WHERE idEstudio = @e",
                 "DELETE FROM UsuarioEstudio WHERE idEstudio = @e",
                 "DELETE FROM Estudio WHERE idEstudio = @e"}
@@ -270,17 +375,27 @@ Public Class MapasRiesgoPaginasTests
         Ejecutar("DELETE FROM ProcesoEmpresa WHERE idProcesoEmpresa = @p", New CmdParameter("@p", datos.IdProceso))
     End Sub
 
-    ''' <summary>Opens a step of the study (Pendiente), as finishing the step before it does.</summary>
-    Private Shared Sub Abrir(ByVal idEstudio As Integer, ByVal estado As String)
-        ProcesadorMaquinaDeEstados.CargarMaquinaDeEstados()
-        Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
-        Try
-            db.BeginTran()
-            ProcesadorMaquinaDeEstados.ActualizarEstadoInstancia(idEstudio, Metodologia, estado, EstadoPosible.Pendiente, db)
-            db.CommitTran()
-        Finally
-            db.Close()
-        End Try
+    ''' <summary>
+    ''' Finishes stage 2 through its screens, as a user does once the threats are documented: the study opened from its
+    ''' dashboard, the report by threat, the four inherent-risk profile steps, and a treatment alternative for a threat.
+    ''' </summary>
+    Private Shared Sub TerminarEtapaDos(ByVal navegador As SitioTests.Navegador, ByVal datos As Estudio)
+        Assert.Contains(datos.Nombre, navegador.Obtener(Carpeta & "PaginaSGR.aspx?IdEmpresa=1&IdEstudio=" & datos.Id))
+        Boton(navegador, navegador.Obtener(Carpeta & "SeleccionarReporteRI.aspx?IdEmpresa=1&IdEstudio=" & datos.Id), "btnAceptar", "rblReporteRI", "4")
+        Assert.EndsWith("/ReportesRiesgoInherenteAmenaza.aspx", navegador.Direccion.AbsolutePath)
+        For Each paso As String In {"bapCategoria", "bapArea", "bapEscenario", "bapAgente"}
+            Dim seleccion As String = navegador.Obtener(Carpeta & "SeleccionarPerfilRI.aspx?IdEmpresa=1&IdEstudio=" & datos.Id)
+            Assert.True(Habilitada(seleccion, paso), paso)
+            Assert.Contains(datos.Nombre, navegador.Obtener(Carpeta & Destino(seleccion, paso)))
+        Next
+        Dim menu As String = navegador.Obtener(Carpeta & "ValorarRiesgosPotenciales.aspx?IdEmpresa=1&IdEstudio=" & datos.Id)
+        Assert.True(Habilitada(menu, "bapSeleccionarAlternativaTratamientoAmenaza"))
+        Dim tratamiento As String = navegador.Obtener(Carpeta & Destino(menu, "bapSeleccionarAlternativaTratamientoAmenaza"))
+        Assert.EndsWith("/SeleccionarAlternativaTratamientoEtapa2.aspx", navegador.Direccion.AbsolutePath)
+        Dim alternativas As String = Pulsar(navegador, tratamiento, EnFila(tratamiento, datos.Amenaza & " a", "lnkEditar"))
+        Dim primera As Match = Regex.Match(alternativas, "name=""ctl00\$ContenidoPrincipal\$chkAlternativa\$0"" value=""([^""]*)""")
+        Assert.True(primera.Success, "No treatment alternative")
+        Assert.Contains("La información se guardó correctamente.", Boton(navegador, alternativas, "btnGuardarAlternativa", "chkAlternativa$0", primera.Groups(1).Value))
     End Sub
 
     Private Shared Function EstadoDe(ByVal idEstudio As Integer, ByVal estado As String) As Integer
