@@ -193,6 +193,10 @@ Public Class MapasRiesgoPaginasTests
             Assert.Matches("bapElaborarMapaDeRiesgos_lblEstadoActividad""[^>]*>Terminada<", tablero)
             ' The first step of stage 4 is opened.
             Assert.Equal(1, EstadoDe(datos.Id, "IdentificarControlesNecesarios"))
+            Assert.True(Habilitada(tablero, "bapSeleccionControlesNecesarios"))
+            Dim etapaCuatro As String = navegador.Obtener(Carpeta & "SeleccionControlesNecesarios.aspx?IdEmpresa=1&IdEstudio=" & datos.Id)
+            Assert.True(Habilitada(etapaCuatro, "bapIdentificarControlesNecesarios"))
+            Assert.False(Habilitada(etapaCuatro, "bapEvaluarProteccion"))
         Finally
             Borrar(datos)
             Ejecutar("DELETE FROM EscenarioObjetivo WHERE idObjetivo IN (SELECT idObjetivo FROM ObjetivoControl WHERE descripcionObjetivo = @o)", New CmdParameter("@o", objetivo))

@@ -82,7 +82,7 @@ Partial Public Class PlanManejoRiesgoResidual
                 bapPlanearSeguimiento.Habilitar(False)
             End If
 
-            estadoPlanMejoramiento = MaquinaDeEstados.ProcesadorMaquinaDeEstados.ObtenerEstadoInstancia(idEstudio, "MetodologiaSistemaGestionDeRiesgos", "EjecutarSeguimiento", dp)
+            estadoPlanMejoramiento = MaquinaDeEstados.ProcesadorMaquinaDeEstados.ObtenerEstadoInstancia(idEstudio, "MetodologiaSistemaGestionDeRiesgos", "EjecutarSeg", dp)
             bapEjecutarSeguimiento.FijarEstado("EjecutarSeguimiento", estadoPlanMejoramiento, parametros)
             'Rules
             If estadoEvaluacionRiesgos <> MaquinaDeEstados.EstadoPosible.Terminado Then
