@@ -266,9 +266,6 @@ Public Class ConsolidadoRiesgoPaginasTests
         End Try
     End Sub
 
-    Private Shared Function Insertar(ByVal sql As String, ByVal ParamArray parametros() As CmdParameter) As Integer
-        Return CInt(Escalar(sql & "; SELECT SCOPE_IDENTITY()", parametros))
-    End Function
 
     Private Shared Function Unico(ByVal prefijo As String) As String
         Return prefijo & Guid.NewGuid().ToString("N").Substring(0, 10)

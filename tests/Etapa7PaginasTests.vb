@@ -437,9 +437,6 @@ Public Class Etapa7PaginasTests
                      New CmdParameter("@g", idCargo), New CmdParameter("@c", idEstudioControl), New CmdParameter("@a", idEstudioArea))
         End Sub
 
-        Private Shared Function Insertar(ByVal sql As String, ByVal ParamArray parametros() As CmdParameter) As Integer
-            Return CInt(Escalar(sql & "; SELECT SCOPE_IDENTITY()", parametros))
-        End Function
 
         Public Sub Dispose() Implements IDisposable.Dispose
             Dim e As New CmdParameter("@e", idEstudio)

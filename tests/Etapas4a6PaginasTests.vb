@@ -11,13 +11,7 @@ Public Class Etapas4a6PaginasTests
 
     Private Const Exito As String = "La información se guardó correctamente."
 
-    Private Shared Function Insertar(ByVal sql As String, ByVal ParamArray parametros() As CmdParameter) As Integer
-        Return CInt(Escalar(sql & "; SELECT SCOPE_IDENTITY()", parametros))
-    End Function
 
-    Private Shared Sub Borrar(ByVal sql As String, ByVal id As Integer)
-        Ejecutar(sql, New CmdParameter("@id", id))
-    End Sub
 
     ''' <summary>The value of the option showing <paramref name="texto"/> in the select <paramref name="control"/>.</summary>
     Private Shared Function Opcion(ByVal pagina As String, ByVal control As String, ByVal texto As String) As String

@@ -67,6 +67,14 @@ Friend Module Paginas
         End Try
     End Sub
 
+    Friend Function Insertar(ByVal sql As String, ByVal ParamArray parametros() As CmdParameter) As Integer
+        Return CInt(Escalar(sql & "; SELECT SCOPE_IDENTITY()", parametros))
+    End Function
+
+    Friend Sub Borrar(ByVal sql As String, ByVal id As Integer)
+        Ejecutar(sql, New CmdParameter("@id", id))
+    End Sub
+
     Friend Function Unico(ByVal prefijo As String) As String
         Return prefijo & " " & Guid.NewGuid().ToString("N").Substring(0, 10)
     End Function

@@ -6,9 +6,6 @@ Imports Com.Alvozo.AccesoDatos
 <Collection("BaseDeDatos")>
 Public Class ReportesEtapas5a7PaginasTests
 
-    Private Shared Function Insertar(ByVal sql As String, ByVal ParamArray parametros() As CmdParameter) As Integer
-        Return CInt(Escalar(sql & "; SELECT SCOPE_IDENTITY()", parametros))
-    End Function
 
     Private Shared Function Fila(ByVal pagina As String, ByVal texto As String) As String
         Return Regex.Match(pagina, "<tr>(?:(?!</tr>).)*" & Regex.Escape(texto) & "(?:(?!</tr>).)*</tr>", RegexOptions.Singleline).Value

@@ -6,18 +6,12 @@ Public Class ReportesEtapasPaginasTests
 
     Private Const P As String = "ctl00$ContenidoPrincipal$"
 
-    Private Shared Function Insertar(ByVal sql As String, ByVal ParamArray parametros() As CmdParameter) As Integer
-        Return CInt(Escalar(sql & "; SELECT SCOPE_IDENTITY()", parametros))
-    End Function
 
     Private Shared Function NuevoEstudio() As Integer
         Return Insertar("INSERT INTO Estudio (idEmpresa, nombreEstudio, idTipoEstudio, fechaCreacion) VALUES (1, @nombre, 1, getdate())",
                         New CmdParameter("@nombre", Unico("Estudio reportes")))
     End Function
 
-    Private Shared Sub Borrar(ByVal sql As String, ByVal id As Integer)
-        Escalar(sql, New CmdParameter("@id", id))
-    End Sub
 
     <Fact>
     Public Sub Etapa2DocumentacionDeAmenazasSinAmenazasDiceQueNoHayInformacion()

@@ -9,13 +9,7 @@ Imports Com.Alvozo.AccesoDatos
 <Collection("BaseDeDatos")>
 Public Class SeguimientoAccionesPaginasTests
 
-    Private Shared Function Insertar(ByVal sql As String, ByVal ParamArray parametros() As CmdParameter) As Integer
-        Return CInt(Escalar(sql & "; SELECT SCOPE_IDENTITY()", parametros))
-    End Function
 
-    Private Shared Sub Borrar(ByVal sql As String, ByVal id As Integer)
-        Ejecutar(sql, New CmdParameter("@id", id))
-    End Sub
 
     ''' <summary>The value of the first option with a value in the select <paramref name="control"/>.</summary>
     Private Shared Function PrimeraOpcion(ByVal pagina As String, ByVal control As String) As String
