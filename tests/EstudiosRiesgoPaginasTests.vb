@@ -348,13 +348,6 @@ Public Class EstudiosRiesgoPaginasTests
         End Try
     End Sub
 
-    ''' <summary>Whether the stage button's link is enabled (a disabled one carries the aspNetDisabled class).</summary>
-    Private Shared Function Habilitada(ByVal pagina As String, ByVal boton_ As String) As Boolean
-        Dim enlace As Match = Regex.Match(pagina, "<a id=""[^""]*" & boton_ & "_lnkUrlDestino""[^>]*>")
-        Assert.True(enlace.Success, "No stage " & boton_)
-        Return Not enlace.Value.Contains("aspNetDisabled")
-    End Function
-
     ''' <summary>The check box of the administrator (user 1) in the study's user grid.</summary>
     Private Shared Function Administrador(ByVal pagina As String) As String
         Dim fila As Match = Regex.Match(pagina, "name=""ctl00\$ContenidoPrincipal\$(gvUsuario\$ctl\d+\$chkUsuario)""[^<]*</td><td>1</td>")

@@ -60,6 +60,57 @@ Public Class Etapa7PaginasTests
     End Sub
 
     <Fact>
+    Public Sub ActividadesDelMonitoreoSeHabilitanEnOrdenHastaElManual()
+        Dim navegador As SitioTests.Navegador = Ingresar()
+        Dim estudio As New EstudioEtapa7(navegador)
+        Dim datos As DatosEtapas = Nothing
+        Try
+            datos = New DatosEtapas(estudio.Id)
+            Dim pagina As String = "SistemaGestionRiesgos/MonitoreoDeRiesgos.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id
+            Dim monitoreo As String = navegador.Obtener(pagina)
+            Boton(navegador, monitoreo, "btnGuardar", "drpFechaMonitoreo", Fecha(monitoreo))
+            ' Opening the monitoring enables its query; the results wait for the guides.
+            monitoreo = navegador.Obtener(pagina)
+            Assert.True(Habilitada(monitoreo, "bapConsultaMonitoreo"), "bapConsultaMonitoreo")
+            Assert.False(Habilitada(monitoreo, "bapValorarPEyRR"), "bapValorarPEyRR")
+            Dim guias As String = "SistemaGestionRiesgos/MenuGuiasAutoaseguramiento.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id
+            Assert.False(Habilitada(navegador.Obtener(guias), "bapResponderGuiaAutoaseguramiento"), "bapResponderGuiaAutoaseguramiento")
+
+            ' The office's guide is made and answered; back on the office list, answering is open. Then the answered
+            ' list, the printed guide and the analysis, in the menu's order, finish the guides and open the results.
+            ResponderGuiaCompleta(navegador, estudio.Id, datos)
+            navegador.Obtener("SistemaGestionRiesgos/GuiasAutoaseguramiento.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id)
+            Assert.True(Habilitada(navegador.Obtener(guias), "bapResponderGuiaAutoaseguramiento"), "bapResponderGuiaAutoaseguramiento")
+            For Each paso As String In {"ListarGuiasParaResponder", "ImprimirGuiaDiligenciada", "AnalizarIncumplimientos"}
+                navegador.Obtener("SistemaGestionRiesgos/" & paso & ".aspx?IdEmpresa=1&IdEstudio=" & estudio.Id)
+            Next
+            monitoreo = navegador.Obtener(pagina)
+            Assert.True(Habilitada(monitoreo, "bapValorarPEyRR"), "bapValorarPEyRR")
+            Assert.False(Habilitada(monitoreo, "bapPlanMejoramiento"), "bapPlanMejoramiento")
+
+            ' The results end with the history; then the mitigation plan, and after it the follow-up.
+            navegador.Obtener("SistemaGestionRiesgos/HistoricoMonitoreo.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id)
+            monitoreo = navegador.Obtener(pagina)
+            Assert.True(Habilitada(monitoreo, "bapPlanMejoramiento"), "bapPlanMejoramiento")
+            Assert.False(Habilitada(monitoreo, "bapSeguimiento"), "bapSeguimiento")
+            navegador.Obtener("SistemaGestionRiesgos/PlanMitigacionRiesgos.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id)
+            navegador.Obtener("SistemaGestionRiesgos/DiseñarAccionesTratamiento.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id & "&TipoPlan=7")
+            Assert.True(Habilitada(navegador.Obtener(pagina), "bapSeguimiento"), "bapSeguimiento")
+
+            ' With no threat left to follow, planning the follow-up closes the monitoring and the stage, which opens the manual.
+            navegador.Obtener("SistemaGestionRiesgos/PlanearSeguimientoAccionTratamiento.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id & "&TipoPlan=7")
+            Assert.Equal(1L, Contar("SELECT COUNT(*) FROM Monitoreo WHERE idEstudio = @e AND estadoMonitoreo = 2", New CmdParameter("@e", estudio.Id)))
+            navegador.Obtener(pagina)
+            Dim tablero As String = navegador.Obtener("SistemaGestionRiesgos/PaginaSGR.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id)
+            Assert.Matches("bapMonitoreoRiesgo_lblEstadoActividad""[^>]*>Terminada<", tablero)
+            Assert.True(Habilitada(tablero, "bapGenerarManualAdminriesgos"), "bapGenerarManualAdminriesgos")
+        Finally
+            If datos IsNot Nothing Then datos.Dispose()
+            estudio.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ManualLlevaALosReportesDeCadaEtapa()
         Dim navegador As SitioTests.Navegador = Ingresar()
         Dim estudio As New EstudioEtapa7(navegador)
@@ -234,8 +285,8 @@ Public Class Etapa7PaginasTests
             ResponderGuiaCompleta(navegador, estudio.Id, datos)
             ' The area results page records the area's averages for the current monitoring, which the history reads.
             navegador.Obtener("SistemaGestionRiesgos/ValorarSADelRiesgo.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id & "&IdPagina=0")
-            ' That monitoring is closed (state 2, which the monitoring page reads as closed; no stage-7 screen stores it
-            ' yet) and a second one is opened on the monitoring page, where the control is seldom carried out (1 of 5).
+            ' That monitoring is closed (state 2, as planning its follow-up leaves it) and a second one is opened on the
+            ' monitoring page, where the control is seldom carried out (1 of 5).
             Ejecutar("UPDATE Monitoreo SET estadoMonitoreo = 2 WHERE idMonitoreo = (SELECT idMonitoreoActual FROM Estudio WHERE idEstudio = @e)", New CmdParameter("@e", estudio.Id))
             monitoreo = navegador.Obtener("SistemaGestionRiesgos/MonitoreoDeRiesgos.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id)
             Boton(navegador, monitoreo, "btnGuardar", "drpFechaMonitoreo", Fecha(monitoreo))

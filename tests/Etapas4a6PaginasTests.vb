@@ -404,6 +404,8 @@ Public Class Etapas4a6PaginasTests
             Ejecutar("UPDATE EstudioAmenazaControl SET seleccion = @s WHERE idEstudioAmenaza = @a", New CmdParameter("@s", True), New CmdParameter("@a", estudio.IdEstudioAmenaza))
             Dim idEstudioControl As Integer = CInt(Escalar("SELECT idEstudioControl FROM EstudioControl WHERE idEstudio = @e AND idControl = @c", New CmdParameter("@e", estudio.IdEstudio), New CmdParameter("@c", estudio.IdControl)))
 
+            Dim tablero As String = "SistemaGestionRiesgos/PaginaSGR.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio
+            navegador.Obtener(tablero)
             Dim etapa As String = navegador.Obtener("SistemaGestionRiesgos/DefinirEspecificacionesControlesEtapa5.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio)
             Assert.Contains("ListarControlesDelEstudio.aspx?IdEmpresa=1&amp;IdEstudio=" & estudio.IdEstudio, etapa)
             ' Scope of the study's controls: the control reaches the study's one threat.
@@ -433,6 +435,8 @@ Public Class Etapas4a6PaginasTests
             lista = Boton(navegador, navegador.Obtener(pagina), "btnVolver")
             Assert.EndsWith("/SistemaGestionRiesgos/ListarControlesDelEstudio.aspx", navegador.Direccion.AbsolutePath)
             Assert.Matches(">" & Regex.Escape(estudio.Control) & "</td><td>S", lista)
+            ' Every control of the study specified finishes stage 5 on the dashboard.
+            Assert.Matches("bapDefinirEspecificacionesParaImplantarControles_lblEstadoActividad""[^>]*>Terminada<", navegador.Obtener(tablero))
         End Using
     End Sub
 
@@ -446,6 +450,8 @@ Public Class Etapas4a6PaginasTests
             ' Step 4.2 as it leaves the study: the company has the control identified for the threat.
             Ejecutar("UPDATE EstudioAmenazaControl SET seleccion = @s WHERE idEstudioAmenaza = @a", New CmdParameter("@s", True), New CmdParameter("@a", estudio.IdEstudioAmenaza))
 
+            Dim tablero As String = "SistemaGestionRiesgos/PaginaSGR.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio
+            navegador.Obtener(tablero)
             Dim etapa As String = navegador.Obtener("SistemaGestionRiesgos/EtapaSeis.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio)
             Dim guias As String = Pulsar(navegador, etapa, P & "lnkUrlGenerarGuias")
             Assert.EndsWith("/SistemaGestionRiesgos/GenerarGuiasAutocontrol.aspx", navegador.Direccion.AbsolutePath)
@@ -461,6 +467,11 @@ Public Class Etapas4a6PaginasTests
             Assert.Contains(Exito, guardada)
             Assert.Equal(1L, Contar("SELECT COUNT(*) FROM EstudioAreaControl eac, EstudioControl ec WHERE eac.idEstudioControl = ec.idEstudioControl AND ec.idEstudio = @e AND ec.idControl = @c AND eac.idCargoSupervisor = @g",
                                     New CmdParameter("@e", estudio.IdEstudio), New CmdParameter("@c", estudio.IdControl), New CmdParameter("@g", estudio.IdCargo)))
+            ' Back on the guides, every area's guide done finishes stage 6, which opens the monitoring of stage 7.
+            Assert.Contains(estudio.Control, navegador.Obtener(Actual(navegador)))
+            Dim etapas As String = navegador.Obtener(tablero)
+            Assert.Matches("bapElaborarGuiasAutocontrol_lblEstadoActividad""[^>]*>Terminada<", etapas)
+            Assert.True(Habilitada(etapas, "bapMonitoreoRiesgo"))
 
             ' The stage's reports: the area is chosen for printing and the responsibilities report opens.
             Dim reportes As String = Pulsar(navegador, navegador.Obtener("SistemaGestionRiesgos/EtapaSeis.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio), P & "lnkUrlReporteEtapaSeis")

@@ -407,13 +407,6 @@ Public Class MapasRiesgoPaginasTests
                             "WHERE ih.idProceso = 1 AND ih.idInstancia = @i AND e.nombre = @n", New CmdParameter("@i", idEstudio), New CmdParameter("@n", estado)))
     End Function
 
-    ''' <summary>Whether a step button's link is enabled (a disabled one carries the aspNetDisabled class).</summary>
-    Private Shared Function Habilitada(ByVal pagina As String, ByVal boton_ As String) As Boolean
-        Dim enlace As Match = Regex.Match(pagina, "<a id=""[^""]*" & boton_ & "_lnkUrlDestino""[^>]*>")
-        Assert.True(enlace.Success, "No step " & boton_)
-        Return Not enlace.Value.Contains("aspNetDisabled")
-    End Function
-
     ''' <summary>The page and query a step button posts to.</summary>
     Private Shared Function Destino(ByVal pagina As String, ByVal boton_ As String) As String
         Dim enlace As Match = Regex.Match(pagina, "<a id=""[^""]*" & boton_ & "_lnkUrlDestino""[^>]*&quot;,&quot;&quot;,&quot;([^&]+\.aspx\?[^&]*(?:&amp;[^&]*)*)&quot;")

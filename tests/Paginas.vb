@@ -79,4 +79,11 @@ Friend Module Paginas
         Return prefijo & " " & Guid.NewGuid().ToString("N").Substring(0, 10)
     End Function
 
+    ''' <summary>Whether a step button's link is enabled (a disabled one carries the aspNetDisabled class).</summary>
+    Friend Function Habilitada(ByVal pagina As String, ByVal boton_ As String) As Boolean
+        Dim enlace As Match = Regex.Match(pagina, "<a id=""[^""]*" & boton_ & "_lnkUrlDestino""[^>]*>")
+        Assert.True(enlace.Success, "No step " & boton_)
+        Return Not enlace.Value.Contains("aspNetDisabled")
+    End Function
+
 End Module

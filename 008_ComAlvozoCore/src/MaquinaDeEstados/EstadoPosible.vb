@@ -12,7 +12,7 @@ Namespace MaquinaDeEstados
         Iniciado = EnEstudio
         EnProceso = EnEstudio
         Finalizada = Terminado
-        Omitida = 4
+        Omitida = Terminado
         Disponible = Pendiente
         EstadoEnEjecucion = EnEstudio
         EnEjecucion = EnEstudio
@@ -26,7 +26,7 @@ Namespace MaquinaDeEstados
         EnProgreso = EnEstudio
         Cerrado = Terminado
         Creado = Pendiente
-        Inhabilitado = 5
+        Inhabilitado = Terminado
         ConInformacion = Terminado
         EN_CURSO = EnEstudio
         NoAplica = 6
@@ -39,7 +39,7 @@ Namespace MaquinaDeEstados
         Ninguno = Indefinido
         NoDisponible = Indefinido
         RevisionTerminado = Terminado
-        SolicitudInhabilitarEstado = 7
+        SolicitudInhabilitarEstado = EnEstudio
         Abierta = EnEstudio
         AprobadoUno = 8
         Diagramado = Terminado
