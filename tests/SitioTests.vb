@@ -1,4 +1,4 @@
-Imports System.IO
+﻿Imports System.IO
 Imports System.Net
 Imports System.Text
 Imports System.Text.RegularExpressions
@@ -66,9 +66,11 @@ Public Class SitioTests
             Return Pedir(pedido)
         End Function
 
-        ''' <summary>A request that names the page shown as its referrer, as a browser does.</summary>
+        ''' <summary>A request that names the browser and the page shown as its referrer, as a browser does (a page
+        ''' renders its client scripts, and the hidden fields they need, only for a browser it knows).</summary>
         Private Function Pedido(ByVal pagina As String) As HttpWebRequest
             Dim nuevo As HttpWebRequest = CType(WebRequest.Create(Sitio & pagina), HttpWebRequest)
+            nuevo.UserAgent = "Mozilla/5.0 (X11; Linux x86_64; rv:120.0) Gecko/20100101 Firefox/120.0"
             If Direccion IsNot Nothing Then nuevo.Referer = Direccion.AbsoluteUri
             Return nuevo
         End Function

@@ -21,11 +21,11 @@
         </asp:GridView>
     <asp:Label ID="lblBuscar" runat="server" Text="Buscar" />
     <asp:RadioButtonList ID="rblCriterio" runat="server" RepeatDirection="Horizontal"><asp:ListItem Value="codigo" Text="Código" /><asp:ListItem Value="descripcion" Text="Descripción" /></asp:RadioButtonList>
-    <asp:RequiredFieldValidator ID="rfvTipoBusqueda" runat="server" ControlToValidate="rblCriterio" ErrorMessage="Este campo es obligatorio." Display="Dynamic" />
+    <asp:RequiredFieldValidator ID="rfvTipoBusqueda" runat="server" ValidationGroup="Buscar" ControlToValidate="rblCriterio" ErrorMessage="Este campo es obligatorio." Display="Dynamic" />
     <asp:Label ID="lblSeleccionCriterio" runat="server" Text="Seleccion Criterio" />
     <asp:TextBox ID="txtCriterio" runat="server" />
-    <asp:Button ID="btnBuscar" runat="server" Text="Buscar" />
-    <asp:RequiredFieldValidator ID="rfvBusqueda" runat="server" ControlToValidate="txtCriterio" ErrorMessage="Este campo es obligatorio." Display="Dynamic" />
+    <asp:Button ID="btnBuscar" runat="server" ValidationGroup="Buscar" Text="Buscar" />
+    <asp:RequiredFieldValidator ID="rfvBusqueda" runat="server" ValidationGroup="Buscar" ControlToValidate="txtCriterio" ErrorMessage="Este campo es obligatorio." Display="Dynamic" />
     <asp:Label ID="lblBusqueda" runat="server" Text="Busqueda" />
     <asp:Button ID="btnReporte" runat="server" Text="Reporte" />
     <asp:Button ID="btnReporteRelacion" runat="server" Text="Reporte Relacion" />

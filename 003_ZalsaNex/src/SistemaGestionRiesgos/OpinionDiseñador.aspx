@@ -16,7 +16,7 @@
     <div><asp:DropDownList ID="drpEscenarios" runat="server" AutoPostBack="true" /></div>
     <div><asp:Label ID="lblOpinionDiseñador" runat="server" Visible="false" /></div>
     <div><asp:TextBox ID="txtOpinionDiseñador" runat="server" TextMode="MultiLine" Rows="5" MaxLength="1000" Visible="false" /></div>
-    <div><asp:CustomValidator ID="cvOpinionDiseñador" runat="server" ControlToValidate="txtOpinionDiseñador" Display="Dynamic" /></div>
+    <div><asp:CustomValidator ID="cvOpinionDiseñador" runat="server" ControlToValidate="txtOpinionDiseñador" Display="Dynamic" EnableClientScript="false" /></div>
     <div><asp:Button ID="btnGuardar" runat="server" Text="Guardar" />
         <asp:Button ID="btnModificar" runat="server" Text="Modificar" CausesValidation="false" Visible="false" />
         <asp:Button ID="btnCancelar" runat="server" Text="Cancelar" CausesValidation="false" />
