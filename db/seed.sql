@@ -150,8 +150,9 @@ INSERT INTO ClaseControl (idClase, idEmpresa, idDescripcion, clase, valorClase) 
  (1, 1, 161, 2, 1), (2, 1, 162, 2, 2), (3, 1, 163, 1, 3);
 INSERT INTO EfectividadControl (idEfectividadControl, idEmpresa, idDescripcion, valorEfectividad) VALUES
  (1, 1, 171, 1), (2, 1, 172, 2), (3, 1, 173, 3);
+-- Action states: the pages give a new action valorRecomendacion 3 (pending) and take 5 as finished.
 INSERT INTO EstadoRecomendacion (idEstadoAccion, idEmpresa, idDescripcion, valorRecomendacion) VALUES
- (1, 1, 181, 1), (2, 1, 182, 2), (3, 1, 183, 3);
+ (1, 1, 181, 3), (2, 1, 182, 2), (3, 1, 183, 5);
 INSERT INTO PrioridadAccionTratamiento (idPrioridad, idEmpresa, idDescripcion) VALUES (1, 1, 191), (2, 1, 192), (3, 1, 193);
 INSERT INTO AlternativaTratamiento (idAlternativa, idEmpresa, idDescripcion) VALUES (1, 1, 201), (2, 1, 202), (3, 1, 203), (4, 1, 204);
 INSERT INTO EstadoRiesgo (idEstadoRiesgo, idEmpresa, idDescripcion) VALUES (1, 1, 211), (2, 1, 212), (3, 1, 213);

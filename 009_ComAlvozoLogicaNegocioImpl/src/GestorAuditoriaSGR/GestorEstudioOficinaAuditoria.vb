@@ -164,7 +164,7 @@ Public Class GestorEstudioOficinaAuditoria
         Dim descripcionAmenaza As String
         Dim descripcionRiesgo As String
         Dim dsHallazgoCumplimientoControl As DSHallazgoCumplimientoControl
-        Dim dsHallazgoCumplimientoControlGuardar As New DSHallazgoCumplimientoControl
+        Dim dsHallazgoCumplimientoControlGuardar As DSHallazgoCumplimientoControl
 
         For Each fila As DSEstudioOficina.TblEstudioOficinaRow In dsEstudioOficina.TblEstudioOficina.Rows
             dsEstudioAmenazaOficina = daoEstudioAmenazaOficina.ConsultarAmenazasDeAuditoriaCumplControlesAsociadasAOficina(fila.idEstudioOficinaAuditoria, idPlanAuditoria)
@@ -182,6 +182,7 @@ Public Class GestorEstudioOficinaAuditoria
                         dsHallazgoCumplimientoControl = daoHallazgoCumplimientoControl.ConsultarExistenciaHallazgoParaAuditoria(idPlanAuditoria, filaDos.idEstudioAmenazaAuditoria)
                         If dsHallazgoCumplimientoControl.TblHallazgoCumplimientoControl.Count = 0 Then
                             'si no existe crear hallazgo
+                            dsHallazgoCumplimientoControlGuardar = New DSHallazgoCumplimientoControl
                             dsHallazgoCumplimientoControlGuardar.TblHallazgoCumplimientoControl.AddTblHallazgoCumplimientoControlRow(dsHallazgoCumplimientoControlGuardar.TblHallazgoCumplimientoControl.NewTblHallazgoCumplimientoControlRow)
                             dsHallazgoCumplimientoControlGuardar.TblHallazgoCumplimientoControl(0).idEstudioAmenazaAuditoria = filaDos.idEstudioAmenazaAuditoria
                             ' The text is the threat id, the threat description and the risk
