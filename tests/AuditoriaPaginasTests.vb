@@ -379,14 +379,15 @@ Public Class AuditoriaPaginasTests
 
     ''' <summary>
     ''' Answers the office's one control (by default "not complied"): an answer short of "always" asks for its reason, a new reason is written and chosen,
-    ''' and the threat's answers are saved with the comment.
+    ''' and the threat's answers are saved with the comment. The threat is the first listed, or the one named by <paramref name="amenaza"/>.
     ''' </summary>
     Private Shared Function ResponderGuiaControles(ByVal navegador As SitioTests.Navegador, ByVal idEmpresa As Integer, ByVal idPlan As Integer, ByVal motivo As String, ByVal comentario As String,
-                                                   Optional ByVal respuesta As String = "No se cumple") As String
+                                                   Optional ByVal respuesta As String = "No se cumple", Optional ByVal amenaza As String = Nothing) As String
         Dim pagina As String = navegador.Obtener("AuditoriaSGR/MenuPrincipalVerificacionSGR.aspx?IdEmpresa=" & idEmpresa & "&IdPlanAuditoria=" & idPlan & "&Opcion=1")
         pagina = Pulsar(navegador, pagina, "lnkResponderGuia")
         pagina = PulsarEnGrilla(navegador, pagina, "lnkResponder")
-        pagina = PulsarEnGrilla(navegador, pagina, "lnkResponder")
+        pagina = If(amenaza Is Nothing, PulsarEnGrilla(navegador, pagina, "lnkResponder"),
+                    navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {{"__EVENTTARGET", EnFila(pagina, amenaza, "lnkResponder")}, {"__EVENTARGUMENT", ""}}))
         Dim valor As String = Regex.Match(pagina, "<option[^>]*value=""(\d+)"">" & respuesta & "<").Groups(1).Value
         Dim lista As String = Campos(pagina, "$drpRespuestasMonitoreo")(0)
         pagina = navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {{"__EVENTTARGET", lista}, {"__EVENTARGUMENT", ""}, {lista, valor}})
@@ -533,6 +534,49 @@ Public Class AuditoriaPaginasTests
             Assert.Contains("La información se guardó correctamente.", pagina)
             Assert.Equal("Jefe de oficina", CStr(Escalar("SELECT revisadoCon FROM HallazgoCumplimientoControl WHERE descripcionHallazgo = @d", fila)))
             Assert.True(CBool(Escalar("SELECT aceptado FROM HallazgoCumplimientoControl WHERE descripcionHallazgo = @d", fila)))
+        Finally
+            BorrarEmpresa(idEmpresa)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub W72_DosAmenazasIncumplidasDeLaOficinaMuestranSusDosHallazgosEnLaPrimeraVisita()
+        Dim idEmpresa As Integer = NuevaEmpresa()
+        Try
+            Dim estudio As Dictionary(Of String, Object) = CrearEstudio(idEmpresa)
+            ' A second threat of the study in the same area, with a control of its own assigned to the area.
+            Dim e As New CmdParameter("@e", idEmpresa)
+            Dim s As New CmdParameter("@s", estudio("idEstudio"))
+            Dim si As New CmdParameter("@si", True)
+            Dim ea As New CmdParameter("@ea", estudio("idEstudioArea"))
+            Dim segunda As String = Unico("Amenaza")
+            Dim a As New CmdParameter("@a", CInt(Escalar("INSERT INTO Amenaza (idEmpresa, descripcionAmenaza, codigo) VALUES (@e, @n, 'M2'); SELECT SCOPE_IDENTITY()", e, New CmdParameter("@n", segunda))))
+            Dim m As New CmdParameter("@m", CInt(Escalar("INSERT INTO EstudioAmenaza (idAmenaza, idEmpresa, idEstudio, idRiesgoInherente, seleccion, tieneControl) " &
+                                                         "SELECT @a, @e, @s, idRiesgo, @si, @si FROM RiesgoInherente WHERE valorRiesgoInherente = 3; SELECT SCOPE_IDENTITY()", a, e, s, si)))
+            Escalar("INSERT INTO EstudioAmenazaArea (idEstudioAmenaza, idEstudioArea) VALUES (@m, @ea)", m, ea)
+            Dim c As New CmdParameter("@c", CInt(Escalar("INSERT INTO Control (idEmpresa, descripcionControl, codigo) VALUES (@e, @n, 'C2'); SELECT SCOPE_IDENTITY()", e, New CmdParameter("@n", Unico("Control")))))
+            Dim ac As New CmdParameter("@ac", CInt(Escalar("INSERT INTO AmenazaControl (idAmenaza, idControl) VALUES (@a, @c); SELECT SCOPE_IDENTITY()", a, c)))
+            Dim ec As New CmdParameter("@ec", CInt(Escalar("INSERT INTO EstudioControl (idControl, idEstudio) VALUES (@c, @s); SELECT SCOPE_IDENTITY()", c, s)))
+            Escalar("INSERT INTO EstudioAmenazaControl (idAmenazaControl, idEstudioAmenaza, seleccion, idEstudioControl) VALUES (@ac, @m, @si, @ec)", ac, m, si, ec)
+            Escalar("INSERT INTO EstudioAreaControl (idEstudioControl, idEstudioArea) VALUES (@ec, @ea)", ec, ea)
+            Dim navegador As SitioTests.Navegador = Ingresar()
+            AbrirAuditoria(navegador, idEmpresa, Date.Today)
+            Dim idPlan As Integer = CInt(Escalar("SELECT idPlanAuditoria FROM PlanAuditoria WHERE idEmpresa = @e", e))
+            GenerarGuiaControles(navegador, idEmpresa, idPlan, estudio)
+            ResponderGuiaControles(navegador, idEmpresa, idPlan, Unico("Motivo"), "Nunca", amenaza:=CStr(estudio("amenaza")))
+            ResponderGuiaControles(navegador, idEmpresa, idPlan, Unico("Motivo"), "Nunca", amenaza:=segunda)
+
+            ' The office's results, visited once: both threats below the line, each listing its own finding.
+            Dim pagina As String = navegador.Obtener("AuditoriaSGR/EjecucionAuditoriaSGR.aspx?IdEmpresa=" & idEmpresa & "&IdPlanAuditoria=" & idPlan & "&Opcion=2")
+            pagina = Pulsar(navegador, Pulsar(navegador, pagina, "lnkCumplimientoControles"), "lnkVerCumplAmenazas")
+            Dim amenazas As String = PulsarEnGrilla(navegador, pagina, "lnkVerAmenazas")
+            Dim direccion As String = Actual(navegador)
+            For Each amenaza As String In {CStr(estudio("amenaza")), segunda}
+                pagina = navegador.Enviar(direccion, amenazas, New Dictionary(Of String, String) From {{"__EVENTTARGET", EnFila(amenazas, amenaza, "lnkVerHallazgos")}, {"__EVENTARGUMENT", ""}})
+                Assert.Equal("/AuditoriaSGR/ListarHallazgosSGR.aspx", navegador.Direccion.AbsolutePath)
+                Assert.Contains(" - " & amenaza & " - ", pagina)
+            Next
+            Assert.Equal(2L, CLng(Escalar("SELECT COUNT(*) FROM HallazgoCumplimientoControl WHERE idPlanAuditoria = @p", New CmdParameter("@p", idPlan))))
         Finally
             BorrarEmpresa(idEmpresa)
         End Try
@@ -847,6 +891,7 @@ Public Class AuditoriaPaginasTests
             Assert.Equal(CInt(efectivo), CInt(Escalar("SELECT idEfectividad FROM PlanMejoramientoAmenaza WHERE idEstudioAmenaza = @m", New CmdParameter("@m", estudio("idEstudioAmenaza")))))
             pagina = PulsarEnGrilla(navegador, pagina, "lnkSeleccionarEstado")
             Assert.Equal("/AuditoriaSGR/SeleccionarEstadoAccionMejCumplControles.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Matches("<option selected=""selected"" value=""\d+"">Pendiente<", pagina)
             Dim enEjecucion As String = Regex.Match(pagina, "<option value=""(\d+)"">En ejecuci").Groups(1).Value
             pagina = Pulsar(navegador, pagina, "drpEstadosAT", "", New Dictionary(Of String, String) From {{"drpEstadosAT", enEjecucion}})
             Assert.Equal("/AuditoriaSGR/SelMotivoEstadoAccionCumplControles.aspx", navegador.Direccion.AbsolutePath)
@@ -927,6 +972,8 @@ Public Class AuditoriaPaginasTests
             Assert.Contains("La información se guardó correctamente.", pagina)
             Assert.Equal(1L, CLng(Escalar("SELECT COUNT(*) FROM RecordatorioAuditoria r, AccionMejoramientoCapitulo a WHERE r.idAccionMejoramientoAuditoria = a.idAccionMejoramientoAuditoria AND a.descripcionAccion = @a AND r.asuntoAlerta = 'Revisar el manual'", fila)))
 
+            ' A new action starts pending (state value 3), and the statistics count it so.
+            Assert.Contains(">Id 3 - Pendiente - 100%<", Boton(navegador, navegador.Obtener("AuditoriaSGR/EjecutarSeguimientoAccionesMejCumplNormas.aspx?IdEmpresa=" & idEmpresa & "&IdPlanAuditoria=" & idPlan), "btnEstadisticasAT"))
             ' The execution: the chapter's effectiveness, and the action "in progress" with its reason; the statistics count it.
             pagina = Pulsar(navegador, navegador.Obtener(pasos), "lnkEjecucionSeguimiento")
             Assert.Equal("/AuditoriaSGR/EjecutarSeguimientoAccionesMejCumplNormas.aspx", navegador.Direccion.AbsolutePath)
@@ -935,6 +982,7 @@ Public Class AuditoriaPaginasTests
             Assert.Equal(CInt(efectivo), CInt(Escalar("SELECT idEfectividad FROM PlanMejoramientoAuditoria WHERE idEmpresa = @e", New CmdParameter("@e", idEmpresa))))
             pagina = PulsarEnGrilla(navegador, pagina, "lnkVerAcciones")
             Assert.Equal("/AuditoriaSGR/SeleccionarEstadoAccionMejCumplNormas.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Matches("<option selected=""selected"" value=""\d+"">Pendiente<", pagina)
             Dim enEjecucion As String = Regex.Match(pagina, "<option value=""(\d+)"">En ejecuci").Groups(1).Value
             Dim estado As String = Campos(pagina, "$drpEstadoAccion")(0)
             pagina = navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {

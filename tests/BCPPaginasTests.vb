@@ -658,6 +658,8 @@ Public Class BCPPaginasTests
             ResponderConMotivo(navegador, OficinaEnMonitoreo(navegador, idEmpresa), idMonitoreo, "Se cumple parcialmente")
             Dim accion As String = NuevaAccion(navegador, idEmpresa, idMonitoreo)
             Dim d As New CmdParameter("@d", accion)
+            ' A new action starts pending (state value 3), and the statistics count it so.
+            Assert.Contains(">Id 3 - Pendiente - 100%<", Boton(navegador, navegador.Obtener("BCP/EjecutarSeguimientoBcp.aspx?IdEmpresa=" & idEmpresa), "btnEstadisticasAT"))
 
             ' The activity's effectiveness is kept on the execution page.
             Dim pagina As String = navegador.Obtener("BCP/EjecutarSeguimientoBcp.aspx?IdEmpresa=" & idEmpresa)
@@ -670,6 +672,7 @@ Public Class BCPPaginasTests
             pagina = Pulsar(navegador, pagina, EnFila(pagina, "Actividad", "lnkVerAcciones"))
             Assert.Equal("/BCP/SeleccionarEstadoAccionMejBcp.aspx", navegador.Direccion.AbsolutePath)
             Dim lista As String = EnFila(pagina, accion, "drpEstadoAccion")
+            Assert.Matches("<option selected=""selected"" value=""\d+"">Pendiente<", pagina)
             Dim enEjecucion As String = Regex.Match(pagina, "<option value=""(\d+)"">En ejecuci").Groups(1).Value
             pagina = navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {{"__EVENTTARGET", lista}, {"__EVENTARGUMENT", ""}, {lista, enEjecucion}})
             Assert.Equal("/BCP/SeleccionarMotivosEstadoAccion.aspx", navegador.Direccion.AbsolutePath)

@@ -554,6 +554,11 @@ Public Class Etapas4a6PaginasTests
             Dim idEstado As Integer = CInt(Escalar("SELECT idEstadoAccion FROM EstadoRecomendacion WHERE idEmpresa = 1 AND valorRecomendacion = 2"))
             Dim estado As String = navegador.Obtener("SistemaGestionRiesgos/SeleccionarEstadoAccionTratamiento.aspx?IdAccionTratamiento=" & idAccion & "&IdEstudio=" & estudio.IdEstudio)
             Assert.Contains("Respaldar la base", estado)
+            ' The new action starts pending (state value 3), and the plan's statistics count it so.
+            Assert.Matches("<option selected=""selected"" value=""\d+"">Pendiente<", estado)
+            Dim idGeneral As Object = Escalar("SELECT idPlanMejoramientoGeneral FROM PlanMejoramientoAmenaza WHERE idPlanMejoramientoAmenaza = @p", New CmdParameter("@p", idPlanAmenaza))
+            Assert.Contains(">Id 3 - Pendiente - 100%<", navegador.Obtener("SistemaGestionRiesgos/VerEstadisticasAT.aspx?IdEstudio=" & estudio.IdEstudio & "&IdPlanMejoramientoGeneral=" & CStr(idGeneral)))
+            estado = navegador.Obtener("SistemaGestionRiesgos/SeleccionarEstadoAccionTratamiento.aspx?IdAccionTratamiento=" & idAccion & "&IdEstudio=" & estudio.IdEstudio)
             Dim motivos As String = Seleccionar(navegador, estado, "drpEstadosAT", CStr(idEstado))
             Assert.EndsWith("/SistemaGestionRiesgos/SeleccionarMotivoEstadoAccion.aspx", navegador.Direccion.AbsolutePath)
             Assert.Contains("Respaldar la base", motivos)

@@ -44,11 +44,11 @@ Public Class SeguimientoAccionesPaginasTests
             Insertar("INSERT INTO EstudioAmenazaEscenario (idEstudioEscenario, idEstudioAmenaza, idProteccionEmpresa) VALUES (@s, @a, 3)", New CmdParameter("@s", idEstudioEscenario), New CmdParameter("@a", idEstudioAmenaza))
             Dim idAlternativa As Integer = Insertar("INSERT INTO EstudioAmenazaAlternativa (idAlternativa, idEstudioAmenaza) VALUES (1, @a)", New CmdParameter("@a", idEstudioAmenaza))
 
-            ' The plan's page makes the plan of the threat; a treatment action is written on it.
+            ' The plan's page makes the plan of the threat; a finished treatment action (state 3, value 5) is written on it.
             Dim consulta As String = "?IdEmpresa=1&IdEstudio=" & idEstudio & "&TipoPlan=4"
             navegador.Obtener("SistemaGestionRiesgos/PlanManejoRiesgoResidual.aspx" & consulta)
             Dim idPlanAmenaza As Integer = CInt(Escalar("SELECT idPlanMejoramientoAmenaza FROM PlanMejoramientoAmenaza WHERE idEstudioAmenaza = @a", New CmdParameter("@a", idEstudioAmenaza)))
-            Insertar("INSERT INTO AccionTratamiento (idPlanMejoramientoAmenaza, descripcionAccion, detalleAccion, idEstudioAmenazaAlternativa, idPrioridad, idEstadoAccion) VALUES (@p, 'Respaldar la base', 'Copia diaria', @a, 2, 1)",
+            Insertar("INSERT INTO AccionTratamiento (idPlanMejoramientoAmenaza, descripcionAccion, detalleAccion, idEstudioAmenazaAlternativa, idPrioridad, idEstadoAccion) VALUES (@p, 'Respaldar la base', 'Copia diaria', @a, 2, 3)",
                      New CmdParameter("@p", idPlanAmenaza), New CmdParameter("@a", idAlternativa))
 
             ' The follow-up lists the threat, not yet done, and its action; the effectiveness and risk state are saved.
