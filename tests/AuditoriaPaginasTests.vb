@@ -905,6 +905,14 @@ Public Class AuditoriaPaginasTests
             Assert.Equal("/AuditoriaSGR/SeleccionarEstadoAccionMejCumplControles.aspx", navegador.Direccion.AbsolutePath)
             Assert.Equal(CInt(enEjecucion), CInt(Escalar("SELECT idEstadoAccion FROM AccionTratamiento WHERE idAccionTratamiento = @id", fila)))
             Assert.True(CBool(Escalar("SELECT seleccionado FROM MotivoEstadoRecomendacion WHERE idAccionTratamiento = @id", fila)))
+
+            ' "Terminada" (value 5) asks for no reason: the page stays, the action's reasons are dropped, and saving keeps the state.
+            Dim terminada As String = Regex.Match(pagina, "<option value=""(\d+)"">Terminada<").Groups(1).Value
+            pagina = Pulsar(navegador, pagina, "drpEstadosAT", "", New Dictionary(Of String, String) From {{"drpEstadosAT", terminada}})
+            Assert.Equal("/AuditoriaSGR/SeleccionarEstadoAccionMejCumplControles.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Equal(0L, CLng(Escalar("SELECT COUNT(*) FROM MotivoEstadoRecomendacion WHERE idAccionTratamiento = @id", fila)))
+            Assert.Contains("La información se guardó correctamente.", Boton(navegador, pagina, "btnGuardar", "drpEstadosAT", terminada, "txtComentario", "Hecho"))
+            Assert.Equal(CInt(terminada), CInt(Escalar("SELECT idEstadoAccion FROM AccionTratamiento WHERE idAccionTratamiento = @id", fila)))
         Finally
             BorrarEmpresa(idEmpresa)
         End Try
