@@ -1,5 +1,6 @@
 Imports System.Text.RegularExpressions
 Imports Com.Alvozo.AccesoDatos
+Imports Com.Alvozo.Core.MaquinaDeEstados
 
 ''' <summary>
 ''' The study pages of stages 4 to 6 (SistemaGestionRiesgos) on the running site, as the administrator uses them on
@@ -406,6 +407,7 @@ Public Class Etapas4a6PaginasTests
 
             Dim tablero As String = "SistemaGestionRiesgos/PaginaSGR.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio
             navegador.Obtener(tablero)
+            Terminar(estudio.IdEstudio, "ReportesEtapaCuatro")
             Dim etapa As String = navegador.Obtener("SistemaGestionRiesgos/DefinirEspecificacionesControlesEtapa5.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio)
             Assert.Contains("ListarControlesDelEstudio.aspx?IdEmpresa=1&amp;IdEstudio=" & estudio.IdEstudio, etapa)
             ' Scope of the study's controls: the control reaches the study's one threat.
@@ -435,8 +437,10 @@ Public Class Etapas4a6PaginasTests
             lista = Boton(navegador, navegador.Obtener(pagina), "btnVolver")
             Assert.EndsWith("/SistemaGestionRiesgos/ListarControlesDelEstudio.aspx", navegador.Direccion.AbsolutePath)
             Assert.Matches(">" & Regex.Escape(estudio.Control) & "</td><td>S", lista)
-            ' Every control of the study specified finishes stage 5 on the dashboard.
-            Assert.Matches("bapDefinirEspecificacionesParaImplantarControles_lblEstadoActividad""[^>]*>Terminada<", navegador.Obtener(tablero))
+            ' Every control of the study specified finishes stage 5 on the dashboard, which opens stage 6 (W46).
+            Dim etapas As String = navegador.Obtener(tablero)
+            Assert.Matches("bapDefinirEspecificacionesParaImplantarControles_lblEstadoActividad""[^>]*>Terminada<", etapas)
+            Assert.True(Habilitada(etapas, "bapElaborarGuiasAutocontrol"), "bapElaborarGuiasAutocontrol")
         End Using
     End Sub
 
@@ -579,6 +583,169 @@ Public Class Etapas4a6PaginasTests
             Assert.Contains("Estadísticas del estado de las acciones de tratamiento", estadisticas)
             Assert.Matches("<td>" & idAccion & "</td><td>Respaldar la base</td>(?:(?!</tr>).)*<span[^>]*>X</span>", estadisticas)
         End Using
+    End Sub
+
+    ''' <summary>W43-W46: from the dashboard, stage 4 is walked by its step buttons alone, each enabled once the step
+    ''' before it is done (with input at each step), then stage 5's scope buttons in order.</summary>
+    <Fact>
+    Public Sub EtapasCuatroYCincoSeRecorrenPorSusBotones()
+        Dim navegador As SitioTests.Navegador = Ingresar()
+        Using estudio As New EstudioEtapa4(navegador)
+            Using etapaDos As New EtapaDosEvaluada(estudio)
+                Dim idFrecuencia As Integer = Insertar("INSERT INTO FrecuenciaAplicacionControl (idEmpresa, valorFrecuencia, nombreFrecuencia) VALUES (1, 3, @n)", New CmdParameter("@n", Unico("Mensual")))
+                Dim objetivo As String = Unico("Objetivo E4")
+                Try
+                    ' What stage 3 leaves: the area's and the objective's protection in the scenario, and its last step done.
+                    Ejecutar("INSERT INTO EscenarioArea (idEstudioEscenario, idEstudioArea, idProteccionEmpresa) SELECT ee.idEstudioEscenario, ea.idEstudioArea, 3 FROM EstudioEscenario ee, EstudioArea ea WHERE ee.idEstudio = @e AND ea.idEstudio = @e", New CmdParameter("@e", estudio.IdEstudio))
+                    Ejecutar("INSERT INTO ObjetivoControl (descripcionObjetivo, detalleObjetivo, idEmpresa) VALUES (@n, @n, 1)", New CmdParameter("@n", objetivo))
+                    Ejecutar("INSERT INTO EscenarioObjetivo (idEscenario, idObjetivo) SELECT ee.idEscenario, o.idObjetivo FROM EstudioEscenario ee, ObjetivoControl o WHERE ee.idEstudio = @e AND o.descripcionObjetivo = @n", New CmdParameter("@e", estudio.IdEstudio), New CmdParameter("@n", objetivo))
+                    Ejecutar("INSERT INTO EscenarioObjetivoEstudio (idEscenarioObjetivo, idEstudioEscenario, idProteccionEmpresa) SELECT eo.idEscenarioObjetivo, ee.idEstudioEscenario, 3 FROM EstudioEscenario ee, EscenarioObjetivo eo, ObjetivoControl o WHERE ee.idEstudio = @e AND eo.idObjetivo = o.idObjetivo AND o.descripcionObjetivo = @n", New CmdParameter("@e", estudio.IdEstudio), New CmdParameter("@n", objetivo))
+                    Ejecutar("INSERT INTO EstudioAmenazaObjetivo (idEstudioAmenazaEscenario, idEscenarioObjetivoEstudio) SELECT eae.idEstudioAmenazaEscenario, eoe.idEscenarioObjetivoEstudio FROM EstudioAmenazaEscenario eae, EscenarioObjetivoEstudio eoe WHERE eae.idEstudioAmenaza = @a AND eoe.idEstudioEscenario = eae.idEstudioEscenario", New CmdParameter("@a", estudio.IdEstudioAmenaza))
+                    Dim dashboard As String = "SistemaGestionRiesgos/PaginaSGR.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio
+                    navegador.Obtener(dashboard)
+                    Terminar(estudio.IdEstudio, "EstablecerRelacionObjetivosControlConAmenazas")
+
+                    ' Stage 4: only its first step is open; each later one opens when the one before it is done.
+                    Dim menu As String = Paso(navegador, navegador.Obtener(dashboard), "bapSeleccionControlesNecesarios")
+                    Dim etapa4 As String = Actual(navegador)
+                    Assert.False(Habilitada(menu, "bapEvaluarProteccion"), "bapEvaluarProteccion")
+                    ' 4.1: the control is chosen for the threat.
+                    Assert.Contains(Exito, MarcarControl(navegador, Paso(navegador, menu, "bapIdentificarControlesNecesarios"), estudio))
+                    menu = navegador.Obtener(etapa4)
+                    Assert.False(Habilitada(menu, "bapControlesDependencias"), "bapControlesDependencias")
+                    ' 4.2: the threat's protection in the scenario is evaluated with the existing control.
+                    Dim escenarios As String = Paso(navegador, menu, "bapEvaluarProteccion")
+                    Dim amenazas As String = Pulsar(navegador, escenarios, EnFila(escenarios, estudio.Escenario, "lnkVer"))
+                    Dim evaluar As String = Pulsar(navegador, amenazas, EnFila(amenazas, estudio.Amenaza, "lnkEvaluar"))
+                    Dim fila As String = Regex.Match(evaluar, "name=""([^""]*)\$chkControl""").Groups(1).Value
+                    Dim evaluada As String = navegador.Enviar(Actual(navegador), evaluar, New Dictionary(Of String, String) From {
+                        {fila & "$chkControl", "on"}, {fila & "$drpFrecuencia", CStr(idFrecuencia)}, {P & "rblCosto", "1"}, {P & "rblBeneficio", "3"}, {P & "btnGuardar", "Guardar"}})
+                    Assert.Contains(Exito, evaluada)
+                    Boton(navegador, evaluada, "btnVolver")
+                    menu = navegador.Obtener(etapa4)
+                    Assert.False(Habilitada(menu, "bapEvaluarSatisfaccion"), "bapEvaluarSatisfaccion")
+                    ' 4.3 and 4.4: the distribution of the controls in the areas and in the control objectives.
+                    Assert.Contains("<td>" & estudio.Area & "</td>", Paso(navegador, menu, "bapControlesDependencias"))
+                    menu = navegador.Obtener(etapa4)
+                    Assert.False(Habilitada(menu, "bapOpinionDiseñador"), "bapOpinionDiseñador")
+                    Assert.Contains("<td>" & objetivo & "</td>", Paso(navegador, menu, "bapEvaluarSatisfaccion"))
+                    menu = navegador.Obtener(etapa4)
+                    Assert.False(Habilitada(menu, "bapSituacionActual"), "bapSituacionActual")
+                    ' 4.5: the designer's opinion of the scenario.
+                    Dim opinion As String = Paso(navegador, menu, "bapOpinionDiseñador")
+                    Dim idEstudioEscenario As String = CStr(Escalar("SELECT idEstudioEscenario FROM EstudioEscenario WHERE idEstudio = @e", New CmdParameter("@e", estudio.IdEstudio)))
+                    menu = Boton(navegador, Boton(navegador, opinion, "btnGuardar", "drpEscenarios", idEstudioEscenario, "txtOpinionDiseñador", "Proteccion suficiente"), "btnVolver")
+                    ' The step is marked done when its page shows every scenario with its opinion.
+                    Assert.Contains("Proteccion suficiente", Paso(navegador, menu, "bapOpinionDiseñador"))
+                    menu = navegador.Obtener(etapa4)
+                    Assert.False(Habilitada(menu, "bapPlanManejoRiesgo"), "bapPlanManejoRiesgo")
+                    ' 4.6: the current state of the existing protection lists the threat.
+                    Assert.Contains(estudio.Amenaza, Paso(navegador, menu, "bapSituacionActual"))
+                    menu = navegador.Obtener(etapa4)
+                    Assert.False(Habilitada(menu, "bapEvaluacionAmenazas"), "bapEvaluacionAmenazas")
+
+                    ' 4.7: the residual-risk plan's three steps in order: an action and the threat's manageability, the
+                    ' action's follow-up dates, then the threat's follow-up.
+                    Dim plan As String = Paso(navegador, menu, "bapPlanManejoRiesgo")
+                    Dim planPagina As String = Actual(navegador)
+                    Assert.False(Habilitada(plan, "bapPlanearSeguimiento"), "bapPlanearSeguimiento")
+                    Dim disenar As String = Paso(navegador, plan, "bapDefinicionPlan")
+                    Dim acciones As String = Pulsar(navegador, disenar, EnFila(disenar, estudio.Amenaza, "lnkVerAcciones"))
+                    Dim accion As String = Boton(navegador, acciones, "btnAdicionarAT")
+                    Dim idArea As String = Opcion(accion, "drpAreaSupervisora", estudio.Area)
+                    accion = Seleccionar(navegador, accion, "drpAreaSupervisora", idArea)
+                    Assert.Contains(Exito, Boton(navegador, accion, "btnAceptar", "txtDescAccionTratamiento", "Respaldar la base", "txtDetalleAccionTratamiento", "Copia diaria",
+                                                 "drpAlternativaTratamiento", Opcion(accion, "drpAlternativaTratamiento", "Evitar"), "drpPrioridad", "2",
+                                                 "drpAreaSupervisora", idArea, "drpCargoSupervisor", Opcion(accion, "drpCargoSupervisor", estudio.Cargo)))
+                    disenar = Paso(navegador, navegador.Obtener(planPagina), "bapDefinicionPlan")
+                    Dim manejabilidad As String = Regex.Match(disenar, "name=""([^""]*\$drpManejabilidadRiesgo)""").Groups(1).Value
+                    Assert.Contains(Exito, navegador.Enviar(Actual(navegador), disenar, New Dictionary(Of String, String) From {{manejabilidad, PrimeraOpcion(disenar, manejabilidad)}, {P & "btnGuardar", "Guardar"}}))
+                    plan = navegador.Obtener(planPagina)
+                    Assert.False(Habilitada(plan, "bapEjecutarSeguimiento"), "bapEjecutarSeguimiento")
+                    Dim planear As String = Paso(navegador, plan, "bapPlanearSeguimiento")
+                    planear = Pulsar(navegador, planear, EnFila(planear, estudio.Amenaza, "lnkVerPlanSeguimiento"))
+                    Dim configurar As String = Pulsar(navegador, planear, EnFila(planear, "Respaldar la base", "lnkEditarPlanSeguimiento"))
+                    configurar = Seleccionar(navegador, configurar, "drpAreaOrgSupervisora", Opcion(configurar, "drpAreaOrgSupervisora", estudio.Area))
+                    configurar = Seleccionar(navegador, configurar, "drpCargoSupervisor", Opcion(configurar, "drpCargoSupervisor", estudio.Cargo))
+                    Dim funcionario As String = CStr(estudio.IdFuncionario)
+                    Assert.Contains(Exito, Boton(navegador, configurar, "btnGuardar", "drpFuncionarioEjecutor", funcionario, "drpFuncionarioSupervisor", funcionario,
+                                                 "txtFechaCompromiso", Date.Today.AddDays(30).ToString("dd/MM/yyyy"), "txtFechaDeSeguimiento", Date.Today.AddDays(10).ToString("dd/MM/yyyy")))
+                    Paso(navegador, navegador.Obtener(planPagina), "bapPlanearSeguimiento")
+                    ' W44: the follow-up leads to the action's state (with its reason) and to the plan's statistics.
+                    Dim seguimiento As String = Paso(navegador, navegador.Obtener(planPagina), "bapEjecutarSeguimiento")
+                    Dim estadoAccion As String = Pulsar(navegador, seguimiento, EnFila(seguimiento, "Respaldar la base", "lnkSeleccionarEstado"))
+                    Dim idEstado As Integer = CInt(Escalar("SELECT idEstadoAccion FROM EstadoRecomendacion WHERE idEmpresa = 1 AND valorRecomendacion = 2"))
+                    Dim motivo As String = Boton(navegador, Seleccionar(navegador, estadoAccion, "drpEstadosAT", CStr(idEstado)), "btnAgregar")
+                    Assert.Contains(Exito, Boton(navegador, motivo, "btnAgregarMotivo", "txtDescripcionMotivo", "Copia al dia"))
+                    Dim motivos As String = Boton(navegador, navegador.Obtener(Actual(navegador)), "btnVolver")
+                    Dim chkMotivo As String = Regex.Match(motivos, "name=""([^""]*\$chkMotivo)""(?:(?!</tr>).)*Copia al dia", RegexOptions.Singleline).Groups(1).Value
+                    navegador.Enviar(Actual(navegador), motivos, New Dictionary(Of String, String) From {{chkMotivo, "on"}, {P & "btnVolver", "Guardar y volver"}})
+                    seguimiento = Paso(navegador, navegador.Obtener(planPagina), "bapEjecutarSeguimiento")
+                    Dim seguida As String = Boton(navegador, seguimiento, "btnGuardar", "drpEfectividades", PrimeraOpcion(seguimiento, P & "drpEfectividades"), "drpEstadosRiesgo", PrimeraOpcion(seguimiento, P & "drpEstadosRiesgo"))
+                    Assert.Contains(Exito, seguida)
+                    Assert.Contains("Estadísticas del estado de las acciones de tratamiento", Boton(navegador, seguida, "btnEstadisticasAT"))
+                    Paso(navegador, navegador.Obtener(planPagina), "bapEjecutarSeguimiento")
+                    menu = navegador.Obtener(etapa4)
+
+                    ' 4.8: the threat is evaluated again after the controls; 4.9: the stage's reports, which close the stage.
+                    Dim lista As String = Paso(navegador, menu, "bapEvaluacionAmenazas")
+                    Dim reevaluar As String = Pulsar(navegador, lista, EnFila(lista, estudio.Amenaza, "lnkEvaluar"))
+                    Dim criterio As String = Regex.Match(reevaluar, "name=""([^""]*\$drpCriterio)""").Groups(1).Value
+                    Dim reevaluada As String = navegador.Enviar(Actual(navegador), reevaluar, New Dictionary(Of String, String) From {{P & "drpFrecuencia", "2"}, {criterio, "2"}, {P & "btnGuardar", "Guardar"}})
+                    Assert.Contains(Exito, reevaluada)
+                    Assert.Matches("(?s)>" & Regex.Escape(estudio.Amenaza) & "</td><td>(?:(?!</tr>).)*>Si<", Boton(navegador, reevaluada, "btnVolver"))
+                    ' The step is marked done when its list opens with every threat evaluated.
+                    Paso(navegador, navegador.Obtener(etapa4), "bapEvaluacionAmenazas")
+                    Paso(navegador, navegador.Obtener(etapa4), "bapReportes")
+                    Dim tablero As String = navegador.Obtener(dashboard)
+                    Assert.Matches("bapSeleccionControlesNecesarios_lblEstadoActividad""[^>]*>Terminada<", tablero)
+
+                    ' Stage 5: the scope of the controls per scenario, per area and in the study, each after the one before.
+                    Dim etapa5 As String = Paso(navegador, tablero, "bapDefinirEspecificacionesParaImplantarControles")
+                    Dim etapa5Pagina As String = Actual(navegador)
+                    Dim alcance As String = Paso(navegador, etapa5, "bapAlcanceDeControles")
+                    Dim alcancePagina As String = Actual(navegador)
+                    Assert.False(Habilitada(alcance, "bapACPorArea"), "bapACPorArea")
+                    Dim porEscenario As String = Paso(navegador, alcance, "bapACPorEscenario")
+                    porEscenario = Seleccionar(navegador, porEscenario, "drpEscenarios", Opcion(porEscenario, "drpEscenarios", estudio.Escenario))
+                    Assert.Contains("<td>" & estudio.Amenaza & "</td>", Pulsar(navegador, porEscenario, EnFila(porEscenario, estudio.Control, "lnkVERAMENAZAS")))
+                    alcance = navegador.Obtener(alcancePagina)
+                    Assert.False(Habilitada(alcance, "bapACPorEstudio"), "bapACPorEstudio")
+                    Opcion(Paso(navegador, alcance, "bapACPorArea"), "drpAreaOrganizacional", estudio.Area)
+                    Dim porEstudio As String = Paso(navegador, navegador.Obtener(alcancePagina), "bapACPorEstudio")
+                    Assert.Contains("<td>" & estudio.Amenaza & "</td>", Pulsar(navegador, porEstudio, EnFila(porEstudio, estudio.Control, "lnkVERAMENAZAS")))
+                    Assert.Matches("bapAlcanceDeControles_lblEstadoActividad""[^>]*>Terminada<", navegador.Obtener(etapa5Pagina))
+                Finally
+                    Borrar("DELETE FROM EscenarioArea WHERE idEstudioArea IN (SELECT idEstudioArea FROM EstudioArea WHERE idEstudio = @id)", estudio.IdEstudio)
+                    Borrar("DELETE FROM EstudioAmenazaObjetivo WHERE idEscenarioObjetivoEstudio IN (SELECT idEscenarioObjetivoEstudio FROM EscenarioObjetivoEstudio WHERE idEstudioEscenario IN (SELECT idEstudioEscenario FROM EstudioEscenario WHERE idEstudio = @id))", estudio.IdEstudio)
+                    Borrar("DELETE FROM EscenarioObjetivoEstudio WHERE idEstudioEscenario IN (SELECT idEstudioEscenario FROM EstudioEscenario WHERE idEstudio = @id)", estudio.IdEstudio)
+                    Ejecutar("DELETE FROM EscenarioObjetivo WHERE idObjetivo IN (SELECT idObjetivo FROM ObjetivoControl WHERE descripcionObjetivo = @n)", New CmdParameter("@n", objetivo))
+                    Ejecutar("DELETE FROM ObjetivoControl WHERE descripcionObjetivo = @n", New CmdParameter("@n", objetivo))
+                    Borrar("DELETE FROM EstudioEscenarioAmenazaControl WHERE idControl = @id", estudio.IdControl)
+                    Borrar("DELETE FROM FrecuenciaAplicacionControl WHERE idFrecuenciaAplicacion = @id", idFrecuencia)
+                End Try
+            End Using
+        End Using
+    End Sub
+
+    ''' <summary>The value of the first non-empty option of the select named <paramref name="nombre"/>.</summary>
+    Private Shared Function PrimeraOpcion(ByVal pagina As String, ByVal nombre As String) As String
+        Dim opcion_ As Match = Regex.Match(pagina, "name=""" & Regex.Escape(nombre) & """[^>]*>(?:(?!</select>).)*?<option[^>]*value=""([^""]+)""", RegexOptions.Singleline)
+        Assert.True(opcion_.Success, "No option in " & nombre)
+        Return opcion_.Groups(1).Value
+    End Function
+
+    ''' <summary>Records a step of the study as finished, as its own page does.</summary>
+    Private Shared Sub Terminar(ByVal idEstudio As Integer, ByVal paso_ As String)
+        ProcesadorMaquinaDeEstados.CargarMaquinaDeEstados()
+        Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
+        Try
+            db.BeginTran()
+            ProcesadorMaquinaDeEstados.ActualizarEstadoInstancia(idEstudio, "MetodologiaSistemaGestionDeRiesgos", paso_, EstadoPosible.Terminado, db)
+            db.CommitTran()
+        Finally
+            db.Close()
+        End Try
     End Sub
 
     ''' <summary>W43 step 4.5: the designer's opinion on the existing protection of the scenario is kept, with the

@@ -86,4 +86,13 @@ Friend Module Paginas
         Return Not enlace.Value.Contains("aspNetDisabled")
     End Function
 
+    ''' <summary>Follows an enabled step button as a browser does: its link posts the page's form to the step's page.</summary>
+    Friend Function Paso(ByVal navegador As SitioTests.Navegador, ByVal pagina As String, ByVal boton_ As String) As String
+        Assert.True(Habilitada(pagina, boton_), "Step disabled: " & boton_)
+        Dim enlace As Match = Regex.Match(pagina, "<a id=""[^""]*" & boton_ & "_lnkUrlDestino""[^>]*WebForm_DoPostback\(&quot;([^&]*)&quot;,&quot;&quot;,&quot;((?:(?!&quot;).)+)&quot;")
+        Assert.True(enlace.Success, "No page for step " & boton_)
+        Dim destino As New Uri(navegador.Direccion, Net.WebUtility.HtmlDecode(enlace.Groups(2).Value))
+        Return navegador.Enviar(destino.PathAndQuery.TrimStart("/"c), pagina, New Dictionary(Of String, String) From {{"__EVENTTARGET", enlace.Groups(1).Value}, {"__EVENTARGUMENT", ""}})
+    End Function
+
 End Module

@@ -49,7 +49,7 @@ Namespace MaquinaDeEstados
         InProgress = EnEstudio
         Inicial = Pendiente
         Inicio = Pendiente
-        PuedeReingresar = Pendiente
+        PuedeReingresar = Terminado
         TareaProgreso = EnEstudio
         Bloqueado = 9
         En_position = 10
