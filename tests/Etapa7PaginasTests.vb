@@ -74,7 +74,10 @@ Public Class Etapa7PaginasTests
             Assert.True(Habilitada(monitoreo, "bapConsultaMonitoreo"), "bapConsultaMonitoreo")
             Assert.False(Habilitada(monitoreo, "bapValorarPEyRR"), "bapValorarPEyRR")
             Dim guias As String = "SistemaGestionRiesgos/MenuGuiasAutoaseguramiento.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id
-            Assert.False(Habilitada(navegador.Obtener(guias), "bapResponderGuiaAutoaseguramiento"), "bapResponderGuiaAutoaseguramiento")
+            Dim menuGuias As String = navegador.Obtener(guias)
+            Assert.False(Habilitada(menuGuias, "bapResponderGuiaAutoaseguramiento"), "bapResponderGuiaAutoaseguramiento")
+            ' W48: choosing the offices is the guides' first step, open on their menu.
+            Assert.True(Habilitada(menuGuias, "bapSeleccionarOficinas"), "bapSeleccionarOficinas")
 
             ' The office's guide is made and answered; back on the office list, answering is open. Then the answered
             ' list, the printed guide and the analysis, in the menu's order, finish the guides and open the results.
@@ -88,12 +91,18 @@ Public Class Etapa7PaginasTests
             Assert.True(Habilitada(monitoreo, "bapValorarPEyRR"), "bapValorarPEyRR")
             Assert.False(Habilitada(monitoreo, "bapPlanMejoramiento"), "bapPlanMejoramiento")
 
+            ' W49: the results open with the threats without controls.
+            Assert.True(Habilitada(navegador.Obtener("SistemaGestionRiesgos/PerfilPERRMonitoreo.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id), "bapAmenazasSinControles"), "bapAmenazasSinControles")
             ' The results end with the history; then the mitigation plan, and after it the follow-up.
             navegador.Obtener("SistemaGestionRiesgos/HistoricoMonitoreo.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id)
             monitoreo = navegador.Obtener(pagina)
-            Assert.True(Habilitada(monitoreo, "bapPlanMejoramiento"), "bapPlanMejoramiento")
             Assert.False(Habilitada(monitoreo, "bapSeguimiento"), "bapSeguimiento")
-            navegador.Obtener("SistemaGestionRiesgos/PlanMitigacionRiesgos.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id)
+            ' W47: the plan's first step opens by its button; once the impact is defined, the second one stays open.
+            Dim plan As String = Paso(navegador, monitoreo, "bapPlanMejoramiento")
+            Dim planPagina As String = Actual(navegador)
+            Assert.False(Habilitada(plan, "bapDiseñarAccionesCorrectivas"), "bapDiseñarAccionesCorrectivas")
+            Assert.Contains("Todas las amenazas tienen una protección existente apropiada.", Paso(navegador, plan, "bapDefinirImpactoAmenaza"))
+            Assert.True(Habilitada(navegador.Obtener(planPagina), "bapDiseñarAccionesCorrectivas"), "bapDiseñarAccionesCorrectivas")
             navegador.Obtener("SistemaGestionRiesgos/DiseñarAccionesTratamiento.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id & "&TipoPlan=7")
             Assert.True(Habilitada(navegador.Obtener(pagina), "bapSeguimiento"), "bapSeguimiento")
 
