@@ -64,56 +64,82 @@ Public Class Etapa7PaginasTests
         Dim navegador As SitioTests.Navegador = Ingresar()
         Dim estudio As New EstudioEtapa7(navegador)
         Dim datos As DatosEtapas = Nothing
+        Dim categoria As CategoriaEtapas = Nothing
         Try
             datos = New DatosEtapas(estudio.Id)
-            Dim pagina As String = "SistemaGestionRiesgos/MonitoreoDeRiesgos.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id
-            Dim monitoreo As String = navegador.Obtener(pagina)
+            categoria = New CategoriaEtapas(estudio.Id, datos)
+            ' What stages 3 and 4 leave: the scenario's protection and the category in the area, and the residual-risk plan.
+            Ejecutar("INSERT INTO EscenarioArea (idEstudioEscenario, idEstudioArea, idProteccionEmpresa) SELECT ee.idEstudioEscenario, ea.idEstudioArea, 3 FROM EstudioEscenario ee, EstudioArea ea WHERE ee.idEstudio = @e AND ea.idEstudio = @e", New CmdParameter("@e", estudio.Id))
+            Ejecutar("INSERT INTO AreaCategoria (idEstudioCategoria, idEstudioArea) SELECT ec.idEstudioCategoria, ea.idEstudioArea FROM EstudioCategoria ec, EstudioArea ea WHERE ec.idEstudio = @e AND ea.idEstudio = @e", New CmdParameter("@e", estudio.Id))
+            Ejecutar("INSERT INTO PlanMejoramientoGeneral (idEstudio, tipoPlan) VALUES (@e, 4)", New CmdParameter("@e", estudio.Id))
+            Dim tablero As String = "SistemaGestionRiesgos/PaginaSGR.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id
+            Dim monitoreo As String = Paso(navegador, navegador.Obtener(tablero), "bapMonitoreoRiesgo")
+            Dim pagina As String = Actual(navegador)
             Boton(navegador, monitoreo, "btnGuardar", "drpFechaMonitoreo", Fecha(monitoreo))
-            ' Opening the monitoring enables its query; the results wait for the guides.
+            ' Opening the monitoring enables its query and its guides; the results wait for the guides.
             monitoreo = navegador.Obtener(pagina)
             Assert.True(Habilitada(monitoreo, "bapConsultaMonitoreo"), "bapConsultaMonitoreo")
             Assert.False(Habilitada(monitoreo, "bapValorarPEyRR"), "bapValorarPEyRR")
-            Dim guias As String = "SistemaGestionRiesgos/MenuGuiasAutoaseguramiento.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id
-            Dim menuGuias As String = navegador.Obtener(guias)
-            Assert.False(Habilitada(menuGuias, "bapResponderGuiaAutoaseguramiento"), "bapResponderGuiaAutoaseguramiento")
-            ' W48: choosing the offices is the guides' first step, open on their menu.
-            Assert.True(Habilitada(menuGuias, "bapSeleccionarOficinas"), "bapSeleccionarOficinas")
 
-            ' The office's guide is made and answered; back on the office list, answering is open. Then the answered
-            ' list, the printed guide and the analysis, in the menu's order, finish the guides and open the results.
-            ResponderGuiaCompleta(navegador, estudio.Id, datos)
-            navegador.Obtener("SistemaGestionRiesgos/GuiasAutoaseguramiento.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id)
-            Assert.True(Habilitada(navegador.Obtener(guias), "bapResponderGuiaAutoaseguramiento"), "bapResponderGuiaAutoaseguramiento")
-            For Each paso As String In {"ListarGuiasParaResponder", "ImprimirGuiaDiligenciada", "AnalizarIncumplimientos"}
-                navegador.Obtener("SistemaGestionRiesgos/" & paso & ".aspx?IdEmpresa=1&IdEstudio=" & estudio.Id)
+            ' W48: the guides' steps in order: the office joins the monitoring, its guide is answered, printed and analysed.
+            Dim guias As String = Paso(navegador, monitoreo, "bapGuiasMonitoreo")
+            Dim guiasPagina As String = Actual(navegador)
+            Assert.False(Habilitada(guias, "bapResponderGuiaAutoaseguramiento"), "bapResponderGuiaAutoaseguramiento")
+            Dim oficinas As String = Paso(navegador, guias, "bapSeleccionarOficinas")
+            Dim area As String = Valor(oficinas, datos.Area)
+            oficinas = navegador.Enviar(Actual(navegador), oficinas, New Dictionary(Of String, String) From {
+                {"__EVENTTARGET", P & "drpAreas"}, {"__EVENTARGUMENT", ""}, {P & "drpAreas", area}})
+            Assert.Contains(datos.Oficina, Boton(navegador, oficinas, "btnAgregar", "drpAreas", area, "drpOficinas", Valor(oficinas, datos.Oficina)))
+            ' The step is done when its page opens with the offices of the monitoring listed.
+            Paso(navegador, navegador.Obtener(guiasPagina), "bapSeleccionarOficinas")
+            guias = navegador.Obtener(guiasPagina)
+            Assert.False(Habilitada(guias, "bapImprimirGuiaDiligenciada"), "bapImprimirGuiaDiligenciada")
+            Dim lista As String = Paso(navegador, guias, "bapResponderGuiaAutoaseguramiento")
+            Dim guia As String = Pulsar(navegador, lista, EnFila(lista, datos.Oficina, "lnkResponder"))
+            Dim preguntas As String = Pulsar(navegador, guia, EnFila(guia, datos.Amenaza, "lnkResponder"))
+            Dim respuesta As String = Regex.Match(preguntas, "name=""([^""]*drpRespuestasMonitoreo)""").Groups(1).Value
+            Dim cumplida As String = CStr(Escalar("SELECT re.idRespuestaEmpresa FROM RespuestaEmpresa re JOIN Respuesta r ON r.idRespuesta = re.idRespuesta WHERE re.idEmpresa = 1 AND r.valorRespuesta = 5"))
+            preguntas = navegador.Enviar(Actual(navegador), preguntas, New Dictionary(Of String, String) From {{"__EVENTTARGET", respuesta}, {"__EVENTARGUMENT", ""}, {respuesta, cumplida}})
+            Dim volverDos As String = Regex.Match(preguntas, "name=""([^""]*btnVolverDos)""").Groups(1).Value
+            navegador.Enviar(Actual(navegador), preguntas, New Dictionary(Of String, String) From {{volverDos, "Guardar"}, {respuesta, cumplida}})
+            ' Back on the answered list, then the printed guide and the analysis, each by its button.
+            For Each paso_ As String In {"bapResponderGuiaAutoaseguramiento", "bapImprimirGuiaDiligenciada", "bapAnalisisIncumplimientos"}
+                Paso(navegador, navegador.Obtener(guiasPagina), paso_)
             Next
             monitoreo = navegador.Obtener(pagina)
-            Assert.True(Habilitada(monitoreo, "bapValorarPEyRR"), "bapValorarPEyRR")
+            Assert.Matches("bapGuiasMonitoreo_lblEstadoActividad""[^>]*>Terminada<", monitoreo)
             Assert.False(Habilitada(monitoreo, "bapPlanMejoramiento"), "bapPlanMejoramiento")
 
-            ' W49: the results open with the threats without controls.
-            Assert.True(Habilitada(navegador.Obtener("SistemaGestionRiesgos/PerfilPERRMonitoreo.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id), "bapAmenazasSinControles"), "bapAmenazasSinControles")
-            ' The results end with the history; then the mitigation plan, and after it the follow-up.
-            navegador.Obtener("SistemaGestionRiesgos/HistoricoMonitoreo.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id)
+            ' W49: the results open with the threats without controls; each valuation opens after the one before.
+            Dim resultados As String = Paso(navegador, monitoreo, "bapValorarPEyRR")
+            Dim resultadosPagina As String = Actual(navegador)
+            Assert.False(Habilitada(resultados, "bapPEyRRPorArea"), "bapPEyRRPorArea")
+            Paso(navegador, resultados, "bapAmenazasSinControles")
+            For Each paso_ As String In {"bapPEyRRPorArea", "bapPEyRRPorOficina", "bapPEyRRPorEscenario", "bapPEyRRPorCategoria", "bapPerfilRiesgoPorCategoria", "bapHistoricosMonitoreos"}
+                Paso(navegador, navegador.Obtener(resultadosPagina), paso_)
+            Next
             monitoreo = navegador.Obtener(pagina)
             Assert.False(Habilitada(monitoreo, "bapSeguimiento"), "bapSeguimiento")
+
             ' W47: the plan's first step opens by its button; once the impact is defined, the second one stays open.
             Dim plan As String = Paso(navegador, monitoreo, "bapPlanMejoramiento")
             Dim planPagina As String = Actual(navegador)
             Assert.False(Habilitada(plan, "bapDiseñarAccionesCorrectivas"), "bapDiseñarAccionesCorrectivas")
             Assert.Contains("Todas las amenazas tienen una protección existente apropiada.", Paso(navegador, plan, "bapDefinirImpactoAmenaza"))
-            Assert.True(Habilitada(navegador.Obtener(planPagina), "bapDiseñarAccionesCorrectivas"), "bapDiseñarAccionesCorrectivas")
-            navegador.Obtener("SistemaGestionRiesgos/DiseñarAccionesTratamiento.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id & "&TipoPlan=7")
-            Assert.True(Habilitada(navegador.Obtener(pagina), "bapSeguimiento"), "bapSeguimiento")
+            Paso(navegador, navegador.Obtener(planPagina), "bapDiseñarAccionesCorrectivas")
+            monitoreo = navegador.Obtener(pagina)
 
             ' With no threat left to follow, planning the follow-up closes the monitoring and the stage, which opens the manual.
-            navegador.Obtener("SistemaGestionRiesgos/PlanearSeguimientoAccionTratamiento.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id & "&TipoPlan=7")
+            Paso(navegador, Paso(navegador, monitoreo, "bapSeguimiento"), "bapPlanearSeguimiento")
             Assert.Equal(1L, Contar("SELECT COUNT(*) FROM Monitoreo WHERE idEstudio = @e AND estadoMonitoreo = 2", New CmdParameter("@e", estudio.Id)))
             navegador.Obtener(pagina)
-            Dim tablero As String = navegador.Obtener("SistemaGestionRiesgos/PaginaSGR.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id)
-            Assert.Matches("bapMonitoreoRiesgo_lblEstadoActividad""[^>]*>Terminada<", tablero)
-            Assert.True(Habilitada(tablero, "bapGenerarManualAdminriesgos"), "bapGenerarManualAdminriesgos")
+            Dim etapas As String = navegador.Obtener(tablero)
+            Assert.Matches("bapMonitoreoRiesgo_lblEstadoActividad""[^>]*>Terminada<", etapas)
+            Assert.Contains("Manual de administración de riesgos", Paso(navegador, etapas, "bapGenerarManualAdminriesgos"))
         Finally
+            Ejecutar("DELETE FROM EscenarioArea WHERE idEstudioArea IN (SELECT idEstudioArea FROM EstudioArea WHERE idEstudio = @e)", New CmdParameter("@e", estudio.Id))
+            Ejecutar("DELETE FROM AreaCategoria WHERE idEstudioArea IN (SELECT idEstudioArea FROM EstudioArea WHERE idEstudio = @e)", New CmdParameter("@e", estudio.Id))
+            If categoria IsNot Nothing Then categoria.Dispose()
             If datos IsNot Nothing Then datos.Dispose()
             estudio.Dispose()
         End Try
