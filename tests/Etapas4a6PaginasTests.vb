@@ -585,10 +585,10 @@ Public Class Etapas4a6PaginasTests
         End Using
     End Sub
 
-    ''' <summary>W43-W46: from the dashboard, stage 4 is walked by its step buttons alone, each enabled once the step
-    ''' before it is done (with input at each step), then stage 5's scope buttons in order.</summary>
+    ''' <summary>W43-W46: from the dashboard, stages 4 to 6 are walked by their step buttons alone, each enabled once the
+    ''' step before it is done (with input at each step), up to the monitoring of stage 7.</summary>
     <Fact>
-    Public Sub EtapasCuatroYCincoSeRecorrenPorSusBotones()
+    Public Sub EtapasCuatroASeisSeRecorrenPorSusBotones()
         Dim navegador As SitioTests.Navegador = Ingresar()
         Using estudio As New EstudioEtapa4(navegador)
             Using etapaDos As New EtapaDosEvaluada(estudio)
@@ -714,7 +714,43 @@ Public Class Etapas4a6PaginasTests
                     Opcion(Paso(navegador, alcance, "bapACPorArea"), "drpAreaOrganizacional", estudio.Area)
                     Dim porEstudio As String = Paso(navegador, navegador.Obtener(alcancePagina), "bapACPorEstudio")
                     Assert.Contains("<td>" & estudio.Amenaza & "</td>", Pulsar(navegador, porEstudio, EnFila(porEstudio, estudio.Control, "lnkVERAMENAZAS")))
-                    Assert.Matches("bapAlcanceDeControles_lblEstadoActividad""[^>]*>Terminada<", navegador.Obtener(etapa5Pagina))
+                    etapa5 = navegador.Obtener(etapa5Pagina)
+                    Assert.Matches("bapAlcanceDeControles_lblEstadoActividad""[^>]*>Terminada<", etapa5)
+
+                    ' The cost/benefit analysis: the control's costs and the threat's exposure factors.
+                    Dim amenazasCosto As String = Paso(navegador, etapa5, "bapAnalisisCostoBeneficio")
+                    Dim costos As String = Pulsar(navegador, amenazasCosto, EnFila(amenazasCosto, estudio.Amenaza, "lnkVerControles"))
+                    costos = Pulsar(navegador, costos, EnFila(costos, estudio.Control, "lnkVerControles"))
+                    amenazasCosto = Boton(navegador, Boton(navegador, costos, "btnGuardar", "txtAdquisicion", "5"), "btnVolver")
+                    Dim analisis As String = Pulsar(navegador, amenazasCosto, EnFila(amenazasCosto, estudio.Amenaza, "lnkVerAnalisis"))
+                    Assert.Contains(Exito, Boton(navegador, analisis, "btnCalcularAnalisis", "txtFactorAC", "80", "txtFactorDC", "20"))
+                    Paso(navegador, navegador.Obtener(etapa5Pagina), "bapAnalisisCostoBeneficio")
+                    ' The cost-effectiveness: the control's cost factor.
+                    Dim efectividad As String = Paso(navegador, navegador.Obtener(etapa5Pagina), "bapAnalisisCostoEfectividad")
+                    Dim factor As String = Pulsar(navegador, Pulsar(navegador, efectividad, EnFila(efectividad, estudio.Amenaza, "lnkVerControles")), P & "lnkFactorCosto")
+                    Dim costo As String = Regex.Match(factor, "name=""([^""]*\$drpCosto)""").Groups(1).Value
+                    Assert.Contains(Exito, navegador.Enviar(Actual(navegador), factor, New Dictionary(Of String, String) From {{costo, "2"}, {P & "btnGuardar", "Guardar"}}))
+                    Paso(navegador, navegador.Obtener(etapa5Pagina), "bapAnalisisCostoEfectividad")
+                    ' The control's specification closes the stage, which opens stage 6 on the dashboard.
+                    Dim controles As String = Paso(navegador, navegador.Obtener(etapa5Pagina), "bapDefinirEspecificacionesDeControles")
+                    Dim especificacion As String = Pulsar(navegador, controles, EnFila(controles, estudio.Control, "lnkEspecificar"))
+                    especificacion = Seleccionar(navegador, especificacion, "drpAreas", Opcion(especificacion, "drpAreas", estudio.Area))
+                    Assert.Contains(Exito, Boton(navegador, especificacion, "btnGuardar", "txtPuntoActivacion", "Servidor de respaldos", "drpCargo", Opcion(especificacion, "drpCargo", estudio.Cargo),
+                                                 "txtFecha", Date.Today.ToString("dd/MM/yyyy"), "txtCriterioA", "Falla de la copia", "txtMensaje", "Copia fallida", "txtAccionesC", "Repetir la copia", "txtEvidencias", "Bitacora"))
+                    Boton(navegador, navegador.Obtener(Actual(navegador)), "btnVolver")
+                    tablero = navegador.Obtener(dashboard)
+                    Assert.Matches("bapDefinirEspecificacionesParaImplantarControles_lblEstadoActividad""[^>]*>Terminada<", tablero)
+
+                    ' Stage 6: the area's self-control guide names the post that supervises the control; then stage 7 opens.
+                    Dim guias As String = Pulsar(navegador, Paso(navegador, tablero, "bapElaborarGuiasAutocontrol"), P & "lnkUrlGenerarGuias")
+                    Dim marca As Match = Regex.Match(guias, "name=""([^""]*\$chkControl)""(?:(?!</tr>).)*>" & Regex.Escape(estudio.Control) & "<", RegexOptions.Singleline)
+                    guias = navegador.Enviar(Actual(navegador), guias, New Dictionary(Of String, String) From {{"__EVENTTARGET", marca.Groups(1).Value}, {"__EVENTARGUMENT", ""}, {marca.Groups(1).Value, "on"}})
+                    guias = Seleccionar(navegador, guias, "drpAreaSupervisora", Opcion(guias, "drpAreaSupervisora", estudio.Area))
+                    Assert.Contains(Exito, navegador.Enviar(Actual(navegador), guias, New Dictionary(Of String, String) From {{"rbtCargoSupervisor", CStr(estudio.IdCargo)}, {P & "btnGuardar", "Guardar"}}))
+                    navegador.Obtener(Actual(navegador))
+                    tablero = navegador.Obtener(dashboard)
+                    Assert.Matches("bapElaborarGuiasAutocontrol_lblEstadoActividad""[^>]*>Terminada<", tablero)
+                    Assert.Contains("drpFechaMonitoreo", Paso(navegador, tablero, "bapMonitoreoRiesgo"))
                 Finally
                     Borrar("DELETE FROM EscenarioArea WHERE idEstudioArea IN (SELECT idEstudioArea FROM EstudioArea WHERE idEstudio = @id)", estudio.IdEstudio)
                     Borrar("DELETE FROM EstudioAmenazaObjetivo WHERE idEscenarioObjetivoEstudio IN (SELECT idEscenarioObjetivoEstudio FROM EscenarioObjetivoEstudio WHERE idEstudioEscenario IN (SELECT idEstudioEscenario FROM EstudioEscenario WHERE idEstudio = @id))", estudio.IdEstudio)
