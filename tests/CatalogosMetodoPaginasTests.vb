@@ -223,6 +223,7 @@ Public Class CatalogosMetodoPaginasTests
             Dim vuelta As String = Boton(navegador, navegador.Obtener(Actual(navegador)), "btnVolver")
             Assert.Contains(Net.WebUtility.HtmlEncode(impacto), vuelta)
             Assert.EndsWith("/Configuracion/ListarRangosPerdida.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains("<td>" & nueva & "</td>", vuelta)
             ' Cancel returns to the page the edit was opened from.
             Boton(navegador, Pulsar(navegador, vuelta, EnFila(vuelta, impacto, "lnkEditar")), "btnCancelar")
             Assert.EndsWith("/Configuracion/ListarRangosPerdida.aspx", navegador.Direccion.AbsolutePath)

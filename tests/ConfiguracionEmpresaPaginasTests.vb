@@ -177,6 +177,10 @@ Public Class ConfiguracionEmpresaPaginasTests
 
             procesos = navegador.Obtener("Configuracion/ListarProcesos.aspx?IdEmpresa=" & Empresa)
             Assert.Contains(proceso, procesos)
+            ' The search by name posts the value of the criterion the page shows as "Nombre".
+            Dim porNombre As String = Regex.Match(procesos, "value=""([^""]*)"" /><label for=""[^""]*"">Nombre<").Groups(1).Value
+            Assert.Contains(proceso, Boton(navegador, procesos, "btnBuscar", "rblCriterio", porNombre, "txtCriterio", proceso))
+            Assert.DoesNotContain(proceso, Boton(navegador, procesos, "btnBuscar", "rblCriterio", porNombre, "txtCriterio", Unico("Ninguno")))
             Assert.DoesNotContain(proceso, Pulsar(navegador, procesos, EnFila(procesos, proceso, "lnkEliminar")))
             Assert.Equal(0L, Contar("SELECT COUNT(*) FROM ProcesoEmpresa WHERE descripcionProceso = @n", New CmdParameter("@n", proceso)))
 

@@ -24,7 +24,7 @@
         </Columns>
     </asp:GridView></div>
     <div><asp:Label ID="lblBuscar" runat="server" Text="Buscar" ValidationGroup="Buscar" /></div>
-    <div><asp:RadioButtonList ID="rblCriterio" runat="server" RepeatDirection="Horizontal"><asp:ListItem Value="codigo" Text="Identificador" /><asp:ListItem Value="nombre" Text="Nombre" /></asp:RadioButtonList></div>
+    <div><asp:RadioButtonList ID="rblCriterio" runat="server" RepeatDirection="Horizontal"><asp:ListItem Value="codigo" Text="Identificador" /><asp:ListItem Value="descripcion" Text="Nombre" /></asp:RadioButtonList></div>
     <div><asp:RequiredFieldValidator ID="rfvTipoBusqueda" runat="server" ControlToValidate="rblCriterio" ValidationGroup="Buscar" ErrorMessage="Campo obligatorio" Text="Campo obligatorio" Display="Dynamic" /></div>
     <div><asp:Label ID="lblSeleccionCriterio" runat="server" Text="Criterio" /></div>
     <div><asp:TextBox ID="txtCriterio" runat="server" /></div>

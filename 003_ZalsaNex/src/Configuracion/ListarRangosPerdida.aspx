@@ -15,7 +15,7 @@
     <asp:GridView ID="gvListaRangoPerdida" runat="server" AutoGenerateColumns="false" AllowPaging="true" PageSize="20" DataKeyNames="idRango" CssClass="grilla">
         <Columns>
             <asp:BoundField DataField="texto" HeaderText="Impacto" />
-            <asp:BoundField DataField="descripcion" HeaderText="Descripción" />
+            <asp:BoundField DataField="Criterio" HeaderText="Descripción" />
             <asp:BoundField DataField="valorInicial" HeaderText="Valor inicial" DataFormatString="{0:N2}" />
             <asp:BoundField DataField="valorFinal" HeaderText="Valor final" DataFormatString="{0:N2}" />
             <asp:BoundField DataField="puntoMedio" HeaderText="Punto medio" DataFormatString="{0:N2}" />
