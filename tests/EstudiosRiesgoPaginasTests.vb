@@ -159,6 +159,49 @@ Public Class EstudiosRiesgoPaginasTests
     End Sub
 
     <Fact>
+    Public Sub FichaTecnicaSeAbreTrasCaracterizarLaAplicacionYMuestraLoGuardado()
+        Dim navegador As SitioTests.Navegador = Ingresar()
+        Dim estudio As String = Unico("Estudio F")
+        Dim escenario As String = Unico("Escenario F")
+        Dim area As String = Unico("Area F")
+        Dim idProceso As Integer = CrearProceso(Unico("Proceso F"))
+        Ejecutar("INSERT INTO Escenario (idEmpresa, descripcionEscenario, idTipoEscenario) VALUES (@e, @n, 1)", New CmdParameter("@e", Empresa), New CmdParameter("@n", escenario))
+        Ejecutar("INSERT INTO AreaOrganizacional (idEmpresa, nombreArea) VALUES (@e, @n)", New CmdParameter("@e", Empresa), New CmdParameter("@n", area))
+        Try
+            Dim idEstudio As Integer = CrearEstudio(navegador, estudio, idProceso, "1")
+            Dim tablero As String = navegador.Obtener("SistemaGestionRiesgos/PaginaSGR.aspx?IdEmpresa=" & Empresa & "&IdEstudio=" & idEstudio)
+            Dim marco As String = Etapa(navegador, tablero, "bapEstablecerMarcoReferencia")
+            Assert.False(Habilitada(marco, "bapIngresarDatosFicha"))
+
+            Dim parteA As String = Etapa(navegador, marco, "bapCaracterizacionEstudio")
+            Assert.Equal("/SistemaGestionRiesgos/CaracterizacionAplicacionA.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains(Exito, Boton(navegador, parteA, "btnGuardar", "txtNombreAplicacion", "Cartera", Casilla(parteA, "gvListaEscenario", "chkEscenario", escenario), "on"))
+            Dim parteB As String = Pulsar(navegador, navegador.Obtener(Actual(navegador)), P & "lnkSiguiente")
+            Assert.Contains(Exito, Boton(navegador, parteB, "btnGuardar", Casilla(parteB, "gvListaArea", "chkArea", area), "on"))
+            marco = Boton(navegador, navegador.Obtener(Actual(navegador)), "btnVolver")
+            Assert.Matches("bapCaracterizacionEstudio_lblEstadoActividad""[^>]*>Terminada<", marco)
+            Assert.True(Habilitada(marco, "bapIngresarDatosFicha"))
+
+            ' A check box list item posts its own value: "En línea" is 0 and "Internos" is 1.
+            Dim ficha As String = Etapa(navegador, marco, "bapIngresarDatosFicha")
+            Assert.Equal("/SistemaGestionRiesgos/FichaTecnicaEGRA.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains(Exito, Boton(navegador, ficha, "btnGuardar", "chkTipoProcesamiento$0", "0", "chkUsuarios$0", "1", "rbnlOrigenSistema", "1"))
+            ficha = Etapa(navegador, Boton(navegador, navegador.Obtener(Actual(navegador)), "btnVolver"), "bapIngresarDatosFicha")
+            Dim marcadas As List(Of String) = (From m As Match In Regex.Matches(ficha, "<input id=""([^""]*)"" type=""checkbox""[^>]*checked=""checked""[^>]*/><label for=""\1"">([^<]*)<")
+                                               Select m.Groups(2).Value).ToList()
+            Assert.Equal({"En línea", "Internos"}, marcadas)
+        Finally
+            Ejecutar("DELETE FROM Aplicacion WHERE idEstudio IN (SELECT idEstudio FROM Estudio WHERE nombreEstudio = @n)", New CmdParameter("@n", estudio))
+            Ejecutar("DELETE FROM EstudioEscenario WHERE idEscenario IN (SELECT idEscenario FROM Escenario WHERE descripcionEscenario = @n)", New CmdParameter("@n", escenario))
+            Ejecutar("DELETE FROM EstudioArea WHERE idArea IN (SELECT idArea FROM AreaOrganizacional WHERE nombreArea = @n)", New CmdParameter("@n", area))
+            Ejecutar("DELETE FROM Escenario WHERE descripcionEscenario = @n", New CmdParameter("@n", escenario))
+            Ejecutar("DELETE FROM AreaOrganizacional WHERE nombreArea = @n", New CmdParameter("@n", area))
+            BorrarEstudios(estudio)
+            BorrarProceso(idProceso)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub CategoriasSePriorizanPorChurchmanAckoff()
         Dim navegador As SitioTests.Navegador = Ingresar()
         Dim estudio As String = Unico("Estudio P")

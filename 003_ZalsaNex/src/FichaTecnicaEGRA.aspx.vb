@@ -146,10 +146,10 @@ Partial Public Class FichaTecnicaEGRA
 
         'Tipo de Usuario
         If (ds.TblAplicacion(0).IsusuarioInternoNull = True) Then
-            chkUsuarios.Items(1).Selected = False 'Set por defecto
+            chkUsuarios.Items(0).Selected = False 'Set por defecto
         End If
         If Not (ds.TblAplicacion(0).IsusuarioInternoNull) Then
-            chkUsuarios.Items(1).Selected = dsObtenerDatosFichaTecnica.TblAplicacion(0).usuarioInterno 'True/Marca/Seleccionado
+            chkUsuarios.Items(0).Selected = dsObtenerDatosFichaTecnica.TblAplicacion(0).usuarioInterno 'True/Marca/Seleccionado
         End If
         If (ds.TblAplicacion(0).IsusuarioExternoNull = True) Then
             chkUsuarios.Items(1).Selected = False 'Set por defecto de Linea

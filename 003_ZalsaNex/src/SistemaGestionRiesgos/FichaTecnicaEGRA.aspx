@@ -16,8 +16,8 @@
             <td><asp:Label ID="lblProcesamiento" runat="server" Text="Tipo de procesamiento" /></td>
             <td>
                 <asp:CheckBoxList ID="chkTipoProcesamiento" runat="server" RepeatDirection="Horizontal">
-                    <asp:ListItem Value="1" Text="Por lotes" />
                     <asp:ListItem Value="0" Text="En línea" />
+                    <asp:ListItem Value="1" Text="Por lotes" />
                 </asp:CheckBoxList>
             </td>
         </tr>
