@@ -101,18 +101,22 @@ Public Class MapasRiesgoPaginasTests
         Dim navegador As SitioTests.Navegador = Ingresar()
         Dim datos As Estudio = CrearEstudio(navegador)
         Try
-            Dim idAgente As String = CStr(Escalar("SELECT idAgente FROM AgenteGenerador WHERE nombreAgente = @n", New CmdParameter("@n", datos.Agente)))
-            Dim segmentos As String = navegador.Obtener(Carpeta & "ReporteRiesgoInherenteSegmento.aspx?IdAgente=" & idAgente & "&IdEstudio=" & datos.Id)
-            Dim agentes As String = Boton(navegador, segmentos, "btnVolver")
+            ' The profile's last step, open once the agent step is finished, leads to the study's agents.
+            TerminarEtapaDos(navegador, datos)
+            Dim seleccion As String = navegador.Obtener(Carpeta & "SeleccionarPerfilRI.aspx?IdEmpresa=1&IdEstudio=" & datos.Id)
+            Assert.True(Habilitada(seleccion, "bapSegmento"))
+            Dim agentes As String = navegador.Obtener(Carpeta & Destino(seleccion, "bapSegmento"))
             Assert.EndsWith("/ListarAgentesGeneradoresEstudio.aspx", navegador.Direccion.AbsolutePath)
             Assert.Contains(datos.Nombre, agentes)
             Assert.Contains("<td>" & datos.Agente & "</td><td>2</td><td>4</td><td>Alto</td>", agentes)
 
-            segmentos = Pulsar(navegador, agentes, EnFila(agentes, datos.Agente, "lnkVer"))
+            Dim segmentos As String = Pulsar(navegador, agentes, EnFila(agentes, datos.Agente, "lnkVer"))
             Assert.EndsWith("/ReporteRiesgoInherenteSegmento.aspx", navegador.Direccion.AbsolutePath)
             Assert.Contains("<td>" & datos.Agente & " s</td><td>2</td>", segmentos)
+            agentes = Boton(navegador, segmentos, "btnVolver")
+            Assert.EndsWith("/ListarAgentesGeneradoresEstudio.aspx", navegador.Direccion.AbsolutePath)
 
-            agentes = Boton(navegador, navegador.Obtener(Carpeta & "ListarAgentesGeneradoresEstudio.aspx?IdEmpresa=1&IdEstudio=" & datos.Id), "btnVolver")
+            agentes = Boton(navegador, agentes, "btnVolver")
             Assert.EndsWith("/SeleccionarPerfilRI.aspx", navegador.Direccion.AbsolutePath)
             Assert.Contains(datos.Nombre, agentes)
         Finally
