@@ -2322,7 +2322,7 @@ LANGUAGE sql STABLE AS $$
     ORDER BY a.idAplicacion, d.idDocumentacion, r.idRequerimiento;
 $$;
 
--- SP_ReporteDocumentacionAmenazas(@idEstudio): the selected threats of the study with their
+-- SP_ReporteDocumentacionAmenazas(@idEstudio): the threats of the study with their
 -- inherent risk and, grouped by tipoElemento, the agents, vulnerabilities and assets documented
 -- for each one.
 CREATE FUNCTION SP_ReporteDocumentacionAmenazas(idestudio integer)
@@ -2348,7 +2348,7 @@ LANGUAGE sql STABLE AS $$
     LEFT JOIN RiesgoInherenteEmpresa rie ON rie.idRiesgo = ri.idRiesgo AND rie.idEmpresa = ea.idEmpresa
     LEFT JOIN DescripcionModificada dm ON dm.idDescripcion = rie.idDescripcion
     LEFT JOIN elementos el ON el.idEstudioAmenaza = ea.idEstudioAmenaza
-    WHERE ea.idEstudio = SP_ReporteDocumentacionAmenazas.idestudio AND ea.seleccion = true
+    WHERE ea.idEstudio = SP_ReporteDocumentacionAmenazas.idestudio
     ORDER BY a.idAmenaza, el.orden, el.idElemento;
 $$;
 

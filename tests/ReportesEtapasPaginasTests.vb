@@ -80,6 +80,19 @@ Public Class ReportesEtapasPaginasTests
     End Sub
 
     <Fact>
+    Public Sub Etapa2DocumentacionDeAmenazasDesdeLaListaMuestraLaAmenazaRecienDocumentada()
+        Using estudio As New EstudioEtapa4()
+            ' Right after documentation the treatment alternative has not been chosen yet.
+            Ejecutar("UPDATE EstudioAmenaza SET seleccion = false WHERE idEstudio = @e", New CmdParameter("@e", estudio.IdEstudio))
+            Dim navegador As SitioTests.Navegador = Ingresar()
+            Dim lista As String = navegador.Obtener("SistemaGestionRiesgos/ListarAmenazasEstudio.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio)
+            Dim pagina As String = Boton(navegador, lista, "btnReporte", "drpReportes", "2")
+            Assert.EndsWith("/Reportes/Etapa2/ReporteDocumentacionAmenazas.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Matches("<td>" & estudio.Amenaza & "</td>(?:(?!</tr>).)*<td>Agentes generadores</td><td>\d+</td><td>" & estudio.Agente & "</td>", pagina)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Etapa3RelacionAreasCategoriasMuestraLasAreasYCategoriasDelEstudio()
         Using estudio As New EstudioEtapa4()
             Dim pagina As String = Ingresar().Obtener("Reportes/Etapa3/ReporteRelacionAreasCategoriasRiesgo.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio)
