@@ -92,6 +92,51 @@ Public Class ReportesEtapasPaginasTests
         End Using
     End Sub
 
+    ''' <summary>The threats by scenario and category report opens from the scenario-category matrix and from the stage 3 manual.</summary>
+    <Fact>
+    Public Sub Etapa3AmenazasPorEscenarioYCategoriaSeAbreDesdeLaMatrizYElManual()
+        Using estudio As New EstudioEtapa4()
+            ' The matrix lists the study's scenarios that hold a selected threat.
+            Dim idEscenario As Integer = Insertar("INSERT INTO Escenario (idEmpresa, descripcionEscenario) VALUES (1, @n)", New CmdParameter("@n", Unico("Escenario reporte")))
+            Dim idEstudioEscenario As Integer = Insertar("INSERT INTO EstudioEscenario (idEscenario, idEstudio) VALUES (@s, @e)", New CmdParameter("@s", idEscenario), New CmdParameter("@e", estudio.IdEstudio))
+            Ejecutar("INSERT INTO EstudioAmenazaEscenario (idEstudioEscenario, idEstudioAmenaza) SELECT @s, idEstudioAmenaza FROM EstudioAmenaza WHERE idEstudio = @e",
+                     New CmdParameter("@s", idEstudioEscenario), New CmdParameter("@e", estudio.IdEstudio))
+            Try
+                Dim navegador As SitioTests.Navegador = Ingresar()
+                Dim matriz As String = navegador.Obtener("SistemaGestionRiesgos/VerMatrizEscenariosVsRiesgos.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio)
+                Dim reporte As String = Boton(navegador, matriz, "btnReporte", "drpReportes", "2")
+                Assert.EndsWith("/Reportes/Etapa3/ReporteAmenazasDependenciasEscenarios.aspx", navegador.Direccion.AbsolutePath)
+                Assert.Matches("IdEstudio</t[dh]>\s*<td>" & estudio.IdEstudio & "<", reporte)
+                Dim manual As String = navegador.Obtener("SistemaGestionRiesgos/ReportesManualEtapaTres.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio)
+                Pulsar(navegador, manual, P & "lnkUrlAmenazasRiesgosEscenarios")
+                Assert.EndsWith("/Reportes/Etapa3/ReporteAmenazasDependenciasEscenarios.aspx", navegador.Direccion.AbsolutePath)
+            Finally
+                Borrar("DELETE FROM EstudioAmenazaEscenario WHERE idEstudioEscenario = @id", idEstudioEscenario)
+                Borrar("DELETE FROM EstudioEscenario WHERE idEstudioEscenario = @id", idEstudioEscenario)
+                Borrar("DELETE FROM Escenario WHERE idEscenario = @id", idEscenario)
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>The stage 4 manual's other reports open the stage's report page, whose Volver returns to the manual.</summary>
+    <Fact>
+    Public Sub Etapa4ManualLlevaAOtrosReportesYVuelve()
+        Using estudio As New EstudioEtapa4()
+            Dim idPlan As Integer = Insertar("INSERT INTO PlanMejoramientoGeneral (idEstudio, tipoPlan) VALUES (@e, 4)", New CmdParameter("@e", estudio.IdEstudio))
+            Try
+                Dim navegador As SitioTests.Navegador = Ingresar()
+                Dim manual As String = navegador.Obtener("SistemaGestionRiesgos/ReportesManualEtapaCuatro.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio)
+                Dim reportes As String = Pulsar(navegador, manual, P & "lnkUrlOtrosReportes")
+                Assert.Equal("/SistemaGestionRiesgos/CRG3.aspx", navegador.Direccion.AbsolutePath)
+                Assert.Contains("Reportes de la etapa 4", reportes)
+                Boton(navegador, reportes, "btnVolver")
+                Assert.Equal("/SistemaGestionRiesgos/ReportesManualEtapaCuatro.aspx", navegador.Direccion.AbsolutePath)
+            Finally
+                Borrar("DELETE FROM PlanMejoramientoGeneral WHERE idPlanMejoramientoGeneral = @id", idPlan)
+            End Try
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Etapa3RelacionAreasCategoriasMuestraLasAreasYCategoriasDelEstudio()
         Using estudio As New EstudioEtapa4()

@@ -151,7 +151,7 @@ Public Class ReportesManualEtapaCuatro
     End Sub
 
     Protected Sub lnkUrlOtrosReportes_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lnkUrlOtrosReportes.Click
-        Response.Redirect("ConsolidadoReportesEtapa4.aspx" & "?" & "IdEmpresa=" & idEmpresa & "&" & "IdEstudio=" & idEstudio & "&" & "Opcion=" & 1)
+        Response.Redirect("CRG3.aspx" & "?" & "IdEmpresa=" & idEmpresa & "&" & "IdEstudio=" & idEstudio & "&" & "Opcion=" & 1)
     End Sub
 
     Protected Sub btnVolver_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnVolver.Click

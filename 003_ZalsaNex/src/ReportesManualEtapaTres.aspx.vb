@@ -65,7 +65,7 @@ Public Class ReportesManualEtapaTres
     End Sub
 
     Protected Sub lnkUrlAmenazasRiesgosEscenarios_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lnkUrlAmenazasRiesgosEscenarios.Click
-        Response.Redirect("../Reportes/Etapa3/ReporteAmenazasEscenariosCategorias.aspx?IdEmpresa=" & idEmpresa & "&IdEstudio=" & idEstudio)
+        Response.Redirect("../Reportes/Etapa3/ReporteAmenazasDependenciasEscenarios.aspx?IdEmpresa=" & idEmpresa & "&IdEstudio=" & idEstudio)
     End Sub
 
     Protected Sub lnkUrlAmenazasRiesgosAreas_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lnkUrlAmenazasRiesgosAreas.Click

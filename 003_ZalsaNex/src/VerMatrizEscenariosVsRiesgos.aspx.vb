@@ -235,7 +235,7 @@ Public Class VerMatrizEscenariosVsRiesgos
             Response.Redirect("../Reportes/Etapa3/ReporteLocalizacionAmenazasEscenariosCategorias.aspx?IdEmpresa=" & idEmpresa & "&IdEstudio=" & idEstudio)
         Else
             If selectedOption = "2" Then
-                Response.Redirect("../Reportes/Etapa3/ReporteAmenazasEscenariosCategorias.aspx?IdEmpresa=" & idEmpresa & "&IdEstudio=" & idEstudio)
+                Response.Redirect("../Reportes/Etapa3/ReporteAmenazasDependenciasEscenarios.aspx?IdEmpresa=" & idEmpresa & "&IdEstudio=" & idEstudio)
             End If
         End If
     End Sub
