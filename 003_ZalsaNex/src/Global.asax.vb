@@ -68,6 +68,14 @@ Public Class Global_asax
         gestorEnvioAlertas.envioRecordatorios(fech)
     End Sub
 
+    ''' <summary>
+    ''' Every response names the charset of its bytes (globalization responseEncoding), which Mono leaves out
+    ''' of the Content-Type header.
+    ''' </summary>
+    Sub Application_BeginRequest(ByVal sender As Object, ByVal e As EventArgs)
+        Response.Charset = Response.ContentEncoding.WebName
+    End Sub
+
     Sub Application_Error(ByVal sender As Object, ByVal e As EventArgs)
         Call SysLogger.LogException(Context.Error)
     End Sub
