@@ -176,7 +176,7 @@ INSERT INTO Pagina (idPagina, nombre, rutaCompleta) VALUES
  (3, 'Elementos de configuración', '/Configuracion/ElementosConfiguracionSistema.aspx'),
  (4, 'Usuarios', '/Configuracion/ListarUsuarios.aspx'),
  (5, 'Riesgo operativo (RERO)', '/RERO/PaginaRERO.aspx'),
- (6, 'Mantenimiento RERO', '/MantenimientoRERO.aspx'),
+ (6, 'Mantenimiento RERO', '/RERO/MantenimientoRERO.aspx'),
  (7, 'Continuidad del negocio (BCP)', '/BCP/PaginaPrincipalBCP.aspx'),
  (8, 'Mantenimiento BCP', '/BCP/MantenimientoBCP.aspx'),
  (9, 'Responder guías BCP', '/BCP/ResponderGuiaBcp.aspx'),
@@ -189,9 +189,10 @@ INSERT INTO Pagina (idPagina, nombre, rutaCompleta) VALUES
  (16, 'Cambiar contraseña', '/Configuracion/contrasena.aspx'),
  (17, 'Salir', '/Logout.aspx');
 
--- Pages per profile: 1 every page; the others the pages of their start page's area.
+-- Pages per profile: 1 every page; the others the pages of their start page's area. The guide answers (9)
+-- open on the signed-in user's office for profile 10 only (others reach them from the BCP monitoring).
 INSERT INTO PaginaPerfil (idPerfil, idPagina)
-SELECT 1, idPagina FROM Pagina
+SELECT 1, idPagina FROM Pagina WHERE idPagina <> 9
 UNION ALL SELECT p, g FROM (VALUES
  (2, 1), (2, 2), (2, 3), (2, 4), (2, 12), (2, 15), (2, 16), (2, 17),
  (3, 1), (3, 2), (3, 3), (3, 10), (3, 12), (3, 15), (3, 16), (3, 17),
@@ -200,7 +201,7 @@ UNION ALL SELECT p, g FROM (VALUES
  (6, 1), (6, 2), (6, 3), (6, 5), (6, 7), (6, 10), (6, 11), (6, 15), (6, 16), (6, 17),
  (7, 5), (7, 6), (7, 15), (7, 16), (7, 17),
  (8, 5), (8, 15), (8, 16), (8, 17),
- (9, 7), (9, 8), (9, 9), (9, 15), (9, 16), (9, 17),
+ (9, 7), (9, 8), (9, 15), (9, 16), (9, 17),
  (10, 9), (10, 15), (10, 16), (10, 17),
  (11, 1), (11, 11), (11, 15), (11, 16), (11, 17),
  (12, 1), (12, 11), (12, 15), (12, 16), (12, 17),
