@@ -234,6 +234,37 @@ Public Class AdministracionPaginasTests
     End Sub
 
     <Fact>
+    Public Sub MenuAbreCadaPaginaEnUtf8ConLaEmpresaYLasPistasNombranAlUsuario()
+        Dim navegador As SitioTests.Navegador = Ingresar("admin", "admin")
+        Dim inicio As String = navegador.Obtener("Configuracion/ListarEmpresas.aspx")
+        Assert.Equal("text/html; charset=utf-8", navegador.TipoContenido)
+        Dim entradas As MatchCollection = Regex.Matches(inicio, "<a class=""level1"" href=""/([^""]*)"">([^<]*)</a>")
+        Assert.True(entradas.Count > 10)
+        For Each entrada As Match In entradas
+            If entrada.Groups(2).Value = "Salir" Then Continue For
+            Assert.EndsWith("?IdEmpresa=" & Empresa, entrada.Groups(1).Value)
+            navegador.Obtener(WebUtility.HtmlDecode(entrada.Groups(1).Value))
+        Next
+
+        Dim area As String = Unico("Area")
+        Try
+            Dim guardada As String = Boton(navegador, navegador.Obtener("Configuracion/EditarArea.aspx?IdEmpresa=" & Empresa), "btnAgregarArea",
+                                           "rblTipoArea", "True", "txtNombreArea", area, "txtDescripcionArea", area, "rblTieneOficinas", "False")
+            Assert.Contains(Exito, guardada)
+            Dim idUsuario As Integer = CInt(Escalar("SELECT idUsuario FROM Usuario WHERE login = @l", New CmdParameter("@l", "admin")))
+            Dim rastros As String = navegador.Obtener("Configuracion/RastrosCambiosBD.aspx?IdEmpresa=" & Empresa)
+            Dim pistas As String = Pulsar(navegador, rastros, P & "lnkUrlPistasAuditoria")
+            Dim porUsuario As String = navegador.Enviar(Actual(navegador), pistas, New Dictionary(Of String, String) From {
+                {"__EVENTTARGET", P & "rbnPorUsuario"}, {"__EVENTARGUMENT", ""}, {P & "rbnPorUsuario", "rbnPorUsuario"}})
+            Dim cambios As String = Boton(navegador, porUsuario, "btnAceptar", "drpElementos", "AreaOrganizacional", "drpCriterios", "INSERT",
+                                          "rbnPorUsuario", "rbnPorUsuario", "lsbUsuario", CStr(idUsuario))
+            Assert.Contains("<td>" & Empresa & "</td><td>" & idUsuario & "</td><td>" & Date.Today.ToString("dd/MM/yyyy"), cambios)
+        Finally
+            Ejecutar("DELETE FROM AreaOrganizacional WHERE nombreArea = @n", New CmdParameter("@n", area))
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub CorreoSalienteNoSeGuardaSiElEnvioFalla()
         Dim navegador As SitioTests.Navegador = Ingresar("admin", "admin")
         Dim antes As Long = Contar("SELECT COUNT(*) FROM ConfiguraCorreo WHERE idEmpresa = @e", New CmdParameter("@e", Empresa))

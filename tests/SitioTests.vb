@@ -42,6 +42,8 @@ Public Class SitioTests
     Friend Class Navegador
         Friend ReadOnly Galletas As New CookieContainer()
         Public Property Direccion As Uri
+        ''' <summary>The Content-Type header of the last answer.</summary>
+        Public Property TipoContenido As String
 
         Public Function Obtener(ByVal pagina As String) As String
             Return Pedir(Pedido(pagina))
@@ -78,6 +80,7 @@ Public Class SitioTests
             pedido.Timeout = 300000
             Using respuesta As HttpWebResponse = CType(pedido.GetResponse(), HttpWebResponse)
                 Direccion = respuesta.ResponseUri
+                TipoContenido = respuesta.ContentType
                 Using lector As New StreamReader(respuesta.GetResponseStream(), Encoding.UTF8)
                     Return lector.ReadToEnd()
                 End Using
