@@ -238,7 +238,7 @@ Public Class AdministracionPaginasTests
         Dim navegador As SitioTests.Navegador = Ingresar("admin", "admin")
         Dim inicio As String = navegador.Obtener("Configuracion/ListarEmpresas.aspx")
         Assert.Equal("text/html; charset=utf-8", navegador.TipoContenido)
-        Dim entradas As MatchCollection = Regex.Matches(inicio, "<a class=""level1"" href=""/([^""]*)"">([^<]*)</a>")
+        Dim entradas As MatchCollection = Regex.Matches(inicio, "<a class=""level1[^""]*"" href=""/([^""]*)"">([^<]*)</a>")
         Assert.True(entradas.Count > 10)
         For Each entrada As Match In entradas
             If entrada.Groups(2).Value = "Salir" Then Continue For
