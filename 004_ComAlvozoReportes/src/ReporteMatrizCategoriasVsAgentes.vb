@@ -262,7 +262,7 @@ Public Class ReporteMatrizCategoriasVsAgentes
         Return My.Resources.Idioma.modRero
     End Function
 
-    Public Shared Function cv() As String
+    Public Shared Function ReporteMatrizCategoriasVsAgentes() As String
         Return My.Resources.Idioma.MatrizCategoriasVsAgentes
     End Function
 
