@@ -118,20 +118,23 @@ Public Class REROPaginasTests
             Assert.Equal("/RERO/InformacionGeneral.aspx", navegador.Direccion.AbsolutePath)
 
             Dim campos As New Dictionary(Of String, String) From {
-                {P & "txtDescripcionEvento", ""}, {P & "txtDescripcionDetallada", "Retiro con tarjeta clonada"}, {P & "txtCuantiaMonedaLegal", "1500"},
+                {P & "txtDescripcionEvento", ""}, {P & "txtDescripcionDetallada", "Retiro con tarjeta clonada"}, {P & "txtCuantiaMonedaLegal", "1500"}, {P & "txtCuantiaRecuperada", "300"}, {P & "txtCuantiaRecuperadaPorSeguro", "200"},
                 {P & "drpDivisa", CStr(idDivisa)}, {P & "drpCategoriaRiesgo", CStr(idCategoria)}, {P & "btnGuardar", "Guardar"}}
             Dim sinNombre As String = navegador.Enviar(Actual(navegador), informacion, campos)
             Assert.Contains("Escriba el nombre del evento.", sinNombre)
             Assert.DoesNotContain("La información se guardó correctamente.", sinNombre)
 
             campos(P & "txtDescripcionEvento") = nombre
-            Assert.Contains("La información se guardó correctamente.", navegador.Enviar(Actual(navegador), sinNombre, campos))
+            Dim guardado As String = navegador.Enviar(Actual(navegador), sinNombre, campos)
+            Assert.Contains("La información se guardó correctamente.", guardado)
+            Assert.Matches("lblValorPerdidaNeta"">1000(\.|,)00<", guardado)
             Dim id As Integer = CInt(Escalar("SELECT idEventoOperativo FROM EventoOperativo WHERE descripcionEvento = @n AND idEmpresa = 1 AND idCategoriaRiesgo = @c",
                                              New CmdParameter("@n", nombre), New CmdParameter("@c", idCategoria)))
             Try
                 Assert.Equal(1500D, CDec(Escalar("SELECT cuantiaMonedaLegal FROM EventoOperativo WHERE idEventoOperativo = @id", New CmdParameter("@id", id))))
+                Assert.Equal(1000D, CDec(Escalar("SELECT perdidaNeta FROM EventoOperativo WHERE idEventoOperativo = @id", New CmdParameter("@id", id))))
                 lista = navegador.Obtener("RERO/ListarEventosRiesgoOperativo.aspx?IdEmpresa=1")
-                Assert.Contains(nombre, lista)
+                Assert.Matches("<td>" & id & "</td><td>" & nombre & "</td>(?:(?!</tr>).)*<td>1000(\.|,)00</td>", lista)
 
                 Dim inactivar As String = navegador.Enviar(Actual(navegador), lista, New Dictionary(Of String, String) From {{P & "btnGuardarInactividad", "Inactivar eventos"}})
                 Assert.Equal("/RERO/InactivarEventosRiesgoOperativo.aspx", navegador.Direccion.AbsolutePath)
@@ -150,31 +153,47 @@ Public Class REROPaginasTests
     End Sub
 
     <Fact>
-    Public Sub MatrizDeCategoriasVsLineasSumaLosEventos()
+    Public Sub MatricesDeCategoriasSumanLosEventosYSusReportesLosMuestran()
         Dim categoria As String = Unico("Categoria")
         Dim linea As String = Unico("Linea")
+        Dim area As String = Unico("Area")
+        Dim agente As String = Unico("Agente")
         Dim idCategoria As Integer = CInt(Escalar("INSERT INTO CategoriaRiesgo (idEmpresa, descripcionCategoria, detalleCategoria) VALUES (1, @n, 'Fraude'); SELECT SCOPE_IDENTITY()", New CmdParameter("@n", categoria)))
         Dim idLinea As Integer = CInt(Escalar("INSERT INTO LineaOperativa (idEmpresa, nombreLinea, descripcionLinea) VALUES (1, @n, 'Banca'); SELECT SCOPE_IDENTITY()", New CmdParameter("@n", linea)))
+        Dim idArea As Integer = Insertar("INSERT INTO AreaOrganizacional (idEmpresa, nombreArea) VALUES (1, @n)", New CmdParameter("@n", area))
+        Dim idAgente As Integer = Insertar("INSERT INTO AgenteGenerador (idEmpresa, nombreAgente, interno) VALUES (1, @n, @i)", New CmdParameter("@n", agente), New CmdParameter("@i", False))
         Dim eventos As New List(Of Integer)
         Try
             For Each cuantia As Decimal In {1000D, 1500D}
-                eventos.Add(CInt(Escalar("INSERT INTO EventoOperativo (idEmpresa, descripcionEvento, idCategoriaRiesgo, idLineaOperativa, cuantiaMonedaLegal) VALUES (1, @n, @c, @l, @v); SELECT SCOPE_IDENTITY()",
-                                         New CmdParameter("@n", Unico("Evento")), New CmdParameter("@c", idCategoria), New CmdParameter("@l", idLinea), New CmdParameter("@v", cuantia))))
+                eventos.Add(CInt(Escalar("INSERT INTO EventoOperativo (idEmpresa, descripcionEvento, idCategoriaRiesgo, idLineaOperativa, idArea, cuantiaMonedaLegal, fechaDescubrimiento) VALUES (1, @n, @c, @l, @a, @v, GETDATE()); SELECT SCOPE_IDENTITY()",
+                                         New CmdParameter("@n", Unico("Evento")), New CmdParameter("@c", idCategoria), New CmdParameter("@l", idLinea), New CmdParameter("@a", idArea), New CmdParameter("@v", cuantia))))
+                Insertar("INSERT INTO EventoAgente (idAgente, idEventoOperativo) VALUES (@a, @e)", New CmdParameter("@a", idAgente), New CmdParameter("@e", eventos.Last()))
             Next
             Dim navegador As SitioTests.Navegador = Ingresar()
-            Dim reportes As String = navegador.Obtener("RERO/ReportesRERO.aspx?IdEmpresa=1")
-            Dim matriz As String = navegador.Enviar(Actual(navegador), reportes, New Dictionary(Of String, String) From {
-                {"__EVENTTARGET", P & "drpMatricesPerdidasXRiesgoOperativo"}, {"__EVENTARGUMENT", ""}, {P & "drpMatricesPerdidasXRiesgoOperativo", "3"}})
-            Assert.Equal("/RERO/MatrizCategoriasVsLineasOperativas.aspx", navegador.Direccion.AbsolutePath)
-            Assert.Contains(idCategoria & " " & categoria, matriz)
-            Dim fila As Match = Regex.Match(matriz, "<tr[^>]*>\s*<td[^>]*>" & idLinea & "</td>(?:(?!</tr>).)*</tr>", RegexOptions.Singleline)
-            Assert.True(fila.Success)
-            Assert.Contains(linea, fila.Value)
-            Assert.Matches("value=""2500(\.|,)00""", fila.Value)
+            For Each matriz As String() In {New String() {"1", "MatrizCategoriasVsAgentes", "ReporteMatrizCategoriasVsAgentes", CStr(idAgente), agente},
+                                            New String() {"2", "MatrizCategoriasVsAreas", "ReporteMatrizCategoriasVsAreas", CStr(idArea), area},
+                                            New String() {"3", "MatrizCategoriasVsLineasOperativas", "ReporteMatrizCategoriasVsLineas", CStr(idLinea), linea}}
+                Dim reportes As String = navegador.Obtener("RERO/ReportesRERO.aspx?IdEmpresa=1")
+                Dim pagina As String = navegador.Enviar(Actual(navegador), reportes, New Dictionary(Of String, String) From {
+                    {"__EVENTTARGET", P & "drpMatricesPerdidasXRiesgoOperativo"}, {"__EVENTARGUMENT", ""}, {P & "drpMatricesPerdidasXRiesgoOperativo", matriz(0)}})
+                Assert.Equal("/RERO/" & matriz(1) & ".aspx", navegador.Direccion.AbsolutePath)
+                Assert.Contains(idCategoria & " " & categoria, pagina)
+                Dim fila As Match = Regex.Match(pagina, "<tr[^>]*>\s*<td[^>]*>" & matriz(3) & "</td>(?:(?!</tr>).)*</tr>", RegexOptions.Singleline)
+                Assert.True(fila.Success)
+                Assert.Contains(matriz(4), fila.Value)
+                Assert.Matches("value=""2500(\.|,)00""", fila.Value)
+
+                Dim reporte As String = Boton(navegador, pagina, "btnReporte")
+                Assert.Equal("/Reportes/RERO/" & matriz(2) & ".aspx", navegador.Direccion.AbsolutePath)
+                Assert.Matches("<tr><td>" & matriz(3) & "</td><td>" & matriz(4) & "</td>(<td>[^<]*</td>)*<td>2500(\.|,)00</td>", reporte)
+            Next
         Finally
             For Each id As Integer In eventos
+                Escalar("DELETE FROM EventoAgente WHERE idEventoOperativo = @id", New CmdParameter("@id", id))
                 Escalar("DELETE FROM EventoOperativo WHERE idEventoOperativo = @id", New CmdParameter("@id", id))
             Next
+            Borrar("DELETE FROM AgenteGenerador WHERE idAgente = @id", idAgente)
+            Borrar("DELETE FROM AreaOrganizacional WHERE idArea = @id", idArea)
             Escalar("DELETE FROM LineaOperativa WHERE idLineaOperativa = @id", New CmdParameter("@id", idLinea))
             Escalar("DELETE FROM CategoriaRiesgo WHERE idCategoriaRiesgo = @id", New CmdParameter("@id", idCategoria))
         End Try

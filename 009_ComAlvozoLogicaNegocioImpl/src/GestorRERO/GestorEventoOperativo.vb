@@ -44,6 +44,7 @@ Public Class GestorEventoOperativo
         dao = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoEventoOperativo)
         Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
         Dim idEvento As Integer
+        eventoOperativo.TblEventoOperativo(0).perdidaNeta = eventoOperativo.TblEventoOperativo(0).cuantiaMonedaLegal - (eventoOperativo.TblEventoOperativo(0).cuantiaRecuperada + eventoOperativo.TblEventoOperativo(0).cuantiaRecuperadaPorseguro)
         Try
             db.BeginTran()
             idEvento = dao.GuardarInformacionGeneralDeUnEventoOperativo(eventoOperativo, db)
