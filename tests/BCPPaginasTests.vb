@@ -775,4 +775,71 @@ Public Class BCPPaginasTests
         End Try
     End Sub
 
+    ''' <summary>Follows an enabled step button: its link posts the page's form to the step's own page.</summary>
+    Private Shared Function Seguir(ByVal navegador As SitioTests.Navegador, ByVal pagina As String, ByVal paso As String) As String
+        Assert.True(Habilitada(pagina, paso), paso)
+        Dim destino As Match = Regex.Match(pagina, "<a id=""[^""]*" & paso & "_lnkUrlDestino""[^>]*WebForm_DoPostback\(&quot;[^&]*&quot;,&quot;&quot;,&quot;([^&]*)&quot;")
+        Assert.True(destino.Success, paso)
+        Return navegador.Enviar(New Uri(navegador.Direccion, destino.Groups(1).Value).PathAndQuery.TrimStart("/"c), pagina,
+                                New Dictionary(Of String, String) From {{"__EVENTTARGET", ""}, {"__EVENTARGUMENT", ""}})
+    End Function
+
+    <Fact>
+    Public Sub MonitoreoSeSigueDesdeSuAperturaHastaElSeguimientoPorSusPasos()
+        Dim idEmpresa As Integer = NuevaEmpresa()
+        Try
+            Dim area As String = ConfiguracionBcp(idEmpresa)
+            Dim navegador As SitioTests.Navegador = Ingresar()
+            Dim idMonitoreo As Integer = AbrirMonitoreo(navegador, idEmpresa)
+
+            ' A new monitoring opens its guides at the choice of offices; the results wait for the guides.
+            Dim pagina As String = navegador.Obtener("BCP/MonitoreoCumplimientoBcp.aspx?IdEmpresa=" & idEmpresa)
+            Assert.False(Habilitada(pagina, "bapVerResultados"), "bapVerResultados")
+            pagina = Seguir(navegador, pagina, "bapGuiasMonitoreo")
+            Assert.False(Habilitada(pagina, "bapResponderGuiaCumplimiento"), "bapResponderGuiaCumplimiento")
+            pagina = Seguir(navegador, pagina, "bapSeleccionarOficinas")
+            Dim idArea As String = Regex.Match(pagina, "<option value=""(\d+)""").Groups(1).Value
+            pagina = navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {{"__EVENTTARGET", P & "drpAreas"}, {"__EVENTARGUMENT", ""}, {P & "drpAreas", idArea}})
+            pagina = Boton(navegador, Boton(navegador, pagina, "btnAgregar", "drpAreas", idArea), "btnVolver")
+
+            ' The office's guide is answered in full; then the printed guide and the analysis close the guides.
+            Assert.False(Habilitada(pagina, "bapImprimirGuiaDiligenciada"), "bapImprimirGuiaDiligenciada")
+            pagina = Seguir(navegador, pagina, "bapResponderGuiaCumplimiento")
+            pagina = Pulsar(navegador, pagina, EnFila(pagina, area, "lnkResponder"))
+            pagina = Pulsar(navegador, pagina, EnFila(pagina, "Actividad", "lnkResponder"))
+            Dim respuesta As String = Regex.Match(pagina, "name=""([^""]*\$drpRespuestasMonitoreo)""").Groups(1).Value
+            Dim siempre As String = Regex.Match(pagina, "<option value=""(\d+)"">Se cumple siempre</option>").Groups(1).Value
+            pagina = navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {{"__EVENTTARGET", respuesta}, {"__EVENTARGUMENT", ""}, {respuesta, siempre}})
+            pagina = Boton(navegador, Boton(navegador, pagina, "btnVolverDos", respuesta, siempre), "btnVolver")
+            pagina = Boton(navegador, pagina, "btnVolver")
+            pagina = Boton(navegador, Seguir(navegador, pagina, "bapImprimirGuiaDiligenciada"), "btnVolver")
+            pagina = Boton(navegador, Boton(navegador, Seguir(navegador, pagina, "bapAnalisisIncumplimientos"), "btnVolver"), "btnVolver")
+
+            ' The results value the protection step by step, then the exposure, then the history.
+            Assert.False(Habilitada(pagina, "bapPlanMejoramiento"), "bapPlanMejoramiento")
+            pagina = Seguir(navegador, Seguir(navegador, pagina, "bapVerResultados"), "bapPEyRR")
+            For Each paso As String In {"bapPEyRRPorTipoArea", "bapPEyRRPorArea", "bapPEyRRPorEscenario", "bapPEyRRPorCategoria"}
+                pagina = Boton(navegador, Seguir(navegador, pagina, paso), "btnVolver")
+            Next
+            pagina = Seguir(navegador, Boton(navegador, pagina, "btnVolver"), "bapExpoRiesgo")
+            For Each paso As String In {"bapExpoRiesgoTipoArea", "bapExpoRiesgoArea", "bapExpoRiesgoActividad"}
+                pagina = Boton(navegador, Seguir(navegador, pagina, paso), "btnVolver")
+            Next
+            pagina = Seguir(navegador, Boton(navegador, pagina, "btnVolver"), "bapHistoricos")
+            Assert.False(Habilitada(pagina, "bapExpoRiesgo"), "bapExpoRiesgo")
+            pagina = Boton(navegador, Seguir(navegador, pagina, "bapPEyRR"), "btnVolver")
+            pagina = Boton(navegador, Seguir(navegador, pagina, "bapExpoRiesgo"), "btnVolver")
+            pagina = Boton(navegador, Boton(navegador, pagina, "btnVolver"), "btnVolver")
+
+            ' The plan follows the results: the previous round's actions, the plan, its follow-up planned and carried out.
+            pagina = Seguir(navegador, pagina, "bapPlanMejoramiento")
+            For Each paso As String In {"bapAccionesMonitAnterior", "bapDefinicionPlan", "bapPlanearSeguimiento", "bapEjecutarSeguimiento"}
+                pagina = Boton(navegador, Seguir(navegador, pagina, paso), "btnVolver")
+            Next
+            Assert.Equal(3, CInt(Escalar("SELECT codigoEstado FROM ME_InstanciaHistorico WHERE idInstancia = @e AND idEstadoActual = 111", New CmdParameter("@e", idEmpresa))))
+        Finally
+            BorrarEmpresa(idEmpresa)
+        End Try
+    End Sub
+
 End Class
