@@ -1335,8 +1335,8 @@ CREATE TABLE ModRiesgo (
     idEmpresa integer,
     descripcionModalidad text,
     codigo text,
-    seleccionBcp boolean DEFAULT false,
-    seleccionBcpAnterior boolean DEFAULT false
+    seleccionBcp boolean,
+    seleccionBcpAnterior boolean
 );
 
 CREATE TABLE Monitoreo (

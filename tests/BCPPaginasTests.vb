@@ -842,4 +842,27 @@ Public Class BCPPaginasTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub ModeloDeRiesgoUnicoDeLaEmpresaSeEligeParaBcp()
+        Dim idEmpresa As Integer = NuevaEmpresa()
+        Try
+            Dim navegador As SitioTests.Navegador = Ingresar()
+            Dim pagina As String = Boton(navegador, navegador.Obtener("Configuracion/ListarModelosRiesgo.aspx?IdEmpresa=" & idEmpresa), "btnAgregarModelo")
+            Assert.Contains(Exito, Boton(navegador, pagina, "btnAgregarModelo", "txtNombreModelo", "Modelo BCP", "txtDescripcionModelo", "d", "txtCodigo", "MB"))
+            Dim idModelo As Integer = CInt(Escalar("SELECT idModRiesgo FROM ModRiesgo WHERE idEmpresa = @e", New CmdParameter("@e", idEmpresa)))
+            pagina = navegador.Obtener("Configuracion/EditarCategoria.aspx?IdEmpresa=" & idEmpresa)
+            Assert.Contains(Exito, Boton(navegador, pagina, "btnAgregarCategoria", "txtDescripcionCategoria", "Continuidad", "txtDetalleCategoria", "d",
+                                         "txtCodigo", Unico("K").Replace(" ", ""), "drpModRiesgo", CStr(idModelo)))
+
+            pagina = navegador.Obtener("BCP/SeleccionModeloRiesgo.aspx?IdEmpresa=" & idEmpresa)
+            Assert.DoesNotContain("checked", Regex.Match(pagina, "<input type=""radio"" name=""rbtSeleccionModelo""[^>]*>").Value)
+            pagina = navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {{P & "btnAceptar", "Aceptar"}, {"rbtSeleccionModelo", CStr(idModelo)}})
+            Assert.Contains(Exito, pagina)
+            Assert.Equal(True, Escalar("SELECT seleccionBcp FROM ModRiesgo WHERE idModRiesgo = @m", New CmdParameter("@m", idModelo)))
+            Assert.Contains("checked", Regex.Match(pagina, "<input type=""radio"" name=""rbtSeleccionModelo""[^>]*>").Value)
+        Finally
+            BorrarEmpresa(idEmpresa)
+        End Try
+    End Sub
+
 End Class
