@@ -77,13 +77,14 @@ INSERT INTO RiesgoInherente (idRiesgo, idMetodo, valorRiesgoInherente, idNivel) 
 INSERT INTO Criticidad (idProbabilidad, idImpacto, valorCriticidad, idRiesgo)
 SELECT p, i, p * i, CASE WHEN p * i <= 3 THEN 1 WHEN p * i <= 6 THEN 2 WHEN p * i <= 12 THEN 3 WHEN p * i <= 16 THEN 4 ELSE 5 END
 FROM generate_series(1, 5) p, generate_series(1, 5) i;
--- Existing-protection levels 1-5 (ids equal values, as the code compares them interchangeably).
+-- Existing-protection levels 1-5 (ids equal values, as the code compares them interchangeably); the strongest
+-- protection (1) has the acceptable colour level, the weakest (5) the worst.
 INSERT INTO ProtExistenteRiesgoResidual (idProteccion, idMetodo, valorProteccion, idNivel) VALUES
- (1, 1, 1, 1), (2, 1, 2, 4), (3, 1, 3, 2), (4, 1, 4, 3), (5, 1, 5, 3);
+ (1, 1, 1, 3), (2, 1, 2, 3), (3, 1, 3, 2), (4, 1, 4, 4), (5, 1, 5, 1);
 -- Percentage bands covering 0-100 without gaps (inclusive limits); protection value 1 is the
 -- highest band, the one the plans treat as acceptable (Enumerados.ValorProteccion.DentroDeLoAceptable).
 INSERT INTO PorcentajePe (idPorcentaje, idProteccion, idNivel, limiteInferior, limiteSuperior) VALUES
- (1, 1, 1, 80.0000000001, 100), (2, 2, 4, 60.0000000001, 80), (3, 3, 2, 40.0000000001, 60), (4, 4, 3, 20.0000000001, 40), (5, 5, 3, 0, 20);
+ (1, 1, 3, 80.0000000001, 100), (2, 2, 3, 60.0000000001, 80), (3, 3, 2, 40.0000000001, 60), (4, 4, 4, 20.0000000001, 40), (5, 5, 1, 0, 20);
 -- Residual-risk matrix: ejeY = inherent-risk value, ejeX = protection position (1 = strongest).
 INSERT INTO Semaforo (idMetodo, ejeX, ejeY, color)
 SELECT 1, x, y, CASE WHEN y + x - 6 >= 2 THEN 'rojo' WHEN y + x - 6 = 1 THEN 'naranja' WHEN y + x - 6 = 0 THEN 'amarillo' ELSE 'verde' END

@@ -843,6 +843,59 @@ Public Class BCPPaginasTests
     End Sub
 
     <Fact>
+    Public Sub ProteccionDelMonitoreoSeVeEnSusReportesYEnElHistorico()
+        Dim idEmpresa As Integer = NuevaEmpresa()
+        Try
+            Dim area As String = ConfiguracionBcp(idEmpresa)
+            Dim e As New CmdParameter("@e", idEmpresa)
+            Dim actividad As String = CStr(Escalar("SELECT descripcionActividad FROM ActividadCritica WHERE idEmpresa = @e", e))
+            Dim categoria As String = CStr(Escalar("SELECT descripcionCategoria FROM CategoriaRiesgo WHERE idEmpresa = @e", e))
+            Dim navegador As SitioTests.Navegador = Ingresar()
+            Dim idMonitoreo As Integer = AbrirMonitoreo(navegador, idEmpresa)
+            Dim pagina As String = navegador.Obtener("BCP/ResponderGuiaBcp.aspx?IdOficina=" & OficinaEnMonitoreo(navegador, idEmpresa) & "&IdMonitoreoBcp=" & idMonitoreo)
+            pagina = Pulsar(navegador, pagina, EnFila(pagina, "Actividad", "lnkResponder"))
+            Dim respuesta As String = Regex.Match(pagina, "name=""([^""]*\$drpRespuestasMonitoreo)""").Groups(1).Value
+            Dim siempre As String = Regex.Match(pagina, "<option value=""(\d+)"">Se cumple siempre</option>").Groups(1).Value
+            pagina = navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {{"__EVENTTARGET", respuesta}, {"__EVENTARGUMENT", ""}, {respuesta, siempre}})
+            Boton(navegador, pagina, "btnVolverDos", respuesta, siempre)
+            navegador.Obtener("BCP/ListarGuiasBcpParaResponder.aspx?IdEmpresa=" & idEmpresa)
+            navegador.Obtener("BCP/VerPEyRRDeMonitoreoActual.aspx?IdEmpresa=" & idEmpresa)
+
+            ' Full protection falls in the strongest band, painted with the acceptable level's colour.
+            pagina = navegador.Obtener("BCP/VerPEyRRPorTipoArea.aspx?IdEmpresa=" & idEmpresa)
+            Assert.Matches("100[.,]00\s*</td>(?:(?!</tr>).)*>verde<", pagina)
+
+            ' Each view's report shows the monitoring's element and its figure.
+            For Each vista As String() In {({"VerPEyRRPorArea", "ReportePEPorArea", area}), ({"VerPEyRRPorActividadClave", "ReportePEPorActividad", actividad}),
+                                            ({"VerPEyRRPorCategoria", "ReportePEPorCategoria", categoria})}
+                pagina = Boton(navegador, navegador.Obtener("BCP/" & vista(0) & ".aspx?IdEmpresa=" & idEmpresa), "btnReporte")
+                Assert.Equal("/Reportes/BCP/" & vista(1) & ".aspx", navegador.Direccion.AbsolutePath)
+                Assert.Contains(vista(2), pagina)
+                Assert.Matches("100[.,]00", pagina)
+            Next
+
+            ' The history: an element is chosen and ticked, its monitorings listed, and its report shows them.
+            navegador.Obtener("BCP/VerExpoRiesgoTipoArea.aspx?IdEmpresa=" & idEmpresa)
+            navegador.Obtener("BCP/VerExpoRiesgoArea.aspx?IdEmpresa=" & idEmpresa)
+            Dim tipo As String = CStr(Escalar("SELECT descripcionTipoArea FROM TipoArea WHERE idEmpresa = @e", e))
+            Dim hoy As String = Date.Today.ToString("dd/MM/yyyy")
+            For Each historico As String() In {({"VerHistoricoMonitoreoPERR", "0", "TipoAreas", tipo, "chkTipoArea", "ReporteHistoricoMonitoreosBcpPorTipoAreas"}),
+                                                ({"VerHistoricoMonitoreoExpoRiesgo", "1", "areas", area, "chkArea", "ReporteHistMonitBcpExpoRiesgoPorArea"})}
+                pagina = navegador.Obtener("BCP/" & historico(0) & ".aspx?IdEmpresa=" & idEmpresa)
+                pagina = navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {{"__EVENTTARGET", P & "rblElemento$" & historico(1)}, {"__EVENTARGUMENT", ""}, {P & "rblElemento", historico(2)}})
+                Dim marca As String = EnFila(pagina, historico(3), historico(4))
+                pagina = navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {{"__EVENTTARGET", marca}, {"__EVENTARGUMENT", ""}, {P & "rblElemento", historico(2)}, {marca, "on"}})
+                Assert.Contains(hoy, pagina)
+                pagina = Boton(navegador, pagina, "btnReporte", "rblElemento", historico(2), marca, "on")
+                Assert.Equal("/Reportes/BCP/" & historico(5) & ".aspx", navegador.Direccion.AbsolutePath)
+                Assert.Contains(hoy, pagina)
+            Next
+        Finally
+            BorrarEmpresa(idEmpresa)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ModeloDeRiesgoUnicoDeLaEmpresaSeEligeParaBcp()
         Dim idEmpresa As Integer = NuevaEmpresa()
         Try

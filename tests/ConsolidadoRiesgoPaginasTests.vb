@@ -201,8 +201,8 @@ Public Class ConsolidadoRiesgoPaginasTests
         Try
             CrearEstudio(idEmpresa, True)
             Dim navegador As SitioTests.Navegador = Ingresar()
-            ' The monitoring screen leaves each threat's protection level: here the lowest one of the company (muy alto).
-            Escalar("UPDATE EstudioAmenaza SET idProteccionEmpresaMonitoreo = (SELECT MIN(idProteccionEmpresa) FROM ProtExistenteRiesgoResidualEmpresa WHERE idEmpresa = @e) WHERE idEmpresa = @e",
+            ' The monitoring screen leaves each threat's protection level: here the weakest one of the company (muy alto).
+            Escalar("UPDATE EstudioAmenaza SET idProteccionEmpresaMonitoreo = (SELECT MAX(idProteccionEmpresa) FROM ProtExistenteRiesgoResidualEmpresa WHERE idEmpresa = @e) WHERE idEmpresa = @e",
                     New CmdParameter("@e", idEmpresa))
             Dim consolidado As String = navegador.Obtener("ConsolidadoRiesgo/ConsolidadoRRPorCategoria.aspx?IdEmpresa=" & idEmpresa)
             Dim perfil As String = Boton(navegador, consolidado, "btnPerfilRiesgo")
@@ -223,7 +223,7 @@ Public Class ConsolidadoRiesgoPaginasTests
         Try
             Dim area As String = CrearEstudio(idEmpresa, True)
             Dim navegador As SitioTests.Navegador = Ingresar()
-            Escalar("UPDATE EstudioAmenaza SET idProteccionEmpresaMonitoreo = (SELECT MIN(idProteccionEmpresa) FROM ProtExistenteRiesgoResidualEmpresa WHERE idEmpresa = @e) WHERE idEmpresa = @e",
+            Escalar("UPDATE EstudioAmenaza SET idProteccionEmpresaMonitoreo = (SELECT MAX(idProteccionEmpresa) FROM ProtExistenteRiesgoResidualEmpresa WHERE idEmpresa = @e) WHERE idEmpresa = @e",
                     New CmdParameter("@e", idEmpresa))
             Dim perfil As String = Boton(navegador, navegador.Obtener("ConsolidadoRiesgo/ConsolidadoRRPorArea.aspx?IdEmpresa=" & idEmpresa), "btnPerfilRiesgo")
             Assert.Equal("/ConsolidadoRiesgo/ConsolidadoRRPorAreaPerfilDeRiesgo.aspx", navegador.Direccion.AbsolutePath)
