@@ -77,13 +77,14 @@ INSERT INTO RiesgoInherente (idRiesgo, idMetodo, valorRiesgoInherente, idNivel) 
 INSERT INTO Criticidad (idProbabilidad, idImpacto, valorCriticidad, idRiesgo)
 SELECT p, i, p * i, CASE WHEN p * i <= 3 THEN 1 WHEN p * i <= 6 THEN 2 WHEN p * i <= 12 THEN 3 WHEN p * i <= 16 THEN 4 ELSE 5 END
 FROM generate_series(1, 5) p, generate_series(1, 5) i;
--- Existing-protection levels 1-5 (ids equal values, as the code compares them interchangeably).
+-- Existing-protection levels 1-5 (ids equal values, as the code compares them interchangeably); the strongest
+-- protection (1) has the acceptable colour level, the weakest (5) the worst.
 INSERT INTO ProtExistenteRiesgoResidual (idProteccion, idMetodo, valorProteccion, idNivel) VALUES
- (1, 1, 1, 1), (2, 1, 2, 4), (3, 1, 3, 2), (4, 1, 4, 3), (5, 1, 5, 3);
+ (1, 1, 1, 3), (2, 1, 2, 3), (3, 1, 3, 2), (4, 1, 4, 4), (5, 1, 5, 1);
 -- Percentage bands covering 0-100 without gaps (inclusive limits); protection value 1 is the
 -- highest band, the one the plans treat as acceptable (Enumerados.ValorProteccion.DentroDeLoAceptable).
 INSERT INTO PorcentajePe (idPorcentaje, idProteccion, idNivel, limiteInferior, limiteSuperior) VALUES
- (1, 1, 1, 80.0000000001, 100), (2, 2, 4, 60.0000000001, 80), (3, 3, 2, 40.0000000001, 60), (4, 4, 3, 20.0000000001, 40), (5, 5, 3, 0, 20);
+ (1, 1, 3, 80.0000000001, 100), (2, 2, 3, 60.0000000001, 80), (3, 3, 2, 40.0000000001, 60), (4, 4, 4, 20.0000000001, 40), (5, 5, 1, 0, 20);
 -- Residual-risk matrix: ejeY = inherent-risk value, ejeX = protection position (1 = strongest).
 INSERT INTO Semaforo (idMetodo, ejeX, ejeY, color)
 SELECT 1, x, y, CASE WHEN y + x - 6 >= 2 THEN 'rojo' WHEN y + x - 6 = 1 THEN 'naranja' WHEN y + x - 6 = 0 THEN 'amarillo' ELSE 'verde' END
@@ -466,31 +467,31 @@ INSERT INTO ME_Estado (idEstado, nombre, idDescripcionDestino, destino, imagen, 
  (108, 'VerCompExpRiesgo', 1108, '', '', '1.107', NULL, NULL, 109, false, false),
  (109, 'IngresarOpinionDelDisenador', 1109, '', '', '1.4.5.1', 51, NULL, 52, false, false),
  (110, 'MonitoreoBcp', 1110, '', '', '2', NULL, NULL, 0, false, false),
- (111, 'MonitoreoCumplimientoBcp', 1111, 'MonitoreoCumplimientoBcp.aspx', '', '2.1', 110, 112, 112, false, false),
- (112, 'AbrirMonitoreoBcp', 1112, '', '', '2.2', NULL, 113, 113, false, false),
- (113, 'GuiaCumplimientoBcp', 1113, 'MenuGuiaCumplimientoRequerimientos.aspx', '', '2.3', NULL, 114, 114, false, false),
- (114, 'SelOficBcp', 1114, 'GenerarGuiasCumplimiento.aspx', '', '2.4', NULL, 115, 115, false, false),
- (115, 'ResponderGuiaCumpl', 1115, 'ListarGuiasBcpParaResponder.aspx', '', '2.5', NULL, 116, 116, false, false),
- (116, 'ImprimirGuiaBcp', 1116, 'ImprimirGuiaBcpDiligenciada.aspx', '', '2.6', NULL, 117, 117, false, false),
- (117, 'AnalImcpBcp', 1117, 'AnalisisIncumplimientosBcp.aspx', '', '2.7', NULL, 118, 118, false, false),
- (118, 'ValorarPEyRRBcp', 1118, 'VerPEyRRDeMonitoreoActual.aspx', '', '2.8', NULL, 119, 119, false, false),
- (119, 'ValorarPeyRRTipoArea', 1119, 'VerPEyRRPorTipoArea.aspx', '', '2.9', NULL, 120, 120, false, false),
- (120, 'ValorarPeyRrArea', 1120, 'VerPEyRRPorArea.aspx', '', '2.10', NULL, 121, 121, false, false),
- (121, 'ValorarPeyRrEscenario', 1121, 'VerPEyRRPorActividadClave.aspx', '', '2.11', NULL, 122, 122, false, false),
- (122, 'ValorPeyRrCategoria', 1122, 'VerPEyRRPorCategoria.aspx', '', '2.12', NULL, 123, 123, false, false),
- (123, 'HistoricosPeBcp', 1123, 'VerHistoricoMonitoreoPERR.aspx', '', '2.13', NULL, 124, 124, false, false),
- (124, 'VerExposicionRiesgo', 1124, 'VerExposicionARiesgo.aspx', '', '2.14', NULL, 125, 125, false, false),
- (125, 'ExpPorTipoArea', 1125, 'VerExpoRiesgoTipoArea.aspx', '', '2.15', NULL, 126, 126, false, false),
- (126, 'ExpPorArea', 1126, 'VerExpoRiesgoArea.aspx', '', '2.16', NULL, 127, 127, false, false),
- (127, 'ExpPorEscenario', 1127, 'VerExpoRiesgoActividad.aspx', '', '2.17', NULL, 128, 128, false, false),
- (128, 'PlanMejoramientoBcp', 1128, 'PlanMejoramientoBcp.aspx', '', '2.18', NULL, 129, 129, false, false),
- (129, 'DefAccionesCorrectivas', 1129, 'ListarActividadesQueRequierenPlanMejoramiento1.aspx', '', '2.19', NULL, 130, 130, false, false),
- (130, 'PlanearSegBcp', 1130, 'ListarActividadesParaPlaneacionSeguimiento.aspx', '', '2.20', NULL, 131, 131, false, false),
- (131, 'EjecutarSegBcp', 1131, 'EjecutarSeguimientoBcp.aspx', '', '2.21', NULL, 132, 132, false, false),
- (132, 'VerAccCorrSinImplat', 1132, 'VerAccionesMejMonitoreoAnterior.aspx', '', '2.22', NULL, 133, 133, false, false),
- (133, 'ResultadosMonitoreoBcp', 1133, 'ResultadosMonitoreoBcp.aspx', '', '2.23', NULL, 134, 134, false, false),
- (134, 'HistoricoMonitoreoBcp', 1134, 'VerHistoricoMonitoreoBcp.aspx', '', '2.24', NULL, 135, 135, false, false),
- (135, 'HistoricoExpoRiesgo', 1135, 'VerHistoricoMonitoreoExpoRiesgo.aspx', '', '2.25', NULL, NULL, 0, false, false);
+ (111, 'MonitoreoCumplimientoBcp', 1111, 'MonitoreoCumplimientoBcp.aspx', '', '2.1', 110, NULL, 0, false, false),
+ (112, 'AbrirMonitoreoBcp', 1112, '', '', '2.1.1', 111, 113, 114, false, false),
+ (113, 'GuiaCumplimientoBcp', 1113, 'MenuGuiaCumplimientoRequerimientos.aspx', '', '2.1.2', NULL, 133, 133, false, false),
+ (114, 'SelOficBcp', 1114, 'GenerarGuiasCumplimiento.aspx', '', '2.1.2.1', 113, 115, 115, false, false),
+ (115, 'ResponderGuiaCumpl', 1115, 'ListarGuiasBcpParaResponder.aspx', '', '2.1.2.2', NULL, 116, 116, false, false),
+ (116, 'ImprimirGuiaBcp', 1116, 'ImprimirGuiaBcpDiligenciada.aspx', '', '2.1.2.3', NULL, 117, 117, true, false),
+ (117, 'AnalImcpBcp', 1117, 'AnalisisIncumplimientosBcp.aspx', '', '2.1.2.4', NULL, NULL, 119, false, false),
+ (118, 'ValorarPEyRRBcp', 1118, 'VerPEyRRDeMonitoreoActual.aspx', '', '2.1.3.1', 133, 124, 124, false, false),
+ (119, 'ValorarPeyRRTipoArea', 1119, 'VerPEyRRPorTipoArea.aspx', '', '2.1.3.1.1', 118, 120, 120, false, false),
+ (120, 'ValorarPeyRrArea', 1120, 'VerPEyRRPorArea.aspx', '', '2.1.3.1.2', NULL, 121, 121, false, false),
+ (121, 'ValorarPeyRrEscenario', 1121, 'VerPEyRRPorActividadClave.aspx', '', '2.1.3.1.3', NULL, 122, 122, true, false),
+ (122, 'ValorPeyRrCategoria', 1122, 'VerPEyRRPorCategoria.aspx', '', '2.1.3.1.4', NULL, NULL, 125, false, false),
+ (123, 'HistoricosPeBcp', 1123, 'VerHistoricoMonitoreoPERR.aspx', '', '2.1.3.3.1', 134, 135, 135, false, false),
+ (124, 'VerExposicionRiesgo', 1124, 'VerExposicionARiesgo.aspx', '', '2.1.3.2', NULL, 134, 134, false, false),
+ (125, 'ExpPorTipoArea', 1125, 'VerExpoRiesgoTipoArea.aspx', '', '2.1.3.2.1', 124, 126, 126, false, false),
+ (126, 'ExpPorArea', 1126, 'VerExpoRiesgoArea.aspx', '', '2.1.3.2.2', NULL, 127, 127, false, false),
+ (127, 'ExpPorEscenario', 1127, 'VerExpoRiesgoActividad.aspx', '', '2.1.3.2.3', NULL, NULL, 123, false, false),
+ (128, 'PlanMejoramientoBcp', 1128, 'PlanMejoramientoBcp.aspx', '', '2.1.4', NULL, NULL, 0, false, false),
+ (129, 'DefAccionesCorrectivas', 1129, 'ListarActividadesQueRequierenPlanMejoramiento1.aspx', '', '2.1.4.2', NULL, 130, 130, false, false),
+ (130, 'PlanearSegBcp', 1130, 'ListarActividadesParaPlaneacionSeguimiento.aspx', '', '2.1.4.3', NULL, 131, 131, false, false),
+ (131, 'EjecutarSegBcp', 1131, 'EjecutarSeguimientoBcp.aspx', '', '2.1.4.4', NULL, NULL, 0, false, false),
+ (132, 'VerAccCorrSinImplat', 1132, 'VerAccionesMejMonitoreoAnterior.aspx', '', '2.1.4.1', 128, 129, 129, false, false),
+ (133, 'ResultadosMonitoreoBcp', 1133, 'ResultadosMonitoreoBcp.aspx', '', '2.1.3', NULL, 128, 128, false, false),
+ (134, 'HistoricoMonitoreoBcp', 1134, 'VerHistoricoMonitoreoBcp.aspx', '', '2.1.3.3', NULL, NULL, 132, false, false),
+ (135, 'HistoricoExpoRiesgo', 1135, 'VerHistoricoMonitoreoExpoRiesgo.aspx', '', '2.1.3.3.2', NULL, NULL, 132, false, false);
 INSERT INTO ME_Proceso (idProceso, nombre, idEstadoInicial) VALUES
  (1, 'MetodologiaSistemaGestionDeRiesgos', 1),
  (2, 'MonitoreoBcp', 110);

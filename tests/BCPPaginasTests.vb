@@ -778,4 +778,147 @@ Public Class BCPPaginasTests
         End Try
     End Sub
 
+    ''' <summary>Follows an enabled step button: its link posts the page's form to the step's own page.</summary>
+    Private Shared Function Seguir(ByVal navegador As SitioTests.Navegador, ByVal pagina As String, ByVal paso As String) As String
+        Assert.True(Habilitada(pagina, paso), paso)
+        Dim destino As Match = Regex.Match(pagina, "<a id=""[^""]*" & paso & "_lnkUrlDestino""[^>]*WebForm_DoPostback\(&quot;[^&]*&quot;,&quot;&quot;,&quot;([^&]*)&quot;")
+        Assert.True(destino.Success, paso)
+        Return navegador.Enviar(New Uri(navegador.Direccion, destino.Groups(1).Value).PathAndQuery.TrimStart("/"c), pagina,
+                                New Dictionary(Of String, String) From {{"__EVENTTARGET", ""}, {"__EVENTARGUMENT", ""}})
+    End Function
+
+    <Fact>
+    Public Sub MonitoreoSeSigueDesdeSuAperturaHastaElSeguimientoPorSusPasos()
+        Dim idEmpresa As Integer = NuevaEmpresa()
+        Try
+            Dim area As String = ConfiguracionBcp(idEmpresa)
+            Dim navegador As SitioTests.Navegador = Ingresar()
+            Dim idMonitoreo As Integer = AbrirMonitoreo(navegador, idEmpresa)
+
+            ' A new monitoring opens its guides at the choice of offices; the results wait for the guides.
+            Dim pagina As String = navegador.Obtener("BCP/MonitoreoCumplimientoBcp.aspx?IdEmpresa=" & idEmpresa)
+            Assert.False(Habilitada(pagina, "bapVerResultados"), "bapVerResultados")
+            pagina = Seguir(navegador, pagina, "bapGuiasMonitoreo")
+            Assert.False(Habilitada(pagina, "bapResponderGuiaCumplimiento"), "bapResponderGuiaCumplimiento")
+            pagina = Seguir(navegador, pagina, "bapSeleccionarOficinas")
+            Dim idArea As String = Regex.Match(pagina, "<option value=""(\d+)""").Groups(1).Value
+            pagina = navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {{"__EVENTTARGET", P & "drpAreas"}, {"__EVENTARGUMENT", ""}, {P & "drpAreas", idArea}})
+            pagina = Boton(navegador, Boton(navegador, pagina, "btnAgregar", "drpAreas", idArea), "btnVolver")
+
+            ' The office's guide is answered in full; then the printed guide and the analysis close the guides.
+            Assert.False(Habilitada(pagina, "bapImprimirGuiaDiligenciada"), "bapImprimirGuiaDiligenciada")
+            pagina = Seguir(navegador, pagina, "bapResponderGuiaCumplimiento")
+            pagina = Pulsar(navegador, pagina, EnFila(pagina, area, "lnkResponder"))
+            pagina = Pulsar(navegador, pagina, EnFila(pagina, "Actividad", "lnkResponder"))
+            Dim respuesta As String = Regex.Match(pagina, "name=""([^""]*\$drpRespuestasMonitoreo)""").Groups(1).Value
+            Dim siempre As String = Regex.Match(pagina, "<option value=""(\d+)"">Se cumple siempre</option>").Groups(1).Value
+            pagina = navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {{"__EVENTTARGET", respuesta}, {"__EVENTARGUMENT", ""}, {respuesta, siempre}})
+            pagina = Boton(navegador, Boton(navegador, pagina, "btnVolverDos", respuesta, siempre), "btnVolver")
+            pagina = Boton(navegador, pagina, "btnVolver")
+            pagina = Boton(navegador, Seguir(navegador, pagina, "bapImprimirGuiaDiligenciada"), "btnVolver")
+            pagina = Boton(navegador, Boton(navegador, Seguir(navegador, pagina, "bapAnalisisIncumplimientos"), "btnVolver"), "btnVolver")
+
+            ' The results value the protection step by step, then the exposure, then the history.
+            Assert.False(Habilitada(pagina, "bapPlanMejoramiento"), "bapPlanMejoramiento")
+            pagina = Seguir(navegador, Seguir(navegador, pagina, "bapVerResultados"), "bapPEyRR")
+            For Each paso As String In {"bapPEyRRPorTipoArea", "bapPEyRRPorArea", "bapPEyRRPorEscenario", "bapPEyRRPorCategoria"}
+                pagina = Boton(navegador, Seguir(navegador, pagina, paso), "btnVolver")
+            Next
+            pagina = Seguir(navegador, Boton(navegador, pagina, "btnVolver"), "bapExpoRiesgo")
+            For Each paso As String In {"bapExpoRiesgoTipoArea", "bapExpoRiesgoArea", "bapExpoRiesgoActividad"}
+                pagina = Boton(navegador, Seguir(navegador, pagina, paso), "btnVolver")
+            Next
+            pagina = Seguir(navegador, Boton(navegador, pagina, "btnVolver"), "bapHistoricos")
+            Assert.False(Habilitada(pagina, "bapExpoRiesgo"), "bapExpoRiesgo")
+            pagina = Boton(navegador, Seguir(navegador, pagina, "bapPEyRR"), "btnVolver")
+            pagina = Boton(navegador, Seguir(navegador, pagina, "bapExpoRiesgo"), "btnVolver")
+            pagina = Boton(navegador, Boton(navegador, pagina, "btnVolver"), "btnVolver")
+
+            ' The plan follows the results: the previous round's actions, the plan, its follow-up planned and carried out.
+            pagina = Seguir(navegador, pagina, "bapPlanMejoramiento")
+            For Each paso As String In {"bapAccionesMonitAnterior", "bapDefinicionPlan", "bapPlanearSeguimiento", "bapEjecutarSeguimiento"}
+                pagina = Boton(navegador, Seguir(navegador, pagina, paso), "btnVolver")
+            Next
+            Assert.Equal(3, CInt(Escalar("SELECT codigoEstado FROM ME_InstanciaHistorico WHERE idInstancia = @e AND idEstadoActual = 111", New CmdParameter("@e", idEmpresa))))
+        Finally
+            BorrarEmpresa(idEmpresa)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ProteccionDelMonitoreoSeVeEnSusReportesYEnElHistorico()
+        Dim idEmpresa As Integer = NuevaEmpresa()
+        Try
+            Dim area As String = ConfiguracionBcp(idEmpresa)
+            Dim e As New CmdParameter("@e", idEmpresa)
+            Dim actividad As String = CStr(Escalar("SELECT descripcionActividad FROM ActividadCritica WHERE idEmpresa = @e", e))
+            Dim categoria As String = CStr(Escalar("SELECT descripcionCategoria FROM CategoriaRiesgo WHERE idEmpresa = @e", e))
+            Dim navegador As SitioTests.Navegador = Ingresar()
+            Dim idMonitoreo As Integer = AbrirMonitoreo(navegador, idEmpresa)
+            Dim pagina As String = navegador.Obtener("BCP/ResponderGuiaBcp.aspx?IdOficina=" & OficinaEnMonitoreo(navegador, idEmpresa) & "&IdMonitoreoBcp=" & idMonitoreo)
+            pagina = Pulsar(navegador, pagina, EnFila(pagina, "Actividad", "lnkResponder"))
+            Dim respuesta As String = Regex.Match(pagina, "name=""([^""]*\$drpRespuestasMonitoreo)""").Groups(1).Value
+            Dim siempre As String = Regex.Match(pagina, "<option value=""(\d+)"">Se cumple siempre</option>").Groups(1).Value
+            pagina = navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {{"__EVENTTARGET", respuesta}, {"__EVENTARGUMENT", ""}, {respuesta, siempre}})
+            Boton(navegador, pagina, "btnVolverDos", respuesta, siempre)
+            navegador.Obtener("BCP/ListarGuiasBcpParaResponder.aspx?IdEmpresa=" & idEmpresa)
+            navegador.Obtener("BCP/VerPEyRRDeMonitoreoActual.aspx?IdEmpresa=" & idEmpresa)
+
+            ' Full protection falls in the strongest band, painted with the acceptable level's colour.
+            pagina = navegador.Obtener("BCP/VerPEyRRPorTipoArea.aspx?IdEmpresa=" & idEmpresa)
+            Assert.Matches("100[.,]00\s*</td>(?:(?!</tr>).)*>verde<", pagina)
+
+            ' Each view's report shows the monitoring's element and its figure.
+            For Each vista As String() In {({"VerPEyRRPorArea", "ReportePEPorArea", area}), ({"VerPEyRRPorActividadClave", "ReportePEPorActividad", actividad}),
+                                            ({"VerPEyRRPorCategoria", "ReportePEPorCategoria", categoria})}
+                pagina = Boton(navegador, navegador.Obtener("BCP/" & vista(0) & ".aspx?IdEmpresa=" & idEmpresa), "btnReporte")
+                Assert.Equal("/Reportes/BCP/" & vista(1) & ".aspx", navegador.Direccion.AbsolutePath)
+                Assert.Contains(vista(2), pagina)
+                Assert.Matches("100[.,]00", pagina)
+            Next
+
+            ' The history: an element is chosen and ticked, its monitorings listed, and its report shows them.
+            navegador.Obtener("BCP/VerExpoRiesgoTipoArea.aspx?IdEmpresa=" & idEmpresa)
+            navegador.Obtener("BCP/VerExpoRiesgoArea.aspx?IdEmpresa=" & idEmpresa)
+            Dim tipo As String = CStr(Escalar("SELECT descripcionTipoArea FROM TipoArea WHERE idEmpresa = @e", e))
+            Dim hoy As String = Date.Today.ToString("dd/MM/yyyy")
+            For Each historico As String() In {({"VerHistoricoMonitoreoPERR", "0", "TipoAreas", tipo, "chkTipoArea", "ReporteHistoricoMonitoreosBcpPorTipoAreas"}),
+                                                ({"VerHistoricoMonitoreoExpoRiesgo", "1", "areas", area, "chkArea", "ReporteHistMonitBcpExpoRiesgoPorArea"})}
+                pagina = navegador.Obtener("BCP/" & historico(0) & ".aspx?IdEmpresa=" & idEmpresa)
+                pagina = navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {{"__EVENTTARGET", P & "rblElemento$" & historico(1)}, {"__EVENTARGUMENT", ""}, {P & "rblElemento", historico(2)}})
+                Dim marca As String = EnFila(pagina, historico(3), historico(4))
+                pagina = navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {{"__EVENTTARGET", marca}, {"__EVENTARGUMENT", ""}, {P & "rblElemento", historico(2)}, {marca, "on"}})
+                Assert.Contains(hoy, pagina)
+                pagina = Boton(navegador, pagina, "btnReporte", "rblElemento", historico(2), marca, "on")
+                Assert.Equal("/Reportes/BCP/" & historico(5) & ".aspx", navegador.Direccion.AbsolutePath)
+                Assert.Contains(hoy, pagina)
+            Next
+        Finally
+            BorrarEmpresa(idEmpresa)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ModeloDeRiesgoUnicoDeLaEmpresaSeEligeParaBcp()
+        Dim idEmpresa As Integer = NuevaEmpresa()
+        Try
+            Dim navegador As SitioTests.Navegador = Ingresar()
+            Dim pagina As String = Boton(navegador, navegador.Obtener("Configuracion/ListarModelosRiesgo.aspx?IdEmpresa=" & idEmpresa), "btnAgregarModelo")
+            Assert.Contains(Exito, Boton(navegador, pagina, "btnAgregarModelo", "txtNombreModelo", "Modelo BCP", "txtDescripcionModelo", "d", "txtCodigo", "MB"))
+            Dim idModelo As Integer = CInt(Escalar("SELECT idModRiesgo FROM ModRiesgo WHERE idEmpresa = @e", New CmdParameter("@e", idEmpresa)))
+            pagina = navegador.Obtener("Configuracion/EditarCategoria.aspx?IdEmpresa=" & idEmpresa)
+            Assert.Contains(Exito, Boton(navegador, pagina, "btnAgregarCategoria", "txtDescripcionCategoria", "Continuidad", "txtDetalleCategoria", "d",
+                                         "txtCodigo", Unico("K").Replace(" ", ""), "drpModRiesgo", CStr(idModelo)))
+
+            pagina = navegador.Obtener("BCP/SeleccionModeloRiesgo.aspx?IdEmpresa=" & idEmpresa)
+            Assert.DoesNotContain("checked", Regex.Match(pagina, "<input type=""radio"" name=""rbtSeleccionModelo""[^>]*>").Value)
+            pagina = navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {{P & "btnAceptar", "Aceptar"}, {"rbtSeleccionModelo", CStr(idModelo)}})
+            Assert.Contains(Exito, pagina)
+            Assert.Equal(True, Escalar("SELECT seleccionBcp FROM ModRiesgo WHERE idModRiesgo = @m", New CmdParameter("@m", idModelo)))
+            Assert.Contains("checked", Regex.Match(pagina, "<input type=""radio"" name=""rbtSeleccionModelo""[^>]*>").Value)
+        Finally
+            BorrarEmpresa(idEmpresa)
+        End Try
+    End Sub
+
 End Class
