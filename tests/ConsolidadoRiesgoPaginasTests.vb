@@ -127,6 +127,19 @@ Public Class ConsolidadoRiesgoPaginasTests
             Dim amenazas As String = Pulsar(navegador, procesos, P & "gvRIProceso$ctl02$lnkVer")
             Assert.Equal("/ConsolidadoRiesgo/ConsolidadoRIPorCategoriaYProcesoYAmenaza.aspx", navegador.Direccion.AbsolutePath)
             Assert.Matches("<td>Amenaza\w+</td><td>3</td>", amenazas)
+
+            ' The study's valuation leaves its category the inherent risk of its threat.
+            Escalar("UPDATE EstudioCategoria SET idRiesgo = (SELECT idRiesgo FROM RiesgoInherente WHERE valorRiesgoInherente = 3) WHERE idEstudio IN (SELECT idEstudio FROM Estudio WHERE idEmpresa = @e)",
+                    New CmdParameter("@e", idEmpresa))
+            vista = navegador.Obtener("ConsolidadoRiesgo/SeleccionVistaConsolidadoRiesgo.aspx?IdEmpresa=" & idEmpresa)
+            procesos = Pulsar(navegador, Boton(navegador, vista, "btnContinuar", "rblClaseRiesgo", "1", "rblVista", "1", "ddlTipoProceso", ""), P & "lnkProceso")
+            Assert.Equal("/ConsolidadoRiesgo/ConsolidadoRIPorProceso.aspx", navegador.Direccion.AbsolutePath)
+            categorias = Pulsar(navegador, procesos, P & "gvRIProceso$ctl02$lnkVer")
+            Assert.Equal("/ConsolidadoRiesgo/ConsolidadoRIPorProcesoYCategoria.aspx", navegador.Direccion.AbsolutePath)
+            amenazas = Pulsar(navegador, categorias, P & "gvRICategoria$ctl02$lnkVer")
+            Assert.Equal("/ConsolidadoRiesgo/ConsolidadoRIPorProcesoYCategoriaYAmenaza.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Matches("<td>Amenaza\w+</td><td>3</td>", amenazas)
+            Assert.Contains("Chart", amenazas)
         Finally
             BorrarEmpresa(idEmpresa)
         End Try
@@ -210,8 +223,13 @@ Public Class ConsolidadoRiesgoPaginasTests
             Assert.Matches("<td>Categoria\w+</td><td>1</td><td><a [^>]*lnkMuyAlto[^>]*>1</a></td><td><a [^>]*>0</a></td><td><a [^>]*>0</a></td>", perfil)
             Dim rangos As String = Pulsar(navegador, perfil, P & "gvPerfilRRPorCategoria$ctl02$lnkMuyAlto")
             Assert.Contains("Amenazas del nivel por rango de pérdida", rangos)
-            Boton(navegador, rangos, "btnVolver")
+            consolidado = Boton(navegador, rangos, "btnVolver")
             Assert.Equal("/ConsolidadoRiesgo/ConsolidadoRRPorCategoria.aspx", navegador.Direccion.AbsolutePath)
+
+            ' The report's rows end with the grave count, its level and the total.
+            Dim reporte As String = Boton(navegador, Boton(navegador, consolidado, "btnPerfilRiesgo"), "btnReporte")
+            Assert.Equal("/Reportes/ConsolidadoRiesgo/ConsolidadoRiesgoResidual/ReportePerfilRiesgoRRPorCategoria.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Matches("<td>Categoria\w+</td>(<td></td>){3}<td>0</td><td></td><td>1</td>", reporte)
         Finally
             BorrarEmpresa(idEmpresa)
         End Try
@@ -228,6 +246,13 @@ Public Class ConsolidadoRiesgoPaginasTests
             Dim perfil As String = Boton(navegador, navegador.Obtener("ConsolidadoRiesgo/ConsolidadoRRPorArea.aspx?IdEmpresa=" & idEmpresa), "btnPerfilRiesgo")
             Assert.Equal("/ConsolidadoRiesgo/ConsolidadoRRPorAreaPerfilDeRiesgo.aspx", navegador.Direccion.AbsolutePath)
             Assert.Matches("<td>" & area & "</td><td>1</td><td><a [^>]*lnkMuyAlto[^>]*>1</a></td>", perfil)
+
+            ' The protection level of grave residual risk: the report counts the threat there.
+            Escalar("UPDATE EstudioAmenaza SET idProteccionEmpresaMonitoreo = (SELECT pee.idProteccionEmpresa FROM ProtExistenteRiesgoResidualEmpresa pee, ProtExistenteRiesgoResidual pe " &
+                    "WHERE pee.idProteccion = pe.idProteccion AND pe.idNivel = 4 AND pee.idEmpresa = @e) WHERE idEmpresa = @e", New CmdParameter("@e", idEmpresa))
+            Dim reporte As String = Boton(navegador, perfil, "btnReporte")
+            Assert.Equal("/Reportes/ConsolidadoRiesgo/ConsolidadoRiesgoResidual/ReportePerfilRiesgoRRPorArea.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Matches("<td>" & area & "</td><td>1</td><td>4</td><td>1</td>", reporte)
         Finally
             BorrarEmpresa(idEmpresa)
         End Try
@@ -258,7 +283,24 @@ Public Class ConsolidadoRiesgoPaginasTests
             Assert.Matches("<td>50,00</td><td>200,00</td><td>1</td>", rangos)
             Dim amenazas As String = Pulsar(navegador, rangos, EnFila(rangos, "<td>50,00</td><td>200,00</td>", "lnkVer"))
             Assert.Matches("<td>Amenaza\w+</td>", amenazas)
+
+            ' The study belongs to a process type and its threat is valued 4 (level 4, grave): the profiles and
+            ' reports of that type count it there, by area and by category.
+            Dim idTipo As Integer = Insertar("INSERT INTO TipoMacroproceso (nombreTipo, idEmpresa) VALUES (@n, @e)", New CmdParameter("@n", Unico("Tipo")), e)
+            Escalar("UPDATE Estudio SET idTipoMacroproceso = @t WHERE idEmpresa = @e", New CmdParameter("@t", idTipo), e)
+            Escalar("UPDATE EstudioAmenaza SET idRiesgoInherente = (SELECT idRiesgo FROM RiesgoInherente WHERE valorRiesgoInherente = 4) WHERE idEmpresa = @e", e)
+            For Each elemento As String In {"Area", "Categoria"}
+                Dim vista As String = navegador.Obtener("ConsolidadoRiesgo/SeleccionVistaConsolidadoRiesgo.aspx?IdEmpresa=" & idEmpresa)
+                Dim consolidadoTipo As String = Pulsar(navegador, Boton(navegador, vista, "btnContinuar", "rblClaseRiesgo", "1", "rblVista", "2", "ddlTipoProceso", CStr(idTipo)), P & "lnk" & elemento)
+                Dim perfilTipo As String = Boton(navegador, consolidadoTipo, "btnPerfilRiesgo")
+                Assert.Equal("/ConsolidadoRiesgo/ConsolidadoPerfilDeRiesgoInherentePor" & elemento & ".aspx", navegador.Direccion.AbsolutePath)
+                Assert.Matches("lnkVerGrave[^>]*>1</a>", perfilTipo)
+                Dim reporte As String = Boton(navegador, perfilTipo, "btnReporte")
+                Assert.Equal("/Reportes/ConsolidadoRiesgo/ConsolidadoRiesgoInherente/ReportePerfilRIPor" & elemento & ".aspx", navegador.Direccion.AbsolutePath)
+                Assert.Matches(If(elemento = "Area", "<td>" & area & "</td>", "<td>Categoria\w+</td>(<td></td>){3}") & "<td>1</td><td>4</td></tr>", reporte)
+            Next
         Finally
+            Escalar("DELETE FROM TipoMacroproceso WHERE idEmpresa = @e", e)
             Escalar("UPDATE EstudioAmenaza SET idRango = NULL WHERE idEmpresa = @e", e)
             Escalar("DELETE FROM RangoPerdidaEmpresa WHERE idEmpresa = @e", e)
             Escalar("DELETE FROM ImpactoEmpresa WHERE idEmpresa = @e", e)

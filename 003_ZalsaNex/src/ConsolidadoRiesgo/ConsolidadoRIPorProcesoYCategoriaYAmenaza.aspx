@@ -22,7 +22,7 @@
         </Columns>
     </asp:GridView></div>
     <div><asp:Label ID="lblRI" runat="server" Text="Gráfica de riesgo inherente" /></div>
-    <div><telerik:ReportViewer ID="rvReporteGraficaConsolidadoGeneralRIPorProcesosYCategoriasYAmenazas" runat="server" Width="100%" ReportSourceUrl="Com.Alvozo.Reportes._"></telerik:ReportViewer></div>
+    <div><telerik:ReportViewer ID="rvReporteGraficaConsolidadoGeneralRIPorProcesosYCategoriasYAmenazas" runat="server" Width="100%" ReportSourceUrl="Com.Alvozo.Reportes.ReporteGraficaConsolidadoGeneralRIPorProcesosYCategoriasYAmenazas"></telerik:ReportViewer></div>
     <div><asp:Button ID="btnReporte" runat="server" Text="Reporte" CausesValidation="false" /></div>
     <div><asp:Button ID="btnVolver" runat="server" Text="Volver" CausesValidation="false" /></div>
 </asp:Content>

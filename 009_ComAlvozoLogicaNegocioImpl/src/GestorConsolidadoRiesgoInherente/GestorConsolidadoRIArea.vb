@@ -311,12 +311,11 @@ Namespace GestorConsolidadoRiesgoInherente
                 Dim AreaNivelriesgoMuyAlto As Integer = 0
                 Dim AreaNivelriesgoAlto As Integer = 0
                 Dim AreaNivelriesgoAceptable As Integer = 0
+                Dim AreaNivelriesgoGrave As Integer = 0
 
 
                 amenazasPorArea = daoAmenazasPorAreaConRi.ConsultarAmenazasAsociadasAunAreaPorIdAreaYPorIdTipoProceso(area.idArea, idTipoProceso)
                 amenazasPorArea = ObtenerAmenazasAsociadasAunAreaConPeorCasodeRiesgoInherenteSinRepetir(amenazasPorArea)
-                ' For a process type only levels 1 to 3 are counted. Level 4 threats are skipped,
-                ' and idNivelGr and totalAmenazasGrave are not filled in for these rows.
                 For Each amenaza As DsEstudioAmenaza.TblEstudioAmenazaRow In amenazasPorArea.TblEstudioAmenaza
                     If amenaza.idNivel = 1 Then
                         AreaNivelriesgoMuyAlto += 1
@@ -324,6 +323,8 @@ Namespace GestorConsolidadoRiesgoInherente
                         AreaNivelriesgoAlto += 1
                     ElseIf amenaza.idNivel = 3 Then
                         AreaNivelriesgoAceptable += 1
+                    ElseIf amenaza.idNivel = 4 Then
+                        AreaNivelriesgoGrave += 1
                     End If
                 Next
                 perfil.TblRangoPerdidaPerfil.AddTblRangoPerdidaPerfilRow(perfil.TblRangoPerdidaPerfil.NewTblRangoPerdidaPerfilRow)
@@ -336,6 +337,8 @@ Namespace GestorConsolidadoRiesgoInherente
                 perfil.TblRangoPerdidaPerfil.Item(i).totalAmenazasAlto = AreaNivelriesgoAlto
                 perfil.TblRangoPerdidaPerfil.Item(i).idNivelAc = 3
                 perfil.TblRangoPerdidaPerfil.Item(i).totalAmenazasAceptable = AreaNivelriesgoAceptable
+                perfil.TblRangoPerdidaPerfil.Item(i).idNivelGr = 4
+                perfil.TblRangoPerdidaPerfil.Item(i).totalAmenazasGrave = AreaNivelriesgoGrave
                 i = i + 1
 
             Next

@@ -267,6 +267,7 @@ Public Class GestorConsolidadoRICategoria
             Dim totalMuyAlto = 0
             Dim totalAlto = 0
             Dim totalAceptable = 0
+            Dim totalGrave = 0
             ' Unlike the general profile, these threats are also filtered by process type.
             Dim amenazas As DsEstudioAmenaza = CType(daoConsolidadoRITipoProcesoCategoria.ConsultarAmenazasAsociadasAunaCategoriaPorIdCategoria(fila.idCategoriaRiesgo, idTipoProceso), DsEstudioAmenaza)
             amenazas = ObtenerAmenazasConPeorCasodeRiesgoInherenteSinRepetir(amenazas)
@@ -277,6 +278,8 @@ Public Class GestorConsolidadoRICategoria
                     totalAlto = totalAlto + 1
                 ElseIf amenaza.idNivel = 3 Then
                     totalAceptable = totalAceptable + 1
+                ElseIf amenaza.idNivel = 4 Then
+                    totalGrave = totalGrave + 1
                 End If
             Next
 
@@ -290,6 +293,8 @@ Public Class GestorConsolidadoRICategoria
             dsRangoPerdidaPerfil.TblRangoPerdidaPerfil(indice).totalAmenazasAlto = totalAlto
             dsRangoPerdidaPerfil.TblRangoPerdidaPerfil(indice).idNivelAc = 3
             dsRangoPerdidaPerfil.TblRangoPerdidaPerfil(indice).totalAmenazasAceptable = totalAceptable
+            dsRangoPerdidaPerfil.TblRangoPerdidaPerfil(indice).idNivelGr = 4
+            dsRangoPerdidaPerfil.TblRangoPerdidaPerfil(indice).totalAmenazasGrave = totalGrave
 
             indice = indice + 1
         Next

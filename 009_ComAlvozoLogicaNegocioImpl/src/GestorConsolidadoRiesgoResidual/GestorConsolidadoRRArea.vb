@@ -268,12 +268,13 @@ Public Class GestorConsolidadoRRArea
             Dim totalAmenazasAlto As Integer = 0
             Dim totalAmenazasAceptable As Integer = 0
             Dim totalAmenazasMuyAlto As Integer = 0
+            Dim totalAmenazasGrave As Integer = 0
 
             For Each rowPerfilArea As DsRangoPeridaPerfil.TblRangoPerdidaPerfilRow In dsRangoPerdidaPerfilAreaTemp.TblRangoPerdidaPerfil
                 nivelRiesgo = rowPerfilArea.idNivel
-                ' Only levels 1, 2 and 3 are counted. A threat with any other level stays in the
-                ' temp list but adds to no total. For example, distinct threats with levels 1, 2,
-                ' 2, 3 and 4 give MuyAlto 1, Alto 2 and Aceptable 1.
+                ' Levels 1 to 4 are counted. A threat with any other level stays in the temp list
+                ' but adds to no total. For example, distinct threats with levels 1, 2, 2, 3 and 4
+                ' give MuyAlto 1, Alto 2, Aceptable 1 and Grave 1.
                 If nivelRiesgo = 1 Then
                     totalAmenazasMuyAlto += 1
                     ' idNivelMa receives the level number itself. It becomes 1 only when the area
@@ -286,11 +287,15 @@ Public Class GestorConsolidadoRRArea
                 ElseIf nivelRiesgo = 3 Then
                     totalAmenazasAceptable += 1
                     row.idNivelAc = rowPerfilArea.idNivel
+                ElseIf nivelRiesgo = 4 Then
+                    totalAmenazasGrave += 1
+                    row.idNivelGr = rowPerfilArea.idNivel
                 End If
             Next
             row.totalAmenazasMuyAlto = totalAmenazasMuyAlto
             row.totalAmenazasAlto = totalAmenazasAlto
             row.totalAmenazasAceptable = totalAmenazasAceptable
+            row.totalAmenazasGrave = totalAmenazasGrave
         Next
         Return dsConsolidadoRRTotalAmenazas
     End Function
@@ -366,7 +371,7 @@ Public Class GestorConsolidadoRRArea
 #Region "RangosDePerdidaPorNivelPorTipoProceso"
 
     ''' <summary>
-    ''' Process-type variant of the per-level count, with the additional Grave level.
+    ''' Process-type variant of the per-level count.
     ''' </summary>
     Public Function ConsultarAmenazasPorNivelRRPorTipoProcesoArea(ByVal idEmpresa As Integer, ByVal idTipoMacroproceso As Integer) As DsRangoPeridaPerfil
         Dim daoConsolidadoRRTipoProcesoArea As IDaoConsolidadoRRTipoProcesoArea = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoConsolidadoRRTipoProcesoArea)
@@ -413,8 +418,7 @@ Public Class GestorConsolidadoRRArea
 
             For Each rowPerfilArea As DsRangoPeridaPerfil.TblRangoPerdidaPerfilRow In dsRangoPerdidaPerfilAreaTemp.TblRangoPerdidaPerfil
                 nivelRiesgo = rowPerfilArea.idNivel
-                ' This variant also counts level 4 (Grave). Levels outside 1 to 4 add to no total
-                ' and set no idNivel field.
+                ' Levels outside 1 to 4 add to no total and set no idNivel field.
                 Select Case nivelRiesgo
                     Case 1 'Muy Alto
                         totalAmenazasMuyAlto += 1

@@ -168,13 +168,16 @@ Namespace GestorConsolidadoRiesgoResidual
                 Dim contMuyAlt As Int32
                 Dim contAlt As Int32
                 Dim contAceptable As Int32
+                Dim contGrave As Int32
                 contAceptable = 0
                 contAlt = 0
                 contMuyAlt = 0
-                ' Level 1 counts as very high, 2 as high and 3 as acceptable. Any other level is
-                ' left out of all three totals. idNivelMa, idNivelAl and idNivelAc are set only
-                ' when that level occurs, so a level with no threats leaves its id unchanged.
-                ' Example: threats at levels 1, 1 and 3 give very high 2, high 0 and acceptable 1.
+                contGrave = 0
+                ' Level 1 counts as very high, 2 as high, 3 as acceptable and 4 as grave. Any other
+                ' level is left out of all four totals. idNivelMa, idNivelAl, idNivelAc and
+                ' idNivelGr are set only when that level occurs, so a level with no threats leaves
+                ' its id unchanged. Example: threats at levels 1, 1 and 3 give very high 2, high 0,
+                ' acceptable 1 and grave 0.
                 For Each perfil As DsRangoPeridaPerfil.TblRangoPerdidaPerfilRow In dsPerfil.TblRangoPerdidaPerfil
                     If perfil.idNivel = 1 Then
                         contMuyAlt = contMuyAlt + 1
@@ -185,13 +188,17 @@ Namespace GestorConsolidadoRiesgoResidual
                     ElseIf perfil.idNivel = 3 Then
                         contAceptable = contAceptable + 1
                         cat.idNivelAc = perfil.idNivel
+                    ElseIf perfil.idNivel = 4 Then
+                        contGrave = contGrave + 1
+                        cat.idNivelGr = perfil.idNivel
                     End If
                 Next
                 ' The totals are written even when they are zero, so every category row ends with
-                ' all three counts set.
+                ' all four counts set.
                 cat.totalAmenazasMuyAlto = contMuyAlt
                 cat.totalAmenazasAlto = contAlt
                 cat.totalAmenazasAceptable = contAceptable
+                cat.totalAmenazasGrave = contGrave
             Next
 
             ' Returns the query's own rows, now carrying the per-level totals.
@@ -405,8 +412,8 @@ Namespace GestorConsolidadoRiesgoResidual
                 contAlt = 0
                 contMuyAlt = 0
                 contGrave = 0
-                ' Level 4 adds a grave total to the three levels of the general variant. Other
-                ' levels are not counted, and a level id is set only when that level occurs.
+                ' Level 4 adds a grave total, as in the general variant. Other levels are not
+                ' counted, and a level id is set only when that level occurs.
                 ' Example: levels 1, 4 and 4 give very high 1 and grave 2.
                 For Each perfil As DsRangoPeridaPerfil.TblRangoPerdidaPerfilRow In dsPerfil.TblRangoPerdidaPerfil
                     Select Case perfil.idNivel
