@@ -1,4 +1,4 @@
-Imports System.Text.RegularExpressions
+﻿Imports System.Text.RegularExpressions
 Imports Com.Alvozo.AccesoDatos
 Imports Com.Alvozo.Core.MaquinaDeEstados
 
@@ -12,7 +12,6 @@ Public Class EstudiosRiesgoPaginasTests
     Private Const P As String = "ctl00$ContenidoPrincipal$"
     Private Const Exito As String = "La información se guardó correctamente."
     Private Const Empresa As Integer = 1
-    Private Const Metodologia As String = "MetodologiaSistemaGestionDeRiesgos"
 
     <Fact>
     Public Sub EstudioSeCreaEditaListaYElimina()
@@ -87,15 +86,7 @@ Public Class EstudiosRiesgoPaginasTests
             Assert.False(Habilitada(tablero, "bapValorarRiesgosPotenciales"))
 
             ' Stage 1 finished as its own page records it: the dashboard shows it finished and opens stage 2.
-            ProcesadorMaquinaDeEstados.CargarMaquinaDeEstados()
-            Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
-            Try
-                db.BeginTran()
-                ProcesadorMaquinaDeEstados.ActualizarEstadoInstancia(idEstudio, Metodologia, "EstablecerMarcoReferencia", EstadoPosible.Terminado, db)
-                db.CommitTran()
-            Finally
-                db.Close()
-            End Try
+            Terminar(idEstudio, "EstablecerMarcoReferencia")
             tablero = navegador.Obtener(Actual(navegador))
             Assert.Matches("bapEstablecerMarcoReferencia_lblEstadoActividad""[^>]*>Terminada<", tablero)
             Assert.True(Habilitada(tablero, "bapValorarRiesgosPotenciales"))
@@ -422,19 +413,6 @@ Public Class EstudiosRiesgoPaginasTests
         Next
         Throw New Xunit.Sdk.XunitException("No row shows " & texto)
     End Function
-
-    ''' <summary>Records a stage as finished, as the stage's own pages do through the state machine.</summary>
-    Private Shared Sub Terminar(ByVal idEstudio As Integer, ByVal estado As String)
-        ProcesadorMaquinaDeEstados.CargarMaquinaDeEstados()
-        Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
-        Try
-            db.BeginTran()
-            ProcesadorMaquinaDeEstados.ActualizarEstadoInstancia(idEstudio, Metodologia, estado, EstadoPosible.Terminado, db)
-            db.CommitTran()
-        Finally
-            db.Close()
-        End Try
-    End Sub
 
     Private Shared Function IdDe(ByVal estudio As String) As Integer
         Return CInt(Escalar("SELECT idEstudio FROM Estudio WHERE idEmpresa = @e AND nombreEstudio = @n", New CmdParameter("@e", Empresa), New CmdParameter("@n", estudio)))

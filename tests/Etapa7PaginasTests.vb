@@ -1,4 +1,4 @@
-Imports System.Net
+﻿Imports System.Net
 Imports System.Text.RegularExpressions
 Imports Com.Alvozo.AccesoDatos
 Imports Com.Alvozo.Core.MaquinaDeEstados
@@ -12,7 +12,6 @@ Imports Com.Alvozo.Core.MaquinaDeEstados
 Public Class Etapa7PaginasTests
 
     Private Const Empresa As Integer = 1
-    Private Const Metodologia As String = "MetodologiaSistemaGestionDeRiesgos"
 
     <Fact>
     Public Sub MonitoreoSeAbreYElPlanDeMitigacionSeCrea()
@@ -611,15 +610,7 @@ Public Class Etapa7PaginasTests
 
         ''' <summary>Records a stage as finished, as the stage's own page does.</summary>
         Public Sub Terminar(ByVal etapa As String)
-            ProcesadorMaquinaDeEstados.CargarMaquinaDeEstados()
-            Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
-            Try
-                db.BeginTran()
-                ProcesadorMaquinaDeEstados.ActualizarEstadoInstancia(Id, Metodologia, etapa, EstadoPosible.Terminado, db)
-                db.CommitTran()
-            Finally
-                db.Close()
-            End Try
+            Paginas.Terminar(Id, etapa)
         End Sub
 
         Public Sub Dispose() Implements IDisposable.Dispose

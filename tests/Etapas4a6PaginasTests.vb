@@ -1,4 +1,4 @@
-Imports System.Text.RegularExpressions
+﻿Imports System.Text.RegularExpressions
 Imports Com.Alvozo.AccesoDatos
 Imports Com.Alvozo.Core.MaquinaDeEstados
 
@@ -775,19 +775,6 @@ Public Class Etapas4a6PaginasTests
         Assert.True(opcion_.Success, "No option in " & nombre)
         Return opcion_.Groups(1).Value
     End Function
-
-    ''' <summary>Records a step of the study as finished, as its own page does.</summary>
-    Private Shared Sub Terminar(ByVal idEstudio As Integer, ByVal paso_ As String)
-        ProcesadorMaquinaDeEstados.CargarMaquinaDeEstados()
-        Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
-        Try
-            db.BeginTran()
-            ProcesadorMaquinaDeEstados.ActualizarEstadoInstancia(idEstudio, "MetodologiaSistemaGestionDeRiesgos", paso_, EstadoPosible.Terminado, db)
-            db.CommitTran()
-        Finally
-            db.Close()
-        End Try
-    End Sub
 
     ''' <summary>W43 step 4.5: the designer's opinion on the existing protection of the scenario is kept, with the
     ''' evaluated threat of the scenario listed; an opinion longer than the field allows is refused.</summary>

@@ -1,5 +1,6 @@
-Imports System.Text.RegularExpressions
+﻿Imports System.Text.RegularExpressions
 Imports Com.Alvozo.AccesoDatos
+Imports Com.Alvozo.Core.MaquinaDeEstados
 
 ''' <summary>
 ''' What the page tests share: logging in as the administrator, posting the page's own postback fields back
@@ -94,5 +95,18 @@ Friend Module Paginas
         Dim destino As New Uri(navegador.Direccion, Net.WebUtility.HtmlDecode(enlace.Groups(2).Value))
         Return navegador.Enviar(destino.PathAndQuery.TrimStart("/"c), pagina, New Dictionary(Of String, String) From {{"__EVENTTARGET", enlace.Groups(1).Value}, {"__EVENTARGUMENT", ""}})
     End Function
+
+    ''' <summary>Records a step or stage of the study as finished, as its own page does through the state machine.</summary>
+    Friend Sub Terminar(ByVal idEstudio As Integer, ByVal paso As String)
+        ProcesadorMaquinaDeEstados.CargarMaquinaDeEstados()
+        Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
+        Try
+            db.BeginTran()
+            ProcesadorMaquinaDeEstados.ActualizarEstadoInstancia(idEstudio, "MetodologiaSistemaGestionDeRiesgos", paso, EstadoPosible.Terminado, db)
+            db.CommitTran()
+        Finally
+            db.Close()
+        End Try
+    End Sub
 
 End Module
