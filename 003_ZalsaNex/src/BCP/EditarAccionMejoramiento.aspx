@@ -16,7 +16,7 @@
     <asp:GridView ID="gvMotivosIncumplimiento" runat="server" Visible="false" AutoGenerateColumns="true" CssClass="grilla" />
     <asp:Button ID="btnRelacionarAcciones" runat="server" Text="Relacionar Acciones" />
     <asp:GridView ID="gvListaAccionesMejoramiento" runat="server" Visible="false" AutoGenerateColumns="true" CssClass="grilla" />
-    <asp:Button ID="btnVolverConsulta" runat="server" Visible="false" Text="Volver Consulta" />
+    <asp:Button ID="btnVolverConsulta" runat="server" CausesValidation="false" Visible="false" Text="Volver Consulta" />
     <asp:Label ID="lblExito" runat="server" Visible="false" />
     <asp:Label ID="lblDescAccion" runat="server" Text="Desc Accion" />
     <asp:Label ID="lblAsterisco" runat="server" Text="Asterisco" />
@@ -40,6 +40,6 @@
     <asp:RequiredFieldValidator ID="rfvPrioridad" runat="server" ControlToValidate="drpPrioridad" ErrorMessage="Este campo es obligatorio." Display="Dynamic" />
     <asp:Button ID="btnAgregar" runat="server" Text="Agregar" />
     <asp:Button ID="btnAceptar" runat="server" Text="Aceptar" />
-    <asp:Button ID="btnCancelar" runat="server" Text="Cancelar" />
-    <asp:Button ID="btnVolver" runat="server" Visible="false" Text="Volver" />
+    <asp:Button ID="btnCancelar" runat="server" CausesValidation="false" Text="Cancelar" />
+    <asp:Button ID="btnVolver" runat="server" CausesValidation="false" Visible="false" Text="Volver" />
 </asp:Content>

@@ -22,6 +22,6 @@
     <asp:Button ID="btnAceptar" runat="server" Text="Aceptar" />
     <asp:Button ID="btnModificar" runat="server" Text="Modificar" />
     <asp:Button ID="btnAdicionarOtro" runat="server" Text="Adicionar Otro" />
-    <asp:Button ID="btnCancelar" runat="server" Text="Cancelar" />
-    <asp:Button ID="btnVolver" runat="server" Visible="false" Text="Volver" />
+    <asp:Button ID="btnCancelar" runat="server" CausesValidation="false" Text="Cancelar" />
+    <asp:Button ID="btnVolver" runat="server" CausesValidation="false" Visible="false" Text="Volver" />
 </asp:Content>

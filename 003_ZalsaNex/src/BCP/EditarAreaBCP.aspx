@@ -41,7 +41,7 @@
         </tr>
         <tr><td><asp:Button ID="btnAgregarArea" runat="server" Text="Agregar Area" /></td></tr>
         <tr><td><asp:Button ID="btnAdicionarOtraArea" runat="server" Visible="false" Text="Adicionar Otra Area" /></td></tr>
-        <tr><td><asp:Button ID="btnCancelar" runat="server" Text="Cancelar" /></td></tr>
-        <tr><td><asp:Button ID="btnVolver" runat="server" Visible="false" Text="Volver" /></td></tr>
+        <tr><td><asp:Button ID="btnCancelar" runat="server" CausesValidation="false" Text="Cancelar" /></td></tr>
+        <tr><td><asp:Button ID="btnVolver" runat="server" CausesValidation="false" Visible="false" Text="Volver" /></td></tr>
     </table>
 </asp:Content>

@@ -22,6 +22,6 @@
     <asp:TextBox ID="txtCodigo" runat="server" />
     <asp:Button ID="btnAgregar" runat="server" Text="Agregar" />
     <asp:Button ID="btnAdicionarOtro" runat="server" Text="Adicionar Otro" />
-    <asp:Button ID="btnCancelar" runat="server" Text="Cancelar" />
-    <asp:Button ID="btnVolver" runat="server" Visible="false" Text="Volver" />
+    <asp:Button ID="btnCancelar" runat="server" CausesValidation="false" Text="Cancelar" />
+    <asp:Button ID="btnVolver" runat="server" CausesValidation="false" Visible="false" Text="Volver" />
 </asp:Content>

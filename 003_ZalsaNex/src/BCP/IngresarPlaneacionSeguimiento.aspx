@@ -66,6 +66,6 @@
     </asp:GridView>
     <asp:Button ID="btnAlertas" runat="server" Text="Alertas" />
     <asp:Button ID="btnGuardar" runat="server" Text="Guardar" />
-    <asp:Button ID="btnCancelar" runat="server" Text="Cancelar" />
-    <asp:Button ID="btnVolver" runat="server" Visible="false" Text="Volver" />
+    <asp:Button ID="btnCancelar" runat="server" CausesValidation="false" Text="Cancelar" />
+    <asp:Button ID="btnVolver" runat="server" CausesValidation="false" Visible="false" Text="Volver" />
 </asp:Content>
