@@ -2215,10 +2215,20 @@ END
 $$;
 
 -- SP_EliminarEstudioCategoria(@idEstudio, @idEstudioCategoria, @Etapa): the category of the study
--- and every row that names that study category.
+-- and every row that names that study category. At stage 2.3 (a category no longer critical, whose
+-- flag the caller then updates) the category stays applicable with its prioritisation (Delphy,
+-- Calificacion): only the rows of the later stages go.
 CREATE FUNCTION SP_EliminarEstudioCategoria(idestudio integer, idestudiocategoria integer, etapa text) RETURNS void
 LANGUAGE plpgsql AS $$
 BEGIN
+    IF etapa = '2.3' THEN
+        DELETE FROM RiesgoAmenazaEstudio t WHERE t.idEstudioCategoria = SP_EliminarEstudioCategoria.idestudiocategoria;
+        DELETE FROM AreaCategoria t WHERE t.idEstudioCategoria = SP_EliminarEstudioCategoria.idestudiocategoria;
+        DELETE FROM EscenarioCategoria t WHERE t.idEstudioCategoria = SP_EliminarEstudioCategoria.idestudiocategoria;
+        DELETE FROM EstudioCategoriaMonitoreo t WHERE t.idEstudioCategoria = SP_EliminarEstudioCategoria.idestudiocategoria;
+        DELETE FROM EstudioCategoriaAuditoria t WHERE t.idEstudioCategoria = SP_EliminarEstudioCategoria.idestudiocategoria;
+        RETURN;
+    END IF;
     DELETE FROM Delphy WHERE estIdEstudioCategoria = SP_EliminarEstudioCategoria.idestudiocategoria;
     PERFORM fn_EliminarPorColumna('idEstudioCategoria', SP_EliminarEstudioCategoria.idestudiocategoria, 'EstudioCategoria');
     DELETE FROM EstudioCategoria ec WHERE ec.idEstudioCategoria = SP_EliminarEstudioCategoria.idestudiocategoria

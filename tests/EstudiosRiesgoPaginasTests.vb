@@ -272,6 +272,43 @@ Public Class EstudiosRiesgoPaginasTests
     End Sub
 
     <Fact>
+    Public Sub CategoriasCriticasSeEligenAntesDePriorizar()
+        Dim navegador As SitioTests.Navegador = Ingresar()
+        Dim estudio As String = Unico("Estudio C")
+        Dim critica As String = Unico("Categoria C1")
+        Dim otra As String = Unico("Categoria C2")
+        Dim idProceso As Integer = CrearProceso(Unico("Proceso C"))
+        For Each categoria As String In {critica, otra}
+            Ejecutar("INSERT INTO CategoriaRiesgo (descripcionCategoria, idEmpresa) VALUES (@n, @e)", New CmdParameter("@n", categoria), New CmdParameter("@e", Empresa))
+        Next
+        Try
+            Dim idEstudio As Integer = CrearEstudio(navegador, estudio, idProceso, "2")
+            Dim s As New CmdParameter("@s", idEstudio)
+            Terminar(idEstudio, "EstablecerMarcoReferencia")
+            Dim aplicables As String = navegador.Obtener("SistemaGestionRiesgos/SeleccionRiesgosAplicables.aspx?IdEmpresa=" & Empresa & "&IdEstudio=" & idEstudio)
+            Assert.Contains(Exito, Boton(navegador, aplicables, "btnGuardar", Casilla(aplicables, "gvListaCategoria", "chkCategoria", critica), "on",
+                                         Casilla(aplicables, "gvListaCategoria", "chkCategoria", otra), "on"))
+
+            ' Opened before any prioritisation, the page marks nothing and keeps both categories of the study.
+            Dim menu As String = navegador.Obtener("SistemaGestionRiesgos/ValorarRiesgosPotenciales.aspx?IdEmpresa=" & Empresa & "&IdEstudio=" & idEstudio)
+            Dim criticas As String = Etapa(navegador, menu, "bapIdentificarRiesgosCriticos")
+            Assert.Equal("/SistemaGestionRiesgos/SeleccionRiesgosCriticos.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains(otra, criticas)
+            Assert.Equal(2L, Contar("SELECT COUNT(*) FROM EstudioCategoria WHERE idEstudio = @s", s))
+
+            ' Saved with one category marked critical: that one is selected, the other stays in the study unselected.
+            Assert.Contains(Exito, Boton(navegador, criticas, "btnGuardar", Casilla(criticas, "gvListaCategoriaCricica", "chkCategoriaCritica", critica), "on"))
+            Assert.Equal(critica, CStr(Escalar("SELECT c.descripcionCategoria FROM EstudioCategoria ec, CategoriaRiesgo c WHERE ec.idEstudio = @s AND c.idCategoriaRiesgo = ec.idCategoriaRiesgo AND ec.seleccionCategoria = true", s)))
+            Assert.Equal(2L, Contar("SELECT COUNT(*) FROM EstudioCategoria WHERE idEstudio = @s", s))
+        Finally
+            Ejecutar("DELETE FROM EstudioCategoria WHERE idEstudio IN (SELECT idEstudio FROM Estudio WHERE nombreEstudio = @n)", New CmdParameter("@n", estudio))
+            Ejecutar("DELETE FROM CategoriaRiesgo WHERE descripcionCategoria IN (@a, @b)", New CmdParameter("@a", critica), New CmdParameter("@b", otra))
+            BorrarEstudios(estudio)
+            BorrarProceso(idProceso)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub AmenazasSeAsignanYSeDocumentan()
         Dim navegador As SitioTests.Navegador = Ingresar()
         Dim estudio As String = Unico("Estudio A")

@@ -113,7 +113,7 @@ Public Class SeleccionRiesgosCriticos
     End Sub
 
     Private Sub VerificarPriorizacion()
-        Dim guardar As Boolean = True
+        Dim guardar As Boolean = False
         For Each fila As GridViewRow In gvListaCategoriaCricica.Rows
             If (fila.RowType = DataControlRowType.DataRow) Then
                 Dim cb As CheckBox

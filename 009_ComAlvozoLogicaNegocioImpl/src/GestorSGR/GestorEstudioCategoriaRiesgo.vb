@@ -265,8 +265,8 @@ Public Class GestorEstudioCategoriaRiesgo
             dataBase.BeginTran()
 
             For Each rowEstudioCategoria As DsEstudioCategoria.TblEstudioCategoriaRow In dsEstudioCategoria.TblEstudioCategoria.Rows
-                ' A row with seleccionCategoria False is deleted first and is then still passed to
-                ' ActualizarEstudioCategoria.
+                ' A row with seleccionCategoria False first loses what the later stages built on it
+                ' (stage 2.3 keeps the category itself) and is then passed to ActualizarEstudioCategoria.
                 If (rowEstudioCategoria.seleccionCategoria = False) Then
                     daoCategoria.EliminarEstudioCategoria(idEstudio, rowEstudioCategoria.idEstudioCategoria, "2.3")
                 End If
