@@ -247,9 +247,11 @@ Public Class ConsolidadoRiesgoPaginasTests
             Assert.Equal("/ConsolidadoRiesgo/ConsolidadoRRPorAreaPerfilDeRiesgo.aspx", navegador.Direccion.AbsolutePath)
             Assert.Matches("<td>" & area & "</td><td>1</td><td><a [^>]*lnkMuyAlto[^>]*>1</a></td>", perfil)
 
-            ' The protection level of grave residual risk: the report counts the threat there.
+            ' The protection level of grave residual risk: the profile and its report count the threat there.
             Escalar("UPDATE EstudioAmenaza SET idProteccionEmpresaMonitoreo = (SELECT pee.idProteccionEmpresa FROM ProtExistenteRiesgoResidualEmpresa pee, ProtExistenteRiesgoResidual pe " &
                     "WHERE pee.idProteccion = pe.idProteccion AND pe.idNivel = 4 AND pee.idEmpresa = @e) WHERE idEmpresa = @e", New CmdParameter("@e", idEmpresa))
+            perfil = Boton(navegador, navegador.Obtener("ConsolidadoRiesgo/ConsolidadoRRPorArea.aspx?IdEmpresa=" & idEmpresa), "btnPerfilRiesgo")
+            Assert.Matches("<td>" & area & "</td><td>1</td><td><a [^>]*>0</a></td><td><a [^>]*lnkGrave[^>]*>1</a></td>", perfil)
             Dim reporte As String = Boton(navegador, perfil, "btnReporte")
             Assert.Equal("/Reportes/ConsolidadoRiesgo/ConsolidadoRiesgoResidual/ReportePerfilRiesgoRRPorArea.aspx", navegador.Direccion.AbsolutePath)
             Assert.Matches("<td>" & area & "</td><td>1</td><td>4</td><td>1</td>", reporte)

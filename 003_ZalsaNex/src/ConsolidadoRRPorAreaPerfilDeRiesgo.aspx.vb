@@ -50,6 +50,7 @@ Public Class ConsolidadoRRPorAreaPerfilDeRiesgo
         Dim idNivel As Integer
         Select Case e.CommandName
             Case "VERMUYALTO" : idNivel = 1
+            Case "VERGRAVE" : idNivel = 4
             Case "VERALTO" : idNivel = 2
             Case "VERACEPTABLE" : idNivel = 3
             Case Else : Exit Sub

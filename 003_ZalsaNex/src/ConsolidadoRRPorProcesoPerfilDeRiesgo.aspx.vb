@@ -49,6 +49,7 @@ Public Class ConsolidadoRRPorProcesoPerfilDeRiesgo
         Dim idNivel As Integer
         Select Case e.CommandName
             Case "VERMUYALTO" : idNivel = 1
+            Case "VERGRAVE" : idNivel = 4
             Case "VERALTO" : idNivel = 2
             Case "VERACEPTABLE" : idNivel = 3
             Case Else : Exit Sub

@@ -12,6 +12,9 @@
             <asp:TemplateField HeaderText="Muy alto">
                 <ItemTemplate><asp:LinkButton ID="lnkMuyAlto" runat="server" CommandName="VERMUYALTO" CommandArgument='<%# Eval("idCategoriaRiesgo") %>' Text='<%# Eval("totalAmenazasMuyAlto") %>' CausesValidation="false" /></ItemTemplate>
             </asp:TemplateField>
+            <asp:TemplateField HeaderText="Grave">
+                <ItemTemplate><asp:LinkButton ID="lnkGrave" runat="server" CommandName="VERGRAVE" CommandArgument='<%# Eval("idCategoriaRiesgo") %>' Text='<%# Eval("totalAmenazasGrave") %>' CausesValidation="false" /></ItemTemplate>
+            </asp:TemplateField>
             <asp:TemplateField HeaderText="Alto">
                 <ItemTemplate><asp:LinkButton ID="lnkAlto" runat="server" CommandName="VERALTO" CommandArgument='<%# Eval("idCategoriaRiesgo") %>' Text='<%# Eval("totalAmenazasAlto") %>' CausesValidation="false" /></ItemTemplate>
             </asp:TemplateField>

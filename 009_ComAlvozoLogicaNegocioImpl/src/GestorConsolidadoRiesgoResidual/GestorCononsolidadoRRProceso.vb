@@ -153,9 +153,9 @@ Namespace GestorConsolidadoRiesgoResidual
                     ' for other studies. A later row with the same color overwrites an earlier
                     ' one.
                     If idEstudio = row2.idEstudio Then
-                        ' Only "rojo", "amarillo" and "verde" are copied here. A row with any
-                        ' other color leaves that study's level columns as the first query
-                        ' returned them.
+                        ' "rojo", "naranja", "amarillo" and "verde" are copied here, as in the
+                        ' process-type variant. A row with any other color leaves that study's
+                        ' level columns as the first query returned them.
                         If row2.colorNivel = "rojo" Then
 
                             ' fila must advance exactly once per outer row, so it always indexes
@@ -165,6 +165,9 @@ Namespace GestorConsolidadoRiesgoResidual
 
                             dsDatos.TblRangoPerdidaPerfil(fila).idNivelMa = row2.idNivel
 
+                        ElseIf row2.colorNivel = "naranja" Then
+                            dsDatos.TblRangoPerdidaPerfil(fila).totalAmenazasGrave = row2.totalAmenazasPorNivel
+                            dsDatos.TblRangoPerdidaPerfil(fila).idNivelGr = row2.idNivel
                         ElseIf row2.colorNivel = "amarillo" Then
                             dsDatos.TblRangoPerdidaPerfil(fila).totalAmenazasAlto = row2.totalAmenazasPorNivel
 
