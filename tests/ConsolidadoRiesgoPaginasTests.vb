@@ -311,6 +311,33 @@ Public Class ConsolidadoRiesgoPaginasTests
     End Sub
 
 
+    <Fact>
+    Public Sub ConsolidadoRiesgoResidualPerfilPorProcesoCuentaLaAmenazaGraveYAbreSuReporte()
+        Dim idEmpresa As Integer = NuevaEmpresa()
+        Dim e As New CmdParameter("@e", idEmpresa)
+        Try
+            CrearEstudio(idEmpresa, True)
+            ' The monitoring screen leaves the threat's protection and residual risk, at the protection level of grave residual risk.
+            Escalar("UPDATE EstudioAmenaza SET proteccionExistenteMonitoreo = 45, riesgoResidualMonitoreo = 55, idProteccionEmpresaMonitoreo = (SELECT pee.idProteccionEmpresa FROM ProtExistenteRiesgoResidualEmpresa pee, ProtExistenteRiesgoResidual pe " &
+                    "WHERE pee.idProteccion = pe.idProteccion AND pe.idNivel = 4 AND pee.idEmpresa = @e) WHERE idEmpresa = @e", e)
+            Dim navegador As SitioTests.Navegador = Ingresar()
+            Dim vista As String = navegador.Obtener("ConsolidadoRiesgo/SeleccionVistaConsolidadoRiesgo.aspx?IdEmpresa=" & idEmpresa)
+            Dim procesos As String = Pulsar(navegador, Boton(navegador, vista, "btnContinuar", "rblClaseRiesgo", "2", "rblVista", "1", "ddlTipoProceso", ""), P & "lnkProceso")
+            Dim perfil As String = Boton(navegador, procesos, "btnPerfilRiesgo")
+            Assert.Equal("/ConsolidadoRiesgo/ConsolidadoRRPorProcesoPerfilDeRiesgo.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Matches("<td>Estudio\w+</td><td>1</td><td><a [^>]*lnkMuyAlto[^>]*></a></td><td><a [^>]*lnkGrave[^>]*>1</a></td>", perfil)
+            Dim rangos As String = Pulsar(navegador, perfil, P & "gvPerfilRRPorProceso$ctl02$lnkGrave")
+            Assert.Contains("Amenazas del nivel por rango de pérdida", rangos)
+
+            ' The report's rows end with the grave count and its level.
+            Dim reporte As String = Boton(navegador, rangos, "btnReporte")
+            Assert.Equal("/Reportes/ConsolidadoRiesgo/ConsolidadoRiesgoResidual/ReportePerfilRiesgoRRPorProceso.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Matches("<td>Estudio\w+</td>(<td>[^<]*</td>){14}<td>1</td><td>4</td></tr>", reporte)
+        Finally
+            BorrarEmpresa(idEmpresa)
+        End Try
+    End Sub
+
     Private Shared Function Unico(ByVal prefijo As String) As String
         Return prefijo & Guid.NewGuid().ToString("N").Substring(0, 10)
     End Function

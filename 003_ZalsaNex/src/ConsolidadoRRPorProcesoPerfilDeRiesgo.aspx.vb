@@ -17,6 +17,7 @@ Public Class ConsolidadoRRPorProcesoPerfilDeRiesgo
     Protected WithEvents gvPerfilRRPorProceso As Global.System.Web.UI.WebControls.GridView
     Protected WithEvents lblRangos As Global.System.Web.UI.WebControls.Label
     Protected WithEvents gvRangosPerdida As Global.System.Web.UI.WebControls.GridView
+    Protected WithEvents btnReporte As Global.System.Web.UI.WebControls.Button
     Protected WithEvents btnVolver As Global.System.Web.UI.WebControls.Button
 
     Private idEmpresa As Integer
@@ -77,6 +78,14 @@ Public Class ConsolidadoRRPorProcesoPerfilDeRiesgo
             Response.Redirect("ConsolidadoRRPorProceso.aspx?IdEmpresa=" & idEmpresa & "&IdTipoProceso=" & idTipoProceso)
         Else
             Response.Redirect("ConsolidadoRRPorProceso.aspx?IdEmpresa=" & idEmpresa)
+        End If
+    End Sub
+
+    Protected Sub btnReporte_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnReporte.Click
+        If lblIdTipoProceso.Text <> "" Then
+            Response.Redirect("../Reportes/ConsolidadoRiesgo/ConsolidadoRiesgoResidual/ReportePerfilRiesgoRRPorProceso.aspx?IdEmpresa=" & idEmpresa & "&IdTipoProceso=" & idTipoProceso)
+        Else
+            Response.Redirect("../Reportes/ConsolidadoRiesgo/ConsolidadoRiesgoResidual/ReportePerfilRiesgoRRPorProceso.aspx?IdEmpresa=" & idEmpresa)
         End If
     End Sub
 

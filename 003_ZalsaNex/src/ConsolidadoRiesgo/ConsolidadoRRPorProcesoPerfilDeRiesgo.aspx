@@ -31,5 +31,6 @@
             <asp:BoundField DataField="totalAmenazasPorNivel" HeaderText="Amenazas" />
         </Columns>
     </asp:GridView></div>
+    <div><asp:Button ID="btnReporte" runat="server" Text="Reporte" CausesValidation="false" /></div>
     <div><asp:Button ID="btnVolver" runat="server" Text="Volver" CausesValidation="false" /></div>
 </asp:Content>
