@@ -134,7 +134,7 @@ Public Class REROPaginasTests
                 Assert.Equal(1500D, CDec(Escalar("SELECT cuantiaMonedaLegal FROM EventoOperativo WHERE idEventoOperativo = @id", New CmdParameter("@id", id))))
                 Assert.Equal(1000D, CDec(Escalar("SELECT perdidaNeta FROM EventoOperativo WHERE idEventoOperativo = @id", New CmdParameter("@id", id))))
                 lista = navegador.Obtener("RERO/ListarEventosRiesgoOperativo.aspx?IdEmpresa=1")
-                Assert.Matches("<td>" & id & "</td><td>" & nombre & "</td>(?:(?!</tr>).)*<td>1000(\.|,)00</td>", lista)
+                Assert.Matches("<td>" & id & "</td><td>" & nombre & "</td><td>[^<]*</td><td>" & idCategoria & "</td><td>1000(\.|,)00</td>", lista)
 
                 Dim inactivar As String = navegador.Enviar(Actual(navegador), lista, New Dictionary(Of String, String) From {{P & "btnGuardarInactividad", "Inactivar eventos"}})
                 Assert.Equal("/RERO/InactivarEventosRiesgoOperativo.aspx", navegador.Direccion.AbsolutePath)

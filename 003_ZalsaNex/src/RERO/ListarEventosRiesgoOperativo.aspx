@@ -13,7 +13,7 @@
             <asp:BoundField DataField="idEventoOperativo" HeaderText="Id" />
             <asp:BoundField DataField="descripcionEvento" HeaderText="Evento" />
             <asp:BoundField DataField="fechaInicio" HeaderText="Fecha de inicio" DataFormatString="{0:d}" />
-            <asp:BoundField DataField="descripcionCategoria" HeaderText="Categoría" />
+            <asp:BoundField DataField="idCategoriaRiesgo" HeaderText="Categoría" />
             <asp:BoundField DataField="perdidaNeta" HeaderText="Pérdida neta" />
             <asp:TemplateField HeaderText=""><ItemTemplate><asp:Label ID="lblInactivo" runat="server" Text='<%# Eval("inactivo") %>' Visible="false" /></ItemTemplate></asp:TemplateField>
             <asp:TemplateField HeaderText="Estado"><ItemTemplate><asp:Label ID="lblTextoInactivo" runat="server" /></ItemTemplate></asp:TemplateField>
