@@ -443,6 +443,42 @@ Public Class BCPPaginasTests
     End Sub
 
     <Fact>
+    Public Sub GuiasRespondidasEnParteDejanElPasoAbiertoHastaLaUltima()
+        Dim idEmpresa As Integer = NuevaEmpresa()
+        Try
+            ConfiguracionBcp(idEmpresa)
+            Dim e As New CmdParameter("@e", idEmpresa)
+            Dim otra As String = Unico("Area")
+            Dim idOtra As Integer = CInt(Escalar("INSERT INTO AreaOrganizacional (idEmpresa, nombreArea, descripcionArea, interna, codigo, tieneOficinas, idZona, idTipoArea) " &
+                                                 "SELECT @e, @n, 'd', true, 'B', false, idZona, idTipoArea FROM AreaOrganizacional WHERE idEmpresa = @e; SELECT SCOPE_IDENTITY()", e, New CmdParameter("@n", otra)))
+            Escalar("INSERT INTO Oficina (nombreOficina, idArea, idZona, codigo, descripcionOficina, creadaPorUsuario) SELECT @n, idArea, idZona, 'B', 'd', false FROM AreaOrganizacional WHERE idArea = @a",
+                    New CmdParameter("@n", otra), New CmdParameter("@a", idOtra))
+            Escalar("INSERT INTO ActividadArea (idArea, idActividadCritica) SELECT @a, idActividadCritica FROM ActividadCritica WHERE idEmpresa = @e", e, New CmdParameter("@a", idOtra))
+            Dim navegador As SitioTests.Navegador = Ingresar()
+            Dim idMonitoreo As Integer = AbrirMonitoreo(navegador, idEmpresa)
+            Dim pagina As String = navegador.Obtener("BCP/GenerarGuiasCumplimiento.aspx?IdEmpresa=" & idEmpresa)
+            pagina = navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {{"__EVENTTARGET", P & "drpAreas"}, {"__EVENTARGUMENT", ""}, {P & "drpAreas", CStr(idOtra)}})
+            Boton(navegador, pagina, "btnAgregar", "drpAreas", CStr(idOtra))
+            Dim idOficina As Integer = OficinaEnMonitoreo(navegador, idEmpresa)
+            Dim estado As String = "SELECT codigoEstado FROM ME_InstanciaHistorico WHERE idInstancia = @e AND idEstadoActual = 115"
+
+            ' One office of two answered: the step stays in study; the last one finishes it.
+            For Each oficina As Integer() In {({idOficina, 2}), ({CInt(Escalar("SELECT idOficina FROM Oficina WHERE idArea = @a", New CmdParameter("@a", idOtra))), 3})}
+                pagina = navegador.Obtener("BCP/ResponderGuiaBcp.aspx?IdOficina=" & oficina(0) & "&IdMonitoreoBcp=" & idMonitoreo)
+                pagina = Pulsar(navegador, pagina, EnFila(pagina, "Actividad", "lnkResponder"))
+                Dim respuesta As String = Regex.Match(pagina, "name=""([^""]*\$drpRespuestasMonitoreo)""").Groups(1).Value
+                Dim siempre As String = Regex.Match(pagina, "<option value=""(\d+)"">Se cumple siempre</option>").Groups(1).Value
+                pagina = navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {{"__EVENTTARGET", respuesta}, {"__EVENTARGUMENT", ""}, {respuesta, siempre}})
+                Boton(navegador, pagina, "btnVolverDos", respuesta, siempre)
+                navegador.Obtener("BCP/ListarGuiasBcpParaResponder.aspx?IdEmpresa=" & idEmpresa)
+                Assert.Equal(oficina(1), CInt(Escalar(estado, e)))
+            Next
+        Finally
+            BorrarEmpresa(idEmpresa)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ReportesDeConfiguracionBcpMuestranLaEmpresa()
         Dim idEmpresa As Integer = NuevaEmpresa()
         Try

@@ -30,7 +30,7 @@ End Enum
 
 ''' <summary>
 ''' The state of the answering of the BCP compliance guides, as IMonitoreoBcp.ActualizarEstadoResponderGuiaMonitoreo
-''' takes it: 2 moves the step to Finalizada, 3 to Terminada.
+''' takes it: 2 leaves the step in study, 3 finishes it.
 ''' </summary>
 Public Enum EstadoResponder
     Incompleto = 2

@@ -507,8 +507,8 @@ Public Class GestorGuiaCumplimiento
 
 
     ''' <summary>
-    ''' Only estado 2 (finalizada) and 3 (terminada) change the workflow. Any other value commits an
-    ''' empty transaction.
+    ''' Only estado 2 (some guides answered: the step stays in study) and 3 (all answered: the step
+    ''' finishes) change the workflow. Any other value commits an empty transaction.
     ''' </summary>
     Public Sub ActualizarEstadoResponderGuiaMonitoreo(idEmpresa As Integer, estado As Integer)
         Dim db As IDataBase
@@ -518,7 +518,7 @@ Public Class GestorGuiaCumplimiento
             db.BeginTran()
             If estado = 2 Then
                 ProcesadorMaquinaDeEstados.ActualizarEstadoInstancia _
-                (idEmpresa, "MonitoreoBcp", "ResponderGuiaCumpl", EstadoPosible.finalizada, db)
+                (idEmpresa, "MonitoreoBcp", "ResponderGuiaCumpl", EstadoPosible.EnEstudio, db)
             End If
             If estado = 3 Then
                 ProcesadorMaquinaDeEstados.ActualizarEstadoInstancia _
