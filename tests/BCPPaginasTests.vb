@@ -573,6 +573,33 @@ Public Class BCPPaginasTests
         Return accion
     End Function
 
+    ''' <summary>Whether a browser runs the page's validators before the control posts (its rendered click asks for them).</summary>
+    Private Shared Function ValidaEnElNavegador(ByVal pagina As String, ByVal id As String) As Boolean
+        Dim control As Match = Regex.Match(pagina, "<(?:input|a)\b[^>]*id=""[^""]*_" & id & "[""][^>]*>")
+        Assert.True(control.Success, "No control " & id)
+        Return Regex.IsMatch(control.Value, "WebForm_DoPostback\((?:[^,]*,){4}true|Page_ClientValidate", RegexOptions.IgnoreCase)
+    End Function
+
+    <Fact>
+    Public Sub AccionNuevaListaLasAccionesSinLlenarSuFormulario()
+        Dim idEmpresa As Integer = NuevaEmpresa()
+        Try
+            ConfiguracionBcp(idEmpresa)
+            Dim navegador As SitioTests.Navegador = Ingresar()
+            Dim idMonitoreo As Integer = AbrirMonitoreo(navegador, idEmpresa)
+            ResponderConMotivo(navegador, OficinaEnMonitoreo(navegador, idEmpresa), idMonitoreo, "Se cumple parcialmente")
+            Dim accion As String = NuevaAccion(navegador, idEmpresa, idMonitoreo)
+
+            ' On the empty form of another action, a click that ran the browser's checks would stop; listing the actions needs none.
+            Dim pagina As String = navegador.Obtener("BCP/ListarActividadesQueRequierenPlanMejoramiento1.aspx?IdEmpresa=" & idEmpresa & "&IdMonitoreoBcp=" & idMonitoreo)
+            pagina = Boton(navegador, Pulsar(navegador, pagina, EnFila(pagina, "Actividad", "lnkVerAcciones")), "btnAdicionarAT")
+            Assert.False(ValidaEnElNavegador(pagina, "btnRelacionarAcciones"))
+            Assert.Contains(accion, Boton(navegador, pagina, "btnRelacionarAcciones"))
+        Finally
+            BorrarEmpresa(idEmpresa)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub PlaneacionDelSeguimientoGuardaEncargadosYFechas()
         Dim idEmpresa As Integer = NuevaEmpresa()

@@ -14,7 +14,7 @@
     <asp:Label ID="lblDatosActividad" runat="server" />
     <asp:Label ID="lblNoAcciones" runat="server" />
     <asp:GridView ID="gvMotivosIncumplimiento" runat="server" Visible="false" AutoGenerateColumns="true" CssClass="grilla" />
-    <asp:Button ID="btnRelacionarAcciones" runat="server" Text="Relacionar Acciones" />
+    <asp:Button ID="btnRelacionarAcciones" runat="server" CausesValidation="false" Text="Relacionar Acciones" />
     <asp:GridView ID="gvListaAccionesMejoramiento" runat="server" Visible="false" AutoGenerateColumns="true" CssClass="grilla" />
     <asp:Button ID="btnVolverConsulta" runat="server" CausesValidation="false" Visible="false" Text="Volver Consulta" />
     <asp:Label ID="lblExito" runat="server" Visible="false" />
@@ -38,7 +38,7 @@
     <asp:DropDownList ID="drpPrioridad" runat="server" />
     <asp:RequiredFieldValidator ID="rfvAlternativa" runat="server" ControlToValidate="drpPrioridad" ErrorMessage="Este campo es obligatorio." Display="Dynamic" />
     <asp:RequiredFieldValidator ID="rfvPrioridad" runat="server" ControlToValidate="drpPrioridad" ErrorMessage="Este campo es obligatorio." Display="Dynamic" />
-    <asp:Button ID="btnAgregar" runat="server" Text="Agregar" />
+    <asp:Button ID="btnAgregar" runat="server" CausesValidation="false" Text="Agregar" />
     <asp:Button ID="btnAceptar" runat="server" Text="Aceptar" />
     <asp:Button ID="btnCancelar" runat="server" CausesValidation="false" Text="Cancelar" />
     <asp:Button ID="btnVolver" runat="server" CausesValidation="false" Visible="false" Text="Volver" />

@@ -40,7 +40,7 @@
             <td><asp:RequiredFieldValidator ID="rfvSeleccionZona" runat="server" Enabled="false" ControlToValidate="drpZona" ErrorMessage="Este campo es obligatorio." Display="Dynamic" /></td>
         </tr>
         <tr><td><asp:Button ID="btnAgregarArea" runat="server" Text="Agregar Area" /></td></tr>
-        <tr><td><asp:Button ID="btnAdicionarOtraArea" runat="server" Visible="false" Text="Adicionar Otra Area" /></td></tr>
+        <tr><td><asp:Button ID="btnAdicionarOtraArea" runat="server" CausesValidation="false" Visible="false" Text="Adicionar Otra Area" /></td></tr>
         <tr><td><asp:Button ID="btnCancelar" runat="server" CausesValidation="false" Text="Cancelar" /></td></tr>
         <tr><td><asp:Button ID="btnVolver" runat="server" CausesValidation="false" Visible="false" Text="Volver" /></td></tr>
     </table>

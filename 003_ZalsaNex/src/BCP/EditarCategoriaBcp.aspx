@@ -23,7 +23,7 @@
     <asp:Label ID="lblCodigo" runat="server" Text="Codigo" />
     <asp:TextBox ID="txtCodigo" runat="server" />
     <asp:Button ID="btnAgregarCategoria" runat="server" Text="Agregar Categoria" />
-    <asp:Button ID="btnAdicionarOtraCategoria" runat="server" Visible="false" Text="Adicionar Otra Categoria" />
+    <asp:Button ID="btnAdicionarOtraCategoria" runat="server" CausesValidation="false" Visible="false" Text="Adicionar Otra Categoria" />
     <asp:Button ID="btnCancelar" runat="server" CausesValidation="false" Text="Cancelar" />
     <asp:Button ID="btnVolver" runat="server" CausesValidation="false" Visible="false" Text="Volver" />
 </asp:Content>

@@ -16,7 +16,7 @@
     <asp:TextBox ID="txtDescripcionMotivo" runat="server" />
     <asp:RequiredFieldValidator ID="rfvDescripcionMotivo" runat="server" ControlToValidate="txtDescripcionMotivo" ErrorMessage="Este campo es obligatorio." Display="Dynamic" />
     <asp:Button ID="btnAgregarMotivo" runat="server" Text="Agregar Motivo" />
-    <asp:Button ID="btnAdicionarOtroMotivo" runat="server" Visible="false" Text="Adicionar Otro Motivo" />
+    <asp:Button ID="btnAdicionarOtroMotivo" runat="server" CausesValidation="false" Visible="false" Text="Adicionar Otro Motivo" />
     <asp:Button ID="btnCancelar" runat="server" CausesValidation="false" Text="Cancelar" />
     <asp:Button ID="btnVolver" runat="server" CausesValidation="false" Visible="false" Text="Volver" />
 </asp:Content>

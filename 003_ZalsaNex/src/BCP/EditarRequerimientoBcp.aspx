@@ -21,7 +21,7 @@
     <asp:Label ID="lblCodigo" runat="server" Text="Codigo" />
     <asp:TextBox ID="txtCodigo" runat="server" />
     <asp:Button ID="btnAgregar" runat="server" Text="Agregar" />
-    <asp:Button ID="btnAdicionarOtro" runat="server" Text="Adicionar Otro" />
+    <asp:Button ID="btnAdicionarOtro" runat="server" CausesValidation="false" Text="Adicionar Otro" />
     <asp:Button ID="btnCancelar" runat="server" CausesValidation="false" Text="Cancelar" />
     <asp:Button ID="btnVolver" runat="server" CausesValidation="false" Visible="false" Text="Volver" />
 </asp:Content>

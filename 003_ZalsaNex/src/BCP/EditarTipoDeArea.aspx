@@ -18,8 +18,8 @@
     <asp:CustomValidator ID="cvDetalleTipoArea" runat="server" ControlToValidate="txtDetalleTipoArea" Display="Dynamic" />
     <asp:Label ID="lblMaximoCaracterDetalle" runat="server" Text="Maximo Caracter Detalle" />
     <asp:Button ID="btnAceptar" runat="server" Text="Aceptar" />
-    <asp:Button ID="btnModificar" runat="server" Text="Modificar" />
-    <asp:Button ID="btnAdicionarOtro" runat="server" Text="Adicionar Otro" />
+    <asp:Button ID="btnModificar" runat="server" CausesValidation="false" Text="Modificar" />
+    <asp:Button ID="btnAdicionarOtro" runat="server" CausesValidation="false" Text="Adicionar Otro" />
     <asp:Button ID="btnCancelar" runat="server" CausesValidation="false" Text="Cancelar" />
     <asp:Button ID="btnVolver" runat="server" CausesValidation="false" Visible="false" Text="Volver" />
 </asp:Content>

@@ -50,10 +50,10 @@
     <asp:CustomValidator ID="cvFechaDeSeguimiento" runat="server" ControlToValidate="txtFechaDeSeguimiento" Display="Dynamic" />
     <asp:Label ID="lblFechaDeSeguimiento" runat="server" Visible="false" Text="Fecha De Seguimiento" />
     <asp:TextBox ID="txtFechaCompromiso" runat="server" />
-    <asp:Button ID="btnSeleccionarFechaCompromiso" runat="server" Text="Seleccionar Fecha Compromiso" />
+    <asp:Button ID="btnSeleccionarFechaCompromiso" runat="server" CausesValidation="false" Text="Seleccionar Fecha Compromiso" />
     <asp:Calendar ID="cdFechaCompromiso" runat="server" Visible="false" />
     <asp:TextBox ID="txtFechaDeSeguimiento" runat="server" />
-    <asp:Button ID="btnSeleccionarFechaSeguimiento" runat="server" Text="Seleccionar Fecha Seguimiento" />
+    <asp:Button ID="btnSeleccionarFechaSeguimiento" runat="server" CausesValidation="false" Text="Seleccionar Fecha Seguimiento" />
     <asp:Calendar ID="cdFechaSeguimiento" runat="server" Visible="false" />
     <asp:Label ID="lblAlertas" runat="server" Text="Alertas" />
     <asp:Label ID="lblNoAlertas" runat="server" Visible="false" />
@@ -61,10 +61,10 @@
         <Columns>
             <asp:BoundField DataField="asuntoAlerta" HeaderText="Asunto" />
             <asp:BoundField DataField="fechaAlerta" HeaderText="Fecha" DataFormatString="{0:dd/MM/yyyy}" />
-            <asp:TemplateField><ItemTemplate><asp:LinkButton ID="lnkEditar" runat="server" CommandName="EDITARALERTA" CommandArgument='<%# Eval("idAlertaBcp") %>' Text="Editar" /> <asp:LinkButton ID="lnkEliminar" runat="server" CommandName="ELIMINARALERTA" CommandArgument='<%# Eval("idAlertaBcp") %>' Text="Eliminar" /></ItemTemplate></asp:TemplateField>
+            <asp:TemplateField><ItemTemplate><asp:LinkButton ID="lnkEditar" runat="server" CausesValidation="false" CommandName="EDITARALERTA" CommandArgument='<%# Eval("idAlertaBcp") %>' Text="Editar" /> <asp:LinkButton ID="lnkEliminar" runat="server" CausesValidation="false" CommandName="ELIMINARALERTA" CommandArgument='<%# Eval("idAlertaBcp") %>' Text="Eliminar" /></ItemTemplate></asp:TemplateField>
         </Columns>
     </asp:GridView>
-    <asp:Button ID="btnAlertas" runat="server" Text="Alertas" />
+    <asp:Button ID="btnAlertas" runat="server" CausesValidation="false" Text="Alertas" />
     <asp:Button ID="btnGuardar" runat="server" Text="Guardar" />
     <asp:Button ID="btnCancelar" runat="server" CausesValidation="false" Text="Cancelar" />
     <asp:Button ID="btnVolver" runat="server" CausesValidation="false" Visible="false" Text="Volver" />
