@@ -581,7 +581,7 @@ Public Class BCPPaginasTests
     End Function
 
     <Fact>
-    Public Sub AccionNuevaListaLasAccionesSinLlenarSuFormulario()
+    Public Sub AccionNuevaPideSuAlternativaYListaLasAccionesSinLlenarSuFormulario()
         Dim idEmpresa As Integer = NuevaEmpresa()
         Try
             ConfiguracionBcp(idEmpresa)
@@ -590,9 +590,12 @@ Public Class BCPPaginasTests
             ResponderConMotivo(navegador, OficinaEnMonitoreo(navegador, idEmpresa), idMonitoreo, "Se cumple parcialmente")
             Dim accion As String = NuevaAccion(navegador, idEmpresa, idMonitoreo)
 
-            ' On the empty form of another action, a click that ran the browser's checks would stop; listing the actions needs none.
+            ' Another action is not kept without its alternative.
             Dim pagina As String = navegador.Obtener("BCP/ListarActividadesQueRequierenPlanMejoramiento1.aspx?IdEmpresa=" & idEmpresa & "&IdMonitoreoBcp=" & idMonitoreo)
             pagina = Boton(navegador, Pulsar(navegador, pagina, EnFila(pagina, "Actividad", "lnkVerAcciones")), "btnAdicionarAT")
+            Dim prioridad As String = Regex.Match(pagina, "<option value=""(\d+)"">Alta</option>").Groups(1).Value
+            Assert.Contains(Obligatorio, Boton(navegador, pagina, "btnAceptar", "txtDescAccion", "Sin alternativa", "txtDetalleAccion", "d", "drpPrioridad", prioridad))
+            ' On its empty form, a click that ran the browser's checks would stop; listing the actions needs none.
             Assert.False(ValidaEnElNavegador(pagina, "btnRelacionarAcciones"))
             Assert.Contains(accion, Boton(navegador, pagina, "btnRelacionarAcciones"))
         Finally

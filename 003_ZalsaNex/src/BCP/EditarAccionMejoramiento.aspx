@@ -36,7 +36,7 @@
     <asp:Label ID="lblAsterisco2" runat="server" Text="Asterisco2" />
     <asp:DropDownList ID="drpAlternativaTratamiento" runat="server" />
     <asp:DropDownList ID="drpPrioridad" runat="server" />
-    <asp:RequiredFieldValidator ID="rfvAlternativa" runat="server" ControlToValidate="drpPrioridad" ErrorMessage="Este campo es obligatorio." Display="Dynamic" />
+    <asp:RequiredFieldValidator ID="rfvAlternativa" runat="server" ControlToValidate="drpAlternativaTratamiento" ErrorMessage="Este campo es obligatorio." Display="Dynamic" />
     <asp:RequiredFieldValidator ID="rfvPrioridad" runat="server" ControlToValidate="drpPrioridad" ErrorMessage="Este campo es obligatorio." Display="Dynamic" />
     <asp:Button ID="btnAgregar" runat="server" CausesValidation="false" Text="Agregar" />
     <asp:Button ID="btnAceptar" runat="server" Text="Aceptar" />
