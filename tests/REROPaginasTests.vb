@@ -244,6 +244,24 @@ Public Class REROPaginasTests
     End Sub
 
     <Fact>
+    Public Sub AnalisisDeEventoSinAmenazaNoOfreceSeleccionarControles()
+        Dim nombre As String = Unico("Evento")
+        Dim idCategoria As Integer = CInt(Escalar("INSERT INTO CategoriaRiesgo (idEmpresa, descripcionCategoria, detalleCategoria) VALUES (1, @n, 'Fraude'); SELECT SCOPE_IDENTITY()", New CmdParameter("@n", Unico("Categoria"))))
+        Dim id As Integer = CInt(Escalar("INSERT INTO EventoOperativo (idEmpresa, descripcionEvento, idCategoriaRiesgo, cuantiaMonedaLegal) VALUES (1, @n, @c, 100); SELECT SCOPE_IDENTITY()",
+                                         New CmdParameter("@n", nombre), New CmdParameter("@c", idCategoria)))
+        Try
+            Dim navegador As SitioTests.Navegador = Ingresar()
+            Dim analisis As String = navegador.Obtener("RERO/AnalisisEventoOperativo.aspx?IdEmpresa=1&IdEventoOperativo=" & id)
+            Assert.Contains(id & "-" & nombre, analisis)
+            ' Controls are chosen against the event's threat: without one the page does not offer that step.
+            Assert.DoesNotContain(P & "btnSeleccionControl", analisis)
+        Finally
+            Escalar("DELETE FROM EventoOperativo WHERE idEventoOperativo = @id", New CmdParameter("@id", id))
+            Escalar("DELETE FROM CategoriaRiesgo WHERE idCategoriaRiesgo = @id", New CmdParameter("@id", idCategoria))
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub EventosConLaMismaAmenazaSeListanYSeAbren()
         Dim anterior As String = Unico("Evento")
         Dim idCategoria As Integer = CInt(Escalar("INSERT INTO CategoriaRiesgo (idEmpresa, descripcionCategoria, detalleCategoria) VALUES (1, @n, 'Fraude'); SELECT SCOPE_IDENTITY()", New CmdParameter("@n", Unico("Categoria"))))

@@ -26,7 +26,7 @@
     <asp:Label ID="lblDatosAmenaza" runat="server" Visible="false" Text="" /><br />
     <asp:Button ID="btnVerAmenaza" runat="server" Visible="false" CausesValidation="false" Text="Ver amenaza" />
     <asp:Label ID="lblControles" runat="server" Text="Controles" /><br />
-    <asp:Button ID="btnSeleccionControl" runat="server" CausesValidation="false" Text="Seleccionar controles" />
+    <asp:Button ID="btnSeleccionControl" runat="server" Visible="false" CausesValidation="false" Text="Seleccionar controles" />
     <asp:Label ID="lblNoControl" runat="server" Visible="false" Text="El evento no tiene controles." /><br />
     <asp:RadioButtonList ID="rbtnControles" runat="server" AutoPostBack="true" RepeatDirection="Horizontal"><asp:ListItem Value="Si" Text="Sí" /><asp:ListItem Value="No" Text="No" /></asp:RadioButtonList>
     <asp:RequiredFieldValidator ID="rfvControles" runat="server" ControlToValidate="rbtnControles" ErrorMessage="Indique si los controles se cumplieron." Display="Dynamic" />
