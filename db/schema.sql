@@ -2460,8 +2460,8 @@ $$;
 -- ---------------------------------------------------------------------------------------------
 -- Change trails (PistasCambiosEmpresa, DaoRastrosCambios: SELECT * FROM <tabla>_AUD WHERE idEmpresa, tipoOperacion,
 -- fecha, idUsuario). One row per inserted, updated or deleted row of an audited company table, written by a trigger;
--- the columns are those the page names in its local resources. The user is the one the program's own INSERT or
--- UPDATE writes in the row's idUsuario; a table without that column, or a deleted row, leaves it empty.
+-- the columns are those the page names in its local resources. The user is the one the program writes in the row's
+-- idUsuario (on INSERT and UPDATE, and just before a DELETE); a table without that column leaves it empty.
 -- ---------------------------------------------------------------------------------------------
 CREATE FUNCTION fn_RegistrarCambio() RETURNS trigger
 LANGUAGE plpgsql AS $$
@@ -2469,7 +2469,7 @@ DECLARE
     v_fila jsonb := to_jsonb(CASE WHEN TG_OP = 'DELETE' THEN OLD ELSE NEW END);
 BEGIN
     EXECUTE format('INSERT INTO %I (idEmpresa, idUsuario, fecha, tipoOperacion) VALUES ($1, $2, localtimestamp, $3)', TG_TABLE_NAME || '_aud')
-    USING (v_fila ->> 'idempresa')::integer, CASE WHEN TG_OP <> 'DELETE' THEN (v_fila ->> 'idusuario')::integer END, TG_OP;
+    USING (v_fila ->> 'idempresa')::integer, (v_fila ->> 'idusuario')::integer, TG_OP;
     RETURN NULL;
 END
 $$;
@@ -2503,7 +2503,7 @@ BEGIN
     END IF;
     EXECUTE format('INSERT INTO %I (idEmpresa, idEstudio, idUsuario, fecha, tipoOperacion) '
                    'SELECT idEmpresa, idEstudio, $1, localtimestamp, $2 FROM Estudio WHERE idEstudio = $3', TG_TABLE_NAME || '_aud')
-    USING CASE WHEN TG_OP <> 'DELETE' THEN (v_fila ->> 'idusuario')::integer END, TG_OP, v_idEstudio;
+    USING (v_fila ->> 'idusuario')::integer, TG_OP, v_idEstudio;
     RETURN NULL;
 END
 $$;

@@ -252,13 +252,22 @@ Public Class AdministracionPaginasTests
                                            "rblTipoArea", "True", "txtNombreArea", area, "txtDescripcionArea", area, "rblTieneOficinas", "False")
             Assert.Contains(Exito, guardada)
             Dim idUsuario As Integer = CInt(Escalar("SELECT idUsuario FROM Usuario WHERE login = @l", New CmdParameter("@l", "admin")))
-            Dim rastros As String = navegador.Obtener("Configuracion/RastrosCambiosBD.aspx?IdEmpresa=" & Empresa)
-            Dim pistas As String = Pulsar(navegador, rastros, P & "lnkUrlPistasAuditoria")
-            Dim porUsuario As String = navegador.Enviar(Actual(navegador), pistas, New Dictionary(Of String, String) From {
-                {"__EVENTTARGET", P & "rbnPorUsuario"}, {"__EVENTARGUMENT", ""}, {P & "rbnPorUsuario", "rbnPorUsuario"}})
-            Dim cambios As String = Boton(navegador, porUsuario, "btnAceptar", "drpElementos", "AreaOrganizacional", "drpCriterios", "INSERT",
-                                          "rbnPorUsuario", "rbnPorUsuario", "lsbUsuario", CStr(idUsuario))
-            Assert.Contains("<td>" & Empresa & "</td><td>" & idUsuario & "</td><td>" & Date.Today.ToString("dd/MM/yyyy"), cambios)
+            Dim pistasPorUsuario As Func(Of String, String) =
+                Function(criterio)
+                    Dim rastros As String = navegador.Obtener("Configuracion/RastrosCambiosBD.aspx?IdEmpresa=" & Empresa)
+                    Dim pistas As String = Pulsar(navegador, rastros, P & "lnkUrlPistasAuditoria")
+                    Dim porUsuario As String = navegador.Enviar(Actual(navegador), pistas, New Dictionary(Of String, String) From {
+                        {"__EVENTTARGET", P & "rbnPorUsuario"}, {"__EVENTARGUMENT", ""}, {P & "rbnPorUsuario", "rbnPorUsuario"}})
+                    Return Boton(navegador, porUsuario, "btnAceptar", "drpElementos", "AreaOrganizacional", "drpCriterios", criterio,
+                                 "rbnPorUsuario", "rbnPorUsuario", "lsbUsuario", CStr(idUsuario))
+                End Function
+            Dim fila As String = "<td>" & Empresa & "</td><td>" & idUsuario & "</td><td>" & Date.Today.ToString("dd/MM/yyyy")
+            Assert.Contains(fila, pistasPorUsuario("INSERT"))
+
+            ' The removal's trail row names the user the list's Eliminar writes in the row just before the delete.
+            Dim lista As String = navegador.Obtener("Configuracion/ListarAreasOrganizacionales.aspx?IdEmpresa=" & Empresa)
+            Assert.DoesNotContain(area, Pulsar(navegador, lista, EnFila(lista, area, "lnkEliminar")))
+            Assert.Contains(fila, pistasPorUsuario("DELETE"))
         Finally
             Ejecutar("DELETE FROM AreaOrganizacional WHERE nombreArea = @n", New CmdParameter("@n", area))
         End Try
