@@ -65,7 +65,12 @@ Public Class Global_asax
 
         ' Builds today's date at midnight, with no time part.
         Dim fech As New DateTime(Year(Today), Month(Today), Day(Today))
-        gestorEnvioAlertas.envioRecordatorios(fech)
+        Try
+            gestorEnvioAlertas.envioRecordatorios(fech)
+        Catch ex As Exception
+            ' A failed send is logged: today's alerts stay pending and the visitor's page still opens.
+            Call SysLogger.LogException(ex)
+        End Try
     End Sub
 
     ''' <summary>

@@ -244,6 +244,8 @@ namespace Com.Alvozo.Comunes.Email
 			}
 			catch (Exception ex)
 			{
+				SysLogger.LogException(ex);
+				throw;
 			}
 		}
 
@@ -266,6 +268,8 @@ namespace Com.Alvozo.Comunes.Email
 			try {
 				client.Send(mm);
 			} catch (System.Net.Mail.SmtpException ex) {
+				SysLogger.LogException(ex);
+				throw;
 			}
 		}
 	}
