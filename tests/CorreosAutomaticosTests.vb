@@ -1,4 +1,4 @@
-Imports System.Diagnostics
+﻿Imports System.Diagnostics
 Imports System.IO
 Imports System.Net
 Imports System.Net.Sockets
@@ -14,12 +14,9 @@ Public Class CorreosAutomaticosTests
         Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
         Dim puerto As Integer = PuertoLibre()
         ' Company 1's mail settings, as the ConfiguracionCorreo screen stores them.
-        Dim idConfiguracion As Integer = New DaoConfiguracionCorreo().InsertarConfiguracionCorreo("127.0.0.1", puerto, "riesgos@empresa.test",
+        Call New DaoConfiguracionCorreo().InsertarConfiguracionCorreo("127.0.0.1", puerto, "riesgos@empresa.test",
             New Com.Alvozo.Comunes.Crypto().EncriptarDatos("clave"), False, 1, "Riesgos")
-        Dim idAccion As Integer = Insertar(db, "INSERT INTO AccionTratamiento (descripcionAccion, idPlanMejoramientoAmenaza) VALUES (@d, @p); SELECT SCOPE_IDENTITY()",
-            New CmdParameter("@d", "Revisar respaldos"), New CmdParameter("@p",
-            Insertar(db, "INSERT INTO PlanMejoramientoAmenaza (idEstudioAmenaza) VALUES (@e); SELECT SCOPE_IDENTITY()", New CmdParameter("@e",
-            Insertar(db, "INSERT INTO EstudioAmenaza (idEmpresa) VALUES (@i); SELECT SCOPE_IDENTITY()", New CmdParameter("@i", 1))))))
+        Dim idAccion As Integer = Accion(db)
         Dim ana As Integer = Funcionario(db, "Ana", "ana@empresa.test")
         Dim luis As Integer = Funcionario(db, "Luis", "luis@empresa.test")
         Dim hoyAna As Integer = Alerta(db, idAccion, Date.Today, "Alerta hoy Ana", ana)
@@ -40,12 +37,42 @@ Public Class CorreosAutomaticosTests
         Finally
             db.ExecuteCommand("DELETE FROM AlertaFuncionario WHERE idAlerta IN (@a, @b, @c)", CommandType.Text, New CmdParameter("@a", hoyAna), New CmdParameter("@b", hoyLuis), New CmdParameter("@c", manana))
             db.ExecuteCommand("DELETE FROM Alerta WHERE idAccionTratamiento = @a", CommandType.Text, New CmdParameter("@a", idAccion))
-            db.ExecuteCommand("DELETE FROM ConfiguraCorreo WHERE idConfiguracion = @c", CommandType.Text, New CmdParameter("@c", idConfiguracion))
+            db.ExecuteCommand("DELETE FROM ConfiguraCorreo WHERE idEmpresa = 1 AND puerto = @p", CommandType.Text, New CmdParameter("@p", puerto))
+        End Try
+    End Sub
+
+    ''' <summary>A mail server that refuses the connection: the alert stays pending for the next run, and a new visitor of the
+    ''' site, whose session start sends today's alerts too, still gets the login page.</summary>
+    <Fact>
+    Public Sub UnaAlertaQueNoSeEntregaQuedaPendienteYElSitioSigueAbriendo()
+        Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
+        Dim puerto As Integer = PuertoLibre()
+        Call New DaoConfiguracionCorreo().InsertarConfiguracionCorreo("127.0.0.1", puerto, "riesgos@empresa.test",
+            New Com.Alvozo.Comunes.Crypto().EncriptarDatos("clave"), False, 1, "Riesgos")
+        Dim idAccion As Integer = Accion(db)
+        Dim hoy As Integer = Alerta(db, idAccion, Date.Today, "Alerta sin servidor", Funcionario(db, "Eva", "eva@empresa.test"))
+        Try
+            CorrerTrabajo()
+            Assert.Equal(False, CBool(db.ExecuteScalar("SELECT enviada FROM Alerta WHERE idAlerta = @a", CommandType.Text, New CmdParameter("@a", hoy))))
+            Paginas.Ingresar()
+            Assert.Equal(False, CBool(db.ExecuteScalar("SELECT enviada FROM Alerta WHERE idAlerta = @a", CommandType.Text, New CmdParameter("@a", hoy))))
+        Finally
+            db.ExecuteCommand("DELETE FROM AlertaFuncionario WHERE idAlerta = @a", CommandType.Text, New CmdParameter("@a", hoy))
+            db.ExecuteCommand("DELETE FROM Alerta WHERE idAccionTratamiento = @a", CommandType.Text, New CmdParameter("@a", idAccion))
+            db.ExecuteCommand("DELETE FROM ConfiguraCorreo WHERE idEmpresa = 1 AND puerto = @p", CommandType.Text, New CmdParameter("@p", puerto))
         End Try
     End Sub
 
     Private Shared Function Insertar(ByVal db As IDataBase, ByVal sql As String, ByVal ParamArray parametros() As CmdParameter) As Integer
         Return CInt(db.ExecuteScalar(sql, CommandType.Text, parametros))
+    End Function
+
+    ''' <summary>A corrective action of a company 1 threat study, which the alerts hang from.</summary>
+    Private Shared Function Accion(ByVal db As IDataBase) As Integer
+        Return Insertar(db, "INSERT INTO AccionTratamiento (descripcionAccion, idPlanMejoramientoAmenaza) VALUES (@d, @p); SELECT SCOPE_IDENTITY()",
+            New CmdParameter("@d", "Revisar respaldos"), New CmdParameter("@p",
+            Insertar(db, "INSERT INTO PlanMejoramientoAmenaza (idEstudioAmenaza) VALUES (@e); SELECT SCOPE_IDENTITY()", New CmdParameter("@e",
+            Insertar(db, "INSERT INTO EstudioAmenaza (idEmpresa) VALUES (@i); SELECT SCOPE_IDENTITY()", New CmdParameter("@i", 1))))))
     End Function
 
     Private Shared Function Funcionario(ByVal db As IDataBase, ByVal nombre As String, ByVal correo As String) As Integer
@@ -63,7 +90,6 @@ Public Class CorreosAutomaticosTests
 
     ''' <summary>Runs GestorCorreosAutomaticos.exe as its users do, against Python's smtpd printing each mail.</summary>
     Private Shared Function EjecutarTrabajo(ByVal puerto As Integer) As String
-        Dim raiz As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", ".."))
         Dim smtp As Process = Process.Start(New ProcessStartInfo("python3", "-u -W ignore -m smtpd -n -c DebuggingServer 127.0.0.1:" & puerto) With {
             .UseShellExecute = False, .RedirectStandardOutput = True})
         Dim salida As New System.Text.StringBuilder
@@ -75,9 +101,7 @@ Public Class CorreosAutomaticosTests
         smtp.BeginOutputReadLine()
         Try
             EsperarPuerto(puerto)
-            Dim trabajo As Process = Process.Start(New ProcessStartInfo("mono", "GestorCorreosAutomaticos.exe") With {
-                .UseShellExecute = False, .WorkingDirectory = Path.Combine(raiz, "007_GestorCorreosAutomaticos", "src", "bin")})
-            Assert.True(trabajo.WaitForExit(120000))
+            CorrerTrabajo()
             Threading.Thread.Sleep(1000)
         Finally
             smtp.Kill()
@@ -87,6 +111,13 @@ Public Class CorreosAutomaticosTests
             Return salida.ToString()
         End SyncLock
     End Function
+
+    Private Shared Sub CorrerTrabajo()
+        Dim raiz As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", ".."))
+        Dim trabajo As Process = Process.Start(New ProcessStartInfo("mono", "GestorCorreosAutomaticos.exe") With {
+            .UseShellExecute = False, .WorkingDirectory = Path.Combine(raiz, "007_GestorCorreosAutomaticos", "src", "bin")})
+        Assert.True(trabajo.WaitForExit(120000))
+    End Sub
 
     Friend Shared Function PuertoLibre() As Integer
         Dim l As New TcpListener(IPAddress.Loopback, 0)
