@@ -510,12 +510,12 @@ BEGIN
 END
 $$;
 
--- issue 11: Risk-method catalogues work from the site (W19-W26)
+-- Risk-method catalogues work from the site
 -- The cost levels' wording (Costo.idDescripcion 34-36): ListarCostoControles joins Costo to DescripcionModificada.
 INSERT INTO DescripcionModificada (idDescripcion, idEmpresa, texto) VALUES
  (34, NULL, 'Costo bajo de implantar el control'), (35, NULL, 'Costo medio de implantar el control'), (36, NULL, 'Costo alto de implantar el control');
 
--- issue 12: Risk-method catalogues work from the site (W27-W34)
+-- Risk-method catalogues work from the site
 -- The company's economic loss ranges (idTipoImpacto 1), one per impact level of its method: ListarRangosPerdida
 -- edits them and copies them for every other impact type (DaoRangoPerdida.AgregaTipoImpacto).
 INSERT INTO RangoPerdidaEmpresa (seleccion, idTipoImpacto, idEmpresa, descripcion, idImpacto, valorInicial, valorFinal, puntoMedio) VALUES
@@ -523,7 +523,7 @@ INSERT INTO RangoPerdidaEmpresa (seleccion, idTipoImpacto, idEmpresa, descripcio
  (1, 1, 1, 'Pérdida moderada', 3, 50, 200, 125), (1, 1, 1, 'Pérdida mayor', 4, 200, 1000, 600),
  (1, 1, 1, 'Pérdida catastrófica', 5, 1000, 5000, 3000);
 
--- issue 14: Risk studies, stages 4 to 7 and the manual, work from the site (W47-W50)
+-- Risk studies, stages 4 to 7 and the manual, work from the site
 -- Where the stage-7 activity buttons lead (pages of SistemaGestionRiesgos/, beside the dashboard).
 UPDATE ME_Estado SET destino = 'MonitoreoDeRiesgos.aspx' WHERE nombre = 'MonitoreoRiesgo';
 UPDATE ME_Estado SET destino = 'PlanMitigacionRiesgos.aspx' WHERE nombre = 'PlanMejoramiento';
@@ -544,7 +544,7 @@ UPDATE ME_Estado SET destino = 'ValorarSADelRiesgo.aspx' WHERE nombre IN ('Valor
 UPDATE ME_Estado SET destino = 'PerfilRiesgoPorCategoriaEtapa7.aspx' WHERE nombre = 'ValorarPEyRRPErfileRiesgoPorCategorias';
 UPDATE ME_Estado SET destino = 'HistoricoMonitoreo.aspx' WHERE nombre = 'ValorarPEyRRHistoricos';
 
--- Risk studies, stages 4 to 7 and the manual, work from the site: W43 to W50 (W43-W46: the stage buttons open their pages)
+-- Risk studies, stages 4 to 7 and the manual, work from the site (the stage buttons open their pages)
 UPDATE ME_Estado SET destino = 'IdentificarControlesNecesarios.aspx' WHERE nombre = 'IdentificarControlesNecesarios';
 UPDATE ME_Estado SET destino = 'PlanManejoRiesgoResidual.aspx' WHERE nombre = 'PlanManejoDelRiesgoResidual';
 UPDATE ME_Estado SET destino = 'DiseñarAccionesTratamiento.aspx' WHERE nombre = 'DefinicionDelPlan';
@@ -561,10 +561,10 @@ UPDATE ME_Estado SET destino = 'VerAmenazasAnalisisCostoBeneficio.aspx' WHERE no
 UPDATE ME_Estado SET destino = 'CostoEfectividadDeControles.aspx' WHERE nombre = 'AnalisisCostoEfectividad';
 UPDATE ME_Estado SET destino = 'EvaluarAmenazasDespuesDeControles.aspx' WHERE nombre = 'EvaluacionAmenazasDespuesDeControles';
 
--- Issue 14 W43 stage 4: designer opinion, SAPE and stage 4 reports
+-- Stage 4: designer opinion, SAPE and stage 4 reports
 UPDATE ME_Estado SET destino = 'OpinionDiseñador.aspx' WHERE nombre = 'OpinionDisenador';
 UPDATE ME_Estado SET destino = 'VerSAPE.aspx' WHERE nombre = 'SituacionActualProteccionOfrecida';
 UPDATE ME_Estado SET destino = 'CRG3.aspx' WHERE nombre = 'ReportesEtapaCuatro';
 
--- Issue 14 W44/W47: follow-up execution page
+-- Follow-up execution page
 UPDATE ME_Estado SET destino = 'EjecutarSeguimiento.aspx' WHERE nombre IN ('EjecutarSeguimiento', 'EjecutarSeguimiento7', 'EjecutarSeguimientoMonitoreo');

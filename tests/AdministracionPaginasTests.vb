@@ -5,7 +5,7 @@ Imports Com.Alvozo.AccesoDatos
 Imports Com.Alvozo.Comunes
 
 ''' <summary>
-''' The administration pages of the running site (W2 to W12): own password, error page, security menu, users,
+''' The administration pages of the running site: own password, error page, security menu, users,
 ''' session quota per company, database backups, help, companies and their sectors and types, configuration menus and
 ''' the outgoing mail server, as the administrator uses them on company 1. Every row a test makes carries a unique
 ''' name and is removed at its end.

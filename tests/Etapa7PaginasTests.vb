@@ -80,7 +80,7 @@ Public Class Etapa7PaginasTests
             Assert.True(Habilitada(monitoreo, "bapConsultaMonitoreo"), "bapConsultaMonitoreo")
             Assert.False(Habilitada(monitoreo, "bapValorarPEyRR"), "bapValorarPEyRR")
 
-            ' W48: the guides' steps in order: the office joins the monitoring, its guide is answered, printed and analysed.
+            ' The guides' steps in order: the office joins the monitoring, its guide is answered, printed and analysed.
             Dim guias As String = Paso(navegador, monitoreo, "bapGuiasMonitoreo")
             Dim guiasPagina As String = Actual(navegador)
             Assert.False(Habilitada(guias, "bapResponderGuiaAutoaseguramiento"), "bapResponderGuiaAutoaseguramiento")
@@ -109,7 +109,7 @@ Public Class Etapa7PaginasTests
             Assert.Matches("bapGuiasMonitoreo_lblEstadoActividad""[^>]*>Terminada<", monitoreo)
             Assert.False(Habilitada(monitoreo, "bapPlanMejoramiento"), "bapPlanMejoramiento")
 
-            ' W49: the results open with the threats without controls; each valuation opens after the one before.
+            ' The results open with the threats without controls; each valuation opens after the one before.
             Dim resultados As String = Paso(navegador, monitoreo, "bapValorarPEyRR")
             Dim resultadosPagina As String = Actual(navegador)
             Assert.False(Habilitada(resultados, "bapPEyRRPorArea"), "bapPEyRRPorArea")
@@ -120,7 +120,7 @@ Public Class Etapa7PaginasTests
             monitoreo = navegador.Obtener(pagina)
             Assert.False(Habilitada(monitoreo, "bapSeguimiento"), "bapSeguimiento")
 
-            ' W47: the plan's first step opens by its button; once the impact is defined, the second one stays open.
+            ' The plan's first step opens by its button; once the impact is defined, the second one stays open.
             Dim plan As String = Paso(navegador, monitoreo, "bapPlanMejoramiento")
             Dim planPagina As String = Actual(navegador)
             Assert.False(Habilitada(plan, "bapDiseñarAccionesCorrectivas"), "bapDiseñarAccionesCorrectivas")

@@ -103,7 +103,7 @@ Public Class Etapas4a6PaginasTests
         End Sub
     End Class
 
-    ''' <summary>W43: the needed controls of the threat in its scenario are chosen among the company's controls; a
+    ''' <summary>The needed controls of the threat in its scenario are chosen among the company's controls; a
     ''' search by a code that is no number is refused.</summary>
     <Fact>
     Public Sub ControlNecesarioSeIdentificaParaLaAmenazaDelEscenario()
@@ -131,7 +131,7 @@ Public Class Etapas4a6PaginasTests
         End Using
     End Sub
 
-    ''' <summary>W43 step 4.2: the protection the company's existing control gives the threat in the scenario is
+    ''' <summary>Step 4.2: the protection the company's existing control gives the threat in the scenario is
     ''' evaluated (the control is marked as existing, with its frequency, cost and benefit); a control marked without
     ''' its frequency is refused.</summary>
     <Fact>
@@ -189,7 +189,7 @@ Public Class Etapas4a6PaginasTests
         End Using
     End Sub
 
-    ''' <summary>W45: the scope of the controls per scenario: the control the company has for the threat in the
+    ''' <summary>The scope of the controls per scenario: the control the company has for the threat in the
     ''' scenario (evaluated in step 4.2) is listed with the threat it reaches.</summary>
     <Fact>
     Public Sub AlcanceDelControlSeVePorEscenario()
@@ -220,7 +220,7 @@ Public Class Etapas4a6PaginasTests
         End Using
     End Sub
 
-    ''' <summary>W45: cost/benefit analysis: the costs of the threat's control are entered and kept; back on the list
+    ''' <summary>Cost/benefit analysis: the costs of the threat's control are entered and kept; back on the list
     ''' the threat's total is summed, and as the total passes 10% of the threat's asset value (none valued here) the
     ''' cost page warns.</summary>
     <Fact>
@@ -247,7 +247,7 @@ Public Class Etapas4a6PaginasTests
         End Using
     End Sub
 
-    ''' <summary>W45: cost-effectiveness: the threat's controls are shown with their reduction and cost once their
+    ''' <summary>Cost-effectiveness: the threat's controls are shown with their reduction and cost once their
     ''' costs are entered (before that the page says the cost/benefit analysis is missing); the controls' cost factor
     ''' is then chosen, and only then the study's cost factors can be seen.</summary>
     <Fact>
@@ -317,7 +317,7 @@ Public Class Etapas4a6PaginasTests
         End Sub
     End Class
 
-    ''' <summary>W43 step 4.4: the threat is evaluated again after the controls (frequency and economic impact); a
+    ''' <summary>Step 4.4: the threat is evaluated again after the controls (frequency and economic impact); a
     ''' save without the economic criterion, and a loss range above the threat's impacted assets, are refused.</summary>
     <Fact>
     Public Sub AmenazaSeEvaluaDespuesDeLosControles()
@@ -350,7 +350,7 @@ Public Class Etapas4a6PaginasTests
         End Using
     End Sub
 
-    ''' <summary>W45: cost/benefit analysis of the threat: with the threat evaluated after the controls and its
+    ''' <summary>Cost/benefit analysis of the threat: with the threat evaluated after the controls and its
     ''' controls' costs entered, the exposure factors give the losses and the security benefit; a factor whose loss
     ''' falls outside the threat's loss range is refused.</summary>
     <Fact>
@@ -394,7 +394,7 @@ Public Class Etapas4a6PaginasTests
         Return navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {{fila.Groups(1).Value, "on"}, {P & "btnGuardar", "Guardar"}})
     End Function
 
-    ''' <summary>W45: the control identified for the study gets its specification (point, responsible post, date and
+    ''' <summary>The control identified for the study gets its specification (point, responsible post, date and
     ''' activation criteria); a date that does not exist is refused.</summary>
     <Fact>
     Public Sub EspecificacionDelControlSeDefineYSeConserva()
@@ -437,14 +437,14 @@ Public Class Etapas4a6PaginasTests
             lista = Boton(navegador, navegador.Obtener(pagina), "btnVolver")
             Assert.EndsWith("/SistemaGestionRiesgos/ListarControlesDelEstudio.aspx", navegador.Direccion.AbsolutePath)
             Assert.Matches(">" & Regex.Escape(estudio.Control) & "</td><td>S", lista)
-            ' Every control of the study specified finishes stage 5 on the dashboard, which opens stage 6 (W46).
+            ' Every control of the study specified finishes stage 5 on the dashboard, which opens stage 6.
             Dim etapas As String = navegador.Obtener(tablero)
             Assert.Matches("bapDefinirEspecificacionesParaImplantarControles_lblEstadoActividad""[^>]*>Terminada<", etapas)
             Assert.True(Habilitada(etapas, "bapElaborarGuiasAutocontrol"), "bapElaborarGuiasAutocontrol")
         End Using
     End Sub
 
-    ''' <summary>W46: the self-control guide of the area's automatic control names the post that supervises it; saving
+    ''' <summary>The self-control guide of the area's automatic control names the post that supervises it; saving
     ''' with no control chosen is refused.</summary>
     <Fact>
     Public Sub GuiaDeAutocontrolAsignaElCargoQueSupervisaElControl()
@@ -488,7 +488,7 @@ Public Class Etapas4a6PaginasTests
         End Using
     End Sub
 
-    ''' <summary>W44: the plan of stage 4 lists the threat; a treatment action is designed for it, its responsibles and
+    ''' <summary>The plan of stage 4 lists the threat; a treatment action is designed for it, its responsibles and
     ''' dates are planned, an alert for today is sent to the employee, which the mail job then mails, and its state is
     ''' changed with a reason.</summary>
     <Fact>
@@ -590,7 +590,7 @@ Public Class Etapas4a6PaginasTests
         End Using
     End Sub
 
-    ''' <summary>W43-W46: from the dashboard, stages 4 to 6 are walked by their step buttons alone, each enabled once the
+    ''' <summary>From the dashboard, stages 4 to 6 are walked by their step buttons alone, each enabled once the
     ''' step before it is done (with input at each step), up to the monitoring of stage 7.</summary>
     <Fact>
     Public Sub EtapasCuatroASeisSeRecorrenPorSusBotones()
@@ -676,7 +676,7 @@ Public Class Etapas4a6PaginasTests
                     Assert.Contains(Exito, Boton(navegador, configurar, "btnGuardar", "drpFuncionarioEjecutor", funcionario, "drpFuncionarioSupervisor", funcionario,
                                                  "txtFechaCompromiso", Date.Today.AddDays(30).ToString("dd/MM/yyyy"), "txtFechaDeSeguimiento", Date.Today.AddDays(10).ToString("dd/MM/yyyy")))
                     Paso(navegador, navegador.Obtener(planPagina), "bapPlanearSeguimiento")
-                    ' W44: the follow-up leads to the action's state (with its reason) and to the plan's statistics.
+                    ' The follow-up leads to the action's state (with its reason) and to the plan's statistics.
                     Dim seguimiento As String = Paso(navegador, navegador.Obtener(planPagina), "bapEjecutarSeguimiento")
                     Dim estadoAccion As String = Pulsar(navegador, seguimiento, EnFila(seguimiento, "Respaldar la base", "lnkSeleccionarEstado"))
                     Dim idEstado As Integer = CInt(Escalar("SELECT idEstadoAccion FROM EstadoRecomendacion WHERE idEmpresa = 1 AND valorRecomendacion = 2"))
@@ -776,7 +776,7 @@ Public Class Etapas4a6PaginasTests
         Return opcion_.Groups(1).Value
     End Function
 
-    ''' <summary>W43 step 4.5: the designer's opinion on the existing protection of the scenario is kept, with the
+    ''' <summary>Step 4.5: the designer's opinion on the existing protection of the scenario is kept, with the
     ''' evaluated threat of the scenario listed; an opinion longer than the field allows is refused.</summary>
     <Fact>
     Public Sub OpinionDelDisenadorSeGuardaParaElEscenario()
@@ -801,7 +801,7 @@ Public Class Etapas4a6PaginasTests
         End Using
     End Sub
 
-    ''' <summary>W43 step 4.6: the current state of the existing protection (SAPE) lists, for the study's critical
+    ''' <summary>Step 4.6: the current state of the existing protection (SAPE) lists, for the study's critical
     ''' category, the selected threat evaluated in its scenario with its inherent risk and existing protection.</summary>
     <Fact>
     Public Sub SituacionActualMuestraLaAmenazaEvaluadaDeLaCategoria()

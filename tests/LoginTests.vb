@@ -1,6 +1,6 @@
 Imports Com.Alvozo.Comunes
 
-''' <summary>The password check of the Login page (W1), through the code it calls.</summary>
+''' <summary>The password check of the Login page, through the code it calls.</summary>
 Public Class LoginTests
 
     <Fact>

@@ -45,7 +45,7 @@ Public Class GuiasAutoaseguramiento
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
-        'Se Oculta el usercontol de errores de LN Bug 3219
+        'Se Oculta el usercontol de errores de LN
         ucErroresLN.Visible = False
         If Not IsPostBack Then
             Dim ISistemaGestionRiesgosEtapaDos As ISistemaGestionRiesgosEtapaDos

@@ -111,8 +111,8 @@ Partial Public Class ReporteControlesManualesEjecutadosPorAreasOrganizacionales
         Return My.Resources.Idioma.CargoEjecutor
     End Function
 
-    'Story:#73 Controles: Columna que indique si el control es Preventivos o de Recuperación.
-    'TAREA:#770 Programar: Agregar nueva columna de tipo de control al reporte de controles manuales y automáticos.
+    'Controles: Columna que indique si el control es Preventivos o de Recuperación.
+    'Agregar nueva columna de tipo de control al reporte de controles manuales y automáticos.
     Private Sub ReporteControlesManualesEjecutadosPorAreasOrganizacionales_NeedDataSource(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.NeedDataSource
         Dim dao As IDaoEstudioAmenazaControl = AccesoDatos.LocalizadorAccesoDatos.ObtenerServicio(AccesoDatos.LocalizadorAccesoDatos.DaoEstudioAmenazaControl)
         ' The data source is set on the processing instance in sender, not on this definition.
