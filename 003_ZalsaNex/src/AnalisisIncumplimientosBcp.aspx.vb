@@ -386,7 +386,7 @@ Partial Public Class AnalisisIncumplimientosBcp
 
     Protected Sub btnReporte_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnReporte.Click
         Dim seleccionado As String
-        seleccionado = CType(drpReportes.SelectedValue, String)
+        seleccionado = drpReportes.SelectedValue
 
         If seleccionado = CType(1, String) Then
 

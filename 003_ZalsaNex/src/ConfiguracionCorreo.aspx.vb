@@ -99,7 +99,7 @@ Public Class ConfiguracionCorreo
         Dim correo As New System.Net.Mail.MailMessage
 
         correo.To.Add(txtUsuario.Text)
-        correo.From = New System.Net.Mail.MailAddress(CType(txtUsuario.Text, String), CType(txtAlias.Text, String), System.Text.Encoding.UTF8)
+        correo.From = New System.Net.Mail.MailAddress(txtUsuario.Text, txtAlias.Text, System.Text.Encoding.UTF8)
         correo.Subject = String.Format(GetLocalResourceObject("CorreoPruebaConfiguracion"))
         correo.SubjectEncoding = System.Text.Encoding.UTF8
         correo.Body = String.Format(GetLocalResourceObject("CorreoPruebaConfiguracion"))
@@ -108,7 +108,7 @@ Public Class ConfiguracionCorreo
 
         Dim smtp As New SmtpClient
 
-        smtp.Credentials = New System.Net.NetworkCredential(CType(txtUsuario.Text, String), CType(txtContraseña.Text, String))
+        smtp.Credentials = New System.Net.NetworkCredential(txtUsuario.Text, txtContraseña.Text)
         smtp.Port = txtPuerto.Text
         smtp.Host = txtHost.Text
         smtp.EnableSsl = ChkHabilSSL.Checked
@@ -122,9 +122,9 @@ Public Class ConfiguracionCorreo
 
             If DSInformacionConfiguracionCorreo.Tables(0).Rows.Count > 0 Then
 
-                daoConfiguracionCorreo.ModificarConfiguracionCorreo(txtHost.Text, CType(txtPuerto.Text, Integer), txtUsuario.Text, Password, CType(ChkHabilSSL.Checked, Boolean), CType(DSInformacionConfiguracionCorreo.Tables(0).Rows(0)("idConfiguracion"), Integer), CType(Request("idEmpresa"), Integer), txtAlias.Text)
+                daoConfiguracionCorreo.ModificarConfiguracionCorreo(txtHost.Text, CType(txtPuerto.Text, Integer), txtUsuario.Text, Password, ChkHabilSSL.Checked, CType(DSInformacionConfiguracionCorreo.Tables(0).Rows(0)("idConfiguracion"), Integer), CType(Request("idEmpresa"), Integer), txtAlias.Text)
             Else
-                daoConfiguracionCorreo.InsertarConfiguracionCorreo(txtHost.Text, CType(txtPuerto.Text, Integer), txtUsuario.Text, Password, CType(ChkHabilSSL.Checked, Boolean), CType(Request("idEmpresa"), Integer), txtAlias.Text)
+                daoConfiguracionCorreo.InsertarConfiguracionCorreo(txtHost.Text, CType(txtPuerto.Text, Integer), txtUsuario.Text, Password, ChkHabilSSL.Checked, CType(Request("idEmpresa"), Integer), txtAlias.Text)
             End If
 
             lblExito.Text = String.Format(GetGlobalResourceObject("idioma", "lblExito"))

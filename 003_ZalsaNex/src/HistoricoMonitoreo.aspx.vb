@@ -60,15 +60,15 @@ Partial Public Class HistoricoMonitoreo
 
         End If
 
-        If CType(lblIdEmpresa.Text, String) <> "" Then
+        If lblIdEmpresa.Text <> "" Then
             idEmpresa = CInt(lblIdEmpresa.Text)
         End If
 
-        If CType(lblIdEstudio.Text, String) <> "" Then
+        If lblIdEstudio.Text <> "" Then
             idEstudio = CInt(lblIdEstudio.Text)
         End If
 
-        If CType(lblTipoMonitoreo.Text, String) <> "" Then
+        If lblTipoMonitoreo.Text <> "" Then
             tipoMonitoreo = CInt(lblTipoMonitoreo.Text)
         End If
         habilitarControles()

@@ -124,7 +124,7 @@ Public Class ListarControles
                 ElseIf lblPasoCuatroUno.Text <> "" Then
                     Response.Redirect("EditarControl.aspx?IdControl=" + CStr(Control) +
                                     "&IdEmpresa=" + CStr(Me.idEmpresa) +
-                                    "&PasoCuatroUno=" + CStr(lblPasoCuatroUno.Text) +
+                                    "&PasoCuatroUno=" + lblPasoCuatroUno.Text +
                                     "&IdEstudio=" + lblIdEstudio.Text)
                 End If
 

@@ -106,7 +106,7 @@ Partial Class PlanMejoramientoBcp
             lblIdMonitoreoBcp.Text = dsMonitoreo.TblMonitoreoBcp(0).idMonitoreoBcp
         End If
 
-        Return CStr(lblIdMonitoreoBcp.Text)
+        Return lblIdMonitoreoBcp.Text
 
     End Function
     Sub consultarPlanMejoramientoBcpGeneral(ByVal idEmpresa As Integer)

@@ -216,7 +216,7 @@ Public Class PlaneacionAuditoriaSGR
                     dsObjetivosGuardar.TblPlanAuditoriaObjetivo.AddTblPlanAuditoriaObjetivoRow(dsObjetivosGuardar.TblPlanAuditoriaObjetivo.NewTblPlanAuditoriaObjetivoRow)
                     dsObjetivosGuardar.TblPlanAuditoriaObjetivo.Item(cantidadSeleccionados).idPlanAuditoria = idPlanAuditoria
                     dsObjetivosGuardar.TblPlanAuditoriaObjetivo.Item(cantidadSeleccionados).idObjetivoAuditoria = CInt(GVR.Cells(1).Text)
-                    dsObjetivosGuardar.TblPlanAuditoriaObjetivo.Item(cantidadSeleccionados).seleccion = CBool(chkObjetivo.Checked)
+                    dsObjetivosGuardar.TblPlanAuditoriaObjetivo.Item(cantidadSeleccionados).seleccion = chkObjetivo.Checked
                     cantidadSeleccionados = cantidadSeleccionados + 1
                 End If
             End If
@@ -256,7 +256,7 @@ Public Class PlaneacionAuditoriaSGR
                 If chkActividad.Checked Or lblSeleccion.Text = "True" Then
                     dsActividadesGuardar.TblActividadAuditoria.AddTblActividadAuditoriaRow(dsActividadesGuardar.TblActividadAuditoria.NewTblActividadAuditoriaRow)
                     dsActividadesGuardar.TblActividadAuditoria.Item(cantidadSeleccionados).idActividadAuditoria = CInt(lblIdActividadAuditoria.Text)
-                    dsActividadesGuardar.TblActividadAuditoria.Item(cantidadSeleccionados).seleccion = CBool(chkActividad.Checked)
+                    dsActividadesGuardar.TblActividadAuditoria.Item(cantidadSeleccionados).seleccion = chkActividad.Checked
                     cantidadSeleccionados = cantidadSeleccionados + 1
                 End If
             End If

@@ -270,7 +270,7 @@ Partial Class ResponderGuiaCumplControlesSGR
                     dsGuiaAutoAsegControl.TblGuiaAutoaseguramientoControl(contador).idRespuestaEmpresa = 0
                 End If
                 dsGuiaAutoAsegControl.TblGuiaAutoaseguramientoControl(contador).idGuiaCumplControlAud = CType(lblIdGuia.Text, Integer)
-                dsGuiaAutoAsegControl.TblGuiaAutoaseguramientoControl(contador).comentario = CStr(txtComentario.Text)
+                dsGuiaAutoAsegControl.TblGuiaAutoaseguramientoControl(contador).comentario = txtComentario.Text
                 ' These page-level ids are the values restored from the hidden labels in
                 ' Page_Load, and they apply to every row.
                 dsGuiaAutoAsegControl.TblGuiaAutoaseguramientoControl(contador).idEstudioAmenaza = idEstudioAmenaza

@@ -231,7 +231,7 @@ Public Class SeleccionarMotivoEstadoAccion
                 guardarMotivos.TbMotivoEstadoRecomendacion.AddTbMotivoEstadoRecomendacionRow(guardarMotivos.TbMotivoEstadoRecomendacion.NewTbMotivoEstadoRecomendacionRow())
                 guardarMotivos.TbMotivoEstadoRecomendacion(numeroMotivosGuardar).idMotivoEstadoRecomendacion = CType(dgItem.Cells(1).Text, Integer)
                 guardarMotivos.TbMotivoEstadoRecomendacion(numeroMotivosGuardar).idAccionTratamiento = idAccionTratamiento
-                guardarMotivos.TbMotivoEstadoRecomendacion(numeroMotivosGuardar).seleccionado = CType(chkMotivo.Checked, Boolean)
+                guardarMotivos.TbMotivoEstadoRecomendacion(numeroMotivosGuardar).seleccionado = chkMotivo.Checked
 
                 numeroMotivosGuardar = numeroMotivosGuardar + 1
 
