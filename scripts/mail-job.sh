@@ -7,12 +7,12 @@ set -euo pipefail
 cd "$(dirname "$0")/.."
 export MONO_IOMAP=all
 mkdir -p run
-[ -f 007_GestorCorreosAutomaticos/src/bin/GestorCorreosAutomaticos.exe ] || dotnet build ZalsaNex.sln -nologo -v:q -clp:ErrorsOnly
+[ -f GestorCorreosAutomaticos/bin/GestorCorreosAutomaticos.exe ] || dotnet build ZalsaNex.sln -nologo -v:q -clp:ErrorsOnly
 bash db/create.sh --if-missing
 python3 -u -W ignore -m smtpd -n -c DebuggingServer 127.0.0.1:2525 >> run/correos.log 2>&1 &
 smtp=$!
 trap 'kill $smtp 2>/dev/null || true' EXIT
 sleep 1
-(cd 007_GestorCorreosAutomaticos/src/bin && mono GestorCorreosAutomaticos.exe)
+(cd GestorCorreosAutomaticos/bin && mono GestorCorreosAutomaticos.exe)
 sleep 1
 echo "mails printed by the SMTP stand-in: run/correos.log"

@@ -1,12 +1,12 @@
 #!/bin/bash
-# Starts the web site: creates the database if it is missing, then serves 003_ZalsaNex/src on http://127.0.0.1:8080/
+# Starts the web site: creates the database if it is missing, then serves ZalsaNex on http://127.0.0.1:8080/
 # through Mono's FastCGI server (127.0.0.1:9000) behind nginx, with MONO_IOMAP=all and the vbnc stand-in on PATH.
 # Usage: bash scripts/start-site.sh [stop]      (PORT=8080 and FCGI_PORT=9000 by default; WEB_ROOT=... serves
 #        another folder; each PORT is one instance, with its own files under run/)
 set -euo pipefail
 cd "$(dirname "$0")/.."
 ROOT=$(pwd)
-WEB_ROOT=${WEB_ROOT:-$ROOT/003_ZalsaNex/src}
+WEB_ROOT=${WEB_ROOT:-$ROOT/ZalsaNex}
 PORT=${PORT:-8080}
 FCGI_PORT=${FCGI_PORT:-9000}
 RUN=$ROOT/run/sitio-$PORT
@@ -21,7 +21,7 @@ stop() {
 stop
 [ "${1:-}" = stop ] && exit 0
 
-[ -f 003_ZalsaNex/src/bin/ZalsaNex.dll ] || dotnet build ZalsaNex.sln -nologo -v:q -clp:ErrorsOnly
+[ -f ZalsaNex/bin/ZalsaNex.dll ] || dotnet build ZalsaNex.sln -nologo -v:q -clp:ErrorsOnly
 bash db/create.sh --if-missing
 # The backup procedure (SP_BackupBDControlRisk) writes its copy from the database server, as the OS user postgres,
 # into the site's BackupControlRisk folder: that folder is writable and its parents can be passed through.

@@ -394,13 +394,13 @@ Public Class AdministracionPaginasTests
         Throw New Xunit.Sdk.XunitException("No row shows " & texto)
     End Function
 
-    ''' <summary>The web root, 003_ZalsaNex/src, from the tests' folder.</summary>
+    ''' <summary>The web root, ZalsaNex, from the tests' folder.</summary>
     Private Shared Function Raiz() As String
         Dim carpeta As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
-        While carpeta IsNot Nothing AndAlso Not Directory.Exists(Path.Combine(carpeta.FullName, "003_ZalsaNex"))
+        While carpeta IsNot Nothing AndAlso Not Directory.Exists(Path.Combine(carpeta.FullName, "ZalsaNex"))
             carpeta = carpeta.Parent
         End While
-        Return Path.Combine(carpeta.FullName, "003_ZalsaNex", "src")
+        Return Path.Combine(carpeta.FullName, "ZalsaNex")
     End Function
 
     Private Shared Function Contar(ByVal sql As String, ByVal ParamArray parametros() As CmdParameter) As Long

@@ -115,7 +115,7 @@ Public Class CorreosAutomaticosTests
     Private Shared Sub CorrerTrabajo()
         Dim raiz As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", ".."))
         Dim trabajo As Process = Process.Start(New ProcessStartInfo("mono", "GestorCorreosAutomaticos.exe") With {
-            .UseShellExecute = False, .WorkingDirectory = Path.Combine(raiz, "007_GestorCorreosAutomaticos", "src", "bin")})
+            .UseShellExecute = False, .WorkingDirectory = Path.Combine(raiz, "GestorCorreosAutomaticos", "bin")})
         Assert.True(trabajo.WaitForExit(120000))
     End Sub
 
