@@ -410,7 +410,7 @@ namespace Com.Alvozo.Comunes
 			extendedProperties.Add(PropiedadTiempoInicial, tiempoInicial);
 			extendedProperties.Add(PropiedadTiempoFinal, tiempoFinal);
 			extendedProperties.Add(PropiedadTiempoEjecucion, diff);
-			Microsoft.Practices.EnterpriseLibrary.Logging.LogEntry log = new Microsoft.Practices.EnterpriseLibrary.Logging.LogEntry(SQLText, "Data Access Events", 2, 0, System.Diagnostics.TraceEventType.Information, "", extendedProperties);
+			Microsoft.Practices.EnterpriseLibrary.Logging.LogEntry log = new Microsoft.Practices.EnterpriseLibrary.Logging.LogEntry(SQLText, "Data Access Events", Convert.ToInt32(Prioridad.Media), 0, System.Diagnostics.TraceEventType.Information, "", extendedProperties);
 			Microsoft.Practices.EnterpriseLibrary.Logging.Logger.Write(log);
 		}
 
