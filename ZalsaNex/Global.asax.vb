@@ -60,8 +60,6 @@ Public Class Global_asax
 
     Sub Session_Start(ByVal sender As Object, ByVal e As EventArgs)
         Dim gestorEnvioAlertas As GestorEnvioDeAlertas.GestorEnvioAlertas = Com.Alvozo.LogicaNegocioImpl.GestorEnvioDeAlertas.GestorEnvioAlertas.getInstance
-        Dim fecha As Object = Today
-        Dim f As Object = WebCambios.ObtenerFechaComoCadenaSinHora(CDate(fecha))
 
         ' Builds today's date at midnight, with no time part.
         Dim fech As New DateTime(Year(Today), Month(Today), Day(Today))
