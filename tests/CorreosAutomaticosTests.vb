@@ -1,4 +1,4 @@
-﻿Imports System.Diagnostics
+Imports System.Diagnostics
 Imports System.IO
 Imports System.Net
 Imports System.Net.Sockets
@@ -29,8 +29,8 @@ Public Class CorreosAutomaticosTests
             Assert.Contains("To: luis@empresa.test", primera)
             Assert.Contains("Subject: Alerta hoy Ana", primera)
             Assert.DoesNotContain("Alerta manana", primera)
-            Assert.Equal(True, CBool(db.ExecuteScalar("SELECT enviada FROM Alerta WHERE idAlerta = @a", CommandType.Text, New CmdParameter("@a", hoyLuis))))
-            Assert.Equal(False, CBool(db.ExecuteScalar("SELECT enviada FROM Alerta WHERE idAlerta = @a", CommandType.Text, New CmdParameter("@a", manana))))
+            Assert.Equal(True, Enviada(db, hoyLuis))
+            Assert.Equal(False, Enviada(db, manana))
 
             Dim segunda As String = EjecutarTrabajo(puerto)
             Assert.Equal(0, ContarOcurrencias(segunda, "---------- MESSAGE FOLLOWS ----------"))
@@ -53,9 +53,9 @@ Public Class CorreosAutomaticosTests
         Dim hoy As Integer = Alerta(db, idAccion, Date.Today, "Alerta sin servidor", Funcionario(db, "Eva", "eva@empresa.test"))
         Try
             CorrerTrabajo()
-            Assert.Equal(False, CBool(db.ExecuteScalar("SELECT enviada FROM Alerta WHERE idAlerta = @a", CommandType.Text, New CmdParameter("@a", hoy))))
+            Assert.Equal(False, Enviada(db, hoy))
             Paginas.Ingresar()
-            Assert.Equal(False, CBool(db.ExecuteScalar("SELECT enviada FROM Alerta WHERE idAlerta = @a", CommandType.Text, New CmdParameter("@a", hoy))))
+            Assert.Equal(False, Enviada(db, hoy))
         Finally
             db.ExecuteCommand("DELETE FROM AlertaFuncionario WHERE idAlerta = @a", CommandType.Text, New CmdParameter("@a", hoy))
             db.ExecuteCommand("DELETE FROM Alerta WHERE idAccionTratamiento = @a", CommandType.Text, New CmdParameter("@a", idAccion))
@@ -65,6 +65,10 @@ Public Class CorreosAutomaticosTests
 
     Private Shared Function Insertar(ByVal db As IDataBase, ByVal sql As String, ByVal ParamArray parametros() As CmdParameter) As Integer
         Return CInt(db.ExecuteScalar(sql, CommandType.Text, parametros))
+    End Function
+
+    Private Shared Function Enviada(ByVal db As IDataBase, ByVal idAlerta As Integer) As Boolean
+        Return CBool(db.ExecuteScalar("SELECT enviada FROM Alerta WHERE idAlerta = @a", CommandType.Text, New CmdParameter("@a", idAlerta)))
     End Function
 
     ''' <summary>A corrective action of a company 1 threat study, which the alerts hang from.</summary>
