@@ -36,7 +36,7 @@ Public Class DatabaseLogger
 
             If TypeOf (param.Value) Is Date Then
                 auxDate = param.Value
-                auxStr = auxDate.ToString("dd/MM/yyyy hh:mm AMPM")
+                auxStr = auxDate.ToString("dd/MM/yyyy hh:mm tt")
             Else
                 ' Value must not be Nothing, because calling ToString on it throws
                 ' NullReferenceException.
@@ -52,7 +52,7 @@ Public Class DatabaseLogger
             If isStrOrDate Then
                 result.Append("'")
             End If
-            result.Append(param.Value)
+            result.Append(auxStr)
             If isStrOrDate Then
                 result.Append("'")
             End If
