@@ -248,8 +248,12 @@ Namespace AuditoriaSGR
             Dim sql As String = "UPDATE AccionMejoramientoCapitulo SET " & camposActualizar & " WHERE " & filtro
             Dim cmds As CmdParameter() = New CmdParameter(8) {}
             cmds(0) = New CmdParameter("@idAccionMejoramientoAuditoria", accionMejoramiento.TblAccionMejoramientoCapitulo(0).idAccionMejoramientoAuditoria)
-            ' The executing area is sent unchanged, including when it is 0.
-            cmds(1) = New CmdParameter("@idAreaEjecutora", accionMejoramiento.TblAccionMejoramientoCapitulo(0).idAreaEjecutora)
+            ' An executing area of 0 is stored as NULL.
+            If accionMejoramiento.TblAccionMejoramientoCapitulo(0).idAreaEjecutora = 0 Then
+                cmds(1) = New CmdParameter("@idAreaEjecutora", DBNull.Value)
+            Else
+                cmds(1) = New CmdParameter("@idAreaEjecutora", accionMejoramiento.TblAccionMejoramientoCapitulo(0).idAreaEjecutora)
+            End If
             ' A 0 from the read query is stored as NULL rather than as id 0. The same rule applies
             ' to the four ids below, so an unassigned person or area round-trips as NULL.
             If accionMejoramiento.TblAccionMejoramientoCapitulo(0).idCargoEjecutor = 0 Then
