@@ -324,6 +324,7 @@ Public Class DaoGuiaCumplimientoControl
                             "DescripcionModificada d,Respuesta r, " &
                             "PlanAuditoria p, EstudioAuditoria eau " &
                             "WHERE eau.idEstudio = @idEstudio " &
+                            "AND e.idEstudio = eau.idEstudio " &
                             "AND eau.idPlanAuditoria = p.idPlanAuditoria " &
                             "AND p.auditoriaActual = 1 " &
                             "AND p.idPlanAuditoria = gac.idPlanAuditoria " &
