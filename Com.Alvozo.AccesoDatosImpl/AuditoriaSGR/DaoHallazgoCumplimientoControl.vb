@@ -54,11 +54,11 @@ Namespace AuditoriaSGR
             Dim strSQL As String = "INSERT INTO HallazgoCumplimientoControl " & _
                                     "(idEstudioAmenazaAuditoria,	" & _
                                     "idPlanAuditoria,	" & _
-                                    "descripcionHallazgo, " & _
+                                    "descripcionHallazgo, detalleHallazgo, " & _
                                     "idUsuario, " & _
                                     "auditor) " & _
                                     "VALUES(@idEstudioAmenazaAuditoria,	" & _
-                                    "@idPlanAuditoria,@descripcionHallazgo,@idUsuario, @auditor); " & _
+                                    "@idPlanAuditoria,@descripcionHallazgo,@detalleHallazgo,@idUsuario, @auditor); " & _
                                     "SELECT SCOPE_IDENTITY();"
             Dim parametros(5) As CmdParameter
             Dim idHallazgoIC As Integer
