@@ -584,8 +584,9 @@ Public Class DaoMotivoIncumplimientoSGR
         dts = New DataSet
 
         cmd = "SELECT DISTINCT m.* " +
-            "FROM OficinaMotivoIncumplimientoNorma om, MotivoIncumplimientoSgr m, HallazgoCumplimientoNorma h, OficinaAuditoria oa " +
+            "FROM OficinaMotivoIncumplimientoNorma om, MotivoIncumplimientoSgr m, OficinaAuditoria oa " +
             "WHERE oa.idOficinaAuditoria = @idOficinaAuditoria " +
+            "AND om.idOficinaAuditoria = oa.idOficinaAuditoria " +
             "AND om.idCapitulo = @idCapitulo " +
             "AND om.idMotivoIncumplimientoSgr = m.idMotivoIncumplimientoSgr"
 
