@@ -179,7 +179,7 @@ Public Class DaoCategoriaRiesgo
      ByVal descripcionCategoria As String, ByVal idEmpresa As Integer) As DsCategoriaRiesgo _
                                             Implements IDaoCategoriaRiesgo.ConsultarCategoriaRiesgoPoridModRiesgoAnddescripcionCategoriaAndidEmpresa
         Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
-        Dim sqlCommand As String = "SELECT * FROM CategoriaRiesgo WHERE (idModRiesgo = @idModRiesgo) AND " & _
+        Dim sqlCommand As String = "SELECT * FROM CategoriaRiesgo WHERE (idModRiesgo = @idModRiesgo OR (idModRiesgo IS NULL AND @idModRiesgo IS NULL)) AND " & _
                                     "descripcionCategoria = @descripcionCategoria  AND idEmpresa = @idEmpresa "
         Dim tblCategoriaRiesgo As New DsCategoriaRiesgo
         Dim dataSet As New DataSet
