@@ -87,6 +87,7 @@ Namespace ConfiguracionElementoSGR
             Dim sql As String = "SELECT protExistenteRiesgoResidualEmpresa.* FROM protExistenteRiesgoResidual INNER JOIN protExistenteRiesgoResidualEmpresa ON protExistenteRiesgoResidual.idProteccion = protExistenteRiesgoResidualEmpresa.idProteccion" & _
                                 " INNER JOIN DescripcionModificada dmRiesgo ON dmRiesgo.idDescripcion = ProtExistenteRiesgoResidualEmpresa.idDescripcionRR" & _
                                 " INNER JOIN Empresa ON Empresa.idEmpresa = protExistenteRiesgoResidualEmpresa.idEmpresa INNER JOIN MetodoEvaluacion ON Empresa.idMetodo = MetodoEvaluacion.idMetodo" & _
+                                " AND MetodoEvaluacion.idMetodo = protExistenteRiesgoResidual.idMetodo" & _
                     " WHERE protExistenteRiesgoResidualEmpresa.idEmpresa = @idEmpresa AND dmRiesgo.texto = @descripcion"
 
 
