@@ -85,8 +85,8 @@ Namespace ConfiguracionElementoSGR
             params(1) = New CmdParameter("@nombreFactorI", factorI.TblFactorImpactado(0).nombreFactorI)
             params(2) = New CmdParameter("@idFactorI", factorI.TblFactorImpactado(0).idFactorI)
 
-            Dim id As Integer = CInt(db.ExecuteScalar(sql, System.Data.CommandType.Text, params))
-            factorI.TblFactorImpactado(0).idFactorI = id
+            db.ExecuteCommand(sql, System.Data.CommandType.Text, params)
+            Dim id As Integer = factorI.TblFactorImpactado(0).idFactorI
             Return id
         End Function
 
