@@ -73,7 +73,7 @@ Namespace ConfiguracionElementoSGR
             If Not frecuenciaA.TblFrecuenciaOcurrenciaEmpresa(0).IsidFrecuenciaNull Then
                 If frecuenciaA.TblFrecuenciaOcurrenciaEmpresa(0).idFrecuencia > 0 Then
 
-                    ActualizarFrecuenciaAmenaza(frecuenciaA, db)
+                    Return ActualizarFrecuenciaAmenaza(frecuenciaA, db)
                 End If
 
             End If
