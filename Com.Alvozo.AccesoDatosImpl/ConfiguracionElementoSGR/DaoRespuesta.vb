@@ -138,7 +138,7 @@ Namespace ConfiguracionElementoSGR
 
 			' Filters on idRespuestaEmpresa alone, with no company condition, and joins only the
 			' label, not the abbreviation.
-			Dim sql As String = "SELECT  re.idRespuesta, re.idEmpresa, dm.texto as descripcion,  r.idRespuesta, r.valorRespuesta " & _
+			Dim sql As String = "SELECT  re.idRespuestaEmpresa, re.idEmpresa, dm.texto as descripcion,  r.idRespuesta, r.valorRespuesta " & _
 								"FROM Respuesta r, RespuestaEmpresa re, DescripcionModificada dm " & _
 								"WHERE(re.idRespuestaEmpresa = @idRespuestaEmpresa) " & _
 								"AND  re.idDescripcion = dm.idDescripcion AND re.idRespuesta  = r.idRespuesta"
