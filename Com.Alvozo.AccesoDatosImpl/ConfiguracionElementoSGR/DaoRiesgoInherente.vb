@@ -213,7 +213,8 @@ Public Class DaoRiesgoInherente
                                            "AND rie.idEmpresa = @idEmpresa  " & _
                                            "AND rie.idDescripcion = dm.idDescripcion " & _
                                            "AND ri.idNivel = n.idNivel " & _
-                                           "AND ri.idMetodo = e.idMetodo"
+                                           "AND ri.idMetodo = e.idMetodo " & _
+                                           "AND e.idEmpresa = rie.idEmpresa"
 
         Dim dsRiesgoInherente As New DsRiesgoInherente
 
