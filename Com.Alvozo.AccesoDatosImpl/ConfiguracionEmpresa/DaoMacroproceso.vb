@@ -188,10 +188,9 @@ Namespace ConfiguracionEmpresa
         Public Function ConsultarMacroprocesosPoridMacroproceso(ByVal idMacroproceso As Integer) As LogicaNegocio.DsMacroproceso Implements AccesoDatos.ConfiguracionEmpresa.IDaoMacroproceso.ConsultarMacroprocesosPoridMacroproceso
 
             Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
-            ' idMacroproceso is not selected, so the returned row has no IDMACROPROCESO value.
-            ' Passing this dataset to GuardarMacroproceso without setting it would take the insert
-            ' path.
-            Dim sql As String = "SELECT m.idEmpresa, m.descripcionMacroproceso, m.detalleMacroproceso, m.objetivo, m.responsable, ISNULL(m.idTipoMacro,0) AS idTipoMacro " &
+            ' idMacroproceso is selected, so the returned row carries its IDMACROPROCESO value.
+            ' Passing this dataset to GuardarMacroproceso takes the update path.
+            Dim sql As String = "SELECT m.idMacroproceso, m.idEmpresa, m.descripcionMacroproceso, m.detalleMacroproceso, m.objetivo, m.responsable, ISNULL(m.idTipoMacro,0) AS idTipoMacro " &
                                 "FROM Macroproceso m WHERE idMacroproceso = @idMacroproceso"
 
             Dim macroproceso As New DsMacroproceso
