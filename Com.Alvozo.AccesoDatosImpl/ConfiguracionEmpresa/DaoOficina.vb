@@ -221,7 +221,7 @@ Namespace ConfiguracionEmpresa
 
             Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
 
-            Dim comando = "SELECT o.idArea ,ISNULL(o.idZona,0) AS  idZona, o.idArea, o.nombreOficina, o.descripcionOficina, o.creadaPorUsuario, ISNULL(z.nombreZona,'') AS  nombreZona, o.codigo FROM Oficina o LEFT OUTER JOIN ZonaGeografica z    ON z.idZona = o.idZona WHERE o.nombreOficina like @nombreOficina and o.idArea = @idArea AND o.creadaPorUsuario=1"
+            Dim comando = "SELECT o.idArea ,ISNULL(o.idZona,0) AS  idZona, o.idOficina, o.nombreOficina, o.descripcionOficina, o.creadaPorUsuario, ISNULL(z.nombreZona,'') AS  nombreZona, o.codigo FROM Oficina o LEFT OUTER JOIN ZonaGeografica z    ON z.idZona = o.idZona WHERE o.nombreOficina like @nombreOficina and o.idArea = @idArea AND o.creadaPorUsuario=1"
 
             Dim ds As New DsOficina
             Dim ds2 As New DataSet
