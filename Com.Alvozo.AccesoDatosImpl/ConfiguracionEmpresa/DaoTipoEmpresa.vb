@@ -29,7 +29,7 @@ Public Class DaoTipoEmpresa
     ''' </summary>
     Public Function GuardarTipoEmpresa(ByVal tipoE As LogicaNegocio.DsTipoEmpresa, ByVal db As AccesoDatos.IDataBase) As Integer Implements IDaoTipoEmpresa.GuardarTipoEmpresa
         If tipoE.TblTipoEmpresa(0).idTipoEmpresa = 0 Then
-            InsertarTipoEmpresa(tipoE, db)
+            Return InsertarTipoEmpresa(tipoE, db)
         End If
     End Function
 
