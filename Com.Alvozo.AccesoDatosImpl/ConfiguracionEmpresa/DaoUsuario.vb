@@ -63,7 +63,7 @@ Namespace ConfiguracionEmpresa
             ' idArea and idOficina are returned as 0 when NULL, the same value the save path turns
             ' back into NULL.
             Dim query As String =
-                "SELECT u.*,ISNULL(e.nombreEmpresa,'') nombreEmpresa, ISNULL(u.idArea,0) idArea, ISNULL(u.idOficina,0) idOficina, " &
+                "SELECT ISNULL(u.idArea,0) idArea, ISNULL(u.idOficina,0) idOficina, u.*,ISNULL(e.nombreEmpresa,'') nombreEmpresa, " &
                 " dm.texto as nombrePerfil, u.nombreUsuario + ' ' + apellidoUsuario AS nombreCompletoUsuario " &
                 "FROM Usuario u " &
                 "LEFT OUTER JOIN Empresa e ON u.idEmpresa = e.idEmpresa " &
@@ -216,9 +216,9 @@ Namespace ConfiguracionEmpresa
 
         Private Function ActualizarUsuario(ByVal Usuario As DsUsuario, ByVal db As Com.Alvozo.AccesoDatos.IDataBase) As Integer
             Dim query As String = _
-                "UPDATE Usuario SET login = @login, password = @password, nombreUsuario = @nombreUsuario, apellidoUsuario = @apellidoUsuario, idEmpresa = @idEmpresa, idPerfil = @idPerfil, email = @email, activo = @activo, debeCambiarPassword = @debeCambiarPassword, fechaUltimoLogin = @fechaUltimoLogin, fechaUltimoCambioPassword = @fechaUltimoCambioPassword, idArea = @idArea, idOficina = @idOficina, vencimientoPassword = @vencimientoPassword WHERE idUsuario = @idUsuario"
+                "UPDATE Usuario SET login = @login, password = @password, nombreUsuario = @nombreUsuario, apellidoUsuario = @apellidoUsuario, idEmpresa = @idEmpresa, idPerfil = @idPerfil, email = @email, activo = @activo, debeCambiarPassword = @debeCambiarPassword, fechaUltimoLogin = @fechaUltimoLogin, fechaUltimoCambioPassword = @fechaUltimoCambioPassword, idArea = @idArea, idOficina = @idOficina, vencimientoPassword = @vencimientoPassword, cedula = @cedula WHERE idUsuario = @idUsuario"
 
-            Dim parameters(14) As CmdParameter
+            Dim parameters(15) As CmdParameter
             parameters(0) = New CmdParameter("@login", Usuario.TblUsuario(0).login)
             parameters(1) = New CmdParameter("@password", Usuario.TblUsuario(0).password)
             parameters(2) = New CmdParameter("@nombreUsuario", Usuario.TblUsuario(0).nombreUsuario)
@@ -246,6 +246,7 @@ Namespace ConfiguracionEmpresa
             End If
 
             parameters(14) = New CmdParameter("@vencimientoPassword", Usuario.TblUsuario(0).vencimientoPassword)
+            parameters(15) = New CmdParameter("@cedula", Usuario.TblUsuario(0).cedula)
 
             db.ExecuteCommand(query, CommandType.Text, parameters)
             Return Usuario.TblUsuario(0).idUsuario
