@@ -139,6 +139,7 @@ Namespace ConsolidadoRiesgoResidual
                                 "AND rae.idRiesgoAmenaza = ra.idRiesgoAmenaza " & _
                                 "AND ra.idAmenaza = a.idAmenaza " & _
                                 "AND ea.idAmenaza = ra.idAmenaza " & _
+                                "AND m.idEstudio = e.idEstudio " & _
                                 "AND ec.idEstudio = eao.idEstudio " & _
                                 "AND ec.idCategoriaRiesgo = cr.idCategoriaRiesgo " & _
                                 "ORDER BY a.idAmenaza"
