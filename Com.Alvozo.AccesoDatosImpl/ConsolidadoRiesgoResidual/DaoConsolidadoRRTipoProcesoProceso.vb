@@ -89,15 +89,15 @@ Namespace ConsolidadoRiesgoResidual
                         "IsNull(ROUND(AVG(CONVERT(Float,ea.proteccionExistenteMonitoreo)), 2), 0) AS porcentajePE, " & _
                         "IsNull(ROUND(AVG(CONVERT(Float,ea.riesgoResidualMonitoreo)), 2), 0) AS porcentajeRR  " & _
                         "FROM Empresa emp, Estudio e, CategoriaRiesgo cr, EstudioCategoria ec, Amenaza a, EstudioAmenaza ea, Monitoreo m, " & _
-                        "EstudioCategoriaMonitoreo ecm, RiesgoAmenazaEstudio rae, RiesgoAmenaza ra " & _
+                        "EstudioCategoriaMonitoreo ecm " & _
                         "WHERE emp.idEmpresa = @idEmpresa AND e.idEstudio = @idEstudio AND e.idTipoMacroproceso = @idTipoMacroproceso AND m.estadoMonitoreo = 3 AND " & _
                         "emp.idEmpresa = e.idEmpresa AND emp.idEmpresa = ea.idEmpresa AND ea.idAmenaza = a.idAmenaza AND " & _
                         "a.idEmpresa = emp.idEmpresa AND " & _
                         "ea.idEstudio = e.idEstudio AND ea.seleccion = 1 AND ea.tieneControl = 1 AND " & _
                         "ec.idEstudio = e.idEstudio AND ec.seleccionCategoria = 1 AND " & _
                         "m.idEstudio = e.idEstudio AND ecm.idEstudioCategoria = ec.idEstudioCategoria AND " & _
-                        "ec.idCategoriaRiesgo = cr.idCategoriaRiesgo AND rae.idEstudioCategoria = ecm.idEstudioCAtegoria AND " & _
-                        "rae.idRiesgoAmenaza = ra.idRiesgoAmenaza AND ra.idAmenaza = a.idAmenaza " & _
+                        "ec.idCategoriaRiesgo = cr.idCategoriaRiesgo AND EXISTS (SELECT 1 FROM RiesgoAmenazaEstudio rae, RiesgoAmenaza ra WHERE rae.idEstudioCategoria = ecm.idEstudioCAtegoria AND " & _
+                        "rae.idRiesgoAmenaza = ra.idRiesgoAmenaza AND ra.idAmenaza = a.idAmenaza) " & _
                         "GROUP BY emp.idEmpresa, ec.idEstudioCategoria, cr.idCategoriaRiesgo, cr.descripcionCategoria, ec.proteccionExistenteMonitoreo," & vbTab & "ec.riesgoResidualMonitoreo"
 
             result = New DsRiesgoAmenazaEstudio
