@@ -190,7 +190,7 @@ Namespace PlanAuditoria
             ' The plan filter is in the ON clause so that all eligible users of the company are
             ' listed. idAuditorPlan is 0 for users not assigned to this plan.
             Dim sql As String = "SELECT u.idUsuario, (CONVERT(VARCHAR,u.nombreUsuario) + " & _
-                                " + CONVERT(VARCHAR,u.apellidoUsuario)) as nombre, ISNULL (a.idAuditorPlan, 0 ) as idAuditorPlan " & _
+                                "' ' + CONVERT(VARCHAR,u.apellidoUsuario)) as nombre, ISNULL (a.idAuditorPlan, 0 ) as idAuditorPlan " & _
                                 "FROM Usuario u LEFT OUTER JOIN AuditorPlanAuditoria a ON u.idUsuario = a.idUsuario AND a.idPlanAuditoria = @idPlanAuditoria " & _
                                 "WHERE u.idEmpresa = @idEmpresa AND (u.idPerfil = 11  OR u.idPerfil = 12)"
 
