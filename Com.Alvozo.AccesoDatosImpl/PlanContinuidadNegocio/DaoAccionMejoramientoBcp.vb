@@ -239,7 +239,11 @@ Namespace PlanContinuidadNegocio
 
             Dim parameters As CmdParameter() = New CmdParameter(8) {}
             parameters(0) = New CmdParameter("@idAccionMejoramientoBcp", accionMejoramiento.TblAccionMejoramientoBcp(0).idAccionMejoramientoBcp)
-            parameters(1) = New CmdParameter("@idAreaEjecutora", accionMejoramiento.TblAccionMejoramientoBcp(0).idAreaEjecutora)
+            If accionMejoramiento.TblAccionMejoramientoBcp(0).idAreaEjecutora = 0 Then
+                parameters(1) = New CmdParameter("@idAreaEjecutora", DBNull.Value)
+            Else
+                parameters(1) = New CmdParameter("@idAreaEjecutora", accionMejoramiento.TblAccionMejoramientoBcp(0).idAreaEjecutora)
+            End If
             ' A 0 here means none chosen and is written as NULL. The queries read NULL back as 0
             ' through ISNULL, so an unset value stays unset across a read and save.
             If accionMejoramiento.TblAccionMejoramientoBcp(0).idCargoEjecutor = 0 Then
