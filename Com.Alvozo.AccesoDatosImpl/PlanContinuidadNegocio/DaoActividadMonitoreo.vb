@@ -276,7 +276,7 @@ Public Class DaoActividadMonitoreo
                             "WHERE a.idActividadCritica = @idActividadCritica " & _
                                 "AND am.idMonitoreoBcp = @idMonitoreoBcp " & _
                                 "AND a.idActividadCritica = am.idActividadCritica " & _
-                                "AND am.idActividadCritica = aa.idActividadArea " & _
+                                "AND am.idActividadCritica = aa.idActividadCritica " & _
                                         "AND aa.idArea = ao.idArea " & _
                                 "AND a.idActividadCritica = ar.idActividadCritica " & _
                                         "AND ar.idRequerimientoBcp = r.idRequerimientoBcp " & _
@@ -482,7 +482,7 @@ Public Class DaoActividadMonitoreo
                                 "AND am.idMonitoreoBcp = @idMonitoreoBcp " & _
                                 "AND cb.idCategoriaBcp = @idCategoriaBcp " & _
                                 "AND a.idActividadCritica = am.idActividadCritica " & _
-                                    "AND am.idActividadCritica = aa.idActividadArea " & _
+                                    "AND am.idActividadCritica = aa.idActividadCritica " & _
                                     "AND aa.idArea = ao.idArea " & _
                                 "AND a.idActividadCritica = ar.idActividadCritica " & _
                                     "AND ar.idRequerimientoBcp = r.idRequerimientoBcp " & _
@@ -682,9 +682,9 @@ Public Class DaoActividadMonitoreo
         Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
 
         ' This sums the per-category values of one activity in one round. For example, categories
-        ' at 12.5 and 7.25 give 19.75. With no category rows, SUM returns NULL rather than 0, and
-        ' that NULL goes through the implicit conversion to Decimal.
-        Dim sql As String = "SELECT SUM(ea.valorExpoRiesgo) as valorExpoRiesgo FROM ExpoRiesgoActividadCategoria ea" & _
+        ' at 12.5 and 7.25 give 19.75. With no category rows, SUM returns NULL and ISNULL turns it
+        ' into 0.
+        Dim sql As String = "SELECT ISNULL(SUM(ea.valorExpoRiesgo),0) as valorExpoRiesgo FROM ExpoRiesgoActividadCategoria ea" & _
                             " WHERE ea.idMonitoreoBcp = @idMonitoreoBcp " & _
                             " AND ea.idActividadCritica = @idActividadCritica"
 
@@ -871,8 +871,8 @@ Public Class DaoActividadMonitoreo
 
         ' There is no activity filter here, so the sum runs over every activity in the round for
         ' this category, despite the method name. For example, two activities contributing 4 and 6
-        ' to the category give 10. With no rows, SUM returns NULL.
-        Dim sql As String = "SELECT SUM(eta.valorExpoRiesgo) as valorExpoRiesgo FROM ExpoRiesgoActividadCategoria eta" & _
+        ' to the category give 10. With no rows, the result is 0.
+        Dim sql As String = "SELECT ISNULL(SUM(eta.valorExpoRiesgo),0) as valorExpoRiesgo FROM ExpoRiesgoActividadCategoria eta" & _
                             " WHERE eta.idMonitoreoBcp = @idMonitoreoBcp" & _
                             " AND eta.idCategoriaBcp = @idCategoriaBcp"
 
@@ -1138,8 +1138,8 @@ Public Class DaoActividadMonitoreo
         Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
 
         ' This sums across the requirements of one category for one activity and round. A category
-        ' with no requirement rows gives NULL, not 0.
-        Dim sql As String = "SELECT SUM(eta.valorExpoRiesgoRequerimiento) as valorExpoRiesgo FROM ExpoRiesgoReqCategoriaActividad eta" & _
+        ' with no requirement rows gives 0.
+        Dim sql As String = "SELECT ISNULL(SUM(eta.valorExpoRiesgoRequerimiento),0) as valorExpoRiesgo FROM ExpoRiesgoReqCategoriaActividad eta" & _
                             " WHERE eta.idMonitoreoBcp = @idMonitoreoBcp" & _
                             " AND eta.idCategoriaBcp = @idCategoriaBcp" & _
                             " AND eta.idActividadCritica = @idActividadCritica"
@@ -1264,8 +1264,8 @@ Public Class DaoActividadMonitoreo
         Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
 
         ' This sums one requirement's values across all its categories for the activity and round.
-        ' For example, 3.5 under one category and 2 under another give 5.5. No rows gives NULL.
-        Dim sql As String = "SELECT SUM(eta.valorExpoRiesgoRequerimiento) as valorExpoRiesgo FROM ExpoRiesgoReqCategoriaActividad eta" & _
+        ' For example, 3.5 under one category and 2 under another give 5.5. No rows gives 0.
+        Dim sql As String = "SELECT ISNULL(SUM(eta.valorExpoRiesgoRequerimiento),0) as valorExpoRiesgo FROM ExpoRiesgoReqCategoriaActividad eta" & _
                             " WHERE eta.idMonitoreoBcp = @idMonitoreoBcp" & _
                             " AND eta.idRequerimientoBcp = @idRequerimientoBcp" & _
                             " AND eta.idActividadCritica = @idActividadCritica"
@@ -1363,7 +1363,7 @@ Public Class DaoActividadMonitoreo
         ' This uses the same statement and filters as
         ' ObtenerTotalExpoRiesgoPorReqDeActividadSegunCategoria: the requirement's total across
         ' categories. Changing one without the other makes the two disagree.
-        Dim sql As String = "SELECT SUM(eta.valorExpoRiesgoRequerimiento) as valorExpoRiesgo FROM ExpoRiesgoReqCategoriaActividad eta" & _
+        Dim sql As String = "SELECT ISNULL(SUM(eta.valorExpoRiesgoRequerimiento),0) as valorExpoRiesgo FROM ExpoRiesgoReqCategoriaActividad eta" & _
                                 " WHERE eta.idMonitoreoBcp = @idMonitoreoBcp" & _
                                 " AND eta.idRequerimientoBcp = @idRequerimientoBcp" & _
                                 " AND eta.idActividadCritica = @idActividadCritica"
