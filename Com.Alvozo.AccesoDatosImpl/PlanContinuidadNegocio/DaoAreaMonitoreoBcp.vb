@@ -624,11 +624,11 @@ Namespace PlanContinuidadNegocio
         End Sub
         Public Function ObtenerTotalExpoRiesgoPorArea(ByVal idArea As Integer, ByVal idMonitoreoBcp As Integer) As Decimal Implements IDaoAreaMonitoreoBcp.ObtenerTotalExpoRiesgoPorArea
             Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
-            ' When no category row exists for the area in this monitoring, SUM yields NULL rather
-            ' than 0. A missing set of category values therefore does not come back as a plain
-            ' zero.
+            ' When no category row exists for the area in this monitoring, SUM yields NULL, and
+            ' ISNULL turns it into 0. A missing set of category values therefore comes back as a
+            ' plain zero.
             Dim strQuery As String = _
-            "SELECT SUM(ea.valorExpoRiesgo) as valorExpoRiesgo " & _
+            "SELECT ISNULL(SUM(ea.valorExpoRiesgo), 0) as valorExpoRiesgo " & _
             "FROM ExpoRiesgoAreaCategoria ea " & _
             "WHERE ea.idMonitoreoBcp = @idMonitoreoBcp " & _
             "AND ea.idArea = @idArea"
