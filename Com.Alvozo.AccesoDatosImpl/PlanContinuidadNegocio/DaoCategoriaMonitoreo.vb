@@ -229,11 +229,13 @@ Public Class DaoCategoriaMonitoreo
         Dim sql As String
         ' Returns distinct area ids, not a number; the count is the number of rows. The result is
         ' empty unless CategoriaMonitoreoBcp has a row for this category and monitoring.
-        sql = "SELECT DISTINCT ao.idArea FROM ActividadArea aa, RequerimientoBcp r, " & _
+        sql = "SELECT DISTINCT ao.idArea FROM RequerimientoCategoria rc, ActividadArea aa, RequerimientoBcp r, " & _
               "ActividadRequerimiento ar, ActividadCritica a, CategoriaBcp cb, CategoriaMonitoreoBcp cm, AreaOrganizacional ao, AreaMonitoreoBcp am " & _
               "WHERE cb.idCategoriaBcp = @idCategoriaBcp " & _
               "AND cm.idMonitoreoBcp = @idMonitoreoBcp " & _
               "AND cm.idCategoriaBcp = cb.idCategoriaBcp " & _
+              "AND cb.idCategoriaBcp = rc.idCategoriaBcp " & _
+              "AND rc.idRequerimientoBcp = r.idRequerimientoBcp " & _
               "AND r.idRequerimientoBcp = ar.idRequerimientoBcp " & _
               "AND ar.idActividadCritica = a.idActividadCritica " & _
               "AND aa.idActividadCritica = a.idActividadCritica " & _
@@ -330,12 +332,14 @@ Public Class DaoCategoriaMonitoreo
         sql = "SELECT DISTINCT ao.idArea, ao.nombreArea, am.proteccionExistenteMonitoreo as porcentajePE, " & _
               "(CONVERT(VARCHAR,p.valorProteccion) + '-'+ dpe.texto) as protExistente, am.riesgoResidualMonitoreo as porcentajeRR, " & _
               "(CONVERT(VARCHAR,p.valorProteccion) + '-'+ drr.texto) as riesResidual, dn.texto as nivel, n.colorNivel " & _
-              "FROM ActividadArea aa, RequerimientoBcp r, ActividadRequerimiento ar, " & _
+              "FROM RequerimientoCategoria rc, ActividadArea aa, RequerimientoBcp r, ActividadRequerimiento ar, " & _
               "ActividadCritica a, CategoriaBcp cb, CategoriaMonitoreoBcp cm, AreaOrganizacional ao, " & _
               "AreaMonitoreoBcp am, ProtExistenteRiesgoResidualEmpresa pe, ProtExistenteRiesgoResidual p, DescripcionModificada dpe, " & _
               "DescripcionModificada drr, NivelRiesgo n, DescripcionModificada dn WHERE cb.idCategoriaBcp = @idCategoriaBcp " & _
               "AND cm.idMonitoreoBcp = @idMonitoreoBcp " & _
               "AND cm.idCategoriaBcp = cb.idCategoriaBcp " & _
+              "AND cb.idCategoriaBcp = rc.idCategoriaBcp " & _
+              "AND rc.idRequerimientoBcp = r.idRequerimientoBcp " & _
               "AND r.idRequerimientoBcp = ar.idRequerimientoBcp " & _
               "AND ar.idActividadCritica = a.idActividadCritica " & _
               "AND aa.idActividadCritica = a.idActividadCritica " & _
@@ -367,12 +371,14 @@ Public Class DaoCategoriaMonitoreo
         ' There is no DISTINCT, so a requirement linked to several activities of this area appears
         ' once per activity. The result is empty unless the area is in AreaMonitoreoBcp and the
         ' category in CategoriaMonitoreoBcp for this monitoring.
-        sql = "SELECT r.idRequerimientoBcp, r.descripcionRequerimiento FROM ActividadArea aa, RequerimientoBcp r, " & _
+        sql = "SELECT r.idRequerimientoBcp, r.descripcionRequerimiento FROM RequerimientoCategoria rc, ActividadArea aa, RequerimientoBcp r, " & _
               "ActividadRequerimiento ar, ActividadCritica a, CategoriaBcp cb, CategoriaMonitoreoBcp cm, " & _
               "AreaOrganizacional ao, AreaMonitoreoBcp am WHERE cb.idCategoriaBcp = @idCategoriaBcp " & _
               "AND cm.idMonitoreoBcp = @idMonitoreoBcp " & _
               "AND aa.idArea = @idArea " & _
               "AND cm.idCategoriaBcp = cb.idCategoriaBcp " & _
+              "AND cb.idCategoriaBcp = rc.idCategoriaBcp " & _
+              "AND rc.idRequerimientoBcp = r.idRequerimientoBcp " & _
               "AND r.idRequerimientoBcp = ar.idRequerimientoBcp " & _
               "AND ar.idActividadCritica = a.idActividadCritica " & _
               "AND aa.idActividadCritica = a.idActividadCritica " & _
@@ -1513,8 +1519,11 @@ Public Class DaoCategoriaMonitoreo
                       "AND om.idMonitoreoBcp = @idMonitoreoBcp " & _
                       "AND om.idOficinaMonitoreoBcp = oc.idOficinaMonitoreoBcp"
         Dim cumplimientoReq As Decimal
-        ' The NULL from an empty average reaches the implicit Decimal conversion here.
-        cumplimientoReq = db.ExecuteScalar(sqlConsulta, CommandType.Text, New CmdParameter("@idCategoriaBcp", idCategoriaBcp), New CmdParameter("@idMonitoreoBcp", idMonitoreoBcp))
+        ' The NULL from an empty average is returned as zero.
+        Dim resultado As Object = db.ExecuteScalar(sqlConsulta, CommandType.Text, New CmdParameter("@idCategoriaBcp", idCategoriaBcp), New CmdParameter("@idMonitoreoBcp", idMonitoreoBcp))
+        If resultado IsNot Nothing AndAlso Not IsDBNull(resultado) Then
+            cumplimientoReq = resultado
+        End If
 
         Return cumplimientoReq
     End Function
