@@ -579,9 +579,10 @@ Namespace PlanContinuidadNegocio
             parans(0) = New CmdParameter("@idCategoriaBcp", idCategoriaBcp)
             parans(1) = New CmdParameter("@idMonitoreoBcp", idMonitoreoBcp)
 
-            ' The scalar is converted to Decimal, so a NULL sum from a category with no rows in
-            ' the round is not a number.
-            Dim totalByMonitoreo As Decimal = CType(dbPrueba.ExecuteScalar(sql, CommandType.Text, parans), Decimal)
+            ' The scalar is converted to Decimal; a NULL sum from a category with no rows in
+            ' the round is returned as 0.
+            Dim resultado As Object = dbPrueba.ExecuteScalar(sql, CommandType.Text, parans)
+            Dim totalByMonitoreo As Decimal = If(resultado Is Nothing OrElse IsDBNull(resultado), 0D, CType(resultado, Decimal))
             Return totalByMonitoreo
         End Function
 
