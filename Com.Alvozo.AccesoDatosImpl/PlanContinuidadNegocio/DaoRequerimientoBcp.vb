@@ -336,6 +336,7 @@ Namespace PlanContinuidadNegocio
                           "FROM RequerimientoBcp r " & _
                           "LEFT OUTER JOIN RequerimientoCategoria rc ON rc.idRequerimientoBcp = r.idRequerimientoBcp " & _
                           "LEFT OUTER JOIN CategoriaBcp c ON c.idCategoriaBcp = rc.idCategoriaBcp AND c.idEmpresa = @idEmpresa " & _
+                          "WHERE r.idEmpresa = @idEmpresa " & _
                           "ORDER BY r.idRequerimientoBcp, c.idCategoriaBcp"
             Dim tabla As New DsRequerimientoCategoria
             Dim ds As New DataSet
@@ -353,7 +354,7 @@ Namespace PlanContinuidadNegocio
         Public Function ConsultarRequerimientosAsociadasACategoria(idCategoriaBcp As Integer, db As IDataBase) As Com.Alvozo.LogicaNegocio.DsRequerimientoBcp Implements Com.Alvozo.AccesoDatos.PlanContinuidadNegocio.IDaoRequerimientoBcp.ConsultarRequerimientosAsociadasACategoria
             ' Joining through CategoriaBcp drops relation rows whose category id has no
             ' CategoriaBcp row.
-            Dim sql As String = "SELECT r.* FROM RequerimientoCategoria r, CategoriaBcp c WHERE c.idCategoriaBcp = @idCategoriaBcp AND c.idCategoriaBcp = r.idCategoriaBcp"
+            Dim sql As String = "SELECT rb.* FROM RequerimientoBcp rb, RequerimientoCategoria r, CategoriaBcp c WHERE c.idCategoriaBcp = @idCategoriaBcp AND c.idCategoriaBcp = r.idCategoriaBcp AND rb.idRequerimientoBcp = r.idRequerimientoBcp"
             Dim tabla As New DsRequerimientoBcp
             Dim ds As New DataSet
             Dim parametros(0) As CmdParameter
