@@ -244,7 +244,7 @@ Public Class DaoTipoAreaMonitoreo
         ' category. Rows are ordered by risk category id, not by idCategoriaBcp.
         Dim sql As String = "SELECT DISTINCT cb.idCategoriaBcp, cr.idCategoriaRiesgo, cr.descripcionCategoria, cm.proteccionExistenteMonitoreo as porcentajePE, (CONVERT(VARCHAR,p.valorProteccion) + '-'+ dpe.texto) as protExistente, cm.riesgoResidualMonitoreo as porcentajeRR, (CONVERT(VARCHAR,p.valorProteccion) + '-'+ drr.texto) as riesResidual, dn.texto as nivel, n.colorNivel " &
                             "FROM CategoriaMonitoreoBcp cm, ActividadArea aa, AreaMonitoreoBcp am, ActividadMonitoreoBcp ma, ActividadRequerimiento ar, RequerimientoCategoria rc, CategoriaBcp cb, CategoriaRiesgo cr, ProtExistenteRiesgoResidualEmpresa pe, ProtExistenteRiesgoResidual p, DescripcionModificada dpe, TipoAreaMonitoreoBcp tam, DescripcionModificada drr, NivelRiesgo n, DescripcionModificada dn, TipoArea ta, AreaOrganizacional ao " &
-                            "WHERE cm.idMonitoreoBcp = @idMonitoreoBcp AND tam.idTipoArea = @idTipoArea AND am.idMonitoreoBcp = cm.idMonitoreoBcp AND am.idArea = aa.idArea AND aa.idActividadCritica = ma.idActividadCritica AND am.idMonitoreoBcp = ma.idMonitoreoBcp AND ma.idActividadCritica = ar.idActividadCritica AND ar.idRequerimientoBcp = rc.idRequerimientoBcp AND rc.idCategoriaBcp = cm.idCategoriaBcp AND cm.idCategoriaBcp = cb.idCategoriaBcp AND cb.idCategoriaRiesgo = cr.idCategoriaRiesgo AND cm.idProteccionEmpresaMonitoreo = pe.idProteccionEmpresa AND pe.idDescripcionPE = dpe.idDescripcion AND pe.idProteccion = p.idProteccion AND pe.idDescripcionRR = drr.idDescripcion AND p.idNivel = n.idNivel AND n.idDescripcion = dn.idDescripcion AND tam.idTipoArea = ta.idTipoArea AND ta.idTipoArea = ao.idTipoArea " &
+                            "WHERE cm.idMonitoreoBcp = @idMonitoreoBcp AND tam.idTipoArea = @idTipoArea AND am.idMonitoreoBcp = cm.idMonitoreoBcp AND am.idArea = aa.idArea AND aa.idActividadCritica = ma.idActividadCritica AND am.idMonitoreoBcp = ma.idMonitoreoBcp AND ma.idActividadCritica = ar.idActividadCritica AND ar.idRequerimientoBcp = rc.idRequerimientoBcp AND rc.idCategoriaBcp = cm.idCategoriaBcp AND cm.idCategoriaBcp = cb.idCategoriaBcp AND cb.idCategoriaRiesgo = cr.idCategoriaRiesgo AND cm.idProteccionEmpresaMonitoreo = pe.idProteccionEmpresa AND pe.idDescripcionPE = dpe.idDescripcion AND pe.idProteccion = p.idProteccion AND pe.idDescripcionRR = drr.idDescripcion AND p.idNivel = n.idNivel AND n.idDescripcion = dn.idDescripcion AND tam.idTipoArea = ta.idTipoArea AND ta.idTipoArea = ao.idTipoArea AND ao.idArea = am.idArea " &
                             "ORDER BY cr.idCategoriaRiesgo"
 
         Dim dsTipoAreaMonitoreo As New DsTipoAreaMonitoreo
@@ -395,7 +395,7 @@ Public Class DaoTipoAreaMonitoreo
         Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
         ' Totals the per-category factors of one type in one monitoring. When no rows match, SQL
         ' Server's SUM yields NULL rather than 0.
-        Dim sql As String = "SELECT SUM(eta.valorExpoRiesgo) as valorExpoRiesgo " &
+        Dim sql As String = "SELECT ISNULL(SUM(eta.valorExpoRiesgo), 0) as valorExpoRiesgo " &
                             "FROM ExpoRiesgoTipoAreaCategoria eta " &
                             "WHERE eta.idMonitoreoBcp = @idMonitoreoBcp AND eta.idTipoArea = @idTipoArea"
 
