@@ -770,7 +770,7 @@ Namespace SistemaGestionRiesgos
         ''' </summary>
         Public Function InsertarFuncionariosAlertados(ByVal alertaFuncionario As DsAlerta.TblAlertaRow, _
                                                       ByVal db As IDataBase) As Object
-            ' The value selected after the INSERT is stored into the row's idAlerta field.
+            ' The value selected after the INSERT is stored into the row's idAlertaFuncionario field.
             Dim idAlerta As Integer
 
             Dim parameters() As CmdParameter
@@ -786,7 +786,7 @@ Namespace SistemaGestionRiesgos
             parameters(1) = New CmdParameter("@idFuncionario", alertaFuncionario.idFuncionario)
 
             idAlerta = CType(db.ExecuteScalar(sql, CommandType.Text, parameters), Integer)
-            alertaFuncionario.idAlerta = idAlerta
+            alertaFuncionario.idAlertaFuncionario = idAlerta
             Return alertaFuncionario.idAlerta
         End Function
 
