@@ -280,9 +280,9 @@ Public Class DaoCaracterizacion
 " r.sistemaOperacional,r.baseDatos,r.softwareClienteAplicacion,r.softwareRedAplicacion," + _
 " r.tipoProcesamiento,r.memoriaRam,r.discoDuro,r.observacion," + _
 " d.nombreDocumentacion,d.fuenteInformacion,d.destinoInformacion, e.nombreEstudio, em.nombreEmpresa" + _
-" FROM Aplicacion a, Estudio e, Empresa em, Documentacion d, RequerimientoAplicacion r, OrigenSistema os" + _
-" WHERE a.idEstudio = @idEstudio AND e.idEstudio = a.idEstudio AND em.idEmpresa = e.idEmpresa" + _
-" AND d.idAplicacion = a.idAplicacion AND r.idAplicacion = a.idAplicacion AND os.idOrigenSistema = a.idOrigenSistema "
+" FROM Aplicacion a INNER JOIN Estudio e ON e.idEstudio = a.idEstudio INNER JOIN Empresa em ON em.idEmpresa = e.idEmpresa" + _
+" LEFT OUTER JOIN Documentacion d ON d.idAplicacion = a.idAplicacion LEFT OUTER JOIN RequerimientoAplicacion r ON r.idAplicacion = a.idAplicacion" + _
+" LEFT OUTER JOIN OrigenSistema os ON os.idOrigenSistema = a.idOrigenSistema WHERE a.idEstudio = @idEstudio "
         Dim ds As System.Data.DataSet = New System.Data.DataSet
         Dim cmdParameters(0) As CmdParameter
         cmdParameters(0) = New CmdParameter("@idEstudio", idEstudio)
