@@ -534,7 +534,7 @@ Public Class DaoCategoriaRiesgoEstudio
             "riesgoResidualMonitoreo, idMonitoreo) " +
             "VALUES(	@idEstudioCategoria, @idProteccionEmpresaMonitoreo," +
                 "	@proteccionExistenteMonitoreo, @riesgoResidualMonitoreo," +
-                "	@idMonitoreo); SELECT @@Identity; "
+                "	@idMonitoreo); SELECT SCOPE_IDENTITY(); "
         Dim id As Integer
         Dim cmdParams(4) As CmdParameter
         cmdParams(0) = New CmdParameter("@idEstudioCategoria", datosCategoria.idEstudioCategoria)
@@ -543,7 +543,6 @@ Public Class DaoCategoriaRiesgoEstudio
         cmdParams(3) = New CmdParameter("@riesgoResidualMonitoreo", datosCategoria.riesgoResidualMonitoreo)
         cmdParams(4) = New CmdParameter("@idMonitoreo", datosCategoria.idMonitoreo)
         id = db.ExecuteScalar(ins, Data.CommandType.Text, cmdParams)
-        datosCategoria.idEstudioCategoria = id
         Return id
     End Function
 
@@ -772,7 +771,6 @@ Public Class DaoCategoriaRiesgoEstudio
         cmdParams(3) = New CmdParameter("@riesgoResidualMonitoreo", datosCategoria.riesgoResidualMonitoreo)
         cmdParams(4) = New CmdParameter("@idMonitoreo", datosCategoria.idMonitoreo)
         id = db.ExecuteScalar(ins, Data.CommandType.Text, cmdParams)
-        datosCategoria.idEstudioCategoria = id
         Return id
     End Function
 
