@@ -37,7 +37,7 @@ Namespace SistemaGestionRiesgos
             Dim sqlst As String = "SELECT ri.idRiesgo, nr.colorNivel, ri.valorRiesgoInherente, dm.texto as significadoRiesgoInherente " & _
                                   "FROM NivelRiesgo nr, RiesgoInherente ri, RiesgoInherenteEmpresa rie, DescripcionModificada dm, Empresa e " & _
                                   "WHERE rie.idEmpresa = @idEmpresa AND ri.idNivel = nr.idNivel AND rie.idRiesgo = ri.idRiesgo AND " & _
-                                  "rie.idDescripcion = dm.idDescripcion AND rie.idEmpresa = dm.idEmpresa AND e.idMetodo = ri.idMetodo"
+                                  "rie.idDescripcion = dm.idDescripcion AND rie.idEmpresa = dm.idEmpresa AND e.idEmpresa = rie.idEmpresa AND e.idMetodo = ri.idMetodo"
             Dim resultado As New DsCriticidad
             Dim ds As New DataSet
             Dim parameters() As CmdParameter = New CmdParameter(0) {}
