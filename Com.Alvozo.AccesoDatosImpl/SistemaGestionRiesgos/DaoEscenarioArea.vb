@@ -97,8 +97,8 @@ Namespace SistemaGestionRiesgos
             parameters(1) = New CmdParameter("@idEstudioArea", escenarioArea.TblEscenarioArea(0).idEstudioArea)
             parameters(2) = New CmdParameter("@ocurrencia", escenarioArea.TblEscenarioArea(0).ocurrencia)
             parameters(3) = New CmdParameter("@idEscenarioArea", escenarioArea.TblEscenarioArea(0).idEscenarioArea)
-            idEscenarioArea = CInt(db.ExecuteScalar(sqlst, CommandType.Text, parameters))
-            escenarioArea.TblEscenarioArea(0).idEscenarioArea = idEscenarioArea
+            db.ExecuteScalar(sqlst, CommandType.Text, parameters)
+            idEscenarioArea = escenarioArea.TblEscenarioArea(0).idEscenarioArea
             Return idEscenarioArea
         End Function
 
