@@ -95,7 +95,7 @@ Namespace SistemaGestionRiesgos
                                         "idEstudioEscenario = @idEstudioEscenario, " &
                                         "idEstudioCategoria = @idEstudioCategoria, " &
                                         "ocurrencia = @ocurrencia " &
-                                        "WHERE idEscenarioCategoria = @idEscenarioCategoria"
+                                        "WHERE idEscenarioCategoria = @idEscenarioCategoria; SELECT @idEscenarioCategoria; "
             Dim arrayParam(3) As CmdParameter
             arrayParam(0) = New CmdParameter("@idEstudioEscenario", escenarioCategoria.TblEscenarioCategoria(0).idEstudioEscenario)
             arrayParam(1) = New CmdParameter("@idEstudioCategoria", escenarioCategoria.TblEscenarioCategoria(0).idEstudioCategoria)
