@@ -159,7 +159,7 @@ Namespace SistemaGestionRiesgos
             params(0) = New CmdParameter("@idEstudioAmenazaAlternativa", DBNull.Value)
             params(1) = New CmdParameter("@idAccionTratamiento", idAccionTratamiento)
 
-            val = CInt(db.ExecuteScalar(sql, CommandType.Text, params))
+            val = db.ExecuteNonQuery(sql, CommandType.Text, params)
 
             Return val
         End Function
