@@ -397,7 +397,8 @@ Namespace SistemaGestionRiesgos
             args(2) = New CmdParameter("@idEstudio", fila.idEstudio)
 
             'se ejecuta el comando y se obtiene el id del registro actualizado
-            idActualizado = CInt(db.ExecuteScalar(SqlActualizar, CommandType.Text, args))
+            db.ExecuteCommand(SqlActualizar, CommandType.Text, args)
+            idActualizado = fila.idEstudio
 
             'se actualiza en entidad el id generado
             fila.idEstudio = idActualizado
