@@ -215,7 +215,7 @@ Partial Public Class DaoEstudioAmenazaControl
         "	AND e.idEscenario = eo.idEscenario AND eo.idObjetivo = oc.idObjetivo" & _
         " AND eoe.idProteccionEmpresa=perre.idProteccionEmpresa AND perre.idProteccion=perr.idProteccion" & _
         "	AND perre.idDescripcionPE=dpe.idDescripcion AND perre.idDescripcionRR=drr.idDescripcion" & _
-        " AND eao.idEscenarioObjetivoEstudio=eao.idEscenarioObjetivoEstudio AND eao.idEstudioAmenazaEscenario=eae.idEstudioAmenazaEscenario" & _
+        " AND eao.idEscenarioObjetivoEstudio=eoe.idEscenarioObjetivoEstudio AND eao.idEstudioAmenazaEscenario=eae.idEstudioAmenazaEscenario" & _
         " AND eae.idEstudioEscenario= ee.idEstudioEscenario AND eae.idEstudioAmenazaEscenario=eeac.idEstudioAmenazaEscenario" & _
         "	AND eeac.idControl=c.idControl" & _
         " AND cc.idClase = c.idClase AND dcc.idDescripcion = cc.idDescripcion" & _
@@ -368,6 +368,7 @@ Partial Public Class DaoEstudioAmenazaControl
                 "ProtExistenteRiesgoResidual pe, ProtExistenteRiesgoResidualEmpresa pee " & _
                 "WHERE ec.idEstudio = @idEstudio " & _
                 "AND ec.idCategoriaRiesgo = @idCategoriaRiesgo " & _
+                "AND ec.idCategoriaRiesgo = cr.idCategoriaRiesgo " & _
                 "AND ec.idEstudio = ee.idEstudio " & _
                 "AND ee.idEstudioEscenario = eae.idEstudioEscenario " & _
                 "AND eae.idProteccionEmpresa = pee.idProteccionEmpresa " & _
