@@ -311,6 +311,8 @@ Namespace SistemaGestionRiesgos
             Dim newId As Integer
 
             sSQL = "UPDATE EstudioEscenario SET idRiesgo = @idRiesgo " & _
+                "WHERE idEscenario = @idEscenario AND idEstudio = @idEstudio; " & _
+                "SELECT idEstudioEscenario FROM EstudioEscenario " & _
                 "WHERE idEscenario = @idEscenario AND idEstudio = @idEstudio"
 
             Dim prm(2) As AccesoDatos.CmdParameter
