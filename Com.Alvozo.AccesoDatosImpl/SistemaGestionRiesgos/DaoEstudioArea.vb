@@ -115,6 +115,7 @@ Public Class DaoEstudioArea
               "i.idImpacto=ie.idImpacto AND " & _
               "ie.idDescripcion = di.idDescripcion AND " & _
               "rpe.idEmpresa = ie.idEmpresa AND " & _
+              "ie.idEmpresa = ea.idEmpresa AND " & _
               "ie.idEmpresa = pe.idEmpresa AND " & _
               "ea.idRiesgoInherente = ri.idRiesgo AND " & _
               "ri.idRiesgo = rie.idRiesgo AND " & _
@@ -482,7 +483,6 @@ Public Class DaoEstudioArea
         params(4) = New CmdParameter("@idMonitoreo", datosArea.idMonitoreo)
 
         Dim id As Integer = CInt(db.ExecuteScalar(cmd, CommandType.Text, params))
-        datosArea.idEstudioArea = id
 
         Return id
     End Function
