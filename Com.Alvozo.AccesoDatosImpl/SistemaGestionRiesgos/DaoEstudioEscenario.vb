@@ -539,8 +539,6 @@ Public Class DaoEstudioEscenario
 
         intId = db.ExecuteScalar(strQuery, CommandType.Text, ArrParameters)
 
-        datosEscenario.idEstudioEscenario = intId
-
         Return intId
     End Function
 
@@ -764,7 +762,7 @@ Public Class DaoEstudioEscenario
                 " FROM EstudioAmenazaEscenario eae,Escenario e, EstudioEscenario ee, EstudioAmenaza ea," & _
                 " ProtExistenteRiesgoResidualEmpresa pee, ProtExistenteRiesgoResidual pe, RiesgoInherente ri, Amenaza a" & _
                 " WHERE ee.idEstudioEscenario = @idEstudioEscenario" & _
-                " AND ea.idProteccionEmpresaMonitoreo = pee.idProteccionEmpresa" & _
+                " AND ea.idProteccionEmpresaAuditoria = pee.idProteccionEmpresa" & _
                 " AND pee.idProteccion = pe.idProteccion AND ea.idRiesgoInherente = ri.idRiesgo AND eae.idEstudioEscenario = ee.idEstudioEscenario" & _
                 " AND eae.idEstudioAmenaza = ea.idEstudioAmenaza AND ee.idEscenario = e.idEscenario" & _
                 " AND ea.idEstudio = ee.idEstudio" & _
