@@ -336,7 +336,8 @@ Public Class DaoEstudioRiesgoAmenaza
 
         ' Every EstudioCategoria row with this category and study is updated, not a single row by
         ' key.
-        comando = "UPDATE EstudioCategoria SET idRiesgo = @idRiesgo WHERE idCategoriaRiesgo = @idCategoriaRiesgo AND idEstudio = @idEstudio"
+        comando = "UPDATE EstudioCategoria SET idRiesgo = @idRiesgo WHERE idCategoriaRiesgo = @idCategoriaRiesgo AND idEstudio = @idEstudio; " & _
+                  "SELECT TOP 1 idEstudioCategoria FROM EstudioCategoria WHERE idCategoriaRiesgo = @idCategoriaRiesgo AND idEstudio = @idEstudio"
         parametro(0) = New CmdParameter("@idRiesgo", categoria.idRiesgo)
         parametro(1) = New CmdParameter("@idCategoriaRiesgo", categoria.idCategoriaRiesgo)
         parametro(2) = New CmdParameter("@idEstudio", categoria.idEstudio)
