@@ -375,7 +375,7 @@ Public Class Etapa7PaginasTests
             Assert.Equal("/SistemaGestionRiesgos/PerfilRiesgoPorCategoriaEtapa7.aspx", navegador.Direccion.AbsolutePath)
             Dim perfilReporte As String = Boton(navegador, perfil, "btnReporte")
             Assert.Equal("/Reportes/Etapa7/ReportePerfilDeRiesgoResidualPorCategoriaDeRiesgo.aspx", navegador.Direccion.AbsolutePath)
-            Assert.Contains("<td>" & categoria.Nombre & "</td>", perfilReporte)
+            Assert.Matches("<td>\d+ - " & categoria.Nombre & "</td>", perfilReporte)
         Finally
             If categoria IsNot Nothing Then categoria.Dispose()
             If datos IsNot Nothing Then datos.Dispose()

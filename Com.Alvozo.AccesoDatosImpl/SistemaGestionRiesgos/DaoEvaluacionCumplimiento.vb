@@ -42,7 +42,7 @@ Namespace SistemaGestionRiesgos
                 "dbo.fn_RiesgoInherente (@idEmpresa, @idEstudio, Amenaza.idAmenaza, EstudioEscenario.idEstudioEscenario, 0, 0, 'RR') " & _
                 "AS descripcionRiesgoDespuesControles, " & _
                 "Cast((SUM(GuiaAutoaseguramientoControl.valorRespuesta) / (Count(1) * 5.0) * 100) AS Decimal (5,2)) AS porcentajePE, " & _
-                "dbo.fn_ProteccionMonitoreo (@idEmpresa, Amenaza.idAmenaza, @idEstudio, " & _
+                "dbo.fn_ProteccionMonitoreo (@idEmpresa, @idEstudio, RiesgoInherente.valorRiesgoInherente, " & _
                 "Cast((SUM(GuiaAutoaseguramientoControl.valorRespuesta) / (Count(1) * 5.0) * 100) " & _
                 "AS Decimal (5,2)), 'PE') AS proteccionExistente, Cast(100 - (SUM(GuiaAutoaseguramientoControl.valorRespuesta) / " & _
                 "(Count(1) * 5.0) * 100) AS Decimal (5,2)) AS porcentajeRR, " & _
@@ -276,12 +276,13 @@ Namespace SistemaGestionRiesgos
             ' offices gives two rows.
             Dim sSQL As String = "" & _
             "SELECT PromedioArea.idEstudioArea, PromedioArea.idArea, AreaOrganizacional.nombreArea, Oficina.idOficina, Oficina.nombreOficina, " & _
-            "Cast(AVG(porcentajePE) AS Decimal(5,2)) AS promedioPE, dbo.fn_ProteccionMonitoreo(@idEmpresa, 0, @idEstudio, " & _
-            "AVG(porcentajePE), 'PE') AS textoPE, dbo.fn_ProteccionMonitoreo(@idEmpresa, 0, @idEstudio, AVG(porcentajePE), " & _
-            "'CP') AS promedioColorPE, Cast(AVG(porcentajeRR) AS Decimal(5,2)) AS promedioRR, dbo.fn_ProteccionMonitoreo(@idEmpresa, 0, @idEstudio, " & _
-                "AVG(porcentajePE), 'RR') AS textoRR, dbo.fn_ProteccionMonitoreo(@idEmpresa, 0, @idEstudio, AVG(porcentajePE), 'CR') " & _
+            "Cast(AVG(porcentajePE) AS Decimal(5,2)) AS promedioPE, dbo.fn_ProteccionMonitoreo(@idEmpresa, @idEstudio, AVG(PromedioArea.valorRI), " & _
+            "AVG(porcentajePE), 'PE') AS textoPE, dbo.fn_ProteccionMonitoreo(@idEmpresa, @idEstudio, AVG(PromedioArea.valorRI), AVG(porcentajePE), " & _
+            "'CP') AS promedioColorPE, Cast(AVG(porcentajeRR) AS Decimal(5,2)) AS promedioRR, dbo.fn_ProteccionMonitoreo(@idEmpresa, @idEstudio, AVG(PromedioArea.valorRI), " & _
+                "AVG(porcentajePE), 'RR') AS textoRR, dbo.fn_ProteccionMonitoreo(@idEmpresa, @idEstudio, AVG(PromedioArea.valorRI), AVG(porcentajePE), 'CR') " & _
                 "AS promedioColorRR " & _
             "FROM (SELECT GuiaAutoaseguramientoControl.idEstudioOficina, GuiaAutoaseguramientoControl.idOficina, " & _
+                "AVG(Cast(dbo.fn_RiesgoInherente (@idEmpresa, @idEstudio, Amenaza.idAmenaza, EstudioEscenario.idEstudioEscenario, 0, 0, 'VI') AS Int)) AS valorRI, " & _
                 "Cast((SUM(GuiaAutoaseguramientoControl.valorRespuesta) / (Count(1) * 5.0) * 100) AS " & _
                 "Decimal (5,2)) AS porcentajePE, " & _
                 "Cast(100 - (SUM(GuiaAutoaseguramientoControl.valorRespuesta) / (Count(1) * 5.0) " & _
@@ -987,9 +988,9 @@ Namespace SistemaGestionRiesgos
             ' at the round, so it includes threats that have no answers.
             ' idProteccionEmpresaMonitoreo is the function's 'VP' result cast to Int.
             Dim sSQL As String = "" & _
-            "SELECT PromedioCategoria.idEstudioCategoria, PromedioCategoria.idCategoriaRiesgo, PromedioCategoria.descripcionCategoria, " & _
+            "SELECT PromedioCategoria.idEstudioCategoria, PromedioCategoria.idCategoriaRiesgo, " & _
                    "Cast(PromedioCategoria.idCategoriaRiesgo AS VarChar) + ' - ' + PromedioCategoria.descripcionCategoria AS " & _
-                   "descripcionCategoria, " & _
+                   "descripcionCategoria, PromedioCategoria.descripcionCategoria, " & _
                    "Cast(dbo.fn_ProteccionMonitoreo(@idEmpresa, @idEstudio, AVG(PromedioCategoria.valorRI), AVG(PromedioCategoria.porcentajePE), 'VP') " & _
                    "AS Int) AS idProteccionEmpresaMonitoreo, Cast(AVG(PromedioCategoria.porcentajePE) " & _
                    "AS Decimal(5, 2)) AS proteccionExistenteMonitoreo, Cast(AVG(PromedioCategoria.porcentajeRR) AS Decimal(5, 2)) AS " & _
