@@ -122,7 +122,7 @@ Public Class DaoImplantacionControl
                             "accionesCorrectivas = @accionesCorrectivas, " & _
                             "evidenciaActivacion = @evidenciaActivacion, " & _
                             "fechaDefinicion = @fechaDefinicion " & _
-                            "WHERE idEstudioControl = @idEstudioControl"
+                            "WHERE idImplantacionControl = @idImplantacionControl"
 
         ' Ten parameters, indexes 0 to 9. The zero-to-NULL rule for idEstudioArea and idCargo
         ' matches the insert.
