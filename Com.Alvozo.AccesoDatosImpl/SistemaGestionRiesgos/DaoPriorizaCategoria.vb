@@ -175,7 +175,7 @@ Namespace SistemaGestionRiesgos
             ' The inserts must come after the delete, or the new rows would be removed with the
             ' old ones. Each insert writes its new key back into its row.
             For Each drDelphy As TblDelphyRow In delphy.TblDelphy
-                InsertarDelphy(drDelphy, db)
+                idDelphy = InsertarDelphy(drDelphy, db)
             Next
 
             ' The categories are updated after the Delphy rows, and the update also sets
