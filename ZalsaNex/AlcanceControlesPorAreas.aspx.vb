@@ -259,6 +259,9 @@ Public Class AlcanceControlesPorAreas
 
         ' Cleared here because cargarControles only ever sets it visible.
         lblAmenazaSinControles.Visible = False
+        gvListaAmenazas.Visible = False
+        gvListaObjetivos.Visible = False
+        lblDatos.Visible = False
         cargarControles()
 
     End Sub
