@@ -124,7 +124,11 @@ Public Class AlcanceControlesPorEscenario
         Dim servicio As SistemaGestionRiesgos.ISistemaGestionRiesgosEtapaCinco = CType(LocalizadorServicios.ObtenerServicio(Com.Alvozo.LogicaNegocio.LocalizadorServicios.SistemaGestionRiesgosEtapaCinco), SistemaGestionRiesgos.ISistemaGestionRiesgosEtapaCinco)
         Dim dsAlcanceControles As Com.Alvozo.LogicaNegocio.DsAlcanceControles
         ' SelectedValue is a string converted implicitly. With no scenarios in the list it is
-        ' empty and the conversion throws.
+        ' empty, so the grid is hidden and nothing is queried.
+        If drpEscenarios.SelectedValue = "" Then
+            gvListaControles.Visible = False
+            Exit Sub
+        End If
         Dim idEscenario As Integer = drpEscenarios.SelectedValue
 
         dsAlcanceControles = servicio.ConsultarAlcanceControlesPorEscenario(idEscenario)
@@ -232,6 +236,9 @@ Public Class AlcanceControlesPorEscenario
 
     Protected Sub drpEscenarios_SelectedIndexChanged(sender As Object, e As System.EventArgs) Handles drpEscenarios.SelectedIndexChanged
         lblEscenarioAmenazaSinControl.Visible = False
+        gvListaAmenazas.Visible = False
+        gvListaObjetivos.Visible = False
+        lblDatos.Visible = False
         cargarControles()
     End Sub
 #End Region
