@@ -169,6 +169,10 @@ Public Class AnalisisCostoControlPorAmenaza
 
     Protected Sub btnGuardar_Click(sender As Object, e As EventArgs) Handles btnGuardar.Click
 
+        If (Not Page.IsValid OrElse Me.lblIdEstudioAmenazaControl.Text = "") Then
+            Return
+        End If
+
         Dim datosControl As New DsEstudioAmenazaControl
         ' Adds one empty row first, so that row 0 exists before its fields are set below.
         datosControl.TblEstudioAmenazaControl.AddTblEstudioAmenazaControlRow(datosControl.TblEstudioAmenazaControl.NewTblEstudioAmenazaControlRow)
