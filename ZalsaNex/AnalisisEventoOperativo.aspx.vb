@@ -430,7 +430,14 @@ Public Class AnalisisEventoOperativo
         Dim servicioRERO As IRero = DirectCast(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.Rero), IRero)
 
         Dim eventoControles As DsEventoControl
-        eventoControles = servicioRERO.ConsultarControlesRelacionadosConEvento(idEventoOperativo)
+        If ConsultarSiProcesoTieneEstudio() Then
+            eventoControles = servicioRERO.ConsultarControlesRelacionadosConAmenazaAndEvento(CInt(lblIdAmenaza.Text), CInt(lblIdEstudio.Text), idEventoOperativo)
+            If eventoControles.Tables(0).Rows.Count <= 0 Then
+                eventoControles = servicioRERO.ConsultarControlesRelacionadosConEvento(idEventoOperativo)
+            End If
+        Else
+            eventoControles = servicioRERO.ConsultarControlesRelacionadosConEvento(idEventoOperativo)
+        End If
 
         gvListaControles.PageIndex = e.NewPageIndex
 
@@ -442,7 +449,14 @@ Public Class AnalisisEventoOperativo
         Dim servicioRERO As IRero = DirectCast(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.Rero), IRero)
 
         Dim eventoVulnerabilidad As DsEventoVulnerabilidad
-        eventoVulnerabilidad = servicioRERO.ConsultarVulnerabilidadesRelacionadosConEvento(idEventoOperativo)
+        If ConsultarSiProcesoTieneEstudio() Then
+            eventoVulnerabilidad = servicioRERO.ConsultarVulnerabilidadesRelacionadasConAmenazaAndEvento(CInt(lblIdAmenaza.Text), CInt(lblIdEstudio.Text), idEventoOperativo)
+            If eventoVulnerabilidad.TblEventoVulnerabilidad.Count <= 0 Then
+                eventoVulnerabilidad = servicioRERO.ConsultarVulnerabilidadesRelacionadosConEvento(idEventoOperativo)
+            End If
+        Else
+            eventoVulnerabilidad = servicioRERO.ConsultarVulnerabilidadesRelacionadosConEvento(idEventoOperativo)
+        End If
 
         gvListaVulnerabilidades.PageIndex = e.NewPageIndex
 
@@ -482,6 +496,14 @@ Public Class AnalisisEventoOperativo
                 End If
             End If
         Next
+
+        ' With no control checked or linked, one unselected row still carries the event and its answer.
+        If dsEventoControl.TblEventoControl.Count = 0 Then
+            dsEventoControl.TblEventoControl.AddTblEventoControlRow(dsEventoControl.TblEventoControl.NewTblEventoControlRow)
+            dsEventoControl.TblEventoControl(0).idEventoOperativo = CInt(lblIdEventoOperativo.Text)
+            dsEventoControl.TblEventoControl(0).idControl = 0
+            dsEventoControl.TblEventoControl(0).seleccionControl = False
+        End If
 
         If rbtnControles.SelectedValue = "Si" Then
             dsEventoControl.TblEventoControl(0).cumpleControles = True
