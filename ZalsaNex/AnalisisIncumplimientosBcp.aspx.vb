@@ -36,9 +36,11 @@ Partial Public Class AnalisisIncumplimientosBcp
         'Cargar la matriz si el control guarda un id de empresa 
         If lblIdEmpresa.Text <> "" Then
             idEmpresa = CType(lblIdEmpresa.Text, Integer)
-            idMonitoreoBcp = CType(ConsultarMonitoreoPorIdEmpresa(idEmpresa), Integer)
-            CrearMatriz()
-            ManejarEstadoAnalisisIncumplimientos(idEmpresa)
+            If ConsultarMonitoreoPorIdEmpresa(idEmpresa) <> "" Then
+                idMonitoreoBcp = CType(lblIdMonitoreoBcp.Text, Integer)
+                CrearMatriz()
+                ManejarEstadoAnalisisIncumplimientos(idEmpresa)
+            End If
         End If
 
         'Si en el control se guardo el id de monitoreo BCP entonces cargamos
@@ -219,16 +221,18 @@ Partial Public Class AnalisisIncumplimientosBcp
 
         'Ocultaremos las columnas que tienen los ids utilizado para 
         'el link buttom
-        gvMatriz.HeaderRow.Cells(0).Visible = False
-        gvMatriz.HeaderRow.Cells(1).Visible = True
-        gvMatriz.HeaderRow.Cells(2).Visible = True
-        gvMatriz.HeaderRow.Cells(3).Visible = True
-        gvMatriz.HeaderRow.Cells(4).Visible = True
-        'Ponemos la ultima fila del grid en negrita la cabecera
-        gvMatriz.HeaderRow.Cells(1).Font.Bold = True
-        gvMatriz.HeaderRow.Cells(2).Font.Bold = True
-        gvMatriz.HeaderRow.Cells(3).Font.Bold = True
-        gvMatriz.HeaderRow.Cells(4).Font.Bold = True
+        If gvMatriz.HeaderRow IsNot Nothing Then
+            gvMatriz.HeaderRow.Cells(0).Visible = False
+            gvMatriz.HeaderRow.Cells(1).Visible = True
+            gvMatriz.HeaderRow.Cells(2).Visible = True
+            gvMatriz.HeaderRow.Cells(3).Visible = True
+            gvMatriz.HeaderRow.Cells(4).Visible = True
+            'Ponemos la ultima fila del grid en negrita la cabecera
+            gvMatriz.HeaderRow.Cells(1).Font.Bold = True
+            gvMatriz.HeaderRow.Cells(2).Font.Bold = True
+            gvMatriz.HeaderRow.Cells(3).Font.Bold = True
+            gvMatriz.HeaderRow.Cells(4).Font.Bold = True
+        End If
 
 
         'Recorremos el grid para darle el hiperlink a las oficinas y areas
@@ -355,7 +359,7 @@ Partial Public Class AnalisisIncumplimientosBcp
         reporte = rvReporteTortaMotIncBcpPorArea.Report
 
         reporte.IdEmpresa = idEmpresa
-        reporte.IdMonitoreoBcp = CType(lblIdMonitoreoBcp.Text, Integer)
+        reporte.IdMonitoreoBcp = idMonitoreoBcp
         reporte.Fila = numeroFila
 
 
