@@ -267,6 +267,10 @@ Public Class AnalizarIncumplimientos
         Dim fila As DsEstudioOficina.TblEstudioOficinaRow
 
         dtsAreasId = servMonitoreo.ConsultarAreasOficinasParaMonitoreo(idMonitoreo)
+        If numeroFila < 0 OrElse numeroFila >= dtsAreasId.TblEstudioOficina.Count Then
+            lblDatosArea.Text = ""
+            Exit Sub
+        End If
         fila = dtsAreasId.TblEstudioOficina(numeroFila)
 
         dtsEstudioArea = servMonitoreo.ConsultarNombresAreaYOficina(fila.idEstudioOficina)
