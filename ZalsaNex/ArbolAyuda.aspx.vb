@@ -51,14 +51,16 @@ Public Class ArbolAyuda
                 Next
 
                 If (Not IsNothing(nodo)) Then
-                    ' This opens the whole subtree below the topic. Only its immediate parent is
-                    ' expanded, and higher ancestors keep their collapsed state.
+                    ' This opens the whole subtree below the topic. Every ancestor up to the
+                    ' root is expanded as well.
                     nodo.ExpandAll()
                     nodo.Expand()
 
-                    If (Not IsNothing(nodo.Parent)) Then
-                        nodo.Parent.Expand()
-                    End If
+                    Dim padre As TreeNode = nodo.Parent
+                    While (Not IsNothing(padre))
+                        padre.Expand()
+                        padre = padre.Parent
+                    End While
                 End If
 
             End If
