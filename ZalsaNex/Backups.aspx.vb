@@ -8,7 +8,14 @@ Imports Com.Alvozo.LogicaNegocio.Configuracion
 Public Class Backups
     Inherits BasePage
 
-    Shared idEmpresa As Integer
+    Private Property idEmpresa As Integer
+        Get
+            Return If(ViewState("idEmpresa") Is Nothing, 0, CInt(ViewState("idEmpresa")))
+        End Get
+        Set(ByVal value As Integer)
+            ViewState("idEmpresa") = value
+        End Set
+    End Property
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         If Not IsPostBack Then
