@@ -57,7 +57,7 @@ Public Class BotonActividadProceso
                 ' dictionary leaves a trailing "?".
                 If i < parametros.Keys.Count - 1 Then
                     Me.lnkUrlDestino.PostBackUrl &= "&"
-                    Me.imgImagenActividad.PostBackUrl = Me.lnkUrlDestino.PostBackUrl & "&"
+                    Me.imgImagenActividad.PostBackUrl &= "&"
                 End If
                 i = i + 1
             Next
