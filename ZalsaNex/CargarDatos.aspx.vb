@@ -149,9 +149,10 @@ Public Class CargarDatos
             Return
         End If
 
+        Dim ruta As String = Nothing
         Try
 
-            Dim ruta As String = WebCambios.GuardarArchivoTemporal(fuArchivo, True)
+            ruta = WebCambios.GuardarArchivoTemporal(fuArchivo, True)
 
             Dim Cargador As New CargadorMasivo
             Dim tipo As TipoArchivo
@@ -162,8 +163,6 @@ Public Class CargarDatos
                 tipo = TipoArchivo.Xml
             End If
             Cargador.CargarDatos(ruta, tipo, nombreTabla)
-
-            WebCambios.BorrarArchivoTemporal(ruta)
 
             lblExito.Visible = True
             lblExito.Text = String.Format(GetGlobalResourceObject("Idioma", "lblExito"))
@@ -179,6 +178,10 @@ Public Class CargarDatos
 
             ucErroresLN.Visible = True
             ucErroresLN.llenarErrores(exLN)
+        Finally
+            If ruta IsNot Nothing Then
+                WebCambios.BorrarArchivoTemporal(ruta)
+            End If
         End Try
 
     End Sub
