@@ -68,7 +68,9 @@ Public Class ConfiguracionCorreo
         Try
             EnvioEmail()
         Catch ex As Exception
-
+            lblErrorEnvio.Text = ex.Message
+            lblErrorEnvio.Visible = True
+            lblExito.Visible = False
         End Try
 
     End Sub
