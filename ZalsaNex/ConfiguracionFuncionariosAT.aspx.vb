@@ -11,7 +11,7 @@ Partial Public Class ConfiguracionFuncionariosAT
     Private idEmpresa As Integer
     Private idEstudio As Integer
     Private idAccionTratamiento As Integer
-    Shared tipoPlan As Integer
+    Private tipoPlan As Integer
     Private idEstudioAmenaza As Integer
     Private idPlanMejoramientoGeneral As Integer
     Private idPlanMejoramientoAmenaza As Integer
@@ -36,6 +36,7 @@ Partial Public Class ConfiguracionFuncionariosAT
             'CUANDO EL USUARIO DA CLICK SOBRE EDITAR EN LA GRILLA
             If Not IsNothing(Request("TipoPlan")) Then 'Tipo de Plan de mejoramiento
                 tipoPlan = CInt(Request("TipoPlan"))
+                ViewState("TipoPlan") = tipoPlan
             End If
 
             If Not IsNothing(Request("IdEmpresa")) Then 'ID de la empresa
@@ -69,6 +70,10 @@ Partial Public Class ConfiguracionFuncionariosAT
 
         If Me.lblIdEstudio.Text <> "" Then
             idEstudio = CInt(Me.lblIdEstudio.Text)
+        End If
+
+        If IsPostBack Then
+            tipoPlan = CInt(ViewState("TipoPlan"))
         End If
 
     End Sub
@@ -125,6 +130,8 @@ Partial Public Class ConfiguracionFuncionariosAT
     ''' </summary>
     ''' <remarks></remarks>
     Protected Sub cargarCargosEjecutores()
+        Me.drpCargoEjecutor.Items.Clear()
+        Me.drpFuncionarioEjecutor.Items.Clear()
         If drpAreaOrgEjecutora.SelectedValue = "" Then
             Exit Sub
         End If
@@ -248,7 +255,11 @@ Partial Public Class ConfiguracionFuncionariosAT
 
         Try
             'Dropdownlist
-            Me.drpAreaOrgEjecutora.SelectedValue = CStr(ds.TblAccionTratamiento(0).idAreaEjecutora)
+            If ds.TblAccionTratamiento(0).idAreaEjecutora = 0 Then
+                Me.drpAreaOrgEjecutora.SelectedValue = ""
+            Else
+                Me.drpAreaOrgEjecutora.SelectedValue = CStr(ds.TblAccionTratamiento(0).idAreaEjecutora)
+            End If
 
             If ds.TblAccionTratamiento(0).idAreaSupervisora = 0 Then
                 Me.drpAreaOrgSupervisora.SelectedValue = ""
@@ -329,6 +340,7 @@ Partial Public Class ConfiguracionFuncionariosAT
         Dim sistemaGestionRiesgoEtapaCuatro As ISistemaGestionRiesgosEtapaCuatro = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaCuatro)
         ds = sistemaGestionRiesgoEtapaCuatro.ConsultarPlanMejoramientoGeneralPorIdPlanMejoramientoGeneral(idPlanMejoramientoGeneral)
         tipoPlan = ds.TblPlanMejoramientoGeneral(0).tipoPlan
+        ViewState("TipoPlan") = tipoPlan
     End Sub
 
     ''' <summary>
@@ -520,7 +532,7 @@ Partial Public Class ConfiguracionFuncionariosAT
     ''' <remarks></remarks>
     Protected Sub cvValidadorFechaCompromiso_ServerValidate(ByVal source As Object, ByVal args As System.Web.UI.WebControls.ServerValidateEventArgs) Handles cvValidadorFechaCompromiso.ServerValidate
         args.IsValid = WebCambios.FechaSinHoraEsValida(args.Value)
-        If Not Page.IsValid Then
+        If Not args.IsValid Then
             Me.lblFormatoFechaCompromiso.Visible = True
         End If
     End Sub
@@ -531,7 +543,7 @@ Partial Public Class ConfiguracionFuncionariosAT
     ''' <remarks></remarks>
     Protected Sub cvFechaDeSeguimiento_ServerValidate(ByVal source As Object, ByVal args As System.Web.UI.WebControls.ServerValidateEventArgs) Handles cvFechaDeSeguimiento.ServerValidate
         args.IsValid = WebCambios.FechaSinHoraEsValida(args.Value)
-        If Not Page.IsValid Then
+        If Not args.IsValid Then
             Me.lblFechaDeSeguimiento.Visible = True
         End If
     End Sub
