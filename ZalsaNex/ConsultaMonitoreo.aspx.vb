@@ -7,9 +7,9 @@ Imports Com.Alvozo.AccesoDatosImpl.SistemaGestionRiesgos
 Partial Public Class ConsultaMonitoreo
     Inherits BasePage
 
-    Private Shared idEmpresa As Integer
-    Private Shared idEstudio As Integer
-    Private Shared idMonitoreo As Integer
+    Private idEmpresa As Integer
+    Private idEstudio As Integer
+    Private idMonitoreo As Integer
     Private actualizarEstado As Boolean
 
     Protected Sub MenuPestanas_MenuItemClick(sender As Object, e As MenuEventArgs) Handles MenuPestanas.MenuItemClick
@@ -39,6 +39,10 @@ Partial Public Class ConsultaMonitoreo
 
         If lblIdEstudio.Text <> "" Then
             idEstudio = CInt(lblIdEstudio.Text)
+        End If
+
+        If ViewState("idMonitoreo") IsNot Nothing Then
+            idMonitoreo = CInt(ViewState("idMonitoreo"))
         End If
 
     End Sub
@@ -71,6 +75,7 @@ Partial Public Class ConsultaMonitoreo
         MenuPestanas.Visible = True
         lblNoAccionTratamiento.Visible = False
         idMonitoreo = e.CommandArgument
+        ViewState("idMonitoreo") = idMonitoreo
         Dim ds As DataSet = daoMonitoreo.AccionMejoramientoPorMonitoreo(idEstudio, idMonitoreo, 7)
         If ds.Tables(0).Rows.Count > 0 Then
             MenuPestanas.Items(0).Selected = True
