@@ -14,7 +14,7 @@ Imports Com.Alvozo.LogicaNegocioImpl.FachadaEstudio
 Public Class PaginaSGR
 	Inherits BasePage
 
-    Public Shared idEmpresa As Integer
+    Public idEmpresa As Integer
     Dim idEstudio As Integer
     Dim idTipoEstudio As Integer
 
@@ -177,6 +177,7 @@ Public Class PaginaSGR
     End Sub
 
     Protected Sub btnVolver_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnVolver.Click
+        InicializarVariables()
         Response.Redirect("../Configuracion/ListarEstudios.aspx?IdEmpresa=" & idEmpresa)
     End Sub
 
