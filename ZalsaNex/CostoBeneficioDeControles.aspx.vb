@@ -407,7 +407,7 @@ Public Class CostoBeneficioDeControles
         lblPerdidaADCD.Text = perdidaAnualDC
 
         'Calculando el beneficio a la seguridad.
-        beneficioSeguridad = CDec(perdidaSimpleAC - perdidaAnualDC - costoControles)
+        beneficioSeguridad = CDec(perdidaAnualAC - perdidaAnualDC - costoControles)
         lblBeneficioSeguridadD.Text = beneficioSeguridad
 
         ' The button is hidden before saving; guardarAnalisis shows it again if the save fails.
