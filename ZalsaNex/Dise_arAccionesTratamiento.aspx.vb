@@ -434,7 +434,7 @@ Partial Public Class DiseñarAccionesTratamiento
 
     Private Sub gvListaAmenazas_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles gvListaAmenazas.SelectedIndexChanged
         gvListaAmenazas.SelectedRow.BackColor = System.Drawing.Color.Navy
-        gvListaAmenazas.ForeColor = System.Drawing.Color.White
+        gvListaAmenazas.SelectedRow.ForeColor = System.Drawing.Color.White
 
     End Sub
 #End Region
