@@ -77,7 +77,9 @@ Partial Public Class DistribucionDeControlesEnObjetivos
         Me.drpEscenarios.DataTextField = dsEscenarios.TblEstudioEscenario.nombreEscenarioColumn.ColumnName
         Me.drpEscenarios.DataValueField = dsEscenarios.TblEstudioEscenario.idEstudioEscenarioColumn.ColumnName
         Me.drpEscenarios.DataBind()
-        MostrarObjetivosControl()
+        If drpEscenarios.SelectedValue <> "" Then
+            MostrarObjetivosControl()
+        End If
 
     End Sub
 
@@ -94,7 +96,15 @@ Partial Public Class DistribucionDeControlesEnObjetivos
         gvListaobjetivos.DataBind()
         gvListaobjetivos.Visible = True
         lblObjetivos.Visible = True
-        CargarControlesAsociadosAObjetivo(dsObjetivosControl.TblEscenarioObjetivoEstudio(0).idEscenarioObjetivoEstudio)
+        If dsObjetivosControl.TblEscenarioObjetivoEstudio.Count > 0 Then
+            CargarControlesAsociadosAObjetivo(dsObjetivosControl.TblEscenarioObjetivoEstudio(0).idEscenarioObjetivoEstudio)
+        Else
+            lblNoControles.Visible = True
+            Me.gvListaControles.Visible = False
+            lblControles.Visible = False
+            tblControl.Visible = False
+            lblControl.Visible = False
+        End If
 
     End Sub
 
