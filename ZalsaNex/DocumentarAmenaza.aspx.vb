@@ -646,7 +646,6 @@ Public Class DocumentarAmenaza
                     gvListaVulnerabilidades.Visible = False
                     lblCodigoNoValido.Text = String.Format(GetGlobalResourceObject("Idioma", "lblNoExiste"))
                     lblCodigoNoValido.Visible = True
-                    lblCodigoNoValido.Visible = False
                 Else
                     gvListaVulnerabilidades.DataSource = ds
                     gvListaVulnerabilidades.DataBind()
@@ -666,7 +665,6 @@ Public Class DocumentarAmenaza
                 gvListaVulnerabilidades.Visible = False
                 lblCodigoNoValido.Text = String.Format(GetGlobalResourceObject("Idioma", "lblNoExiste"))
                 lblCodigoNoValido.Visible = True
-                lblCodigoNoValido.Visible = False
             Else
                 gvListaVulnerabilidades.DataSource = dsEstudioAmenazaVulnerabilidad
                 gvListaVulnerabilidades.DataBind()
@@ -691,7 +689,6 @@ Public Class DocumentarAmenaza
                     gvListaAgentes.Visible = False
                     lblCodigoNoValido.Text = String.Format(GetGlobalResourceObject("Idioma", "lblNoExiste"))
                     lblCodigoNoValido.Visible = True
-                    lblCodigoNoValido.Visible = False
                 Else
                     gvListaAgentes.DataSource = ds
                     gvListaAgentes.DataBind()
@@ -711,7 +708,6 @@ Public Class DocumentarAmenaza
                 gvListaAgentes.Visible = False
                 lblCodigoNoValido.Text = String.Format(GetGlobalResourceObject("Idioma", "lblNoExiste"))
                 lblCodigoNoValido.Visible = True
-                lblCodigoNoValido.Visible = False
             Else
                 gvListaAgentes.DataSource = dsEstudioAmenazaAgente
                 gvListaAgentes.DataBind()
@@ -737,7 +733,6 @@ Public Class DocumentarAmenaza
                     gvListaActivos.Visible = False
                     lblCodigoNoValido.Text = String.Format(GetGlobalResourceObject("Idioma", "lblNoExiste"))
                     lblCodigoNoValido.Visible = True
-                    lblCodigoNoValido.Visible = False
                 Else
                     gvListaActivos.DataSource = ds
                     gvListaActivos.DataBind()
@@ -757,7 +752,6 @@ Public Class DocumentarAmenaza
                 gvListaActivos.Visible = False
                 lblCodigoNoValido.Text = String.Format(GetGlobalResourceObject("Idioma", "lblNoExiste"))
                 lblCodigoNoValido.Visible = True
-                lblCodigoNoValido.Visible = False
             Else
                 gvListaActivos.DataSource = dsEstudioAmenazaActivo
                 gvListaActivos.DataBind()
