@@ -303,6 +303,7 @@ Public Class EditarAccionMejoramiento
             btnAceptar.Visible = True
             lblDescAccion.Visible = True
             lblDetalleAccion.Visible = True
+            rfvDescAccionTratamiento.Visible = True
             rfvDetalleAccionTratamiento.Visible = True
             rfvPrioridad.Visible = True
             rfvAlternativa.Visible = True
