@@ -433,6 +433,7 @@ Public Class EditarAccionMejoramientoAuditoria
             lblDescAccionTratamiento.Visible = True
             lblDetalleAccionTratamiento.Visible = True
 
+            rfvDescAccionTratamiento.Visible = True
             rfvDetalleAccionTratamiento.Visible = True
             rfvPrioridad.Visible = True
             rfvAlternativa.Visible = True
