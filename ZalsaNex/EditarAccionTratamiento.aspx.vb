@@ -18,7 +18,7 @@ Public Partial Class EditarAccionTratamiento
     Private idEstudio As Integer
     Private idEmpresa As Integer
     Private idEstadoAccion As Integer
-    Private Shared tipoPlan As Integer
+    Private tipoPlan As Integer
     Private idMonitoreoActual As Integer
 #End Region
 
@@ -300,6 +300,8 @@ Public Partial Class EditarAccionTratamiento
             lblDescAccionTratamiento.Visible = True
             lblDetalleAccionTratamiento.Visible = True
             rfvAreaSupervisora.Visible = True
+            rfvDescAccionTratamiento.Visible = True
+            rfvCargoSupervisor.Visible = True
             rfvDetalleAccionTratamiento.Visible = True
             rfvPrioridad.Visible = True
             rfvAlternativa.Visible = True
@@ -410,28 +412,29 @@ Public Partial Class EditarAccionTratamiento
         Dim dsEstudioAmenazaEscenarioAux As New DsEstudioAmenazaEscenario
         For Each dr As DsEstudioAmenazaEscenario.TblEstudioAmenazaEscenarioRow In dsEstudioAmenazaEscenario.TblEstudioAmenazaEscenario
             dsEstudioAmenazaEscenarioAux.TblEstudioAmenazaEscenario.AddTblEstudioAmenazaEscenarioRow(dsEstudioAmenazaEscenarioAux.TblEstudioAmenazaEscenario.NewTblEstudioAmenazaEscenarioRow)
+            Dim i As Integer = dsEstudioAmenazaEscenarioAux.TblEstudioAmenazaEscenario.Count - 1
             If dr.criterio1 = True And dr.criterio2 = True And dr.criterio3 = False And dr.criterio4 = True Then
-                dsEstudioAmenazaEscenarioAux.TblEstudioAmenazaEscenario(0).observaciones = String.Format(GetLocalResourceObject("lblCriterioTres"))
+                dsEstudioAmenazaEscenarioAux.TblEstudioAmenazaEscenario(i).observaciones = String.Format(GetLocalResourceObject("lblCriterioTres"))
             ElseIf dr.criterio1 = True And dr.criterio2 = False And dr.criterio3 = True And dr.criterio4 = True Then
-                dsEstudioAmenazaEscenarioAux.TblEstudioAmenazaEscenario(0).observaciones = String.Format(GetLocalResourceObject("lblCriterioDos"))
+                dsEstudioAmenazaEscenarioAux.TblEstudioAmenazaEscenario(i).observaciones = String.Format(GetLocalResourceObject("lblCriterioDos"))
             ElseIf dr.criterio1 = True And dr.criterio2 = False And dr.criterio3 = False And dr.criterio4 = True Then
-                dsEstudioAmenazaEscenarioAux.TblEstudioAmenazaEscenario(0).observaciones = String.Format(GetLocalResourceObject("lblCriterioDos")) & ", " & String.Format(GetLocalResourceObject("lblCriterioTres"))
+                dsEstudioAmenazaEscenarioAux.TblEstudioAmenazaEscenario(i).observaciones = String.Format(GetLocalResourceObject("lblCriterioDos")) & ", " & String.Format(GetLocalResourceObject("lblCriterioTres"))
             ElseIf dr.criterio1 = False And dr.criterio2 = True And dr.criterio3 = True And dr.criterio4 = True Then
-                dsEstudioAmenazaEscenarioAux.TblEstudioAmenazaEscenario(0).observaciones = String.Format(GetLocalResourceObject("lblCriterioUno"))
+                dsEstudioAmenazaEscenarioAux.TblEstudioAmenazaEscenario(i).observaciones = String.Format(GetLocalResourceObject("lblCriterioUno"))
             ElseIf dr.criterio1 = False And dr.criterio2 = True And dr.criterio3 = True And dr.criterio4 = False Then
-                dsEstudioAmenazaEscenarioAux.TblEstudioAmenazaEscenario(0).observaciones = String.Format(GetLocalResourceObject("lblCriterioUno")) & ", " & String.Format(GetLocalResourceObject("lblCriterioCuatro"))
+                dsEstudioAmenazaEscenarioAux.TblEstudioAmenazaEscenario(i).observaciones = String.Format(GetLocalResourceObject("lblCriterioUno")) & ", " & String.Format(GetLocalResourceObject("lblCriterioCuatro"))
             ElseIf dr.criterio1 = False And dr.criterio2 = True And dr.criterio3 = False And dr.criterio4 = True Then
-                dsEstudioAmenazaEscenarioAux.TblEstudioAmenazaEscenario(0).observaciones = String.Format(GetLocalResourceObject("lblCriterioUno")) & ", " & String.Format(GetLocalResourceObject("lblCriterioTres"))
+                dsEstudioAmenazaEscenarioAux.TblEstudioAmenazaEscenario(i).observaciones = String.Format(GetLocalResourceObject("lblCriterioUno")) & ", " & String.Format(GetLocalResourceObject("lblCriterioTres"))
             ElseIf dr.criterio1 = False And dr.criterio2 = True And dr.criterio3 = False And dr.criterio4 = False Then
-                dsEstudioAmenazaEscenarioAux.TblEstudioAmenazaEscenario(0).observaciones = String.Format(GetLocalResourceObject("lblCriterioUno")) & ", " & String.Format(GetLocalResourceObject("lblCriterioTres")) & ", " & String.Format(GetLocalResourceObject("lblCriterioCuatro"))
+                dsEstudioAmenazaEscenarioAux.TblEstudioAmenazaEscenario(i).observaciones = String.Format(GetLocalResourceObject("lblCriterioUno")) & ", " & String.Format(GetLocalResourceObject("lblCriterioTres")) & ", " & String.Format(GetLocalResourceObject("lblCriterioCuatro"))
             ElseIf dr.criterio1 = False And dr.criterio2 = False And dr.criterio3 = True And dr.criterio4 = True Then
-                dsEstudioAmenazaEscenarioAux.TblEstudioAmenazaEscenario(0).observaciones = String.Format(GetLocalResourceObject("lblCriterioUno")) & ", " & String.Format(GetLocalResourceObject("lblCriterioDos"))
+                dsEstudioAmenazaEscenarioAux.TblEstudioAmenazaEscenario(i).observaciones = String.Format(GetLocalResourceObject("lblCriterioUno")) & ", " & String.Format(GetLocalResourceObject("lblCriterioDos"))
             ElseIf dr.criterio1 = False And dr.criterio2 = False And dr.criterio3 = True And dr.criterio4 = False Then
-                dsEstudioAmenazaEscenarioAux.TblEstudioAmenazaEscenario(0).observaciones = String.Format(GetLocalResourceObject("lblCriterioUno")) & ", " & String.Format(GetLocalResourceObject("lblCriterioDos")) & ", " & String.Format(GetLocalResourceObject("lblCriterioCuatro"))
+                dsEstudioAmenazaEscenarioAux.TblEstudioAmenazaEscenario(i).observaciones = String.Format(GetLocalResourceObject("lblCriterioUno")) & ", " & String.Format(GetLocalResourceObject("lblCriterioDos")) & ", " & String.Format(GetLocalResourceObject("lblCriterioCuatro"))
             ElseIf dr.criterio1 = False And dr.criterio2 = False And dr.criterio3 = False And dr.criterio4 = True Then
-                dsEstudioAmenazaEscenarioAux.TblEstudioAmenazaEscenario(0).observaciones = String.Format(GetLocalResourceObject("lblCriterioUno")) & ", " & String.Format(GetLocalResourceObject("lblCriterioDos")) & ", " & String.Format(GetLocalResourceObject("lblCriterioTres"))
+                dsEstudioAmenazaEscenarioAux.TblEstudioAmenazaEscenario(i).observaciones = String.Format(GetLocalResourceObject("lblCriterioUno")) & ", " & String.Format(GetLocalResourceObject("lblCriterioDos")) & ", " & String.Format(GetLocalResourceObject("lblCriterioTres"))
             ElseIf dr.criterio1 = False And dr.criterio2 = False And dr.criterio3 = False And dr.criterio4 = False Then
-                dsEstudioAmenazaEscenarioAux.TblEstudioAmenazaEscenario(0).observaciones = String.Format(GetLocalResourceObject("lblCriterioUno")) & ", " & String.Format(GetLocalResourceObject("lblCriterioDos")) & ", " & String.Format(GetLocalResourceObject("lblCriterioTres")) & ", " & String.Format(GetLocalResourceObject("lblCriterioCuatro"))
+                dsEstudioAmenazaEscenarioAux.TblEstudioAmenazaEscenario(i).observaciones = String.Format(GetLocalResourceObject("lblCriterioUno")) & ", " & String.Format(GetLocalResourceObject("lblCriterioDos")) & ", " & String.Format(GetLocalResourceObject("lblCriterioTres")) & ", " & String.Format(GetLocalResourceObject("lblCriterioCuatro"))
             End If
         Next
         gvListaObservaciones.DataSource = dsEstudioAmenazaEscenarioAux

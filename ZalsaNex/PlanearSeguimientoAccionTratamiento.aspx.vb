@@ -8,7 +8,7 @@ Partial Public Class PlanearSeguimientoAccionTratamiento
     Dim idEmpresa As Integer
     Dim idEstudio As Integer
     Dim idAccionTratamiento As Integer
-    Shared tipoPlan As Integer
+    Dim tipoPlan As Integer
     Dim idEstudioAmenaza As Integer
     Dim idPlanMejoramientoGeneral As Integer
     Dim idPlanMejoramientoAmenaza As Integer
