@@ -16,7 +16,7 @@ Public Class EditarAccionTratamientoCumplControles
     Dim idEstudio As Integer
     Dim idEmpresa As Integer
     Dim idEstadoAccion As Integer
-    Shared tipoPlan As Integer
+    Dim tipoPlan As Integer
     Dim idPlanAuditoria As Integer
 #End Region
 
@@ -72,6 +72,9 @@ Public Class EditarAccionTratamientoCumplControles
         End If
         If Not lblIdPlanAuditoria.Text = "" Then
             idPlanAuditoria = CInt(lblIdPlanAuditoria.Text)
+        End If
+        If Not lblTipoPlan.Text = "" Then
+            tipoPlan = CInt(lblTipoPlan.Text)
         End If
     End Sub
 
@@ -294,6 +297,7 @@ Public Class EditarAccionTratamientoCumplControles
             btnAceptar.Visible = True
             lblDescAccionTratamiento.Visible = True
             lblDetalleAccionTratamiento.Visible = True
+            rfvDescAccionTratamiento.Visible = True
             rfvDetalleAccionTratamiento.Visible = True
             rfvPrioridad.Visible = True
             rfvAlternativa.Visible = True
