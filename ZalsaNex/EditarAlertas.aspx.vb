@@ -122,6 +122,11 @@ Public Class EditarAlertas
 
     Protected Sub cargarCargos()
         Dim ic As IConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
+        If drpArea.SelectedValue = "" Then
+            drpCargo.Items.Clear()
+            WebCambios.adicionaVacioADropDown(drpCargo)
+            Exit Sub
+        End If
         Dim idArea As Integer = drpArea.SelectedValue
         Dim ds As DsCargo = ic.ConsultarCargoPoridArea(idArea)
         drpCargo.DataSource = ds
@@ -133,6 +138,11 @@ Public Class EditarAlertas
 
     Protected Sub cargarFuncionarios()
         Dim ic As IConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
+        If drpCargo.SelectedValue = "" Then
+            drpFuncionario.Items.Clear()
+            WebCambios.adicionaVacioADropDown(drpFuncionario)
+            Exit Sub
+        End If
         Dim idCargo As Integer = drpCargo.SelectedValue
         Dim ds As DsFuncionario = ic.ConsultarFuncionariosPorIdCargo(idCargo)
         drpFuncionario.DataSource = ds
@@ -368,6 +378,8 @@ Public Class EditarAlertas
 
     Protected Sub btnAdicionarAlerta_Click(sender As Object, e As System.EventArgs) Handles btnAdicionarAlerta.Click
 
+        lblIdAlerta.Text = ""
+        idAlerta = 0
         cargarTiposAlerta()
         cargarAreas()
 
@@ -390,6 +402,7 @@ Public Class EditarAlertas
 
     Protected Sub btnAdicionarFuncionario_Click(sender As Object, e As System.EventArgs) Handles btnAdicionarFuncionario.Click
 
+        lblIdAlertaFuncionario.Text = ""
         cargarAreas()
         mostrarDrowDowns()
         btnGuardarAlerta.Visible = False

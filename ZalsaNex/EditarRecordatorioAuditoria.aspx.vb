@@ -138,6 +138,10 @@ Partial Class EditarRecordatorioAuditoria
         'Consultar gestor empresa
         Dim ln As IConfiguracionEmpresa
         ln = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
+        If drpArea.SelectedValue = "" Then
+            gvNuevosFuncionarios.Visible = False
+            Exit Sub
+        End If
         Dim IdArea As Integer = drpArea.SelectedValue
         Dim dsFuncionarios As DsFuncionario
         dsFuncionarios = ln.consultarFuncionariosPorArea(IdArea)

@@ -119,6 +119,10 @@ Partial Public Class EditarRecordatorioBcp
     End Sub
     Protected Sub drpArea_SelectedIndexChanged(sender As Object, e As EventArgs) Handles drpArea.SelectedIndexChanged
         Dim servicioEmpresa As Configuracion.IConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
+        If drpArea.SelectedValue = "" Then
+            gvNuevosFuncionarios.Visible = False
+            Exit Sub
+        End If
         Dim idAreaOrganizacional As Integer = drpArea.SelectedValue
         Dim tablaFuncionarios As DsFuncionario = servicioEmpresa.consultarFuncionariosPorArea(idAreaOrganizacional)
         gvNuevosFuncionarios.DataSource = tablaFuncionarios
