@@ -99,9 +99,9 @@ Public Class EditarAmenazaRERO
 
     Protected Sub cvDetalleAmenaza_ServerValidate(ByVal source As Object, ByVal args As System.Web.UI.WebControls.ServerValidateEventArgs) Handles cvDetalleAmenaza.ServerValidate
         Dim extension As Integer = args.Value.Length
-        If extension > txtDescripcionAmenaza.MaxLength Then
+        If extension > txtDetalleAmenaza.MaxLength Then
             args.IsValid = False
-            cvDetalleAmenaza.Text = String.Format(GetGlobalResourceObject("Idioma", "lblMaximoCaracter"), txtDescripcionAmenaza.MaxLength)
+            cvDetalleAmenaza.Text = String.Format(GetGlobalResourceObject("Idioma", "lblMaximoCaracter"), txtDetalleAmenaza.MaxLength)
         Else
             args.IsValid = True
         End If
