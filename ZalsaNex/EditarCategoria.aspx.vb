@@ -25,7 +25,7 @@ Public Class EditarCategoria
                 idEstudio = CInt(Request.Params("IdEstudio"))
                 lblIdEmpresa.Text = CStr(obtenerDatosEmpresa(idEstudio))
                 CargarNombreEmpresa(CInt(lblIdEmpresa.Text))
-                CargarComboModRiesgo(idEmpresa)
+                CargarComboModRiesgo(CInt(lblIdEmpresa.Text))
                 btnListarModRiesgo.Visible = False
                 lblCodigo.Visible = False
                 txtCodigo.Visible = False
