@@ -14,8 +14,11 @@ Public Class EditarControl
     Dim idEstudioAmenazaEscenario As Integer
     Dim pasoCuatroUno As Integer
     Dim idAccionTratamiento As Integer
-    Private Shared tipoPlan As Integer
+    Private tipoPlan As Integer
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        If Not IsNothing(ViewState("TipoPlan")) Then
+            tipoPlan = CType(ViewState("TipoPlan"), Integer)
+        End If
         btnAdicionarOtroControl.Visible = False
         ucErroresLN.Visible = False
         If Not IsPostBack Then
@@ -26,6 +29,7 @@ Public Class EditarControl
 
             If Not IsNothing(Request("TipoPlan")) Then
                 tipoPlan = Request("TipoPlan")
+                ViewState("TipoPlan") = tipoPlan
             End If
 
             If Not IsNothing(Request.Params("IdEmpresa")) Then
