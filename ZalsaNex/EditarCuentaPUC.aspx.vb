@@ -127,6 +127,10 @@ Public Class EditarCuentaPUC
 
     Protected Sub btnAceptar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAceptar.Click
 
+        If Not Page.IsValid Then
+            Exit Sub
+        End If
+
         Dim dsCuentaPuc As New DsCuentaPuc
         dsCuentaPuc.TblCuentaPuc.AddTblCuentaPucRow(dsCuentaPuc.TblCuentaPuc.NewTblCuentaPucRow)
 
