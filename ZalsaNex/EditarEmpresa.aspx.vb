@@ -205,10 +205,10 @@ Public Class EditarEmpresa
 
         If (fuLogo.HasFile) Then
             Dim carpetaImagenes As String = Path.GetFullPath(Server.MapPath("~/Imagenes")).TrimEnd(Path.DirectorySeparatorChar)
-            Dim nombreArchivo As String = Path.GetFileName(fuLogo.FileName)
+            Dim nombreArchivo As String = Guid.NewGuid().ToString("N") & "_" & Path.GetFileName(fuLogo.FileName)
             Dim rutaArchivo As String = Path.GetFullPath(Path.Combine(carpetaImagenes, nombreArchivo))
             Dim rutaRelativa As String = "~/Imagenes/" & nombreArchivo
-            Dim extensionArchivo As String = Path.GetExtension(nombreArchivo)
+            Dim extensionArchivo As String = Path.GetExtension(nombreArchivo).ToLowerInvariant()
 
             If (String.IsNullOrEmpty(nombreArchivo) OrElse Not String.Equals(Path.GetDirectoryName(rutaArchivo), carpetaImagenes, StringComparison.OrdinalIgnoreCase)) Then
                 lblErrorArchivo.Text = Me.GetLocalResourceObject("Extension")
