@@ -140,6 +140,7 @@ Public Class EditarEspecificacionesDeControl
                 drpAreas.SelectedValue = ""
             Else
                 drpAreas.SelectedValue = ds.TblAreaImplantaControl(0).idEstudioArea
+                cargarCargo()
             End If
             If ds.TblAreaImplantaControl(0).IsidCargoNull Then
                 drpCargo.SelectedValue = ""
