@@ -124,7 +124,7 @@ Public Class EditarEstudio
             txtEstudio.Text = dsEstudio.TblEstudio(0).nombreEstudio
             rbtnTipoEstudio.SelectedValue = CStr(dsEstudio.TblEstudio(0).idTipoEstudio)
             If dsEstudio.TblEstudio(0).IsidProcesoEmpresaNull Then
-                drpTipoProceso.SelectedValue = CStr(False)
+                drpTipoProceso.ClearSelection()
             Else
                 drpTipoProceso.SelectedValue = CStr(dsEstudio.TblEstudio(0).idProcesoEmpresa)
             End If
@@ -286,6 +286,8 @@ Public Class EditarEstudio
 
         Catch ex As ExceptionLogicaNegocio
 
+            ucErroresLN.Visible = True
+            ucErroresLN.llenarErrores(ex)
 
         End Try
 
