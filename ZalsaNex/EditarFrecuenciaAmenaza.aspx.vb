@@ -110,6 +110,10 @@ Public Class EditarFrecuenciaAmenaza
         Dim configuracionElementoSGR As Com.Alvozo.LogicaNegocio.Configuracion.IConfiguracionElementoSGR
         Dim dsTemp As New DsFrecuenciaOcurrencia
 
+        If Not Page.IsValid Then
+            Return
+        End If
+
         '---------------Alimentar DsFrecuenciaOcurrencia--------
 
         dsTemp.TblFrecuenciaOcurrenciaEmpresa.AddTblFrecuenciaOcurrenciaEmpresaRow(dsTemp.TblFrecuenciaOcurrenciaEmpresa.NewTblFrecuenciaOcurrenciaEmpresaRow)
