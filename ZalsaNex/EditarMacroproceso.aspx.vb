@@ -111,6 +111,9 @@ Public Class EditarMacroproceso
         dsMacroproceso.TblMacroproceso(0).OBJETIVO = txtObjetivo.Text
         dsMacroproceso.TblMacroproceso(0).RESPONSABLE = txtResponsable.Text
         servConfig = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
+        If Not Page.IsValid Then
+            Exit Sub
+        End If
         Try
             servConfig.GuardarMacroproceso(dsMacroproceso)
             lblExito.Text = String.Format(GetGlobalResourceObject("Idioma", "lblExito"))
