@@ -21,6 +21,7 @@ Public Class EditarObjetivoAuditoria
             End If
             If Not IsNothing(Request.Params("IdObjetivoAuditoria")) Then
                 idEmpresa = CargarObjetivoAuditoria(Request.Params("IdObjetivoAuditoria"))
+                CargarNombreEmpresa(idEmpresa)
                 lblIdObjetivoAuditoria.Text = Request.Params("IdObjetivoAuditoria")
             End If
             If Not IsNothing(Request.Params("IdPlanAuditoria")) Then
