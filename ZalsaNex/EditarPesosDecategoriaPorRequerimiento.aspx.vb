@@ -43,6 +43,7 @@ Public Class EditarPesosDecategoriaPorRequerimiento
             lblExito.Visible = True
             btnVolver.Visible = True
         Catch ex As ExceptionLogicaNegocio
+            lblExito.Visible = False
             ucErroresLN.Visible = True
             ucErroresLN.llenarErrores(ex)
         End Try
