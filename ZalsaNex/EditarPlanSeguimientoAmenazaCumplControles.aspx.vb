@@ -113,7 +113,7 @@ Partial Public Class EditarPlanSeguimientoAmenazaCumplControles
 
         Dim oConsultaCargos As DsCargo
 
-        Dim idAreaEjecutora As Integer = drpAreaOrgEjecutora.SelectedValue
+        Dim idAreaEjecutora As Integer = If(drpAreaOrgEjecutora.SelectedValue = "", 0, CInt(drpAreaOrgEjecutora.SelectedValue))
         oConsultaCargos = configuracionEmpresa.ConsultarCargoPoridArea(idAreaEjecutora)
 
         drpCargoEjecutor.DataSource = oConsultaCargos
@@ -135,7 +135,7 @@ Partial Public Class EditarPlanSeguimientoAmenazaCumplControles
         'carga los cargos supervisores
         Dim oConsultaCargos As DsCargo
 
-        Dim idAreaSupervisora As Integer = drpAreaOrgSupervisora.SelectedValue
+        Dim idAreaSupervisora As Integer = If(drpAreaOrgSupervisora.SelectedValue = "", 0, CInt(drpAreaOrgSupervisora.SelectedValue))
         oConsultaCargos = configuracionEmpresa.ConsultarCargoPoridArea(idAreaSupervisora)
 
         drpCargoSupervisor.DataSource = oConsultaCargos
@@ -156,7 +156,7 @@ Partial Public Class EditarPlanSeguimientoAmenazaCumplControles
         ' Carga los funcionarios ejecutores
         Dim oConsultaFuncionario As DsFuncionario
         Dim idCargoEjecutor As Integer
-        idCargoEjecutor = drpCargoEjecutor.SelectedValue
+        idCargoEjecutor = If(drpCargoEjecutor.SelectedValue = "", 0, CInt(drpCargoEjecutor.SelectedValue))
         oConsultaFuncionario = configuracionEmpresa.ConsultarFuncionariosPorIdCargo(idCargoEjecutor)
         drpFuncionarioEjecutor.DataSource = oConsultaFuncionario
         drpFuncionarioEjecutor.DataTextField = oConsultaFuncionario.TblFuncionario.nombreFuncionarioColumn.ColumnName
@@ -175,7 +175,7 @@ Partial Public Class EditarPlanSeguimientoAmenazaCumplControles
         ' Carga los funcionarios supervisores
         Dim oConsultaFuncionario As DsFuncionario
         Dim idCargoSupervisor As Integer
-        idCargoSupervisor = Me.drpCargoSupervisor.SelectedValue
+        idCargoSupervisor = If(Me.drpCargoSupervisor.SelectedValue = "", 0, CInt(Me.drpCargoSupervisor.SelectedValue))
         oConsultaFuncionario = configuracionEmpresa.ConsultarFuncionariosPorIdCargo(idCargoSupervisor)
         Me.drpFuncionarioSupervisor.DataSource = oConsultaFuncionario
         Me.drpFuncionarioSupervisor.DataTextField = oConsultaFuncionario.TblFuncionario.nombreFuncionarioColumn.ColumnName
@@ -391,7 +391,7 @@ Partial Public Class EditarPlanSeguimientoAmenazaCumplControles
         End If
 
         'valida que los funcionarios no sean el mismo
-        If Me.drpFuncionarioEjecutor.SelectedValue = Me.drpFuncionarioSupervisor.SelectedValue Then
+        If Me.drpFuncionarioEjecutor.SelectedValue <> "" AndAlso Me.drpFuncionarioEjecutor.SelectedValue = Me.drpFuncionarioSupervisor.SelectedValue Then
             Try
                 ' crear error
                 Dim ole As New ExceptionLogicaNegocio()
@@ -496,14 +496,14 @@ Partial Public Class EditarPlanSeguimientoAmenazaCumplControles
 
     Protected Sub cvValidadorFechaCompromiso_ServerValidate(ByVal source As Object, ByVal args As System.Web.UI.WebControls.ServerValidateEventArgs) Handles cvValidadorFechaCompromiso.ServerValidate
         args.IsValid = WebCambios.FechaSinHoraEsValida(args.Value)
-        If Not Page.IsValid Then
+        If Not args.IsValid Then
             Me.lblFormatoFechaCompromiso.Visible = True
         End If
     End Sub
 
     Protected Sub cvFechaDeSeguimiento_ServerValidate(ByVal source As Object, ByVal args As System.Web.UI.WebControls.ServerValidateEventArgs) Handles cvFechaDeSeguimiento.ServerValidate
         args.IsValid = WebCambios.FechaSinHoraEsValida(args.Value)
-        If Not Page.IsValid Then
+        If Not args.IsValid Then
             Me.lblFechaDeSeguimiento.Visible = True
         End If
     End Sub
