@@ -125,12 +125,12 @@ Partial Public Class EditarProceso
         End If
 
         If (Procesos.TblProcesoEmpresa(0).IsidMacroprocesoNull() = True) Then
-            drpMacroproceso.SelectedValue = False
+            drpMacroproceso.ClearSelection()
         Else
             drpMacroproceso.SelectedValue = Procesos.TblProcesoEmpresa(0).idMacroproceso
         End If
         If (Procesos.TblProcesoEmpresa(0).IsidTipoMacroprocesoNull() = True) Then
-            drpTipoProceso.SelectedValue = False
+            drpTipoProceso.ClearSelection()
         Else
             drpTipoProceso.SelectedValue = Procesos.TblProcesoEmpresa(0).idTipoMacroproceso
         End If
