@@ -7,15 +7,16 @@ Public Class EditarRangoPerdida
     Inherits BasePage
 
     Dim idMetodo As Integer
-    Public Shared idTipoImpacto As Integer
+    Public idTipoImpacto As Integer
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         ucErroresLN.Visible = False
 
 
+        idTipoImpacto = Request("idTipoImpacto")
+
         If Not Page.IsPostBack Then
 
-            idTipoImpacto = Request("idTipoImpacto")
             If Not IsNothing(Request.Params("IdRango")) Then
                 CargarRango(Request.Params("IdRango"))
 

@@ -12,16 +12,16 @@ Public Class ListarRangosPerdida
 
     Public Shared idEmpresa As Integer
     Dim idMetodo As Integer
-    Public Shared idTipoImpacto As String
+    Dim idTipoImpacto As String
 
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         ucErroresLN.Visible = False
+        idTipoImpacto = Request.Item("idTipoImpacto")
 
         If Not IsPostBack Then
 
             If Not IsNothing(Request.Item("IdEmpresa")) Then
-                idTipoImpacto = Request.Item("idTipoImpacto")
                 idEmpresa = CInt(Request("idEmpresa"))
                 Me.CargarNombreEmpresa(idEmpresa)
                 Me.LlenarDatosRangos(idEmpresa)
@@ -74,10 +74,10 @@ Public Class ListarRangosPerdida
             Me.lblRangoPerdida.Visible = True
         Else
             'Ocultar columnas de impacto ya que se debe permitir la consulta de impacto monetario para crudo
-            Me.gvListaRangoPerdida.Columns(2).Visible = ListarRangosPerdida.idTipoImpacto = 1
-            Me.gvListaRangoPerdida.Columns(3).Visible = ListarRangosPerdida.idTipoImpacto = 1
-            Me.gvListaRangoPerdida.Columns(4).Visible = ListarRangosPerdida.idTipoImpacto = 1
-            Me.lblMillon.Visible = ListarRangosPerdida.idTipoImpacto = 1
+            Me.gvListaRangoPerdida.Columns(2).Visible = idTipoImpacto = 1
+            Me.gvListaRangoPerdida.Columns(3).Visible = idTipoImpacto = 1
+            Me.gvListaRangoPerdida.Columns(4).Visible = idTipoImpacto = 1
+            Me.lblMillon.Visible = idTipoImpacto = 1
 
             Me.gvListaRangoPerdida.DataSource = ds_rango
             Me.gvListaRangoPerdida.DataBind()
