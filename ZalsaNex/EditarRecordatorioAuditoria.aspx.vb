@@ -235,6 +235,7 @@ Partial Class EditarRecordatorioAuditoria
 
             If dsRecordatorio.TblRecordatorioAuditoria(0).idRecordatorioAuditoria = 0 Then
 
+                lblHayFuncionario.Text = ""
                 For Each fila As GridViewRow In gvNuevosFuncionarios.Rows
                     If fila.RowType = DataControlRowType.DataRow Then
                         Dim chkBox As CheckBox = CType(fila.FindControl("chkFuncionario"), CheckBox)
@@ -258,6 +259,13 @@ Partial Class EditarRecordatorioAuditoria
 
         Catch exc As Exception
             'si existe exeption, se mostraran los mensajes de error
+            If Not TypeOf exc Is ExceptionLogicaNegocio Then
+                Dim errorExc As New ExceptionLogicaNegocio
+                Dim errorDesc As New ErrorLogicaNegocio
+                errorDesc.Descripcion = exc.Message
+                errorExc.agregarError(errorDesc)
+                ucErroresLN.llenarErrores(errorExc)
+            End If
             ucErroresLN.Visible = True
             Exit Sub
             'Finalizar validaciones
