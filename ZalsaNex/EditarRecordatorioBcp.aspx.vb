@@ -16,7 +16,7 @@ Partial Public Class EditarRecordatorioBcp
                 idEmpresa = CInt(Request("IdEmpresa"))
                 lblIdEmpresa.Text = idEmpresa
                 CargarNombreEmpresa(idEmpresa)
-                idMonitoreoBcp = ConsultarMonitoreoPorIdEmpresa(idEmpresa)
+                idMonitoreoBcp = CInt(Val(ConsultarMonitoreoPorIdEmpresa(idEmpresa)))
                 cargarAreas(idEmpresa)
             End If
             If Not IsNothing(Request.Params("IdAccionMejoramientoBcp")) Then
