@@ -228,7 +228,7 @@ Public Class EditarRiesgoInherente
                     ElseIf colorFila = "naranja" Then
                         txtControl.BackColor = Drawing.Color.Orange
                     End If
-                    txtControl.ForeColor = Color.Black
+                    If colorFila <> "verde" Then txtControl.ForeColor = Color.Black
 
                     Dim objRiesgoInherente = config.ConsultarRiesgoInherentePorValorImpactoAndValorProbabilidad(idEmpresa, CInt(objFila.Cells(1).Text), CInt(lblValorImpacto.Text))
                     Dim inicialRiesgo As String = ""
