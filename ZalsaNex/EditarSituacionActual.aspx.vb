@@ -260,7 +260,7 @@ Public Class EditarSituacionActual
             dsProteccionGuardar.TblProtExistenteRiesgoResidual(cont).descripcionPE = txtProteccionExistente.Text
             dsProteccionGuardar.TblProtExistenteRiesgoResidual(cont).idDescripcionPE = lblIdDescripPE.Text
             dsProteccionGuardar.TblProtExistenteRiesgoResidual(cont).idEmpresa = lblIdEmpresa.Text
-            dsProteccionGuardar.TblProtExistenteRiesgoResidual(0).idDescripcionRR = 0
+            dsProteccionGuardar.TblProtExistenteRiesgoResidual(cont).idDescripcionRR = 0
             cont = cont + 1
 
         Next
