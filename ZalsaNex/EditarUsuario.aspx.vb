@@ -7,7 +7,7 @@ Imports Com.Alvozo.LogicaNegocio
 Public Class EditarUsuario
     Inherits BasePage
 
-    Public Shared idEmpresa As Integer
+    Public idEmpresa As Integer
     Private idUsuario As Integer
     Private idArea As Integer
 
@@ -32,6 +32,7 @@ Public Class EditarUsuario
                 'Si es actualizacion de datos
                 CargarUsuario(idUsuario)
                 MostrarElementosPerfil(CType(drpPerfil.SelectedValue, Integer))
+                SeleccionarAreaUsuario(idUsuario)
             End If
 
             lblIdEmpresa.Text = idEmpresa
@@ -74,6 +75,22 @@ Public Class EditarUsuario
 
     End Sub
 
+
+    Private Sub SeleccionarAreaUsuario(ByVal IdUsuario As Integer)
+
+        Dim servicio As Configuracion.IConfiguracionEmpresa = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa), IConfiguracionEmpresa)
+        Dim dtwUsuario As DsUsuario = servicio.ConsultarUsuarioPoridUsuario(IdUsuario)
+
+        Try
+            If dtwUsuario.TblUsuario(0).idArea > 0 Then
+                drpDepenedencia.SelectedValue = dtwUsuario.TblUsuario(0).idArea
+                CargarOficina(dtwUsuario.TblUsuario(0).idArea)
+                drpOficina.SelectedValue = dtwUsuario.TblUsuario(0).idOficina
+            End If
+        Catch ex As Exception
+        End Try
+
+    End Sub
 
     Private Sub CargarNombreEmpresa(ByVal IdEmpresa As Integer)
         Dim servicio As Configuracion.IConfiguracionEmpresa = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa), IConfiguracionEmpresa)
@@ -244,7 +261,7 @@ Public Class EditarUsuario
         Dim servicio As Configuracion.IConfiguracionEmpresa = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa), IConfiguracionEmpresa)
         Dim dSetArea As DsAreaOrganizacional
 
-        dSetArea = servicio.BuscarAreaPorIdentificador(drpDepenedencia.SelectedValue, drpEmpresa.SelectedValue)
+        dSetArea = servicio.BuscarAreaPorIdentificador(idArea, drpEmpresa.SelectedValue)
 
         If Not dSetArea.TblAreaOrganizacional(0).tieneOficinas Then
             tblDatosUsuario.FindControl("trOficina").Visible = False
