@@ -244,13 +244,13 @@ Public Class EjecutarPlanSeguimientoCumplControles
         Try
             sistemaGestionRiesgosEtapaCuatro.GuardarEfectividadYEstadoRiesgo(dsPlanMejoramientoAmenaza)
 
+            'begin VSTS 20905:
+            ConsultarAmenazas()
+            'end VSTS 20905
             lblExito.Text = String.Format(CStr(GetGlobalResourceObject("Idioma", "lblExito")))
             lblExito.Visible = True
             btnGuardar.Visible = False
             btnModificar.Visible = True
-            'begin VSTS 20905:
-            ConsultarAmenazas()
-            'end VSTS 20905
 
         Catch exln As ExceptionLogicaNegocio
             ucErroresLN.Visible = True
