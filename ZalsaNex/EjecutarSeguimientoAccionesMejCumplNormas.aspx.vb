@@ -120,7 +120,7 @@ Partial Class EjecutarSeguimientoAccionesMejCumplNormas
                     If drpEfectividad.SelectedValue <> "" Or idEfectividad.Text <> 0 Then
                         dsPlanMejoramientoAuditoria.TblPlanMejoramientoAuditoria.AddTblPlanMejoramientoAuditoriaRow(dsPlanMejoramientoAuditoria.TblPlanMejoramientoAuditoria.NewTblPlanMejoramientoAuditoriaRow)
                         dsPlanMejoramientoAuditoria.TblPlanMejoramientoAuditoria(Fila).idCapitulo = lblIdCapitulo.Text
-                        dsPlanMejoramientoAuditoria.TblPlanMejoramientoAuditoria(Fila).idEfectividad = drpEfectividad.SelectedValue
+                        dsPlanMejoramientoAuditoria.TblPlanMejoramientoAuditoria(Fila).idEfectividad = If(drpEfectividad.SelectedValue = "", 0, CInt(drpEfectividad.SelectedValue))
                         dsPlanMejoramientoAuditoria.TblPlanMejoramientoAuditoria(Fila).idPlanAuditoria = lblIdPlanAuditoria.Text
                         Fila = Fila + 1
                     End If
