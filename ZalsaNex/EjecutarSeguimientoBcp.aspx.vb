@@ -69,6 +69,9 @@ Public Class EjecutarSeguimientoBcp
             lblIdMonitoreoBcp.Text = dsMonitoreoBcp.TblMonitoreoBcp.Item(0).idMonitoreoBcp
         End If
 
+        If lblIdMonitoreoBcp.Text = "" Then
+            Return 0
+        End If
         Return lblIdMonitoreoBcp.Text
     End Function
 
@@ -146,7 +149,7 @@ Public Class EjecutarSeguimientoBcp
                     If Not (drpEfectividad.SelectedValue = "") Or Not (lblIdEfectividad.Text = 0) Then
                         dsActividadMonitoreo.TblActividadMonitoreo.AddTblActividadMonitoreoRow(dsActividadMonitoreo.TblActividadMonitoreo.NewTblActividadMonitoreoRow)
                         dsActividadMonitoreo.TblActividadMonitoreo.Item(indice).idActividadCritica = CInt(lblIdActividadCritica.Text)
-                        dsActividadMonitoreo.TblActividadMonitoreo.Item(indice).idEfectividad = CInt(drpEfectividad.SelectedValue)
+                        dsActividadMonitoreo.TblActividadMonitoreo.Item(indice).idEfectividad = If(drpEfectividad.SelectedValue = "", 0, CInt(drpEfectividad.SelectedValue))
                         dsActividadMonitoreo.TblActividadMonitoreo.Item(indice).idMonitoreoBcp = CInt(lblIdMonitoreoBcp.Text)
 
                         indice = indice + 1
