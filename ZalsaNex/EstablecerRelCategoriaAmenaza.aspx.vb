@@ -230,6 +230,12 @@ Public Class EstablecerRelCategoriaAmenaza
         Dim IConfiguracionElementoSGR As IConfiguracionElementoSGR = CType(LocalizadorServicios.
                                               ObtenerServicio(LocalizadorServicios.ConfiguracionElementoSGR), IConfiguracionElementoSGR)
 
+        If txtCriterio.Text <> "" AndAlso rblCriterio.SelectedValue <> "" Then
+            gvListaAmenaza.PageIndex = e.NewPageIndex
+            btnBuscar_Click(sender, e)
+            Return
+        End If
+
         Dim dsRiesgo As DsAmenaza
         dsRiesgo = IConfiguracionElementoSGR.ConsultarAmenazas(idEmpresa)
 
