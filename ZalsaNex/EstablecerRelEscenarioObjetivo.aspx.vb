@@ -115,6 +115,8 @@ Public Class EstablecerRelEscenarioObjetivo
                 ElseIf Me.lblIdEstudio.Text <> "" Then
                     If Me.lblIdEstudio.Text <> "0" Then
                         Response.Redirect("EstablecerRelEscenarioObjetivo.aspx?IdEmpresa=" & idEmpresa & "&IdEscenario=" & idEscenario & "&IdEstudio=" & idEstudio & "&Exito=" & ExitoInsercion & "&IdEstudio=" & Me.lblIdEstudio.Text)
+                    Else
+                        Response.Redirect("EstablecerRelEscenarioObjetivo.aspx?IdEscenario=" & idEscenario & "&IdEmpresa=" & idEmpresa & "&Exito=" & ExitoInsercion & "&IdEstudio=" & Me.lblIdEstudio.Text)
                     End If
                 Else
                     Response.Redirect("EstablecerRelEscenarioObjetivo.aspx?IdEscenario=" & idEscenario & "&IdEmpresa=" & idEmpresa & "&Exito=" & ExitoInsercion & "&IdEstudio=" & Me.lblIdEstudio.Text)
@@ -132,6 +134,12 @@ Public Class EstablecerRelEscenarioObjetivo
         Dim idEmpresa As Integer = CInt(Request.Item("IdEmpresa"))
         Dim ibo As IConfiguracionElementoSGR
         Dim dsDatosObjetivos As DsObjetivoControl
+
+        If Me.txtCriterio.Text <> "" AndAlso Me.rblCriterio.SelectedValue <> "" Then
+            Me.gvListaObjetivo.PageIndex = e.NewPageIndex
+            btnBuscar_Click(sender, EventArgs.Empty)
+            Return
+        End If
 
         ibo = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionElementoSGR)
         dsDatosObjetivos = ibo.ConsultarObjetivosControlPorEmpresa(idEmpresa)
