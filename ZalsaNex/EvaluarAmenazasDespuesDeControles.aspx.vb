@@ -7,7 +7,7 @@ Imports Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa
 Imports Com.Alvozo.AccesoDatosImpl.ConfiguracionElementoSGR
 Public Class EvaluarAmenazasDespuesDeControles
     Inherits BasePage
-    Public Shared idEmpresa As Integer
+    Public idEmpresa As Integer
     Dim idEstudio As Integer
     Dim idEstudioAmenaza As Integer
     Dim actualizarEstado As Boolean
@@ -22,7 +22,7 @@ Public Class EvaluarAmenazasDespuesDeControles
             lblFaltaImpactoEconomico.Visible = False
             If Not IsNothing(Request("IdEstudio")) Then
                 idEstudio = CInt(Request("IdEstudio"))
-                ObtenerIdEmpresaPorIdEstudio(idEstudio)
+                idEmpresa = ObtenerIdEmpresaPorIdEstudio(idEstudio)
                 ConsultarAmenazas(idEstudio)
             End If
             If Not IsNothing(Request("IdEmpresa")) Then
@@ -49,6 +49,9 @@ Public Class EvaluarAmenazasDespuesDeControles
         End If
         If Not (lblIdEstudioAmenaza.Text = "") Then
             idEstudioAmenaza = CInt(lblIdEstudioAmenaza.Text)
+        End If
+        If Not IsNothing(ViewState("actualizarEstado")) Then
+            actualizarEstado = CBool(ViewState("actualizarEstado"))
         End If
 
     End Sub
@@ -346,6 +349,7 @@ Public Class EvaluarAmenazasDespuesDeControles
         lblNombreEstudio.Text = datos.TblEstudio(0).nombreEstudio
         If datos.TblEstudio(0).terminado = False Then
             actualizarEstado = True
+            ViewState("actualizarEstado") = True
         End If
         Return CInt(lblIdEmpresa.Text)
     End Function
