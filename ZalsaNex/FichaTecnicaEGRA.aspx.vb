@@ -277,15 +277,15 @@ Partial Public Class FichaTecnicaEGRA
         'Tipos de Procesamiento
         If (chkTipoProcesamiento.SelectedIndex > -1) Then
             ' On a CheckBoxList, SelectedValue returns only the value of the lowest-index checked
-            ' item. Both flags here follow that single item.
-            If chkTipoProcesamiento.SelectedValue = 1 Then
+            ' item. Each flag here reads the checked state of its own item instead.
+            If chkTipoProcesamiento.Items(1).Selected Then
                 ds.TblAplicacion(0).procesamientoPorLotes = True
-            ElseIf Not (chkTipoProcesamiento.SelectedValue = 1) Then
+            ElseIf Not (chkTipoProcesamiento.Items(1).Selected) Then
                 ds.TblAplicacion(0).procesamientoPorLotes = False
             End If
-            If chkTipoProcesamiento.SelectedValue = 0 Then
+            If chkTipoProcesamiento.Items(0).Selected Then
                 ds.TblAplicacion(0).procesamientoEnLinea = True
-            ElseIf Not (chkTipoProcesamiento.SelectedValue = 0) Then
+            ElseIf Not (chkTipoProcesamiento.Items(0).Selected) Then
                 ds.TblAplicacion(0).procesamientoEnLinea = False
             End If
         End If
@@ -297,14 +297,14 @@ Partial Public Class FichaTecnicaEGRA
 
         'Tipos de Usuario
         If (chkUsuarios.SelectedIndex > -1) Then
-            If chkUsuarios.SelectedValue = 1 Then
+            If chkUsuarios.Items(0).Selected Then
                 ds.TblAplicacion(0).usuarioInterno = True
-            ElseIf Not (chkUsuarios.SelectedValue = 1) Then
+            ElseIf Not (chkUsuarios.Items(0).Selected) Then
                 ds.TblAplicacion(0).usuarioInterno = False
             End If
-            If chkUsuarios.SelectedValue = 0 Then
+            If chkUsuarios.Items(1).Selected Then
                 ds.TblAplicacion(0).usuarioExterno = True
-            ElseIf Not (chkUsuarios.SelectedValue = 0) Then
+            ElseIf Not (chkUsuarios.Items(1).Selected) Then
                 ds.TblAplicacion(0).usuarioExterno = False
             End If
         End If
