@@ -309,6 +309,13 @@ Public Class EditarAlertas
                 ds.TblAlerta(0).idFuncionario = drpFuncionario.SelectedValue
             End If
 
+            If drpTipoAlerta.SelectedValue = "" Then
+                error1.Descripcion = String.Format(GetGlobalResourceObject("Idioma", "lblTipoAlertaObligatorio"))
+                mensajeError.agregarError(error1)
+                ucErroresLN.llenarErrores(mensajeError)
+                Throw mensajeError
+            End If
+
             If txtAsunto.Text = "" Then
                 error1.Descripcion = String.Format(GetLocalResourceObject("lblAsuntoObligatorio"))
                 mensajeError.agregarError(error1)
