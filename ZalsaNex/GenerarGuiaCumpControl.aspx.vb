@@ -200,6 +200,9 @@ Public Class GenerarGuiaCumpControl
     Protected Sub drpAreas_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles drpAreas.SelectedIndexChanged
         ' The list value is an idEstudioArea. Offices are looked up by the area itself, so the
         ' area id is resolved first.
+        If Me.drpAreas.SelectedValue = "" Then
+            Exit Sub
+        End If
         Dim idEstudioArea As Integer = CInt(Me.drpAreas.SelectedValue)
         Me.idArea = CInt(ObtenerIdArea(idEstudioArea))
 
@@ -224,6 +227,7 @@ Public Class GenerarGuiaCumpControl
         Me.drpOficinas.Visible = True
         Me.lblOficinas.Visible = True
         Me.lblNoOficina.Visible = False
+        Me.lblAunNoOficinas.Visible = False
 
         Dim objConfigEmpresa As Configuracion.IConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
         Dim dsOficinas As DsOficina = objConfigEmpresa.ConsultarOficinasRealesYFicticias(idArea)
