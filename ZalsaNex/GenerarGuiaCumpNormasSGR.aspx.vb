@@ -113,6 +113,9 @@ Public Class GenerarGuiaCumpNormasSGR
 
     'Al cambiar la seleccion del Drop Down Lists de areas
     Protected Sub drpAreas_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles drpAreas.SelectedIndexChanged
+        If drpAreas.SelectedValue = "" Then
+            Return
+        End If
         Dim idArea As Integer = drpAreas.SelectedValue
         lblIdArea.Text = idArea
         CargarOficinas(idArea)
@@ -124,6 +127,7 @@ Public Class GenerarGuiaCumpNormasSGR
         drpOficinas.Visible = True
         lblOficinas.Visible = True
         lblNoOficina.Visible = False
+        lblAunNoOficinas.Visible = False
 
         Dim conf As IConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
         Dim ds As DsOficina
@@ -162,6 +166,9 @@ Public Class GenerarGuiaCumpNormasSGR
         Dim serviceAuditoriaSGR As IAuditoriaSGR
 
         Dim idArea As Integer = drpAreas.SelectedValue
+        If drpOficinas.SelectedValue = "" Then
+            Return
+        End If
         Dim idOficina As Integer = drpOficinas.SelectedValue
 
         datosOficinasAuditoria.TblOficinaAuditoria.AddTblOficinaAuditoriaRow(datosOficinasAuditoria.TblOficinaAuditoria.NewTblOficinaAuditoriaRow())
