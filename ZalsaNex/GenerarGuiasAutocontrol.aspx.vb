@@ -104,7 +104,7 @@ Public Class GenerarGuiasAutocontrol
     End Sub
 
     Private Sub MostrarControles()
-        idEstudioArea = CInt(drpAreas.SelectedValue)
+        If drpAreas.SelectedValue <> "" Then idEstudioArea = CInt(drpAreas.SelectedValue)
         lblIdEstudioArea.Text = CStr(idEstudioArea)
         claseControl = rblClaseControl.SelectedValue
         lblCC.Text = claseControl
@@ -380,8 +380,8 @@ Public Class GenerarGuiasAutocontrol
         servicioEtapa3 = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaTres)
         Dim dsEstudioArea As DsEstudioArea = servicioEtapa3.ConsultarEstudioAreaPorIdEstudioArea(dsEstudioAreasControles.TblEstudioAreaControl(0).idEstudioArea)
         idEstudio = dsEstudioArea.TblEstudioArea(0).idEstudio
-        CargarAreas(idEstudio)
         ObtenerdatosDeEstudioYEmpresa(idEstudio)
+        CargarAreas(idEstudio)
     End Sub
 
     Protected Sub ObtenerdatosDeEstudioYEmpresa(ByVal idEstudio As Integer)
