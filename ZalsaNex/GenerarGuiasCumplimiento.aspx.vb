@@ -120,6 +120,9 @@ Partial Public Class GenerarGuiasCumplimiento
     Protected Sub drpAreas_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) _
         Handles drpAreas.SelectedIndexChanged
 
+        If drpAreas.SelectedValue = "" Then
+            Exit Sub
+        End If
         idArea = drpAreas.SelectedValue
         CargarOficinas(idArea)
 
@@ -133,6 +136,7 @@ Partial Public Class GenerarGuiasCumplimiento
         drpOficinas.Visible = True
         lblOficinas.Visible = True
         lblNoOficina.Visible = False
+        lblAunNoOficinas.Visible = False
         Dim servicio As Configuracion.IConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
         Dim dsOficina As DsOficina = servicio.ConsultarOficinasRealesYFicticias(idArea)
         drpOficinas.DataSource = dsOficina
@@ -168,6 +172,9 @@ Partial Public Class GenerarGuiasCumplimiento
         Dim dsOficinaMonitoreoBcp As New DsOficinaMonitoreoBcp
         Dim idOficina As Integer
 
+        If drpAreas.SelectedValue = "" Or drpOficinas.SelectedValue = "" Then
+            Exit Sub
+        End If
         idArea = CType(drpAreas.SelectedValue, Integer)
         idOficina = drpOficinas.SelectedValue
 
