@@ -86,6 +86,9 @@ Public Class GuiasAutoaseguramiento
         If lblSeleccionTodo.Text <> "" Then
             seleccionTodo = CBool(lblSeleccionTodo.Text)
         End If
+        If ViewState("actualizarEstado") IsNot Nothing Then
+            actualizarEstado = CBool(ViewState("actualizarEstado"))
+        End If
         habilitarControles()
 
     End Sub
@@ -118,6 +121,7 @@ Public Class GuiasAutoaseguramiento
         drpOficinas.Visible = True
         lblOficinas.Visible = True
         lblNoOficina.Visible = False
+        lblAunNoOficinas.Visible = False
         Dim IConfEmp As IConfiguracionEmpresa
         Dim dataSet As DsOficina
         IConfEmp = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
@@ -147,6 +151,7 @@ Public Class GuiasAutoaseguramiento
 
     Protected Sub drpAreas_SelectedIndexChanged(sender As Object, e As System.EventArgs) Handles drpAreas.SelectedIndexChanged
         Dim idEstudioArea As Integer
+        If drpAreas.SelectedValue = "" Then Exit Sub
         idEstudioArea = CInt(drpAreas.SelectedValue)
         idArea = ObtenerIdArea(idEstudioArea)
         lblIdArea.Text = idArea
@@ -377,5 +382,6 @@ Public Class GuiasAutoaseguramiento
         If dsEmpresa.TblEstudio.Item(0).terminado = False Then
             actualizarEstado = True
         End If
+        ViewState("actualizarEstado") = actualizarEstado
     End Sub
 End Class
