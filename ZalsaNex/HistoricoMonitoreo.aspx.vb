@@ -218,6 +218,8 @@ Partial Public Class HistoricoMonitoreo
             Me.tblElemento.Visible = True
             Me.lblElemento.Visible = True
 
+            Me.gvMonitoreos.Visible = True
+
             existe = True
             For Each gvr As GridViewRow In gvAreas.Rows
 
@@ -329,6 +331,8 @@ Partial Public Class HistoricoMonitoreo
 
             Me.tblElemento.Visible = True
             Me.lblElemento.Visible = True
+
+            Me.gvMonitoreos.Visible = True
 
             existe = True
 
@@ -447,6 +451,8 @@ Partial Public Class HistoricoMonitoreo
 
             Me.tblElemento.Visible = True
             Me.lblElemento.Visible = True
+
+            Me.gvMonitoreos.Visible = True
 
             existe = True
 
