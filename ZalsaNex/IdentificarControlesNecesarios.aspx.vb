@@ -56,14 +56,18 @@ Partial Class IdentificarControlesNecesarios
                 'Carga las amenazas
                 CargarAmenaza()
 
-                'Carga la grilla de los controles existentes, dependiendo de las seleccion
-                LlenarDatosControles(idEmpresa, gvAmenaza.DataKeys(0).Value, drpEscenario.SelectedValue)
+                If gvAmenaza.Rows.Count > 0 Then
+                    'Carga la grilla de los controles existentes, dependiendo de las seleccion
+                    LlenarDatosControles(idEmpresa, gvAmenaza.DataKeys(0).Value, drpEscenario.SelectedValue)
 
-                'Carga el detalle de un control 
-                VerDetalleControl(CInt(gvListaControles.Rows(0).Cells(1).Text.Trim))
+                    'Carga el detalle de un control 
+                    If gvListaControles.Rows.Count > 0 Then
+                        VerDetalleControl(CInt(gvListaControles.Rows(0).Cells(1).Text.Trim))
+                    End If
 
-                'Carga el detalle de la amenaza
-                VerDetalleAmenaza(CInt(gvAmenaza.Rows(0).Cells(1).Text.Trim))
+                    'Carga el detalle de la amenaza
+                    VerDetalleAmenaza(CInt(gvAmenaza.Rows(0).Cells(1).Text.Trim))
+                End If
 
                 'Manejar estados del paso 4.1
                 ManejarEstadosIdentificarControlesNecesarios(CInt(idEstudio))
@@ -123,7 +127,11 @@ Partial Class IdentificarControlesNecesarios
         gvAmenaza.DataSource = dsAmenazas
         gvAmenaza.DataBind()
         gvAmenaza.SelectedIndex = 0
-        lblIdEstudioAmenaza.Text = gvAmenaza.DataKeys(0).Value
+        If gvAmenaza.DataKeys.Count > 0 Then
+            lblIdEstudioAmenaza.Text = gvAmenaza.DataKeys(0).Value
+        Else
+            lblIdEstudioAmenaza.Text = ""
+        End If
     End Sub
 
     ''' <summary>
@@ -214,9 +222,14 @@ Partial Class IdentificarControlesNecesarios
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Protected Sub btnGuardar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnGuardar.Click
+        Dim indiceEscenario As Integer = drpEscenario.SelectedIndex
+        Dim indiceAmenaza As Integer = gvAmenaza.SelectedIndex
         GuardarControles()
         ListarEscenario()
+        drpEscenario.SelectedIndex = indiceEscenario
         CargarAmenaza()
+        gvAmenaza.SelectedIndex = indiceAmenaza
+        lblIdEstudioAmenaza.Text = gvAmenaza.DataKeys(gvAmenaza.SelectedIndex).Value
         LlenarDatosControles(lblIdEmpresa.Text, gvAmenaza.DataKeys(gvAmenaza.SelectedIndex).Value, drpEscenario.SelectedValue)
     End Sub
 
@@ -582,7 +595,10 @@ Partial Class IdentificarControlesNecesarios
     Private Sub drpEscenario_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles drpEscenario.SelectedIndexChanged
         lblExito.Visible = False
         CargarAmenaza()
-        LlenarDatosControles(lblIdEmpresa.Text, gvAmenaza.DataKeys(0).Value, drpEscenario.SelectedValue)
+        If gvAmenaza.DataKeys.Count > 0 Then
+            LlenarDatosControles(lblIdEmpresa.Text, gvAmenaza.DataKeys(0).Value, drpEscenario.SelectedValue)
+        End If
+        obtenerNombreEmpresaAndEstudio(idEstudio)
         ManejarEstadosIdentificarControlesNecesarios(idEstudio)
     End Sub
 
