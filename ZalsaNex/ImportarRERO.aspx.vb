@@ -125,15 +125,15 @@ Partial Public Class ImportarRERO
             Exit Sub
         Else
 
+            Dim rutaArchivo As String = Nothing
             Try
 
-                Dim rutaArchivo As String = WebCambios.GuardarArchivoTemporal(Me.fuArchivo, True)
+                rutaArchivo = WebCambios.GuardarArchivoTemporal(Me.fuArchivo, True)
                 Dim cargador As CargadorMasivo = New CargadorMasivo
                 ' The upload is always read as xls.
                 Dim tipo As TipoArchivo = TipoArchivo.Excel
                 cargador.ctx.NombreHojaExcel = txtNombreHoja.Text
                 cargador.CargarDatos(rutaArchivo, tipo, nombreTabla)
-                WebCambios.BorrarArchivoTemporal(rutaArchivo)
                 Me.lblExito.Visible = True
                 Me.lblExito.Text = String.Format(CStr(GetGlobalResourceObject("Idioma", "lblExito")))
             Catch ex As ExceptionCargaMasiva
@@ -145,6 +145,10 @@ Partial Public Class ImportarRERO
                 Next
                 Me.ucErroresLN.Visible = True
                 Me.ucErroresLN.llenarErrores(exceptionLN)
+            Finally
+                If rutaArchivo IsNot Nothing Then
+                    WebCambios.BorrarArchivoTemporal(rutaArchivo)
+                End If
             End Try
         End If
 
