@@ -177,6 +177,22 @@ Public Class InformacionGeneral
         Dim dsEvento As DsEventoOperativo
         dsEvento = New DsEventoOperativo
         dsEvento.TblEventoOperativo.AddTblEventoOperativoRow(dsEvento.TblEventoOperativo.NewTblEventoOperativoRow)
+        Dim fechaInicio As Date = CDate(drpFechaIncio.SelectedValue)
+        Dim fechaFin As Date = CDate(drpFechaFin.SelectedValue)
+        Dim fechaDescubrimiento As Date = CDate(drpFechaDescubrimiento.SelectedValue)
+        Dim fechaContabilizacion As Date = CDate(drpFechaContabilizacion.SelectedValue)
+        If fechaFin < fechaInicio Then
+            lblFechaFinNoValida.Visible = True
+            Return
+        End If
+        If fechaDescubrimiento < fechaInicio Then
+            lblFechaDescubrimientoNoValido.Visible = True
+            Return
+        End If
+        If fechaContabilizacion < fechaInicio Then
+            lblFechaContabilizacionNoValida.Visible = True
+            Return
+        End If
         If lblIdEventoOperativo.Text <> "" Then
             dsEvento.TblEventoOperativo(0).idEventoOperativo = CInt(lblIdEventoOperativo.Text)
             If drpCategoriaRiesgo.SelectedValue = lblIdCategoriaRiesgoAntes.Text Then
@@ -205,22 +221,6 @@ Public Class InformacionGeneral
         dsEvento.TblEventoOperativo(0).idEmpresa = CInt(lblIdEmpresa.Text)
         dsEvento.TblEventoOperativo(0).descripcionEvento = txtDescripcionEvento.Text
         dsEvento.TblEventoOperativo(0).detalleEvento = txtDescripcionDetallada.Text
-        Dim fechaInicio As Date = CDate(drpFechaIncio.SelectedValue)
-        Dim fechaFin As Date = CDate(drpFechaFin.SelectedValue)
-        Dim fechaDescubrimiento As Date = CDate(drpFechaDescubrimiento.SelectedValue)
-        Dim fechaContabilizacion As Date = CDate(drpFechaContabilizacion.SelectedValue)
-        If fechaFin < fechaInicio Then
-            lblFechaFinNoValida.Visible = True
-            Return
-        End If
-        If fechaDescubrimiento < fechaInicio Then
-            lblFechaDescubrimientoNoValido.Visible = True
-            Return
-        End If
-        If fechaContabilizacion < fechaInicio Then
-            lblFechaContabilizacionNoValida.Visible = True
-            Return
-        End If
         dsEvento.TblEventoOperativo(0).fechaInicio = fechaInicio
         dsEvento.TblEventoOperativo(0).fechaFin = fechaFin
         dsEvento.TblEventoOperativo(0).fechaDescubrimiento = fechaDescubrimiento
@@ -243,6 +243,8 @@ Public Class InformacionGeneral
             lblNoExisteSaldo.Visible = False
             lblProvisionAUtilizarAntes.Text = txtProvisionUtilizar.Text
             lblIdEventoOperativo.Text = dsEvento.TblEventoOperativo(0).idEventoOperativo
+            lblIdCategoriaRiesgoAntes.Text = drpCategoriaRiesgo.SelectedValue
+            lblValorSaldoProvisionAntes.Text = nuevoSaldoProvisionPorCategoria
             lblExito.Text = String.Format(GetGlobalResourceObject("Idioma", "lblExito"))
             lblExito.Visible = True
             btnVolver.Visible = True
