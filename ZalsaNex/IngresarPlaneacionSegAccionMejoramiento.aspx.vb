@@ -27,7 +27,7 @@ Public Class IngresarPlaneacionSegAccionMejoramiento
                 idEmpresa = Request("IdEmpresa")
                 lblIdEmpresa.Text = idEmpresa
                 CargarNombreEmpresa(idEmpresa)
-                idPlanAuditoria = consultarAuditoriaActual(idEmpresa)
+                If consultarAuditoriaActual(idEmpresa) <> "" Then idPlanAuditoria = lblIdPlanAuditoria.Text
                 cargarCombos(idEmpresa)
                 
             End If
@@ -157,6 +157,7 @@ Public Class IngresarPlaneacionSegAccionMejoramiento
 
         configuracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
 
+        If drpAreaOrgEjecutora.SelectedValue = "" Then Exit Sub
         idCargo = drpAreaOrgEjecutora.SelectedValue
         configuracionEmpresaDS = configuracionEmpresa.ConsultarCargoPoridArea(idCargo)
         drpCargoEjecutor.DataSource = configuracionEmpresaDS
@@ -181,6 +182,7 @@ Public Class IngresarPlaneacionSegAccionMejoramiento
         Dim idCargo As Integer
 
         configuracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
+        If drpAreaOrgSupervisora.SelectedValue = "" Then Exit Sub
         idCargo = drpAreaOrgSupervisora.SelectedValue
         configuracionEmpresaDS = configuracionEmpresa.ConsultarCargoPoridArea(idCargo)
         drpCargoSupervisor.DataSource = configuracionEmpresaDS
@@ -190,7 +192,7 @@ Public Class IngresarPlaneacionSegAccionMejoramiento
         drpCargoSupervisor.Visible = True
         lblCargoSupervisor.Visible = True
         WebCambios.adicionaVacioADropDown(drpCargoSupervisor)
-        drpFuncionarioEjecutor.Focus()
+        drpFuncionarioSupervisor.Focus()
 
     End Sub
 
@@ -205,6 +207,7 @@ Public Class IngresarPlaneacionSegAccionMejoramiento
         Dim idCargo As Integer
 
         configuracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
+        If drpCargoEjecutor.SelectedValue = "" Then Exit Sub
         idCargo = drpCargoEjecutor.SelectedValue
         configuracionEmpresaDS = configuracionEmpresa.ConsultarFuncionariosPorIdCargo(idCargo)
         drpFuncionarioEjecutor.DataSource = configuracionEmpresaDS
@@ -228,6 +231,7 @@ Public Class IngresarPlaneacionSegAccionMejoramiento
         Dim idCargo As Integer
 
         configuracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
+        If drpCargoSupervisor.SelectedValue = "" Then Exit Sub
         idCargo = drpCargoSupervisor.SelectedValue
         configuracionEmpresaDS = configuracionEmpresa.ConsultarFuncionariosPorIdCargo(idCargo)
         drpFuncionarioSupervisor.DataSource = configuracionEmpresaDS
@@ -421,7 +425,7 @@ Public Class IngresarPlaneacionSegAccionMejoramiento
     Protected Sub cvValidadorFechaCompromiso_ServerValidate(ByVal source As Object, ByVal args As System.Web.UI.WebControls.ServerValidateEventArgs) Handles cvValidadorFechaCompromiso.ServerValidate
 
         args.IsValid = WebCambios.FechaSinHoraEsValida(args.Value)
-        If Not Page.IsValid Then
+        If Not args.IsValid Then
 
             lblFormatoFechaCompromiso.Visible = True
         End If
@@ -437,7 +441,7 @@ Public Class IngresarPlaneacionSegAccionMejoramiento
     Protected Sub cvFechaDeSeguimiento_ServerValidate(ByVal source As Object, ByVal args As System.Web.UI.WebControls.ServerValidateEventArgs) Handles cvFechaDeSeguimiento.ServerValidate
 
         args.IsValid = WebCambios.FechaSinHoraEsValida(args.Value)
-        If Not Page.IsValid Then
+        If Not args.IsValid Then
 
             lblFechaDeSeguimiento.Visible = True
         End If
