@@ -124,6 +124,9 @@ Public Class IngresarPlaneacionSeguimiento
         If consulta.TblMonitoreoBcp.Count > 0 Then
             lblIdMonitoreoBcp.Text = CStr(consulta.TblMonitoreoBcp(0).idMonitoreoBcp)
         End If
+        If lblIdMonitoreoBcp.Text = "" Then
+            Return 0
+        End If
         Return lblIdMonitoreoBcp.Text
     End Function
 
@@ -175,6 +178,9 @@ Public Class IngresarPlaneacionSeguimiento
     Protected Sub cargarCargosEjecutores()
         Dim consultaCargos As DsCargo
         Dim servicioCEmpresa As IConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
+        If drpAreaOrgEjecutora.SelectedValue = "" Then
+            Exit Sub
+        End If
         Dim idAreaOrg As Integer = CInt(drpAreaOrgEjecutora.SelectedValue)
         consultaCargos = servicioCEmpresa.ConsultarCargoPoridArea(idAreaOrg)
         drpCargoEjecutor.DataSource = consultaCargos
@@ -192,6 +198,9 @@ Public Class IngresarPlaneacionSeguimiento
     Protected Sub cargarCargosSupervisores()
         Dim consultaCargos As DsCargo
         Dim servicioCEmpresa As IConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
+        If drpAreaOrgSupervisora.SelectedValue = "" Then
+            Exit Sub
+        End If
         Dim idAreaOrg As Integer = CInt(drpAreaOrgSupervisora.SelectedValue)
         consultaCargos = servicioCEmpresa.ConsultarCargoPoridArea(idAreaOrg)
         drpCargoSupervisor.DataSource = consultaCargos
@@ -202,12 +211,15 @@ Public Class IngresarPlaneacionSeguimiento
         lblCargoSupervisor.Visible = True
         WebCambios.adicionaVacioADropDown(drpCargoSupervisor)
 
-        drpFuncionarioEjecutor.Focus()
+        drpFuncionarioSupervisor.Focus()
     End Sub
 
     Protected Sub cargarFuncionariosEjecutores()
         Dim servicio As IConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
         Dim consultaFuncionarios As DsFuncionario
+        If drpCargoEjecutor.SelectedValue = "" Then
+            Exit Sub
+        End If
         Dim idCargo As Integer = CInt(drpCargoEjecutor.SelectedValue)
         consultaFuncionarios = servicio.ConsultarFuncionariosPorIdCargo(idCargo)
 
@@ -225,6 +237,9 @@ Public Class IngresarPlaneacionSeguimiento
     Protected Sub cargarFuncionariosSupervisores()
         Dim servicio As IConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
         Dim consultaFuncionarios As DsFuncionario
+        If drpCargoSupervisor.SelectedValue = "" Then
+            Exit Sub
+        End If
         Dim idCargo As Integer = CInt(drpCargoSupervisor.SelectedValue)
         consultaFuncionarios = servicio.ConsultarFuncionariosPorIdCargo(idCargo)
 
@@ -381,7 +396,7 @@ Public Class IngresarPlaneacionSeguimiento
     Protected Sub cvValidadorFechaCompromiso_ServerValidate(ByVal source As Object, ByVal args As ServerValidateEventArgs) Handles cvValidadorFechaCompromiso.ServerValidate
 
         args.IsValid = WebCambios.FechaSinHoraEsValida(args.Value)
-        If Not Page.IsValid Then
+        If Not args.IsValid Then
             lblFormatoFechaCompromiso.Visible = True
         End If
     End Sub
@@ -389,7 +404,7 @@ Public Class IngresarPlaneacionSeguimiento
     Protected Sub cvFechaDeSeguimiento_ServerValidate(ByVal source As Object, ByVal args As ServerValidateEventArgs) Handles cvFechaDeSeguimiento.ServerValidate
 
         args.IsValid = WebCambios.FechaSinHoraEsValida(args.Value)
-        If Not Page.IsValid Then
+        If Not args.IsValid Then
             lblFechaDeSeguimiento.Visible = True
         End If
     End Sub
