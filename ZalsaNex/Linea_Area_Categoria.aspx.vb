@@ -123,7 +123,9 @@ Partial Public Class Linea_Area_Categoria
         drpAreas.DataBind()
         ' No blank item is added to the areas list, so the first area is selected and its offices
         ' are loaded straight away.
-        CargarOficinas(CInt(drpAreas.SelectedValue))
+        If drpAreas.SelectedValue <> "" Then
+            CargarOficinas(CInt(drpAreas.SelectedValue))
+        End If
     End Sub
     ''' <summary>
     ''' Permite cargar las oficinas asociadas al área orgnizacional seleccionadas
@@ -134,6 +136,7 @@ Partial Public Class Linea_Area_Categoria
         lblOficinas.Visible = True
         lblAsteriscoOficina.Visible = True
         lblNoOficina.Visible = False
+        lblAunNoOficinas.Visible = False
 
         Dim serv As Configuracion.IConfiguracionEmpresa
         serv = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
@@ -387,7 +390,9 @@ Partial Public Class Linea_Area_Categoria
     End Sub
 
     Protected Sub drpOficinas_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles drpOficinas.SelectedIndexChanged
-        CargarZonaGeografica(CInt(drpOficinas.SelectedValue))
+        If drpOficinas.SelectedValue <> "" Then
+            CargarZonaGeografica(CInt(drpOficinas.SelectedValue))
+        End If
     End Sub
 #End Region
 
