@@ -106,7 +106,13 @@ Public Class ListarActividadesCriticas
         'Adquiere el servicio del delegate
         planContinuidadNegocio = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.PlanContinuidadNegocio)
 
-        dsActividadCritica = planContinuidadNegocio.ConsultarActividadesCriticasPorEmpresa(idEmpresa)
+        If CStr(ViewState("CriterioBusqueda")) = "codigo" Then
+            dsActividadCritica = planContinuidadNegocio.ConsultarActividadCriticaPorIdentificadorParaBusqueda(CInt(ViewState("TextoBusqueda")), idEmpresa)
+        ElseIf CStr(ViewState("CriterioBusqueda")) = "descripcion" Then
+            dsActividadCritica = planContinuidadNegocio.ConsultarActividadCriticaPorDescripcionParaBusqueda(CStr(ViewState("TextoBusqueda")), idEmpresa)
+        Else
+            dsActividadCritica = planContinuidadNegocio.ConsultarActividadesCriticasPorEmpresa(idEmpresa)
+        End If
 
         Me.gvListaActividades.PageIndex = e.NewPageIndex
         Me.gvListaActividades.DataSource = dsActividadCritica
@@ -169,6 +175,8 @@ Public Class ListarActividadesCriticas
             If codigoRetorno Then
 
                 idActividadCritica = CInt(txtCriterio.Text)
+                ViewState("CriterioBusqueda") = option1
+                ViewState("TextoBusqueda") = txtCriterio.Text
                 dsActividadCritica = planContinuidadNegocio.ConsultarActividadCriticaPorIdentificadorParaBusqueda(idActividadCritica, idEmpresa)
 
                 If (dsActividadCritica.Tables(0).Rows.Count <= 0) Then
@@ -195,6 +203,8 @@ Public Class ListarActividadesCriticas
         ElseIf option1 = "descripcion" Then 'consulta por nombre o descripcion
 
             Dim descActividad As String = txtCriterio.Text
+            ViewState("CriterioBusqueda") = option1
+            ViewState("TextoBusqueda") = descActividad
 
             dsActividadCritica = planContinuidadNegocio.ConsultarActividadCriticaPorDescripcionParaBusqueda(descActividad, idEmpresa)
 
