@@ -21,7 +21,8 @@ Partial Public Class ListarActividadesParaPlaneacionSeguimiento
             If Not IsNothing(Request("IdEmpresa")) Then
                 idEmpresa = CInt(Request("IdEmpresa"))
                 CargarNombreEmpresa(idEmpresa)
-                idMonitoreoBcp = CInt(ConsultarMonitoreoPorIdEmpresa(idEmpresa))
+                Dim textoMonitoreo As String = CStr(ConsultarMonitoreoPorIdEmpresa(idEmpresa))
+                If textoMonitoreo <> "" Then idMonitoreoBcp = CInt(textoMonitoreo)
                 consultarActividadesParaPlaneacionSeguimiento(idEmpresa, idMonitoreoBcp)
                 lblIdEmpresa.Text = idEmpresa
             End If
