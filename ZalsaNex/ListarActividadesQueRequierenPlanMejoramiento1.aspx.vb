@@ -66,6 +66,9 @@ Public Class ListarActividadesQueRequierenPlanMejoramiento1
             Me.lblIdMonitoreoBcp.Text = dsMonitoreoBcp.TblMonitoreoBcp(0).idMonitoreoBcp
         End If
 
+        If Me.lblIdMonitoreoBcp.Text = "" Then
+            Return 0
+        End If
         Return Me.lblIdMonitoreoBcp.Text
 
     End Function
