@@ -74,6 +74,12 @@ Partial Public Class ListarActivosImpactados
                                                   ByVal e As System.Web.UI.WebControls.GridViewPageEventArgs) _
                                                   Handles gvListaActivo.PageIndexChanging
 
+        If Me.txtCriterio.Text <> "" Then
+            gvListaActivo.PageIndex = e.NewPageIndex
+            btnBuscar_Click(sender, System.EventArgs.Empty)
+            Return
+        End If
+
         Dim idEmpresa As Integer = Request("IdEmpresa")
         Dim activoImp As IConfiguracionElementoSGR = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionElementoSGR)
         Dim dsActivoImp As DsActivoImpactado = activoImp.ConsultarActivos(idEmpresa)
