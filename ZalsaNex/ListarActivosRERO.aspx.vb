@@ -50,6 +50,12 @@ Partial Public Class ListarActivosRERO
 
     Protected Sub gvControles_PageIndexChanging(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewPageEventArgs) Handles gvListaActivo.PageIndexChanging
 
+        If ViewState("BusquedaActiva") IsNot Nothing Then
+            gvListaActivo.PageIndex = e.NewPageIndex
+            btnBuscar_Click(sender, EventArgs.Empty)
+            Return
+        End If
+
         Dim idEpresa As Integer = Request("IdEmpresa")
         Dim servicio As IConfiguracionElementoSGR = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionElementoSGR)
         Dim ds As DsActivoImpactado = servicio.ConsultarActivos(idEpresa)
@@ -73,6 +79,7 @@ Partial Public Class ListarActivosRERO
     'Busqueda
     Protected Sub btnBuscar_Click(sender As Object, e As EventArgs) Handles btnBuscar.Click
 
+        ViewState("BusquedaActiva") = True
         Dim servicio As IConfiguracionElementoSGR = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionElementoSGR)
 
         Dim ds As DsActivoImpactado
