@@ -164,7 +164,14 @@ Public Class ListarAgenteGenerador
     Protected Sub gvListaAgentes_PageIndexChanging(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewPageEventArgs) Handles gvListaAgentes.PageIndexChanging
         Dim configuracionElem As IConfiguracionElementoSGR = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionElementoSGR)
 
-        Dim datosAgente As DsAgenteGenerador = configuracionElem.ConsultarAgentes(idEmpresa)
+        Dim datosAgente As DsAgenteGenerador
+        If CStr(ViewState("CriterioBusqueda")) = "codigo" Then
+            datosAgente = configuracionElem.BuscarAgentePorIdentificador(CInt(ViewState("TextoBusqueda")), idEmpresa)
+        ElseIf CStr(ViewState("CriterioBusqueda")) = "descripcion" Then
+            datosAgente = configuracionElem.BuscarAgentePorNombre(idEmpresa, CStr(ViewState("TextoBusqueda")))
+        Else
+            datosAgente = configuracionElem.ConsultarAgentes(idEmpresa)
+        End If
         gvListaAgentes.PageIndex = e.NewPageIndex
         gvListaAgentes.DataSource = datosAgente
         gvListaAgentes.DataBind()
@@ -182,6 +189,8 @@ Public Class ListarAgenteGenerador
 
             If Int32.TryParse(txtCriterio.Text, idAgente) Then
                 idAgente = txtCriterio.Text
+                ViewState("CriterioBusqueda") = "codigo"
+                ViewState("TextoBusqueda") = idAgente
 
                 Dim resultadoBusqueda2 As DsAgenteGenerador = configuracionElemento.BuscarAgentePorIdentificador(idAgente, idEmpresa)
 
@@ -207,6 +216,8 @@ Public Class ListarAgenteGenerador
         ElseIf rblCriterio.SelectedValue = "descripcion" Then
 
             contenidoBusqueda = txtCriterio.Text
+            ViewState("CriterioBusqueda") = "descripcion"
+            ViewState("TextoBusqueda") = contenidoBusqueda
             Dim resultadoBusqueda As DsAgenteGenerador = configuracionElemento.BuscarAgentePorNombre(idEmpresa, contenidoBusqueda)
 
             If resultadoBusqueda.Tables(0).Rows.Count <= 0 Then
