@@ -96,7 +96,14 @@ Partial Class ListarAgentesRERO
     Protected Sub gvListaAgentes_PageIndexChanging(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewPageEventArgs) Handles gvListaAgentes.PageIndexChanging
 
         Dim logicaElemento As IConfiguracionElementoSGR = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionElementoSGR)
-        Dim dsAgentes As DsAgenteGenerador = logicaElemento.ConsultarAgentes(idEmpresa)
+        Dim dsAgentes As DsAgenteGenerador
+        If CStr(ViewState("CriterioBusqueda")) = "codigo" Then
+            dsAgentes = logicaElemento.BuscarAgentePorIdentificador(CInt(ViewState("TextoBusqueda")), idEmpresa)
+        ElseIf CStr(ViewState("CriterioBusqueda")) = "descripcion" Then
+            dsAgentes = logicaElemento.BuscarAgentePorNombre(idEmpresa, CStr(ViewState("TextoBusqueda")))
+        Else
+            dsAgentes = logicaElemento.ConsultarAgentes(idEmpresa)
+        End If
 
         gvListaAgentes.PageIndex = e.NewPageIndex
         gvListaAgentes.DataSource = dsAgentes
@@ -123,6 +130,8 @@ Partial Class ListarAgentesRERO
             If (Integer.TryParse(txtCriterio.Text, nuevoCodigoAgente)) Then
 
                 nuevoCodigoAgente = CInt(txtCriterio.Text)
+                ViewState("CriterioBusqueda") = "codigo"
+                ViewState("TextoBusqueda") = nuevoCodigoAgente.ToString()
 
                 dsAgente = logicaElemento.BuscarAgentePorIdentificador(nuevoCodigoAgente, idEmpresa)
 
@@ -148,6 +157,8 @@ Partial Class ListarAgentesRERO
 
         ElseIf rblCriterio.SelectedValue = "descripcion" Then
             Dim nombreAgente As String = txtCriterio.Text
+            ViewState("CriterioBusqueda") = "descripcion"
+            ViewState("TextoBusqueda") = nombreAgente
 
             dsAgente = logicaElemento.BuscarAgentePorNombre(idEmpresa, nombreAgente)
 
