@@ -152,6 +152,14 @@ Partial Public Class ListarAmenazas
 
     Protected Sub gvListaAmenaza_PageIndexChanging(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewPageEventArgs) Handles gvListaAmenaza.PageIndexChanging
 
+        If ViewState("CriterioBusqueda") IsNot Nothing Then
+            gvListaAmenaza.PageIndex = e.NewPageIndex
+            rblCriterio.SelectedValue = CStr(ViewState("CriterioBusqueda"))
+            txtCriterio.Text = CStr(ViewState("TextoBusqueda"))
+            btnBuscar_Click(sender, EventArgs.Empty)
+            Return
+        End If
+
         Dim idEmpresa = CInt(Request("IdEmpresa"))
         Dim lectorAmenaza As IConfiguracionElementoSGR = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionElementoSGR), IConfiguracionElementoSGR)
 
@@ -183,6 +191,8 @@ Partial Public Class ListarAmenazas
     Protected Sub btnBuscar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnBuscar.Click
         Dim configAmenazaSGR As IConfiguracionElementoSGR = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionElementoSGR), IConfiguracionElementoSGR)
         Dim lamenaza As DsAmenaza
+        ViewState("CriterioBusqueda") = rblCriterio.SelectedValue
+        ViewState("TextoBusqueda") = txtCriterio.Text
         If (rblCriterio.SelectedValue = "codigo") Then
             Dim codigo As Integer
             If (Integer.TryParse(txtCriterio.Text, codigo)) Then
