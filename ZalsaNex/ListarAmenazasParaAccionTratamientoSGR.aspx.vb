@@ -35,11 +35,15 @@ Partial Public Class ListarAmenazasParaAccionTratamientoSGR
                 If Not IsNothing(Request.Params("IdPlanAuditoria")) Then
                     idPlanAuditoria = CType(Request("IdPlanAuditoria"), Integer)
 
-                    idEstudio = consultarEstudioAuditado(idPlanAuditoria)
+                    If CStr(consultarEstudioAuditado(idPlanAuditoria)) <> "" Then
+                        idEstudio = CType(lblIdEstudio.Text, Integer)
 
-                    lblIdPlanMejoramientoGeneral.Text = ConsultarIdentificadorPlanMejoramientoGeneral(idEstudio, 1)
-                    idPlanMejoramientoGeneral = CType(lblIdPlanMejoramientoGeneral.Text, Integer)
-                    ConsultarAmenazas(idPlanMejoramientoGeneral)
+                        lblIdPlanMejoramientoGeneral.Text = ConsultarIdentificadorPlanMejoramientoGeneral(idEstudio, 1)
+                        If lblIdPlanMejoramientoGeneral.Text <> "" Then
+                            idPlanMejoramientoGeneral = CType(lblIdPlanMejoramientoGeneral.Text, Integer)
+                            ConsultarAmenazas(idPlanMejoramientoGeneral)
+                        End If
+                    End If
 
                     lblIdPlanAuditoria.Text = idPlanAuditoria
 
@@ -91,7 +95,9 @@ Partial Public Class ListarAmenazasParaAccionTratamientoSGR
         Dim ds As DsPlanMejoramientoGeneral
         servicio = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaCuatro)
         ds = servicio.ConsultarExistenciaPlanMejoramientoGeneral(idEstudio, tipoPlan)
-        lblIdPlanMejoramientoGeneral.Text = CType(ds.TblPlanMejoramientoGeneral(0).idPlanMejoramientoGeneral, Integer)
+        If ds.TblPlanMejoramientoGeneral.Count > 0 Then
+            lblIdPlanMejoramientoGeneral.Text = CType(ds.TblPlanMejoramientoGeneral(0).idPlanMejoramientoGeneral, Integer)
+        End If
         Return lblIdPlanMejoramientoGeneral.Text
     End Function
 
