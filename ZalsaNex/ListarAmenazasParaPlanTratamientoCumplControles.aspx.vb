@@ -28,9 +28,14 @@ Public Class ListarAmenazasParaPlanTratamientoCumplControles
             End If
             If Not IsNothing(Request.Params("IdPlanAuditoria")) Then
                 Me.idPlanAuditoria = Request("IdPlanAuditoria")
-                Me.idEstudio = consultarEstudioAuditado(Me.idPlanAuditoria)
-                Me.lblIdPlanMejoramientoGeneral.Text = Me.ConsultarIdentificadorPlanMejoramientoGeneral(Me.idEstudio, 1)
-                Me.ConsultarAmenazasParaPlaneacionSeguimiento(Me.lblIdPlanMejoramientoGeneral.Text)
+                Dim estudioAuditado As String = consultarEstudioAuditado(Me.idPlanAuditoria)
+                If estudioAuditado <> "" Then
+                    Me.idEstudio = estudioAuditado
+                    Me.lblIdPlanMejoramientoGeneral.Text = Me.ConsultarIdentificadorPlanMejoramientoGeneral(Me.idEstudio, 1)
+                    If Me.lblIdPlanMejoramientoGeneral.Text <> "" Then
+                        Me.ConsultarAmenazasParaPlaneacionSeguimiento(Me.lblIdPlanMejoramientoGeneral.Text)
+                    End If
+                End If
             End If
             Me.lblIdEmpresa.Text = Me.idEmpresa
             Me.lblIdPlanAuditoria.Text = Me.idPlanAuditoria
@@ -71,7 +76,9 @@ Public Class ListarAmenazasParaPlanTratamientoCumplControles
         Dim planGeneral As DsPlanMejoramientoGeneral
         Dim servEtapaCuatro As ISistemaGestionRiesgosEtapaCuatro = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaCuatro)
         planGeneral = servEtapaCuatro.ConsultarExistenciaPlanMejoramientoGeneral(idEstudio, tipoPlan)
-        Me.lblIdPlanMejoramientoGeneral.Text = planGeneral.TblPlanMejoramientoGeneral(0).idPlanMejoramientoGeneral
+        If (planGeneral.TblPlanMejoramientoGeneral.Count > 0) Then
+            Me.lblIdPlanMejoramientoGeneral.Text = planGeneral.TblPlanMejoramientoGeneral(0).idPlanMejoramientoGeneral
+        End If
         Return Me.lblIdPlanMejoramientoGeneral.Text
     End Function
 
