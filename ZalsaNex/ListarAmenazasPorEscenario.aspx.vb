@@ -98,7 +98,7 @@ Public Class ListarAmenazasPorEscenario
         Dim menuEstadoActual As Integer = manEstados.ObtenerMenu("EvaluarProteccionOfrecidaPorControles")
 
         Dim iEstado As Integer = manEstados.UltimoEstadoTerminado(idEstudio, "MetodologiaSistemaGestionDeRiesgos", EstadoPosible.AprobadoUno, menuEstadoActual)
-        If iEstado <= menuEstadoActual Then
+        If actualizarEstado AndAlso iEstado <= menuEstadoActual Then
             actualizarEstado = True
         Else
             actualizarEstado = False
@@ -197,7 +197,7 @@ Public Class ListarAmenazasPorEscenario
     End Sub
 
     Protected Sub btnVolver_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnVolver.Click
-        Response.Redirect("SeleccionControlesNecesarios.aspx" + "?" + "IdEmpresa" + "=" + idEmpresa.ToString + "&IdEstudio=" + idEstudio.ToString)
+        Response.Redirect("SeleccionControlesNecesarios.aspx" + "?" + "IdEmpresa" + "=" + lblIdEmpresa.Text + "&IdEstudio=" + lblIdEstudio.Text)
     End Sub
 
     Protected Sub ActualizarRelacionAmenazaControlEnEscenario(ByVal idEstudio As Integer)
