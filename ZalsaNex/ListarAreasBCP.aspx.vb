@@ -125,6 +125,15 @@ Public Class ListarAreasBCP
     'Este método permite realizar el cambio de las páginas dentro del gridview.
     Protected Sub gvListaAreaOrganizacional_PageIndexChanging(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewPageEventArgs) Handles gvListaAreaOrganizacional.PageIndexChanging
 
+        'Si hay una búsqueda realizada, se mantiene su resultado al cambiar de página.
+        If ViewState("CriterioBusqueda") IsNot Nothing Then
+            gvListaAreaOrganizacional.PageIndex = e.NewPageIndex
+            rblCriterio.SelectedValue = CType(ViewState("CriterioBusqueda"), String)
+            txtCriterio.Text = CType(ViewState("TextoBusqueda"), String)
+            btnBuscar_Click(sender, System.EventArgs.Empty)
+            Return
+        End If
+
         'Carga los datos en el datase de areas organizacionales.
         Dim IServicio As IConfiguracionEmpresa
         IServicio = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa), _
@@ -155,6 +164,8 @@ Public Class ListarAreasBCP
         serviciosBCP = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa), _
         IConfiguracionEmpresa)
         Dim IdEmpresa As Integer = CType(Request("IdEmpresa"), Integer)
+        ViewState("CriterioBusqueda") = rblCriterio.SelectedValue
+        ViewState("TextoBusqueda") = txtCriterio.Text
 
         If rblCriterio.SelectedValue = "codigo" Then
 
