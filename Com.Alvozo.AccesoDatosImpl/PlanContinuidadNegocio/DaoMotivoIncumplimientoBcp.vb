@@ -110,7 +110,7 @@ Namespace PlanContinuidadNegocio
                 LocalizadorAccesoDatos.DataBase)
             ' Exact match on the text within one round only, so the same text in another round is
             ' not found.
-            Dim strSelect As String = "SELECT * FROM MotivoIncumplimientoBcp  WHERE motivo = @motivo AND idMonitoreoBcp = @idMonitoreoBcp"
+            Dim strSelect As String = "SELECT idMotivoIncBcp AS idMotivoIncumplimientoBcp, motivo, idMonitoreoBcp FROM MotivoIncumplimientoBcp  WHERE motivo = @motivo AND idMonitoreoBcp = @idMonitoreoBcp"
 
             Dim ds As New DsMotivoIncumplimientoBcp
             Dim dsTmp As New DataSet
