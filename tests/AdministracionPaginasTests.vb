@@ -40,8 +40,9 @@ Public Class AdministracionPaginasTests
 
             Dim edicion As String = navegador.Obtener("Configuracion/EditarUsuario.aspx?IdUsuario=" & id)
             Assert.Contains(login, edicion)
-            Assert.Contains(Exito, Boton(navegador, edicion, "btnAceptar", "txtNombreUsuario", "Beatriz", "txtApellidoUsuario", "Prueba", "txtCedula", login, "txtEmail", "b@example.com"))
+            Assert.Contains(Exito, Boton(navegador, edicion, "btnAceptar", "txtNombreUsuario", "Beatriz", "txtApellidoUsuario", "Prueba", "txtCedula", login & "7", "txtEmail", "b@example.com"))
             Assert.Equal("Beatriz", CStr(Escalar("SELECT nombreUsuario FROM Usuario WHERE idUsuario = @i", New CmdParameter("@i", id))))
+            Assert.Equal(login & "7", CStr(Escalar("SELECT cedula FROM Usuario WHERE idUsuario = @i", New CmdParameter("@i", id))))
 
             lista = navegador.Obtener("Configuracion/ListarUsuarios.aspx?IdEmpresa=" & Empresa)
             Assert.Contains(login, lista)

@@ -877,6 +877,11 @@ Public Class AuditoriaPaginasTests
             Dim valores As New Dictionary(Of String, String) From {
                 {P & "btnGuardar", "Guardar"}, {P & "txtFechaAlerta", seguimiento.AddDays(-2).ToString("dd/MM/yyyy")}, {P & "drpTipoAlerta", tipo},
                 {P & "txtAsunto", "Revisar avance"}, {P & "txtMensajeAlerta", "Revisar el avance"}, {P & "drpArea", area}, {Campos(pagina, "$chkFuncionario")(0), "on"}}
+            ' The alert type left at its blank first item is refused with the page's message; nothing is stored.
+            Dim sinTipo As New Dictionary(Of String, String)(valores)
+            sinTipo(P & "drpTipoAlerta") = ""
+            Assert.Contains("Debe seleccionar el tipo de alerta.", navegador.Enviar(Actual(navegador), pagina, sinTipo))
+            Assert.Equal(0L, CLng(Escalar("SELECT COUNT(*) FROM Alerta WHERE idAccionTratamiento = @id AND asuntoAlerta = 'Revisar avance'", fila)))
             pagina = navegador.Enviar(Actual(navegador), pagina, valores)
             Assert.Contains("La información se guardó correctamente.", pagina)
             Assert.Equal(1L, CLng(Escalar("SELECT COUNT(*) FROM AlertaFuncionario af, Alerta a WHERE af.idAlerta = a.idAlerta AND a.idAccionTratamiento = @id AND a.asuntoAlerta = 'Revisar avance'", fila)))

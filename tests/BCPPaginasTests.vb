@@ -391,6 +391,12 @@ Public Class BCPPaginasTests
             Dim motivo As String = Unico("Sin presupuesto")
             pagina = Boton(navegador, pagina, "btnAgregarMotivo", "txtDescripcionMotivo", motivo)
             Assert.Contains(Exito, pagina)
+            ' The same text twice in the round is refused with the service's message.
+            pagina = Boton(navegador, pagina, "btnAdicionarOtroMotivo")
+            Assert.Contains("Ya existe motivo incumplimiento con el valor " & motivo, Boton(navegador, pagina, "btnAgregarMotivo", "txtDescripcionMotivo", motivo))
+            Assert.Equal(1L, CLng(Escalar("SELECT COUNT(*) FROM MotivoIncumplimientoBcp WHERE idMonitoreoBcp = @m AND motivo = @t", monitoreo, New CmdParameter("@t", motivo))))
+            pagina = Boton(navegador, pagina, "btnAgregarMotivo", "txtDescripcionMotivo", Unico("Sin personal"))
+            Assert.Contains(Exito, pagina)
             pagina = Boton(navegador, pagina, "btnVolver")
             Assert.Contains(motivo, pagina)
             pagina = Boton(navegador, pagina, "btnVolver", EnFila(pagina, motivo, "chkMotivo"), "on")

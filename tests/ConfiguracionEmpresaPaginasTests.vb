@@ -53,6 +53,14 @@ Public Class ConfiguracionEmpresaPaginasTests
             Assert.Contains(Exito, conOficina)
             oficinas = navegador.Obtener("Configuracion/ListarOficinas.aspx?IdArea=" & idArea & "&IdEmpresa=" & Empresa & "&IdEstudio=")
             Assert.Contains(oficina, oficinas)
+            ' An office found by its name keeps its identifier, which Editar opens.
+            Dim idOficina As Integer = CInt(Escalar("SELECT idOficina FROM Oficina WHERE idArea = @a AND nombreOficina = @n",
+                                                    New CmdParameter("@a", idArea), New CmdParameter("@n", oficina)))
+            Dim encontrada As String = Boton(navegador, oficinas, "btnBuscar", "rblCriterio", "nombre", "txtCriterio", oficina)
+            Assert.Contains("<td>" & idOficina & "</td>", encontrada)
+            Pulsar(navegador, encontrada, EnFila(encontrada, oficina, "lnkEditar"))
+            Assert.EndsWith("/Configuracion/EditarOficina.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains("IdOficina=" & idOficina, navegador.Direccion.Query)
 
             lista = navegador.Obtener("Configuracion/ListarAreasOrganizacionales.aspx?IdEmpresa=" & Empresa)
             Pulsar(navegador, lista, EnFila(lista, area, "lnkEliminar"))

@@ -181,6 +181,15 @@ Public Class EstudiosRiesgoPaginasTests
             Dim marcadas As List(Of String) = (From m As Match In Regex.Matches(ficha, "<input id=""([^""]*)"" type=""checkbox""[^>]*checked=""checked""[^>]*/><label for=""\1"">([^<]*)<")
                                                Select m.Groups(2).Value).ToList()
             Assert.Equal({"En línea", "Internos"}, marcadas)
+            ' Both processing types and only external users: each ticked box is stored under its own flag.
+            Assert.Contains(Exito, Boton(navegador, ficha, "btnGuardar", "chkTipoProcesamiento$0", "0", "chkTipoProcesamiento$1", "1",
+                                         "chkUsuarios$1", "0", "rbnlOrigenSistema", "1"))
+            Dim aplicacion As New CmdParameter("@e", idEstudio)
+            Assert.Equal(1L, Contar("SELECT COUNT(*) FROM Aplicacion WHERE idEstudio = @e AND procesamientoPorLotes AND usuarioExterno AND NOT usuarioInterno", aplicacion))
+            ficha = Etapa(navegador, Boton(navegador, navegador.Obtener(Actual(navegador)), "btnVolver"), "bapIngresarDatosFicha")
+            marcadas = (From m As Match In Regex.Matches(ficha, "<input id=""([^""]*)"" type=""checkbox""[^>]*checked=""checked""[^>]*/><label for=""\1"">([^<]*)<")
+                        Select m.Groups(2).Value).ToList()
+            Assert.Equal({"En línea", "Por lotes", "Externos"}, marcadas)
         Finally
             Ejecutar("DELETE FROM Aplicacion WHERE idEstudio IN (SELECT idEstudio FROM Estudio WHERE nombreEstudio = @n)", New CmdParameter("@n", estudio))
             Ejecutar("DELETE FROM EstudioEscenario WHERE idEscenario IN (SELECT idEscenario FROM Escenario WHERE descripcionEscenario = @n)", New CmdParameter("@n", escenario))

@@ -383,6 +383,10 @@ Public Class Etapas4a6PaginasTests
                 Assert.Contains(Exito, calculado)
                 Assert.Equal(1L, Contar("SELECT COUNT(*) FROM EstudioAmenaza WHERE idEstudioAmenaza = @a AND factorExposicionAntesControl = 80 AND factorExposicionDespuesControl = 20 AND perdidaSimpleAdCtrl = 80 AND perdidaSimpleDdCtrl = 20",
                                         New CmdParameter("@a", estudio.IdEstudioAmenaza)))
+                ' The benefit weighs the annual losses (two events a year before the controls, one after); on this first
+                ' calculation no factor was saved before, so the controls' cost counts as zero.
+                Assert.Equal(1L, Contar("SELECT COUNT(*) FROM EstudioAmenaza WHERE idEstudioAmenaza = @a AND perdidaAnualAdCtrl = 160 AND perdidaAnualDdCtrl = 20" &
+                                        " AND beneficioSeguridad = 140", New CmdParameter("@a", estudio.IdEstudioAmenaza)))
             End Using
         End Using
     End Sub
@@ -553,6 +557,17 @@ Public Class Etapas4a6PaginasTests
             ' What the mail job sends: today's unsent alert of the action, addressed to the employee.
             Assert.Equal(1L, Contar("SELECT COUNT(*) FROM Alerta a, AlertaFuncionario af WHERE a.asuntoAlerta = @s AND a.idAccionTratamiento = @t AND a.fechaAlerta = @f AND a.enviada = @e AND af.idAlerta = a.idAlerta AND af.idFuncionario = @u",
                                     New CmdParameter("@s", asunto), New CmdParameter("@t", idAccion), New CmdParameter("@f", Date.Today), New CmdParameter("@e", False), New CmdParameter("@u", estudio.IdFuncionario)))
+            ' "Adicionar alerta" starts a new alert: the first one stays and a second row is added; its type is asked for.
+            Dim otra As String = Boton(navegador, alertada, "btnAdicionarAlerta")
+            otra = Seleccionar(navegador, otra, "drpArea", Opcion(otra, "drpArea", estudio.Area))
+            otra = Seleccionar(navegador, otra, "drpCargo", Opcion(otra, "drpCargo", estudio.Cargo))
+            Dim segunda As String() = {"drpTipoAlerta", "", "txtFechaAlerta", Date.Today.ToString("dd/MM/yyyy"), "txtAsunto", Unico("Alerta E4"),
+                                       "txtMensajeAlerta", "Revise otra vez", "drpFuncionario", funcionario}
+            Assert.Contains("Debe seleccionar el tipo de alerta.", Boton(navegador, otra, "btnGuardarAlerta", segunda))
+            segunda(1) = "1"
+            Assert.Contains(Exito, Boton(navegador, otra, "btnGuardarAlerta", segunda))
+            Assert.Equal(1L, Contar("SELECT COUNT(*) FROM Alerta WHERE asuntoAlerta = @s", New CmdParameter("@s", asunto)))
+            Assert.Equal(1L, Contar("SELECT COUNT(*) FROM Alerta WHERE asuntoAlerta = @s AND idAccionTratamiento = @t", New CmdParameter("@s", segunda(5)), New CmdParameter("@t", idAccion)))
 
             ' Action status: the reasons of the new state, first saved without any chosen.
             Dim idEstado As Integer = CInt(Escalar("SELECT idEstadoAccion FROM EstadoRecomendacion WHERE idEmpresa = 1 AND valorRecomendacion = 2"))

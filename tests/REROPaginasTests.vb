@@ -110,6 +110,7 @@ Public Class REROPaginasTests
             {P & "txtDescripcionCategoria", categoria}, {P & "txtDetalleCategoria", "Fraude"}, {P & "btnAgregarCategoria", "Guardar"}})
         Dim idDivisa As Integer = CInt(Escalar("SELECT idDivisa FROM Divisa WHERE nombreDivisa = @n", New CmdParameter("@n", divisa)))
         Dim idCategoria As Integer = CInt(Escalar("SELECT idCategoriaRiesgo FROM CategoriaRiesgo WHERE descripcionCategoria = @n", New CmdParameter("@n", categoria)))
+        Ejecutar("UPDATE CategoriaRiesgo SET saldoProvision = 1000 WHERE idCategoriaRiesgo = @id", New CmdParameter("@id", idCategoria))
         Try
             Dim lista As String = navegador.Obtener("RERO/ListarEventosRiesgoOperativo.aspx?IdEmpresa=1")
             Dim registro As String = navegador.Enviar(Actual(navegador), lista, New Dictionary(Of String, String) From {{P & "btnAgregarEvento", "Registrar evento"}})
@@ -119,7 +120,7 @@ Public Class REROPaginasTests
 
             Dim campos As New Dictionary(Of String, String) From {
                 {P & "txtDescripcionEvento", ""}, {P & "txtDescripcionDetallada", "Retiro con tarjeta clonada"}, {P & "txtCuantiaMonedaLegal", "1500"}, {P & "txtCuantiaRecuperada", "300"}, {P & "txtCuantiaRecuperadaPorSeguro", "200"},
-                {P & "drpDivisa", CStr(idDivisa)}, {P & "drpCategoriaRiesgo", CStr(idCategoria)}, {P & "btnGuardar", "Guardar"}}
+                {P & "txtProvisionUtilizar", "100"}, {P & "drpDivisa", CStr(idDivisa)}, {P & "drpCategoriaRiesgo", CStr(idCategoria)}, {P & "btnGuardar", "Guardar"}}
             Dim sinNombre As String = navegador.Enviar(Actual(navegador), informacion, campos)
             Assert.Contains("Escriba el nombre del evento.", sinNombre)
             Assert.DoesNotContain("La información se guardó correctamente.", sinNombre)
@@ -128,9 +129,12 @@ Public Class REROPaginasTests
             Dim guardado As String = navegador.Enviar(Actual(navegador), sinNombre, campos)
             Assert.Contains("La información se guardó correctamente.", guardado)
             Assert.Matches("lblValorPerdidaNeta"">1000(\.|,)00<", guardado)
+            ' Saved a second time from the same page: the event is updated and its provision is not taken from the category again.
+            Assert.Contains("La información se guardó correctamente.", navegador.Enviar(Actual(navegador), guardado, campos))
             Dim id As Integer = CInt(Escalar("SELECT idEventoOperativo FROM EventoOperativo WHERE descripcionEvento = @n AND idEmpresa = 1 AND idCategoriaRiesgo = @c",
                                              New CmdParameter("@n", nombre), New CmdParameter("@c", idCategoria)))
             Try
+                Assert.Equal(900D, CDec(Escalar("SELECT saldoProvision FROM CategoriaRiesgo WHERE idCategoriaRiesgo = @id", New CmdParameter("@id", idCategoria))))
                 Assert.Equal(1500D, CDec(Escalar("SELECT cuantiaMonedaLegal FROM EventoOperativo WHERE idEventoOperativo = @id", New CmdParameter("@id", id))))
                 Assert.Equal(1000D, CDec(Escalar("SELECT perdidaNeta FROM EventoOperativo WHERE idEventoOperativo = @id", New CmdParameter("@id", id))))
                 lista = navegador.Obtener("RERO/ListarEventosRiesgoOperativo.aspx?IdEmpresa=1")
