@@ -92,9 +92,8 @@ Public Class DaoAreaCategoria
         parameters(2) = New CmdParameter("@ocurrencia", areaCategoria.TblAreaCategoria(0).ocurrencia)
         parameters(3) = New CmdParameter("@idAreaCategoria", areaCategoria.TblAreaCategoria(0).idAreaCategoria)
 
-        db.ExecuteScalar(updateCmd, CommandType.Text, parameters)
+        db.ExecuteCommand(updateCmd, CommandType.Text, parameters)
         Dim idEscenarioArea As Integer = areaCategoria.TblAreaCategoria(0).idAreaCategoria
-        areaCategoria.TblAreaCategoria(0).idAreaCategoria = idEscenarioArea
         Return idEscenarioArea
     End Function
 

@@ -97,7 +97,7 @@ Namespace SistemaGestionRiesgos
             parameters(1) = New CmdParameter("@idEstudioArea", escenarioArea.TblEscenarioArea(0).idEstudioArea)
             parameters(2) = New CmdParameter("@ocurrencia", escenarioArea.TblEscenarioArea(0).ocurrencia)
             parameters(3) = New CmdParameter("@idEscenarioArea", escenarioArea.TblEscenarioArea(0).idEscenarioArea)
-            db.ExecuteScalar(sqlst, CommandType.Text, parameters)
+            db.ExecuteCommand(sqlst, CommandType.Text, parameters)
             idEscenarioArea = escenarioArea.TblEscenarioArea(0).idEscenarioArea
             Return idEscenarioArea
         End Function

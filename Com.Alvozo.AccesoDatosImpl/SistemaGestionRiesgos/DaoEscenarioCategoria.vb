@@ -95,16 +95,16 @@ Namespace SistemaGestionRiesgos
                                         "idEstudioEscenario = @idEstudioEscenario, " &
                                         "idEstudioCategoria = @idEstudioCategoria, " &
                                         "ocurrencia = @ocurrencia " &
-                                        "WHERE idEscenarioCategoria = @idEscenarioCategoria; SELECT @idEscenarioCategoria; "
+                                        "WHERE idEscenarioCategoria = @idEscenarioCategoria"
             Dim arrayParam(3) As CmdParameter
             arrayParam(0) = New CmdParameter("@idEstudioEscenario", escenarioCategoria.TblEscenarioCategoria(0).idEstudioEscenario)
             arrayParam(1) = New CmdParameter("@idEstudioCategoria", escenarioCategoria.TblEscenarioCategoria(0).idEstudioCategoria)
             arrayParam(2) = New CmdParameter("@ocurrencia", escenarioCategoria.TblEscenarioCategoria(0).ocurrencia)
             arrayParam(3) = New CmdParameter("@idEscenarioCategoria", escenarioCategoria.TblEscenarioCategoria(0).idEscenarioCategoria)
 
-            Dim idEstudio As Integer = db.ExecuteScalar(sqlupdate, System.Data.CommandType.Text, arrayParam)
+            db.ExecuteCommand(sqlupdate, System.Data.CommandType.Text, arrayParam)
 
-            escenarioCategoria.TblEscenarioCategoria(0).idEscenarioCategoria = idEstudio
+            Dim idEstudio As Integer = escenarioCategoria.TblEscenarioCategoria(0).idEscenarioCategoria
             Return idEstudio
 
 
