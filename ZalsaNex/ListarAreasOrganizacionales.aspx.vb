@@ -199,7 +199,15 @@ Partial Public Class ListarAreasOrganizacionales
         Dim ds As DsAreaOrganizacional
         Dim IdEmpresa As Integer = Request("IdEmpresa")
         Dim srvConfiguracionEmpresa As IConfiguracionEmpresa = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa), Com.Alvozo.LogicaNegocio.Configuracion.IConfiguracionEmpresa)
-        ds = srvConfiguracionEmpresa.ConsultarAreas(IdEmpresa)
+        Dim criterio As String = CType(ViewState("CriterioBusqueda"), String)
+        Dim texto As String = CType(ViewState("TextoBusqueda"), String)
+        If criterio = "codigo" Then
+            ds = srvConfiguracionEmpresa.BuscarAreaPorIdentificador(CInt(texto), IdEmpresa)
+        ElseIf criterio = "nombre" Then
+            ds = srvConfiguracionEmpresa.BuscarAreaPorNombre(texto, IdEmpresa)
+        Else
+            ds = srvConfiguracionEmpresa.ConsultarAreas(IdEmpresa)
+        End If
         gvListaAreaOrganizacional.PageIndex = e.NewPageIndex
         gvListaAreaOrganizacional.DataSource = ds
         gvListaAreaOrganizacional.DataBind()
@@ -299,6 +307,8 @@ Partial Public Class ListarAreasOrganizacionales
             Dim isNumerico As Boolean = Integer.TryParse(txtCriterio.Text, idArea)
             If isNumerico = True Then
                 idArea = txtCriterio.Text
+                ViewState("CriterioBusqueda") = "codigo"
+                ViewState("TextoBusqueda") = txtCriterio.Text
                 ds = srvConfiguracionEmpresa.BuscarAreaPorIdentificador(idArea, IdEmpresa)
                 If ds.Tables(0).Rows.Count <= 0 Then
                     gvListaAreaOrganizacional.Visible = False
@@ -323,6 +333,8 @@ Partial Public Class ListarAreasOrganizacionales
         ElseIf rblCriterio.SelectedValue = "nombre" Then
             Dim nombreArea As String
             nombreArea = txtCriterio.Text
+            ViewState("CriterioBusqueda") = "nombre"
+            ViewState("TextoBusqueda") = nombreArea
 
             ds = srvConfiguracionEmpresa.BuscarAreaPorNombre(nombreArea, IdEmpresa)
             If ds.Tables(0).Rows.Count <= 0 Then
