@@ -139,7 +139,12 @@ Public Class ListarCargos
         Dim configuracionService As IConfiguracionEmpresa
         configuracionService = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
 
-        Dim dsCargo As DsCargo = configuracionService.ConsultarCargos(idEmpresa)
+        Dim dsCargo As DsCargo
+        If rblCriterio.SelectedValue = "nombre" AndAlso txtCriterio.Text <> "" Then
+            dsCargo = configuracionService.BuscarCargoPorNombre(txtCriterio.Text, idEmpresa)
+        Else
+            dsCargo = configuracionService.ConsultarCargos(idEmpresa)
+        End If
 
         gvListaCargo.PageIndex = e.NewPageIndex
         gvListaCargo.DataSource = dsCargo
@@ -194,6 +199,7 @@ Public Class ListarCargos
                 If (dsCargo.Tables(0).Rows.Count <= 0) Then
 
                     gvListaCargo.Visible = False
+                    lblCodigoNoValido.Visible = False
                     lblNoCargo.Text = String.Format(GetGlobalResourceObject("Idioma", "lblNoExiste"))
                     lblNoCargo.Visible = True
                 Else
