@@ -113,6 +113,10 @@ Partial Public Class ListarCategorias
         Dim configCat As IConfiguracionElementoSGR = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionElementoSGR), IConfiguracionElementoSGR)
         Dim categorias As DsCategoriaRiesgo = configCat.ConsultarCategorias(idEmpresa)
         Me.gvListaCategoria.PageIndex = e.NewPageIndex
+        If ViewState("Buscando") IsNot Nothing Then
+            btnBuscar_Click(sender, e)
+            Return
+        End If
         Me.gvListaCategoria.DataSource = categorias
         Me.gvListaCategoria.DataBind()
     End Sub
@@ -134,6 +138,7 @@ Partial Public Class ListarCategorias
     End Sub
 
     Protected Sub btnBuscar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnBuscar.Click
+        ViewState("Buscando") = True
         Dim configCat As IConfiguracionElementoSGR = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionElementoSGR), IConfiguracionElementoSGR)
         Dim categorias As DsCategoriaRiesgo
         If Me.rblCriterio.SelectedValue = "codigo" Then
