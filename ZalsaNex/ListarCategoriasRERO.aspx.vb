@@ -85,6 +85,13 @@ Public Class ListarCategoriasRERO
     End Sub
 
     Protected Sub gvDatos_PageIndexChanging(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewPageEventArgs) Handles gvListaCategoria.PageIndexChanging
+        If Not String.IsNullOrEmpty(CStr(ViewState("tipoBusqueda"))) Then
+            gvListaCategoria.PageIndex = e.NewPageIndex
+            rblCriterio.SelectedValue = CStr(ViewState("tipoBusqueda"))
+            txtCriterio.Text = CStr(ViewState("textoBusqueda"))
+            btnBuscar_Click(sender, System.EventArgs.Empty)
+            Return
+        End If
         Dim ConfiguracionElementoSGR As Com.Alvozo.LogicaNegocio.Configuracion.IConfiguracionElementoSGR = Com.Alvozo.LogicaNegocio.LocalizadorServicios.ObtenerServicio(Com.Alvozo.LogicaNegocio.LocalizadorServicios.ConfiguracionElementoSGR)
         Dim dsDatos As Com.Alvozo.LogicaNegocio.DsCategoriaRiesgo
         dsDatos = ConfiguracionElementoSGR.ConsultarCategorias(idEmpresa)
@@ -101,6 +108,8 @@ Public Class ListarCategoriasRERO
         Dim ConfiguracionElementoSGR As Com.Alvozo.LogicaNegocio.Configuracion.IConfiguracionElementoSGR = Com.Alvozo.LogicaNegocio.LocalizadorServicios.ObtenerServicio(Com.Alvozo.LogicaNegocio.LocalizadorServicios.ConfiguracionElementoSGR)
         Dim datos As Com.Alvozo.LogicaNegocio.DsCategoriaRiesgo
         Dim criterio As Integer
+        ViewState("tipoBusqueda") = rblCriterio.SelectedValue
+        ViewState("textoBusqueda") = txtCriterio.Text
         If rblCriterio.SelectedValue = "codigo" Then
             If Int32.TryParse(txtCriterio.Text, criterio) Then
                 criterio = CType(txtCriterio.Text, Integer)
