@@ -161,6 +161,11 @@ Public Class ListarControles
 
     'evento que se produce al cambiar de pagina
     Protected Sub gvControles_PageIndexChanging(sender As Object, e As System.Web.UI.WebControls.GridViewPageEventArgs) Handles gvListaControles.PageIndexChanging
+        If rblCriterio.SelectedValue <> "" AndAlso txtCriterio.Text <> "" Then
+            gvListaControles.PageIndex = e.NewPageIndex
+            btnBuscar_Click(sender, EventArgs.Empty)
+            Return
+        End If
         Dim servicio As IConfiguracionElementoSGR
         servicio = CType(Com.Alvozo.LogicaNegocio.LocalizadorServicios.ObtenerServicio(Com.Alvozo.LogicaNegocio.LocalizadorServicios.ConfiguracionElementoSGR), IConfiguracionElementoSGR)
         Dim control As DsControl = servicio.ConsultarControlesPorEmpresa(idEmpresa)
@@ -204,7 +209,7 @@ Public Class ListarControles
     Protected Sub btnBuscar_Click(sender As Object, e As EventArgs) Handles btnBuscar.Click
 
         Dim servicio = CType(Com.Alvozo.LogicaNegocio.LocalizadorServicios.ObtenerServicio(Com.Alvozo.LogicaNegocio.LocalizadorServicios.ConfiguracionElementoSGR), IConfiguracionElementoSGR)
-        Dim idEmpresa As Integer = CType(Request("IdEmpresa"), Integer)
+        Dim idEmpresa As Integer = Me.idEmpresa
         Dim elementos As DsControl
 
         If rblCriterio.SelectedValue = "codigo" Then
@@ -221,6 +226,7 @@ Public Class ListarControles
                     lblCodigoNoValido.Visible = False
                 Else
                     gvListaControles.Visible = False
+                    lblCodigoNoValido.Visible = False
                     lblNoControl.Text = String.Format(GetGlobalResourceObject("Idioma", "lblNoExiste"))
                     lblNoControl.Visible = True
                 End If
