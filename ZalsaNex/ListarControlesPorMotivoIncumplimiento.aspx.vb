@@ -63,13 +63,15 @@ Public Class ListarControlesPorMotivoIncumplimiento
         gvControles.DataSource = ds
         gvControles.DataBind()
         gvControles.Visible = True
-        lblDatosMotivo.Text = String.Format(CStr(GetGlobalResourceObject("Idioma", "lblMotivo"))) + ": " + ds.TblGuiaAutoaseguramientoControl.Item(0).comentario
-        lblDatosMotivo.Visible = True
+        If ds.TblGuiaAutoaseguramientoControl.Count > 0 Then
+            lblDatosMotivo.Text = String.Format(CStr(GetGlobalResourceObject("Idioma", "lblMotivo"))) + ": " + ds.TblGuiaAutoaseguramientoControl.Item(0).comentario
+            lblDatosMotivo.Visible = True
 
-        ' lblIdEmpresa is filled only here, from the first control row. Page_Load reads it back,
-        ' and btnVolver sends it to the analysis page.
-        lblIdEmpresa.Text = ds.TblGuiaAutoaseguramientoControl.Item(0).idEstudio
-        CargarNombreEmpresa(lblIdEmpresa.Text)
+            ' lblIdEmpresa is filled only here, from the first control row. Page_Load reads it back,
+            ' and btnVolver sends it to the analysis page.
+            lblIdEmpresa.Text = ds.TblGuiaAutoaseguramientoControl.Item(0).idEstudio
+            CargarNombreEmpresa(lblIdEmpresa.Text)
+        End If
     End Sub
 
     Private Sub CargarNombreEmpresa(ByVal idEmpresaConsulta As Integer)
