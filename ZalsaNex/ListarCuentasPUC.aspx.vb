@@ -87,7 +87,14 @@ Public Class ListarCuentasPUC
 
     Protected Sub gvListaCuentas_PageIndexChanging(ByVal sender As Object, ByVal e As GridViewPageEventArgs) Handles gvListaCuentas.PageIndexChanging
         Dim servicioRero As IRero = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.Rero), IRero)
-        Dim dsCuentaPuc As DsCuentaPuc = servicioRero.ConsultarCuentasPucPorEmpresa(idEmpresa)
+        Dim dsCuentaPuc As DsCuentaPuc
+        If CStr(ViewState("Criterio")) = "codigo" Then
+            dsCuentaPuc = servicioRero.ConsultarCuentaPucPorCodigoAndEmpresa(CInt(ViewState("Texto")), idEmpresa)
+        ElseIf CStr(ViewState("Criterio")) = "descripcion" Then
+            dsCuentaPuc = servicioRero.ConsultarCuentaPucPorNombreAndEmpresa(CStr(ViewState("Texto")), idEmpresa)
+        Else
+            dsCuentaPuc = servicioRero.ConsultarCuentasPucPorEmpresa(idEmpresa)
+        End If
         gvListaCuentas.PageIndex = e.NewPageIndex
         gvListaCuentas.DataSource = dsCuentaPuc
         gvListaCuentas.DataBind()
@@ -109,6 +116,8 @@ Public Class ListarCuentasPUC
             If Integer.TryParse(txtCriterio.Text, idCuenta) Then
                 idCuenta = txtCriterio.Text
                 dsCuentaPuc = servicioRero.ConsultarCuentaPucPorCodigoAndEmpresa(idCuenta, idEmpresa)
+                ViewState("Criterio") = "codigo"
+                ViewState("Texto") = idCuenta
 
                 If dsCuentaPuc.Tables(0).Rows.Count <= 0 Then
                     gvListaCuentas.Visible = False
@@ -132,6 +141,8 @@ Public Class ListarCuentasPUC
             Dim nombreEmpresa As String = txtCriterio.Text
 
             dsCuentaPuc = servicioRero.ConsultarCuentaPucPorNombreAndEmpresa(nombreEmpresa, idEmpresa)
+            ViewState("Criterio") = "descripcion"
+            ViewState("Texto") = nombreEmpresa
 
             If dsCuentaPuc.Tables(0).Rows.Count <= 0 Then
                 gvListaCuentas.Visible = False
