@@ -33,8 +33,10 @@ Partial Public Class ListarEmpresas
             End If
 
             activarEnlaces()
-            gvEmpresa.SelectedIndex = 0
-            lblIdEmpresa.Text = gvEmpresa.SelectedValue
+            If gvEmpresa.SelectedIndex = -1 Then
+                gvEmpresa.SelectedIndex = 0
+                lblIdEmpresa.Text = gvEmpresa.SelectedValue
+            End If
 
         End If
 
