@@ -71,6 +71,9 @@ Public Class ListarEscenarios
         If lblIdTipoEstudio.Text <> "" Then
             idTipoEstudio = CInt(lblIdTipoEstudio.Text)
         End If
+        If lblIdTipoEscenario.Text <> "" Then
+            idTipoEscenario = CInt(lblIdTipoEscenario.Text)
+        End If
 
         Select Case idTipoEscenario
             Case 1
@@ -181,11 +184,17 @@ Public Class ListarEscenarios
 
     Protected Sub gvListaEscenario_PageIndexChanging(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewPageEventArgs) Handles gvListaEscenario.PageIndexChanging
 
-        Dim configuracionElementoSGR As IConfiguracionElementoSGR = CType(Com.Alvozo.LogicaNegocio.LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionElementoSGR), IConfiguracionElementoSGR)
-        Dim dsescenarios As DsEscenario = configuracionElementoSGR.ConsultarEscenarios(CType(lblIdTipoEscenario.Text, Integer), CType(lblIdEmpresa.Text, Integer))
         gvListaEscenario.PageIndex = e.NewPageIndex
-        gvListaEscenario.DataSource = dsescenarios
-        gvListaEscenario.DataBind()
+        If rblCriterio.SelectedValue <> "" AndAlso txtCriterio.Text <> "" Then
+            btnBuscar_Click(sender, System.EventArgs.Empty)
+        ElseIf lblIdTipoEscenario.Text = "4" Then
+            LlenarDatosEscenariosPorProceso(CType(lblIdEmpresa.Text, Integer), CType(lblIdTipoEscenario.Text, Integer), idEstudio)
+        Else
+            Dim configuracionElementoSGR As IConfiguracionElementoSGR = CType(Com.Alvozo.LogicaNegocio.LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionElementoSGR), IConfiguracionElementoSGR)
+            Dim dsescenarios As DsEscenario = configuracionElementoSGR.ConsultarEscenarios(CType(lblIdTipoEscenario.Text, Integer), CType(lblIdEmpresa.Text, Integer))
+            gvListaEscenario.DataSource = dsescenarios
+            gvListaEscenario.DataBind()
+        End If
 
     End Sub
 
