@@ -124,12 +124,20 @@ Public Class ListarEscenariosAuditoria
     End Sub
 
     ''' <summary>
-    ''' Paging always rebinds the full company list, so changing page after a search drops the
-    ''' search filter.
+    ''' Paging rebinds the last search kept in ViewState, or the full company list when no
+    ''' search has been made.
     ''' </summary>
     Protected Sub gvCapitulos_PageIndexChanging(ByVal sender As Object, ByVal e As GridViewPageEventArgs) Handles gvCapitulos.PageIndexChanging
         Dim servicio As IPlaneacionAuditoria = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.PlaneacionAuditoria), IPlaneacionAuditoria)
-        Dim capitulosDS As DsCapitulo = servicio.ConsultarCapitulosPorEmpresa(idEmpresa)
+        Dim capitulosDS As DsCapitulo
+        Dim criterio As String = CStr(ViewState("Criterio"))
+        If criterio = "codigo" Then
+            capitulosDS = servicio.BuscarCapituloPorIdentificador(CInt(ViewState("TextoCriterio")), idEmpresa)
+        ElseIf criterio = "nombre" Then
+            capitulosDS = servicio.BuscarCapituloPorDescripcion(idEmpresa, CStr(ViewState("TextoCriterio")))
+        Else
+            capitulosDS = servicio.ConsultarCapitulosPorEmpresa(idEmpresa)
+        End If
 
         gvCapitulos.PageIndex = e.NewPageIndex
         gvCapitulos.DataSource = capitulosDS
@@ -150,11 +158,14 @@ Public Class ListarEscenariosAuditoria
             If Int32.TryParse(txtCriterio.Text, tRegistro) Then
 
                 tRegistro = CInt(txtCriterio.Text)
+                ViewState("Criterio") = "codigo"
+                ViewState("TextoCriterio") = tRegistro
                 Dim capitulosDS As DsCapitulo
                 capitulosDS = servicio.BuscarCapituloPorIdentificador(tRegistro, idEmpresa)
 
                 If capitulosDS.Tables(0).Rows.Count <= 0 Then
                     gvCapitulos.Visible = False
+                    lblCodigoNoValido.Visible = False
                     lblNoCapitulo.Text = String.Format(CStr(GetGlobalResourceObject("Idioma", "lblNoExiste")))
                     lblNoCapitulo.Visible = True
 
@@ -177,6 +188,8 @@ Public Class ListarEscenariosAuditoria
 
             Dim Descripcion As String
             Descripcion = txtCriterio.Text
+            ViewState("Criterio") = "nombre"
+            ViewState("TextoCriterio") = Descripcion
             Dim capitulosDS As DsCapitulo = servicio.BuscarCapituloPorDescripcion(idEmpresa, Descripcion)
 
             If capitulosDS.Tables(0).Rows.Count <= 0 Then
