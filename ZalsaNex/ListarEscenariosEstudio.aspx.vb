@@ -108,7 +108,7 @@ Public Class ListarEscenariosEstudio
     Private Sub ObtenerIdEmpresa(ByVal idEstudio As Integer)
         Dim servicio As ISistemaGestionRiesgosEtapaUno = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaUno), ISistemaGestionRiesgosEtapaUno)
         Dim dsResultados As DsEstudio = servicio.CargarEstudio(idEstudio)
-        lblIdEmpresa.Text = dsResultados.TblEstudio(0).idEmpresa
+        idEmpresa = dsResultados.TblEstudio(0).idEmpresa
         lblNombreEmpresa.Text = dsResultados.TblEstudio(0).nombreEmpresa
         lblNombreEstudio.Text = dsResultados.TblEstudio(0).nombreEstudio
         If Not dsResultados.TblEstudio(0).terminado Then
