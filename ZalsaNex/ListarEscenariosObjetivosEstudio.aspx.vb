@@ -38,8 +38,10 @@ Public Class ListarEscenariosObjetivosEstudio
             If Not IsNothing(Request("IdEstudioEscenario")) Then
                 idEstudioEscenario = CInt(Request("IdEstudioEscenario"))
                 idEstudio = ObtenerIdEstudio(idEstudioEscenario)
+                lblIdEstudio.Text = CStr(idEstudio)
                 LlenarDatosEscenarios(idEstudio)
                 drpEscenarios.SelectedValue = CStr(idEstudioEscenario)
+                MostrarObjetivos()
             End If
         End If
         ' The labels carry the ids across postbacks, and the Volver and report handlers read the
@@ -88,13 +90,21 @@ Public Class ListarEscenariosObjetivosEstudio
         drpEscenarios.DataValueField = dsEstudioEscenario.TblEstudioEscenario.idEstudioEscenarioColumn.ColumnName
         drpEscenarios.DataBind()
         ' Runs after DataBind so that a scenario is selected. An empty scenario list leaves
-        ' SelectedValue empty, and CInt then throws.
+        ' SelectedValue empty, and an empty grid is shown.
         MostrarObjetivos()
     End Sub
 
     Private Sub MostrarObjetivos()
 
         Dim myISistemaGestionRiesgosEtapaTres As ISistemaGestionRiesgosEtapaTres = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaTres), ISistemaGestionRiesgosEtapaTres)
+
+        If drpEscenarios.SelectedValue = "" Then
+            gvListaObjetivos.DataSource = Nothing
+            gvListaObjetivos.DataBind()
+            gvListaObjetivos.Visible = True
+            AmenazasNoRelacionadas.Visible = False
+            Exit Sub
+        End If
 
         Dim dsEscenarioObjetivoEstudio As DsEscenarioObjetivoEstudio = myISistemaGestionRiesgosEtapaTres.ConsultarObjetivosPorIdEstudioEscenario(CInt(drpEscenarios.SelectedValue))
         gvListaObjetivos.DataSource = dsEscenarioObjetivoEstudio
