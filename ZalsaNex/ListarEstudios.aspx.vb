@@ -136,10 +136,12 @@ Public Class ListarEstudios
     Protected Sub gvListaEstudios_PageIndexChanging(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewPageEventArgs) Handles gvListaEstudios.PageIndexChanging
         Dim SGREtapaUnoLN As ISistemaGestionRiesgosEtapaUno = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaUno)
         Dim dtsEstudios As DsEstudio
-        dtsEstudios = SGREtapaUnoLN.ConsultarEstudios(lblIdEmpresa.Text)
         gvListaEstudios.PageIndex = e.NewPageIndex
-        gvListaEstudios.DataSource = dtsEstudios
-        gvListaEstudios.DataBind()
+        If txtCriterio.Visible AndAlso rblCriterio.SelectedValue <> "" AndAlso txtCriterio.Text <> "" Then
+            btnBuscar_Click(sender, e)
+        Else
+            LlenarDatosEstudios(lblIdEmpresa.Text)
+        End If
     End Sub
 
     ''' <summary>
@@ -166,6 +168,7 @@ Public Class ListarEstudios
 
                 If dtsEstudios.Tables(0).Rows.Count <= 0 Then
                     gvListaEstudios.Visible = False
+                    lblCodigoNoValido.Visible = False
                     lblNoEstudio.Text = String.Format(GetGlobalResourceObject("Idioma", "lblNoExiste"))
                     lblNoEstudio.Visible = True
 
