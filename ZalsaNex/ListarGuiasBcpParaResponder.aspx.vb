@@ -57,6 +57,10 @@ Public Class ListarGuiasBcpParaResponder
             lblIdMonitoreoBcp.Text = datosMonitoreo.TblMonitoreoBcp(0).idMonitoreoBcp
         End If
 
+        If lblIdMonitoreoBcp.Text = "" Then
+            Return 0
+        End If
+
         Return lblIdMonitoreoBcp.Text
 
     End Function
