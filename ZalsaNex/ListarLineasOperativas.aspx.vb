@@ -114,6 +114,14 @@ Public Class ListarLineasOperativas
         Dim idEmpresa As Integer
         Dim lineasOperativas As DsLineaOperativa
 
+        If Not IsNothing(ViewState("CriterioBusqueda")) Then
+            gvListaLineasOperativas.PageIndex = e.NewPageIndex
+            rblCriterio.SelectedValue = CStr(ViewState("CriterioBusqueda"))
+            txtCriterio.Text = CStr(ViewState("TextoBusqueda"))
+            btnBuscar_Click(sender, EventArgs.Empty)
+            Return
+        End If
+
         idEmpresa = Request("IdEmpresa")
         Dim Service As IRero
         Service = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.Rero), IRero)
@@ -140,6 +148,11 @@ Public Class ListarLineasOperativas
         Dim Service As IRero
         Service = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.Rero), IRero)
 
+        If rblCriterio.SelectedIndex >= 0 Then
+            ViewState("CriterioBusqueda") = rblCriterio.SelectedValue
+            ViewState("TextoBusqueda") = txtCriterio.Text
+        End If
+
         If rblCriterio.SelectedValue = "codigo" Then
             Dim idValor As Integer
             Dim codigoIntegrado As Boolean = Integer.TryParse(txtCriterio.Text, idValor)
@@ -150,6 +163,7 @@ Public Class ListarLineasOperativas
                     gvListaLineasOperativas.Visible = False
                     lblNoLineaOperativa.Text = String.Format(GetGlobalResourceObject("Idioma", "lblNoExiste"))
                     lblNoLineaOperativa.Visible = True
+                    lblCodigoNoValido.Visible = False
                 Else
                     gvListaLineasOperativas.DataSource = data
                     gvListaLineasOperativas.DataBind()
