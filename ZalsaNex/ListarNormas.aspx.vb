@@ -82,7 +82,14 @@ Public Class ListarNormas
 
     Protected Sub gvNormas_PageIndexChanging(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewPageEventArgs) Handles gvNormas.PageIndexChanging
         Dim servicio As IPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.PlaneacionAuditoria)
-        Dim dsNorma As DsNorma = servicio.ConsultarNormasPorEmpresaAndTipoAuditoria(idEmpresa, opcion)
+        Dim dsNorma As DsNorma
+        If CStr(ViewState("BusquedaCriterio")) = "codigo" Then
+            dsNorma = servicio.BuscarNormaPorIdentificadorAndTipoAuditoria(idEmpresa, CInt(ViewState("BusquedaValor")), opcion)
+        ElseIf CStr(ViewState("BusquedaCriterio")) = "nombre" Then
+            dsNorma = servicio.BuscarNormaPorDescripcionAndTipoAuditoria(idEmpresa, CStr(ViewState("BusquedaValor")), opcion)
+        Else
+            dsNorma = servicio.ConsultarNormasPorEmpresaAndTipoAuditoria(idEmpresa, opcion)
+        End If
         gvNormas.PageIndex = e.NewPageIndex
         gvNormas.DataSource = dsNorma
         gvNormas.DataBind()
@@ -97,6 +104,8 @@ Public Class ListarNormas
             If Integer.TryParse(txtCriterio.Text, codigo) Then
                 codigo = txtCriterio.Text
                 dsNorma = servicio.BuscarNormaPorIdentificadorAndTipoAuditoria(idEmpresa, codigo, opcion)
+                ViewState("BusquedaCriterio") = "codigo"
+                ViewState("BusquedaValor") = codigo
                 If dsNorma.Tables(0).Rows.Count > 0 Then
                     gvNormas.DataSource = dsNorma
                     gvNormas.DataBind()
@@ -119,6 +128,8 @@ Public Class ListarNormas
             Dim cadena As String
             cadena = txtCriterio.Text
             dsNorma = servicio.BuscarNormaPorDescripcionAndTipoAuditoria(idEmpresa, cadena, opcion)
+            ViewState("BusquedaCriterio") = "nombre"
+            ViewState("BusquedaValor") = cadena
             If dsNorma.Tables(0).Rows.Count > 0 Then
                 gvNormas.DataSource = dsNorma
                 gvNormas.DataBind()
