@@ -103,7 +103,13 @@ Public Class ListarObjetivosAuditoria
         Dim logicaNegocioClient As IPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.PlaneacionAuditoria)
         Dim dsObjetivos As DsObjetivoAuditoria
 
-        dsObjetivos = logicaNegocioClient.ConsultarObjetivosAuditoriaPorEmpresa(idEmpresa)
+        If (CStr(ViewState("CriterioBusqueda")) = "codigo") Then
+            dsObjetivos = logicaNegocioClient.ConsultarObjetivoAuditoriaPorIdentificadorParaBusqueda(CInt(ViewState("TextoBusqueda")), idEmpresa)
+        ElseIf (CStr(ViewState("CriterioBusqueda")) = "descripcion") Then
+            dsObjetivos = logicaNegocioClient.ConsultarObjetivoAuditoriaPorDescripcionParaBusqueda(CStr(ViewState("TextoBusqueda")), idEmpresa)
+        Else
+            dsObjetivos = logicaNegocioClient.ConsultarObjetivosAuditoriaPorEmpresa(idEmpresa)
+        End If
         gvListaObjetivos.PageIndex = e.NewPageIndex
         gvListaObjetivos.DataSource = dsObjetivos
         gvListaObjetivos.DataBind()
@@ -125,6 +131,9 @@ Public Class ListarObjetivosAuditoria
     Protected Sub btnBuscar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnBuscar.Click
         Dim logicaNegocioClient As IPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.PlaneacionAuditoria)
         Dim dsObjetivoAuditoria As DsObjetivoAuditoria
+
+        ViewState("CriterioBusqueda") = rblCriterio.SelectedValue
+        ViewState("TextoBusqueda") = txtCriterio.Text
 
         If (rblCriterio.SelectedValue = "codigo") Then
             Dim variable As Integer
