@@ -178,6 +178,11 @@ Public Class ListarOficinas
 
 
     Protected Sub gvListaOficina_PageIndexChanging(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewPageEventArgs) Handles gvListaOficina.PageIndexChanging
+        If Me.txtCriterio.Text <> "" Then
+            Me.gvListaOficina.PageIndex = e.NewPageIndex
+            btnBuscar_Click(sender, EventArgs.Empty)
+            Exit Sub
+        End If
         Dim servicio As IConfiguracionEmpresa
         Dim datosOficina As DsOficina
         servicio = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
@@ -237,6 +242,7 @@ Public Class ListarOficinas
 
                 If ds.Tables(0).Rows.Count <= 0 Then
                     Me.gvListaOficina.Visible = False
+                    Me.lblCodigoNoValido.Visible = False
                     Me.lblNoOficina.Text = String.Format(GetGlobalResourceObject("Idioma", "lblNoOficina"))
                     Me.lblNoOficina.Visible = True
                 Else
