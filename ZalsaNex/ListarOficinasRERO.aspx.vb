@@ -94,9 +94,13 @@ Partial Public Class ListarOficinasRERO
     End Sub
 
     Protected Sub gvListaOficina_PageIndexChanging(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewPageEventArgs) Handles gvListaOficina.PageIndexChanging
+        If txtCriterio.Text <> "" Then
+            gvListaOficina.PageIndex = e.NewPageIndex
+            btnBuscar_Click(sender, EventArgs.Empty)
+            Exit Sub
+        End If
         Dim serviciosEmp As IConfiguracionEmpresa = DirectCast(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa), IConfiguracionEmpresa)
 
-        ' Paging always rebinds the full office list of the area, not the last search result.
         Dim dsOficina As DsOficina = serviciosEmp.ConsultarOficinas(Me.idArea)
 
         gvListaOficina.PageIndex = e.NewPageIndex
@@ -128,6 +132,7 @@ Partial Public Class ListarOficinasRERO
 
                 If (dsOficina.Tables(0).Rows.Count <= 0) Then
                     gvListaOficina.Visible = False
+                    lblCodigoNoValido.Visible = False
                     lblNoOficina.Text = String.Format(GetGlobalResourceObject("Idioma", "lblNoOficina"))
                     lblNoOficina.Visible = True
 
