@@ -74,6 +74,12 @@ Public Class ListarProcesos
 
     End Sub
     Protected Sub gvListaProcesos_PageIndexChanging(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewPageEventArgs) Handles gvListaProcesos.PageIndexChanging
+        If ViewState("Criterio") IsNot Nothing Then
+            txtCriterio.Text = CStr(ViewState("Criterio"))
+            gvListaProcesos.PageIndex = e.NewPageIndex
+            btnBuscar_Click(sender, System.EventArgs.Empty)
+            Exit Sub
+        End If
         Dim servProcesos As IConfiguracionEmpresa = _
         CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa), _
                                                      Com.Alvozo.LogicaNegocio.Configuracion.IConfiguracionEmpresa)
@@ -93,6 +99,7 @@ Public Class ListarProcesos
 CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa), _
                                            IConfiguracionEmpresa)
         Dim idEmpresa As Integer = Request("IdEmpresa")
+        ViewState("Criterio") = txtCriterio.Text
         Dim listaProcesos As DsProcesoEmpresa
         If rblCriterio.SelectedValue = "codigo" Then
             Dim intCodigoProceso As Integer
@@ -103,6 +110,7 @@ CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmp
 
                 If listaProcesos.Tables(0).Rows.Count <= 0 Then
                     gvListaProcesos.Visible = False
+                    lblCodigoNoValido.Visible = False
                     lblNoProceso.Text = String.Format(GetGlobalResourceObject("Idioma", "lblNoExiste"))
                     lblNoProceso.Visible = True
                 Else
