@@ -99,6 +99,8 @@ Partial Public Class ListarProductosYServicios
         Dim RERO As IRero
         RERO = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.Rero)
         Dim Empresa As Integer = Request("IdEmpresa")
+        ViewState("Criterio") = rblCriterio.SelectedValue
+        ViewState("TextoCriterio") = txtCriterio.Text
 
         Dim codigo As Integer
         Dim descripcion As String
@@ -108,6 +110,7 @@ Partial Public Class ListarProductosYServicios
                 codigo = CInt(txtCriterio.Text)
                 Dim datos As DsProductoYServicio = RERO.BuscarProductoYServicioPorIdentificador(codigo)
                 If datos.Tables(0).Rows.Count <= 0 Then
+                    lblCodigoNoValido.Visible = False
 
                     gvListaProductos.Visible = False
                     lblNoProducto.Text = String.Format(GetGlobalResourceObject("Idioma", "lblNoExiste"))
@@ -152,7 +155,17 @@ Partial Public Class ListarProductosYServicios
         Dim RERO As IRero
         RERO = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.Rero)
 
-        Dim dsProductosYServicios As DsProductoYServicio = RERO.ConsultarProductosYServiciosPorEmpresa(idEmpresa)
+        Dim dsProductosYServicios As DsProductoYServicio
+        Dim criterio As String = CStr(ViewState("Criterio"))
+        Dim textoCriterio As String = CStr(ViewState("TextoCriterio"))
+        Dim codigo As Integer
+        If criterio = "codigo" AndAlso Integer.TryParse(textoCriterio, codigo) Then
+            dsProductosYServicios = RERO.BuscarProductoYServicioPorIdentificador(codigo)
+        ElseIf criterio = "descripcion" Then
+            dsProductosYServicios = RERO.BuscarProductoYServicioPorDescripcion(idEmpresa, textoCriterio)
+        Else
+            dsProductosYServicios = RERO.ConsultarProductosYServiciosPorEmpresa(idEmpresa)
+        End If
 
         gvListaProductos.PageIndex = e.NewPageIndex
         gvListaProductos.DataSource = dsProductosYServicios
