@@ -80,7 +80,7 @@ Public Class ListarRelacionesCategoriaAmenaza
                     Dim iRelacion As Integer = e.CommandArgument
                     Dim Sgr As IConfiguracionElementoSGR = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionElementoSGR)
                     Sgr.EliminarRelacionCategoriaAmenaza(iRelacion)
-                    Response.Redirect("ListarRelacionesCategoriaAmenaza.aspx?IdCategoria=" & IdCategoria & "&IdEmpresa=" & Request("IdEmpresa"))
+                    Response.Redirect("ListarRelacionesCategoriaAmenaza.aspx?IdCategoria=" & IdCategoria & "&IdEmpresa=" & Request("IdEmpresa") & "&idEstudio=" & Server.UrlEncode(Server.HtmlDecode(lblIdEstudio.Text)))
             End Select
         Catch ex As Com.Alvozo.LogicaNegocio.ExceptionLogicaNegocio
             ucErroresLN.Visible = True
