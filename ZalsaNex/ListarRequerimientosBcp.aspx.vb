@@ -56,7 +56,12 @@ Partial Public Class ListarRequerimientosBcp
 
     Protected Sub gvListaRequerimientos_PageIndexChanging(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewPageEventArgs) Handles gvListaRequerimientos.PageIndexChanging
         Dim servicio As IPlanContinuidadNegocio = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.PlanContinuidadNegocio)
-        Dim dsRequerimientos As DsRequerimientoBcp = servicio.ConsultarRequerimientosAVerificarPorEmpresa(idEmpresa)
+        Dim dsRequerimientos As DsRequerimientoBcp
+        If ViewState("DescripcionBusqueda") IsNot Nothing Then
+            dsRequerimientos = servicio.BuscarRequerimientoPorDescripcion(CStr(ViewState("DescripcionBusqueda")), idEmpresa)
+        Else
+            dsRequerimientos = servicio.ConsultarRequerimientosAVerificarPorEmpresa(idEmpresa)
+        End If
 
         gvListaRequerimientos.PageIndex = e.NewPageIndex()
         gvListaRequerimientos.DataSource = dsRequerimientos
@@ -80,6 +85,7 @@ Partial Public Class ListarRequerimientosBcp
 
     Protected Sub btnBuscar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnBuscar.Click
         Dim servicio As IPlanContinuidadNegocio = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.PlanContinuidadNegocio)
+        ViewState("DescripcionBusqueda") = Nothing
         If rblCriterio.SelectedValue = "codigo" Then
             Dim cod As Integer
             If Integer.TryParse(txtCriterio.Text, cod) Then
@@ -110,6 +116,7 @@ Partial Public Class ListarRequerimientosBcp
 
         ElseIf rblCriterio.SelectedValue = "descripcion" Then
             Dim descripcion As String = txtCriterio.Text
+            ViewState("DescripcionBusqueda") = descripcion
             Dim dsRequerimientoDatos As DsRequerimientoBcp = servicio.BuscarRequerimientoPorDescripcion(descripcion, idEmpresa)
 
             If dsRequerimientoDatos.Tables(0).Rows.Count <= 0 Then
