@@ -91,10 +91,12 @@ Partial Public Class ListarSubcategoriasRiesgo
         End Try
 
     End Sub
-    ''' <summary>
-    ''' Paging always rebinds the whole category list, not the last search result.
-    ''' </summary>
     Protected Sub gvListaSubcategoria_PageIndexChanging(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewPageEventArgs) Handles gvListaSubCategoria.PageIndexChanging
+        If txtCriterio.Text <> "" Then
+            gvListaSubCategoria.PageIndex = e.NewPageIndex
+            btnBuscar_Click(sender, EventArgs.Empty)
+            Exit Sub
+        End If
         Dim iRero As IRero = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.Rero)
         Dim dsSubcategoria As DsSubcategoria
         dsSubcategoria = iRero.ConsultarSubcategoriasPorIdCategoria(idCategoria)
@@ -121,6 +123,7 @@ Partial Public Class ListarSubcategoriasRiesgo
                 dsSubcategoria = iRero.BuscarSubcategoriaPorIdentificador(codigo, idCategoria)
                 If dsSubcategoria.Tables(0).Rows.Count <= 0 Then
                     gvListaSubCategoria.Visible = False
+                    lblCodigoNoValido.Visible = False
                     lblNoSubCategoria.Text = String.Format(GetGlobalResourceObject("Idioma", "lblNoSubcategoria"))
                     lblNoSubCategoria.Visible = True
                 Else
