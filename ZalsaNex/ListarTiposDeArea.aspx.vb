@@ -58,7 +58,12 @@ Partial Public Class ListarTiposDeArea
 
     Protected Sub gvListaTipoArea_PageIndexChanging(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewPageEventArgs) Handles gvListaTipoArea.PageIndexChanging
         Dim planContinuidadNegocio As IPlanContinuidadNegocio = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.PlanContinuidadNegocio)
-        Dim dsTipoDeArea As DsTipoArea = planContinuidadNegocio.ConsultarTiposDeAreaPorEmpresa(idEmpresa)
+        Dim dsTipoDeArea As DsTipoArea
+        If ViewState("DescripcionBusqueda") IsNot Nothing Then
+            dsTipoDeArea = planContinuidadNegocio.BuscarTipoAreaPorDescripcion(CStr(ViewState("DescripcionBusqueda")), idEmpresa)
+        Else
+            dsTipoDeArea = planContinuidadNegocio.ConsultarTiposDeAreaPorEmpresa(idEmpresa)
+        End If
         gvListaTipoArea.PageIndex = e.NewPageIndex
         gvListaTipoArea.DataSource = dsTipoDeArea
         gvListaTipoArea.DataBind()
@@ -66,6 +71,7 @@ Partial Public Class ListarTiposDeArea
 
     Protected Sub btnBuscar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnBuscar.Click
         Dim planContinuidadNegocio As IPlanContinuidadNegocio = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.PlanContinuidadNegocio)
+        ViewState("DescripcionBusqueda") = Nothing
         If rblCriterio.SelectedValue = "codigo" Then
             Dim identificador As Integer
             If Integer.TryParse(txtCriterio.Text, identificador) Then
@@ -91,6 +97,7 @@ Partial Public Class ListarTiposDeArea
             End If
         ElseIf rblCriterio.SelectedValue = "descripcion" Then
             Dim Descripcion As String = txtCriterio.Text
+            ViewState("DescripcionBusqueda") = Descripcion
             Dim dsTipoArea As DsTipoArea = planContinuidadNegocio.BuscarTipoAreaPorDescripcion(Descripcion, idEmpresa)
             If dsTipoArea.Tables(0).Rows.Count <= 0 Then
                 gvListaTipoArea.Visible = False
