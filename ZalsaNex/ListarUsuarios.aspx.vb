@@ -19,7 +19,7 @@ Partial Public Class ListarUsuarios : Inherits BasePage
                 idEmpresa = CInt(Request("IdEmpresa"))
                 lblIdEmpresa.Text = idEmpresa
 
-                LlenarDatosUsuarios()
+                LlenarDatosUsuarios(idEmpresa)
 
                 CargarNombreEmpresa(idEmpresa)
                 btnConfigurarSesionesEmpresa.Visible = False
