@@ -89,7 +89,11 @@ Public Class ListarVulnerabilidadesRERO
         configuracionElementoSGR = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionElementoSGR), Com.Alvozo.LogicaNegocio.Configuracion.IConfiguracionElementoSGR)
 
         Dim dsVulnerabiidades As DsVulnerabilidad
-        dsVulnerabiidades = configuracionElementoSGR.ConsultarVulnerabilidades(idEmpresa)
+        If ViewState("DescripcionBusqueda") IsNot Nothing Then
+            dsVulnerabiidades = configuracionElementoSGR.BuscarVulnerabilidadPorDescripcion(idEmpresa, CStr(ViewState("DescripcionBusqueda")))
+        Else
+            dsVulnerabiidades = configuracionElementoSGR.ConsultarVulnerabilidades(idEmpresa)
+        End If
 
         gvListaVulnerabilidad.PageIndex = e.NewPageIndex
         gvListaVulnerabilidad.DataSource = dsVulnerabiidades
@@ -113,6 +117,7 @@ Public Class ListarVulnerabilidadesRERO
 
         If rblCriterio.SelectedValue = "codigo" Then
             'Se esta buscando por codigo
+            ViewState("DescripcionBusqueda") = Nothing
             Dim idVulnerabilidad As Integer
             If Integer.TryParse(txtCriterio.Text, idVulnerabilidad) Then
 
@@ -152,6 +157,7 @@ Public Class ListarVulnerabilidadesRERO
 
             'Se esta buscando por descripcion
             Dim descripcion As String = txtCriterio.Text
+            ViewState("DescripcionBusqueda") = descripcion
 
             dsVulnerabilidad = configuracionElementoSGR.BuscarVulnerabilidadPorDescripcion(idEmpresa, descripcion)
 
