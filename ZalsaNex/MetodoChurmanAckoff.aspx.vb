@@ -446,7 +446,7 @@ Public Class MetodoChurmanAckoff
 
                     parsed = Integer.TryParse(letraImpacto.Text, valorLeido)
 
-                    If parsed Then
+                    If parsed Or letraImpacto.Text = "" Then
                         If letraImpacto.Text <> "" Then
                             valor = letraImpacto.Text
                         Else
