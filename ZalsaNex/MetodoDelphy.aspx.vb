@@ -51,7 +51,7 @@ Public Class MetodoDelphy
         End If
 
         ucErroresLN.Visible = False
-        lblExito.Visible = True
+        lblExito.Visible = False
 
         habilitarControles()
     End Sub
@@ -432,7 +432,11 @@ Public Class MetodoDelphy
             Dim porcentaje As Decimal
 
             For Each registro As DsDelphy.TblEstudioCategoriaRow In dsDelphy.TblEstudioCategoria.Rows
-                porcentaje = (registro.puntajeObtenido / maximoPosible) * 100
+                If maximoPosible = 0 Then
+                    porcentaje = 0
+                Else
+                    porcentaje = (registro.puntajeObtenido / maximoPosible) * 100
+                End If
                 registro.porcentajeObtenido = porcentaje
             Next
 
