@@ -138,6 +138,10 @@ Public Class MonitoreoCumplimientoBcp
     Protected Sub btnGuardar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGuardar.Click
 
         Dim fechaActual As Date = cdFechaAperMonitoreo.TodaysDate
+        If Not IsDate(drpFechaMonitoreo.SelectedValue) Then
+            lblFechaNoValida.Visible = True
+            Exit Sub
+        End If
         Dim fechaSelecionada As Date = CDate(drpFechaMonitoreo.SelectedValue)
         If fechaSelecionada < fechaActual Then
 
