@@ -116,6 +116,10 @@ Public Class MonitoreoDeRiesgos
         Dim dtFechaSeleccionada As DateTime
 
         dtFechaActual = cdFechaAperMonitoreo.TodaysDate
+        If drpFechaMonitoreo.SelectedValue = "" Then
+            lblFechaNoValida.Visible = True
+            Exit Sub
+        End If
         dtFechaSeleccionada = drpFechaMonitoreo.SelectedValue
 
         If dtFechaSeleccionada < dtFechaActual Then
