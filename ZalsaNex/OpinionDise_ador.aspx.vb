@@ -126,6 +126,9 @@ Public Class OpinionDiseñador
         Dim dsEscenarioSeleccionado As DsEstudioEscenario
 
 
+        If drpEscenarios.SelectedValue = "" Then
+            Return
+        End If
         idEstudioEscenario = drpEscenarios.SelectedValue
 
         'Cargar Amenazas nombres PR o RR 
@@ -138,6 +141,7 @@ Public Class OpinionDiseñador
             gvListaAmenazas.Visible = True
             lblAmenazas.Visible = True
             lblSeleccionAmenaza.Visible = True
+            lblNoAmenazas.Visible = False
             CargarCategoriasRiesgoAsociadasAAmenaza(dsAmenazaEscenario.TblEstudioAmenazaEscenario(0).idEstudioAmenazaEscenario, dsAmenazaEscenario.TblEstudioAmenazaEscenario(0).idAmenaza)
             CargarControlesAsociadosAAmenaza(dsAmenazaEscenario.TblEstudioAmenazaEscenario(0).idEstudioAmenazaEscenario, dsAmenazaEscenario.TblEstudioAmenazaEscenario(0).idAmenaza)
 
