@@ -48,6 +48,8 @@ Public Class PaginaPrincipalAuditoria
             Case 12
                 lnkAuditoriaBCP.Enabled = False
                 lnkAuditoriaRERO.Enabled = False
+                imgAuditoriaBCP.Enabled = False
+                imgAuditoriaRERO.Enabled = False
             Case 11
                 lnkAuditoriaBCP.Enabled = True
                 lnkAuditoriaRERO.Enabled = True
