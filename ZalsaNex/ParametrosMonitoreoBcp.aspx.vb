@@ -20,8 +20,8 @@ Public Class ParametrosMonitoreoBcp
             idEmpresa = lblIdEmpresa.Text
         End If
 
-        imgCheck.PostBackUrl = "../Configuracion/EditarRespuesta.aspx?IdEmpresa=" & idEmpresa
-        imgCriterios.PostBackUrl = "../Configuracion/EditarEvalAmenazas.aspx?IdEmpresa=" & idEmpresa & "&IdPagina=" & 3
+        imgCheck.PostBackUrl = "../Configuracion/EditarRespuesta.aspx?IdEmpresa=" & idEmpresa & "&BCP=" & 1
+        imgCriterios.PostBackUrl = "../Configuracion/EditarEvalAmenazas.aspx?IdEmpresa=" & idEmpresa & "&IdPagina=" & 1 & "&BCP=" & 1
 
     End Sub
 
