@@ -20,8 +20,11 @@ Public Class PasosPlanTratamientoSGR
             If Not IsNothing(Request("IdPlanAuditoria")) Then
                 idPlanAuditoria = Request("IdPlanAuditoria")
                 lblIdPlanAuditoria.Text = idPlanAuditoria
-                idEstudio = consultarEstudioAuditado(idPlanAuditoria)
-                consultarPlanMejoramientoGeneral(idEstudio)
+                consultarEstudioAuditado(idPlanAuditoria)
+                If lblIdEstudio.Text <> "" Then
+                    idEstudio = lblIdEstudio.Text
+                    consultarPlanMejoramientoGeneral(idEstudio)
+                End If
             End If
         End If
         If lblIdEmpresa.Text <> "" Then
