@@ -15,10 +15,10 @@ Imports Com.Alvozo.LogicaNegocio.Configuracion
 Public Class PerfilRiesgoPorCategoriaEtapa7
     Inherits BasePage
 
-    Private Shared idEmpresa As Integer
-    Private Shared idEstudio As Integer
-    Private Shared idCategoriaRiesgo As Integer
-    Private Shared idMonitoreoActual As Integer
+    Private idEmpresa As Integer
+    Private idEstudio As Integer
+    Private idCategoriaRiesgo As Integer
+    Private idMonitoreoActual As Integer
     Dim actualizarEstado As Boolean
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
@@ -39,6 +39,7 @@ Public Class PerfilRiesgoPorCategoriaEtapa7
         End If
         If (Not lblIdEmpresa.Text = "") Then idEmpresa = CInt(lblIdEmpresa.Text)
         If (Not lblIdEstudio.Text = "") Then idEstudio = CInt(lblIdEstudio.Text)
+        If ViewState("idMonitoreoActual") IsNot Nothing Then idMonitoreoActual = CInt(ViewState("idMonitoreoActual"))
         habilitarControles()
     End Sub
     Public Function habilitarControles()
@@ -57,6 +58,7 @@ Public Class PerfilRiesgoPorCategoriaEtapa7
         Me.lblNombreEstudio.Text = ds.TblEstudio(0).nombreEstudio
         Me.lblNombreEmpresa.Text = ds.TblEstudio(0).nombreEmpresa
         idMonitoreoActual = ds.TblEstudio(0).idMonitoreoActual
+        ViewState("idMonitoreoActual") = idMonitoreoActual
         ''/////////////Linea de codigo que actualiza el estado del perfilPE////////////
         If Not ds.TblEstudio(0).terminado Then
             actualizarEstado = True
@@ -117,12 +119,14 @@ Public Class PerfilRiesgoPorCategoriaEtapa7
             Dim lblDescripcionCategoria As Label
             Dim btn As LinkButton = CType(e.CommandSource, LinkButton)
             Dim fila As GridViewRow = CType(btn.NamingContainer, GridViewRow)
+            LlenarPerfilRiesgoPorCategoria(idEstudio)
+            fila = gvPerfilRICategoria.Rows(fila.RowIndex)
             lblDescripcionCategoria = CType(fila.FindControl("lblDescripcionCategoria"), Label)
             lblDescripcionCategoria.Text = GetGlobalResourceObject("Idioma", "lblCategoria") & ": " & lblDescripcionCategoria.Text
             lblDescripcionCategoria.Visible = True
+        Else
+            LlenarPerfilRiesgoPorCategoria(idEstudio)
         End If
-
-        LlenarPerfilRiesgoPorCategoria(idEstudio)
     End Sub
 
     Protected Sub btnVolver_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnVolver.Click
