@@ -119,7 +119,7 @@ Public Class PistasCambiosEmpresa
                 de = WebCambios.ObtenerCadenaComoFechaSinHora(txtDe.Text)
                 dsConsultaCambios.TblConsultaCambios(0).fechaDe = de
             End If
-            If (txtDe.Text <> "") Then
+            If (txtHasta.Text <> "") Then
                 hasta = WebCambios.ObtenerCadenaComoFechaSinHora(txtHasta.Text)
                 If (hasta > Date.Today) Then
                     lblFechaNoValida.Visible = True
@@ -177,6 +177,7 @@ Public Class PistasCambiosEmpresa
 #Region "Page Index Changing"
 
     Protected Sub gvResultados_PageIndexChanging(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewPageEventArgs) Handles gvResultados.PageIndexChanging
+        gvResultados.PageIndex = e.NewPageIndex
         Dim de As Date
         Dim hasta As Date
 
@@ -202,7 +203,7 @@ Public Class PistasCambiosEmpresa
                 de = WebCambios.ObtenerCadenaComoFechaSinHora(txtDe.Text)
                 dsConsultaCambios.TblConsultaCambios(0).fechaDe = de
             End If
-            If (txtDe.Text <> "") Then
+            If (txtHasta.Text <> "") Then
                 hasta = WebCambios.ObtenerCadenaComoFechaSinHora(txtHasta.Text)
                 If (hasta > Date.Today) Then
                     lblFechaNoValida.Visible = True
@@ -232,6 +233,7 @@ Public Class PistasCambiosEmpresa
                 End If
             Next
             contador = usuarios.LastIndexOf(",")
+            If contador < 0 Then Return
             cadenaUsuarios = cadenaUsuarios + usuarios.Substring(0, contador) + ")"
             dsConsultaCambios.TblConsultaCambios(0).idsUsuarios = cadenaUsuarios
         End If
@@ -319,7 +321,7 @@ Public Class PistasCambiosEmpresa
             If (txtDe.Text <> "") Then
                 fechaDe = WebCambios.ObtenerCadenaComoFechaSinHora(txtDe.Text)
             End If
-            If (txtDe.Text <> "") Then
+            If (txtHasta.Text <> "") Then
                 fechaHasta = WebCambios.ObtenerCadenaComoFechaSinHora(txtHasta.Text)
                 If (fechaHasta > Date.Today) Then
                     lblFechaNoValida.Visible = True
@@ -346,6 +348,7 @@ Public Class PistasCambiosEmpresa
                 End If
             Next
             contador = usuarios.LastIndexOf(",")
+            If contador < 0 Then Return
             cadenaUsuarios = cadenaUsuarios + usuarios.Substring(0, contador) + ")"
         End If
 
