@@ -7,6 +7,7 @@ Public Class PlaneacionAuditoriaSGR
     Dim idEmpresa As Integer
     Dim idPlanAuditoria As Integer
     Dim opcion As Integer
+    Private soloValidar As Boolean
 
 
     ' ******************************************************************************************************** '
@@ -180,6 +181,11 @@ Public Class PlaneacionAuditoriaSGR
 
     Protected Sub GuardarPlaneacionAuditoria()
         Try
+            soloValidar = True
+            guardarSeleccionObjetivos()
+            guardarSeleccionActividades()
+            guardarSeleccionAuditores()
+            soloValidar = False
             guardarSeleccionObjetivos()
             guardarSeleccionActividades()
             guardarSeleccionAuditores()
@@ -231,6 +237,7 @@ Public Class PlaneacionAuditoriaSGR
             ucErroresLN.llenarErrores(objExcepcion)
             Throw objExcepcion
         End If
+        If soloValidar Then Exit Sub
 
         Dim planeacionAuditoria As IPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.PlaneacionAuditoria)
         planeacionAuditoria.GuardarObjetivosSeleccionadosParaAuditoria(dsObjetivosGuardar)
@@ -270,6 +277,7 @@ Public Class PlaneacionAuditoriaSGR
             ucErroresLN.llenarErrores(excepcionErroresActividades)
             Throw excepcionErroresActividades
         End If
+        If soloValidar Then Exit Sub
 
         Dim planeacionAuditoria As IPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.PlaneacionAuditoria)
         planeacionAuditoria.GuardarActividadesSeleccionadasParaAuditoria(dsActividadesGuardar)
@@ -308,6 +316,7 @@ Public Class PlaneacionAuditoriaSGR
             ucErroresLN.llenarErrores(excepcionErroresAuditores)
             Throw excepcionErroresAuditores
         End If
+        If soloValidar Then Exit Sub
 
         Dim planeacionAuditoria As IPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.PlaneacionAuditoria)
         planeacionAuditoria.GuardarAuditoresSeleccionadosParaAuditoria(dsAuditorPlan)
