@@ -109,7 +109,7 @@ Partial Class RastrosCambiosBcp
                 dsParametrosConsulta.TblConsultaCambios(0).fechaDe = fechaDE
             End If
 
-            If Me.txtDe.Text <> "" Then
+            If Me.txtHasta.Text <> "" Then
                 fechaHasta = ObtenerCadenaComoFechaSinHora(Me.txtHasta.Text)
 
                 If fechaHasta > Date.Today Then
@@ -198,7 +198,7 @@ Partial Class RastrosCambiosBcp
                 fechaDe = ObtenerCadenaComoFechaSinHora(Me.txtDe.Text)
             End If
 
-            If Me.txtDe.Text <> "" Then
+            If Me.txtHasta.Text <> "" Then
                 fechaHasta = ObtenerCadenaComoFechaSinHora(Me.txtHasta.Text)
 
                 If fechaHasta > Date.Today Then
@@ -224,6 +224,7 @@ Partial Class RastrosCambiosBcp
                 End If
             Next
             totalCaracteres = usuarios.LastIndexOf(",")
+            If totalCaracteres < 0 Then Exit Sub
             cadenaUsuarios = cadenaUsuarios & usuarios.Substring(0, totalCaracteres) & ")"
         End If
         Response.Redirect("../Reportes/ConfiguracionEmpresa/ReporteRastrosCambios.aspx?IdEmpresa=" & idEmpresa & "&opcionFecha=" _
