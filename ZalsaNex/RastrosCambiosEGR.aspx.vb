@@ -130,8 +130,12 @@ Partial Public Class RastrosCambiosEGR
         consultaCambios.TblConsultaCambios(0).nombreTabla = elemento
         consultaCambios.TblConsultaCambios(0).idEmpresa = Me.idEmpresa
         consultaCambios.TblConsultaCambios(0).idEstudio = Me.idEstudio
-        If Me.drpCriteriosRelacion.SelectedIndex > -1 Then
-            Dim tipoOperacion As String = Me.drpCriteriosRelacion.SelectedValue
+        Dim listaCriterios As ListControl = Me.drpCriteriosRelacion
+        If elemento = "AccionTratamiento" Then
+            listaCriterios = Me.drpCriterios
+        End If
+        If listaCriterios.SelectedIndex > -1 Then
+            Dim tipoOperacion As String = listaCriterios.SelectedValue
             consultaCambios.TblConsultaCambios(0).tipoOperacion = tipoOperacion
         End If
         consultaCambios.TblConsultaCambios(0).opcionPorFecha = Me.opcionPorFecha
@@ -140,7 +144,7 @@ Partial Public Class RastrosCambiosEGR
                 fechaDe = WebCambios.ObtenerCadenaComoFechaSinHora(Me.txtDe.Text)
                 consultaCambios.TblConsultaCambios(0).fechaDe = fechaDe
             End If
-            If Not Me.txtDe.Text = "" Then
+            If Not Me.txtHasta.Text = "" Then
                 fechaHasta = WebCambios.ObtenerCadenaComoFechaSinHora(Me.txtHasta.Text)
                 If fechaHasta > Date.Today Then
                     Me.lblFechaNoValida.Visible = True
@@ -232,7 +236,8 @@ Partial Public Class RastrosCambiosEGR
         Dim cadena As String = ""
 
         Dim tabla As String = drpElementos.SelectedValue
-        Dim tipoOperacion As String = drpCriterios.SelectedValue
+        Dim tipoOperacion As String = drpCriteriosRelacion.SelectedValue
+        If tabla = "AccionTratamiento" Then tipoOperacion = drpCriterios.SelectedValue
         Dim fechaDe As DateTime
         Dim fechaHasta As DateTime
 
@@ -240,7 +245,7 @@ Partial Public Class RastrosCambiosEGR
             If Not Me.txtDe.Text = "" Then
                 fechaDe = WebCambios.ObtenerCadenaComoFechaSinHora(Me.txtDe.Text)
             End If
-            If Not Me.txtDe.Text = "" Then
+            If Not Me.txtHasta.Text = "" Then
                 fechaHasta = WebCambios.ObtenerCadenaComoFechaSinHora(Me.txtHasta.Text)
                 If fechaHasta > Date.Today Then
                     Me.lblFechaNoValida.Visible = True
@@ -268,6 +273,7 @@ Partial Public Class RastrosCambiosEGR
             Next i
             Dim ultimaComa As Integer
             ultimaComa = stringListUsuarios.LastIndexOf(",")
+            If ultimaComa < 0 Then Exit Sub
             cadena = cadena & stringListUsuarios.Substring(0, ultimaComa) & ")"
         End If
         Response.Redirect("../Reportes/ConfiguracionEmpresa/ReporteRastrosCambios.aspx?IdEmpresa=" & idEmpresa & "&opcionFecha=" & opcionPorFecha & "&opcionUsuario=" & opcionPorUsuario _
