@@ -108,7 +108,7 @@ Public Class RastrosCambiosRERO
                 consultaCambios.TblConsultaCambios.Item(0).fechaDe = fechaDe
             End If
 
-            If txtDe.Text <> "" Then
+            If txtHasta.Text <> "" Then
                 fechaHasta = ObtenerCadenaComoFechaSinHora(txtHasta.Text)
                 'Si la fecha es mayor a la fecha actual, imprime el mensaje de fecha no válida
                 If fechaHasta > Date.Today() Then
@@ -139,6 +139,7 @@ Public Class RastrosCambiosRERO
             Next
             'Elimina la última coma para que sea válida la expresión
             Dim indexUltimaComa As Integer = cadenaIdsUsuarios.LastIndexOf(",")
+            If indexUltimaComa < 0 Then Return
             paramIdsUsuarios = paramIdsUsuarios + cadenaIdsUsuarios.Substring(0, indexUltimaComa) & ")"
             consultaCambios.TblConsultaCambios.Item(0).idsUsuarios = paramIdsUsuarios
         End If
@@ -217,7 +218,7 @@ Public Class RastrosCambiosRERO
                 fechaDe = ObtenerCadenaComoFechaSinHora(txtDe.Text)
             End If
 
-            If txtDe.Text <> "" Then
+            If txtHasta.Text <> "" Then
                 fechaHasta = ObtenerCadenaComoFechaSinHora(txtHasta.Text)
                 'Si la fecha es mayor a la fecha actual, imprime el mensaje de fecha no válida
                 If fechaHasta > Date.Today() Then
@@ -244,6 +245,7 @@ Public Class RastrosCambiosRERO
             Next
             'Elimina la última coma para que sea válida la expresión
             Dim indexUltimaComa As Integer = cadenaIdsUsuarios.LastIndexOf(",")
+            If indexUltimaComa < 0 Then Return
             opcionUsuario = opcionUsuario & cadenaIdsUsuarios.Substring(0, indexUltimaComa) & ")"
         End If
 
