@@ -245,7 +245,7 @@ Public Class RelacionAmenazasRiesgosEstudio
         Dim dsAmenaza As DsAmenaza
         dsAmenaza = servicioCSGRE2.CargarAmenaza(idAmenaza)
 
-        txtDescripcionAmenaza.Text = dsAmenaza.TblAmenaza(0).detalleAmenaza + lblIdAmenaza.Text
+        txtDescripcionAmenaza.Text = dsAmenaza.TblAmenaza(0).detalleAmenaza
 
     End Sub
 
