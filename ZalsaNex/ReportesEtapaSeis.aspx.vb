@@ -96,36 +96,30 @@ Partial Public Class ReportesEtapaSeis
         Dim dsEstudioArea As New DsEstudioArea
         Dim chkTodo As CheckBox = sender
         Dim idx As Integer = 0
+        Dim iSistemaEtapaTres As ISistemaGestionRiesgosEtapaTres = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaTres)
+        Dim dsTodasAreas As DsEstudioArea = iSistemaEtapaTres.ConsultarAreasPorIdEstudioQuePasanDeEtapaTresEnAdelante(idEstudio)
 
         If (chkTodo.Checked) Then
 
             lblSeleccionTodo.Text = chkTodo.Checked
             seleccionTodo = lblSeleccionTodo.Text
 
-            For Each row As GridViewRow In gvAreas.Rows
-                If row.RowType = DataControlRowType.DataRow Then
-                    Dim lblIdEstudioArea As Label = row.FindControl("lblIdEstudioArea")
+            For i As Integer = 0 To dsTodasAreas.TblEstudioArea.Count - 1
+                dsEstudioArea.TblEstudioArea.AddTblEstudioAreaRow(dsEstudioArea.TblEstudioArea.NewTblEstudioAreaRow())
 
-                    dsEstudioArea.TblEstudioArea.AddTblEstudioAreaRow(dsEstudioArea.TblEstudioArea.NewTblEstudioAreaRow())
-
-                    dsEstudioArea.TblEstudioArea(idx).idEstudioArea = lblIdEstudioArea.Text
-                    dsEstudioArea.TblEstudioArea(idx).seleccionado = True
-                    idx += 1
-                End If
+                dsEstudioArea.TblEstudioArea(idx).idEstudioArea = dsTodasAreas.TblEstudioArea(i).idEstudioArea
+                dsEstudioArea.TblEstudioArea(idx).seleccionado = True
+                idx += 1
             Next
         Else
             lblSeleccionTodo.Text = chkTodo.Checked
             seleccionTodo = lblSeleccionTodo.Text
-            For Each row As GridViewRow In gvAreas.Rows
-                If row.RowType = DataControlRowType.DataRow Then
-                    Dim lblIdEstudioArea As Label = row.FindControl("lblIdEstudioArea")
+            For i As Integer = 0 To dsTodasAreas.TblEstudioArea.Count - 1
+                dsEstudioArea.TblEstudioArea.AddTblEstudioAreaRow(dsEstudioArea.TblEstudioArea.NewTblEstudioAreaRow())
 
-                    dsEstudioArea.TblEstudioArea.AddTblEstudioAreaRow(dsEstudioArea.TblEstudioArea.NewTblEstudioAreaRow())
-
-                    dsEstudioArea.TblEstudioArea(idx).idEstudioArea = lblIdEstudioArea.Text
-                    dsEstudioArea.TblEstudioArea(idx).seleccionado = False
-                    idx += 1
-                End If
+                dsEstudioArea.TblEstudioArea(idx).idEstudioArea = dsTodasAreas.TblEstudioArea(i).idEstudioArea
+                dsEstudioArea.TblEstudioArea(idx).seleccionado = False
+                idx += 1
             Next
         End If
 
