@@ -234,6 +234,9 @@ Public Class ResponderGuia
         Dim grw As GridViewRow = CType(drpRespuestasMonitoreo.NamingContainer, GridViewRow)
         Dim lblIdGuia As Label = CType(grw.FindControl("lblIdGuia"), Label)
         Dim txtComentario As TextBox = CType(grw.FindControl("txtComentario"), TextBox)
+        If drpRespuestasMonitoreo.SelectedIndex <= 0 Then
+            Return
+        End If
         Dim idRespuesta As Integer = CType(drpRespuestasMonitoreo.SelectedValue, Integer)
         Dim configuracionElementoCl As IConfiguracionElementoSGR = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionElementoSGR), IConfiguracionElementoSGR)
         Dim tblRespuesta As DsRespuesta = configuracionElementoCl.ConsultarRespuestaPorIdRespuestaEmpresa(idRespuesta)

@@ -226,6 +226,9 @@ Partial Class ResponderGuiaCumplControlesSGR
         Dim row As GridViewRow = CType(dropDown.NamingContainer, GridViewRow)
         lblIdGuia = CType(row.FindControl("lblIdGuia"), Label)
         Dim txtComentario As TextBox = CType(row.FindControl("txtComentario"), TextBox)
+        If dropDown.SelectedIndex <= 0 Then
+            Return
+        End If
 
         idRespuestaEmpresa = CType(dropDown.SelectedValue, Integer)
 
