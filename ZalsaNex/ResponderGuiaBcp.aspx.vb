@@ -218,6 +218,9 @@ Partial Public Class ResponderGuiaBcp
         Dim gridViewRow As GridViewRow = CType(drpRespuestasMonitoreo.NamingContainer, GridViewRow)
         Dim lblIdGuia As Label = gridViewRow.FindControl("lblIdGuia")
         Dim txtComentario As TextBox = gridViewRow.FindControl("txtComentario")
+        If drpRespuestasMonitoreo.SelectedIndex <= 0 Then
+            Return
+        End If
         Dim idRespuestaEmpresa As Integer = CInt(drpRespuestasMonitoreo.SelectedValue)
 
         Dim servicioConfEmpresa As IConfiguracionElementoSGR
@@ -307,6 +310,7 @@ Partial Public Class ResponderGuiaBcp
 
         Dim idOficina As Integer
         idOficina = dsUsuario.TblUsuario(0).idOficina
+        lblIdOficina.Text = idOficina
 
         Dim servicioMonitoreoBcp As IMonitoreoBcp
         servicioMonitoreoBcp = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.MonitoreoBcp)
