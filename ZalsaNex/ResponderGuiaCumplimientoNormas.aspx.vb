@@ -175,12 +175,15 @@ Partial Public Class ResponderGuiaCumplimientoNormas
 
         Dim lblIdGuia As Label = CType(fila.FindControl("lblIdGuia"), Label)
         Dim txtComentario As TextBox = CType(fila.FindControl("txtComentario"), TextBox)
+        If DropDown.SelectedIndex <= 0 Then
+            Return
+        End If
         Dim idRespuestaEmpresa As Integer = CInt(DropDown.SelectedValue)
         Dim configuracionElemento As Com.Alvozo.LogicaNegocio.Configuracion.IConfiguracionElementoSGR = ObtenerServicio(Com.Alvozo.LogicaNegocio.LocalizadorServicios.ConfiguracionElementoSGR)
         Dim dsRespuestaTemp As Com.Alvozo.LogicaNegocio.DsRespuesta = configuracionElemento.ConsultarRespuestaPorIdRespuestaEmpresa(idRespuestaEmpresa)
         Dim valorRespuesta As Integer = dsRespuestaTemp.TblRespuesta(0).valorRespuesta
         If valorRespuesta <> 5 Then
-            Response.Redirect("SeleccionarMotIncumplimientoSGR.aspx?IdGuia=" & lblIdGuia.Text & "&IdRespuestaEmpresa=" & CStr(idRespuestaEmpresa) & "&txtComentario=" & txtComentario.Text & "&Opcion=" & CStr(2))
+            Response.Redirect("SeleccionarMotIncumplimientoSGR.aspx?IdGuia=" & lblIdGuia.Text & "&IdRespuestaEmpresa=" & CStr(idRespuestaEmpresa) & "&txtComentario=" & HttpUtility.UrlEncode(txtComentario.Text) & "&Opcion=" & CStr(2))
         Else
             Dim servicio As Com.Alvozo.LogicaNegocio.AuditoriaSGR.IAuditoriaSGR = ObtenerServicio(Com.Alvozo.LogicaNegocio.LocalizadorServicios.AuditoriaSGR)
             servicio.GuardarRespuestaDePreguntaGuiaNorma(CInt(lblIdGuia.Text), idRespuestaEmpresa, txtComentario.Text)
