@@ -146,7 +146,7 @@ Public Class SelMotivoEstadoAccionCumplControles
 
         CargarMotivosEstadoAccion(idAccionTratamiento)
         idPlanMejoramientoAmenaza = tblAccionTratamiento.TblAccionTratamiento(0).idPlanMejoramientoAmenaza
-        lblAccionTratamiento.Text = String.Format(GetGlobalResourceObject("Idioma", "lblAccionMejoramiento")) + " " + lblIdAccionTratamiento.Text + ": " + tblAccionTratamiento.TblAccionTratamiento(0).descripcionAccion
+        lblAccionTratamiento.Text = String.Format(GetGlobalResourceObject("Idioma", "lblAccionMejoramiento")) + " " + CStr(idAccionTratamiento) + ": " + tblAccionTratamiento.TblAccionTratamiento(0).descripcionAccion
       
     End Sub
     'FECHA 7000.04
