@@ -133,14 +133,14 @@ Partial Public Class SelMotivoEstadoAccionCumplNormas
             End If
         Next
 
-        servicioAuditoria.GuardarSeleccionEstadoAccionParaCumplNormas(ds)
-
         If contraMotSeleccionado = 0 Then
             Dim motivoExcep As New ErrorLogicaNegocio
             motivoExcep.Descripcion = String.Format(GetGlobalResourceObject("Idioma", "lblSeleccionMotivoObligatorio"))
             exL.agregarError(motivoExcep)
             Throw exL
         End If
+
+        servicioAuditoria.GuardarSeleccionEstadoAccionParaCumplNormas(ds)
 
 
     End Sub
