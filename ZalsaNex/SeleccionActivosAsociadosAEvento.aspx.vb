@@ -116,6 +116,7 @@ Public Class SeleccionActivosAsociadosAEvento
     ''' <remarks></remarks>
     Protected Sub btnBuscar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnBuscar.Click
         gvListaActivos.Visible = False
+        lblCodigoNoValido.Visible = False
         Dim servicio As IRero = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.Rero)
         Dim dsActivos As DsEventoActivo
         If rblCriterio.SelectedValue = "identificador" Then
