@@ -103,6 +103,7 @@ Public Class SeleccionAgentesAsociadosAEvento
     Protected Sub btnBuscar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnBuscar.Click
 
         gvListaAgentes.Visible = False
+        lblCodigoNoValido.Visible = False
         Dim DsEventoAgente As DsEventoAgente
         Dim ImplConfiguracionEventoRERO As IRero
         ImplConfiguracionEventoRERO = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.Rero)
