@@ -221,7 +221,7 @@ Public Class SeleccionControlesAsociadosAEvento
                 End If
             End If
         Next
-        If lblIdAmenaza.Text <> "" Then
+        If lblIdAmenaza.Text <> "" AndAlso dsEventoControl.TblEventoControl.Count > 0 Then
             dsEventoControl.TblEventoControl(0).idAmenaza = CInt(lblIdAmenaza.Text)
         End If
 

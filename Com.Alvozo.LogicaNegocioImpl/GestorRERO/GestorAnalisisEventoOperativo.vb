@@ -344,10 +344,11 @@ Namespace GestorRERO
         End Function
 
         ''' <summary>
-        ''' Synchronises the event's controls with the selection flags in the rows. Row 0 must
-        ''' exist. An empty table throws on row 0 and the transaction is rolled back.
+        ''' Synchronises the event's controls with the selection flags in the rows. An empty
+        ''' table changes nothing.
         ''' </summary>
         Public Sub GuardarRelacionControlesEvento(ByVal controles As DsEventoControl)
+            If controles.TblEventoControl.Count = 0 Then Return
             Dim daoEventoControles As Com.Alvozo.AccesoDatos.RERO.IDaoEventoControl = CType(Com.Alvozo.AccesoDatos.LocalizadorAccesoDatos.ObtenerServicio(Com.Alvozo.AccesoDatos.LocalizadorAccesoDatos.DaoEventoControl), Com.Alvozo.AccesoDatos.RERO.IDaoEventoControl)
             Dim daoAmenazaControl As Com.Alvozo.AccesoDatos.ConfiguracionElementoSGR.IDaoAmenazaControl = CType(Com.Alvozo.AccesoDatos.LocalizadorAccesoDatos.ObtenerServicio(Com.Alvozo.AccesoDatos.LocalizadorAccesoDatos.DaoAmenazaControl), Com.Alvozo.AccesoDatos.ConfiguracionElementoSGR.IDaoAmenazaControl)
 
