@@ -216,6 +216,11 @@ Public Class SeleccionElementoParaVerReporte
     Protected Sub drpAreas_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles drpAreas.SelectedIndexChanged
 
         lblNoOficina.Visible = False
+        gvOficinas.Visible = False
+
+        If drpAreas.SelectedValue = "" Then
+            Exit Sub
+        End If
 
         Dim ace As IConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
         Dim idArea As Integer = drpAreas.SelectedValue
