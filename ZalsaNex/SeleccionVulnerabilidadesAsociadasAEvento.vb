@@ -50,6 +50,7 @@ Public Class SeleccionVulnerabilidadesAsociadasAEvento
 
     Protected Sub btnBuscar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnBuscar.Click
         gvListaVulnerabilidades.Visible = False
+        Me.lblCodigoNoValido.Visible = False
         Dim SERVICIO As Rero.IRero = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.Rero)
         Dim dsVulnerabilidad As DsEventoVulnerabilidad
         If Me.rblCriterio.SelectedValue = "identificador" Then
