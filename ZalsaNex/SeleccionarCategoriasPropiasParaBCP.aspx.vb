@@ -77,6 +77,7 @@ Public Class SeleccionarCategoriasPropiasParaBCP
         Dim plan As IPlanContinuidadNegocio = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.PlanContinuidadNegocio)
         Try
             plan.GuardarCategoriasSeleccionadasParaBcp(ds)
+            LlenarDatosDeCategorias(idEmpresa)
             lblExito.Text = String.Format(GetGlobalResourceObject("Idioma", "lblExito"))
             lblExito.Visible = True
             btnVolver.Visible = True
