@@ -146,6 +146,7 @@ Public Class SeleccionarEstadoAccionMejCumplNormas
         Dim lblIdAccionMejoramientoAuditoria As Label = gridRow.FindControl("lblIdAccionMejoramientoAuditoria")
         Dim txtComentario As TextBox = gridRow.FindControl("txtComentario")
 
+        If drpEstadoAccion.SelectedValue = "" Then Exit Sub
         Dim idEstadoAccion As Integer = drpEstadoAccion.SelectedValue
         Dim idAccionMejoramientoAuditoria As Integer = lblIdAccionMejoramientoAuditoria.Text
 
