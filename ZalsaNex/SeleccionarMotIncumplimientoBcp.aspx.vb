@@ -168,7 +168,7 @@ Public Class SeleccionarMotIncumplimientoBcp
 
                 ' Reloads the page from the query string so the grid is queried again without the
                 ' deleted reason.
-                Response.Redirect("SeleccionarMotIncumplimientoBcp.aspx?" + "&IdGuia=" + CStr(idGuia) + "&IdRespuestaEmpresa=" + CStr(idRespuestaEmpresa))
+                Response.Redirect("SeleccionarMotIncumplimientoBcp.aspx?" + "&IdGuia=" + CStr(idGuia) + "&IdRespuestaEmpresa=" + CStr(idRespuestaEmpresa) + "&txtComentario=" + Server.UrlEncode(comentario))
             End If
 
         Catch ex As ExceptionLogicaNegocio
