@@ -197,7 +197,7 @@ Partial Public Class SeleccionarMotIncumplimientoSGR
                 servicio.EliminarMotivoIncumplimientoSgrParaAuditoria(idMotivoIncumplimientoSgr)
                 ' Redirecting to this page forces a first-load request, so the grid is rebound
                 ' without the deleted reason and the ids come from the query string again.
-                Response.Redirect("SeleccionarMotIncumplimientoSGR.aspx?" & "&IdGuia=" & idGuia & "&IdRespuestaEmpresa=" & idRespuestaEmpresa & "&Opcion=" & opcion)
+                Response.Redirect("SeleccionarMotIncumplimientoSGR.aspx?" & "&IdGuia=" & idGuia & "&IdRespuestaEmpresa=" & idRespuestaEmpresa & "&Opcion=" & opcion & "&txtComentario=" & Server.UrlEncode(comentario))
             End If
 
         Catch ex As ExceptionLogicaNegocio

@@ -116,7 +116,7 @@ Public Class SeleccionarMotivoIncumplimiento
                 Dim idMotivoIncumplimiento As Integer = e.CommandArgument
                 logicaNegocio = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaSiete), ISistemaGestionRiesgosEtapaSiete)
                 logicaNegocio.EliminarMotivoIncumplimiento(idMotivoIncumplimiento)
-                Response.Redirect("SeleccionarMotivoIncumplimiento.aspx?&IdGuia=" & idGuia & "&IdRespuestaEmpresa=" & idRespuestaEmpresa)
+                Response.Redirect("SeleccionarMotivoIncumplimiento.aspx?&IdGuia=" & idGuia & "&IdRespuestaEmpresa=" & idRespuestaEmpresa & "&txtComentario=" & Server.UrlEncode(comentario))
             End If
         Catch ex As ExceptionLogicaNegocio
             ucErroresLN.Visible = True
