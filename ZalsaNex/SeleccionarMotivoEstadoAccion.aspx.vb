@@ -86,9 +86,9 @@ Public Class SeleccionarMotivoEstadoAccion
         tipoPlan = ObtenerTipoPlan(planAmenaza)
 
         If tipoPlan = 4 Then
-            lblAccionTratamiento.Text = String.Format(Me.GetGlobalResourceObject("Idioma", "lblAccionTratamiento")) + " " + lblIdAccionTratamiento.Text + ": " + accionTratamiento.TblAccionTratamiento(0).descripcionAccion
+            lblAccionTratamiento.Text = String.Format(Me.GetGlobalResourceObject("Idioma", "lblAccionTratamiento")) + " " + CStr(idAccionTratamiento) + ": " + accionTratamiento.TblAccionTratamiento(0).descripcionAccion
         Else
-            lblAccionTratamiento.Text = String.Format(Me.GetGlobalResourceObject("Idioma", "lblAccionMejoramiento")) + " " + lblIdAccionTratamiento.Text + ": " + accionTratamiento.TblAccionTratamiento(0).descripcionAccion
+            lblAccionTratamiento.Text = String.Format(Me.GetGlobalResourceObject("Idioma", "lblAccionMejoramiento")) + " " + CStr(idAccionTratamiento) + ": " + accionTratamiento.TblAccionTratamiento(0).descripcionAccion
 
         End If
 
