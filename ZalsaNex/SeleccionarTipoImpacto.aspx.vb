@@ -154,6 +154,7 @@ Public Class SeleccionarTipoImpacto
         Me.gvListaImpactos.PageIndex = e.NewPageIndex
         Me.gvListaImpactos.DataSource = dsTipoImpacto
         Me.gvListaImpactos.DataBind()
+        ImpactoSeleccionado()
     End Sub
 
     ''' <summary>
@@ -280,14 +281,11 @@ Public Class SeleccionarTipoImpacto
             Else
                 If CType(filas.FindControl("ckImpacto"), CheckBox).Checked = True Then
                     selected = daoTipoImpacto.GuardaTipoImpactoSeleccionado(empresaId, codigoImpacto, 1)
-                    ' The message is rewritten for every ticked row, so after the loop it only
-                    ' reflects the last ticked row; a return of 0 from the save is what makes it
-                    ' visible.
-                    lblImpactoNoConfigurado.Text = GetGlobalResourceObject("MensajeError", "errTipoImpactoNoConfigurado") & " [Tipo Impacto Nro.: " & codigoImpacto & "]"
+                    ' The message is written only when the save returns 0, and once visible it
+                    ' stays visible for the rest of the loop.
                     If selected = 0 Then
+                        lblImpactoNoConfigurado.Text = GetGlobalResourceObject("MensajeError", "errTipoImpactoNoConfigurado") & " [Tipo Impacto Nro.: " & codigoImpacto & "]"
                         Me.lblImpactoNoConfigurado.Visible = True
-                    Else
-                        Me.lblImpactoNoConfigurado.Visible = False
                     End If
                 Else
                     ' Unticked rows are saved with 0, so un-ticking a type removes it from the
