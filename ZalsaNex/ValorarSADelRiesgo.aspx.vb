@@ -13,11 +13,11 @@ Partial Public Class ValorarSADelRiesgo
     ''' <summary>
     ''' Funcion: variable para almacenar Id de la empresa
     ''' </summary>
-    Shared idEmpresa As Integer
+    Dim idEmpresa As Integer
     ''' <summary>
     ''' Funcion: variable para almacenar Id del Estudio
     ''' </summary>
-    Shared idEstudio As Integer
+    Dim idEstudio As Integer
     ''' <summary>
     ''' Funcion: variable para almacenar Id de la Pagina 
     ''' </summary>
@@ -25,15 +25,15 @@ Partial Public Class ValorarSADelRiesgo
     ''' <summary>
     ''' Funcion: variable para almacenar Id de la Categoria
     ''' </summary>
-    Shared idEstudioCategoria As Integer
+    Dim idEstudioCategoria As Integer
     ''' <summary>
     ''' Funcion: variable para almacenar Id del Area 
     ''' </summary>
-    Shared idEstudioArea As Integer
+    Dim idEstudioArea As Integer
     ''' <summary>
     ''' Funcion: variable para almacenar Id del Escenario 
     ''' </summary>
-    Shared idEstudioEscenario As Integer
+    Dim idEstudioEscenario As Integer
     ''' <summary>
     ''' Funcion: variable para almacenar Promedio General
     ''' </summary>
@@ -41,11 +41,11 @@ Partial Public Class ValorarSADelRiesgo
     ''' <summary>
     ''' Funcion: variable para almacenar Id del Monitoreo Actual
     ''' </summary>
-    Shared idMonitoreoActual As Integer
+    Dim idMonitoreoActual As Integer
     ''' <summary>
     ''' Funcion: variable para almacenar Id de la Oficina
     ''' </summary>
-    Shared idEstudioOficina As Integer
+    Dim idEstudioOficina As Integer
     ''' <summary>
     ''' Funcion: variable para actualizar estado
     ''' </summary>
@@ -123,6 +123,9 @@ Partial Public Class ValorarSADelRiesgo
         End If
         If lblIdPagina.Text <> "" Then
             idPagina = CInt(lblIdPagina.Text)
+        End If
+        If lblIdMonitoreo.Text <> "" Then
+            idMonitoreoActual = CInt(lblIdMonitoreo.Text)
         End If
         habilitarControles()
 
@@ -238,6 +241,9 @@ Partial Public Class ValorarSADelRiesgo
     Protected Sub cargarEscenarios()
         Dim daoCumplimiento As New DaoEvaluacionCumplimiento
         Dim dsAmenazas As DsEstudioAmenaza
+        If drpEscenarios.Items.Count() = 0 Then
+            Exit Sub
+        End If
         idEstudioEscenario = drpEscenarios.SelectedValue
         dsAmenazas = daoCumplimiento.CumplimientoXEscenario(idEmpresa, idEstudio, idMonitoreoActual, idEstudioEscenario)
         gvListaAmenaza.DataSource = dsAmenazas
@@ -254,6 +260,9 @@ Partial Public Class ValorarSADelRiesgo
 
         Dim daoCumplimiento As New DaoEvaluacionCumplimiento
         Dim dsAmenazas As DsEstudioAmenaza
+        If drpAreas.Items.Count() = 0 Then
+            Exit Sub
+        End If
         idEstudioArea = drpAreas.SelectedValue
         btnVerPromedioPE.Visible = True
         dsAmenazas = daoCumplimiento.CumplimientoXAreaEscenario(CInt(lblIdEmpresa.Text), CInt(lblIdEstudio.Text), CInt(lblIdMonitoreo.Text), idEstudioArea)
@@ -299,6 +308,9 @@ Partial Public Class ValorarSADelRiesgo
         Dim servicioEtapaSiete As ISistemaGestionRiesgosEtapaSiete
         Dim dsAmenazas As DsEstudioAmenaza
         servicioEtapaSiete = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaSiete)
+        If drpCategorias.Items.Count() = 0 Then
+            Exit Sub
+        End If
         idEstudioCategoria = drpCategorias.SelectedValue
         dsAmenazas = daoCumplimiento.CumplimientoXCategoriaArea(idEmpresa, idEstudio, idMonitoreoActual, idEstudioCategoria)
 
