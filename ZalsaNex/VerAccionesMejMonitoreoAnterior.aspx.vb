@@ -26,7 +26,9 @@ Public Class VerAccionesMejMonitoreoAnterior
                 ActualizarEstadoAccionesMejDeMonitoreoAnterior(idEmpresa)
 
                 'Funcionamiento de Mensajes
-                lblNoAccionesAnteriores.Visible = True
+                If lblIdMonitoreoBcp.Text = "" Then
+                    lblNoAccionesAnteriores.Visible = True
+                End If
 
             End If
 
