@@ -168,9 +168,11 @@ Public Class VerAmenazasPorRangoYNivel
         gvMatriz.DataBind()
         ' Hiding the header cell as well keeps the header aligned with the data rows, whose first
         ' cell is also hidden.
-        gvMatriz.HeaderRow.Cells(0).Visible = False
-        gvMatriz.HeaderRow.Cells(1).Visible = True
-        gvMatriz.HeaderRow.Cells(1).Font.Bold = True
+        If gvMatriz.HeaderRow IsNot Nothing Then
+            gvMatriz.HeaderRow.Cells(0).Visible = False
+            gvMatriz.HeaderRow.Cells(1).Visible = True
+            gvMatriz.HeaderRow.Cells(1).Font.Bold = True
+        End If
 
         numColumnas = 0
         daoAmenazas = New DaoEstudioAmenaza
