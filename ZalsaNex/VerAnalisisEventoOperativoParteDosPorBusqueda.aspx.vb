@@ -315,9 +315,9 @@ Public Class VerAnalisisEventoOperativoParteDosPorBusqueda
     ''' </summary>
     Protected Sub gvListaAgentes_PageIndexChanging(sender As Object, e As System.Web.UI.WebControls.GridViewPageEventArgs) Handles gvListaAgentes.PageIndexChanging
         Dim rero As IRero = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.Rero), IRero)
-        ' The study check uses the id restored from lblIdEventoOperativo, while the list queries
-        ' below use lblIdEventoOperativoConsulta.
-        tieneEstudio = ConsultarSiProcesoTieneEstudio(idEventoOperativo)
+        ' The study check uses the id restored from lblIdEventoOperativoConsulta, as do the list
+        ' queries below.
+        tieneEstudio = ConsultarSiProcesoTieneEstudio(idEventoOperativoConsulta)
         Dim dsEventoAgente As DsEventoAgente
         If tieneEstudio Then
             dsEventoAgente = rero.ConsultarAgentesRelacionadosConAmenazaAndEvento(lblIdAmenaza.Text, lblIdEstudio.Text, lblIdEventoOperativoConsulta.Text)
@@ -333,9 +333,9 @@ Public Class VerAnalisisEventoOperativoParteDosPorBusqueda
 
     Protected Sub gvListaActivos_PageIndexChanging(sender As Object, e As System.Web.UI.WebControls.GridViewPageEventArgs) Handles gvListaActivos.PageIndexChanging
         Dim rero As IRero = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.Rero), IRero)
-        ' The study check uses the id restored from lblIdEventoOperativo, while the list queries
-        ' below use lblIdEventoOperativoConsulta.
-        tieneEstudio = ConsultarSiProcesoTieneEstudio(idEventoOperativo)
+        ' The study check uses the id restored from lblIdEventoOperativoConsulta, as do the list
+        ' queries below.
+        tieneEstudio = ConsultarSiProcesoTieneEstudio(idEventoOperativoConsulta)
         Dim dsEventoActivo As DsEventoActivo
         If tieneEstudio Then
             dsEventoActivo = rero.ConsultarActivosRelacionadosConAmenazaAndEvento(lblIdAmenaza.Text, lblIdEstudio.Text, lblIdEventoOperativoConsulta.Text)
