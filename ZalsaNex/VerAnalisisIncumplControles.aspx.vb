@@ -240,17 +240,19 @@ Public Class VerAnalisisIncumplControles
         gvMatriz.DataBind()
 
         ' The header id cell is hidden to match the hidden id cell in each data row.
-        gvMatriz.HeaderRow.Cells(0).Visible = False
-        gvMatriz.HeaderRow.Cells(1).Visible = True
-        gvMatriz.HeaderRow.Cells(2).Visible = True
-        gvMatriz.HeaderRow.Cells(3).Visible = True
-        gvMatriz.HeaderRow.Cells(4).Visible = True
+        If gvMatriz.HeaderRow IsNot Nothing Then
+            gvMatriz.HeaderRow.Cells(0).Visible = False
+            gvMatriz.HeaderRow.Cells(1).Visible = True
+            gvMatriz.HeaderRow.Cells(2).Visible = True
+            gvMatriz.HeaderRow.Cells(3).Visible = True
+            gvMatriz.HeaderRow.Cells(4).Visible = True
 
-        'Se ponen en negrilla los encabezados
-        gvMatriz.HeaderRow.Cells(1).Font.Bold = True
-        gvMatriz.HeaderRow.Cells(2).Font.Bold = True
-        gvMatriz.HeaderRow.Cells(3).Font.Bold = True
-        gvMatriz.HeaderRow.Cells(4).Font.Bold = True
+            'Se ponen en negrilla los encabezados
+            gvMatriz.HeaderRow.Cells(1).Font.Bold = True
+            gvMatriz.HeaderRow.Cells(2).Font.Bold = True
+            gvMatriz.HeaderRow.Cells(3).Font.Bold = True
+            gvMatriz.HeaderRow.Cells(4).Font.Bold = True
+        End If
 
         Dim c As TableCell
         Dim labelCalificacionx As Label
@@ -450,17 +452,19 @@ Public Class VerAnalisisIncumplControles
         gvMatriz.DataSource = dt
         gvMatriz.DataBind()
 
-        gvMatriz.HeaderRow.Cells(0).Visible = False
-        gvMatriz.HeaderRow.Cells(1).Visible = True
-        gvMatriz.HeaderRow.Cells(2).Visible = True
-        gvMatriz.HeaderRow.Cells(3).Visible = True
-        gvMatriz.HeaderRow.Cells(4).Visible = True
+        If gvMatriz.HeaderRow IsNot Nothing Then
+            gvMatriz.HeaderRow.Cells(0).Visible = False
+            gvMatriz.HeaderRow.Cells(1).Visible = True
+            gvMatriz.HeaderRow.Cells(2).Visible = True
+            gvMatriz.HeaderRow.Cells(3).Visible = True
+            gvMatriz.HeaderRow.Cells(4).Visible = True
 
-        'Se ponen en negrilla los encabezados
-        gvMatriz.HeaderRow.Cells(1).Font.Bold = True
-        gvMatriz.HeaderRow.Cells(2).Font.Bold = True
-        gvMatriz.HeaderRow.Cells(3).Font.Bold = True
-        gvMatriz.HeaderRow.Cells(4).Font.Bold = True
+            'Se ponen en negrilla los encabezados
+            gvMatriz.HeaderRow.Cells(1).Font.Bold = True
+            gvMatriz.HeaderRow.Cells(2).Font.Bold = True
+            gvMatriz.HeaderRow.Cells(3).Font.Bold = True
+            gvMatriz.HeaderRow.Cells(4).Font.Bold = True
+        End If
 
         Dim c As TableCell
         Dim labelCalificacionx As Label
@@ -567,6 +571,7 @@ Public Class VerAnalisisIncumplControles
         v.IdPlanAuditoria = idPlanAuditoria
         v.Fila = numeroFila
         v.Opcion = opcion
+        rvReporteGraficaTortaAnalisisIncumplSGR.Visible = gvMatriz.Rows.Count > 0
 
         rvReporteGraficaTortaAnalisisIncumplSGR.Focus()
 
