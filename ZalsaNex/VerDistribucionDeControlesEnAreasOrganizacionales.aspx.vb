@@ -118,6 +118,11 @@ Public Class VerDistribucionDeControlesEnAreasOrganizacionales
         Else
             gvListaAreas.Visible = False
             lblAreas.Visible = False
+            lblNoControles.Visible = False
+            gvListaControles.Visible = False
+            lblControles.Visible = False
+            tblControl.Visible = False
+            lblControl.Visible = False
         End If
 
 
