@@ -207,7 +207,7 @@ Public Class VerEstadisticasEstadoAccionesCumplNormas
                         Dim porcentaje As Decimal
                         ' The count is a share of all listed actions for the company. For example,
                         ' 3 of 12 actions gives 25.
-                        porcentaje = 100 * CDec(numeroAccionesMejoramientoPorIdEstadoAccion / totalFilasAccionesMejoramiento)
+                        porcentaje = If(totalFilasAccionesMejoramiento = 0, 0D, 100 * CDec(numeroAccionesMejoramientoPorIdEstadoAccion / totalFilasAccionesMejoramiento))
                         lsumaPorcentaje.Text = porcentaje
                         lsumaPorcentaje.Visible = True
                     End If
