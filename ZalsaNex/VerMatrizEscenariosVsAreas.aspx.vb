@@ -110,9 +110,11 @@ Partial Public Class VerMatrizEscenariosVsAreas
         gvMatriz.DataBind()
 
 
-        Me.gvMatriz.HeaderRow.Cells(0).Visible = False
-        Me.gvMatriz.HeaderRow.Cells(1).Visible = True
-        Me.gvMatriz.HeaderRow.Cells(2).Visible = True
+        If Me.gvMatriz.HeaderRow IsNot Nothing Then
+            Me.gvMatriz.HeaderRow.Cells(0).Visible = False
+            Me.gvMatriz.HeaderRow.Cells(1).Visible = True
+            Me.gvMatriz.HeaderRow.Cells(2).Visible = True
+        End If
 
         For Each fila As GridViewRow In gvMatriz.Rows
 
