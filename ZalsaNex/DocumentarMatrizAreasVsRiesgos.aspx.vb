@@ -107,9 +107,11 @@ Public Class DocumentarMatrizAreasVsRiesgos
         gvMatriz.DataSource = tablaMatriz
         gvMatriz.DataBind()
 
-        gvMatriz.HeaderRow.Cells(0).Visible = False
-        gvMatriz.HeaderRow.Cells(1).Visible = True
-        gvMatriz.HeaderRow.Cells(2).Visible = True
+        If gvMatriz.HeaderRow IsNot Nothing Then
+            gvMatriz.HeaderRow.Cells(0).Visible = False
+            gvMatriz.HeaderRow.Cells(1).Visible = True
+            gvMatriz.HeaderRow.Cells(2).Visible = True
+        End If
 
         For Each gridRow As GridViewRow In gvMatriz.Rows
             If gridRow.RowType = DataControlRowType.DataRow Then

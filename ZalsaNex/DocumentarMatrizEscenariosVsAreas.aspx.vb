@@ -100,9 +100,11 @@ Public Class DocumentarMatrizEscenariosVsAreas
 
         gvMatriz.DataSource = tablaMatriz
         gvMatriz.DataBind()
-        gvMatriz.HeaderRow.Cells(0).Visible = False
-        gvMatriz.HeaderRow.Cells(1).Visible = True
-        gvMatriz.HeaderRow.Cells(2).Visible = True
+        If gvMatriz.HeaderRow IsNot Nothing Then
+            gvMatriz.HeaderRow.Cells(0).Visible = False
+            gvMatriz.HeaderRow.Cells(1).Visible = True
+            gvMatriz.HeaderRow.Cells(2).Visible = True
+        End If
 
         ' Recorrer las filas y columnas para establecer los linkbutton
         Dim fila As GridViewRow

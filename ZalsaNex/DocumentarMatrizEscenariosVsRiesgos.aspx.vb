@@ -93,9 +93,11 @@ Public Class DocumentarMatrizEscenariosVsRiesgos
         gvMatriz.DataBind()
 
         ''Quitar Columnas
-        gvMatriz.HeaderRow.Cells(0).Visible = False
-        gvMatriz.HeaderRow.Cells(1).Visible = True
-        gvMatriz.HeaderRow.Cells(2).Visible = True
+        If gvMatriz.HeaderRow IsNot Nothing Then
+            gvMatriz.HeaderRow.Cells(0).Visible = False
+            gvMatriz.HeaderRow.Cells(1).Visible = True
+            gvMatriz.HeaderRow.Cells(2).Visible = True
+        End If
 
         For Each rowGridView As GridViewRow In gvMatriz.Rows
             If rowGridView.RowType = DataControlRowType.DataRow Then

@@ -95,9 +95,11 @@ Public Class VerMatrizAreasVsRiesgos
 
         gvMatriz.DataSource = dt
         gvMatriz.DataBind()
-        gvMatriz.HeaderRow.Cells(0).Visible = False
-        gvMatriz.HeaderRow.Cells(1).Visible = True
-        gvMatriz.HeaderRow.Cells(2).Visible = True
+        If gvMatriz.HeaderRow IsNot Nothing Then
+            gvMatriz.HeaderRow.Cells(0).Visible = False
+            gvMatriz.HeaderRow.Cells(1).Visible = True
+            gvMatriz.HeaderRow.Cells(2).Visible = True
+        End If
 
         For Each filaGrid As GridViewRow In gvMatriz.Rows
 

@@ -99,9 +99,11 @@ Public Class VerMatrizEscenariosVsRiesgos
         gvMatriz.DataBind()
 
         ' Se oculta la primera columna
-        gvMatriz.HeaderRow.Cells(0).Visible = False
-        gvMatriz.HeaderRow.Cells(1).Visible = True
-        gvMatriz.HeaderRow.Cells(2).Visible = True
+        If gvMatriz.HeaderRow IsNot Nothing Then
+            gvMatriz.HeaderRow.Cells(0).Visible = False
+            gvMatriz.HeaderRow.Cells(1).Visible = True
+            gvMatriz.HeaderRow.Cells(2).Visible = True
+        End If
         ' Se hace recorrido de la matriz y se muestran las amenazas de cada celda
         Dim fila2 As GridViewRow
         For Each fila2 In gvMatriz.Rows
