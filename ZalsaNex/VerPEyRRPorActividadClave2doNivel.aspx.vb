@@ -174,7 +174,7 @@ Public Class VerPEyRRPorActividadClave2doNivel
                     gvRequerimiento.Visible = True
 
                     ''Actualizar reporte grafico
-                    consultarAreasPorActividad(idActividadCritica, CInt(lblIdMonitoreoBcp.Text))
+                    consultarCategoriasPorActividad(idActividadCritica, CInt(lblIdMonitoreoBcp.Text))
                 End If
             End If
         Catch ex As Com.Alvozo.LogicaNegocio.ExceptionLogicaNegocio
