@@ -123,8 +123,6 @@ Public Class VerPEyRRPorActividadClave2doNivel
                 Dim servicioMonitoreoBcp As Com.Alvozo.LogicaNegocio.BCP.IMonitoreoBcp = CType(Com.Alvozo.LogicaNegocio.LocalizadorServicios.ObtenerServicio(Com.Alvozo.LogicaNegocio.LocalizadorServicios.MonitoreoBcp), Com.Alvozo.LogicaNegocio.BCP.IMonitoreoBcp)
                 Dim DsRequerimientoBcp As Com.Alvozo.LogicaNegocio.DsRequerimientoBcp
                 DsRequerimientoBcp = servicioMonitoreoBcp.ConsultarRequerimientosAsociadosAreaAndActividadClaveEnMonitoreoActual(idActividadCritica, index, CInt(lblIdMonitoreoBcp.Text))
-                ' When no requirements come back, gvRequerimiento keeps whatever it showed before,
-                ' including its visibility.
                 If DsRequerimientoBcp.TblRequerimientoBcp.Count > 0 Then
                     gvRequerimiento.DataSource = DsRequerimientoBcp
                     gvRequerimiento.DataBind()
@@ -132,6 +130,8 @@ Public Class VerPEyRRPorActividadClave2doNivel
 
                     ''Actualizar reporte grafico
                     consultarAreasPorActividad(idActividadCritica, CInt(lblIdMonitoreoBcp.Text))
+                Else
+                    gvRequerimiento.Visible = False
                 End If
             End If
         Catch ex As Com.Alvozo.LogicaNegocio.ExceptionLogicaNegocio
@@ -167,7 +167,6 @@ Public Class VerPEyRRPorActividadClave2doNivel
                 Dim DsRequerimientoBcp As Com.Alvozo.LogicaNegocio.DsRequerimientoBcp
                 DsRequerimientoBcp = servicioMonitoreoBcp.ConsultarRequerimientosAsociadosCategoriaAndActividadClaveEnMonitoreoActual(idActividadCritica, index, CInt(lblIdMonitoreoBcp.Text))
 
-                ' When no requirements come back, gvRequerimiento keeps whatever it showed before.
                 If DsRequerimientoBcp.TblRequerimientoBcp.Count > 0 Then
                     gvRequerimiento.DataSource = DsRequerimientoBcp
                     gvRequerimiento.DataBind()
@@ -175,6 +174,8 @@ Public Class VerPEyRRPorActividadClave2doNivel
 
                     ''Actualizar reporte grafico
                     consultarCategoriasPorActividad(idActividadCritica, CInt(lblIdMonitoreoBcp.Text))
+                Else
+                    gvRequerimiento.Visible = False
                 End If
             End If
         Catch ex As Com.Alvozo.LogicaNegocio.ExceptionLogicaNegocio

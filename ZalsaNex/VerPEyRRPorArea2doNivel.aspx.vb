@@ -118,8 +118,6 @@ Public Class VerPEyRRPorArea2doNivel
                 LN = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.MonitoreoBcp)
                 Dim ds As DsRequerimientoBcp
                 ds = LN.ConsultarRequerimientosAsociadosActividadAndAreaEnMonitoreoActual(idActividad, idArea, lblIdMonitoreoBcp.Text)
-                ' With no requirements nothing is rebound, and any earlier requirement list stays
-                ' shown.
                 If ds.TblRequerimientoBcp.Count > 0 Then
                     gvRequerimiento.DataSource = ds
                     gvRequerimiento.DataBind()
@@ -127,6 +125,8 @@ Public Class VerPEyRRPorArea2doNivel
                     ' Rebinding also calls generarGrafica, which sets the chart parameters again
                     ' for this postback.
                     consultarActividadesPorArea(idArea, lblIdMonitoreoBcp.Text)
+                Else
+                    gvRequerimiento.Visible = False
                 End If
             End If
 
@@ -162,6 +162,8 @@ Public Class VerPEyRRPorArea2doNivel
                     gvRequerimiento.DataBind()
                     gvRequerimiento.Visible = True
                     consultarCategoriasPorArea(idArea, lblIdMonitoreoBcp.Text)
+                Else
+                    gvRequerimiento.Visible = False
                 End If
             End If
 

@@ -167,6 +167,8 @@ Partial Public Class VerPEyRRPorCategoria2doNivel
                     Me.gvRequerimiento.Visible = True
 
                     Me.consultarActividadesPorCategoria(idCategoriaBcp, lblIdMonitoreoBcp.Text)
+                Else
+                    Me.gvRequerimiento.Visible = False
                 End If
             End If
         Catch ex As ExceptionLogicaNegocio
@@ -189,6 +191,8 @@ Partial Public Class VerPEyRRPorCategoria2doNivel
                     Me.gvRequerimiento.DataBind()
                     Me.gvRequerimiento.Visible = True
                     Me.consultarAreasPorCategoria(idCategoriaBcp, lblIdMonitoreoBcp.Text)
+                Else
+                    Me.gvRequerimiento.Visible = False
                 End If
             End If
         Catch ex As ExceptionLogicaNegocio

@@ -148,8 +148,6 @@ Public Class VerPEyRRPorOficina2doNivel
 
                 dsRequerimientos = monitoreoService.ConsultarRequerimientosAsociadosActividadAndOficinaEnMonitoreoActual(idActividadClick, idOficina, lblIdMonitoreoBcp.Text)
 
-                ' When no requirements are returned, the requirement grid and the activity grid
-                ' are left as they were.
                 If (dsRequerimientos.TblRequerimientoBcp.Count > 0) Then
                     gvRequerimiento.DataSource = dsRequerimientos
                     gvRequerimiento.DataBind()
@@ -158,6 +156,8 @@ Public Class VerPEyRRPorOficina2doNivel
                     ' This rebinds the activity grid and rebuilds the chart after the requirements
                     ' are shown.
                     consultarActividadesPorOficina(idOficina, lblIdMonitoreoBcp.Text)
+                Else
+                    gvRequerimiento.Visible = False
                 End If
 
             End If
@@ -201,6 +201,8 @@ Public Class VerPEyRRPorOficina2doNivel
                     ' This rebinds the category grid and rebuilds the chart after the requirements
                     ' are shown.
                     consultarCategoriasPorOficina(idOficina, lblIdMonitoreoBcp.Text)
+                Else
+                    gvRequerimiento.Visible = False
                 End If
 
             End If

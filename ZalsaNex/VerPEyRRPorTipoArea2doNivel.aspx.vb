@@ -104,6 +104,8 @@ Public Class VerPEyRRPorTipoArea2doNivel
                     gvRequerimiento.DataBind()
                     gvRequerimiento.Visible = True
                     consultarActividadesPorTipoArea(idTipoArea, CType(lblIdMonitoreoBcp.Text, Integer))
+                Else
+                    gvRequerimiento.Visible = False
                 End If
 
             End If
@@ -139,6 +141,8 @@ Public Class VerPEyRRPorTipoArea2doNivel
                     gvRequerimiento.DataBind()
                     gvRequerimiento.Visible = True
                     consultarCategoriasPorTipoArea(idTipoArea, CType(lblIdMonitoreoBcp.Text, Integer))
+                Else
+                    gvRequerimiento.Visible = False
                 End If
 
             End If
