@@ -10,11 +10,11 @@ Public Class VerPromedioRRPorAreaSegunMonitoreoActual
     Inherits BasePage
 
 
-    Private Shared idEmpresa As Integer
-    Private Shared idEstudio As Integer
-    Private Shared idEstudioArea As Integer
-    Private Shared idMonitoreoActual As Integer
-    Private Shared idEstudioOficina As Integer
+    Private idEmpresa As Integer
+    Private idEstudio As Integer
+    Private idEstudioArea As Integer
+    Private idMonitoreoActual As Integer
+    Private idEstudioOficina As Integer
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         If Not IsPostBack Then
@@ -22,6 +22,7 @@ Public Class VerPromedioRRPorAreaSegunMonitoreoActual
                 idEmpresa = Request("IdEmpresa")
             End If
             idMonitoreoActual = Request("IdMonitoreo")
+            ViewState("IdMonitoreo") = idMonitoreoActual
             If Not IsNothing(Request("IdEstudio")) Then
                 idEstudio = Request("IdEstudio")
                 LlenarDatosAreas(idEstudio)
@@ -35,6 +36,9 @@ Public Class VerPromedioRRPorAreaSegunMonitoreoActual
         End If
         If lblIdEstudio.Text <> "" Then
             idEstudio = CInt(lblIdEstudio.Text)
+        End If
+        If Not IsNothing(ViewState("IdMonitoreo")) Then
+            idMonitoreoActual = CInt(ViewState("IdMonitoreo"))
         End If
         habilitarControles()
     End Sub
