@@ -79,7 +79,7 @@ Public Class VerReporteEvalAmenazasDDControlesPorCategorias
     End Sub
 
     Private Sub MostrarDatosAmenazas()
-        idEstudioCategoria = drpCategorias.SelectedValue
+        If drpCategorias.SelectedValue <> "" Then idEstudioCategoria = CInt(drpCategorias.SelectedValue)
         Dim sgrNegocio As ISistemaGestionRiesgosEtapaCuatro = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaCuatro)
         Dim dsAmenazasCategoria As DsEstudioAmenaza
         'Se mostrará en el DataGrid la lista de amenazas asociadas a la categoria que se selecciono en el Dropdown
@@ -227,7 +227,7 @@ Public Class VerReporteEvalAmenazasDDControlesPorCategorias
 
     
     Protected Sub btnReporte_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnReporte.Click
-        idEstudioCategoria = drpCategorias.SelectedValue
+        If drpCategorias.SelectedValue <> "" Then idEstudioCategoria = CInt(drpCategorias.SelectedValue)
         Response.Redirect("../Reportes/Etapa4/ReporteEvaluacionAmenazasDespuesDeControlesAgrupadoPorCategoria.aspx?IdEmpresa=" & idEmpresa & "&IdEstudio=" & idEstudio & "&IdEstudioCategoria=" & idEstudioCategoria)
     End Sub
 
