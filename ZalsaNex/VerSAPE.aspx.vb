@@ -5,10 +5,10 @@ Imports Com.Alvozo.LogicaNegocio
 Public Class VerSAPE
     Inherits BasePage
 
-    Public Shared idEmpresa As Integer
-    Public Shared idEstudio As Integer
-    Public Shared idEstudioCategoria As Integer
-    Public Shared actualizarEstado As Boolean
+    Public idEmpresa As Integer
+    Public idEstudio As Integer
+    Public idEstudioCategoria As Integer
+    Public actualizarEstado As Boolean
 #Region " Controles del Formulario "
 
     Protected WithEvents lblIdEmpresa As Label
@@ -47,6 +47,10 @@ Public Class VerSAPE
 
     Protected Sub Page_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.ucErroresLN.Visible = False
+
+        If IsPostBack Then
+            actualizarEstado = CBool(ViewState("actualizarEstado"))
+        End If
 
         If Not IsPostBack Then
 
@@ -120,6 +124,11 @@ Public Class VerSAPE
             actualizarEstado = False
         End If
 
+        If drpCategorias.SelectedValue = "" Then
+            idEstudioCategoria = 0
+            gvListaAmenaza.Visible = False
+            Exit Sub
+        End If
         idEstudioCategoria = CType(drpCategorias.SelectedValue, Integer)
         Dim dsEstudioAmenaza As Com.Alvozo.LogicaNegocio.DsEstudioAmenaza = sgrEtapaCuatro.ConsultarSAPEdeAmenazasAgrupadoPorIdCategoriaRiesgo(idEstudioCategoria, actualizarEstado)
         gvListaAmenaza.DataSource = dsEstudioAmenaza
@@ -323,9 +332,8 @@ Public Class VerSAPE
         Me.lblNombreEstudio.Text = dsEstudio.TblEstudio(0).nombreEstudio
         Me.lblNombreEmpresa.Text = dsEstudio.TblEstudio(0).nombreEmpresa
 
-        If Not (dsEstudio.TblEstudio(0).terminado) Then
-            actualizarEstado = True
-        End If
+        actualizarEstado = Not (dsEstudio.TblEstudio(0).terminado)
+        ViewState("actualizarEstado") = actualizarEstado
 
     End Sub
 
