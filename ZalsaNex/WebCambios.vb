@@ -24,7 +24,7 @@ Public Class WebCambios
     End Function
 
     Public Shared Function ObtenerCadenaComoFecha(ByVal cadena As String) As DateTime
-        Return DateTime.ParseExact(cadena.Replace("AM", "A.M.").Replace("PM", "P.M."), "dd/MM/yyyy hh:mm:ss", CultureInfo.GetCultureInfo("es-CO"))
+        Return DateTime.ParseExact(cadena.Replace("AM", "A.M.").Replace("PM", "P.M."), New String() {"dd/MM/yyyy hh:mm:ss tt", "dd/MM/yyyy HH:mm:ss"}, CultureInfo.GetCultureInfo("es-CO"), DateTimeStyles.None)
     End Function
 
     Public Shared Function ObtenerFechaNula() As DateTime
@@ -43,7 +43,7 @@ Public Class WebCambios
 
     Public Shared Function ObtenerFechaComoCadena(ByVal fecha As DateTime) As String
         If IsNothing(fecha) Then Return ""
-        Return fecha.ToString("dd/MM/yyyy hh:mm:ss").Replace("a.m.", "AM").Replace("p.m.", "PM")
+        Return fecha.ToString("dd/MM/yyyy hh:mm:ss tt").Replace("a.m.", "AM").Replace("p.m.", "PM")
     End Function
 
     Public Shared Function ObtenerCadenaComoFechaSinHora(ByVal cadena As String) As DateTime
