@@ -150,12 +150,12 @@ Public Class ReporteAmenazaDependencia
         Next
 
         For Each estudioAmenazaArea As DsEstudioAmenazaArea.TblEstudioAmenazaAreaRow In resultado.TblEstudioAmenazaArea
-            Dim significado As Integer
+            Dim significado As Double
             ' With an empty result or all counts at zero, every share is 0. Without this check,
-            ' 0/0 gives NaN, which cannot be converted to an Integer.
+            ' 0/0 gives NaN, which is not a valid share.
             If totAmenazas > 0 Then
                 ' Every share comes from the total summed above, so both loops must run in this
-                ' order. Example: 30 of 120 threats gives 25. The result is stored in an Integer.
+                ' order. Example: 30 of 120 threats gives 25. The result keeps two decimals.
                 significado = Math.Round(Convert.ToDouble(estudioAmenazaArea.totalAmenazas) / Convert.ToDouble(totAmenazas) * Convert.ToDouble(100), 2)
             Else
                 significado = 0

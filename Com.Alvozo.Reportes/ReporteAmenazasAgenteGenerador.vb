@@ -218,16 +218,14 @@ Partial Public Class ReporteAmenazasAgenteGenerador
             intTotalAmenazas = intTotalAmenazas + estudio.TotalAmenazas
         Next
 
-        Dim intSignificado As Integer
+        Dim intSignificado As Double
         For Each estudio In dsEstudio.TblEstudioAmenazaAgente
             ' A zero total, from an empty table or all-zero counts, would divide by zero, so every
             ' share is set to 0 instead.
             If intTotalAmenazas > 0 Then
-                ' Divides as Double, rounds to 2 decimals, then CInt rounds again to a whole
-                ' number. For example, 1 of 3 threats gives 33.333, then 33.33, then 33. Because
-                ' each share is rounded on its own, the shares can total other than 100. Three
-                ' agents with 1 threat each show 33 each, 99 in all.
-                intSignificado = CInt(Math.Round(Convert.ToDouble(estudio.TotalAmenazas) / Convert.ToDouble(intTotalAmenazas) * Convert.ToDouble(100), 2))
+                ' Divides as Double and rounds to 2 decimals. For example, 1 of 3 threats gives
+                ' 33.333, then 33.33.
+                intSignificado = Math.Round(Convert.ToDouble(estudio.TotalAmenazas) / Convert.ToDouble(intTotalAmenazas) * Convert.ToDouble(100), 2)
             Else
                 intSignificado = 0
             End If
