@@ -135,7 +135,7 @@ Partial Public Class ReporteAmenazaEscenario
 
 
         For Each detail As Com.Alvozo.LogicaNegocio.DsEstudioAmenazaEscenario.TblEstudioAmenazaEscenarioRow In dsEstudioAmenazaRiesgos.TblEstudioAmenazaEscenario
-            Dim significadoRiesgo As Integer
+            Dim significadoRiesgo As Double
             'Si total es 0, no se podrá dividir y provocará una excepción
             If total > 0 Then
                 'Agregado convert.todouble() ya que existia un error con
