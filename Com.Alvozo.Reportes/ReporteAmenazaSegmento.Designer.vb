@@ -179,7 +179,7 @@ Partial Class ReporteAmenazaSegmento
         '
         Me.Group1.GroupFooter = Me.GroupFooterSection1
         Me.Group1.GroupHeader = Me.GroupHeaderSection1
-        Me.Group1.Grouping.AddRange(New Telerik.Reporting.Data.Grouping() {New Telerik.Reporting.Data.Grouping("=Fields.idAgente")})
+        Me.Group1.Grouping.AddRange(New Telerik.Reporting.Data.Grouping() {New Telerik.Reporting.Data.Grouping("=Fields.idSegmento")})
         '
         'GroupFooterSection1
         '
@@ -219,7 +219,7 @@ Partial Class ReporteAmenazaSegmento
         '
         Me.Group2.GroupFooter = Me.GroupFooterSection2
         Me.Group2.GroupHeader = Me.GroupHeaderSection2
-        Me.Group2.Grouping.AddRange(New Telerik.Reporting.Data.Grouping() {New Telerik.Reporting.Data.Grouping("=Fields.idSegmento")})
+        Me.Group2.Grouping.AddRange(New Telerik.Reporting.Data.Grouping() {New Telerik.Reporting.Data.Grouping("=Fields.idAgente")})
         '
         'GroupFooterSection2
         '
