@@ -323,7 +323,6 @@ Partial Public Class ReporteAmenazasPorRangoPerdida
         ' values.
         Chart1.PlotArea.XAxis.AutoScale = False
 
-        Chart1.Series.Add(serieAceptable)
         Chart1.PlotArea.XAxis.Visible = ChartAxisVisibility.True
 
 
