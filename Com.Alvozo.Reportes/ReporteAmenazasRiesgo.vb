@@ -238,7 +238,7 @@ Partial Public Class ReporteAmenazasRiesgo
 
         Dim interfaz As ISistemaGestionRiesgosEtapaDos = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaDos)
         Dim datos As DsRiesgoAmenazaEstudio
-        Dim completado As Integer
+        Dim completado As Double
 
         ' IdEstudio must be set before rendering, or the query runs with 0.
         datos = interfaz.ConsultarRiesgoInherentePorCategoriaRiesgo(IdEstudio)
@@ -251,7 +251,7 @@ Partial Public Class ReporteAmenazasRiesgo
         For Each rwRiesgoAmenaza As DsRiesgoAmenazaEstudio.TblRiesgoAmenazaEstudioRow In datos.TblRiesgoAmenazaEstudio
             ' When no row has threats, every share is set to 0 and no division takes place.
             If (totalAmenazas > 0) Then
-                ' Each row's share of all threats as a percentage, stored in an Integer; for
+                ' Each row's share of all threats as a percentage, rounded to two decimals; for
                 ' example, 3 threats out of 12 gives 25.
                 completado = Math.Round(System.Convert.ToDouble(rwRiesgoAmenaza.TotalAmenazas) / System.Convert.ToDouble(totalAmenazas) * System.Convert.ToDouble(100), 2)
             Else
