@@ -364,18 +364,17 @@ Partial Public Class ReporteCantCuantiaPerdidasAreaPorRango_Resumen
 
 		' Show data in chart
 		Dim u As Integer = 0
-		' colors and shadow are parallel arrays of 9 entries, and the u <= 8 bound below depends
+		' colors and shadow are parallel arrays of 9 entries, and the bound of 8 below depends
 		' on that length.
 		Dim colors As Color() = {Color.DarkCyan, Color.Maroon, Color.Purple, Color.DarkRed, Color.Khaki, Color.DodgerBlue, Color.DarkMagenta, Color.MediumVioletRed, Color.SeaGreen}
 		Dim shadow As Color() = {Color.MediumAquamarine, Color.Chocolate, Color.MediumPurple, Color.Red, Color.FloralWhite, Color.DeepSkyBlue, Color.Orchid, Color.MediumOrchid, Color.LightSeaGreen}
 		For Each item As ChartSeriesItem In legendSeries.Items
 
-			If u <= 8 Then
-				item.Appearance.FillStyle.MainColor = colors(u)
-				item.Appearance.FillStyle.SecondColor = shadow(u)
-			Else
+			If u > 8 Then
 				u = 0
 			End If
+			item.Appearance.FillStyle.MainColor = colors(u)
+			item.Appearance.FillStyle.SecondColor = shadow(u)
 			u = u + 1
 
 		Next
@@ -434,12 +433,11 @@ Partial Public Class ReporteCantCuantiaPerdidasAreaPorRango_Resumen
 		Dim shadow As Color() = {Color.MediumSeaGreen, Color.DodgerBlue, Color.Orchid, Color.Gold, Color.Aquamarine, Color.LightGray, Color.Crimson, Color.CadetBlue, Color.LightSeaGreen}
 
 		For Each item As ChartSeriesItem In legendSeries.Items
-			If u <= 8 Then
-				item.Appearance.FillStyle.MainColor = colors(u)
-				item.Appearance.FillStyle.SecondColor = shadow(u)
-			Else
+			If u > 8 Then
 				u = 0
 			End If
+			item.Appearance.FillStyle.MainColor = colors(u)
+			item.Appearance.FillStyle.SecondColor = shadow(u)
 			u = u + 1
 		Next
 

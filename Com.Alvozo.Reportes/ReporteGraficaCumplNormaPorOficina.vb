@@ -92,17 +92,17 @@ Public Class ReporteGraficaCumplNormaPorOficina
         i = 0
 
 
-        ' Both arrays must keep nine entries, because i indexes both and i <= 8 bounds it.
+        ' Both arrays must keep nine entries, because i indexes both and is reset past 8.
         Dim arrColors As System.Drawing.Color() = {System.Drawing.Color.DarkCyan, System.Drawing.Color.Maroon, System.Drawing.Color.Purple, System.Drawing.Color.DarkRed, System.Drawing.Color.Khaki, System.Drawing.Color.DodgerBlue, System.Drawing.Color.DarkMagenta, System.Drawing.Color.MediumVioletRed, System.Drawing.Color.SeaGreen}
         Dim arrColor2 As System.Drawing.Color() = {System.Drawing.Color.MediumAquamarine, System.Drawing.Color.Chocolate, System.Drawing.Color.MediumPurple, System.Drawing.Color.Red, System.Drawing.Color.FloralWhite, System.Drawing.Color.DeepSkyBlue, System.Drawing.Color.Orchid, System.Drawing.Color.MediumOrchid, System.Drawing.Color.LightSeaGreen}
 
         For Each item As ChartSeriesItem In serie1.Items
 
-            If i <= 8 Then
-                item.Appearance.FillStyle.MainColor = arrColors(i)
-                item.Appearance.FillStyle.SecondColor = arrColor2(i)
-            Else : i = 0
+            If i > 8 Then
+                i = 0
             End If
+            item.Appearance.FillStyle.MainColor = arrColors(i)
+            item.Appearance.FillStyle.SecondColor = arrColor2(i)
             i = i + 1
 
 

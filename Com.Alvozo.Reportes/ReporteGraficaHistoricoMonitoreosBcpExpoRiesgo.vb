@@ -126,12 +126,11 @@ Partial Public Class ReporteGraficaHistoricoMonitoreosBcpExpoRiesgo
         Dim collectionFrom As Color() = New Color() {Color.DarkCyan, Color.Maroon, Color.Purple, Color.DarkRed, Color.Tomato, Color.DodgerBlue, Color.DarkMagenta, Color.MediumVioletRed, Color.SeaGreen}
         Dim collectionTo As Color() = New Color() {Color.MediumAquamarine, Color.Chocolate, Color.MediumPurple, Color.Red, Color.Salmon, Color.DeepSkyBlue, Color.Orchid, Color.MediumOrchid, Color.LightSeaGreen}
         For Each item As ChartSeriesItem In serie.Items
-            If cont <= 8 Then
-                item.Appearance.FillStyle.MainColor = collectionFrom(cont)
-                item.Appearance.FillStyle.SecondColor = collectionTo(cont)
-            Else
+            If cont > 8 Then
                 cont = 0
             End If
+            item.Appearance.FillStyle.MainColor = collectionFrom(cont)
+            item.Appearance.FillStyle.SecondColor = collectionTo(cont)
             cont += 1
 
         Next

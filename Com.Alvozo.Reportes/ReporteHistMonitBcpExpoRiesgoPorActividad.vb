@@ -175,12 +175,11 @@ Partial Public Class ReporteHistMonitBcpExpoRiesgoPorActividad
         For Each item As Telerik.Reporting.Charting.ChartSeriesItem In cSeries.Items
             ' colors1 and colors2 are indexed together by contColor from 0 to 8, so both arrays
             ' need at least nine entries.
-            If contColor <= 8 Then
-                item.Appearance.FillStyle.MainColor = colors1(contColor)
-                item.Appearance.FillStyle.SecondColor = colors2(contColor)
-            Else
+            If contColor > 8 Then
                 contColor = 0
             End If
+            item.Appearance.FillStyle.MainColor = colors1(contColor)
+            item.Appearance.FillStyle.SecondColor = colors2(contColor)
 
             contColor = contColor + 1
         Next

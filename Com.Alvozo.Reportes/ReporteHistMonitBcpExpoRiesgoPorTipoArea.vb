@@ -141,15 +141,11 @@ Partial Public Class ReporteHistMonitBcpExpoRiesgoPorTipoArea
         For Each serie As Telerik.Reporting.Charting.ChartSeriesItem In serieMonitoreo.Items
 
             'agrupar por color, si no colorea bien se repite de color
-            If contar <= 8 Then
-
-                serie.Appearance.FillStyle.MainColor = arreglo(contar)
-                serie.Appearance.FillStyle.SecondColor = arreglo2(contar)
-
-            Else
+            If contar > 8 Then
                 contar = 0
-
             End If
+            serie.Appearance.FillStyle.MainColor = arreglo(contar)
+            serie.Appearance.FillStyle.SecondColor = arreglo2(contar)
             contar += 1
         Next
 
