@@ -337,15 +337,14 @@ Partial Public Class ReporteCantCuantiaPerdidasCategoriaPorRango_Resumen
         colorFill2 = {Color.MediumSeaGreen, Color.DodgerBlue, Color.Orchid, Color.Gold, Color.Aquamarine, Color.LightGray, Color.Crimson, Color.CadetBlue, Color.LightSeaGreen}
 
         ' Both palettes hold nine colours, so the index stays at 8 or below. On the tenth item the
-        ' index resets, so that item keeps the series colours and the eleventh resumes at the
-        ' second palette entry.
+        ' index resets, so that item takes the first palette entry and the colours repeat in
+        ' order.
         For Each serieItem As ChartSeriesItem In series0.Items
-            If i <= 8 Then
-                serieItem.Appearance.FillStyle.MainColor = colorFill1(i)
-                serieItem.Appearance.FillStyle.SecondColor = colorFill2(i)
-            Else
+            If i > 8 Then
                 i = 0
             End If
+            serieItem.Appearance.FillStyle.MainColor = colorFill1(i)
+            serieItem.Appearance.FillStyle.SecondColor = colorFill2(i)
             i += 1
         Next
 
@@ -407,12 +406,11 @@ Partial Public Class ReporteCantCuantiaPerdidasCategoriaPorRango_Resumen
         ' The same nine-entry rule as in Chart2 applies; both arrays must keep the same length, or
         ' the index check will read past the shorter one.
         For Each serieItem As ChartSeriesItem In series0.Items
-            If i <= 8 Then
-                serieItem.Appearance.FillStyle.MainColor = colorFill1(i)
-                serieItem.Appearance.FillStyle.SecondColor = colorFill2(i)
-            Else
+            If i > 8 Then
                 i = 0
             End If
+            serieItem.Appearance.FillStyle.MainColor = colorFill1(i)
+            serieItem.Appearance.FillStyle.SecondColor = colorFill2(i)
             i += 1
         Next
 
