@@ -333,7 +333,7 @@ Public Partial Class ReporteCantCuantiaPerdidasAreaPorRango_Detalle
     End Function
 
     Shared Function MostrarFechaSinHora(ByVal fecha As Date)
-        If IsNothing(fecha) Then
+        If fecha = Date.MinValue Then
             Return ""
         Else
             ' The es-CO culture is fixed here, so the day/month/year output does not depend on the

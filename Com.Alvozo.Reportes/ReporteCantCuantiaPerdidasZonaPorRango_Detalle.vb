@@ -288,7 +288,7 @@ Public Class ReporteCantCuantiaPerdidasZonaPorRango_Detalle
     ''' locale. Day 5 of month 3 prints as 05/03/yyyy.
     ''' </summary>
     Public Shared Function MostrarFechaSinHora(ByVal fecha As Date)
-        If IsNothing(fecha) Then Return ""
+        If fecha = Date.MinValue Then Return ""
         Return fecha.ToString("dd/MM/yyyy", CultureInfo.GetCultureInfo("es-CO"))
     End Function
 

@@ -145,7 +145,7 @@ Partial Public Class ReporteCantidadCuantiaPerdidasAreaOrganizacional_Detalle
     Public Shared Function MostrarFechaSinHora(ByVal fecha As Date)
         ' The date is always written as dd/MM/yyyy with the es-CO culture, so the result does not
         ' depend on the server's culture.
-        If IsNothing(fecha) Then
+        If fecha = Date.MinValue Then
             Return ""
         Else
             Return fecha.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.GetCultureInfo("es-CO"))

@@ -156,7 +156,7 @@ Partial Public Class ReporteCantidadCuantiaPerdidasZonaGeografica_Detalle
         End If
     End Function
     Public Shared Function MostrarFechaSinHora(ByVal fecha As DateTime)
-        If (IsNothing(fecha)) Then
+        If (fecha = Date.MinValue) Then
             Return ""
         Else
             ' The result is a string, so the text box's date Format cannot reshape it. Dates
