@@ -213,12 +213,11 @@ Partial Public Class ReporteCantidadCuantiaPerdidasAreaOrganizacional_Resumen
         Dim colores2 As Color() = New Color(8) {Color.MediumAquamarine, Color.Chocolate, Color.MediumPurple, Color.Red, _
                 Color.FloralWhite, Color.DeepSkyBlue, Color.Orchid, Color.MediumOrchid, Color.LightSeaGreen}
         For Each serieItem As Telerik.Reporting.Charting.ChartSeriesItem In series.Items
-            If (i <= 8) Then
-                serieItem.Appearance.FillStyle.MainColor = colores(i)
-                serieItem.Appearance.FillStyle.SecondColor = colores2(i)
-            Else
+            If (i > 8) Then
                 i = 0
             End If
+            serieItem.Appearance.FillStyle.MainColor = colores(i)
+            serieItem.Appearance.FillStyle.SecondColor = colores2(i)
             i = i + 1
         Next
 
@@ -264,12 +263,11 @@ Partial Public Class ReporteCantidadCuantiaPerdidasAreaOrganizacional_Resumen
         Dim colores2 As Color() = New Color(8) {Color.MediumSeaGreen, Color.DodgerBlue, Color.Orchid, Color.Gold, _
                 Color.Aquamarine, Color.LightGray, Color.Crimson, Color.CadetBlue, Color.LightSeaGreen}
         For Each serieItem As Telerik.Reporting.Charting.ChartSeriesItem In series.Items
-            If (i <= 8) Then
-                serieItem.Appearance.FillStyle.MainColor = colores(i)
-                serieItem.Appearance.FillStyle.SecondColor = colores2(i)
-            Else
+            If (i > 8) Then
                 i = 0
             End If
+            serieItem.Appearance.FillStyle.MainColor = colores(i)
+            serieItem.Appearance.FillStyle.SecondColor = colores2(i)
             i = i + 1
         Next
 
