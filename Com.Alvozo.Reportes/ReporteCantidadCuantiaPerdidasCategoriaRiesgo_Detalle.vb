@@ -813,7 +813,7 @@ Public Class ReporteCantidadCuantiaPerdidasCategoriaRiesgo_Detalle
     ''' Always formats as day/month/year with the es-CO culture, whatever culture the thread uses.
     ''' </summary>
     Public Shared Function MostrarFechaSinHora(ByVal fecha As DateTime)
-        If IsNothing(fecha) Then
+        If fecha = Date.MinValue Then
             Return ""
         End If
         Return fecha.ToString("dd/MM/yyyy", Globalization.CultureInfo.GetCultureInfo("es-CO"))
