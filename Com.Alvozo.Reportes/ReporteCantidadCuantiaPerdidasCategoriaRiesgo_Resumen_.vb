@@ -220,12 +220,11 @@ Partial Public Class ReporteCantidadCuantiaPerdidasCategoriaRiesgo_Resumen_
         Dim arrColor2() As Color = {Color.MediumAquamarine, Color.Chocolate, Color.MediumPurple, Color.Red, Color.FloralWhite, Color.DeepSkyBlue, Color.Orchid, Color.MediumOrchid, Color.LightSeaGreen}
 
         For Each serieItem As Telerik.Reporting.Charting.ChartSeriesItem In serie.Items
-            If count <= 8 Then
-                serieItem.Appearance.FillStyle.MainColor = arrColor(count)
-                serieItem.Appearance.FillStyle.SecondColor = arrColor2(count)
-            Else
+            If count > 8 Then
                 count = 0
             End If
+            serieItem.Appearance.FillStyle.MainColor = arrColor(count)
+            serieItem.Appearance.FillStyle.SecondColor = arrColor2(count)
             count = count + 1
         Next
 
@@ -278,12 +277,11 @@ Partial Public Class ReporteCantidadCuantiaPerdidasCategoriaRiesgo_Resumen_
         Dim arrColor() As Color = {Color.PaleGreen, Color.LightBlue, Color.Plum, Color.Yellow, Color.MediumAquamarine, Color.Lavender, Color.Red, Color.GhostWhite, Color.SeaGreen}
         Dim arrColor2() As Color = {Color.MediumSeaGreen, Color.DodgerBlue, Color.Orchid, Color.Gold, Color.Aquamarine, Color.LightGray, Color.Crimson, Color.CadetBlue, Color.LightSeaGreen}
         For Each serieItem As Telerik.Reporting.Charting.ChartSeriesItem In serie.Items
-            If count <= 8 Then
-                serieItem.Appearance.FillStyle.MainColor = arrColor(count)
-                serieItem.Appearance.FillStyle.SecondColor = arrColor2(count)
-            Else
+            If count > 8 Then
                 count = 0
             End If
+            serieItem.Appearance.FillStyle.MainColor = arrColor(count)
+            serieItem.Appearance.FillStyle.SecondColor = arrColor2(count)
             count = count + 1
         Next
 
