@@ -184,15 +184,14 @@ Partial Public Class ReporteCantidadCuantiaPerdidasPorLineaOperativa_Resumen
         Dim colorsMain() As Color = {Color.DarkCyan, Color.Maroon, Color.Purple, Color.DarkRed, Color.Khaki, Color.DodgerBlue, Color.DarkMagenta, Color.MediumVioletRed, Color.SeaGreen}
         Dim colorsSecond() As Color = {Color.MediumAquamarine, Color.Chocolate, Color.MediumPurple, Color.Red, Color.FloralWhite, Color.DeepSkyBlue, Color.Orchid, Color.MediumOrchid, Color.LightSeaGreen}
 
-        ' Both colour arrays hold nine entries, matching i <= 8. The tenth bar keeps the series
-        ' colours, i resets, and the eleventh bar takes index 1.
+        ' Both colour arrays hold nine entries, matching i <= 8. After the ninth bar i resets, so
+        ' the tenth bar takes index 0 again.
         For Each sTemp As Telerik.Reporting.Charting.ChartSeriesItem In serieNivelRiesgo.Items
-            If i <= 8 Then
-                sTemp.Appearance.FillStyle.MainColor = colorsMain(i)
-                sTemp.Appearance.FillStyle.SecondColor = colorsSecond(i)
-            Else
+            If i > 8 Then
                 i = 0
             End If
+            sTemp.Appearance.FillStyle.MainColor = colorsMain(i)
+            sTemp.Appearance.FillStyle.SecondColor = colorsSecond(i)
             i += 1
         Next
 
@@ -244,12 +243,11 @@ Partial Public Class ReporteCantidadCuantiaPerdidasPorLineaOperativa_Resumen
         Dim colorsSecond() As Color = {Color.MediumSeaGreen, Color.DodgerBlue, Color.Orchid, Color.Gold, Color.Aquamarine, Color.LightGray, Color.Crimson, Color.CadetBlue, Color.LightSeaGreen}
 
         For Each sTemp As Telerik.Reporting.Charting.ChartSeriesItem In serieNivelRiesgo.Items
-            If i <= 8 Then
-                sTemp.Appearance.FillStyle.MainColor = colorsMain(i)
-                sTemp.Appearance.FillStyle.SecondColor = colorsSecond(i)
-            Else
+            If i > 8 Then
                 i = 0
             End If
+            sTemp.Appearance.FillStyle.MainColor = colorsMain(i)
+            sTemp.Appearance.FillStyle.SecondColor = colorsSecond(i)
             i += 1
         Next
 
