@@ -211,15 +211,13 @@ Partial Public Class ReporteCantidadCuantiaPerdidasPorTipoPerdida_Resumen
         Dim colorFill() As Color = {Color.DarkCyan, Color.Maroon, Color.Purple, Color.DarkRed, Color.Khaki, Color.DodgerBlue, Color.DarkMagenta, Color.MediumVioletRed, Color.SeaGreen}
         Dim colorSecondFill() As Color = {Color.MediumAquamarine, Color.Chocolate, Color.MediumPurple, Color.Red, Color.FloralWhite, Color.DeepSkyBlue, Color.Orchid, Color.MediumOrchid, Color.LightSeaGreen}
         For Each series As Telerik.Reporting.Charting.ChartSeriesItem In CategoriaSeries.Items
-            ' Indexes 0 to 8 pick a color pair. When the counter reaches 9 that item keeps the
-            ' series colors and the counter restarts, so the tenth bar uses LightBlue/Blue and the
-            ' eleventh resumes at index 1.
-            If contador <= 8 Then ' Si llega al ultimo vuelve a comenzar
-                series.Appearance.FillStyle.MainColor = colorFill(contador)
-                series.Appearance.FillStyle.SecondColor = colorSecondFill(contador)
-            Else
+            ' Indexes 0 to 8 pick a color pair. When the counter reaches 9 it restarts at 0, so
+            ' the tenth bar uses the first color pair again.
+            If contador > 8 Then ' Si llega al ultimo vuelve a comenzar
                 contador = 0
             End If
+            series.Appearance.FillStyle.MainColor = colorFill(contador)
+            series.Appearance.FillStyle.SecondColor = colorSecondFill(contador)
             contador += 1
         Next
 
@@ -277,12 +275,11 @@ Partial Public Class ReporteCantidadCuantiaPerdidasPorTipoPerdida_Resumen
         Dim colorSecondFill() As Color = {Color.MediumSeaGreen, Color.DodgerBlue, Color.Orchid, Color.Gold, Color.Aquamarine, Color.LightGray, Color.Crimson, Color.CadetBlue, Color.LightSeaGreen}
         For Each series As Telerik.Reporting.Charting.ChartSeriesItem In CategoriaSeries.Items
             ' Colors cycle the same way as in Chart1.
-            If contador <= 8 Then ' Si llega al ultimo vuelve a comenzar
-                series.Appearance.FillStyle.MainColor = colorFill(contador)
-                series.Appearance.FillStyle.SecondColor = colorSecondFill(contador)
-            Else
+            If contador > 8 Then ' Si llega al ultimo vuelve a comenzar
                 contador = 0
             End If
+            series.Appearance.FillStyle.MainColor = colorFill(contador)
+            series.Appearance.FillStyle.SecondColor = colorSecondFill(contador)
             contador += 1
         Next
 
