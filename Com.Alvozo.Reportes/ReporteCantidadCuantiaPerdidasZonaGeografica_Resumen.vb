@@ -242,7 +242,7 @@ Partial Public Class ReporteCantidadCuantiaPerdidasZonaGeografica_Resumen
             Else
                 i = 0
             End If
-            i += 1
+            i = (i + 1) Mod colors1.Length
         Next
 
         Me.Chart1.PlotArea.XAxis.AutoScale = False
@@ -300,7 +300,7 @@ Partial Public Class ReporteCantidadCuantiaPerdidasZonaGeografica_Resumen
             Else
                 i = 0
             End If
-            i += 1
+            i = (i + 1) Mod colors1.Length
         Next
 
         Me.Chart2.PlotArea.XAxis.AutoScale = False
