@@ -175,7 +175,7 @@ Public Class ReporteCargos
         Me.txtTitulo.Style.Color = System.Drawing.Color.DarkCyan
         Me.txtTitulo.Style.Font.Size = New Telerik.Reporting.Drawing.Unit(12.0R, Telerik.Reporting.Drawing.UnitType.Point)
         Me.txtTitulo.Style.TextAlign = Telerik.Reporting.Drawing.HorizontalAlign.Center
-        Me.txtTitulo.Value = "=ReporteCargos()"
+        Me.txtTitulo.Value = "=r()"
         '
         'Group1
         '
