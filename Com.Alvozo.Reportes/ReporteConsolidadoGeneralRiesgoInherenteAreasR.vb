@@ -239,6 +239,8 @@ Partial Public Class ReporteConsolidadoGeneralRiesgoInherenteAreasR
                 serie.Appearance.TextAppearance.TextProperties.Color = Color.Black
 
                 item += 1
+            Else
+                item += 1
             End If
             etiqueta = ""
             Dim cadena As String = dr.nombreArea

@@ -658,9 +658,8 @@ Public Class ReporteConsolidadoGeneralRiesgoInherenteAreasYCategorias
         ' Each row adds one bar and then one axis label in the same order, so label n names bar n.
         For Each Categoria In DsCategoriaRiesgo.TblCategoriaRiesgo.Rows
             chartSeries.AddItem(Categoria.valorRiesgoInherente)
-            ' Colours the bar just added. contador is its index and advances only in these three
-            ' branches, so it stays in step with the items only while every colorNivel is "rojo",
-            ' "amarillo" or "verde".
+            ' Colours the bar just added. contador is its index and advances once per row, whatever
+            ' its colorNivel.
             If Categoria.colorNivel = "rojo" Then
                 chartSeries.Item(contador).Appearance.FillStyle.MainColor = Color.Red
                 chartSeries.Item(contador).Appearance.FillStyle.SecondColor = Color.DarkRed
@@ -675,6 +674,8 @@ Public Class ReporteConsolidadoGeneralRiesgoInherenteAreasYCategorias
                 chartSeries.Item(contador).Appearance.FillStyle.MainColor = Color.LightGreen
                 chartSeries.Item(contador).Appearance.FillStyle.SecondColor = Color.Green
                 chartSeries.Appearance.TextAppearance.TextProperties.Color = Color.Black
+                contador = contador + 1
+            Else
                 contador = contador + 1
             End If
 

@@ -193,8 +193,8 @@ Partial Public Class ReporteConsolidadoGeneralRiesgoInherenteAreasYCategoriasYAm
         Dim palabraSeparada As String
         Dim cant As Integer = 0
 
-        ' cant is the index of the item just added to the series. It advances only when the colour
-        ' level is rojo, amarillo or verde.
+        ' cant is the index of the item just added to the series. It advances once per row, whatever
+        ' its colour level.
         For Each fila As Com.Alvozo.LogicaNegocio.DsEstudioAmenaza.TblEstudioAmenazaRow In dsConsolidado.TblEstudioAmenaza.Rows
             seriesBarras.AddItem(fila.valorRiesgoInherente)
 
@@ -212,6 +212,8 @@ Partial Public Class ReporteConsolidadoGeneralRiesgoInherenteAreasYCategoriasYAm
                 seriesBarras(cant).Appearance.FillStyle.MainColor = Color.LightGreen
                 seriesBarras(cant).Appearance.FillStyle.SecondColor = Color.Green
                 seriesBarras.Appearance.TextAppearance.TextProperties.Color = Color.Black
+                cant += 1
+            Else
                 cant += 1
             End If
 

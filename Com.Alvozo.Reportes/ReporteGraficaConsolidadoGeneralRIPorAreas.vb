@@ -45,8 +45,7 @@ Partial Public Class ReporteGraficaConsolidadoGeneralRIPorAreas
         End If
 
         Dim strArea As String
-        ' m only advances on a recognized level, so Series(m) is the item just added only
-        ' while every earlier row was "rojo", "amarillo" or "verde".
+        ' m advances once per row, whatever its level, so Series(m) is the item just added.
         Dim m As Integer = 0
         For Each dr As DsAreaOrganizacional.TblAreaOrganizacionalRow In DSArea.TblAreaOrganizacional.Rows
 
@@ -65,6 +64,8 @@ Partial Public Class ReporteGraficaConsolidadoGeneralRIPorAreas
                 Series(m).Appearance.FillStyle.MainColor = Drawing.Color.LightGreen
                 Series(m).Appearance.FillStyle.SecondColor = Drawing.Color.Green
                 Series.Appearance.TextAppearance.TextProperties.Color = Drawing.Color.Black
+                m = m + 1
+            Else
                 m = m + 1
             End If
 

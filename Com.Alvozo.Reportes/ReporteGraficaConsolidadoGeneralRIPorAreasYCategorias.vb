@@ -41,9 +41,8 @@ Partial Public Class ReporteGraficaConsolidadoGeneralRIPorAreasYCategorias
         Dim nameCategoria As String
         Dim row As Integer = 0
 
-        ' Each row adds one bar and one axis label in the same order. row advances only for the
-        ' colours rojo, amarillo and verde, so it stays in step with the bars only while every row
-        ' has one of them.
+        ' Each row adds one bar and one axis label in the same order. row advances once per row,
+        ' whatever its colour, so it stays in step with the bars.
         For Each categoria As DsCategoriaRiesgo.TblCategoriaRiesgoRow In dsCategorias.TblCategoriaRiesgo.Rows
             serie.AddItem(categoria.valorRiesgoInherente)
             If categoria.colorNivel = "rojo" Then
@@ -60,6 +59,8 @@ Partial Public Class ReporteGraficaConsolidadoGeneralRIPorAreasYCategorias
                 serie.Item(row).Appearance.FillStyle.MainColor = Color.LightGreen
                 serie.Item(row).Appearance.FillStyle.SecondColor = Color.Green
                 serie.Appearance.TextAppearance.TextProperties.Color = Color.Black
+                row += 1
+            Else
                 row += 1
             End If
 

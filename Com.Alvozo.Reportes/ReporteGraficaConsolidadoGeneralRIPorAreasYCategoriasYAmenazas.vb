@@ -85,9 +85,8 @@ Public Class ReporteGraficaConsolidadoGeneralRIPorAreasYCategoriasYAmenazas
                     serie.Item(j).Appearance.FillStyle.MainColor = System.Drawing.Color.Red
                     serie.Item(j).Appearance.FillStyle.SecondColor = System.Drawing.Color.DarkRed
                     serie.Appearance.TextAppearance.TextProperties.Color = System.Drawing.Color.Black
-                    ' serie.Item(j) must be the bar added just above. j advances only for "rojo",
-                    ' "amarillo" or "verde", so it stays in step with the rows only while every
-                    ' earlier row had one of these three values.
+                    ' serie.Item(j) must be the bar added just above. j advances once per row,
+                    ' whatever its colour, so it stays in step with the rows.
                     j = j + 1
                 ElseIf row.colorNivel = "amarillo" Then
                     serie.Item(j).Appearance.FillStyle.MainColor = System.Drawing.Color.Yellow
@@ -98,6 +97,8 @@ Public Class ReporteGraficaConsolidadoGeneralRIPorAreasYCategoriasYAmenazas
                     serie.Item(j).Appearance.FillStyle.MainColor = System.Drawing.Color.LightGreen
                     serie.Item(j).Appearance.FillStyle.SecondColor = System.Drawing.Color.Green
                     serie.Appearance.TextAppearance.TextProperties.Color = System.Drawing.Color.Black
+                    j = j + 1
+                Else
                     j = j + 1
                 End If
 
