@@ -187,8 +187,7 @@ Partial Public Class ReporteConsolidadoGeneralRiesgoInherenteCategorias
         For Each row As DsCategoriaRiesgo.TblCategoriaRiesgoRow In dsRiesgoInherente.TblCategoriaRiesgo.Rows
 
             series.AddItem(row.valorRiesgoInherente)
-            ' idx must point at the bar just added. It advances only for "rojo", "amarillo" and
-            ' "verde".
+            ' idx must point at the bar just added. It advances once per row, whatever its colour.
             If row.colorNivel = "rojo" Then
 
                 series.Item(idx).Appearance.FillStyle.MainColor = System.Drawing.Color.Red
@@ -210,6 +209,8 @@ Partial Public Class ReporteConsolidadoGeneralRiesgoInherenteCategorias
                 series.Appearance.TextAppearance.TextProperties.Color = System.Drawing.Color.Black
                 idx += 1
 
+            Else
+                idx += 1
             End If
 
             ' The label keeps the first four characters of each word longer than four characters,

@@ -201,7 +201,7 @@ Partial Public Class ReporteConsolidadoGeneralRiesgoInherenteCategoriasYProcesos
         Dim item As String
         Dim cont As Integer = 0
         ' Each row adds one bar and then one X-axis label, so label n always names bar n. cont is
-        ' the index of the bar just added and advances only for "rojo", "amarillo" and "verde".
+        ' the index of the bar just added and advances once per row, whatever its colour level.
         For Each tblrow As DsEstudio.TblEstudioRow In dsEstudio.TblEstudio.Rows()
             serie.AddItem(tblrow.valorRiesgoInherente)
             If tblrow.colorNivel = "rojo" Then
@@ -218,6 +218,8 @@ Partial Public Class ReporteConsolidadoGeneralRiesgoInherenteCategoriasYProcesos
                 serie(cont).Appearance.FillStyle.MainColor = Color.LightGreen
                 serie(cont).Appearance.FillStyle.SecondColor = Color.Green
                 serie.Appearance.TextAppearance.TextProperties.Color = Color.Black
+                cont += 1
+            Else
                 cont += 1
             End If
 

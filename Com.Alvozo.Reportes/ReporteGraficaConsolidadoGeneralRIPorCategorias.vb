@@ -87,8 +87,8 @@ Partial Public Class ReporteGraficaConsolidadoGeneralRIPorCategorias
         Dim conunter As Integer = 0
         For Each categoria As DsCategoriaRiesgo.TblCategoriaRiesgoRow In consolidado.TblCategoriaRiesgo.Rows
             mySeries.AddItem(categoria.valorRiesgoInherente)
-            ' conunter only advances when colorNivel is "rojo", "amarillo" or "verde"; any other
-            ' value keeps the series default colors for that bar.
+            ' conunter advances once per row; a colorNivel other than "rojo", "amarillo" or
+            ' "verde" keeps the series default colors for that bar.
             If (categoria.colorNivel = "rojo") Then
                 mySeries.Item(conunter).Appearance.FillStyle.MainColor = Color.Red
                 mySeries.Item(conunter).Appearance.FillStyle.SecondColor = Color.DarkRed
@@ -103,6 +103,8 @@ Partial Public Class ReporteGraficaConsolidadoGeneralRIPorCategorias
                 mySeries.Item(conunter).Appearance.FillStyle.MainColor = Color.LightGreen
                 mySeries.Item(conunter).Appearance.FillStyle.SecondColor = Color.Green
                 mySeries.Appearance.TextAppearance.TextProperties.Color = Color.Black
+                conunter = conunter + 1
+            Else
                 conunter = conunter + 1
             End If
 

@@ -258,6 +258,8 @@ Public Class ReporteGraficaConsolidadoGeneralRIPorCategoriasYProcesos
                 chartSerie.Appearance.TextAppearance.TextProperties.Color = System.Drawing.Color.Black
                 loc = loc + 1
 
+            Else
+                loc = loc + 1
             End If
 
             Dim valor As String

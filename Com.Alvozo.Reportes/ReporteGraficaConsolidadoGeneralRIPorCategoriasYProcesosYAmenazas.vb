@@ -59,8 +59,8 @@ Partial Public Class ReporteGraficaConsolidadoGeneralRIPorCategoriasYProcesosYAm
         Dim dt As DsEstudioAmenaza = srv.ConsultarConsolidadoGeneralDeRiesgoInherentePorCategoriaYProcesoYAmenazas(IdEstudio, IdCategoria)
 
         Dim i As Integer = 0
-        ' series(i) has to be the bar just added for this row, so i advances only when colorNivel
-        ' is "rojo", "amarillo" or "verde".
+        ' series(i) has to be the bar just added for this row, so i advances once per row,
+        ' whatever its colorNivel.
         For Each dr As DsEstudioAmenaza.TblEstudioAmenazaRow In dt.TblEstudioAmenaza.Rows
 
             series.AddItem(dr.riesgoInherente)
@@ -78,6 +78,8 @@ Partial Public Class ReporteGraficaConsolidadoGeneralRIPorCategoriasYProcesosYAm
                 series(i).Appearance.FillStyle.MainColor = Color.LightGreen
                 series(i).Appearance.FillStyle.SecondColor = Color.Green
                 series.Appearance.TextAppearance.TextProperties.Color = Color.Black
+                i = i + 1
+            Else
                 i = i + 1
             End If
 
