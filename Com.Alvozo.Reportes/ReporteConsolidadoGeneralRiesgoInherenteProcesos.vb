@@ -203,9 +203,8 @@ Partial Public Class ReporteConsolidadoGeneralRiesgoInherenteProcesos
             ' One bar per row, in row order. The axis label added below at the same position names
             ' this bar, so both must be added once per row.
             serie.AddItem(filaEstudio.valorRiesgoInherente)
-            ' i is meant to be the index of the bar just added. It advances only inside the three
-            ' colour branches, so it matches that index only while every row so far has colorNivel
-            ' "rojo", "amarillo" or "verde".
+            ' i is the index of the bar just added. It advances once per row, whatever its
+            ' colorNivel.
             If filaEstudio.colorNivel = "rojo" Then
                 serie.Item(i).Appearance.FillStyle.MainColor = System.Drawing.Color.Red
                 serie.Item(i).Appearance.FillStyle.SecondColor = System.Drawing.Color.DarkRed
@@ -220,6 +219,8 @@ Partial Public Class ReporteConsolidadoGeneralRiesgoInherenteProcesos
                 serie.Item(i).Appearance.FillStyle.MainColor = System.Drawing.Color.LightGreen
                 serie.Item(i).Appearance.FillStyle.SecondColor = System.Drawing.Color.Green
                 serie.Appearance.TextAppearance.TextProperties.Color = System.Drawing.Color.Black
+                i = i + 1
+            Else
                 i = i + 1
             End If
 

@@ -208,9 +208,8 @@ Partial Public Class ReporteConsolidadoGeneralRiesgoInherenteProcesosYCategorias
         ' calls for the same IdEstudio.
         Dim dsCategoria As DsCategoriaRiesgo = _consolidado.ConsultarConsolidadoGeneralDeRiesgoInherentePorProcesoYCategoria(IdEstudio)
         Dim Index = 0
-        ' Index must stay equal to the position of the bar just added. It only advances when
-        ' colorNivel is "rojo", "amarillo" or "verde", so every earlier row needs one of those
-        ' three values for serie(Index) to colour the right bar.
+        ' Index must stay equal to the position of the bar just added, so it advances once per row,
+        ' whatever its colorNivel.
         For Each categ As DsCategoriaRiesgo.TblCategoriaRiesgoRow In dsCategoria.TblCategoriaRiesgo.Rows()
             serie.AddItem(categ.valorRiesgoInherente)
             If categ.colorNivel = "rojo" Then
@@ -227,6 +226,8 @@ Partial Public Class ReporteConsolidadoGeneralRiesgoInherenteProcesosYCategorias
                 serie(Index).Appearance.FillStyle.MainColor = System.Drawing.Color.LightGreen
                 serie(Index).Appearance.FillStyle.SecondColor = System.Drawing.Color.Green
                 serie.Appearance.TextAppearance.TextProperties.Color = System.Drawing.Color.Black
+                Index = Index + 1
+            Else
                 Index = Index + 1
             End If
             Dim nuevaDesc = ""

@@ -174,8 +174,8 @@ Partial Public Class ReporteConsolidadoGeneralRiesgoInherenteProcesosYCategorias
         For Each dataRow As LogicaNegocio.DsEstudioAmenaza.TblEstudioAmenazaRow In dsEstudioAmenaza.TblEstudioAmenaza.Rows
             series1.AddItem(dataRow.riesgoInherente)
             If dataRow.colorNivel = "rojo" Then
-                ' contador is the index of the last series item added, and it advances only when
-                ' colorNivel is "rojo", "amarillo" or "verde".
+                ' contador is the index of the last series item added, and it advances once for
+                ' every row, whatever its colorNivel.
                 series1(contador).Appearance.FillStyle.MainColor = Color.Red
                 series1(contador).Appearance.FillStyle.SecondColor = Color.DarkRed
                 series1.Appearance.TextAppearance.TextProperties.Color = Color.Black
@@ -189,6 +189,8 @@ Partial Public Class ReporteConsolidadoGeneralRiesgoInherenteProcesosYCategorias
                 series1(contador).Appearance.FillStyle.MainColor = Color.LightGreen
                 series1(contador).Appearance.FillStyle.SecondColor = Color.Green
                 series1.Appearance.TextAppearance.TextProperties.Color = Color.Black
+                contador = contador + 1
+            Else
                 contador = contador + 1
             End If
 

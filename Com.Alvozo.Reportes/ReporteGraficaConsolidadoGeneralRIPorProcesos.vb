@@ -80,8 +80,7 @@ Partial Public Class ReporteGraficaConsolidadoGeneralRIPorProcesos
             ds = consolidado.ConsultarConsolidadoGeneralDeRiesgoInherentePorProceso(IdEmpresa)
         End If
 
-        ' Index of the next bar to colour. It advances only for rows whose colorNivel is "rojo",
-        ' "amarillo" or "verde".
+        ' Index of the next bar to colour. It advances once per row, whatever its colorNivel.
         Dim count As Integer = 0
 
         'Array de los nombres de las Categorias
@@ -108,6 +107,8 @@ Partial Public Class ReporteGraficaConsolidadoGeneralRIPorProcesos
                 ChartSeries1(count).Appearance.FillStyle.MainColor = System.Drawing.Color.LightGreen
                 ChartSeries1(count).Appearance.FillStyle.SecondColor = System.Drawing.Color.Green
                 ChartSeries1.Appearance.TextAppearance.TextProperties.Color = System.Drawing.Color.Black
+                count = count + 1
+            Else
                 count = count + 1
             End If
 

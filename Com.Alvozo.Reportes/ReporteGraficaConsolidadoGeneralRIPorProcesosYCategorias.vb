@@ -78,6 +78,8 @@ Partial Public Class ReporteGraficaConsolidadoGeneralRIPorProcesosYCategorias
                 series.Item(i).Appearance.FillStyle.SecondColor = Drawing.Color.Green
                 series.Appearance.TextAppearance.TextProperties.Color = Drawing.Color.Black
                 i = i + 1
+            Else
+                i = i + 1
             End If
 
             Dim auxCategoria As String = ""
