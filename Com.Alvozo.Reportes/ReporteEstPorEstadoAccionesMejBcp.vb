@@ -139,15 +139,13 @@ Public Partial Class ReporteEstPorEstadoAccionesMejBcp
 			TotalAdicional = TotalAdicional + dw("TotalAcciones")
 		Next
 
-		Dim Porcentaje As Integer
+		Dim Porcentaje As Double
 		Dim row As DataRow
 		For Each row In dtsFase.Tables(0).Rows
 			' When every count is zero or there are no rows, each share is set to 0 instead of
 			' dividing by zero.
 			If TotalAdicional > 0 Then
-				' Porcentaje is an Integer, so the two-decimal rounding is lost and each share is
-				' stored as a whole number; with counts 1, 1 and 1 out of 3, each row shows 33 and
-				' the column adds up to 99.
+				' Porcentaje is a Double, so each share keeps its two-decimal rounding.
 				Porcentaje = Math.Round((Convert.ToDouble(row("TotalAcciones")) / Convert.ToDouble(TotalAdicional)) * Convert.ToDouble(100), 2)
 			Else
 				Porcentaje = 0

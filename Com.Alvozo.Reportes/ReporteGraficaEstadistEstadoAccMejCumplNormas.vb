@@ -74,7 +74,7 @@ Partial Public Class ReporteGraficaEstadistEstadoAccMejCumplNormas
         Dim _datos As DataSet = _daoMotivoEstadoAccionAuditoria.ReporteEstadisticaEstadoAccionesMejoramientoParaCumplNormas(IdPlanAuditoria)
 
         Dim total As Integer = 0
-        Dim porcentaje As Integer
+        Dim porcentaje As Double
         ' Both passes are needed because each percentage depends on the grand total.
         For Each r As DataRow In _datos.Tables(0).Rows
             total += r.Item("TotalAcciones")
@@ -84,9 +84,8 @@ Partial Public Class ReporteGraficaEstadistEstadoAccMejCumplNormas
             ' When every row has zero actions, this avoids dividing by zero and every slice gets
             ' 0.
             If total > 0 Then
-                ' porcentaje is an Integer, so the two-decimal result is rounded again to a whole
-                ' number: 1 of 3 actions gives 33.33, stored as 33. Slices may therefore not add
-                ' up to exactly 100.
+                ' porcentaje keeps the two-decimal result: 1 of 3 actions gives 33.33. Slices may
+                ' therefore not add up to exactly 100.
                 porcentaje = Math.Round((Convert.ToDouble(r.Item("TotalAcciones")) / Convert.ToDouble(total) * Convert.ToDouble(100)), 2)
             Else
                 porcentaje = 0

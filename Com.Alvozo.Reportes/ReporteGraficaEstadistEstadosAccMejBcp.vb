@@ -76,7 +76,7 @@ Partial Public Class ReporteGraficaEstadistEstadosAccMejBcp
         Next
 
         For Each drSub As DataRow In dsDatos.Tables(0).Rows
-            Dim val As Integer
+            Dim val As Double
             ' With no actions at all, every share is 0 rather than dividing by zero.
             If total > 0 Then
                 ' Share of all actions in percent, for example 1 of 4 actions gives 25.
