@@ -152,7 +152,7 @@ Partial Public Class ReporteEstadisticasPorEstadoAccionDeMejoramieno
         Dim accionDao As AccesoDatos.SistemaGestionRiesgos.IDaoAccionTratamiento = AccesoDatos.LocalizadorAccesoDatos.ObtenerServicio(AccesoDatos.LocalizadorAccesoDatos.DaoAccionTratamiento)
         Dim database As AccesoDatos.IDataBase = AccesoDatos.LocalizadorAccesoDatos.ObtenerServicio(AccesoDatos.LocalizadorAccesoDatos.DataBase)
         Dim ds As DataSet
-        Dim porcentaje As Integer
+        Dim porcentaje As Double
         ' This reads the property's backing field, not the report parameter.
         ' IdPlanMejoramientoGeneral must be set through the property before rendering.
         ds = accionDao.ReporteEstadisticaAccionesTratamiento(IdPlanMejoramientoGeneral)
@@ -166,12 +166,11 @@ Partial Public Class ReporteEstadisticasPorEstadoAccionDeMejoramieno
 
         For Each dr As DataRow In ds.Tables(0).Rows
 
-            ' Rows whose counts are all zero would give 0/0 = NaN, which cannot convert to
-            ' Integer. The guard writes 0% instead.
+            ' Rows whose counts are all zero would give 0/0 = NaN, which is not a valid share. The
+            ' guard writes 0% instead.
             If total > 0 Then
-                ' Math.Round keeps two decimals, but the Integer target rounds again to a whole
-                ' number. For example, 2 of 3 gives 66.67, stored as 67. The rounded shares need
-                ' not add up to 100, while the footer always prints a fixed "100%".
+                ' Math.Round keeps two decimals. For example, 2 of 3 gives 66.67. The rounded shares
+                ' need not add up to 100, while the footer always prints a fixed "100%".
                 porcentaje = Math.Round(Convert.ToDouble(dr("TotalAcciones")) / Convert.ToDouble(total) * Convert.ToDouble(100), 2)
             Else
                 porcentaje = 0

@@ -205,9 +205,9 @@ Partial Public Class ReporteEstadisticasPorEstadoAccionTratamiento
         Dim daoBaseDatos As AccesoDatos.IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), AccesoDatos.IDataBase)
         Dim dsReporte As DataSet = daoAccionTratamiento.ReporteEstadisticaAccionesTratamiento(Me.IdPlanMejoramientoGeneral)
 
-        ' Being Integer, the value rounded to two decimals is cut to a whole number on
-        ' assignment. For example, 1 of 3 actions gives 33.33, which is stored as 33.
-        Dim porcentaje As Integer
+        ' Holds the share rounded to two decimals. For example, 1 of 3 actions gives 33.33,
+        ' which is stored as 33.33.
+        Dim porcentaje As Double
         Dim totalRiesgos As Integer = 0
 
         Dim dataRow As DataRow

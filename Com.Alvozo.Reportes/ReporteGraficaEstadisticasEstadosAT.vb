@@ -91,7 +91,7 @@ Partial Public Class ReporteGraficaEstadisticasEstadosAT
         Dim DaoAccionTratamiento As IDaoAccionTratamiento = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoAccionTratamiento), IDaoAccionTratamiento)
         Dim objDataBase As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
         Dim dsDatos As DataSet
-        Dim totalAcciones, porcentaje As Integer
+        Dim totalAcciones As Integer, porcentaje As Double
 
         'consultamos las estadisticas
         dsDatos = DaoAccionTratamiento.ReporteEstadisticaAccionesTratamiento(IdPlanMejoramientoGeneral)
@@ -107,10 +107,8 @@ Partial Public Class ReporteGraficaEstadisticasEstadosAT
             ' If every row has zero actions, or there are no rows, each share is 0 rather than a
             ' division by zero.
             If totalAcciones > 0 Then
-                ' CInt rounds the two-decimal value to a whole percent. For example, 1 of 3
-                ' actions gives 33.33, which becomes 33, so the shares can add up to 99 or 101
-                ' instead of 100.
-                porcentaje = CInt(Math.Round(Convert.ToDouble(filaDatos("TotalAcciones")) / Convert.ToDouble(totalAcciones) * Convert.ToDouble(100), 2))
+                ' Rounds to two decimals. For example, 1 of 3 actions gives 33.33.
+                porcentaje = Math.Round(Convert.ToDouble(filaDatos("TotalAcciones")) / Convert.ToDouble(totalAcciones) * Convert.ToDouble(100), 2)
             Else
                 porcentaje = 0
             End If
