@@ -18,7 +18,11 @@ Partial Public Class ReporteExpoRiesgoPorActividad
         InitializeComponent()
         ''Re instanciacion provocada por bug de Net 3.5
         Me.DataSource = Nothing
+        _itemsEncabezado = ReportHeaderSection1.Items.Count
+        _itemsDetalle = DetailSection1.Items.Count
     End Sub
+    Private _itemsEncabezado As Int32
+    Private _itemsDetalle As Int32
 
     ''' <summary>
     ''' Representa el id de la empresa a la que se le generara el reporte
@@ -137,6 +141,14 @@ Partial Public Class ReporteExpoRiesgoPorActividad
         Dim daoCategoriaMonitoreo As IDaoCategoriaMonitoreo = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoCategoriaMonitoreo)
 
 
+        'Quitamos los controles agregados en una ejecucion anterior
+        While ReportHeaderSection1.Items.Count > _itemsEncabezado
+            ReportHeaderSection1.Items.RemoveAt(ReportHeaderSection1.Items.Count - 1)
+        End While
+        While DetailSection1.Items.Count > _itemsDetalle
+            DetailSection1.Items.RemoveAt(DetailSection1.Items.Count - 1)
+        End While
+
         'Creamos una tabla que sera el datasource del reporte
         Dim table As New System.Data.DataTable("Table")
         table.Clear()
@@ -236,7 +248,7 @@ Partial Public Class ReporteExpoRiesgoPorActividad
         dt.Columns.Add("ponderacionCategoria", t2)
         Dim control4 As New Telerik.Reporting.TextBox
         DetailSection1.Items.AddRange(New Telerik.Reporting.ReportItemBase() {control4})
-        control4.Location = New PointU(New Unit(4.407607078552246 + (2.232703685760498 * i) + 0.5, UnitType.Cm), New Unit(0.0531102754175663, UnitType.Cm))
+        control4.Location = New PointU(New Unit(4.407607078552246 + (2.232703685760498 * (i + 1)) + 0.5, UnitType.Cm), New Unit(0.0531102754175663, UnitType.Cm))
         control4.Name = "txtPonderacionCategoria" & i
         control4.Size = New SizeU(New Unit(2.032703685760498, UnitType.Cm), New Unit(0.059999984502792356, UnitType.Cm))
         control4.Value = "=Fields.ponderacionCategoria"
@@ -246,7 +258,7 @@ Partial Public Class ReporteExpoRiesgoPorActividad
         dt.Columns.Add("rankingCategoria", t2)
         Dim control5 As New Telerik.Reporting.TextBox
         DetailSection1.Items.AddRange(New Telerik.Reporting.ReportItemBase() {control5})
-        control5.Location = New PointU(New Unit(4.407607078552246 + (2.232703685760498 * i) + 0.5, UnitType.Cm), New Unit(0.0531102754175663, UnitType.Cm))
+        control5.Location = New PointU(New Unit(4.407607078552246 + (2.232703685760498 * (i + 2)) + 0.5, UnitType.Cm), New Unit(0.0531102754175663, UnitType.Cm))
         control5.Name = "txtRankingCategoria" & i
         control5.Size = New SizeU(New Unit(2.032703685760498, UnitType.Cm), New Unit(0.059999984502792356, UnitType.Cm))
         control5.Value = "=Fields.rankingCategoria"
@@ -335,7 +347,7 @@ Partial Public Class ReporteExpoRiesgoPorActividad
 
         ' i is the data column, starting at the first category column 2, and j is the matching row
         ' of TblCategoriaBcp. Both advance together.
-        For intColumnas = 2 To dt.Columns.Count - 5
+        For intColumnas = 2 To dt.Columns.Count - 4
             _idCategoria = dsCategorias.TblCategoriaBcp(j).idCategoriaBcp
             resultadoAnterior = daoActividadMonitoreo.ObtenerTotalExpoRiesgoPorCategoriaAsociadaAActividad(_idCategoria, IdMonitoreoBcp)
             rowCantidadActividadesProcesoCategoria(i) = resultadoAnterior
@@ -349,7 +361,7 @@ Partial Public Class ReporteExpoRiesgoPorActividad
         i = 2
 
         rowPonderacionActividadesProcesoCategoria = dt.NewRow()
-        For intColumnas = 2 To dt.Columns.Count - 5
+        For intColumnas = 2 To dt.Columns.Count - 4
             _idCategoria = dsCategorias.TblCategoriaBcp(j).idCategoriaBcp
             resultadoAnterior = daoCategoriaMonitoreo.ObtenerPonderacionExpoRiesgoPorCategoriaAsociadaATipoArea(_idCategoria, IdMonitoreoBcp)
             rowPonderacionActividadesProcesoCategoria(i) = resultadoAnterior
@@ -363,7 +375,7 @@ Partial Public Class ReporteExpoRiesgoPorActividad
         i = 2
 
         rowRankingActividadesProcesoCategoria = dt.NewRow()
-        For intColumnas = 2 To dt.Columns.Count - 5
+        For intColumnas = 2 To dt.Columns.Count - 4
             _idCategoria = dsCategorias.TblCategoriaBcp(j).idCategoriaBcp
             resultadoAnterior = daoCategoriaMonitoreo.ObtenerRankingExpoRiesgoPorCategoriaAsociadaATipoArea(_idCategoria, IdMonitoreoBcp)
             rowRankingActividadesProcesoCategoria(i) = resultadoAnterior
@@ -467,16 +479,14 @@ Partial Public Class ReporteExpoRiesgoPorActividad
         Dim color2 As Color() = {Color.MediumSeaGreen, Color.DodgerBlue, Color.Yellow, Color.DarkSeaGreen, _
                                     Color.Orchid, Color.Gray, Color.Khaki, Color.CadetBlue, Color.LightSeaGreen}
 
-        ' Both colour arrays hold 9 entries, for indices 0 to 8. The 10th bar hits the Else
-        ' branch, keeps the series YellowGreen/Green fill and resets the counter. The 11th bar
-        ' then takes colour 1 and the cycle continues from there.
+        ' Both colour arrays hold 9 entries, for indices 0 to 8. The counter resets after the
+        ' 9th bar, so the 10th bar takes colour 0 and the cycle continues from there.
         For Each item In Series.Items
-            If indice <= 8 Then
-                item.Appearance.FillStyle.MainColor = colores(indice)
-                item.Appearance.FillStyle.SecondColor = color2(indice)
-            Else
+            If indice > 8 Then
                 indice = 0
             End If
+            item.Appearance.FillStyle.MainColor = colores(indice)
+            item.Appearance.FillStyle.SecondColor = color2(indice)
             indice = indice + 1
         Next
 
@@ -566,15 +576,13 @@ Partial Public Class ReporteExpoRiesgoPorActividad
         Dim color2 As Color() = {Color.MediumAquamarine, Color.Chocolate, Color.MediumPurple, Color.Red, _
                                Color.FloralWhite, Color.DeepSkyBlue, Color.Orchid, Color.MediumOrchid, Color.LightSeaGreen}
 
-        ' Same 9-entry cycle as Chart2: bar 10 keeps the series fill and bar 11 restarts at colour
-        ' 1.
+        ' Same 9-entry cycle as Chart2: bar 10 restarts at colour 0.
         For Each item In Series.Items
-            If indice <= 8 Then
-                item.Appearance.FillStyle.MainColor = colores(indice)
-                item.Appearance.FillStyle.SecondColor = color2(indice)
-            Else
+            If indice > 8 Then
                 indice = 0
             End If
+            item.Appearance.FillStyle.MainColor = colores(indice)
+            item.Appearance.FillStyle.SecondColor = color2(indice)
             indice = indice + 1
         Next
 
