@@ -22,6 +22,8 @@ Partial Public Class ReporteExpoRiesgoPorArea
         Me.DataSource = Nothing
     End Sub
 
+    Private _itemsAgregados As New List(Of Telerik.Reporting.ReportItemBase)
+
     Private _idEmpresa As Integer
     Public Property IdEmpresa() As Integer
         Get
@@ -95,6 +97,12 @@ Partial Public Class ReporteExpoRiesgoPorArea
         Dim tabla As New DataTable("Table")
         tabla.Clear()
 
+        For Each itemAgregado As Telerik.Reporting.ReportItemBase In _itemsAgregados
+            Me.ReportHeaderSection1.Items.Remove(itemAgregado)
+            Me.DetailSection1.Items.Remove(itemAgregado)
+        Next
+        _itemsAgregados.Clear()
+
         Dim valorExpoRiesgo As String
 
         Dim servMonitoreoBcp As IMonitoreoBcp = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.MonitoreoBcp)
@@ -121,6 +129,7 @@ Partial Public Class ReporteExpoRiesgoPorArea
             Dim textBoxtNombreCategoria As Telerik.Reporting.TextBox
             textBoxtNombreCategoria = New Telerik.Reporting.TextBox
             Me.ReportHeaderSection1.Items.AddRange(New Telerik.Reporting.ReportItemBase() {textBoxtNombreCategoria})
+            _itemsAgregados.Add(textBoxtNombreCategoria)
             ' Slot k starts at 5.4076 + 2.2327 * k + 0.5 cm, so slot 0 is at 5.91 cm and slot 1 at
             ' 8.14 cm. Boxes are 2.03 cm wide, which leaves a 0.2 cm gap. Header and detail boxes
             ' share this formula so headings sit over their cells.
@@ -140,6 +149,7 @@ Partial Public Class ReporteExpoRiesgoPorArea
             Dim textBoxCategoria As Telerik.Reporting.TextBox
             textBoxCategoria = New Telerik.Reporting.TextBox
             Me.DetailSection1.Items.AddRange(New Telerik.Reporting.ReportItemBase() {textBoxCategoria})
+            _itemsAgregados.Add(textBoxCategoria)
             textBoxCategoria.Location = New Telerik.Reporting.Drawing.PointU( _
             New Telerik.Reporting.Drawing.Unit(5.407607078552246 + 2.232703685760498 * indice + 0.5, _
             Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit( _
@@ -167,6 +177,7 @@ Partial Public Class ReporteExpoRiesgoPorArea
             Dim textBoxtNombreCategoria As Telerik.Reporting.TextBox
             textBoxtNombreCategoria = New Telerik.Reporting.TextBox
             Me.ReportHeaderSection1.Items.AddRange(New Telerik.Reporting.ReportItemBase() {textBoxtNombreCategoria})
+            _itemsAgregados.Add(textBoxtNombreCategoria)
             textBoxtNombreCategoria.Location = New Telerik.Reporting.Drawing.PointU( _
             New Telerik.Reporting.Drawing.Unit(5.407607078552246 + 2.232703685760498 * indice + 0.5, _
             Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit( _
@@ -226,6 +237,7 @@ Partial Public Class ReporteExpoRiesgoPorArea
         Dim textBoxTotalCategoria As Telerik.Reporting.TextBox
         textBoxTotalCategoria = New Telerik.Reporting.TextBox
         Me.DetailSection1.Items.AddRange(New Telerik.Reporting.ReportItemBase() {textBoxTotalCategoria})
+        _itemsAgregados.Add(textBoxTotalCategoria)
         ' This uses 4.4076 instead of 5.4076, so with indice at count + 1 the cell sits 1 cm left
         ' of the Total heading, for example at 13.84 cm with three categories.
         textBoxTotalCategoria.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit( _
@@ -245,8 +257,9 @@ Partial Public Class ReporteExpoRiesgoPorArea
         Dim textBoxPonderacionCategoria As Telerik.Reporting.TextBox
         textBoxPonderacionCategoria = New Telerik.Reporting.TextBox
         Me.DetailSection1.Items.AddRange(New Telerik.Reporting.ReportItemBase() {textBoxPonderacionCategoria})
+        _itemsAgregados.Add(textBoxPonderacionCategoria)
         textBoxPonderacionCategoria.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit( _
-        4.407607078552246 + 2.232703685760498 * indice + 0.5, _
+        4.407607078552246 + 2.232703685760498 * (indice + 1) + 0.5, _
         Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit( _
         0.053110275417566299, _
         Telerik.Reporting.Drawing.UnitType.Cm))
@@ -256,6 +269,7 @@ Partial Public Class ReporteExpoRiesgoPorArea
         Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit( _
         0.059999984502792358, _
         Telerik.Reporting.Drawing.UnitType.Cm))
+        textBoxPonderacionCategoria.Value = "=Fields.ponderacionCategoria"
         textBoxPonderacionCategoria.Style.BorderStyle.Default = Telerik.Reporting.Drawing.BorderType.Solid
         textBoxPonderacionCategoria.Style.TextAlign = Telerik.Reporting.Drawing.HorizontalAlign.Center
 
@@ -263,8 +277,9 @@ Partial Public Class ReporteExpoRiesgoPorArea
         Dim textBoxRankingCategoria As Telerik.Reporting.TextBox
         textBoxRankingCategoria = New Telerik.Reporting.TextBox
         Me.DetailSection1.Items.AddRange(New Telerik.Reporting.ReportItemBase() {textBoxRankingCategoria})
+        _itemsAgregados.Add(textBoxRankingCategoria)
         textBoxRankingCategoria.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit( _
-        4.407607078552246 + 2.232703685760498 * indice + 0.5, _
+        4.407607078552246 + 2.232703685760498 * (indice + 2) + 0.5, _
         Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit( _
         0.053110275417566299, _
         Telerik.Reporting.Drawing.UnitType.Cm))
@@ -274,6 +289,7 @@ Partial Public Class ReporteExpoRiesgoPorArea
         Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit( _
         0.059999984502792358, _
         Telerik.Reporting.Drawing.UnitType.Cm))
+        textBoxRankingCategoria.Value = "=Fields.rankingCategoria"
         textBoxRankingCategoria.Style.BorderStyle.Default = Telerik.Reporting.Drawing.BorderType.Solid
         textBoxRankingCategoria.Style.TextAlign = Telerik.Reporting.Drawing.HorizontalAlign.Center
 
@@ -350,7 +366,7 @@ Partial Public Class ReporteExpoRiesgoPorArea
         ' of the three passes. In these rows idArea, nombreArea and the three trailing columns
         ' stay DBNull.
         Dim rowTotalExpoRiesgoPorCategoria As DataRow = tablaFinal.NewRow()
-        For diferencilla = 2 To tablaFinal.Columns.Count - 5
+        For diferencilla = 2 To tablaFinal.Columns.Count - 4
             Dim idCategoriaDeTotalExpoRiego As Integer = dsCategoriasMonSeleccionadas.TblCategoriaBcp(p).idCategoriaBcp
             valorExpoRiesgo = servDaoAreaMon.ObtenerTotalExpoRiesgoPorCategoriaAsociadaAArea(idCategoriaDeTotalExpoRiego, Me.IdMonitoreoBcp)
             rowTotalExpoRiesgoPorCategoria.Item(j) = valorExpoRiesgo
@@ -360,7 +376,7 @@ Partial Public Class ReporteExpoRiesgoPorArea
         p = 0
         j = 2
         Dim rowPonderacionExpoRiesgoPorCategoria As DataRow = tablaFinal.NewRow()
-        For diferencilla = 2 To tablaFinal.Columns.Count - 5
+        For diferencilla = 2 To tablaFinal.Columns.Count - 4
             Dim idCategoriaDeTotalExpoRiego As Integer = dsCategoriasMonSeleccionadas.TblCategoriaBcp(p).idCategoriaBcp
             valorExpoRiesgo = servDaoCategoriaMon.ObtenerPonderacionExpoRiesgoPorCategoriaAsociadaAArea(idCategoriaDeTotalExpoRiego, Me.IdMonitoreoBcp)
             rowPonderacionExpoRiesgoPorCategoria.Item(j) = valorExpoRiesgo
@@ -370,7 +386,7 @@ Partial Public Class ReporteExpoRiesgoPorArea
         p = 0
         j = 2
         Dim rowRankingExpoRiesgoPorCategoria As DataRow = tablaFinal.NewRow()
-        For diferencilla = 2 To tablaFinal.Columns.Count - 5
+        For diferencilla = 2 To tablaFinal.Columns.Count - 4
             Dim idCategoriaDeTotalExpoRiego As Integer = dsCategoriasMonSeleccionadas.TblCategoriaBcp(p).idCategoriaBcp
             valorExpoRiesgo = servDaoCategoriaMon.ObtenerRankingExpoRiesgoPorCategoriaAsociadaAArea(idCategoriaDeTotalExpoRiego, Me.IdMonitoreoBcp)
             rowRankingExpoRiesgoPorCategoria.Item(j) = valorExpoRiesgo
