@@ -456,6 +456,8 @@ Public Class ReporteExpoRiesgoPorTipoArea
         ' The table is attached to the processing instance passed as sender, not to this report
         ' definition.
         Dim processingReport = DirectCast(sender, Telerik.Reporting.Processing.Report)
+        Me.QuitarElementosDinamicos(Me.ReportHeaderSection1)
+        Me.QuitarElementosDinamicos(Me.DetailSection1)
 
         'Limpiar la tabla del reporte
         Dim dt As New DataTable("Table")
@@ -563,6 +565,7 @@ Public Class ReporteExpoRiesgoPorTipoArea
         textbox.Style.TextAlign = Telerik.Reporting.Drawing.HorizontalAlign.Center
 
         dtAuxiliar.Columns.Add("ponderacionCategoria", typeString)
+        r = r + 1
         'Definir su location y size que será local a la seccion en posición x=0, y=0
         textbox = New Telerik.Reporting.TextBox()
 
@@ -577,6 +580,7 @@ Public Class ReporteExpoRiesgoPorTipoArea
         textbox.Style.TextAlign = Telerik.Reporting.Drawing.HorizontalAlign.Center
 
         dtAuxiliar.Columns.Add("rankingCategoria", typeString)
+        r = r + 1
         'Definir su location y size que será local a la seccion en posición x=0, y=0
         textbox = New Telerik.Reporting.TextBox()
 
@@ -716,6 +720,15 @@ Public Class ReporteExpoRiesgoPorTipoArea
 
     End Sub
 
+    Private Sub QuitarElementosDinamicos(ByVal seccion As Telerik.Reporting.ReportItemBase)
+        For i As Integer = seccion.Items.Count - 1 To 0 Step -1
+            Dim nombre As String = seccion.Items(i).Name
+            If nombre IsNot Nothing AndAlso (nombre.StartsWith("txtNombreCategoria") OrElse nombre.StartsWith("txtCategoria") OrElse nombre.StartsWith("txtTotalCategoria") OrElse nombre.StartsWith("txtPonderacionCategoria") OrElse nombre.StartsWith("txtRankingCategoria")) Then
+                seccion.Items.RemoveAt(i)
+            End If
+        Next
+    End Sub
+
     Private Sub Chart1_NeedDataSource(ByVal sender As Object, ByVal e As System.EventArgs) Handles Chart1.NeedDataSource
         'Definiendo los valores por defecto de unos componentes del grafico
         Chart1.Legend.Appearance.Position.AlignedPosition = Telerik.Reporting.Charting.Styles.AlignedPositions.Right
@@ -804,6 +817,8 @@ Public Class ReporteExpoRiesgoPorTipoArea
                 item.Appearance.FillStyle.SecondColor = Colores2(iColores)
             Else
                 iColores = 0
+                item.Appearance.FillStyle.MainColor = Colores(iColores)
+                item.Appearance.FillStyle.SecondColor = Colores2(iColores)
             End If
             'Aumentando el contador para cambiar los colores
             iColores = iColores + 1
@@ -906,6 +921,8 @@ Public Class ReporteExpoRiesgoPorTipoArea
                 item.Appearance.FillStyle.SecondColor = Colores2(iColores)
             Else
                 iColores = 0
+                item.Appearance.FillStyle.MainColor = Colores(iColores)
+                item.Appearance.FillStyle.SecondColor = Colores2(iColores)
             End If
             'Aumentando el contador para cambiar los colores
             iColores = iColores + 1
