@@ -136,6 +136,8 @@ Public Class ReporteExpoRiesgoReqPorActividad
         dtDecision.Columns.Add("descripcionRequerimiento", stringType)
 
         iCount = 0
+        QuitarItemsDinamicos(Me.ReportHeaderSection1, "txtNombreCategoria")
+        QuitarItemsDinamicos(Me.DetailSection1, "txtCategoria", "txtTotalCategoria", "txtPonderacionCategoria", "txtRankingCategoria")
         ' The order of these rows fixes the column order, the heading order and the positional
         ' lookups in the requirement loop and the summary rows. All of them index TblCategoriaBcp
         ' the same way.
@@ -221,9 +223,10 @@ Public Class ReporteExpoRiesgoReqPorActividad
         dtDecision.Columns.Add("ponderacionCategoria", stringType)
         Dim txtPonderacionCategoria As New TextBox
         Me.DetailSection1.Items.AddRange(New Telerik.Reporting.ReportItemBase() {txtPonderacionCategoria})
-        txtPonderacionCategoria.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(4.407607078552246 + 2.232703685760498 * iCount + 0.5, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.0531102754175663, Telerik.Reporting.Drawing.UnitType.Cm))
+        txtPonderacionCategoria.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(4.407607078552246 + 2.232703685760498 * (iCount + 1) + 0.5, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.0531102754175663, Telerik.Reporting.Drawing.UnitType.Cm))
         txtPonderacionCategoria.Name = "txtPonderacionCategoria" & iCount
         txtPonderacionCategoria.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(2.032703685760498, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.059999984502792356, Telerik.Reporting.Drawing.UnitType.Cm))
+        txtPonderacionCategoria.Value = "=Fields.ponderacionCategoria"
         txtPonderacionCategoria.Style.BorderStyle.Default = BorderType.None
 
         txtPonderacionCategoria.Style.TextAlign = HorizontalAlign.Center
@@ -232,7 +235,7 @@ Public Class ReporteExpoRiesgoReqPorActividad
         dtDecision.Columns.Add("rankingCategoria", stringType)
         Dim txtRankingCategoria As New TextBox
         Me.DetailSection1.Items.AddRange(New Telerik.Reporting.ReportItemBase() {txtRankingCategoria})
-        txtRankingCategoria.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(4.407607078552246 + 2.232703685760498 * iCount + 0.5, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.0531102754175663, Telerik.Reporting.Drawing.UnitType.Cm))
+        txtRankingCategoria.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(4.407607078552246 + 2.232703685760498 * (iCount + 2) + 0.5, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.0531102754175663, Telerik.Reporting.Drawing.UnitType.Cm))
         txtRankingCategoria.Name = "txtRankingCategoria" & iCount
         txtRankingCategoria.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(2.032703685760498, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.059999984502792356, Telerik.Reporting.Drawing.UnitType.Cm))
         txtRankingCategoria.Value = "=Fields.rankingCategoria"
@@ -311,7 +314,7 @@ Public Class ReporteExpoRiesgoReqPorActividad
         ' Summary rows leave columns 0 and 1 empty and write into the category columns starting at
         ' index 2. count walks TblCategoriaBcp in the order the columns were created. The values
         ' are stored as strings because every category column is typed String.
-        For iCount = 2 To dtDecision.Columns.Count - 5
+        For iCount = 2 To dtDecision.Columns.Count - 4
             categoriaID = dsCategoriaBcp.TblCategoriaBcp(count).idCategoriaBcp
             totalExpoRiesgoCategoria = daoActividad.ObtenerTotalExpoRiesgoPorCategoriaAsociadaAReqDeActividad(categoriaID, Me.IdMonitoreoBcp, Me.IdActividadCritica)
             rowTotalCategoria(columna) = totalExpoRiesgoCategoria
@@ -323,7 +326,7 @@ Public Class ReporteExpoRiesgoReqPorActividad
         rowPonderacionCategoria = dtDecision.NewRow
 
         'Ponderacion
-        For iCount = 2 To dtDecision.Columns.Count - 5
+        For iCount = 2 To dtDecision.Columns.Count - 4
             categoriaID = dsCategoriaBcp.TblCategoriaBcp(count).idCategoriaBcp
             ponderacionCategoria = daoCategoriaMonitoreo.ObtenerPonderacionExpoRiesgoDeCategoriaPorReqDeActividad(categoriaID, Me.IdMonitoreoBcp, Me.IdActividadCritica)
             rowPonderacionCategoria(columna) = ponderacionCategoria
@@ -335,7 +338,7 @@ Public Class ReporteExpoRiesgoReqPorActividad
         rowRankingCategoria = dtDecision.NewRow
 
         'Ranking
-        For iCount = 2 To dtDecision.Columns.Count - 5
+        For iCount = 2 To dtDecision.Columns.Count - 4
             categoriaID = dsCategoriaBcp.TblCategoriaBcp(count).idCategoriaBcp
             rankingCategoria = daoCategoriaMonitoreo.ObtenerRankingExpoRiesgoDeCategoriaPorReqDeActividad(categoriaID, Me.IdMonitoreoBcp, Me.IdActividadCritica)
             rowRankingCategoria(columna) = rankingCategoria
@@ -364,6 +367,17 @@ Public Class ReporteExpoRiesgoReqPorActividad
         processingReport.DataMember = "Table"
         processingReport.DataSource = dtMatrizExpoRiesgo
 
+    End Sub
+
+    Private Sub QuitarItemsDinamicos(ByVal seccion As Telerik.Reporting.ReportItemBase, ByVal ParamArray prefijos() As String)
+        For i As Integer = seccion.Items.Count - 1 To 0 Step -1
+            For Each prefijo As String In prefijos
+                If seccion.Items(i).Name IsNot Nothing AndAlso seccion.Items(i).Name.StartsWith(prefijo) Then
+                    seccion.Items.RemoveAt(i)
+                    Exit For
+                End If
+            Next
+        Next
     End Sub
 
     Private Sub Chart1_NeedDataSource(ByVal sender As Object, ByVal e As System.EventArgs) Handles Chart1.NeedDataSource

@@ -136,6 +136,8 @@ Partial Public Class ReporteExpoRiesgoReqPorArea
         dtReporteBcpHeader.Columns.Add("descripcionRequerimiento", TStr)
 
         Dim columnaLibre = 0 'Para recorrer las columnas
+        QuitarItemsDinamicos(Me.ReportHeaderSection1, "txtNombreCategoria")
+        QuitarItemsDinamicos(Me.DetailSection1, "txtCategoria", "txtTotalCategoria", "txtPonderacionCategoria", "txtRankingCategoria")
 
         'Categorías del monitoreo
         For Each categoriaRow As LogicaNegocio.DsCategoriaBcp.TblCategoriaBcpRow In DsCategoriaBcp.TblCategoriaBcp
@@ -229,9 +231,10 @@ Partial Public Class ReporteExpoRiesgoReqPorArea
         'Se coloca el reporte de la ponderación
         Dim txtPonderacionCategoria = New Telerik.Reporting.TextBox
         DetailSection1.Items.AddRange(New ReportItemBase() {txtPonderacionCategoria})
-        txtPonderacionCategoria.Location = New Telerik.Reporting.Drawing.PointU(New Unit(4.407607078552246 + (2.232703685760498 * columnaLibre) + 0.5, UnitType.Cm), New Unit(0.0531102754175663, UnitType.Cm))
+        txtPonderacionCategoria.Location = New Telerik.Reporting.Drawing.PointU(New Unit(4.407607078552246 + (2.232703685760498 * (columnaLibre + 1)) + 0.5, UnitType.Cm), New Unit(0.0531102754175663, UnitType.Cm))
         txtPonderacionCategoria.Name = "txtPonderacionCategoria" & columnaLibre
         txtPonderacionCategoria.Size = New Telerik.Reporting.Drawing.SizeU(New Unit(2.032703685760498, UnitType.Cm), New Unit(0.059999984502792356, UnitType.Cm))
+        txtPonderacionCategoria.Value = "=Fields.ponderacionCategoria"
         txtPonderacionCategoria.Style.BorderStyle.Default = BorderType.Solid
         txtPonderacionCategoria.Style.TextAlign = HorizontalAlign.Center
 
@@ -239,7 +242,7 @@ Partial Public Class ReporteExpoRiesgoReqPorArea
         'Se coloca el reporte del ranking
         Dim txtRankingCategoria = New Telerik.Reporting.TextBox
         DetailSection1.Items.AddRange(New ReportItemBase() {txtRankingCategoria})
-        txtRankingCategoria.Location = New Telerik.Reporting.Drawing.PointU(New Unit(4.407607078552246 + (2.232703685760498 * columnaLibre) + 0.5, UnitType.Cm), New Unit(0.0531102754175663, UnitType.Cm))
+        txtRankingCategoria.Location = New Telerik.Reporting.Drawing.PointU(New Unit(4.407607078552246 + (2.232703685760498 * (columnaLibre + 2)) + 0.5, UnitType.Cm), New Unit(0.0531102754175663, UnitType.Cm))
         txtRankingCategoria.Name = "txtRankingCategoria" & columnaLibre
         txtRankingCategoria.Size = New Telerik.Reporting.Drawing.SizeU(New Unit(2.032703685760498, UnitType.Cm), New Unit(0.059999984502792356, UnitType.Cm))
         txtRankingCategoria.Value = "=Fields.rankingCategoria"
@@ -304,7 +307,7 @@ Partial Public Class ReporteExpoRiesgoReqPorArea
         Dim numCategoria As Integer = 0
         Dim filaTotales As DataRow = dtReporteBcpHeader.NewRow
         Dim idCategoria As Integer
-        For columnaLibre = 2 To (dtReporteBcpHeader.Columns.Count - 5)
+        For columnaLibre = 2 To (dtReporteBcpHeader.Columns.Count - 4)
             idCategoria = DsCategoriaBcp.TblCategoriaBcp(numCategoria).idCategoriaBcp
             numReq = areaMonitoreoBcpDao.ObtenerTotalExpoRiesgoPorCategoriaAsociadaAReqDeArea(idCategoria, IdMonitoreoBcp, IdArea)
             filaTotales.Item(identificador) = numReq
@@ -316,7 +319,7 @@ Partial Public Class ReporteExpoRiesgoReqPorArea
         numCategoria = 0
         identificador = 2
         Dim filaPonderacion As DataRow = dtReporteBcpHeader.NewRow
-        For columnaLibre = 2 To (dtReporteBcpHeader.Columns.Count - 5)
+        For columnaLibre = 2 To (dtReporteBcpHeader.Columns.Count - 4)
             idCategoria = DsCategoriaBcp.TblCategoriaBcp(numCategoria).idCategoriaBcp
             numReq = categoriaBcpDao.ObtenerPonderacionExpoRiesgoDeCategoriaPorReqDeArea(idCategoria, IdMonitoreoBcp, IdArea)
             filaPonderacion.Item(identificador) = numReq
@@ -328,7 +331,7 @@ Partial Public Class ReporteExpoRiesgoReqPorArea
         numCategoria = 0
         identificador = 2
         Dim filaRanking As DataRow = dtReporteBcpHeader.NewRow
-        For columnaLibre = 2 To (dtReporteBcpHeader.Columns.Count - 5)
+        For columnaLibre = 2 To (dtReporteBcpHeader.Columns.Count - 4)
             idCategoria = DsCategoriaBcp.TblCategoriaBcp(numCategoria).idCategoriaBcp
             numReq = categoriaBcpDao.ObtenerRankingExpoRiesgoDeCategoriaPorReqDeArea(idCategoria, IdMonitoreoBcp, IdArea)
             filaRanking.Item(identificador) = numReq
@@ -348,6 +351,17 @@ Partial Public Class ReporteExpoRiesgoReqPorArea
         ' copies the schema and rows of the built table into it.
         processingReport.DataMember = "Table"
         processingReport.DataSource = dtReporteBcp
+    End Sub
+
+    Private Sub QuitarItemsDinamicos(ByVal seccion As Telerik.Reporting.ReportItemBase, ByVal ParamArray prefijos() As String)
+        For i As Integer = seccion.Items.Count - 1 To 0 Step -1
+            For Each prefijo As String In prefijos
+                If seccion.Items(i).Name IsNot Nothing AndAlso seccion.Items(i).Name.StartsWith(prefijo) Then
+                    seccion.Items.RemoveAt(i)
+                    Exit For
+                End If
+            Next
+        Next
     End Sub
 
 #End Region
@@ -434,6 +448,8 @@ Partial Public Class ReporteExpoRiesgoReqPorArea
                 cItem.Appearance.FillStyle.SecondColor = colores1(idx)
             Else
                 idx = 0
+                cItem.Appearance.FillStyle.MainColor = colores0(idx)
+                cItem.Appearance.FillStyle.SecondColor = colores1(idx)
             End If
             idx += 1
         Next

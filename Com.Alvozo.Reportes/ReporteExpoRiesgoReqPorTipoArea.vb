@@ -171,6 +171,8 @@ Partial Public Class ReporteExpoRiesgoReqPorTipoArea
         dtPivote.Columns.Add("descripcionRequerimiento", Cadena)
 
         fila = 0
+        QuitarItemsDinamicos(Me.ReportHeaderSection1, "txtNombreCategoria")
+        QuitarItemsDinamicos(Me.DetailSection1, "txtCategoria", "txtTotalCategoria", "txtPonderacionCategoria", "txtRankingCategoria")
         ' fila counts iterations from 0, so dsCategorias.TblCategoriaBcp(fila) below is the same
         ' row as row. fila is also the column slot used for positioning.
         For Each row As DsCategoriaBcp.TblCategoriaBcpRow In dsCategorias.TblCategoriaBcp
@@ -255,18 +257,20 @@ Partial Public Class ReporteExpoRiesgoReqPorTipoArea
         dtPivote.Columns.Add("ponderacionCategoria", Cadena)
         Dim txtPonderacionCat As New Telerik.Reporting.TextBox()
         Me.DetailSection1.Items.AddRange(New ReportItemBase() {txtPonderacionCat})
-        txtPonderacionCat.Location = New PointU(New Unit(4.407607078552246 + 2.232703685760498 * fila + 0.5, UnitType.Cm), New Unit(0.0531102754175663, UnitType.Cm))
+        txtPonderacionCat.Location = New PointU(New Unit(4.407607078552246 + 2.232703685760498 * (fila + 1) + 0.5, UnitType.Cm), New Unit(0.0531102754175663, UnitType.Cm))
         txtPonderacionCat.Name = "txtPonderacionCategoria" & fila
         txtPonderacionCat.Size = New SizeU(New Unit(2.032703685760498, UnitType.Cm), New Unit(0.059999984502792356, UnitType.Cm))
+        txtPonderacionCat.Value = "=Fields.ponderacionCategoria"
         txtPonderacionCat.Style.BorderStyle.Default = Telerik.Reporting.Drawing.BorderType.Solid
         txtPonderacionCat.Style.TextAlign = HorizontalAlign.Center
 
         dtPivote.Columns.Add("rankingCategoria", Cadena)
         Dim txtRankingCat As New Telerik.Reporting.TextBox()
         Me.DetailSection1.Items.AddRange(New ReportItemBase() {txtRankingCat})
-        txtRankingCat.Location = New PointU(New Unit(4.407607078552246 + 2.232703685760498 * fila + 0.5, UnitType.Cm), New Unit(0.0531102754175663, UnitType.Cm))
+        txtRankingCat.Location = New PointU(New Unit(4.407607078552246 + 2.232703685760498 * (fila + 2) + 0.5, UnitType.Cm), New Unit(0.0531102754175663, UnitType.Cm))
         txtRankingCat.Name = "txtRankingCategoria" & fila
         txtRankingCat.Size = New SizeU(New Unit(2.032703685760498, UnitType.Cm), New Unit(0.059999984502792356, UnitType.Cm))
+        txtRankingCat.Value = "=Fields.rankingCategoria"
         txtRankingCat.Style.BorderStyle.Default = Telerik.Reporting.Drawing.BorderType.Solid
         txtRankingCat.Style.TextAlign = HorizontalAlign.Center
 
@@ -393,6 +397,17 @@ Partial Public Class ReporteExpoRiesgoReqPorTipoArea
 
     End Sub
 
+    Private Sub QuitarItemsDinamicos(ByVal seccion As Telerik.Reporting.ReportItemBase, ByVal ParamArray prefijos() As String)
+        For i As Integer = seccion.Items.Count - 1 To 0 Step -1
+            For Each prefijo As String In prefijos
+                If seccion.Items(i).Name IsNot Nothing AndAlso seccion.Items(i).Name.StartsWith(prefijo) Then
+                    seccion.Items.RemoveAt(i)
+                    Exit For
+                End If
+            Next
+        Next
+    End Sub
+
 #Region "Chart"
     Private Sub Chart1_NeedDataSource(ByVal sender As Object, ByVal e As System.EventArgs) Handles Chart1.NeedDataSource
         Me.Chart1.Legend.Appearance.Position.AlignedPosition = CType(512, Telerik.Reporting.Charting.Styles.AlignedPositions)
@@ -453,14 +468,15 @@ Partial Public Class ReporteExpoRiesgoReqPorTipoArea
         Dim colores() As Color = {Color.DarkCyan, Color.Maroon, Color.Purple, Color.DarkRed, Color.Khaki, Color.DodgerBlue, Color.DarkMagenta, Color.MediumVioletRed, Color.SeaGreen}
         Dim colores2() As Color = {Color.MediumAquamarine, Color.Chocolate, Color.MediumPurple, Color.Red, Color.FloralWhite, Color.DeepSkyBlue, Color.Orchid, Color.MediumOrchid, Color.LightSeaGreen}
         For Each itemColor As ChartSeriesItem In objSeries.Items
-            ' 8 is the last index of both colour arrays. When contador2 reaches 9 it resets
-            ' without setting a colour, so the tenth bar keeps the series colours and the eleventh
-            ' takes colores(1).
+            ' 8 is the last index of both colour arrays. When contador2 reaches 9 it resets, so the
+            ' tenth bar takes colores(0) again.
             If (contador2 <= 8) Then
                 itemColor.Appearance.FillStyle.MainColor = colores(contador2)
                 itemColor.Appearance.FillStyle.SecondColor = colores2(contador2)
             Else
                 contador2 = 0
+                itemColor.Appearance.FillStyle.MainColor = colores(contador2)
+                itemColor.Appearance.FillStyle.SecondColor = colores2(contador2)
             End If
             contador2 = contador2 + 1
         Next

@@ -301,12 +301,11 @@ Partial Public Class ReporteMotivosIncumplControlesPorArea
         For Each item As Telerik.Reporting.Charting.ChartSeriesItem In sSeries.Items
             ' arrayColor has nine entries, indices 0 to 8. This bound has to follow the array
             ' length if colors are added or removed.
-            If contador <= 8 Then
-                item.Appearance.FillStyle.MainColor = arrayColor(contador)
-                item.Appearance.FillStyle.SecondColor = arrayColor(contador)
-            Else
+            If contador > 8 Then
                 contador = 0
             End If
+            item.Appearance.FillStyle.MainColor = arrayColor(contador)
+            item.Appearance.FillStyle.SecondColor = arrayColor(contador)
             contador = contador + 1
         Next
         ' With AutoScale off, the axis shows the labels added in the loops above, one per series
@@ -328,6 +327,8 @@ Partial Public Class ReporteMotivosIncumplControlesPorArea
         ' Both handlers query the same reason list with the same plan and option, so the chart and
         ' the table share columns.
         Dim datos As LogicaNegocio.DsMotivoIncumplimientoSgr = oAuditoria.ConsultarMotivosParaAuditoria(Me.IdPlanAuditoria, Me.Opcion)
+        QuitarItemsDinamicos(Me.ReportHeaderSection1, "txtDescripcionMotivo", "txtDescripcionTotal")
+        QuitarItemsDinamicos(Me.DetailSection1, "txtMotivo", "txtTotal")
         'Motivos de Control
         If Opcion = 1 Then
             'Se consultan todos los datos
@@ -512,6 +513,17 @@ Partial Public Class ReporteMotivosIncumplControlesPorArea
             myReport.DataMember = "Table"
             myReport.DataSource = derivedDataTable
         End If
+    End Sub
+
+    Private Sub QuitarItemsDinamicos(ByVal seccion As Telerik.Reporting.ReportItemBase, ByVal ParamArray prefijos() As String)
+        For i As Integer = seccion.Items.Count - 1 To 0 Step -1
+            For Each prefijo As String In prefijos
+                If seccion.Items(i).Name IsNot Nothing AndAlso seccion.Items(i).Name.StartsWith(prefijo) Then
+                    seccion.Items.RemoveAt(i)
+                    Exit For
+                End If
+            Next
+        Next
     End Sub
     
     Public Shared Function Licencia(ByVal IdEmpresa As Integer) As String
