@@ -10,7 +10,7 @@ Imports Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa
 Public Class ListarRangosPerdida
     Inherits BasePage
 
-    Public Shared idEmpresa As Integer
+    Public idEmpresa As Integer
     Dim idMetodo As Integer
     Dim idTipoImpacto As String
 
