@@ -21,8 +21,16 @@ Public Class AdministracionPaginasTests
     Public Sub UsuarioSeCreaEditaYElimina()
         Dim navegador As SitioTests.Navegador = Ingresar("admin", "admin")
         Dim login As String = Unico("u")
+        ' A user of another company, who is not listed among company 1's users.
+        Dim otro As String = Unico("o")
+        Dim idOtra As Integer = CInt(Escalar("INSERT INTO Empresa (nombreEmpresa, codigo, idSector, idTipoEmpresa, idMetodo, logo) " &
+                                             "SELECT @n, @n, idSector, idTipoEmpresa, idMetodo, logo FROM Empresa WHERE idEmpresa = 1; SELECT SCOPE_IDENTITY()", New CmdParameter("@n", otro)))
+        Ejecutar("INSERT INTO Usuario (login, password, nombreUsuario, apellidoUsuario, idEmpresa, idPerfil, email, activo, debeCambiarPassword, " &
+                 "fechaUltimoCambioPassword, vencimientoPassword, cedula) VALUES (@l, 'x', 'Olga', 'Prueba', @e, 3, 'o@example.com', true, false, localtimestamp, 30, @l)",
+                 New CmdParameter("@l", otro), New CmdParameter("@e", idOtra))
         Try
             Dim lista As String = navegador.Obtener("Configuracion/ListarUsuarios.aspx?IdEmpresa=" & Empresa)
+            Assert.DoesNotContain(otro, lista)
             Dim pagina As String = Boton(navegador, lista, "btnAgregarUsuario")
             Assert.EndsWith("/Configuracion/EditarUsuario.aspx", navegador.Direccion.AbsolutePath)
 
@@ -51,7 +59,8 @@ Public Class AdministracionPaginasTests
             Assert.DoesNotContain(login, sinUsuario)
             Assert.Equal(0L, Contar("SELECT COUNT(*) FROM Usuario WHERE idUsuario = @i", New CmdParameter("@i", id)))
         Finally
-            Ejecutar("DELETE FROM Usuario WHERE login = @l", New CmdParameter("@l", login))
+            Ejecutar("DELETE FROM Usuario WHERE login IN (@l, @o)", New CmdParameter("@l", login), New CmdParameter("@o", otro))
+            Ejecutar("DELETE FROM Empresa WHERE idEmpresa = @e", New CmdParameter("@e", idOtra))
         End Try
     End Sub
 

@@ -176,6 +176,10 @@ Public Class AuditoriaPaginasTests
 
             ' The plan: every objective, activity and auditor chosen, eight hours per schedule activity.
             pagina = navegador.Obtener("PlaneacionAuditoria/PlaneacionAuditoriaSGR.aspx?IdEmpresa=" & idEmpresa & "&IdPlanAuditoria=" & idPlan & "&Opcion=1")
+            ' Only the objective chosen: the save is refused for the activities, and the objective is not stored either.
+            Assert.Contains("Debe seleccionar al menos una actividad", navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {
+                {P & "btnGuardar", "Guardar"}, {P & "txtAlcance", "Alcance"}, {Campos(pagina, "$chkObjetivo")(0), "on"}}))
+            Assert.Equal(0L, CLng(Escalar("SELECT COUNT(*) FROM PlanAuditoriaObjetivo WHERE idPlanAuditoria = @p", New CmdParameter("@p", idPlan))))
             Dim valores As New Dictionary(Of String, String) From {{P & "btnGuardar", "Guardar"}, {P & "txtAlcance", "Alcance de la prueba"}}
             For Each nombre As String In Campos(pagina, "$chk")
                 valores(nombre) = "on"
@@ -298,6 +302,23 @@ Public Class AuditoriaPaginasTests
             pagina = navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {
                 {"__EVENTTARGET", Regex.Match(pagina, "__doPostBack\(&#39;([^&]*lnkResponder)").Groups(1).Value}, {"__EVENTARGUMENT", ""}})
             Dim siempre As String = Regex.Match(pagina, "<option[^>]*value=""(\d+)"">Se cumple siempre").Groups(1).Value
+
+            ' "Not complied" asks for its reason: a new one is written and chosen.
+            Dim lista As String = Campos(pagina, "$drpRespuestas")(0)
+            Dim nunca As String = Regex.Match(pagina, "<option[^>]*value=""(\d+)"">No se cumple<").Groups(1).Value
+            pagina = navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {{"__EVENTTARGET", lista}, {"__EVENTARGUMENT", ""}, {lista, nunca}})
+            pagina = Boton(navegador, Boton(navegador, Boton(navegador, pagina, "btnAgregar"), "btnAgregarMotivo", "txtDescripcionMotivo", Unico("Motivo")), "btnVolver")
+            pagina = navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {{P & "btnVolver", "Guardar y volver"}, {Campos(pagina, "$chkMotivo")(0), "on"}})
+            ' The answer taken back to the blank entry leaves the norm on the page.
+            pagina = navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {{"__EVENTTARGET", lista}, {"__EVENTARGUMENT", ""}, {lista, ""}})
+            Assert.Equal("/AuditoriaSGR/ResponderGuiaCumplimientoNormas.aspx", navegador.Direccion.AbsolutePath)
+            ' Another answer short of "always" with a comment holding "&": with its reason chosen, the whole comment is stored.
+            Dim parcial As String = Regex.Match(pagina, "<option[^>]*value=""(\d+)"">Se cumple parcialmente<").Groups(1).Value
+            pagina = navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {
+                {"__EVENTTARGET", lista}, {"__EVENTARGUMENT", ""}, {lista, parcial}, {Campos(pagina, "$txtComentario")(0), "Luz & agua"}})
+            pagina = navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {{P & "btnVolver", "Guardar y volver"}, {Campos(pagina, "$chkMotivo")(0), "on"}})
+            Assert.Equal("Luz & agua", CStr(Escalar("SELECT comentario FROM GuiaCumplimientoNorma WHERE idPlanAuditoria = @p", planActual)))
+
             pagina = navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {
                 {P & "btnVolverDos", "Guardar y volver"}, {Campos(pagina, "$drpRespuestas")(0), siempre}, {Campos(pagina, "$txtComentario")(0), "Cumplida"}})
             Assert.Matches(New Regex("Respondida.*\bSi\b", RegexOptions.Singleline), Regex.Replace(pagina, "<[^>]+>", " "))
@@ -408,6 +429,10 @@ Public Class AuditoriaPaginasTests
             AbrirAuditoria(navegador, idEmpresa, Date.Today)
             Dim idPlan As Integer = CInt(Escalar("SELECT idPlanAuditoria FROM PlanAuditoria WHERE idEmpresa = @e", New CmdParameter("@e", idEmpresa)))
             Dim plan As New CmdParameter("@p", idPlan)
+
+            ' Before any office is chosen, the analysis of non-compliance opens with no office to chart.
+            Pulsar(navegador, navegador.Obtener("AuditoriaSGR/MenuPrincipalVerificacionSGR.aspx?IdEmpresa=" & idEmpresa & "&IdPlanAuditoria=" & idPlan & "&Opcion=1"), "lnkAnalisisInc")
+            Assert.Equal("/AuditoriaSGR/VerAnalisisIncumplControles.aspx", navegador.Direccion.AbsolutePath)
 
             ' The guide of the office: one question per control of the study's threats in its area.
             Dim pagina As String = GenerarGuiaControles(navegador, idEmpresa, idPlan, estudio)
@@ -935,6 +960,11 @@ Public Class AuditoriaPaginasTests
             Dim capitulo As String = ResponderGuiaNormas(navegador, idEmpresa, idPlan, estudio, Unico("Motivo"), "Se cumple parcialmente")
             Dim pasos As String = "AuditoriaSGR/PasosPlanMejoramientoCapitulo.aspx?IdEmpresa=" & idEmpresa & "&IdPlanAuditoria=" & idPlan
 
+            ' Before any improvement action, the plan's statistics open with nothing counted.
+            Dim vacia As String = Boton(navegador, Pulsar(navegador, navegador.Obtener(pasos), "lnkEjecucionSeguimiento"), "btnEstadisticasAT")
+            Assert.Equal("/AuditoriaSGR/VerEstadisticasEstadoAccionesCumplNormas.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains("Porcentaje</td><td style=""height:20px;width:70px;""><span>0</span>", vacia)
+
             ' The plan holds the chapter whose protection is not appropriate: an improvement action for it (the empty one is refused).
             Dim pagina As String = Pulsar(navegador, navegador.Obtener("AuditoriaSGR/EjecucionAuditoriaSGR.aspx?IdEmpresa=" & idEmpresa & "&IdPlanAuditoria=" & idPlan & "&Opcion=3"), "lnkCumplimientoNormas")
             Assert.Equal("/AuditoriaSGR/PasosPlanMejoramientoCapitulo.aspx", navegador.Direccion.AbsolutePath)
@@ -1010,6 +1040,14 @@ Public Class AuditoriaPaginasTests
             pagina = Boton(navegador, pagina, "btnVolver")
             pagina = navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {{P & "btnVolver", "Guardar y volver"}, {Campos(pagina, "$chkMotivo")(0), "on"}})
             Assert.Equal("/AuditoriaSGR/SeleccionarEstadoAccionMejCumplNormas.aspx", navegador.Direccion.AbsolutePath)
+            Assert.True(CBool(Escalar("SELECT m.seleccionado FROM MotivoEstadoAccionAuditoria m, AccionMejoramientoCapitulo a WHERE m.idAccionMejoramientoAuditoria = a.idAccionMejoramientoAuditoria AND a.descripcionAccion = @a", fila)))
+
+            ' Back to the reasons through another state: unticking the only chosen reason is refused, and it stays chosen.
+            Dim pendiente As String = Regex.Match(pagina, "<option value=""(\d+)"">Pendiente<").Groups(1).Value
+            pagina = navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {
+                {"__EVENTTARGET", estado}, {"__EVENTARGUMENT", ""}, {estado, pendiente}, {Campos(pagina, "$txtComentario")(0), "Avanza"}})
+            Assert.Equal("/AuditoriaSGR/SelMotivoEstadoAccionCumplNormas.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains("Debe seleccionar al menos un motivo.", Boton(navegador, pagina, "btnVolver"))
             Assert.True(CBool(Escalar("SELECT m.seleccionado FROM MotivoEstadoAccionAuditoria m, AccionMejoramientoCapitulo a WHERE m.idAccionMejoramientoAuditoria = a.idAccionMejoramientoAuditoria AND a.descripcionAccion = @a", fila)))
             pagina = Boton(navegador, navegador.Obtener("AuditoriaSGR/EjecutarSeguimientoAccionesMejCumplNormas.aspx?IdEmpresa=" & idEmpresa & "&IdPlanAuditoria=" & idPlan), "btnEstadisticasAT")
             Assert.Equal("/AuditoriaSGR/VerEstadisticasEstadoAccionesCumplNormas.aspx", navegador.Direccion.AbsolutePath)

@@ -313,6 +313,11 @@ Public Class BCPPaginasTests
             Assert.Matches("checked=""checked""", pagina)
             Boton(navegador, pagina, "btnAceptar")
             Assert.Equal(0L, CLng(Escalar("SELECT COUNT(*) FROM CategoriaBcp WHERE idCategoriaRiesgo = @c", New CmdParameter("@c", idCategoria))))
+            ' Ticked and saved again, then unticked on the page the save returns: the second save takes it out too.
+            pagina = navegador.Obtener("BCP/SeleccionarCategoriasPropiasParaBCP.aspx?IdEmpresa=" & idEmpresa)
+            pagina = Boton(navegador, pagina, "btnAceptar", EnFila(pagina, nombre, "chkCategoria"), "on")
+            Boton(navegador, pagina, "btnAceptar")
+            Assert.Equal(0L, CLng(Escalar("SELECT COUNT(*) FROM CategoriaBcp WHERE idCategoriaRiesgo = @c", New CmdParameter("@c", idCategoria))))
 
             pagina = navegador.Obtener("BCP/SeleccionModeloRiesgo.aspx?IdEmpresa=" & idEmpresa)
             Boton(navegador, pagina, "btnSelCategorias")
@@ -329,6 +334,9 @@ Public Class BCPPaginasTests
             Dim navegador As SitioTests.Navegador = Ingresar()
             Dim pagina As String = navegador.Obtener("BCP/MonitoreoCumplimientoBcp.aspx?IdEmpresa=" & idEmpresa)
             Dim hoy As String = Regex.Match(pagina, "<option value=""([^""]+)""").Groups(1).Value
+            ' Saving with the list's blank entry still chosen asks for a valid date.
+            pagina = Boton(navegador, pagina, "btnGuardar", "drpFechaMonitoreo", "")
+            Assert.Contains("La fecha del monitoreo no puede ser anterior a hoy.", pagina)
             ' A date before today, picked on the calendar (days since 1 January 2000), is refused.
             pagina = navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {
                 {"__EVENTTARGET", P & "drpFechaMonitoreo"}, {"__EVENTARGUMENT", ""}, {P & "drpFechaMonitoreo", hoy}})
@@ -404,6 +412,14 @@ Public Class BCPPaginasTests
             Assert.Equal(CInt(noSeCumple), CInt(Escalar("SELECT idRespuestaEmpresa FROM GuiaCumplimientoRequerimiento WHERE idMonitoreoBcp = @m", monitoreo)))
             Assert.Equal(1L, CLng(Escalar("SELECT COUNT(*) FROM OficinaMotivoIncumplimientoBcp WHERE idMonitoreoBcp = @m AND idOficina = @o", monitoreo, New CmdParameter("@o", idOficina))))
 
+            ' A comment typed with another unmet answer is kept when a reason is deleted before leaving.
+            Dim parcial As String = Regex.Match(pagina, "<option value=""(\d+)"">Se cumple parcialmente</option>").Groups(1).Value
+            Dim comentario As String = Regex.Match(pagina, "name=""([^""]*\$txtComentario)""").Groups(1).Value
+            pagina = navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {{"__EVENTTARGET", respuesta}, {"__EVENTARGUMENT", ""}, {respuesta, parcial}, {comentario, "Revisar"}})
+            pagina = Pulsar(navegador, pagina, EnFila(pagina, "Sin personal", "lnkEliminar"))
+            Boton(navegador, pagina, "btnVolver", EnFila(pagina, motivo, "chkMotivo"), "on")
+            Assert.Equal("Revisar", CStr(Escalar("SELECT comentario FROM GuiaCumplimientoRequerimiento WHERE idMonitoreoBcp = @m", monitoreo)))
+
             Assert.Contains(motivo, navegador.Obtener("BCP/AnalisisIncumplimientosBcp.aspx?IdEmpresa=" & idEmpresa))
             pagina = navegador.Obtener("Reportes/BCP/ReporteResumenReqPoIncAndArea.aspx?IdEmpresa=" & idEmpresa)
             Assert.Contains(motivo, pagina)
@@ -428,6 +444,9 @@ Public Class BCPPaginasTests
             Dim respuesta As String = Regex.Match(pagina, "name=""([^""]*\$drpRespuestasMonitoreo)""").Groups(1).Value
             Dim siempre As String = Regex.Match(pagina, "<option value=""(\d+)"">Se cumple siempre</option>").Groups(1).Value
             pagina = navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {{"__EVENTTARGET", respuesta}, {"__EVENTARGUMENT", ""}, {respuesta, siempre}})
+            ' The list's blank entry chosen again changes nothing: the answer stays as it was.
+            pagina = navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {{"__EVENTTARGET", respuesta}, {"__EVENTARGUMENT", ""}, {respuesta, ""}})
+            Assert.Equal(CInt(siempre), CInt(Escalar("SELECT idRespuestaEmpresa FROM GuiaCumplimientoRequerimiento WHERE idOficina = @o", New CmdParameter("@o", idOficina))))
             pagina = Boton(navegador, pagina, "btnVolverDos", respuesta, siempre)
             Assert.Equal("/BCP/ResponderGuiaBcp.aspx", navegador.Direccion.AbsolutePath)
             Assert.Equal(100D, CDec(Escalar("SELECT proteccionExistenteMonitoreo FROM ActividadOficina WHERE idOficina = @o", New CmdParameter("@o", idOficina))))
@@ -443,6 +462,10 @@ Public Class BCPPaginasTests
             Assert.Contains(tipo, pagina)
             Assert.Matches("100[.,]00%", pagina)
             Assert.Contains(tipo, navegador.Obtener("Reportes/BCP/ReporteExpoRiesgoPorTipoArea.aspx?IdEmpresa=" & idEmpresa & "&IdMonitoreoBcp=" & idMonitoreo))
+            ' The report by area closes with the one category's total, weighting and ranking.
+            pagina = Boton(navegador, navegador.Obtener("BCP/VerExpoRiesgoArea.aspx?IdEmpresa=" & idEmpresa), "btnReporte")
+            Assert.Equal("/Reportes/BCP/ReporteExpoRiesgoPorArea.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Equal(3, Regex.Matches(pagina, "<tr><td></td><td></td><td>[^<]+</td>").Count)
         Finally
             BorrarEmpresa(idEmpresa)
         End Try
@@ -768,6 +791,10 @@ Public Class BCPPaginasTests
             Assert.Equal("/Reportes/BCP/ReporteSegAccionesMejBcpPorEstado.aspx", navegador.Direccion.AbsolutePath)
             Assert.Contains("En ejecuci", Boton(navegador, navegador.Obtener("BCP/VerEstadisticasEstAccBcp.aspx?IdEmpresa=" & idEmpresa), "btnReporte", "drpReportes", "2"))
             Assert.Equal("/Reportes/BCP/ReporteEstPorEstadoAccionesMejBcp.aspx", navegador.Direccion.AbsolutePath)
+            ' With two more actions pending, the one in progress is a third of them, kept to two decimals.
+            NuevaAccion(navegador, idEmpresa, idMonitoreo)
+            NuevaAccion(navegador, idEmpresa, idMonitoreo)
+            Assert.Matches("<td>33[.,]33</td>", Boton(navegador, navegador.Obtener("BCP/VerEstadisticasEstAccBcp.aspx?IdEmpresa=" & idEmpresa), "btnReporte", "drpReportes", "2"))
         Finally
             BorrarEmpresa(idEmpresa)
         End Try

@@ -234,6 +234,8 @@ Public Class EstudiosRiesgoPaginasTests
             Assert.Contains("Fila 2: la suma de los votos es menor que el número de participantes.", Boton(navegador, votacion, "btnGuardar", incompleta.ToArray()))
             Assert.Equal(0L, Contar("SELECT COUNT(*) FROM Calificacion WHERE idEstudio = @e", New CmdParameter("@e", idEstudio)))
 
+            ' A vote box left blank counts as 0.
+            votos(1) = ""
             Dim guardada As String = Boton(navegador, votacion, "btnGuardar", votos.ToArray())
             Assert.Contains(Exito, guardada)
             Assert.Equal(18L, Contar("SELECT SUM(total) FROM Calificacion WHERE idEstudio = @e", New CmdParameter("@e", idEstudio)))

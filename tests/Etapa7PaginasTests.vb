@@ -25,7 +25,8 @@ Public Class Etapa7PaginasTests
                 {"__EVENTTARGET", P & "bapMonitoreoRiesgo$lnkUrlDestino"}, {"__EVENTARGUMENT", ""}})
             Assert.Contains(estudio.Nombre, monitoreo)
 
-            ' A date before today (picked in the calendar) is refused and opens nothing.
+            ' The blank date entry, or a date before today (picked in the calendar), is refused and opens nothing.
+            Assert.Contains("La fecha del monitoreo no puede ser anterior a hoy.", Boton(navegador, monitoreo, "btnGuardar", "drpFechaMonitoreo", ""))
             Dim calendario As String = navegador.Enviar(Actual(navegador), monitoreo, New Dictionary(Of String, String) From {
                 {"__EVENTTARGET", P & "drpFechaMonitoreo"}, {"__EVENTARGUMENT", ""}, {P & "drpFechaMonitoreo", ""}})
             Dim ayer As Integer = CInt((Date.Today.AddDays(-1) - New Date(2000, 1, 1)).TotalDays)
@@ -258,7 +259,16 @@ Public Class Etapa7PaginasTests
             Dim porOficina As String = navegador.Obtener("SistemaGestionRiesgos/ValorarSADelRiesgo.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id & "&IdPagina=3")
             Assert.Contains(datos.Oficina, porOficina)
             Assert.Matches("Promedio</td><td[^>]*><span[^>]*>PE 100[,.]00 %", porOficina)
+            ' With the scenario's protection in the area that stage 4 leaves, the valuations by scenario and by risk category
+            ' follow by their steps; the latter opens with nothing to choose, as the study's threat has no category.
+            Ejecutar("INSERT INTO EscenarioArea (idEstudioEscenario, idEstudioArea, idProteccionEmpresa) SELECT ee.idEstudioEscenario, ea.idEstudioArea, 3 FROM EstudioEscenario ee, EstudioArea ea WHERE ee.idEstudio = @e AND ea.idEstudio = @e", New CmdParameter("@e", estudio.Id))
+            Dim resultados As String = "SistemaGestionRiesgos/PerfilPERRMonitoreo.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id
+            Paso(navegador, navegador.Obtener(resultados), "bapPEyRRPorEscenario")
+            Dim porCategoria As String = Paso(navegador, navegador.Obtener(resultados), "bapPEyRRPorCategoria")
+            Assert.Equal("/SistemaGestionRiesgos/ValorarSADelRiesgo.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains(estudio.Nombre, porCategoria)
         Finally
+            Ejecutar("DELETE FROM EscenarioArea WHERE idEstudioArea IN (SELECT idEstudioArea FROM EstudioArea WHERE idEstudio = @e)", New CmdParameter("@e", estudio.Id))
             If datos IsNot Nothing Then datos.Dispose()
             estudio.Dispose()
         End Try

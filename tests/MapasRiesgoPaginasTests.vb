@@ -278,6 +278,12 @@ Public Class MapasRiesgoPaginasTests
             Assert.Contains("La relación se guardó correctamente.", una)
             Assert.Equal(1L, Contar("SELECT COUNT(*) FROM EstudioAmenazaObjetivo eao JOIN EstudioAmenazaEscenario eae ON eae.idEstudioAmenazaEscenario = eao.idEstudioAmenazaEscenario " &
                                     "JOIN EstudioEscenario ee ON ee.idEstudioEscenario = eae.idEstudioEscenario WHERE ee.idEstudio = @e", e))
+
+            ' With no threat of the study selected, the page shows the study with no scenario to choose.
+            Ejecutar("UPDATE EstudioAmenaza SET seleccion = false WHERE idEstudio = @e", e)
+            Dim sinEscenarios As String = navegador.Obtener(Carpeta & "ListarEscenariosObjetivosEstudio.aspx?IdEmpresa=1&IdEstudio=" & datos.Id)
+            Assert.Contains(datos.Nombre, sinEscenarios)
+            Assert.Matches("id=""ctl00_ContenidoPrincipal_drpEscenarios"">\s*</select>", sinEscenarios)
         Finally
             Borrar(datos)
             Ejecutar("DELETE FROM EscenarioObjetivo WHERE idObjetivo IN (SELECT idObjetivo FROM ObjetivoControl WHERE descripcionObjetivo = @o)", New CmdParameter("@o", objetivo))

@@ -37,6 +37,7 @@ Public Class REROPaginasTests
     <Fact>
     Public Sub LineaOperativaSeCreaEditaYElimina()
         Dim nombre As String = Unico("Linea")
+        Dim grupo As String = Unico("Grupo")
         Dim navegador As SitioTests.Navegador = Ingresar()
         Dim lista As String = navegador.Obtener("RERO/ListarLineasOperativas.aspx?IdEmpresa=1")
         Dim nueva As String = navegador.Enviar(Actual(navegador), lista, New Dictionary(Of String, String) From {{P & "btnAgregar", "Agregar"}})
@@ -65,8 +66,18 @@ Public Class REROPaginasTests
             lista = Pulsar(navegador, lista, EnFila(lista, nombre & " b", "lnkEliminar"))
             Assert.DoesNotContain(nombre, lista)
             Assert.Equal(0, CInt(Escalar("SELECT COUNT(*) FROM LineaOperativa WHERE idLineaOperativa = @id", New CmdParameter("@id", id))))
+
+            ' Page 2 of a search by name keeps the search: 11 lines match, one does not.
+            For i As Integer = 0 To 11
+                Ejecutar("INSERT INTO LineaOperativa (nombreLinea, descripcionLinea, idEmpresa) VALUES (@n, 'Banca', 1)", New CmdParameter("@n", grupo & If(i < 11, " a" & i, " b")))
+            Next
+            lista = Boton(navegador, navegador.Obtener("RERO/ListarLineasOperativas.aspx?IdEmpresa=1"), "btnBuscar", "rblCriterio", "descripcion", "txtCriterio", grupo & " a")
+            Dim segunda As String = navegador.Enviar(Actual(navegador), lista, New Dictionary(Of String, String) From {{"__EVENTTARGET", P & "gvListaLineasOperativas"}, {"__EVENTARGUMENT", "Page$2"}})
+            Assert.Equal(1, Regex.Matches(segunda, "\$lnkEditar&#39;").Count)
+            Assert.DoesNotContain(grupo & " b", segunda)
         Finally
             Escalar("DELETE FROM LineaOperativa WHERE idLineaOperativa = @id", New CmdParameter("@id", id))
+            Ejecutar("DELETE FROM LineaOperativa WHERE nombreLinea LIKE @g", New CmdParameter("@g", grupo & "%"))
         End Try
     End Sub
 
@@ -327,6 +338,9 @@ Public Class REROPaginasTests
             Assert.Equal("/RERO/SeleccionControlesAsociadosAEvento.aspx", navegador.Direccion.AbsolutePath)
             Dim casilla As Match = Regex.Match(controles, "name=""([^""]*chkControl)""(?:(?!</tr>).)*<td>" & idControl & "</td>", RegexOptions.Singleline)
             Assert.True(casilla.Success)
+            ' Aceptar with no control ticked and none related before stores nothing.
+            Assert.Contains("La información se guardó correctamente.", Boton(navegador, controles, "btnAceptar"))
+            Assert.Equal(0, Contar("SELECT COUNT(*) FROM EventoControl WHERE idEventoOperativo = @id", New CmdParameter("@id", id)))
             controles = navegador.Enviar(Actual(navegador), controles, New Dictionary(Of String, String) From {{casilla.Groups(1).Value, "on"}, {P & "btnAceptar", "Guardar"}})
             Assert.Contains("La información se guardó correctamente.", controles)
             Assert.Equal(1, Contar("SELECT COUNT(*) FROM EventoControl WHERE idEventoOperativo = @id AND idControl = @c", New CmdParameter("@id", id), New CmdParameter("@c", idControl)))

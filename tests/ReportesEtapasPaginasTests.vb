@@ -96,13 +96,17 @@ Public Class ReportesEtapasPaginasTests
     <Fact>
     Public Sub Etapa3AmenazasPorEscenarioYCategoriaSeAbreDesdeLaMatrizYElManual()
         Using estudio As New EstudioEtapa4()
+            ' Before any threat is placed in a scenario, both scenario matrices open with no threat to show.
+            Dim navegador As SitioTests.Navegador = Ingresar()
+            For Each vacia As String In {"VerMatrizEscenariosVsRiesgos", "VerMatrizEscenariosVsAreas"}
+                Assert.Contains("No hay amenazas para mostrar", navegador.Obtener("SistemaGestionRiesgos/" & vacia & ".aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio))
+            Next
             ' The matrix lists the study's scenarios that hold a selected threat.
             Dim idEscenario As Integer = Insertar("INSERT INTO Escenario (idEmpresa, descripcionEscenario) VALUES (1, @n)", New CmdParameter("@n", Unico("Escenario reporte")))
             Dim idEstudioEscenario As Integer = Insertar("INSERT INTO EstudioEscenario (idEscenario, idEstudio) VALUES (@s, @e)", New CmdParameter("@s", idEscenario), New CmdParameter("@e", estudio.IdEstudio))
             Ejecutar("INSERT INTO EstudioAmenazaEscenario (idEstudioEscenario, idEstudioAmenaza) SELECT @s, idEstudioAmenaza FROM EstudioAmenaza WHERE idEstudio = @e",
                      New CmdParameter("@s", idEstudioEscenario), New CmdParameter("@e", estudio.IdEstudio))
             Try
-                Dim navegador As SitioTests.Navegador = Ingresar()
                 Dim matriz As String = navegador.Obtener("SistemaGestionRiesgos/VerMatrizEscenariosVsRiesgos.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio)
                 Dim reporte As String = Boton(navegador, matriz, "btnReporte", "drpReportes", "2")
                 Assert.EndsWith("/Reportes/Etapa3/ReporteAmenazasDependenciasEscenarios.aspx", navegador.Direccion.AbsolutePath)
@@ -175,6 +179,19 @@ Public Class ReportesEtapasPaginasTests
             Dim fila As String = System.Text.RegularExpressions.Regex.Match(pagina, "<tr>(?:(?!</tr>).)*" & estudio.Area & "(?:(?!</tr>).)*</tr>", System.Text.RegularExpressions.RegexOptions.Singleline).Value
             ' One threat in the area, of inherent risk 4 (Alto), 100 % of the area's threats.
             Assert.Contains("<td>" & estudio.Area & "</td><td></td><td></td><td>1</td><td>4</td><td>100</td>", fila)
+
+            ' The threat also in two other areas: each area holds a third of the threats, kept to two decimals.
+            Dim otras As New CmdParameter("@n", Unico("Area reporte"))
+            Try
+                Ejecutar("INSERT INTO AreaOrganizacional (idEmpresa, nombreArea, descripcionArea) VALUES (1, @n, @n), (1, @n, @n)", otras)
+                Ejecutar("INSERT INTO EstudioArea (idArea, idEstudio) SELECT idArea, @e FROM AreaOrganizacional WHERE descripcionArea = @n", otras, New CmdParameter("@e", estudio.IdEstudio))
+                Ejecutar("INSERT INTO EstudioAmenazaArea (idEstudioAmenaza, idEstudioArea) SELECT ea.idEstudioAmenaza, es.idEstudioArea FROM EstudioAmenaza ea, EstudioArea es, AreaOrganizacional ao " &
+                         "WHERE ea.idEstudio = @e AND es.idEstudio = @e AND ao.idArea = es.idArea AND ao.descripcionArea = @n", otras, New CmdParameter("@e", estudio.IdEstudio))
+                pagina = Ingresar().Obtener("Reportes/Etapa2/ReporteAmenazaDependencia.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio)
+                Assert.Contains("<td>" & estudio.Area & "</td><td></td><td></td><td>1</td><td>4</td><td>33,33</td>", pagina)
+            Finally
+                Ejecutar("DELETE FROM AreaOrganizacional WHERE descripcionArea = @n", otras)
+            End Try
         End Using
     End Sub
 
