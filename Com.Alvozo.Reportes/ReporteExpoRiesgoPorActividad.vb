@@ -18,11 +18,7 @@ Partial Public Class ReporteExpoRiesgoPorActividad
         InitializeComponent()
         ''Re instanciacion provocada por bug de Net 3.5
         Me.DataSource = Nothing
-        _itemsEncabezado = ReportHeaderSection1.Items.Count
-        _itemsDetalle = DetailSection1.Items.Count
     End Sub
-    Private _itemsEncabezado As Int32
-    Private _itemsDetalle As Int32
 
     ''' <summary>
     ''' Representa el id de la empresa a la que se le generara el reporte
@@ -142,12 +138,8 @@ Partial Public Class ReporteExpoRiesgoPorActividad
 
 
         'Quitamos los controles agregados en una ejecucion anterior
-        While ReportHeaderSection1.Items.Count > _itemsEncabezado
-            ReportHeaderSection1.Items.RemoveAt(ReportHeaderSection1.Items.Count - 1)
-        End While
-        While DetailSection1.Items.Count > _itemsDetalle
-            DetailSection1.Items.RemoveAt(DetailSection1.Items.Count - 1)
-        End While
+        ItemsDinamicos.Quitar(Me.ReportHeaderSection1, "txtNombreCategoria")
+        ItemsDinamicos.Quitar(Me.DetailSection1, "txtCategoria", "txtTotalCategoria", "txtPonderacionCategoria", "txtRankingCategoria")
 
         'Creamos una tabla que sera el datasource del reporte
         Dim table As New System.Data.DataTable("Table")

@@ -22,8 +22,6 @@ Partial Public Class ReporteExpoRiesgoPorArea
         Me.DataSource = Nothing
     End Sub
 
-    Private _itemsAgregados As New List(Of Telerik.Reporting.ReportItemBase)
-
     Private _idEmpresa As Integer
     Public Property IdEmpresa() As Integer
         Get
@@ -97,11 +95,8 @@ Partial Public Class ReporteExpoRiesgoPorArea
         Dim tabla As New DataTable("Table")
         tabla.Clear()
 
-        For Each itemAgregado As Telerik.Reporting.ReportItemBase In _itemsAgregados
-            Me.ReportHeaderSection1.Items.Remove(itemAgregado)
-            Me.DetailSection1.Items.Remove(itemAgregado)
-        Next
-        _itemsAgregados.Clear()
+        ItemsDinamicos.Quitar(Me.ReportHeaderSection1, "txtNombreCategoria")
+        ItemsDinamicos.Quitar(Me.DetailSection1, "txtCategoria", "txtTotalCategoria", "txtPonderacionCategoria", "txtRankingCategoria")
 
         Dim valorExpoRiesgo As String
 
@@ -129,7 +124,6 @@ Partial Public Class ReporteExpoRiesgoPorArea
             Dim textBoxtNombreCategoria As Telerik.Reporting.TextBox
             textBoxtNombreCategoria = New Telerik.Reporting.TextBox
             Me.ReportHeaderSection1.Items.AddRange(New Telerik.Reporting.ReportItemBase() {textBoxtNombreCategoria})
-            _itemsAgregados.Add(textBoxtNombreCategoria)
             ' Slot k starts at 5.4076 + 2.2327 * k + 0.5 cm, so slot 0 is at 5.91 cm and slot 1 at
             ' 8.14 cm. Boxes are 2.03 cm wide, which leaves a 0.2 cm gap. Header and detail boxes
             ' share this formula so headings sit over their cells.
@@ -149,7 +143,6 @@ Partial Public Class ReporteExpoRiesgoPorArea
             Dim textBoxCategoria As Telerik.Reporting.TextBox
             textBoxCategoria = New Telerik.Reporting.TextBox
             Me.DetailSection1.Items.AddRange(New Telerik.Reporting.ReportItemBase() {textBoxCategoria})
-            _itemsAgregados.Add(textBoxCategoria)
             textBoxCategoria.Location = New Telerik.Reporting.Drawing.PointU( _
             New Telerik.Reporting.Drawing.Unit(5.407607078552246 + 2.232703685760498 * indice + 0.5, _
             Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit( _
@@ -177,7 +170,6 @@ Partial Public Class ReporteExpoRiesgoPorArea
             Dim textBoxtNombreCategoria As Telerik.Reporting.TextBox
             textBoxtNombreCategoria = New Telerik.Reporting.TextBox
             Me.ReportHeaderSection1.Items.AddRange(New Telerik.Reporting.ReportItemBase() {textBoxtNombreCategoria})
-            _itemsAgregados.Add(textBoxtNombreCategoria)
             textBoxtNombreCategoria.Location = New Telerik.Reporting.Drawing.PointU( _
             New Telerik.Reporting.Drawing.Unit(5.407607078552246 + 2.232703685760498 * indice + 0.5, _
             Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit( _
@@ -237,7 +229,6 @@ Partial Public Class ReporteExpoRiesgoPorArea
         Dim textBoxTotalCategoria As Telerik.Reporting.TextBox
         textBoxTotalCategoria = New Telerik.Reporting.TextBox
         Me.DetailSection1.Items.AddRange(New Telerik.Reporting.ReportItemBase() {textBoxTotalCategoria})
-        _itemsAgregados.Add(textBoxTotalCategoria)
         ' This uses 4.4076 instead of 5.4076, so with indice at count + 1 the cell sits 1 cm left
         ' of the Total heading, for example at 13.84 cm with three categories.
         textBoxTotalCategoria.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit( _
@@ -257,7 +248,6 @@ Partial Public Class ReporteExpoRiesgoPorArea
         Dim textBoxPonderacionCategoria As Telerik.Reporting.TextBox
         textBoxPonderacionCategoria = New Telerik.Reporting.TextBox
         Me.DetailSection1.Items.AddRange(New Telerik.Reporting.ReportItemBase() {textBoxPonderacionCategoria})
-        _itemsAgregados.Add(textBoxPonderacionCategoria)
         textBoxPonderacionCategoria.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit( _
         4.407607078552246 + 2.232703685760498 * (indice + 1) + 0.5, _
         Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit( _
@@ -277,7 +267,6 @@ Partial Public Class ReporteExpoRiesgoPorArea
         Dim textBoxRankingCategoria As Telerik.Reporting.TextBox
         textBoxRankingCategoria = New Telerik.Reporting.TextBox
         Me.DetailSection1.Items.AddRange(New Telerik.Reporting.ReportItemBase() {textBoxRankingCategoria})
-        _itemsAgregados.Add(textBoxRankingCategoria)
         textBoxRankingCategoria.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit( _
         4.407607078552246 + 2.232703685760498 * (indice + 2) + 0.5, _
         Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit( _

@@ -456,8 +456,8 @@ Public Class ReporteExpoRiesgoPorTipoArea
         ' The table is attached to the processing instance passed as sender, not to this report
         ' definition.
         Dim processingReport = DirectCast(sender, Telerik.Reporting.Processing.Report)
-        Me.QuitarElementosDinamicos(Me.ReportHeaderSection1)
-        Me.QuitarElementosDinamicos(Me.DetailSection1)
+        ItemsDinamicos.Quitar(Me.ReportHeaderSection1, "txtNombreCategoria", "txtCategoria", "txtTotalCategoria", "txtPonderacionCategoria", "txtRankingCategoria")
+        ItemsDinamicos.Quitar(Me.DetailSection1, "txtNombreCategoria", "txtCategoria", "txtTotalCategoria", "txtPonderacionCategoria", "txtRankingCategoria")
 
         'Limpiar la tabla del reporte
         Dim dt As New DataTable("Table")
@@ -718,15 +718,6 @@ Public Class ReporteExpoRiesgoPorTipoArea
         processingReport.DataMember = "Table"
         processingReport.DataSource = dt
 
-    End Sub
-
-    Private Sub QuitarElementosDinamicos(ByVal seccion As Telerik.Reporting.ReportItemBase)
-        For i As Integer = seccion.Items.Count - 1 To 0 Step -1
-            Dim nombre As String = seccion.Items(i).Name
-            If nombre IsNot Nothing AndAlso (nombre.StartsWith("txtNombreCategoria") OrElse nombre.StartsWith("txtCategoria") OrElse nombre.StartsWith("txtTotalCategoria") OrElse nombre.StartsWith("txtPonderacionCategoria") OrElse nombre.StartsWith("txtRankingCategoria")) Then
-                seccion.Items.RemoveAt(i)
-            End If
-        Next
     End Sub
 
     Private Sub Chart1_NeedDataSource(ByVal sender As Object, ByVal e As System.EventArgs) Handles Chart1.NeedDataSource

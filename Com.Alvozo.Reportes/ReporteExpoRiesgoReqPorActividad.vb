@@ -136,8 +136,8 @@ Public Class ReporteExpoRiesgoReqPorActividad
         dtDecision.Columns.Add("descripcionRequerimiento", stringType)
 
         iCount = 0
-        QuitarItemsDinamicos(Me.ReportHeaderSection1, "txtNombreCategoria")
-        QuitarItemsDinamicos(Me.DetailSection1, "txtCategoria", "txtTotalCategoria", "txtPonderacionCategoria", "txtRankingCategoria")
+        ItemsDinamicos.Quitar(Me.ReportHeaderSection1, "txtNombreCategoria")
+        ItemsDinamicos.Quitar(Me.DetailSection1, "txtCategoria", "txtTotalCategoria", "txtPonderacionCategoria", "txtRankingCategoria")
         ' The order of these rows fixes the column order, the heading order and the positional
         ' lookups in the requirement loop and the summary rows. All of them index TblCategoriaBcp
         ' the same way.
@@ -367,17 +367,6 @@ Public Class ReporteExpoRiesgoReqPorActividad
         processingReport.DataMember = "Table"
         processingReport.DataSource = dtMatrizExpoRiesgo
 
-    End Sub
-
-    Private Sub QuitarItemsDinamicos(ByVal seccion As Telerik.Reporting.ReportItemBase, ByVal ParamArray prefijos() As String)
-        For i As Integer = seccion.Items.Count - 1 To 0 Step -1
-            For Each prefijo As String In prefijos
-                If seccion.Items(i).Name IsNot Nothing AndAlso seccion.Items(i).Name.StartsWith(prefijo) Then
-                    seccion.Items.RemoveAt(i)
-                    Exit For
-                End If
-            Next
-        Next
     End Sub
 
     Private Sub Chart1_NeedDataSource(ByVal sender As Object, ByVal e As System.EventArgs) Handles Chart1.NeedDataSource

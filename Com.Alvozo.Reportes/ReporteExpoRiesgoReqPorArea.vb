@@ -136,8 +136,8 @@ Partial Public Class ReporteExpoRiesgoReqPorArea
         dtReporteBcpHeader.Columns.Add("descripcionRequerimiento", TStr)
 
         Dim columnaLibre = 0 'Para recorrer las columnas
-        QuitarItemsDinamicos(Me.ReportHeaderSection1, "txtNombreCategoria")
-        QuitarItemsDinamicos(Me.DetailSection1, "txtCategoria", "txtTotalCategoria", "txtPonderacionCategoria", "txtRankingCategoria")
+        ItemsDinamicos.Quitar(Me.ReportHeaderSection1, "txtNombreCategoria")
+        ItemsDinamicos.Quitar(Me.DetailSection1, "txtCategoria", "txtTotalCategoria", "txtPonderacionCategoria", "txtRankingCategoria")
 
         'Categorías del monitoreo
         For Each categoriaRow As LogicaNegocio.DsCategoriaBcp.TblCategoriaBcpRow In DsCategoriaBcp.TblCategoriaBcp
@@ -351,17 +351,6 @@ Partial Public Class ReporteExpoRiesgoReqPorArea
         ' copies the schema and rows of the built table into it.
         processingReport.DataMember = "Table"
         processingReport.DataSource = dtReporteBcp
-    End Sub
-
-    Private Sub QuitarItemsDinamicos(ByVal seccion As Telerik.Reporting.ReportItemBase, ByVal ParamArray prefijos() As String)
-        For i As Integer = seccion.Items.Count - 1 To 0 Step -1
-            For Each prefijo As String In prefijos
-                If seccion.Items(i).Name IsNot Nothing AndAlso seccion.Items(i).Name.StartsWith(prefijo) Then
-                    seccion.Items.RemoveAt(i)
-                    Exit For
-                End If
-            Next
-        Next
     End Sub
 
 #End Region

@@ -171,8 +171,8 @@ Partial Public Class ReporteExpoRiesgoReqPorTipoArea
         dtPivote.Columns.Add("descripcionRequerimiento", Cadena)
 
         fila = 0
-        QuitarItemsDinamicos(Me.ReportHeaderSection1, "txtNombreCategoria")
-        QuitarItemsDinamicos(Me.DetailSection1, "txtCategoria", "txtTotalCategoria", "txtPonderacionCategoria", "txtRankingCategoria")
+        ItemsDinamicos.Quitar(Me.ReportHeaderSection1, "txtNombreCategoria")
+        ItemsDinamicos.Quitar(Me.DetailSection1, "txtCategoria", "txtTotalCategoria", "txtPonderacionCategoria", "txtRankingCategoria")
         ' fila counts iterations from 0, so dsCategorias.TblCategoriaBcp(fila) below is the same
         ' row as row. fila is also the column slot used for positioning.
         For Each row As DsCategoriaBcp.TblCategoriaBcpRow In dsCategorias.TblCategoriaBcp
@@ -395,17 +395,6 @@ Partial Public Class ReporteExpoRiesgoReqPorTipoArea
         report.DataMember = "Table"
         report.DataSource = dtMatrizExpoRiesgoReq
 
-    End Sub
-
-    Private Sub QuitarItemsDinamicos(ByVal seccion As Telerik.Reporting.ReportItemBase, ByVal ParamArray prefijos() As String)
-        For i As Integer = seccion.Items.Count - 1 To 0 Step -1
-            For Each prefijo As String In prefijos
-                If seccion.Items(i).Name IsNot Nothing AndAlso seccion.Items(i).Name.StartsWith(prefijo) Then
-                    seccion.Items.RemoveAt(i)
-                    Exit For
-                End If
-            Next
-        Next
     End Sub
 
 #Region "Chart"

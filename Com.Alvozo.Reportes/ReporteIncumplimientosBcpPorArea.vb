@@ -280,8 +280,8 @@ Partial Public Class ReporteIncumplimientosBcpPorArea
         tblReporteIncumplimientosBcpPorArea.Columns.Add("nombreOficina", tipoString)
 
         Dim numFila As Integer = 0
-        QuitarItemsDinamicos(Me.ReportHeaderSection1, "txtDescripcionMotivo", "txtDescripcionTotal")
-        QuitarItemsDinamicos(Me.DetailSection1, "txtMotivo", "txtTotal")
+        ItemsDinamicos.Quitar(Me.ReportHeaderSection1, "txtDescripcionMotivo", "txtDescripcionTotal")
+        ItemsDinamicos.Quitar(Me.DetailSection1, "txtMotivo", "txtTotal")
 
         For Each motivoIncumplimientoBcp As Global.Com.Alvozo.LogicaNegocio.DsMotivoIncumplimientoBcp.TblMotivoIncumplimientoBcpRow In dsMotivoIncumplimientoBcp.TblMotivoIncumplimientoBcp
 
@@ -384,17 +384,6 @@ Partial Public Class ReporteIncumplimientosBcpPorArea
         processingReport.DataMember = "Table"
         processingReport.DataSource = d
 
-    End Sub
-
-    Private Sub QuitarItemsDinamicos(ByVal seccion As Telerik.Reporting.ReportItemBase, ByVal ParamArray prefijos() As String)
-        For i As Integer = seccion.Items.Count - 1 To 0 Step -1
-            For Each prefijo As String In prefijos
-                If seccion.Items(i).Name IsNot Nothing AndAlso seccion.Items(i).Name.StartsWith(prefijo) Then
-                    seccion.Items.RemoveAt(i)
-                    Exit For
-                End If
-            Next
-        Next
     End Sub
 #End Region
 

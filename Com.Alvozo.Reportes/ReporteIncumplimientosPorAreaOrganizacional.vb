@@ -138,8 +138,8 @@ Partial Public Class ReporteIncumplimientosPorAreaOrganizacional
         'agregar columnas del motivo de incumplimientos dinamicamente a la consulta
         'y da nombre a las cabeceras 
         Dim motivos As Integer = 0
-        QuitarItemsDinamicos(Me.ReportHeaderSection1, "txtDescripcionMotivo", "txtDescripcionTotal")
-        QuitarItemsDinamicos(Me.DetailSection1, "txtMotivo", "txtTotal")
+        ItemsDinamicos.Quitar(Me.ReportHeaderSection1, "txtDescripcionMotivo", "txtDescripcionTotal")
+        ItemsDinamicos.Quitar(Me.DetailSection1, "txtMotivo", "txtTotal")
         For Each row As DsMotivoIncumplimiento.TblMotivoIncumplimientoRow In dsMotivosIncumplimiento.TblMotivoIncumplimiento
             Dim columnName As String = "motivo" & row.idMotivoIncumplimiento
             dt.Columns.Add(columnName, columnTypeString)
@@ -234,17 +234,6 @@ Partial Public Class ReporteIncumplimientosPorAreaOrganizacional
         report.DataMember = "Table"
         report.DataSource = copy
 
-    End Sub
-
-    Private Sub QuitarItemsDinamicos(ByVal seccion As Telerik.Reporting.ReportItemBase, ByVal ParamArray prefijos() As String)
-        For i As Integer = seccion.Items.Count - 1 To 0 Step -1
-            For Each prefijo As String In prefijos
-                If seccion.Items(i).Name IsNot Nothing AndAlso seccion.Items(i).Name.StartsWith(prefijo) Then
-                    seccion.Items.RemoveAt(i)
-                    Exit For
-                End If
-            Next
-        Next
     End Sub
 
     Private Sub Chart1_NeedDataSource(ByVal sender As Object, ByVal e As System.EventArgs) Handles Chart1.NeedDataSource

@@ -327,8 +327,8 @@ Partial Public Class ReporteMotivosIncumplControlesPorArea
         ' Both handlers query the same reason list with the same plan and option, so the chart and
         ' the table share columns.
         Dim datos As LogicaNegocio.DsMotivoIncumplimientoSgr = oAuditoria.ConsultarMotivosParaAuditoria(Me.IdPlanAuditoria, Me.Opcion)
-        QuitarItemsDinamicos(Me.ReportHeaderSection1, "txtDescripcionMotivo", "txtDescripcionTotal")
-        QuitarItemsDinamicos(Me.DetailSection1, "txtMotivo", "txtTotal")
+        ItemsDinamicos.Quitar(Me.ReportHeaderSection1, "txtDescripcionMotivo", "txtDescripcionTotal")
+        ItemsDinamicos.Quitar(Me.DetailSection1, "txtMotivo", "txtTotal")
         'Motivos de Control
         If Opcion = 1 Then
             'Se consultan todos los datos
@@ -515,16 +515,6 @@ Partial Public Class ReporteMotivosIncumplControlesPorArea
         End If
     End Sub
 
-    Private Sub QuitarItemsDinamicos(ByVal seccion As Telerik.Reporting.ReportItemBase, ByVal ParamArray prefijos() As String)
-        For i As Integer = seccion.Items.Count - 1 To 0 Step -1
-            For Each prefijo As String In prefijos
-                If seccion.Items(i).Name IsNot Nothing AndAlso seccion.Items(i).Name.StartsWith(prefijo) Then
-                    seccion.Items.RemoveAt(i)
-                    Exit For
-                End If
-            Next
-        Next
-    End Sub
     
     Public Shared Function Licencia(ByVal IdEmpresa As Integer) As String
         Dim logica As LogicaNegocio.Configuracion.IConfiguracionEmpresa = LogicaNegocio.LocalizadorServicios.ObtenerServicio(LogicaNegocio.LocalizadorServicios.ConfiguracionEmpresa)

@@ -55,8 +55,8 @@ Partial Public Class ReporteRelacionCategoriaRequerimiento
         tblRelacion.Columns.Add("idRequerimientoBcp", typeID)
         tblRelacion.Columns.Add("descripcionRequerimiento", typeNombre)
         Dim contador As Integer = 0
-        QuitarItemsDinamicos(Me.ReportHeaderSection1, "txtNombreCategoria")
-        QuitarItemsDinamicos(Me.DetailSection1, "txtCategoria")
+        ItemsDinamicos.Quitar(Me.ReportHeaderSection1, "txtNombreCategoria")
+        ItemsDinamicos.Quitar(Me.DetailSection1, "txtCategoria")
 
         Dim strPesoCategoria As String
 
@@ -110,17 +110,6 @@ Partial Public Class ReporteRelacionCategoriaRequerimiento
         tbl.Merge(tblRelacion)
         CType(sender, Telerik.Reporting.Processing.Report).DataMember = "Table"
         CType(sender, Telerik.Reporting.Processing.Report).DataSource = tbl
-    End Sub
-
-    Private Sub QuitarItemsDinamicos(ByVal seccion As Telerik.Reporting.ReportItemBase, ByVal ParamArray prefijos() As String)
-        For i As Integer = seccion.Items.Count - 1 To 0 Step -1
-            For Each prefijo As String In prefijos
-                If seccion.Items(i).Name IsNot Nothing AndAlso seccion.Items(i).Name.StartsWith(prefijo) Then
-                    seccion.Items.RemoveAt(i)
-                    Exit For
-                End If
-            Next
-        Next
     End Sub
 
 End Class
