@@ -110,13 +110,14 @@ Partial Public Class ListarCategorias
     End Sub
 
     Protected Sub gvDatos_PageIndexChanging(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewPageEventArgs) Handles gvListaCategoria.PageIndexChanging
-        Dim configCat As IConfiguracionElementoSGR = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionElementoSGR), IConfiguracionElementoSGR)
-        Dim categorias As DsCategoriaRiesgo = configCat.ConsultarCategorias(idEmpresa)
-        Me.gvListaCategoria.PageIndex = e.NewPageIndex
         If ViewState("Buscando") IsNot Nothing Then
+            Me.gvListaCategoria.PageIndex = e.NewPageIndex
             btnBuscar_Click(sender, e)
             Return
         End If
+        Dim configCat As IConfiguracionElementoSGR = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionElementoSGR), IConfiguracionElementoSGR)
+        Dim categorias As DsCategoriaRiesgo = configCat.ConsultarCategorias(idEmpresa)
+        Me.gvListaCategoria.PageIndex = e.NewPageIndex
         Me.gvListaCategoria.DataSource = categorias
         Me.gvListaCategoria.DataBind()
     End Sub

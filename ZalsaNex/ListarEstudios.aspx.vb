@@ -134,8 +134,6 @@ Public Class ListarEstudios
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Protected Sub gvListaEstudios_PageIndexChanging(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewPageEventArgs) Handles gvListaEstudios.PageIndexChanging
-        Dim SGREtapaUnoLN As ISistemaGestionRiesgosEtapaUno = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaUno)
-        Dim dtsEstudios As DsEstudio
         gvListaEstudios.PageIndex = e.NewPageIndex
         If txtCriterio.Visible AndAlso rblCriterio.SelectedValue <> "" AndAlso txtCriterio.Text <> "" Then
             btnBuscar_Click(sender, e)
