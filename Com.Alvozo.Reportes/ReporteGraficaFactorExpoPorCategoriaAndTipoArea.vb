@@ -93,6 +93,7 @@ Partial Public Class ReporteGraficaFactorExpoPorCategoriaAndTipoArea
 
         'Limpiamos Series previas
         Me.Chart1.Series.Clear()
+        Me.Chart1.PlotArea.XAxis.Clear()
 
         ' Asignamos nombre a la serie. Si tenemos varias series este nombre
         ' se mostrara en la leyenda de la grafica.
