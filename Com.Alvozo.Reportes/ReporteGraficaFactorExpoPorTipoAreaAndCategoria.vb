@@ -61,6 +61,7 @@ Partial Public Class ReporteGraficaFactorExpoPorTipoAreaAndCategoria
         Chart1.Legend.Visible = False
         Dim dataserie As New ChartSeries()
         Chart1.Series.Clear()
+        Chart1.PlotArea.XAxis.Clear()
         dataserie.Name = My.Resources.Idioma.TipoArea
         dataserie.Type = ChartSeriesType.StackedBar
         dataserie.Appearance.FillStyle.MainColor = Color.YellowGreen
