@@ -25,6 +25,7 @@ Partial Public Class ReporteGraficaEstadistEstadoAccMejCumplNormas
     ''' Runs when the chart is rendered, so IdPlanAuditoria must be set before then.
     ''' </summary>
     Private Sub Chart1_NeedDataSource(ByVal sender As Object, ByVal e As System.EventArgs) Handles Chart1.NeedDataSource
+        Chart1.Series.Clear()
         Chart1.Legend.Appearance.Position.AlignedPosition = Charting.Styles.AlignedPositions.Left
         ' The legend is hidden because each slice label already carries the status and percentage.
         Chart1.Legend.Visible = False

@@ -23,6 +23,7 @@ Partial Public Class ReporteGraficaEstadistEstadosAccMejBcp
     End Property
 
     Private Sub Chart1_NeedDataSource(ByVal sender As Object, ByVal e As System.EventArgs) Handles Chart1.NeedDataSource
+        Chart1.Series.Clear()
 
         Chart1.Legend.Appearance.Position.AlignedPosition = Charting.Styles.AlignedPositions.Right
         Chart1.Legend.Visible = False

@@ -38,6 +38,7 @@ Partial Public Class ReporteGraficaEstadisticasEstadosAT
     ''' Agrega los datos como serie al gráfico
     ''' </summary>
     Private Sub Chart1_NeedDataSource(ByVal sender As Object, ByVal e As System.EventArgs) Handles Chart1.NeedDataSource
+        Chart1.Series.Clear()
 
         'esconde la leyenda
         Chart1.Legend.Appearance.Position.AlignedPosition = Charting.Styles.AlignedPositions.Center

@@ -183,6 +183,8 @@ Public Class ReporteGraficaGeneralRITotalAmenazasPorCategorias
 
         Chart1.Legend.Appearance.Position.AlignedPosition = CType(512, Telerik.Reporting.Charting.Styles.AlignedPositions)
         Chart1.Legend.Visible = False
+        Chart1.Series.Clear()
+        Chart1.PlotArea.XAxis.Clear()
         Dim serieEstado As New Telerik.Reporting.Charting.ChartSeries
         serieEstado.Name = "Categorias"
         serieEstado.Type = Telerik.Reporting.Charting.ChartSeriesType.Bar

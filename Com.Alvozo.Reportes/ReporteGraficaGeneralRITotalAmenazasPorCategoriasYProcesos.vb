@@ -23,6 +23,8 @@ Partial Public Class ReporteGraficaGeneralRITotalAmenazasPorCategoriasYProcesos
 
 
     Private Sub Chart1_NeedDataSource(sender As Object, e As EventArgs) Handles Chart1.NeedDataSource
+        Chart1.Series.Clear()
+        Chart1.PlotArea.XAxis.Clear()
 
         'Posicion de la leyenda, abajo a la derecha
         Chart1.Legend.Appearance.Position.AlignedPosition = Telerik.Reporting.Charting.Styles.AlignedPositions.BottomRight

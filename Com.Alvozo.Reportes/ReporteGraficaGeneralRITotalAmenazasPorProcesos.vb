@@ -44,6 +44,8 @@ Partial Public Class ReporteGraficaGeneralRITotalAmenazasPorProcesos
     End Function
 
     Private Sub Chart1_NeedDataSource(ByVal sender As Object, ByVal e As System.EventArgs) Handles Chart1.NeedDataSource
+        Chart1.Series.Clear()
+        Chart1.PlotArea.XAxis.Clear()
 
         Dim GuionMedio As String, Letras As String
 
