@@ -47,6 +47,8 @@ Public Class ReporteGraficaConsolidadoGeneralRIPorAreasYCategoriasYAmenazas
     End Sub
 
     Private Sub Chart1_NeedDataSource(ByVal sender As Object, ByVal e As System.EventArgs) Handles Chart1.NeedDataSource
+        Chart1.Series.Clear()
+        Chart1.PlotArea.XAxis.Clear()
         With (Chart1)
             Me.Chart1.Legend.Appearance.Position.AlignedPosition = Telerik.Reporting.Charting.Styles.AlignedPositions.Center
             Me.Chart1.Legend.Visible = False

@@ -52,6 +52,8 @@ Partial Public Class ReporteGraficaConsolidadoGeneralRIPorCategorias
     End Sub
     'Cargar la data
     Private Sub Chart1_NeedDataSource(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Chart1.NeedDataSource
+        Chart1.Series.Clear()
+        Chart1.PlotArea.XAxis.Clear()
 
         Chart1.Legend.Appearance.Position.AlignedPosition = Telerik.Reporting.Charting.Styles.AlignedPositions.Bottom
         Chart1.Legend.Visible = False

@@ -205,6 +205,8 @@ Public Class ReporteGraficaConsolidadoGeneralRIPorCategoriasYProcesos
     ''' result.
     ''' </summary>
     Private Sub Chart1_NeedDataSource(ByVal sender As Object, ByVal e As System.EventArgs) Handles Chart1.NeedDataSource
+        Chart1.Series.Clear()
+        Chart1.PlotArea.XAxis.Clear()
 
         Chart1.Legend.Appearance.Position.AlignedPosition = Telerik.Reporting.Charting.Styles.AlignedPositions.TopRight
         Chart1.Legend.Visible = False

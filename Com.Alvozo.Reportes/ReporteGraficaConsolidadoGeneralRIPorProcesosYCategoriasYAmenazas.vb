@@ -176,6 +176,8 @@ Public Class ReporteGraficaConsolidadoGeneralRIPorProcesosYCategoriasYAmenazas
     ''' parameter.
     ''' </summary>
     Private Sub Chart1_NeedDataSource(sender As Object, e As System.EventArgs) Handles Chart1.NeedDataSource
+        Chart1.Series.Clear()
+        Chart1.PlotArea.XAxis.Clear()
         Dim levelOfDetail As String
 
 

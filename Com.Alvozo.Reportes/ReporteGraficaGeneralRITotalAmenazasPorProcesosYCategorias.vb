@@ -68,6 +68,9 @@ Partial Public Class ReporteGraficaGeneralRITotalAmenazasPorProcesosYCategorias
         Dim palabra, codigoCategoria As String
         Dim j As Integer
 
+        Chart1.Series.Clear()
+        Chart1.PlotArea.XAxis.Clear()
+
         ' Each row adds one bar and one X-axis label in the same pass, so labels line up with bars
         ' by position; add or skip both together.
         For Each drPregunta As Com.Alvozo.LogicaNegocio.DsCategoriaRiesgo.TblCategoriaRiesgoRow In dsCategoriaRiesgo.TblCategoriaRiesgo.Rows
