@@ -43,6 +43,8 @@ Partial Public Class ReporteGraficaPerfilRIPorArea
 
     End Sub
     Private Sub Chart1_NeedDataSource(ByVal sender As Object, ByVal e As EventArgs) Handles Chart1.NeedDataSource
+        Chart1.Series.Clear()
+        Chart1.PlotArea.XAxis.Clear()
         Chart1.Legend.Appearance.Position.AlignedPosition = Telerik.Reporting.Charting.Styles.AlignedPositions.BottomRight
 
         Chart1.Legend.Visible = False

@@ -97,6 +97,9 @@ Partial Public Class ReporteGraficaPerfilRIPorCategoria
 
         End If
 
+        Chart1.Series.Clear()
+        Chart1.PlotArea.XAxis.Clear()
+
         'Extrayendo primeras letras de las palabras
         Dim palabra As String
         Dim contadorFila As Integer = 0
