@@ -218,6 +218,10 @@ Public Class ReporteGraficaPerfilRIPorProceso
 
         Dim j As Integer = 0
 
+        ' La definición de la grafica se conserva entre renderizados, se limpia antes de agregar
+        Chart1.PlotArea.XAxis.Clear()
+        Chart1.Series.Clear()
+
         For Each procesos As DsRangoPeridaPerfil.TblRangoPerdidaPerfilRow In dsCantidad.TblRangoPerdidaPerfil.Rows
             ' maximo de caracteres por palabra en la etiqueta del eje X
             Const caracteres As Integer = 4
