@@ -60,6 +60,8 @@ Partial Public Class ReporteGraficaPerfilRIPorRangoPerdida
             End If
 
         End If
+        Chart1.PlotArea.XAxis.Clear()
+        Chart1.Series.Clear()
         For Each filRango As DsRangoPerdidaEstudio.TblRangoPerdidaEstudioRow In dsRangosPerdida.TblRangoPerdidaEstudio.Rows
             ' Each range adds one axis label and one bar in the same order, so the nth label names
             ' the nth bar. For example, a range of 1000 to 5000 gives the label "1000 - 5000".
