@@ -95,6 +95,9 @@ Partial Public Class ReporteGraficaPerfilRiesgoRRPorArea
             datos = consolidadoRiesgoResidual.ConsultarAmenazasPorNivelRRArea(Me.IdEmpresa)
         End If
 
+        Chart1.PlotArea.XAxis.Clear()
+        Chart1.Series.Clear()
+
         Dim x As Integer = 0
         Dim nuevoString As String
         Dim listadoAreas() As String
