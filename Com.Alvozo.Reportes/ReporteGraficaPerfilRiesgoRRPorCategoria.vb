@@ -122,6 +122,9 @@ Partial Public Class ReporteGraficaPerfilRiesgoRRPorCategoria
             DsRangoPeridaPerfil = IConsolidadoRiesgoResidual.ConsultarAmenazasPorNivelRRCategoria(Me.IdEmpresa)
         End If
 
+        Me.Chart1.Series.Clear()
+        Me.Chart1.PlotArea.XAxis.Clear()
+
         ' Each series gets exactly one item per row, so i is the index of the item just added in
         ' all four series.
         Dim i As Integer = 0
