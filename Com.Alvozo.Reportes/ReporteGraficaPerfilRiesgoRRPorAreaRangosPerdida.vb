@@ -40,6 +40,8 @@ Partial Public Class ReporteGraficaPerfilRiesgoRRPorAreaRangosPerdida
     End Sub
 
     Private Sub Chart1_NeedDataSource(ByVal sender As Object, ByVal e As System.EventArgs) Handles Chart1.NeedDataSource
+        Chart1.Series.Clear()
+        Chart1.PlotArea.XAxis.Clear()
 
         Chart1.Legend.Appearance.Position.AlignedPosition = CType(512, Telerik.Reporting.Charting.Styles.AlignedPositions)
         Chart1.Legend.Visible = False

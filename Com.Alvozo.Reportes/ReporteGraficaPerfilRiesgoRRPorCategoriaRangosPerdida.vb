@@ -225,6 +225,8 @@ Public Class ReporteGraficaPerfilRiesgoRRPorCategoriaRangosPerdida
 
 
         Dim indice As Integer = 0
+        Chart1.Series.Clear()
+        Chart1.PlotArea.XAxis.Clear()
         For Each tabla As DsRangoPerdidaEstudio.TblRangoPerdidaEstudioRow In dsPerfilRiesgoRRPorCategoria.TblRangoPerdidaEstudio
 
             ' A null total still adds a bar of 0, so every X axis label has a matching bar in the
