@@ -54,6 +54,8 @@ Partial Public Class ReporteGraficaPerfilRiesgoRRPorProcesoRangosPerdida
             rangoPerdidaProcesoRRTablaRango = consolidadoRiesgoServicio.ConsultarRangosDePerdidaPorNivelRRProceso(Me.IdEmpresa, Me.IdEstudio, Me.IdNivel)
         End If
         Dim j As Integer = 0
+        Chart1.PlotArea.XAxis.Clear()
+        Chart1.Series.Clear()
         For Each filaRango As LogicaNegocio.DsRangoPerdidaEstudio.TblRangoPerdidaEstudioRow In rangoPerdidaProcesoRRTablaRango.TblRangoPerdidaEstudio
             ' Every row adds one axis label and one bar, so label and bar positions stay matched.
             ' A row with no total draws a zero-height bar. Example: valorInicial 1000 and
