@@ -48,6 +48,8 @@ Partial Public Class ReporteGraficaPerfilRiesgoRRProceso
     ''' both must be set before the report renders.
     ''' </summary>
     Private Sub Chart1_NeedDataSource(ByVal sender As Object, ByVal e As System.EventArgs) Handles Chart1.NeedDataSource
+        Chart1.Series.Clear()
+        Chart1.PlotArea.XAxis.Clear()
         Chart1.Legend.Appearance.Position.AlignedPosition = Telerik.Reporting.Charting.Styles.AlignedPositions.Right
         Chart1.Legend.Visible = False
         Chart1.Legend.Appearance.ItemMarkerAppearance.Figure = "Rectangle"
@@ -104,7 +106,7 @@ Partial Public Class ReporteGraficaPerfilRiesgoRRProceso
             ds = consolidadoRiesgoRResidual.ConsultarAmenazasPorNivelRRProceso(Me.IdEmpresa)
         End If
 
-        ' Counts rows, not added items, so it advances even when a row adds nothing to a series.
+        ' Counts rows; a null count adds a zero item, so every series holds one item per row.
         Dim serieBarra As Integer = 0  'BARRA PARA CADA ETIQUETA
 
         For Each row As DsRangoPeridaPerfil.TblRangoPerdidaPerfilRow In ds.TblRangoPerdidaPerfil.Rows
@@ -140,25 +142,31 @@ Partial Public Class ReporteGraficaPerfilRiesgoRRProceso
 
             If row.IstotalAmenazasMuyAltoNull() = False Then
                 serieMuyAlto.AddItem(row.totalAmenazasMuyAlto)
-                ' Items.Item(serieBarra) reaches the item just added only while every earlier row
-                ' also added one to this series; a skipped null count shifts the positions.
                 serieMuyAlto.Items.Item(serieBarra).Appearance.FillStyle.MainColor = Color.Red
                 serieMuyAlto.Items.Item(serieBarra).Appearance.FillStyle.SecondColor = Color.DarkRed
+            Else
+                serieMuyAlto.AddItem(0.0)
             End If
             If row.IstotalAmenazasGraveNull() = False Then
                 serieGrave.AddItem(row.totalAmenazasGrave)
                 serieGrave.Items.Item(serieBarra).Appearance.FillStyle.MainColor = Color.Orange
                 serieGrave.Items.Item(serieBarra).Appearance.FillStyle.SecondColor = Color.DarkOrange
+            Else
+                serieGrave.AddItem(0.0)
             End If
             If row.IstotalAmenazasAltoNull() = False Then
                 serieAlto.AddItem(row.totalAmenazasAlto)
                 serieAlto.Items.Item(serieBarra).Appearance.FillStyle.MainColor = Color.Yellow
                 serieAlto.Items.Item(serieBarra).Appearance.FillStyle.SecondColor = Color.Yellow
+            Else
+                serieAlto.AddItem(0.0)
             End If
             If row.IstotalAmenazasAceptableNull() = False Then
                 serieAceptable.AddItem(row.totalAmenazasAceptable)
                 serieAceptable.Items.Item(serieBarra).Appearance.FillStyle.MainColor = Color.Green
                 serieAceptable.Items.Item(serieBarra).Appearance.FillStyle.SecondColor = Color.DarkGreen
+            Else
+                serieAceptable.AddItem(0.0)
             End If
             serieBarra = serieBarra + 1
         Next
