@@ -196,6 +196,8 @@ Public Class ReporteGraficaPerfileriesgoInherentePorArea
 
         'Hide the Legend
         Chart1.Legend.Visible = False
+        Chart1.Series.Clear()
+        Chart1.PlotArea.XAxis.Clear()
 
 
         Dim cs As ChartSeries = New ChartSeries

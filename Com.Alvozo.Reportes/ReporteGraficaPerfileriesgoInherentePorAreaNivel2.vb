@@ -229,6 +229,8 @@ Public Class ReporteGraficaPerfileriesgoInherentePorAreaNivel2
         cfgRiesgo = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionElementoSGR)
         riesgoInherente = cfgRiesgo.ConsultarRiesgoInherente(Me.IdEmpresa)
         nivel = 0
+        Chart1.Series.Clear()
+        Chart1.PlotArea.XAxis.Clear()
         ' The counter is both the row index and the index into Riesgos.Items, so every row
         ' must add exactly one bar, meaning its idNivel must be 1 to 4.
         For Each fila In ArezgoInherente.TblEstudioAmenazaArea.Rows

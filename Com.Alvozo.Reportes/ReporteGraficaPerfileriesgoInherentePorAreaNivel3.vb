@@ -63,6 +63,8 @@ Partial Public Class ReporteGraficaPerfileriesgoInherentePorAreaNivel3
         Me.Chart1.Legend.Appearance.Position.AlignedPosition = Telerik.Reporting.Charting.Styles.AlignedPositions.Bottom
 
         Me.Chart1.Legend.Visible = False
+        Me.Chart1.Series.Clear()
+        Me.Chart1.PlotArea.XAxis.Clear()
 
 
         Dim serie As New Telerik.Reporting.Charting.ChartSeries()
