@@ -69,6 +69,8 @@ Partial Public Class ReporteGraficaPerfileriesgoInherentePorCategoriaRiesgo
         ' Each row adds one bar and its X-axis label in the same pass, so the nth label stays
         ' under the nth bar in the row order returned. With no rows, the chart shows its
         ' empty-series message.
+        Chart1.Series.Clear()
+        Chart1.PlotArea.XAxis.Clear()
         For Each row As LogicaNegocio.DsRiesgoAmenazaEstudio.TblRiesgoAmenazaEstudioRow In ds.TblRiesgoAmenazaEstudio
             series1.AddItem(row.TotalAmenazas)
             ' The label is the category identifier as text.
