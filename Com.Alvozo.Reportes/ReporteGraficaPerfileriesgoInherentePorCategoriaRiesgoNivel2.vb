@@ -70,6 +70,8 @@ Partial Public Class ReporteGraficaPerfileriesgoInherentePorCategoriaRiesgoNivel
     Private Sub Chart1_NeedDataSource(ByVal sender As Object, ByVal e As System.EventArgs) Handles Chart1.NeedDataSource
         Me.Chart1.Legend.Appearance.Position.AlignedPosition = CType(512, Telerik.Reporting.Charting.Styles.AlignedPositions)
         Me.Chart1.Legend.Visible = False
+        Me.Chart1.Series.Clear()
+        Me.Chart1.PlotArea.XAxis.Clear()
 
         Dim riesgoAceptableSerie As New Telerik.Reporting.Charting.ChartSeries
         riesgoAceptableSerie.Name = "Riesgos"
