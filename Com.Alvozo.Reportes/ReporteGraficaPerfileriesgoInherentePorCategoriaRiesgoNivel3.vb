@@ -239,6 +239,10 @@ Public Class ReporteGraficaPerfileriesgoInherentePorCategoriaRiesgoNivel3
         'Se oculta la leyenda
         Chart1.Legend.Visible = False
 
+        'Se limpian las series y etiquetas de una generación anterior
+        Chart1.Series.Clear()
+        Me.Chart1.PlotArea.XAxis.Clear()
+
         'Serie de valores que se va añadir para graficar
         Dim riesgos As New Telerik.Reporting.Charting.ChartSeries()
 
