@@ -61,6 +61,8 @@ Partial Public Class ReporteGraficaPerfileriesgoInherentePorEscenario
         Dim ds As DsEstudioAmenazaEscenario = sgr.ConsultarRiesgoInherentePorEscenario(IdEstudio)
         ' Bar values and axis labels are added in the same loop, so bar i always lines up with
         ' category i. Adding or skipping one without the other would misalign them.
+        Chart1.Series.Clear()
+        Chart1.PlotArea.XAxis.Clear()
         For Each row As DsEstudioAmenazaEscenario.TblEstudioAmenazaEscenarioRow In ds.TblEstudioAmenazaEscenario
             serieData.AddItem(CDbl(row.TotalAmenazas))
             Chart1.PlotArea.XAxis.AddItem(CStr(row.idEscenario))
