@@ -69,6 +69,8 @@ Partial Public Class ReporteGraficaPerfileriesgoInherentePorEscenarioNivel2
     Private Sub Chart1_NeedDataSource(ByVal sender As Object, ByVal e As System.EventArgs) Handles Chart1.NeedDataSource
         Chart1.Legend.Appearance.Position.AlignedPosition = AlignedPositions.Bottom
         Chart1.Legend.Visible = False
+        Chart1.Series.Clear()
+        Chart1.PlotArea.XAxis.Clear()
         Dim Series As Telerik.Reporting.Charting.ChartSeries = New Telerik.Reporting.Charting.ChartSeries
         Series.Name = "Riesgos"
         Series.Type = Telerik.Reporting.Charting.ChartSeriesType.Line

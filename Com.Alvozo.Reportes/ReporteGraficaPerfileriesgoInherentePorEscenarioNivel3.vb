@@ -44,6 +44,8 @@ Partial Public Class ReporteGraficaPerfileriesgoInherentePorEscenarioNivel3
 
         Chart1.Legend.Appearance.Position.AlignedPosition = AlignedPositions.Bottom
         Chart1.Legend.Visible = False
+        Chart1.Series.Clear()
+        Chart1.PlotArea.XAxis.Clear()
 
         Dim series As New ChartSeries
         series.Name = "Riesgos"
