@@ -58,6 +58,8 @@ Partial Public Class ReporteGraficaRiesgoInherentePorAgente
         ' IdEstudio must be set before rendering, because it is 0 until then. If the study has no
         ' rows, an empty series is added and the designer's empty-series message shows.
         Dim ds As DsEstudioAmenazaAgente = RiegoArea.ConsultarRiesgoInherentePorAgenteGenerador(IdEstudio)
+        Chart1.Series.Clear()
+        Chart1.PlotArea.XAxis.Clear()
 
         For Each AmenazaAgente As DsEstudioAmenazaAgente.TblEstudioAmenazaAgenteRow In ds.TblEstudioAmenazaAgente
             Amenazas.AddItem(CDbl(AmenazaAgente.TotalAmenazas))

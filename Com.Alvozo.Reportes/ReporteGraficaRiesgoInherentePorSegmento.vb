@@ -56,6 +56,8 @@ Partial Public Class ReporteGraficaRiesgoInherentePorSegmento
     Private Sub Chart1_NeedDataSource(ByVal sender As Object, ByVal e As System.EventArgs) Handles Chart1.NeedDataSource
         Chart1.Legend.Appearance.Position.AlignedPosition = Telerik.Reporting.Charting.Styles.AlignedPositions.BottomRight
         Chart1.Legend.Visible = False
+        Chart1.Series.Clear()
+        Chart1.PlotArea.XAxis.Clear()
 
         Dim serie1 As New ChartSeries
         serie1.Name = "Amenazas"
