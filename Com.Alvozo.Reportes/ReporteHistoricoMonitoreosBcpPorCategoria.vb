@@ -453,7 +453,7 @@ Public Class ReporteHistoricoMonitoreosBcpPorCategoria
 
         ' Series order sets bar and legend order: protection first, residual risk second.
         Me.Chart1.Series.Add(serie1)
-        Me.Chart1.PlotArea.XAxis.Visible = Telerik.Reporting.Charting.Styles.ChartAxisVisibility.False
+        Me.Chart1.PlotArea.XAxis.Visible = Telerik.Reporting.Charting.Styles.ChartAxisVisibility.True
         Me.Chart1.Series.Add(serie2)
 
 
