@@ -207,7 +207,7 @@ Partial Class ReporteAnalisisEventoPorArea
         Me.txtTitulo.Style.Font.Size = New Telerik.Reporting.Drawing.Unit(12.0R, Telerik.Reporting.Drawing.UnitType.Point)
         Me.txtTitulo.Style.TextAlign = Telerik.Reporting.Drawing.HorizontalAlign.Center
         Me.txtTitulo.Style.VerticalAlign = Telerik.Reporting.Drawing.VerticalAlign.Middle
-        Me.txtTitulo.Value = "=ReporteAnalisisEventoPorArea()"
+        Me.txtTitulo.Value = "=ct()"
         '
         'TextBox1
         '

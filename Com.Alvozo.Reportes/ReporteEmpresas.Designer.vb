@@ -116,7 +116,7 @@ Partial Class ReporteEmpresas
         Me.txtTitulo.Style.Color = System.Drawing.Color.DarkCyan
         Me.txtTitulo.Style.Font.Size = New Telerik.Reporting.Drawing.Unit(12.0R, Telerik.Reporting.Drawing.UnitType.Point)
         Me.txtTitulo.Style.TextAlign = Telerik.Reporting.Drawing.HorizontalAlign.Center
-        Me.txtTitulo.Value = "=ReporteEmpresas()"
+        Me.txtTitulo.Value = "=t()"
         '
         'TextBox1
         '

@@ -123,7 +123,7 @@ Partial Class ReporteFichaTecnicaAplicacion
         Me.txtTitulo.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(7.532275199890137R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5388886332511902R, Telerik.Reporting.Drawing.UnitType.Cm))
         Me.txtTitulo.Style.Color = System.Drawing.Color.DarkCyan
         Me.txtTitulo.Style.Font.Size = New Telerik.Reporting.Drawing.Unit(12R, Telerik.Reporting.Drawing.UnitType.Point)
-        Me.txtTitulo.Value = "=ReporteFichaTecnicaAplicacion()"
+        Me.txtTitulo.Value = "=ap()"
         '
         'TextBox3
         '

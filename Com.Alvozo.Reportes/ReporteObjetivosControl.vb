@@ -157,7 +157,7 @@ Public Class ReporteObjetivosControl
         Me.txtTitulo.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(6.447089672088623, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5388886332511902, Telerik.Reporting.Drawing.UnitType.Cm))
         Me.txtTitulo.Style.Color = System.Drawing.Color.DarkCyan
         Me.txtTitulo.Style.Font.Size = New Telerik.Reporting.Drawing.Unit(12.0, Telerik.Reporting.Drawing.UnitType.Point)
-        Me.txtTitulo.Value = "=ReporteObjetivosControl()"
+        Me.txtTitulo.Value = "=aa()"
         '
         'Shape3
         '

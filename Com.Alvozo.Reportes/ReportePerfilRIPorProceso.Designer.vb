@@ -205,7 +205,7 @@ Partial Class ReportePerfilRIPorProceso
         Me.txtTitulo.Style.Color = System.Drawing.Color.DarkCyan
         Me.txtTitulo.Style.Font.Size = New Telerik.Reporting.Drawing.Unit(12.0R, Telerik.Reporting.Drawing.UnitType.Point)
         Me.txtTitulo.Style.TextAlign = Telerik.Reporting.Drawing.HorizontalAlign.Center
-        Me.txtTitulo.Value = "=ReportePerfilRIPorProceso(Parameters.IdTipoProceso)"
+        Me.txtTitulo.Value = "=TituloReporte(Parameters.IdTipoProceso)"
         '
         'TextBox3
         '

@@ -112,7 +112,7 @@ Partial Class ReporteRelacionCategoriaRequerimiento
         Me.txtTitulo.Style.Font.Bold = True
         Me.txtTitulo.Style.Font.Size = New Telerik.Reporting.Drawing.Unit(12.0R, Telerik.Reporting.Drawing.UnitType.Point)
         Me.txtTitulo.Style.TextAlign = Telerik.Reporting.Drawing.HorizontalAlign.Center
-        Me.txtTitulo.Value = "=ReporteRelacionCategoriaRequerimiento()"
+        Me.txtTitulo.Value = "=i()"
         '
         'TextBox3
         '

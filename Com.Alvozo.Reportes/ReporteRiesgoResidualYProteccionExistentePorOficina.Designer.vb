@@ -160,7 +160,7 @@ Partial Class ReporteRiesgoResidualYProteccionExistentePorOficina
         Me.txtTitulo.Style.Font.Size = New Telerik.Reporting.Drawing.Unit(12.0R, Telerik.Reporting.Drawing.UnitType.Point)
         Me.txtTitulo.Style.TextAlign = Telerik.Reporting.Drawing.HorizontalAlign.Center
         Me.txtTitulo.Style.VerticalAlign = Telerik.Reporting.Drawing.VerticalAlign.Middle
-        Me.txtTitulo.Value = "=ReporteRiesgoResidualYProteccionExistentePorOficina()"
+        Me.txtTitulo.Value = "=cr()"
         '
         'TextBox4
         '

@@ -298,7 +298,7 @@ Partial Class ReporteSeguimientoAccionesTratamientoPorEstado
         Me.txtTitulo.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(11.747090339660645R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5388886332511902R, Telerik.Reporting.Drawing.UnitType.Cm))
         Me.txtTitulo.Style.Color = System.Drawing.Color.DarkCyan
         Me.txtTitulo.Style.Font.Size = New Telerik.Reporting.Drawing.Unit(12.0R, Telerik.Reporting.Drawing.UnitType.Point)
-        Me.txtTitulo.Value = "=ReporteSeguimientoAccionesTratamientoPorEstado()"
+        Me.txtTitulo.Value = "=Titulo()"
         '
         'TextBox4
         '
