@@ -231,30 +231,38 @@ Partial Public Class ReportePerfilRiesgoRRPorProceso
             Next
             Chart1.PlotArea.XAxis.AddItem(nombre)
 
-            ' A null count adds no item to that series, so a series can hold fewer items than
-            ' there are axis labels.
+            ' A null count adds a zero item to that series, so every series holds one item per
+            ' axis label.
             If Not row.IstotalAmenazasMuyAltoNull Then
                 serieMuyAlto.AddItem(CType(row.totalAmenazasMuyAlto, Double))
                 serieMuyAlto.Items(serieMuyAlto.Items.Count - 1).Appearance.FillStyle.MainColor = Color.Red
                 serieMuyAlto.Items(serieMuyAlto.Items.Count - 1).Appearance.FillStyle.SecondColor = Color.DarkRed
+            Else
+                serieMuyAlto.AddItem(0.0)
             End If
 
             If Not row.IstotalAmenazasGraveNull Then
                 serieGrave.AddItem(CType(row.totalAmenazasGrave, Double))
                 serieGrave.Items(serieGrave.Items.Count - 1).Appearance.FillStyle.MainColor = Color.Orange
                 serieGrave.Items(serieGrave.Items.Count - 1).Appearance.FillStyle.SecondColor = Color.DarkOrange
+            Else
+                serieGrave.AddItem(0.0)
             End If
 
             If Not row.IstotalAmenazasAltoNull Then
                 serieAlto.AddItem(CType(row.totalAmenazasAlto, Double))
                 serieAlto.Items(serieAlto.Items.Count - 1).Appearance.FillStyle.MainColor = Color.Yellow
                 serieAlto.Items(serieAlto.Items.Count - 1).Appearance.FillStyle.SecondColor = Color.Yellow
+            Else
+                serieAlto.AddItem(0.0)
             End If
 
             If Not row.IstotalAmenazasAceptableNull Then
                 serieAceptable.AddItem(CType(row.totalAmenazasAceptable, Double))
                 serieAceptable.Items(serieAceptable.Items.Count - 1).Appearance.FillStyle.MainColor = Color.Green
                 serieAceptable.Items(serieAceptable.Items.Count - 1).Appearance.FillStyle.SecondColor = Color.DarkGreen
+            Else
+                serieAceptable.AddItem(0.0)
             End If
         Next
         Chart1.PlotArea.XAxis.AutoScale = False
