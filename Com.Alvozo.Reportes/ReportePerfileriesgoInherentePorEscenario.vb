@@ -491,6 +491,9 @@ Public Class ReportePerfileriesgoInherentePorEscenario
         DSEscenario = Obj.ConsultarRiesgoInherentePorEscenario(IdEstudio)
 
 
+        Chart1.Series.Clear()
+        Chart1.PlotArea.XAxis.Clear()
+
         ' One bar and one axis label are added per row in the same pass, so the i-th bar lines up
         ' with the i-th scenario id. Row order is bar order.
         For Each row As DsEstudioAmenazaEscenario.TblEstudioAmenazaEscenarioRow In DSEscenario.TblEstudioAmenazaEscenario
