@@ -202,6 +202,8 @@ Partial Public Class ReportePerfileriesgoInherentePorEscenarioNivel2
 
         Chart1.Legend.Appearance.Position.AlignedPosition = CType(512, Telerik.Reporting.Charting.Styles.AlignedPositions)
         Me.Chart1.Legend.Visible = False
+        Me.Chart1.Series.Clear()
+        Me.Chart1.PlotArea.XAxis.Clear()
         Dim barra As New ChartSeries
         barra.Name = "Riesgos"
         barra.Type = ChartSeriesType.Bar
