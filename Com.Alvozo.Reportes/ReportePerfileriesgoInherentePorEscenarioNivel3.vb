@@ -170,6 +170,9 @@ Private Sub Chart1_NeedDataSource(ByVal sender As System.Object, ByVal e As Syst
         Dim servicio As Com.Alvozo.LogicaNegocio.SistemaGestionRiesgos.ISistemaGestionRiesgosEtapaDos = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaDos)
         DS = servicio.ConsultarDistribucionAmenazasEnRangosDePerdidaPorEscenario(IdEstudio, IdEscenario, IdNivel)
 
+        Chart1.Series.Clear()
+        Chart1.PlotArea.XAxis.Clear()
+
         Dim i As Integer = 0
         For Each fila As DsRangoPerdidaEstudio.TblRangoPerdidaEstudioRow In DS.TblRangoPerdidaEstudio
 
