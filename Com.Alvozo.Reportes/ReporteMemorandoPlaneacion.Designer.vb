@@ -98,7 +98,7 @@ Partial Class ReporteMemorandoPlaneacion
         Me.TextBox7.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(4.926655292510986R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(3.500000238418579R, Telerik.Reporting.Drawing.UnitType.Cm))
         Me.TextBox7.Name = "TextBox7"
         Me.TextBox7.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(11.196195602416992R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5999998450279236R, Telerik.Reporting.Drawing.UnitType.Cm))
-        Me.TextBox7.Value = "=Fields.alcance"
+        Me.TextBox7.Value = "=PageExec(""TextBox4"", First(Fields.alcance))"
         '
         'TextBox5
         '
@@ -121,7 +121,7 @@ Partial Class ReporteMemorandoPlaneacion
         Me.TextBox8.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(4.9148149490356445R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(4.199999809265137R, Telerik.Reporting.Drawing.UnitType.Cm))
         Me.TextBox8.Name = "TextBox8"
         Me.TextBox8.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(11.196195602416992R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5999998450279236R, Telerik.Reporting.Drawing.UnitType.Cm))
-        Me.TextBox8.Value = "=Fields.totalHoras"
+        Me.TextBox8.Value = "=PageExec(""TextBox4"", First(Fields.totalHoras))"
         '
         'DetailSection1
         '

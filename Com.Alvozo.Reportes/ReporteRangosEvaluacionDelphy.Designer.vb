@@ -129,7 +129,7 @@ Partial Class ReporteRangosEvaluacionDelphy
         Me.TextBox13.Name = "TextBox13"
         Me.TextBox13.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(2.75R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5R, Telerik.Reporting.Drawing.UnitType.Cm))
         Me.TextBox13.Style.Font.Bold = True
-        Me.TextBox13.Value = "=Fields.puntajeMaximo"
+        Me.TextBox13.Value = "=PageExec(""TextBox11"", First(Fields.puntajeMaximo))"
         '
         'TextBox7
         '
