@@ -170,7 +170,7 @@ Public Class ReporteResumenDeIncumplimientosPorDependenciaMotivoControles
         Me.txtTitulo.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(14.788359642028809R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.53888863325119019R, Telerik.Reporting.Drawing.UnitType.Cm))
         Me.txtTitulo.Style.Color = System.Drawing.Color.DarkCyan
         Me.txtTitulo.Style.Font.Size = New Telerik.Reporting.Drawing.Unit(12.0R, Telerik.Reporting.Drawing.UnitType.Point)
-        Me.txtTitulo.Value = "=ReporteResumenDeIncumplimientosPorDependenciaMotivoControles()"
+        Me.txtTitulo.Value = "=cn()"
         '
         'TextBox3
         '
