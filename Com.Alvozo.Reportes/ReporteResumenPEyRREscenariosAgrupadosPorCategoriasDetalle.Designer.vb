@@ -77,6 +77,7 @@ Partial Class ReporteResumenPEyRREscenariosAgrupadosPorCategoriasDetalle
         '
         'TextBox19
         '
+        Me.TextBox19.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.0R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5081367492675781R, Telerik.Reporting.Drawing.UnitType.Cm))
         Me.TextBox19.Name = "TextBox19"
         Me.TextBox19.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(3.0R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(1.0159729719161987R, Telerik.Reporting.Drawing.UnitType.Cm))
         Me.TextBox19.Style.Font.Bold = False
@@ -189,7 +190,7 @@ Partial Class ReporteResumenPEyRREscenariosAgrupadosPorCategoriasDetalle
         'GroupHeaderSection1
         '
         Me.GroupHeaderSection1.Height = New Telerik.Reporting.Drawing.Unit(0.5R, Telerik.Reporting.Drawing.UnitType.Inch)
-        Me.GroupHeaderSection1.Items.AddRange(New Telerik.Reporting.ReportItemBase() {Me.TextBox6, Me.TextBox7, Me.TextBox15, Me.TextBox17, Me.TextBox10, Me.TextBox11})
+        Me.GroupHeaderSection1.Items.AddRange(New Telerik.Reporting.ReportItemBase() {Me.TextBox6, Me.TextBox7, Me.TextBox15})
         Me.GroupHeaderSection1.Name = "GroupHeaderSection1"
         '
         'TextBox6
@@ -259,13 +260,13 @@ Partial Class ReporteResumenPEyRREscenariosAgrupadosPorCategoriasDetalle
         '
         'GroupHeaderSection2
         '
-        Me.GroupHeaderSection2.Height = New Telerik.Reporting.Drawing.Unit(0.40007877349853516R, Telerik.Reporting.Drawing.UnitType.Inch)
-        Me.GroupHeaderSection2.Items.AddRange(New Telerik.Reporting.ReportItemBase() {Me.TextBox8, Me.TextBox9, Me.TextBox19})
+        Me.GroupHeaderSection2.Height = New Telerik.Reporting.Drawing.Unit(1.5241097211837769R, Telerik.Reporting.Drawing.UnitType.Cm)
+        Me.GroupHeaderSection2.Items.AddRange(New Telerik.Reporting.ReportItemBase() {Me.TextBox8, Me.TextBox9, Me.TextBox19, Me.TextBox17, Me.TextBox10, Me.TextBox11})
         Me.GroupHeaderSection2.Name = "GroupHeaderSection2"
         '
         'TextBox9
         '
-        Me.TextBox9.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(16.097227096557617R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.00020022115495521575R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox9.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(16.097227096557617R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5081367492675781R, Telerik.Reporting.Drawing.UnitType.Cm))
         Me.TextBox9.Name = "TextBox9"
         Me.TextBox9.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(2.4900753498077393R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(1.015872836112976R, Telerik.Reporting.Drawing.UnitType.Cm))
         Me.TextBox9.Style.Color = System.Drawing.Color.Black
@@ -274,7 +275,7 @@ Partial Class ReporteResumenPEyRREscenariosAgrupadosPorCategoriasDetalle
         '
         'TextBox8
         '
-        Me.TextBox8.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(13.610554695129395R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.00020022115495521575R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox8.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(13.610554695129395R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5081367492675781R, Telerik.Reporting.Drawing.UnitType.Cm))
         Me.TextBox8.Name = "TextBox8"
         Me.TextBox8.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(2.486370801925659R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(1.015872836112976R, Telerik.Reporting.Drawing.UnitType.Cm))
         Me.TextBox8.Style.Color = System.Drawing.Color.Black
@@ -283,7 +284,7 @@ Partial Class ReporteResumenPEyRREscenariosAgrupadosPorCategoriasDetalle
         '
         'TextBox11
         '
-        Me.TextBox11.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(4.349607467651367R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.7617046236991882R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox11.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(4.349607467651367R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.0R, Telerik.Reporting.Drawing.UnitType.Cm))
         Me.TextBox11.Name = "TextBox11"
         Me.TextBox11.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(14.22846794128418R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5081367492675781R, Telerik.Reporting.Drawing.UnitType.Cm))
         Me.TextBox11.Style.Color = System.Drawing.Color.MidnightBlue
@@ -291,7 +292,7 @@ Partial Class ReporteResumenPEyRREscenariosAgrupadosPorCategoriasDetalle
         '
         'TextBox10
         '
-        Me.TextBox10.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(3.000200033187866R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.7617046236991882R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox10.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(3.000200033187866R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.0R, Telerik.Reporting.Drawing.UnitType.Cm))
         Me.TextBox10.Name = "TextBox10"
         Me.TextBox10.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(1.349206805229187R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5081366300582886R, Telerik.Reporting.Drawing.UnitType.Cm))
         Me.TextBox10.Style.Color = System.Drawing.Color.MidnightBlue
@@ -299,7 +300,7 @@ Partial Class ReporteResumenPEyRREscenariosAgrupadosPorCategoriasDetalle
         '
         'TextBox17
         '
-        Me.TextBox17.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.0R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.7617050409317017R, Telerik.Reporting.Drawing.UnitType.Cm))
+        Me.TextBox17.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.0R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.0R, Telerik.Reporting.Drawing.UnitType.Cm))
         Me.TextBox17.Name = "TextBox17"
         Me.TextBox17.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(3.0R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5081363320350647R, Telerik.Reporting.Drawing.UnitType.Cm))
         Me.TextBox17.Style.Color = System.Drawing.Color.MidnightBlue
