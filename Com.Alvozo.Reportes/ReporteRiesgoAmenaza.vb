@@ -233,14 +233,14 @@ Public Class ReporteRiesgoAmenaza
         Me.TextBox11.Name = "TextBox11"
         Me.TextBox11.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(13.126654624938965R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5999998450279236R, Telerik.Reporting.Drawing.UnitType.Cm))
         Me.TextBox11.Style.Font.Italic = True
-        Me.TextBox11.Value = "=Fields.detalleAmenaza"
+        Me.TextBox11.Value = "=Fields.detalleCategoria"
         '
         'TextBox12
         '
         Me.TextBox12.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(2.700000762939453R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.6584304571151733R, Telerik.Reporting.Drawing.UnitType.Cm))
         Me.TextBox12.Name = "TextBox12"
         Me.TextBox12.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(13.526654243469238R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5999998450279236R, Telerik.Reporting.Drawing.UnitType.Cm))
-        Me.TextBox12.Value = "=Fields.detalleCategoria"
+        Me.TextBox12.Value = "=Fields.detalleAmenaza"
         '
         'ReporteRiesgoAmenaza
         '
