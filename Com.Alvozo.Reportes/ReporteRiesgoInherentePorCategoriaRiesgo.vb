@@ -1002,17 +1002,17 @@ Public Class ReporteRiesgoInherentePorCategoriaRiesgo
         If VistaReporte = 1 Then
             ' Obtener las amenazas con información para este reporte.
             Ds = sgrServicio.ConsultarAmenazasPorCategoria(IdEstudioRelacionado, False)
-            ' The group caption comes from the first row only. A study with no threats makes
-            ' Rows(0) throw.
-            TextBox28.Value = Ds.TblEstudioAmenaza.Rows(0).Item("descripcionCategoria")
+            ' The group caption comes from the first row only. A study with no threats leaves
+            ' it empty.
+            If Ds.TblEstudioAmenaza.Rows.Count > 0 Then TextBox28.Value = Ds.TblEstudioAmenaza.Rows(0).Item("descripcionCategoria")
         ElseIf VistaReporte = 2 Then
             ' Obtener las amenazas con información para este reporte.
             Ds = sgrServicio.ConsultarAmenazasPorAreaOrganizacional(IdEstudioRelacionado, False)
-            TextBox28.Value = Ds.TblEstudioAmenaza.Rows(0).Item("nombreArea")
+            If Ds.TblEstudioAmenaza.Rows.Count > 0 Then TextBox28.Value = Ds.TblEstudioAmenaza.Rows(0).Item("nombreArea")
         Else
             ' Obtener las amenazas con información para este reporte.
             Ds = sgrServicio.ConsultarAmenazasPorEscenario(IdEstudioRelacionado, False)
-            TextBox28.Value = Ds.TblEstudioAmenaza.Rows(0).Item("descripcionEscenario")
+            If Ds.TblEstudioAmenaza.Rows.Count > 0 Then TextBox28.Value = Ds.TblEstudioAmenaza.Rows(0).Item("descripcionEscenario")
         End If
         ' The table is named "Table" so that it matches the DataMember set below.
         TablaAmenaza.Merge(Ds.TblEstudioAmenaza)
