@@ -178,9 +178,7 @@ Partial Public Class ReporteRiesgoResidualYProteccionExistentePorArea
                 serieProteccionExistente(contador).Appearance.FillStyle.SecondColor = Color.Gold
                 contador = contador + 1
             ElseIf coluymna = "naranja" Then
-                ' Text colour is set on the whole series, not on the item, so the last matching
-                ' row decides the label colour of every bar.
-                serieProteccionExistente.Appearance.TextAppearance.TextProperties.Color = Color.Orange
+                serieProteccionExistente.Appearance.TextAppearance.TextProperties.Color = Color.Black
                 serieProteccionExistente(contador).Appearance.FillStyle.MainColor = Color.Orange
                 serieProteccionExistente(contador).Appearance.FillStyle.SecondColor = Color.OrangeRed
                 contador = contador + 1
