@@ -158,6 +158,7 @@ Partial Public Class ReporteRiesgoResidualYProteccionExistentePorCategoriaRiesgo
             dataBase.CommitTran()
         Catch
             dataBase.RollbackTran()
+            Throw
         Finally
             dataBase.Close()
         End Try
