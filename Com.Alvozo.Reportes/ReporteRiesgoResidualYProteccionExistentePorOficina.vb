@@ -198,7 +198,7 @@ Partial Public Class ReporteRiesgoResidualYProteccionExistentePorOficina
                 ser(i).Appearance.FillStyle.SecondColor = Color.Gold
                 i = i + 1
             ElseIf dr("promedioColorPE") = "naranja" Then
-                ser.Appearance.TextAppearance.TextProperties.Color = Color.Orange
+                ser.Appearance.TextAppearance.TextProperties.Color = Color.Black
                 ser(i).Appearance.FillStyle.MainColor = Color.Orange
                 ser(i).Appearance.FillStyle.SecondColor = Color.OrangeRed
                 i = i + 1
