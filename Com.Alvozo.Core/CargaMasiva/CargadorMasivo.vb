@@ -474,7 +474,7 @@ Namespace CargaMasiva
                 ' An area whose tieneOficinas value is true gets no default office.
                 If Not valorCampo.ToString() = "" AndAlso valorCampo = "tieneOficinas" Then
                     valorCampo = campoActual.GenerarSQLValue()
-                    If CBool(valorCampo) Then
+                    If Not valorCampo.ToString() = "" AndAlso CBool(valorCampo) Then
                         Return
                     End If
                 End If
