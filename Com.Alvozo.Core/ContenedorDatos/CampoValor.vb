@@ -99,9 +99,9 @@ Namespace ContenedorDatos
                             ' First parses with the thread's current culture. Only if that throws
                             ' does it retry with a comma as the decimal separator, so "12,5"
                             ' becomes 12.5 on that path.
-                            Return Convert.ToDouble(valor)
+                            Return Decimal.Parse(valor, NumberStyles.Float Or NumberStyles.AllowThousands)
                         Catch ex As Exception
-                            Return Convert.ToDouble(valor, numberInfo)
+                            Return Decimal.Parse(valor, NumberStyles.Float Or NumberStyles.AllowThousands, numberInfo)
                         End Try
                     Case Estructura.Campo.TiposDeDatos.TDouble
                         Try
