@@ -114,7 +114,7 @@ Namespace ContenedorDatos
             For Each campoRef As CampoValor In CamposCruce
                 Dim valor As Object = campoRef.GenerarSQLValue()
                 'Se verifica que no se quiera tomar el valor de la variable "idEmpresa"
-                If (valor.ToString().Equals(IdEmpresa, StringComparison.CurrentCultureIgnoreCase)) Then
+                If (Not IsNothing(valor) AndAlso valor.ToString().Equals(IdEmpresa, StringComparison.CurrentCultureIgnoreCase)) Then
                     Dim valorIdEmpresa As String = CStr(Campo.Tabla.Ctx.Variables(IdEmpresa))
 
                     'La consulta la realiza el Proceso. La forma del where es como se muestra a continuación.
