@@ -227,12 +227,13 @@ namespace Com.Alvozo.Comunes.Email
 		//Sobrecarga para enviar mensaje
 		private void Enviar(string servidor, string puerto, string desde, string contrasena, System.Net.Mail.MailMessage mimeMessage)
 		{
-			System.Net.Mail.SmtpClient client = new System.Net.Mail.SmtpClient();
-			
-			client.Credentials = new System.Net.NetworkCredential(desde, contrasena);
-			client.Port = Convert.ToInt32(puerto);
-			client.Host = servidor;
-			Enviar(client, mimeMessage);
+			using (System.Net.Mail.SmtpClient client = new System.Net.Mail.SmtpClient())
+			{
+				client.Credentials = new System.Net.NetworkCredential(desde, contrasena);
+				client.Port = Convert.ToInt32(puerto);
+				client.Host = servidor;
+				Enviar(client, mimeMessage);
+			}
 		}
 		
 		//Metodo para enviar mensaje

@@ -78,9 +78,9 @@ Namespace Email
                               ByVal isBodyHtml As Boolean, _
                               ByVal conCopia() As String, _
                               ByVal attachments() As String)
-            Dim mimeMessage As Net.Mail.MailMessage = PrepararMail(desde, para, subject, body, isBodyHtml, conCopia, attachments)
-
-            Enviar(mimeMessage)
+            Using mimeMessage As Net.Mail.MailMessage = PrepararMail(desde, para, subject, body, isBodyHtml, conCopia, attachments)
+                Enviar(mimeMessage)
+            End Using
         End Sub
 
         ''' <summary>
@@ -130,9 +130,9 @@ Namespace Email
                               ByVal isBodyHtml As Boolean, _
                               ByVal conCopia() As String, _
                               ByVal attachments() As String)
-            Dim mimeMessage As Net.Mail.MailMessage = PrepararMail(desde, para, subject, body, isBodyHtml, conCopia, attachments)
-
-            Enviar(smtpHost, mimeMessage)
+            Using mimeMessage As Net.Mail.MailMessage = PrepararMail(desde, para, subject, body, isBodyHtml, conCopia, attachments)
+                Enviar(smtpHost, mimeMessage)
+            End Using
         End Sub
 
 
@@ -165,6 +165,7 @@ Namespace Email
                     ' Checked first so the error carries the full path. A file removed after this
                     ' check still fails when Attachment opens it.
                     If Not attch.Exists Then
+                        mimeMessage.Dispose()
                         Throw New IO.FileNotFoundException("Archivo no encontrado", attch.FullName)
                     End If
 
@@ -232,9 +233,9 @@ Namespace Email
         Private Sub Enviar(ByVal mimeMessage As Net.Mail.MailMessage)
             ' Created per message, so concurrent synchronous sends never share a client. The same
             ' configuration rule as the asynchronous path applies.
-            Dim smtp As New Net.Mail.SmtpClient()
-
-            Enviar(smtp, mimeMessage)
+            Using smtp As New Net.Mail.SmtpClient()
+                Enviar(smtp, mimeMessage)
+            End Using
         End Sub
 
         ''' <summary>
