@@ -314,7 +314,7 @@ Namespace MaquinaDeEstados
             'Si el estado esta pendiente, hay que porbar si su estado es SET, es decir, si tiene hijos que esten en estado enEstudio
             If estado = EstadoPosible.Pendiente And Me.Hijos.Count > 0 Then
                 Dim enEstudio As Boolean = False
-                enEstudio = EstaEnEstudio(idInstancia, Me, db)
+                enEstudio = EstaEnEstudio(idInstancia, Me.Hijos(0), db)
                 If enEstudio = True Then estado = EstadoPosible.EnEstudio
             End If
             Return estado
@@ -322,8 +322,7 @@ Namespace MaquinaDeEstados
 
         ''' <summary>
         ''' Checks est, then its first child (and through the Siguiente links, all of its children),
-        ''' then est's later siblings. Because of this, the first call with Me also checks Me's
-        ''' later siblings and their subtrees.
+        ''' then est's later siblings.
         ''' </summary>
         Private Function EstaEnEstudio(ByVal idInstancia As Integer, ByVal est As Estado, ByVal db As IDataBase) As Boolean
             Dim daoProceso As DaoProceso = DaoProceso.ObtenerInstancia()
