@@ -397,15 +397,15 @@ Public Class GestorAlcanceDeControles
                 For Each rowControles As DsEstudioAmenazaControl.TblEstudioAmenazaControlRow In dsComplicado.TblEstudioAmenazaControl
                     Dim idEstudioAmenazaControl As Integer = rowControles.idEstudioAmenazaControl
                     Dim dsTotalControl = daoEAC.ConsultarCostoTotalDeControl(idEstudioAmenazaControl)
-                    ' Each selected control overwrites the flag, so after this loop
-                    ' rowAmenaza.terminado holds the result for the last control in dsComplicado
-                    ' only. A threat with no selected controls keeps the terminado value the DAO
-                    ' returned. Row 0 must exist in the cost result, or indexing throws and the
-                    ' whole transaction rolls back.
+                    ' The first selected control without a cost total leaves rowAmenaza.terminado
+                    ' False and ends the loop. A threat with no selected controls keeps the
+                    ' terminado value the DAO returned. Row 0 must exist in the cost result, or
+                    ' indexing throws and the whole transaction rolls back.
                     If (Not dsTotalControl.TblEstudioAmenazaControl(0).IscostoTotControlNull) Then
                         rowAmenaza.terminado = True
                     Else
                         rowAmenaza.terminado = False
+                        Exit For
                     End If
                 Next
 

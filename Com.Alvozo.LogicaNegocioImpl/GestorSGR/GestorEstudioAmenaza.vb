@@ -1398,9 +1398,9 @@ Namespace GestorSGR
 			Return daoAmenaza.ConsultarSiAmenazaTieneControl(idEstudioAmenaza)
 		End Function
 		''' <summary>
-		''' Marks a threat as finished based on the total cost of its selected controls. Each
-		''' control overwrites terminado, so the last control listed decides the value. A threat
-		''' with no selected controls keeps the value it was loaded with.
+		''' Marks a threat as finished based on the total cost of its selected controls. The first
+		''' control without a cost total marks it unfinished. A threat with no selected controls
+		''' keeps the value it was loaded with.
 		''' </summary>
 		Public Function ConsultarAmenazasParaAnalisisCostoBeneficio(ByVal idEstudio As Integer) As DsEstudioAmenaza
 
@@ -1426,6 +1426,7 @@ Namespace GestorSGR
 						rowEstudioAmenaza.terminado = True
 					Else
 						rowEstudioAmenaza.terminado = False
+						Exit For
 					End If
 				Next
 			Next
