@@ -76,7 +76,7 @@ Namespace GestorAuditoriaSGR
                 ' This writes into the caller's dataset, so the caller sees the auditor name after
                 ' the call.
                 hallazgo.TblHallazgoCumplimientoControl(0).auditor = auditor
-                daoHallazgoCumplimientoControl.GuardarHallazgoAuditoriaCumplimientoControl(hallazgo, dataBase)
+                GuardarHallazgoAuditoriaCumplimientoControles = daoHallazgoCumplimientoControl.GuardarHallazgoAuditoriaCumplimientoControl(hallazgo, dataBase)
                 dataBase.CommitTran()
             Catch ex As Exception
                 ' The rollback runs before the rethrow so a partial DAO write is undone. Finally
