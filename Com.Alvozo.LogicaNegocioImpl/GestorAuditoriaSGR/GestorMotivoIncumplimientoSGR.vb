@@ -64,6 +64,7 @@ Namespace GestorAuditoriaSGR
                     database.CommitTran()
                 Catch ex As Exception
                     database.RollbackTran()
+                    Throw ex
                 Finally
                     'Se cierra la conexión
                     database.Close()
@@ -83,6 +84,8 @@ Namespace GestorAuditoriaSGR
             Dim database As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
             ' Every insert and delete in the loop gets the same database object.
             Dim daoMotivosSGR As IDaoMotivoIncumplimientoSGR = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoMotivoIncumplimientoSGR)
+            Try
+                database.BeginTran()
 
             For Each rowMotivoSgr As LogicaNegocio.DsMotivoIncumplimientoSgr.TblMotivoIncumplimientoSgrRow In dsMotivo.TblMotivoIncumplimientoSgr
                 'Se verifica si el motivo fue seleccionado
@@ -100,6 +103,13 @@ Namespace GestorAuditoriaSGR
                     End If
                 End If
             Next
+                database.CommitTran()
+            Catch ex As Exception
+                database.RollbackTran()
+                Throw ex
+            Finally
+                database.Close()
+            End Try
         End Sub
 
         Public Function ConsultarMotivoIncumplimientoSGRParaAuditoria(ByVal idMotivoIncumplimientoSgr As Integer) As LogicaNegocio.DsMotivoIncumplimientoSgr
@@ -196,6 +206,8 @@ Namespace GestorAuditoriaSGR
             'Se obtiene el objeto de gestión de las transacciones
             Dim database As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
             Dim daoMotivosSGR As IDaoMotivoIncumplimientoSGR = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoMotivoIncumplimientoSGR)
+            Try
+                database.BeginTran()
 
             For Each rowMotivoSgr As LogicaNegocio.DsMotivoIncumplimientoSgr.TblMotivoIncumplimientoSgrRow In dsMotivo.TblMotivoIncumplimientoSgr
                 'Se verifica si el motivo fue seleccionado
@@ -213,6 +225,13 @@ Namespace GestorAuditoriaSGR
                     End If
                 End If
             Next
+                database.CommitTran()
+            Catch ex As Exception
+                database.RollbackTran()
+                Throw ex
+            Finally
+                database.Close()
+            End Try
         End Sub
 
         ''' <summary>
