@@ -548,8 +548,12 @@ Namespace GestorBCP
                 Dim valorPonderacion As Decimal
                 ' The plan total is complete only after the first loop, which is why the shares
                 ' are a separate pass. Example: 12.5 out of a plan total of 50 gives 25. A plan
-                ' total of 0 makes the Decimal division throw DivideByZeroException.
-                valorPonderacion = (valorExpoRiesgoCategoria / valorExpoRiesgoPlan) * 100
+                ' total of 0 gives a share of 0.
+                If valorExpoRiesgoPlan = 0 Then
+                    valorPonderacion = 0
+                Else
+                    valorPonderacion = (valorExpoRiesgoCategoria / valorExpoRiesgoPlan) * 100
+                End If
 
                 daoCat.GuardarPonderacionExposicionRiesgosDelPlanPorCategoriaRiesgoVistaPorAreas(valorPonderacion, categoria.idCategoriaBcp, idMonitoreoBcp)
 
@@ -611,9 +615,13 @@ Namespace GestorBCP
 
                 ' Same query as in the first pass, so the shares of all areas add up to 100 when
                 ' no total changes in between. Example: 20 out of 80 gives 25. A plan total of 0
-                ' throws DivideByZeroException.
+                ' gives a share of 0.
                 valorExpoRiesgoArea = dao.ObtenerTotalExpoRiesgoPorAreaSegunCategorias(area.idArea, idMonitoreoBcp)
-                valorPonderacionCategoria = (valorExpoRiesgoArea / valorExpoRiesgoPlan) * 100
+                If valorExpoRiesgoPlan = 0 Then
+                    valorPonderacionCategoria = 0
+                Else
+                    valorPonderacionCategoria = (valorExpoRiesgoArea / valorExpoRiesgoPlan) * 100
+                End If
 
                 dao.GuardarPonderacionExposicionRiesgosDelPlanPorArea(valorPonderacionCategoria, area.idArea, idMonitoreoBcp)
 
@@ -846,9 +854,13 @@ Namespace GestorBCP
                                                                                                   idMonitoreoBcp, _
                                                                                                   idArea)
 
-                ' Example: 3 out of a plan total of 12 gives 25. A plan total of 0 makes the
-                ' Decimal division throw DivideByZeroException.
-                valorPonderacion = (valorExpoRiesgoCategoria / valorExpoRiesgoPlan) * 100
+                ' Example: 3 out of a plan total of 12 gives 25. A plan total of 0 gives a share
+                ' of 0.
+                If valorExpoRiesgoPlan = 0 Then
+                    valorPonderacion = 0
+                Else
+                    valorPonderacion = (valorExpoRiesgoCategoria / valorExpoRiesgoPlan) * 100
+                End If
 
                 daoCat.GuardarPonderacionExposicionRiesgosDelPlanPorCategoriaRiesgoSegunReqAsociadosAArea(valorPonderacion, _
                                                                                          categoria.idCategoriaBcp, _
@@ -934,9 +946,13 @@ Namespace GestorBCP
                 valorExpoRiesgoReq = dao.ObtenerTotalExpoRiesgoPorRequerimientoDeAreaSegunCategorias(requerimiento.idRequerimientoBcp, _
                                                                                                      idMonitoreoBcp, _
                                                                                                      idArea)
-                ' Example: 5 out of a plan total of 20 gives 25. A plan total of 0 makes the
-                ' Decimal division throw DivideByZeroException.
-                valorPonderacionCategoria = (valorExpoRiesgoReq / valorExpoRiesgoPlan) * 100
+                ' Example: 5 out of a plan total of 20 gives 25. A plan total of 0 gives a
+                ' share of 0.
+                If valorExpoRiesgoPlan = 0 Then
+                    valorPonderacionCategoria = 0
+                Else
+                    valorPonderacionCategoria = (valorExpoRiesgoReq / valorExpoRiesgoPlan) * 100
+                End If
 
                 dao.GuardarPonderacionExposicionRiesgosDelPlanPorAreaAndRequerimiento(valorPonderacionCategoria, _
                                                                                       requerimiento.idRequerimientoBcp, _
