@@ -102,7 +102,7 @@ Namespace GestorBCP
 
                             For Each rowRequerimiento As DsGuiaCumplimientoRequerimiento.TblGuiaCumplimientoRequerimientoRow In dsRequerimientosEnGuia.TblGuiaCumplimientoRequerimiento
                                 Dim idRequerimiento As Integer
-                                Dim valorRespuesta As Integer = 0
+                                Dim valorRespuesta As Decimal = 0
                                 Dim promedioMaximoRequerimiento As Decimal = 0
                                 idRequerimiento = rowRequerimiento.idRequerimientoBcp
                                 dsReqCategoria = daoRequerimiento.ConsultarImpactoDeRequerimientosPorCategoria(idRequerimiento, idCategoria)
@@ -123,9 +123,10 @@ Namespace GestorBCP
                         ' 100. Example: weights 50 and 50 with answers 4 and 2 give 2 + 1 = 3
                         ' against 2.5 + 2.5 = 5, so 3 / 5 * 100 = 60. An office with no
                         ' requirements, or with only zero weights, leaves the Decimal divisor at
-                        ' 0. The division then throws and stops the run, and the offices already
-                        ' committed stay saved.
-                        cumplimientoObtenido = (cumplimientoOficinaCategoria / promedioTotalOficinaCategoria) * 100
+                        ' 0. Its percentage then stays 0.
+                        If promedioTotalOficinaCategoria <> 0 Then
+                            cumplimientoObtenido = (cumplimientoOficinaCategoria / promedioTotalOficinaCategoria) * 100
+                        End If
                         ' A single-row dataset that only carries the values to the insert or
                         ' update call.
                         Dim dsOficinasCategorias As New DsOficinaCategoriaBcp
