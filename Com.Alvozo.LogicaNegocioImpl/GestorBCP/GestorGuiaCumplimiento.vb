@@ -54,14 +54,16 @@ Public Class GestorGuiaCumplimiento
         'Actualizar el PE para cada actividad en la oficina:
         For Each reg As DsGuiaCumplimientoRequerimiento.TblGuiaCumplimientoRequerimientoRow In ds.TblGuiaCumplimientoRequerimiento
             idActividadCritica = reg.idActividadCritica
-            ' This flag comes from the value loaded above. The recalculation on the next line
-            ' writes to the database but does not refresh these rows.
-            If reg.idProteccionEmpresaMonitoreo <> 0 Then
-                reg.respondida = True
-            End If
             ' Each call opens, commits and closes its own transaction, so one activity that fails
             ' does not undo the activities already updated.
             ActualizarProteccionExistentePorActividad(idActividadCritica, idMonitoreoBcp, idOficina)
+        Next
+        ' The guide is read again so the flag and the values reflect the recalculation above.
+        ds = daoGuiaCumpimiento.ConsultarActividadesClaveParaGuiaPorIdOficina(idOficina, idMonitoreoBcp)
+        For Each reg As DsGuiaCumplimientoRequerimiento.TblGuiaCumplimientoRequerimientoRow In ds.TblGuiaCumplimientoRequerimiento
+            If reg.idProteccionEmpresaMonitoreo <> 0 Then
+                reg.respondida = True
+            End If
         Next
         Return ds
     End Function
@@ -225,7 +227,7 @@ Public Class GestorGuiaCumplimiento
             ' PE and RR are written only when every requirement has an answer. A single unanswered
             ' row leaves the stored values unchanged, but the empty transaction is still
             ' committed.
-            If cantRta = valorInverso Then
+            If cantRta = valorInverso AndAlso cantRta > 0 Then
 
 
                 dsOficina = daoOficina.ConsultarDatosOficinaAndArea(idOficina)
@@ -447,7 +449,7 @@ Public Class GestorGuiaCumplimiento
             Try
                 db.BeginTran()
 
-                If cantOficinas = cantOficinasRespondidas Then
+                If cantOficinas = cantOficinasRespondidas AndAlso cantOficinas > 0 Then
                     'Acá se calcula Pe del area aunque sean numericos(riesgos)
                     'entonces acá haríamos el promedio de proteccion existente y riesgo residual:
                     protecciionExistPEPromedio = (sumaProtecExistPe / cantOficinas)
