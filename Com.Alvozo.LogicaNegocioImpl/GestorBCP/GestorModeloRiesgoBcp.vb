@@ -197,9 +197,8 @@ Namespace GestorBCP
                     ' Row 0 is read without a count check, so an unknown category id throws and
                     ' rolls back the batch.
                     Dim dsCategoria As DsCategoriaRiesgo = daoCategoriaRiesgo.ConsultarCategoriaRiesgoPoridCategoriaRiesgo(idCategoriaRiesgo)
-                    ' With typed DataSets, reading a null codigo through the property throws and
-                    ' rolls back the batch.
-                    Dim codigoCat As String = dsCategoria.TblCategoriaRiesgo(0).codigo
+                    ' A null category code is stored as an empty string.
+                    Dim codigoCat As String = If(dsCategoria.TblCategoriaRiesgo(0).IscodigoNull(), "", dsCategoria.TblCategoriaRiesgo(0).codigo)
                     If categoria.seleccionCategoria = True Then
                         'si es true se apa a guardarse : crearse o volverse a crearse el estado a true
                         daoModeloRiesgoBcp.InsertarCategoriaAsociadaAModeloDeRiesgoSeleccionadoParaBcp(idCategoriaRiesgo, idModRiesgo, codigoCat, db)
