@@ -71,6 +71,7 @@ Public Class GestorMotivoIncumplimientoBcp
             adminBaseDatos.CommitTran()
         Catch ex As Exception
             adminBaseDatos.RollbackTran()
+            Throw ex
         Finally
             adminBaseDatos.Close()
         End Try
