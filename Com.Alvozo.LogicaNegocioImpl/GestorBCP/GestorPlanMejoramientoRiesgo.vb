@@ -93,7 +93,7 @@ Namespace GestorBCP
                     ' If several rows are marked anterior, the last one read wins. If none is
                     ' marked, idMonitoreoEliminado stays 0.
                     For Each monitoreoBcpRow As DsMonitoreoBcp.TblMonitoreoBcpRow In dsMoniotoreos.TblMonitoreoBcp
-                        If monitoreoBcpRow.anterior = True Then
+                        If Not monitoreoBcpRow.IsanteriorNull AndAlso monitoreoBcpRow.anterior = True Then
                             idMonitoreoEliminado = monitoreoBcpRow.idMonitoreoBcp
                         End If
                     Next
