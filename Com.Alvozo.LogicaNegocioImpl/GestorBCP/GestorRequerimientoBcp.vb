@@ -109,9 +109,8 @@ Public Class GestorRequerimientoBcp
                 Dim exceptionLogicaNegocio As New ExceptionLogicaNegocio
                 Dim errorLogicaNegocio As New ErrorLogicaNegocio
 
-                ' A repeated code is reported with the ErrorActividadRepetida text, formatted with
-                ' the code.
-                errorLogicaNegocio.Descripcion = String.Format(My.Resources.DescripcionErrores.ErrorActividadRepetida, requerimiento.TblRequerimientoBcp(0).codigo)
+                ' A repeated code is reported with the ErrorCodigoRequerimientoRepetido text.
+                errorLogicaNegocio.Descripcion = String.Format(My.Resources.DescripcionErrores.ErrorCodigoRequerimientoRepetido, requerimiento.TblRequerimientoBcp(0).codigo)
 
                 exceptionLogicaNegocio.agregarError(errorLogicaNegocio)
                 Throw exceptionLogicaNegocio
