@@ -250,9 +250,13 @@ Namespace GestorBCP
                 totalFactorExpoRiesgo = daoTipoAreaMonitoreo.ObtenerTotalExpoRiesgoPorCategoriaAsociadaATipoArea(rowCategoria.idCategoriaBcp, idMonitoreoBcp)
                 ' The percentage needs the sum over all selected categories, so it is computed in
                 ' a second pass, only after the first pass has finished summing. Totals of 12, 18
-                ' and 30 sum to 60 and give 20, 30 and 50 percent. If the sum is zero, Decimal
-                ' division throws and no weights or ranks are written.
-                factorPonderacion = (totalFactorExpoRiesgo / totalFactoresExpoRiesgo) * 100
+                ' and 30 sum to 60 and give 20, 30 and 50 percent. If the sum is zero, every
+                ' weight is 0.
+                If totalFactoresExpoRiesgo = 0 Then
+                    factorPonderacion = 0
+                Else
+                    factorPonderacion = (totalFactorExpoRiesgo / totalFactoresExpoRiesgo) * 100
+                End If
                 daoCategoriaMonitoreo.GuardarPonderacionExposicionRiesgosDelPlanPorCategoriaRiesgo(factorPonderacion, rowCategoria.idCategoriaBcp, idMonitoreoBcp)
             Next
             ' Ranks follow the row order of this query, named descending. The first row gets 1 and
@@ -301,8 +305,12 @@ Namespace GestorBCP
             For Each rowTipoArea As DsTipoArea.TblTipoAreaRow In dsTiposArea.TblTipoArea
                 totalFactorExpoRiesgo = daoTipoAreaMonitoreo.ObtenerTotalExpoRiesgoPorTipoAreaSegunCategorias(rowTipoArea.idTipoArea, idMonitoreoBcp) 'TIPO AREA
                 ' The percentage is computed after the first pass has completed the sum. Totals of
-                ' 5, 15 and 30 sum to 50 and give 10, 30 and 60 percent. A zero sum throws.
-                factorPonderacion = (totalFactorExpoRiesgo / totalFactoresExpoRiesgo) * 100
+                ' 5, 15 and 30 sum to 50 and give 10, 30 and 60 percent. A zero sum gives 0.
+                If totalFactoresExpoRiesgo = 0 Then
+                    factorPonderacion = 0
+                Else
+                    factorPonderacion = (totalFactorExpoRiesgo / totalFactoresExpoRiesgo) * 100
+                End If
                 daoTipoAreaMonitoreo.GuardarPonderacionExposicionRiesgosDelPlanPorTipoArea(factorPonderacion, rowTipoArea.idTipoArea, idMonitoreoBcp) 'TipoareaMonitoreo
             Next
 
@@ -520,8 +528,12 @@ Namespace GestorBCP
             For Each rowCategoria As DsCategoriaBcp.TblCategoriaBcpRow In dsCategoriaBcpActualSelec.TblCategoriaBcp
                 'TOTAL EXPO RIESGO DE CATEGORIA SEL(SUMA DE TOTAL FACTOR EXPO RIESGO DE CATEGORIAS SEL)
                 totalFactorExpoRiesgo = daoTipoAreaMonitoreo.ObtenerTotalExpoRiesgoPorCategoriaAsociadaAReqDeTipoArea(rowCategoria.idCategoriaBcp, idMonitoreoBcp, idTipoArea)
-                ' Requires the sum from the first pass, hence the second loop. A zero sum throws.
-                factorPonderacion = (totalFactorExpoRiesgo / totalFactoresExpoRiesgo) * 100
+                ' Requires the sum from the first pass, hence the second loop. A zero sum gives 0.
+                If totalFactoresExpoRiesgo = 0 Then
+                    factorPonderacion = 0
+                Else
+                    factorPonderacion = (totalFactorExpoRiesgo / totalFactoresExpoRiesgo) * 100
+                End If
                 daoCategoriaMonitoreo.GuardarPonderacionExposicionRiesgosDelPlanPorCategoriaRiesgoSegunReqAsociadosATipoArea(factorPonderacion, rowCategoria.idCategoriaBcp, idMonitoreoBcp, idTipoArea)
             Next
             Dim dsRankingCategoria As DsCategoriaMonitoreoBcp = daoCategoriaMonitoreo.ConsultarExposicionRiesgosDelPlanPorCategoriaRiesgoDescendenteSegunReqAsociadosATipoArea(idMonitoreoBcp, idTipoArea)
@@ -568,9 +580,13 @@ Namespace GestorBCP
                 ' ObtenerTotalExpoRiesgoPorReqDeTipoAreaSegunCategoria from the pass above. Each
                 ' numerator is read here with
                 ' ObtenerTotalExpoRiesgoPorRequerimientoDeTipoAreaSegunCategorias. A zero sum
-                ' throws on division.
+                ' gives 0.
                 totalFactorExpoRiesgo = daoTipoAreaMonitoreo.ObtenerTotalExpoRiesgoPorRequerimientoDeTipoAreaSegunCategorias(row.idRequerimientoBcp, idMonitoreoBcp, idTipoArea)
-                factorPonderacion = (totalFactorExpoRiesgo / totalFactoresExpoRiesgo) * 100
+                If totalFactoresExpoRiesgo = 0 Then
+                    factorPonderacion = 0
+                Else
+                    factorPonderacion = (totalFactorExpoRiesgo / totalFactoresExpoRiesgo) * 100
+                End If
                 daoTipoAreaMonitoreo.GuardarPonderacionExposicionRiesgosDelPlanPorArea(factorPonderacion, row.idRequerimientoBcp, idMonitoreoBcp, idTipoArea)
             Next
             'RANKING
