@@ -131,6 +131,7 @@ Public Class GestorActivoImpactado
             dataBase.CommitTran()
         Catch ex As Exception
             dataBase.RollbackTran()
+            Throw ex
         Finally
             dataBase.Close()
         End Try
