@@ -183,6 +183,7 @@ Public Class GestorAgenteGenerador
             dataBase.CommitTran()
         Catch ex As Exception
             dataBase.RollbackTran()
+            Throw ex
         Finally
             dataBase.Close()
         End Try
