@@ -167,6 +167,7 @@ Namespace GestorConfiguracion
                 database.CommitTran()
             Catch ex As Exception
                 database.RollbackTran()
+                Throw ex
             Finally
                 database.Close()
             End Try
