@@ -107,6 +107,7 @@ Namespace GestorConfiguracion
                 dataBase.CommitTran()
             Catch e As Exception
                 dataBase.RollbackTran()
+                Throw e
             Finally
                 dataBase.Close()
             End Try
