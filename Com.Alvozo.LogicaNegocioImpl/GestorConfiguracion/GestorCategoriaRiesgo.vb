@@ -151,6 +151,7 @@ Namespace GestorConfiguracion
 
             Catch e As Exception
                 dataBase.RollbackTran()
+                Throw e
 
             Finally
                 dataBase.Close()
