@@ -246,6 +246,7 @@ Public Class GestorControl
             db.CommitTran()
         Catch ex As Exception
             db.RollbackTran()
+            Throw ex
         Finally
             db.Close()
         End Try
