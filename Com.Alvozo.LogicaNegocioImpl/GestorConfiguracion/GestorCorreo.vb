@@ -104,6 +104,7 @@ Public Class GestorCorreo
             db.CommitTran()
         Catch ex As Exception
             db.RollbackTran()
+            Throw ex
         Finally
             db.Close()
         End Try
