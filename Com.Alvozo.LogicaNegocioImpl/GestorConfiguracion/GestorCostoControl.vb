@@ -86,7 +86,7 @@ Namespace GestorConfiguracion
 
             For Each rango In rangos.TblCostoControl
 
-                If rango.valorFinal < costo.TblCostoControl(0).valorInicial Or rango.valorFinal = costo.TblCostoControl(0).valorInicial Then
+                If rango.idFactorCostoControl <> costo.TblCostoControl(0).idFactorCostoControl AndAlso rango.valorInicial <= costo.TblCostoControl(0).valorFinal AndAlso rango.valorFinal >= costo.TblCostoControl(0).valorInicial Then
                     Return False
                 End If
 
