@@ -188,6 +188,7 @@ Namespace GestorConfiguracion
 
             Catch ex As Exception
                 dataBase.RollbackTran()
+                Throw ex
             Finally
                 dataBase.Close()
             End Try
