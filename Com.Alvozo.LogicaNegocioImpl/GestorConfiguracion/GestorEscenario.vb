@@ -216,6 +216,7 @@ Namespace GestorConfiguracion
                 dbc.CommitTran()
             Catch ex As Exception
                 dbc.RollbackTran()
+                Throw (ex)
             Finally
                 dbc.Close()
             End Try
