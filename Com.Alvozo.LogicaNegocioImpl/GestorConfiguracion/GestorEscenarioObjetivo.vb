@@ -170,6 +170,7 @@ Namespace GestorConfiguracion
                 dbc.CommitTran()
             Catch ex As Exception
                 dbc.RollbackTran()
+                Throw (ex)
             Finally
                 dbc.Close()
             End Try
