@@ -203,6 +203,7 @@ Public Class GestorFuncionario
             dbConn.CommitTran()
         Catch ex As Exception
             dbConn.RollbackTran()
+            Throw ex
         Finally
             dbConn.Close()
         End Try
