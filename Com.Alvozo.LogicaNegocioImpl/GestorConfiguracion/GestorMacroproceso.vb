@@ -91,6 +91,7 @@ Public Class GestorMacroproceso
             dbConn.CommitTran()
         Catch ex As Exception
             dbConn.RollbackTran()
+            Throw ex
         Finally
             dbConn.Close()
         End Try
