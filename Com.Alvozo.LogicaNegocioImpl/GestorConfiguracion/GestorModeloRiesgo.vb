@@ -49,6 +49,7 @@ Public Class GestorModeloRiesgo
                 dbConn.CommitTran()
             Catch ex As Exception
                 dbConn.RollbackTran()
+                Throw ex
             Finally
                 dbConn.Close()
             End Try
