@@ -126,6 +126,7 @@ Namespace GestorConfiguracion
                 datos.CommitTran()
             Catch e As Exception
                 datos.RollbackTran()
+                Throw e
             Finally
                 datos.Close()
             End Try
