@@ -103,6 +103,7 @@ Namespace GestorConfiguracion
                 db.CommitTran()
             Catch ex As Exception
                 db.RollbackTran()
+                Throw ex
             Finally
                 ' Closed on every path.
                 db.Close()
