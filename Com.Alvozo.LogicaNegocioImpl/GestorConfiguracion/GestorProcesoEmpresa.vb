@@ -65,6 +65,7 @@ Namespace GestorConfiguracion
                 db.CommitTran()
             Catch ex As Exception
                 db.RollbackTran()
+                Throw ex
             Finally
                 ' The connection is closed on every path, whether the delete committed or rolled
                 ' back.
