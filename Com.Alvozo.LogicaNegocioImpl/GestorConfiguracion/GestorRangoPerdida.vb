@@ -153,6 +153,7 @@ Public Class GestorRangoPerdida
             db.CommitTran()
         Catch ex As Exception
             db.RollbackTran()
+            Throw ex
         Finally
             db.Close()
         End Try
