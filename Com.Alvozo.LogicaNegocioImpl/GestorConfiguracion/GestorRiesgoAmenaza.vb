@@ -96,7 +96,7 @@ Public Class GestorRiesgoAmenaza
 
         Catch ex As Exception
             db.RollbackTran()
-
+            Throw ex
         Finally
             db.Close()
         End Try
