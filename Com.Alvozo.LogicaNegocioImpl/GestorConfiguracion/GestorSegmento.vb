@@ -77,7 +77,7 @@ Public Class GestorSegmento
 
             Catch ex As Exception
                 db.RollbackTran()
-
+                Throw ex
             Finally
                 db.Close()
             End Try
