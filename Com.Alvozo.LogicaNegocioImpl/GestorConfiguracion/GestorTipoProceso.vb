@@ -31,6 +31,7 @@ Public Class GestorTipoProceso
                 db.CommitTran()
             Catch ex As Exception
                 db.RollbackTran()
+                Throw ex
             Finally
                 db.Close()
             End Try
