@@ -120,6 +120,7 @@ Namespace GestorConfiguracion
                 db.CommitTran()
             Catch ex As Exception
                 db.RollbackTran()
+                Throw ex
 
             Finally
                 db.Close()
