@@ -77,11 +77,9 @@ Namespace GestorEnvioDeAlertas
                 ' unflagged.
                 If correos.TblEnvioAlertas.Count > 0 Then
 
-                    For Each rowEmail As DsEnvioAlertas.TblEnvioAlertasRow In correos.TblEnvioAlertas
+                    Dim enviado As Boolean = False
 
-                        alertas.TblEnvioAlertas(0).direccionCorreo = rowEmail.direccionCorreo
-                        alertas.TblEnvioAlertas(0).asunto = rowAlerta.asunto
-                        alertas.TblEnvioAlertas(0).mensaje = rowAlerta.mensaje
+                    For Each rowEmail As DsEnvioAlertas.TblEnvioAlertasRow In correos.TblEnvioAlertas
 
                         Dim emailConfiguracion As DaoConfiguracionCorreo
                         Dim dsCConfiguracion As DataSet
@@ -111,15 +109,19 @@ Namespace GestorEnvioDeAlertas
                             ' and all later rows stay unflagged.
                             emailSender.EnviarMail(host, puerto, pasWord, emailRemitente, rowEmail.direccionCorreo, rowAlerta.asunto,
                                 rowAlerta.mensaje, True, Nothing, Nothing)
+                            enviado = True
 
                         End If
 
                     Next
 
-                    ' This is reached only after every address of the employee has been processed.
-                    idAlerta = rowAlerta.idAlerta
-                    estadoEnvio = True
-                    daoEnvioAlertas.ActualizacionDeAlesrtaEnviada(idAlerta, estadoEnvio)
+                    ' This is reached only after every address of the employee has been processed,
+                    ' and the alert is flagged only when at least one mail was sent.
+                    If enviado Then
+                        idAlerta = rowAlerta.idAlerta
+                        estadoEnvio = True
+                        daoEnvioAlertas.ActualizacionDeAlesrtaEnviada(idAlerta, estadoEnvio)
+                    End If
 
                 End If
 
