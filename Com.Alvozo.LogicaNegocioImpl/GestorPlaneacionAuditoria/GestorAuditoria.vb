@@ -233,7 +233,7 @@ Namespace GestorPlaneacionAuditoria
             ' Looks up a norm with the same description for the same company. Only the first
             ' incoming row is used.
             Dim dsNorma As DsNorma = daoNorma.ConsultarNormaPorDescripcionAndIdEmpresaParaGuarde(norma.TblNorma(0).idEmpresa, norma.TblNorma(0).descripcionNorma)
-            If dsNorma.TblNorma.Count > 0 AndAlso dsNorma.TblNorma(0).idCapitulo <> norma.TblNorma(0).idCapitulo Then
+            If dsNorma.TblNorma.Count > 0 AndAlso dsNorma.TblNorma(0).idNorma <> norma.TblNorma(0).idNorma Then
                 Dim excepcion As New ExceptionLogicaNegocio()
                 Dim error1 As New ErrorLogicaNegocio()
                 ' The repeated description is placed into the resource message so the user sees
