@@ -131,26 +131,17 @@ Namespace GestorRERO
                 ' check and the cleanup of analysis rows.
                 If dtEvento.TblAnalisisEventoOperativo.Count > 0 AndAlso Not dtEvento.TblAnalisisEventoOperativo(0).IsidAmenazaNull() Then
                     If idAmenaza <> dtEvento.TblAnalisisEventoOperativo(0).idAmenaza Then
-                        ' This lookup runs on db, so it sees rows already written in this
-                        ' transaction. It is keyed on the incoming idAmenaza, not on the threat
-                        ' being replaced.
-                        Dim dtAmEvOp As DsAnalisisEventoOperativo = daoAnalisisEventoOperativo.ConsultarAmenazaEnEventoOperativo(idAmenaza, db)
-                        Dim tieneAmenaza As Boolean = False
-                        If dtAmEvOp.TblAnalisisEventoOperativo.Count > 0 Then
+                        ' This lookup runs on db before the new link is saved, so this event still
+                        ' holds the threat being replaced: another event holds it only when more
+                        ' than one row comes back.
+                        Dim idAmenazaAnterior As Integer = dtEvento.TblAnalisisEventoOperativo(0).idAmenaza
+                        Dim dtAmEvOp As DsAnalisisEventoOperativo = daoAnalisisEventoOperativo.ConsultarAmenazaEnEventoOperativo(idAmenazaAnterior, db)
+                        Dim tieneAmenaza As Boolean = dtAmEvOp.TblAnalisisEventoOperativo.Count > 1
 
-                            For Each dr As DsAnalisisEventoOperativo.TblAnalisisEventoOperativoRow In dtAmEvOp.TblAnalisisEventoOperativo
-                                ' The row filter repeats the idAmenaza match, so tieneAmenaza is
-                                ' True only when at least one returned row carries exactly that
-                                ' threat.
-                                If dr.idAmenaza = idAmenaza Then tieneAmenaza = True
-                            Next
-                        End If
-
-                        ' When no row holds the incoming threat, eventoActivo is set to False.
-                        ' That False is written here and written again after the link is saved.
+                        ' When no other event holds the replaced threat, it is written as not
+                        ' occurred.
                         If Not tieneAmenaza Then
-                            eventoActivo = False
-                            daoAnalisisAmenaza.ActualizarOcurrenciaEventoOperativo(idAmenaza, eventoActivo, db)
+                            daoAnalisisAmenaza.ActualizarOcurrenciaEventoOperativo(idAmenazaAnterior, False, db)
                         End If
 
                         ' Changing the threat drops the event's controls, vulnerabilities, agents,
@@ -162,10 +153,9 @@ Namespace GestorRERO
 
 
                 daoAmenazaEvento.GuardarRelacionAmenazaEvento(amenaza, db)
-                ' idAmenaza gets an occurrence flag on every call. It is True unless the branch
-                ' above cleared it. For example, if the event held threat 5 and threat 7 is saved,
-                ' and the lookup finds no row for 7, then 7 is written False. Otherwise 7 is
-                ' written True.
+                ' idAmenaza gets an occurrence flag on every call, written True since it is now
+                ' linked. For example, if the event held threat 5 and threat 7 is saved, 7 is
+                ' written True, and 5 is written False when no other event holds it.
                 daoAnalisisAmenaza.ActualizarOcurrenciaEventoOperativo(idAmenaza, eventoActivo, db)
 
 
