@@ -76,6 +76,7 @@ Public Class GestorCuentaPuc
             dataBase.CommitTran()
         Catch ex As Exception
             dataBase.RollbackTran()
+            Throw ex
         Finally
             dataBase.Close()
         End Try
