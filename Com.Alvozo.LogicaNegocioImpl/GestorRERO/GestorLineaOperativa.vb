@@ -62,6 +62,7 @@ Namespace GestorRERO
                 DB.CommitTran()
             Catch ex As Exception
                 DB.RollbackTran()
+                Throw ex
             Finally
                 ' Closes the connection on every path: after the commit, and after the rollback.
                 DB.Close()
