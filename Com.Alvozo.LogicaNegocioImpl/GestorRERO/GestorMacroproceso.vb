@@ -57,6 +57,7 @@ Namespace GestorRERO
                 DB.CommitTran()
             Catch ex As Exception
                 DB.RollbackTran()
+                Throw ex
             Finally
                 DB.Close()
             End Try
