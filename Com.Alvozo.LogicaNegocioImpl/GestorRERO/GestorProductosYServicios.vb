@@ -58,6 +58,7 @@ Namespace GestorRERO
                 dtb.CommitTran()
             Catch ex As Exception
                 dtb.RollbackTran()
+                Throw ex
             Finally
                 ' Closes the connection whether the commit or the rollback ran.
                 dtb.Close()
