@@ -59,6 +59,7 @@ Namespace GestorRERO
                 DB.CommitTran()
             Catch ex As Exception
                 DB.RollbackTran()
+                Throw ex
             Finally
                 ' Closes the connection on commit and on rollback.
                 DB.Close()
