@@ -162,6 +162,7 @@ Public Class GestorAreaCategoria
             database.CommitTran()
         Catch ex As Exception
             database.RollbackTran()
+            Throw ex
         Finally
             database.Close()
         End Try
