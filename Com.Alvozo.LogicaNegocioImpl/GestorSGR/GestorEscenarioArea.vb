@@ -96,8 +96,8 @@ Namespace GestorSGR
         ''' Recomputes existing protection for every area linked to each scenario past stage three,
         ''' then returns those scenarios. With actualizarEstado,
         ''' DistribucionDeControlesPorDependencias is set to NoAplica before the recomputation and
-        ''' to Terminado after it. The step therefore ends as finished only when every area was
-        ''' written.
+        ''' to Terminado after it. The step therefore ends as finished only when every area with
+        ''' evaluated threats was written.
         ''' </summary>
         Public Function ConsultarEscenariosEtapaCuatroPorIdEstudio(idEstudio As Integer, idEmpresa As Integer, actualizarEstado As Boolean) As DsEstudioEscenario
             Dim _DaoEscenarioArea As IDaoEscenarioArea
@@ -168,7 +168,7 @@ Namespace GestorSGR
         'Calula para varias areas ya asociadas a un escenario su proteccion existente y su riesgo residual
         Private Sub AsignarProteccionExistenteAndRiesgoResidualToAreaOrganizacional(escenarioArea As DsEscenarioArea, idEmpresa As Integer)
             Dim _row As DsEscenarioArea.TblEscenarioAreaRow
-            ' Each area row gets its own threat query and its own write. The writes take no
+            ' Each area row gets its own threat query and, when it has threats, its own write. The writes take no
             ' transaction, so rows already written stay written if a later row fails.
             For Each _row In escenarioArea.TblEscenarioArea
                 'Calculo proteccion existente                    
@@ -183,6 +183,7 @@ Namespace GestorSGR
                 ' Decimal keeps the division exact, so midpoint averages compare equal to 2.5 and
                 ' 4.5 below.
                 Dim _TotalAmenazas As Decimal = _dsPEyRRDeAmenazasEnEscenario.TblEscenarioArea.Count
+                If _TotalAmenazas = 0 Then Continue For
 
                 'cuando hay amenazas asociadas al eescenario area
                 Dim _TotalProteccionPromedio As Decimal = 0
@@ -292,6 +293,7 @@ Namespace GestorSGR
                 _Transaccion.CommitTran()
             Catch ex As Exception
                 _Transaccion.RollbackTran()
+                Throw ex
             Finally
                 _Transaccion.Close()
             End Try
