@@ -188,6 +188,7 @@ Namespace GestorSGR
                 db.CommitTran()
             Catch ex As Exception
                 db.RollbackTran()
+                Throw ex
             Finally
                 db.Close()
             End Try
