@@ -168,7 +168,7 @@ Namespace GestorSGR
                 ' division and keeps the fraction that the rounding below depends on.
                 Dim cantidadAmenazas As Decimal = Convert.ToDecimal(dsEstudioAmenazas.TblEstudioAmenaza.Count)
 
-                If cantidadAmenazas = 0 Then Exit Sub
+                If cantidadAmenazas = 0 Then Continue For
                 Dim total As Decimal = 0
                 Dim promedioPE As Decimal = 0
                 Dim promedioPESinDecimales As Integer = 0
