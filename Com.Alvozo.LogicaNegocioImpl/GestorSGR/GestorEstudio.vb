@@ -147,6 +147,7 @@ Namespace GestorSGR
                         db.CommitTran()
                     Catch ex As Exception
                         db.RollbackTran()
+                        Throw ex
                     Finally
                         db.Close()
                     End Try
@@ -242,6 +243,8 @@ Namespace GestorSGR
 
                         Next
 
+                        daoEstudio.EliminacionEnCascada(filaTablaPrimeraFila.nombreTabla, columna, criterioEliminacion, db)
+
                     Else
                         daoEstudio.EliminacionEnCascada(filaTablaPrimeraFila.nombreTabla, columna, criterioEliminacion, db)
                     End If
@@ -251,7 +254,7 @@ Namespace GestorSGR
                 daoEstudio.EliminacionEnCascada(nombreTabla, columna, criterioEliminacion, db)
 
             Catch ex As Exception
-
+                Throw ex
             Finally
 
             End Try
