@@ -137,9 +137,6 @@ Namespace GestorSGR
                     contador = contador + 1
                 Next
 
-                'Finalizar transacción
-                db.CommitTran()
-
                 'Actualizar el control de concurrencia al finalizar el proceso de guardado de datos del estado actual
                 Dim daoEstudio As IDaoEstudio = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoEstudio)
                 ' Row 0 supplies idEstudio, so the input must hold at least one row, and all rows
@@ -151,6 +148,9 @@ Namespace GestorSGR
                                                                       "MetodologiaSistemaGestionDeRiesgos", _
                                                                       "ValorarRiesgosPotenciales", _
                                                                       Core.MaquinaDeEstados.EstadoPosible.procesado, db)
+
+                'Finalizar transacción
+                db.CommitTran()
 
                 'Actualizacion automática de estados cuando se retrocede.
                 Dim daoProceso As New Com.Alvozo.Core.MaquinaDeEstados.Dao.DaoProceso
