@@ -100,23 +100,23 @@ Public Class GestorEstudioAmenazaControl
                     ' The threat's controlled flag is cleared only once its last link is gone.
                     If relacionesAmenaza.TblEstudioAmenazaControl.Count = 0 Then
                         Me.ActualizarTieneControl(filaControl.idEstudioAmenaza, False, db)
+                    End If
 
-                        'Pregunto si la Amenaza posee el Control Asociado en otras Amenazas
-                        Dim otrasRelaciones As DsEstudioAmenazaControl = daoEstudioAmenazaControl.ConsultarOtrasRelacionesDelControlConOtrasAmenazas(idEstudio, filaControl.idControl, db)
-                        ' The control leaves the study only when no other threat in the same study
-                        ' still uses it. Otherwise its study-level row stays.
-                        If otrasRelaciones.TblEstudioAmenazaControl.Count = 0 Then
-                            'Debe eliminar el control de las demas tablas asociadas
-                            Dim daoEstudioControl As IDaoEstudioControl = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoEstudioControl), IDaoEstudioControl)
-                            Dim estudioControlDataset As DsEstudioControl = daoEstudioControl.ConsultarEstudioControlPorIdEstudioAndPorIdControlconDb(idEstudio, filaControl.idControl, db)
-                            ' Expects the study-level control row to exist. An empty result makes
-                            ' this index throw, and the whole batch rolls back.
-                            Dim idEstudioControl As Integer = estudioControlDataset.TblEstudioControl(0).idEstudioControl
-                            ' The user is recorded on the study control row before the cascade
-                            ' delete runs.
-                            daoEstudioControl.ActualizarIdUsuarioEnEstudioControl(idEstudioControl, filaControl.idUsuario)
-                            Call gestorDeEstudio.EliminacionEnCascada("EstudioControl", "idEstudioControl", CStr(idEstudioControl), db)
-                        End If
+                    'Pregunto si la Amenaza posee el Control Asociado en otras Amenazas
+                    Dim otrasRelaciones As DsEstudioAmenazaControl = daoEstudioAmenazaControl.ConsultarOtrasRelacionesDelControlConOtrasAmenazas(idEstudio, filaControl.idControl, db)
+                    ' The control leaves the study only when no other threat in the same study
+                    ' still uses it. Otherwise its study-level row stays.
+                    If otrasRelaciones.TblEstudioAmenazaControl.Count = 0 Then
+                        'Debe eliminar el control de las demas tablas asociadas
+                        Dim daoEstudioControl As IDaoEstudioControl = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoEstudioControl), IDaoEstudioControl)
+                        Dim estudioControlDataset As DsEstudioControl = daoEstudioControl.ConsultarEstudioControlPorIdEstudioAndPorIdControlconDb(idEstudio, filaControl.idControl, db)
+                        ' Expects the study-level control row to exist. An empty result makes
+                        ' this index throw, and the whole batch rolls back.
+                        Dim idEstudioControl As Integer = estudioControlDataset.TblEstudioControl(0).idEstudioControl
+                        ' The user is recorded on the study control row before the cascade
+                        ' delete runs.
+                        daoEstudioControl.ActualizarIdUsuarioEnEstudioControl(idEstudioControl, filaControl.idUsuario)
+                        Call gestorDeEstudio.EliminacionEnCascada("EstudioControl", "idEstudioControl", CStr(idEstudioControl), db)
                     End If
 
                 End If
@@ -366,10 +366,8 @@ Public Class GestorEstudioAmenazaControl
         Dim esMenor As Boolean
         Dim registro As Integer = 0
         datosEstudioAmenazaControl = daoEstudioAmenazaControl.ConsultarControlesSeleccionadosPorIdEstudioAmenaza(idEstudioAmenaza, db)
-        ' With one row, costoNuevo ends as that row's cost. With two or more rows, it ends as the
-        ' running total before the last row was added. For example, costs 100, 200 and 300 leave
-        ' costoNuevo at 300 (100 + 200), a single row of 100 leaves 100, and no rows leave 0. The
-        ' candidate costo is then added on top.
+        ' costoTotal ends as the sum of every row. For example, costs 100, 200 and 300 leave 600, and
+        ' no rows leave 0. The candidate costo is then added on top.
         For Each control As DsEstudioAmenazaControl.TblEstudioAmenazaControlRow In datosEstudioAmenazaControl.TblEstudioAmenazaControl
             Dim indice As Integer = registro - 1
             costoControl2 = datosEstudioAmenazaControl.TblEstudioAmenazaControl(registro).costoTotControl
@@ -388,7 +386,7 @@ Public Class GestorEstudioAmenazaControl
             End If
             registro = registro + 1
         Next
-        costoNuevo = costoNuevo + costo
+        costoNuevo = costoTotal + costo
 
         esMenor = validarRelacionPorcentajeActivos(idEstudioAmenaza, costoNuevo, db)
         Return esMenor
