@@ -71,6 +71,9 @@ Namespace GestorSGR
 			Dim bd As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
 			Dim gestorEstudio As GestorEstudio = GestorEstudio.getInstance()
 			Try
+				If dsEstudioAmenazaObjetivo.TblEstudioAmenazaObjetivo.Rows.Count = 0 Then
+					Exit Sub
+				End If
 
 				bd.BeginTran()
 				For Each dr As DsEstudioAmenazaObjetivo.TblEstudioAmenazaObjetivoRow In dsEstudioAmenazaObjetivo.TblEstudioAmenazaObjetivo.Rows
@@ -79,8 +82,8 @@ Namespace GestorSGR
 					gestorEstudio.EliminacionEnCascada("EstudioAmenazaObjetivo", "idEstudioAmenazaObjetivo", CStr(dr.idEstudioAmenazaObjetivo), bd)
 				Next
 				Dim daoEstudio As IDaoEstudio = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoEstudio), IDaoEstudio)
-				' This path has no empty check. With no rows, reading row 0 throws and the
-				' transaction is rolled back.
+				' An empty set returned before the transaction started, so row 0 is present
+				' here.
 				daoEstudio.ActualizarEstudioTerminado(dsEstudioAmenazaObjetivo.TblEstudioAmenazaObjetivo(0).idEstudio, False, bd)
 				ProcesadorMaquinaDeEstados.ActualizarEstadoInstancia(dsEstudioAmenazaObjetivo.TblEstudioAmenazaObjetivo(0).idEstudio, "MetodologiaSistemaGestionDeRiesgos", "EstablecerRelacionObjetivosControlConAmenazas", EstadoPosible.Creado, bd)
 				bd.CommitTran()
