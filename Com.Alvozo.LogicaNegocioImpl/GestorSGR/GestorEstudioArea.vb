@@ -119,23 +119,24 @@ Namespace GestorSGR
 				dsEstudioAreaEnEstudio = daoEstudioArea.ConsultarAreasPorIdEstudio(idEstudio)
 				dsEstudioAreaEnEstudioMonitoreo = daoEstudioArea.ConsultarAreasDeEstudioParaActualizarVAloresMonitoreoEnEStudioAreaMonitoreo(idEstudio, bd)
 				For Each dr As DsEstudioArea.TblEstudioAreaRow In dsEstudioAreaEnEstudioMonitoreo.TblEstudioArea.Rows
-					dsEstudioArea.TblEstudioArea.AddTblEstudioAreaRow(dsEstudioArea.TblEstudioArea.NewTblEstudioAreaRow)
+					Dim filaArea As DsEstudioArea.TblEstudioAreaRow = dsEstudioArea.TblEstudioArea.NewTblEstudioAreaRow
+					dsEstudioArea.TblEstudioArea.AddTblEstudioAreaRow(filaArea)
 					Dim dsEstudioAreaMonitoreoActual As DsEstudioArea
 					idEstudioArea = dr.idEstudioArea
-					dsEstudioArea.TblEstudioArea(0).idEstudioArea = dr.idEstudioArea
-					dsEstudioArea.TblEstudioArea(0).idProteccionEmpresaMonitoreo = dr.idProteccionEmpresaMonitoreo
-					dsEstudioArea.TblEstudioArea(0).proteccionExistenteMonitoreo = dr.proteccionExistenteMonitoreo
-					dsEstudioArea.TblEstudioArea(0).riesgoResidualMonitoreo = dr.riesgoResidualMonitoreo
+					filaArea.idEstudioArea = dr.idEstudioArea
+					filaArea.idProteccionEmpresaMonitoreo = dr.idProteccionEmpresaMonitoreo
+					filaArea.proteccionExistenteMonitoreo = dr.proteccionExistenteMonitoreo
+					filaArea.riesgoResidualMonitoreo = dr.riesgoResidualMonitoreo
 
-					dsEstudioArea.TblEstudioArea(0).idMonitoreo = idMonitoreoActual
+					filaArea.idMonitoreo = idMonitoreoActual
 					dsEstudioAreaMonitoreoActual = daoEstudioArea.ConsultarAreaEnEstudioAreaMonitoreo(idEstudioArea, idMonitoreoActual, bd)
 					' An area with no row for the current monitoring gets an insert. An area that
 					' already has one gets an update, so running this again does not duplicate
 					' rows.
 					If dsEstudioAreaMonitoreoActual.TblEstudioArea.Count = 0 Then
-						daoEstudioArea.InsertarDatosDePeYRrPorMonitoreoAndArea(dsEstudioArea.TblEstudioArea(0), bd)
+						daoEstudioArea.InsertarDatosDePeYRrPorMonitoreoAndArea(filaArea, bd)
 					Else
-						daoEstudioArea.ActualizarDatosDePeYRrPorMonitoreoAndArea(dsEstudioArea.TblEstudioArea(0), bd)
+						daoEstudioArea.ActualizarDatosDePeYRrPorMonitoreoAndArea(filaArea, bd)
 					End If
 				Next
 
@@ -172,8 +173,11 @@ Namespace GestorSGR
                     cantidadSeleccionados = cantidadSeleccionados + 1
                 End If
 			Next
-			' The flag is kept only on the first row, so callers read it there. With no rows, 0
-			' equals 0 and writing to row 0 throws.
+			' The flag is kept only on the first row, so callers read it there. With no rows, the
+			' empty set is returned as it is.
+			If cantidadRegistros = 0 Then
+				Return dsEstudioArea
+			End If
 			If cantidadSeleccionados = cantidadRegistros Then
 				dsEstudioArea.TblEstudioArea(0).seleccionTodo = True
 			Else
