@@ -247,12 +247,13 @@ Public Class GestorEstudioEscenario
 
                 dataSet.TblEstudioEscenario.AddTblEstudioEscenarioRow(dataSet.TblEstudioEscenario.NewTblEstudioEscenarioRow())
 
-                dataSet.TblEstudioEscenario(0).idEstudioEscenario = idEstudioEscenario
-                dataSet.TblEstudioEscenario(0).idProteccionEmpresa = idProteccionEmpresa
-                dataSet.TblEstudioEscenario(0).porcentajePE = porcentajePE
-                dataSet.TblEstudioEscenario(0).porcentajeRR = porcentajeRR
+                dataSet.TblEstudioEscenario(count).idEstudioEscenario = idEstudioEscenario
+                dataSet.TblEstudioEscenario(count).idProteccionEmpresa = idProteccionEmpresa
+                dataSet.TblEstudioEscenario(count).porcentajePE = porcentajePE
+                dataSet.TblEstudioEscenario(count).porcentajeRR = porcentajeRR
 
-                daoEstudioEscenario.ActualizarPerfilRiesgoMonitoreoPorEscenario(dataSet.TblEstudioEscenario(0), dataBase)
+                daoEstudioEscenario.ActualizarPerfilRiesgoMonitoreoPorEscenario(dataSet.TblEstudioEscenario(count), dataBase)
+                count = count + 1
             Next
 
             ' The commit happens before the history refresh below, which runs outside this
@@ -659,12 +660,13 @@ Public Class GestorEstudioEscenario
 
                 dataSet.TblEstudioEscenario.AddTblEstudioEscenarioRow(dataSet.TblEstudioEscenario.NewTblEstudioEscenarioRow())
 
-                dataSet.TblEstudioEscenario(0).idEstudioEscenario = idEstudioEscenario
-                dataSet.TblEstudioEscenario(0).idProteccionEmpresa = idProteccionEmpresa
-                dataSet.TblEstudioEscenario(0).porcentajePE = porcentajePE
-                dataSet.TblEstudioEscenario(0).porcentajeRR = porcentajeRR
+                dataSet.TblEstudioEscenario(count).idEstudioEscenario = idEstudioEscenario
+                dataSet.TblEstudioEscenario(count).idProteccionEmpresa = idProteccionEmpresa
+                dataSet.TblEstudioEscenario(count).porcentajePE = porcentajePE
+                dataSet.TblEstudioEscenario(count).porcentajeRR = porcentajeRR
 
-                daoEstudioEscenario.ActualizarPerfilRiesgoAuditoriaCumplControlesPorEscenario(dataSet.TblEstudioEscenario(0), dataBase)
+                daoEstudioEscenario.ActualizarPerfilRiesgoAuditoriaCumplControlesPorEscenario(dataSet.TblEstudioEscenario(count), dataBase)
+                count = count + 1
             Next
 
             dataBase.CommitTran()
