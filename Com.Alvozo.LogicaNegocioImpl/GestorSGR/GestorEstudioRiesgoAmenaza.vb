@@ -672,6 +672,7 @@ Public Class GestorEstudioRiesgoAmenaza
         Dim dataBase As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
         Dim datosEstudioCategoria As New DsEstudioCategoria
 
+        Try
         Dim datosEstudio As DsEstudio = daoEstudio.ConsultarDatosPoridEstudio(idEstudio, dataBase)
         ' The current monitoring id comes from the study's first row and tags every history row
         ' written below.
@@ -706,6 +707,9 @@ Public Class GestorEstudioRiesgoAmenaza
             End If
 
         Next
+        Finally
+            dataBase.Close()
+        End Try
     End Sub
 
     '----------------------------------------------------------------------------------------
@@ -792,6 +796,7 @@ Public Class GestorEstudioRiesgoAmenaza
         Dim daoCategoriaRiesgoEstudio As AccesoDatos.SistemaGestionRiesgos.IDaoCategoriaRiesgoEstudio = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoCategoriaRiesgoEstudio)
         Dim dataBase As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
         Dim datosEstudioCategoria As New DsEstudioCategoria
+        Try
         Dim dsPerfilRiesgoAuditoria As DsEstudioCategoria = daoCategoriaRiesgoEstudio.ConsultarDatosCategoriasPertenecientesAuditoriaCumplControles(idEstudio)
 
         Dim dsPorcentajePeRrAuditoria As DsEstudioCategoria
@@ -821,6 +826,9 @@ Public Class GestorEstudioRiesgoAmenaza
             End If
 
         Next
+        Finally
+            dataBase.Close()
+        End Try
 
     End Sub
 
