@@ -61,6 +61,7 @@ Namespace GestorSGR
                     dataBase.CommitTran()
                 Catch ex As Exception
                     dataBase.RollbackTran()
+                    Throw
                 Finally
                     dataBase.Close()
                 End Try
@@ -91,6 +92,7 @@ Namespace GestorSGR
                 dataBase.CommitTran()
             Catch ex As Exception
                 dataBase.RollbackTran()
+                Throw
             Finally
                 dataBase.Close()
             End Try
