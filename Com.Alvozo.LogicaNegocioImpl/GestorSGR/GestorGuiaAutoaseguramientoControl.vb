@@ -246,7 +246,7 @@ Namespace GestorSGR
                 Dim RRAmenazaArea As Decimal = 100 - PEAmenazaArea
                 Dim daoProteccionExistenteRiesgoResidual As IDaoProteccionExistenteRiesgoResidual = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoProteccionExistenteRiesgoResidual), IDaoProteccionExistenteRiesgoResidual)
                 Dim dsProteccionRiesgo As DsProteccionRiesgo = daoProteccionExistenteRiesgoResidual.ConsultarIdProteccionEmpresaPorPorcentajePE(PEAmenazaArea, idEmpresa)
-                Dim idProteccionMonitoreoAmenazaArea As Integer = dsProteccionRiesgo.TblProtExistenteRiesgoResidual(0).idProteccion
+                Dim idProteccionMonitoreoAmenazaArea As Integer = dsProteccionRiesgo.TblProtExistenteRiesgoResidual(0).idProteccionEmpresa
                 dsEstudioAmenazaArea = New DsEstudioAmenazaArea
                 dsEstudioAmenazaArea.TblEstudioAmenazaArea.AddTblEstudioAmenazaAreaRow(dsEstudioAmenazaArea.TblEstudioAmenazaArea.NewTblEstudioAmenazaAreaRow)
                 dsEstudioAmenazaArea.TblEstudioAmenazaArea(0).proteccionExistenteMonitoreo = CDbl(PEAmenazaArea)
