@@ -113,6 +113,7 @@ Namespace GestorSGR
                 dataBase.CommitTran()
             Catch ex As Exception
                 dataBase.RollbackTran()
+                Throw ex
             Finally
                 dataBase.Close()
             End Try
