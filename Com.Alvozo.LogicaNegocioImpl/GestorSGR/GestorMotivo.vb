@@ -102,6 +102,7 @@ Public Class GestorMotivo
             db.CommitTran()
         Catch ex As Exception
             db.RollbackTran()
+            Throw ex
 
         Finally
             db.Close()
