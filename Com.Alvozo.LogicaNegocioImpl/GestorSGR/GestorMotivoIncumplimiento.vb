@@ -56,6 +56,7 @@ Public Class GestorMotivoIncumplimiento
             db.CommitTran()
         Catch ex As Exception
             db.RollbackTran()
+            Throw ex
         Finally
             db.Close()
         End Try
@@ -68,6 +69,8 @@ Public Class GestorMotivoIncumplimiento
         Dim daoMotivoIncumplimiento As IDaoMotivoIncumplimiento = _
             LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoMotivoIncumplimiento)
 
+        Try
+        db.BeginTran()
         For Each row As DsMotivoIncumplimiento.TblMotivoIncumplimientoRow In dsMotivo.TblMotivoIncumplimiento.Rows
             If row.seleccionado Then
                 ' A selected row with id 0 has no stored link yet and is inserted. A selected row
@@ -86,6 +89,13 @@ Public Class GestorMotivoIncumplimiento
                 End If
             End If
         Next
+        db.CommitTran()
+        Catch ex As Exception
+            db.RollbackTran()
+            Throw ex
+        Finally
+            db.Close()
+        End Try
 
     End Sub
 
@@ -131,6 +141,7 @@ Public Class GestorMotivoIncumplimiento
 
     Public Sub EliminarRelacionFilaGuiaConMotivoIncumplimiento(ByVal idGuiaAutoaseguramientoControl As Integer, ByVal idMonitoreoActual As Integer)
         Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+        Try
         Dim daoMotivoIncumplimiento As IDaoMotivoIncumplimiento = _
                 LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoMotivoIncumplimiento)
 
@@ -145,6 +156,9 @@ Public Class GestorMotivoIncumplimiento
                 daoMotivoIncumplimiento.EliminarRelacionOficinaMotivoIncumplimiento(row.idOficinaMotivoIncumplimiento, db)
             End If
         Next
+        Finally
+            db.Close()
+        End Try
     End Sub
 
     Public Function ConsultarIncumplimientosPorAmenazaAndMonitoreo(ByVal idEstudioAmenaza As Integer, ByVal idMonitoreoActual As Integer) As DsMotivoIncumplimiento
