@@ -222,7 +222,7 @@ Public Class GestorPriorizaCategoria
             db.CommitTran()
             procesoDao = New DaoProceso
             menu = procesoDao.ObtenerMenu("PriorizarClasesRiesgo")
-            procesoDao.CorregirEstados(idestudio, "PriorizarClasesRiesgo", menu, 1, 3)
+            procesoDao.CorregirEstados(idestudio, "MetodologiaSistemaGestionDeRiesgos", menu, 1, 3)
         Catch ex As Exception
             db.RollbackTran()
             Throw ex
