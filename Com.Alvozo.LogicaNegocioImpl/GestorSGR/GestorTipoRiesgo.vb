@@ -96,6 +96,7 @@ Namespace GestorSGR
                 db.CommitTran()
             Catch ex As Exception
                 db.RollbackTran()
+                Throw ex
             Finally
                 db.Close()
             End Try
