@@ -95,7 +95,7 @@ Public Class GestorVulnerabilidades
 
         Catch ex As Exception
             db.RollbackTran()
-
+            Throw ex
         Finally
             db.Close()
         End Try
