@@ -245,6 +245,13 @@ Public Class AuditoriaPaginasTests
             Assert.Equal("/PlaneacionAuditoria/ListarNormas.aspx", navegador.Direccion.AbsolutePath)
             Assert.Contains(norma, pagina)
             Assert.Equal(idCapitulo, CInt(Escalar("SELECT idCapitulo FROM Norma WHERE idEmpresa = @e", e)))
+
+            ' The same norm again in the same chapter is refused.
+            pagina = Boton(navegador, pagina, "btnAgregar")
+            pagina = Boton(navegador, pagina, "btnAgregar", "txtDescripcion", norma, "txtDetalle", "Otro", "drpCapitulo", CStr(idCapitulo))
+            Assert.DoesNotContain("La información se guardó correctamente.", pagina)
+            Assert.Contains("class=""error""", pagina)
+            Assert.Equal(1L, CLng(Escalar("SELECT COUNT(*) FROM Norma WHERE idEmpresa = @e", e)))
         Finally
             BorrarEmpresa(idEmpresa)
         End Try

@@ -251,9 +251,10 @@ Public Class BCPPaginasTests
             Dim idCategoria As Integer = CategoriaElegida(navegador, idEmpresa, Unico("Categoria"))
             Dim requerimiento As String = Unico("Requerimiento")
             Dim actividad As String = Unico("Actividad")
+            Dim codigo As String = Unico("R")
 
             Dim pagina As String = navegador.Obtener("BCP/EditarRequerimientoBcp.aspx?IdEmpresa=" & idEmpresa)
-            pagina = Boton(navegador, pagina, "btnAgregar", "txtDescripcionRequerimiento", requerimiento, "txtDetalleRequerimiento", "detalle", "txtCodigo", Unico("R"))
+            pagina = Boton(navegador, pagina, "btnAgregar", "txtDescripcionRequerimiento", requerimiento, "txtDetalleRequerimiento", "detalle", "txtCodigo", codigo)
             Assert.Equal("/BCP/AsignarPesosDeCategoriasARequerimiento.aspx", navegador.Direccion.AbsolutePath)
             Dim idRequerimiento As Integer = CInt(Escalar("SELECT idRequerimientoBcp FROM RequerimientoBcp WHERE idEmpresa = @e AND descripcionRequerimiento = @d",
                                                          New CmdParameter("@e", idEmpresa), New CmdParameter("@d", requerimiento)))
@@ -264,6 +265,11 @@ Public Class BCPPaginasTests
             Assert.Contains(Exito, pagina)
             Assert.Equal(100, CInt(Escalar("SELECT rc.pesoCategoria FROM RequerimientoCategoria rc JOIN CategoriaBcp cb ON cb.idCategoriaBcp = rc.idCategoriaBcp " &
                                            "WHERE rc.idRequerimientoBcp = @r AND cb.idCategoriaRiesgo = @c", New CmdParameter("@r", idRequerimiento), New CmdParameter("@c", idCategoria))))
+            ' Another requirement with the same code is refused with the requirement-code message.
+            pagina = navegador.Obtener("BCP/EditarRequerimientoBcp.aspx?IdEmpresa=" & idEmpresa)
+            pagina = Boton(navegador, pagina, "btnAgregar", "txtDescripcionRequerimiento", Unico("Requerimiento"), "txtDetalleRequerimiento", "detalle", "txtCodigo", codigo)
+            Assert.Contains("Ya existe codigo requerimiento con esos datos.", pagina)
+            Assert.Equal(1L, CLng(Escalar("SELECT COUNT(*) FROM RequerimientoBcp WHERE idEmpresa = @e", New CmdParameter("@e", idEmpresa))))
 
             pagina = navegador.Obtener("BCP/EditarActividadCritica.aspx?IdEmpresa=" & idEmpresa)
             pagina = Boton(navegador, pagina, "btnAceptar", "txtActividad", "", "txtDetalleActividad", "detalle")

@@ -198,6 +198,7 @@ Public Class CatalogosSGRPaginasTests
     Public Sub RangoDeCostoDeControlesSeEdita()
         Dim navegador As SitioTests.Navegador = Ingresar()
         Dim rango As Object() = Fila("SELECT valorInicial, valorFinal FROM FactorCostoControl WHERE idFactorCostoControl = 1")
+        Dim medio As Object() = Fila("SELECT valorInicial, valorFinal FROM FactorCostoControl WHERE idFactorCostoControl = 2")
         Try
             Dim menu As String = navegador.Obtener("Configuracion/ElementosSGR.aspx?IdEmpresa=" & Empresa)
             Dim lista As String = Pulsar(navegador, menu, P & "lnkUrlCostoControles")
@@ -211,11 +212,22 @@ Public Class CatalogosSGRPaginasTests
             Assert.DoesNotContain(Exito, invertido)
             Assert.Contains("class=""error""", invertido)
 
-            Assert.Contains(Exito, Boton(navegador, invertido, "btnGuardar", "txtValorInicial", "0", "txtValorFinal", "900000"))
+            Dim guardado As String = Boton(navegador, invertido, "btnGuardar", "txtValorInicial", "0", "txtValorFinal", "900000")
+            Assert.Contains(Exito, guardado)
             Assert.Equal(900000D, CDec(Escalar("SELECT valorFinal FROM FactorCostoControl WHERE idFactorCostoControl = 1")))
+
+            ' The range of the next level, moved inside its own bounds, crosses no other and is saved.
+            lista = Boton(navegador, guardado, "btnVolver")
+            enlace = Regex.Match(lista, "href=""(EditarCostoControles\.aspx\?IdFactorCostoControl=2&amp;IdEmpresa=1)""")
+            Assert.True(enlace.Success)
+            edicion = navegador.Obtener("Configuracion/" & System.Net.WebUtility.HtmlDecode(enlace.Groups(1).Value))
+            Assert.Contains(Exito, Boton(navegador, edicion, "btnGuardar", "txtValorInicial", "2000000", "txtValorFinal", "9000000"))
+            Assert.Equal(9000000D, CDec(Escalar("SELECT valorFinal FROM FactorCostoControl WHERE idFactorCostoControl = 2")))
         Finally
             Ejecutar("UPDATE FactorCostoControl SET valorInicial = @i, valorFinal = @f WHERE idFactorCostoControl = 1",
                      New CmdParameter("@i", rango(0)), New CmdParameter("@f", rango(1)))
+            Ejecutar("UPDATE FactorCostoControl SET valorInicial = @i, valorFinal = @f WHERE idFactorCostoControl = 2",
+                     New CmdParameter("@i", medio(0)), New CmdParameter("@f", medio(1)))
         End Try
     End Sub
 

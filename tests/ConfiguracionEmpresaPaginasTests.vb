@@ -244,11 +244,31 @@ Public Class ConfiguracionEmpresaPaginasTests
             Assert.Contains("class=""error""", sinHoja)
             Assert.Equal(0L, Contar("SELECT COUNT(*) FROM ZonaGeografica WHERE codigo = @c", New CmdParameter("@c", codigo)))
 
+            ' A file without the company column is refused with the load's message.
+            Dim sinEmpresa As String = Cargar(navegador, sinHoja, "rdoXML", xml.Replace("<columna nombre=""codigoEmpresa"">EMP1</columna>", ""))
+            Assert.DoesNotContain(Exito, sinEmpresa)
+            Assert.Contains("class=""error""", sinEmpresa)
+            Assert.Equal(0L, Contar("SELECT COUNT(*) FROM ZonaGeografica WHERE codigo = @c", New CmdParameter("@c", codigo)))
+
             Assert.Contains(Exito, Cargar(navegador, sinHoja, "rdoXML", xml))
             Assert.Equal("Zona " & codigo, CStr(Escalar("SELECT nombreZona FROM ZonaGeografica WHERE idEmpresa = @e AND codigo = @c",
                                                          New CmdParameter("@e", Empresa), New CmdParameter("@c", codigo))))
+
+            ' An area whose tieneOficinas cell is left empty loads, with the default office named after it.
+            Dim areas As String = navegador.Enviar(Actual(navegador), sinHoja, New Dictionary(Of String, String) From {
+                {"__EVENTTARGET", P & "drpTabla"}, {"__EVENTARGUMENT", ""}, {P & "drpTabla", "AreaOrganizacional"}})
+            Assert.Contains("tieneOficinas", areas)
+            Dim xmlArea As String = "<?xml version=""1.0"" encoding=""utf-8""?><tabla><registro><columna nombre=""codigoEmpresa"">EMP1</columna>" &
+                                    "<columna nombre=""codigoArea"">" & codigo & "</columna><columna nombre=""nombreArea"">Area " & codigo & "</columna>" &
+                                    "<columna nombre=""descripcionArea"">Área de prueba</columna><columna nombre=""interna"">1</columna>" &
+                                    "<columna nombre=""tieneOficinas""></columna></registro></tabla>"
+            Assert.Contains(Exito, Cargar(navegador, areas, "rdoXML", xmlArea))
+            Assert.Equal(1L, Contar("SELECT COUNT(*) FROM Oficina o JOIN AreaOrganizacional a ON a.idArea = o.idArea WHERE a.codigo = @c AND o.nombreOficina = @n",
+                                    New CmdParameter("@c", codigo), New CmdParameter("@n", "Area " & codigo)))
         Finally
             Ejecutar("DELETE FROM ZonaGeografica WHERE codigo = @c", New CmdParameter("@c", codigo))
+            Ejecutar("DELETE FROM Oficina WHERE idArea IN (SELECT idArea FROM AreaOrganizacional WHERE codigo = @c)", New CmdParameter("@c", codigo))
+            Ejecutar("DELETE FROM AreaOrganizacional WHERE codigo = @c", New CmdParameter("@c", codigo))
         End Try
     End Sub
 
@@ -340,7 +360,7 @@ Public Class ConfiguracionEmpresaPaginasTests
         For Each oculto As Match In Regex.Matches(pagina, "<input type=""hidden"" name=""([^""]+)"" id=""[^""]*"" value=""([^""]*)""")
             campos(oculto.Groups(1).Value) = WebUtility.HtmlDecode(oculto.Groups(2).Value)
         Next
-        campos(P & "drpTabla") = "ZonaGeografica"
+        campos(P & "drpTabla") = Regex.Match(pagina, "<option selected=""selected"" value=""([^""]*)""").Groups(1).Value
         campos(P & "grupo") = tipo
         campos(P & "btnCargar") = "Cargar"
         For Each campo In campos

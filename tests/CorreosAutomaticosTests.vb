@@ -41,17 +41,19 @@ Public Class CorreosAutomaticosTests
         End Try
     End Sub
 
-    ''' <summary>A mail server that refuses the connection: the alert stays pending for the next run, and a new visitor of the
-    ''' site, whose session start sends today's alerts too, still gets the login page.</summary>
+    ''' <summary>No mail settings yet, then a mail server that refuses the connection: the alert stays pending for the next
+    ''' run, and a new visitor of the site, whose session start sends today's alerts too, still gets the login page.</summary>
     <Fact>
     Public Sub UnaAlertaQueNoSeEntregaQuedaPendienteYElSitioSigueAbriendo()
         Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
         Dim puerto As Integer = PuertoLibre()
-        Call New DaoConfiguracionCorreo().InsertarConfiguracionCorreo("127.0.0.1", puerto, "riesgos@empresa.test",
-            New Com.Alvozo.Comunes.Crypto().EncriptarDatos("clave"), False, 1, "Riesgos")
         Dim idAccion As Integer = Accion(db)
         Dim hoy As Integer = Alerta(db, idAccion, Date.Today, "Alerta sin servidor", Funcionario(db, "Eva", "eva@empresa.test"))
         Try
+            CorrerTrabajo()
+            Assert.Equal(False, Enviada(db, hoy))
+            Call New DaoConfiguracionCorreo().InsertarConfiguracionCorreo("127.0.0.1", puerto, "riesgos@empresa.test",
+                New Com.Alvozo.Comunes.Crypto().EncriptarDatos("clave"), False, 1, "Riesgos")
             CorrerTrabajo()
             Assert.Equal(False, Enviada(db, hoy))
             Paginas.Ingresar()

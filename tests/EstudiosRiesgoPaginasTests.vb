@@ -243,9 +243,22 @@ Public Class EstudiosRiesgoPaginasTests
                                          New CmdParameter("@e", idEstudio), New CmdParameter("@n", mayor))))
             Assert.Equal(CInt(EstadoPosible.Terminado), CInt(Escalar("SELECT h.codigoEstado FROM ME_InstanciaHistorico h, ME_Estado s WHERE h.idInstancia = @e AND h.idProceso = 1 AND s.idEstado = h.idEstadoActual AND s.nombre = 'PriorizarClasesRiesgo'",
                                                                   New CmdParameter("@e", idEstudio))))
+
+            ' A Delphi evaluation saved later reopens a later finished step, as a Churchman save does.
+            Terminar(idEstudio, "AsignarAmenzasARiesgos")
+            seleccion = navegador.Obtener("SistemaGestionRiesgos/SeleccionarMetPriorizacionCRiesgos.aspx?IdEmpresa=" & Empresa & "&IdEstudio=" & idEstudio)
+            Dim delphy As String = Boton(navegador, Boton(navegador, seleccion, "btnAceptar", "rblMetodoPriorizacion", "1"), "btnEvaluar", "txtNumeroParticipantes", "3")
+            Assert.Equal("/SistemaGestionRiesgos/MetodoDelphy.aspx", navegador.Direccion.AbsolutePath)
+            Dim cajas As List(Of String) = (From m As Match In Regex.Matches(delphy, "name=""ctl00\$ContenidoPrincipal\$(gvDelphy\$ctl\d+\$ctl\d+)""") Select m.Groups(1).Value).ToList()
+            Assert.Equal(2, cajas.Count)
+            Assert.Contains(Exito, Boton(navegador, delphy, "btnCalcularDatos", "txtNumeroParticipantes", "3", cajas(0), "2", cajas(1), "1"))
+            Assert.Equal(CInt(EstadoPosible.Pendiente), CInt(Escalar("SELECT h.codigoEstado FROM ME_InstanciaHistorico h, ME_Estado s WHERE h.idInstancia = @e AND h.idProceso = 1 AND s.idEstado = h.idEstadoActual AND s.nombre = 'AsignarAmenzasARiesgos'",
+                                                                 New CmdParameter("@e", idEstudio))))
         Finally
+            Ejecutar("DELETE FROM Delphy WHERE idEstudio IN (SELECT idEstudio FROM Estudio WHERE nombreEstudio = @n)", New CmdParameter("@n", estudio))
             Ejecutar("DELETE FROM Calificacion WHERE idEstudio IN (SELECT idEstudio FROM Estudio WHERE nombreEstudio = @n)", New CmdParameter("@n", estudio))
             Ejecutar("DELETE FROM EstudioCategoria WHERE idEstudio IN (SELECT idEstudio FROM Estudio WHERE nombreEstudio = @n)", New CmdParameter("@n", estudio))
+            Ejecutar("DELETE FROM RangoImpacto WHERE idEstudio IN (SELECT idEstudio FROM Estudio WHERE nombreEstudio = @n)", New CmdParameter("@n", estudio))
             Ejecutar("DELETE FROM CategoriaRiesgo WHERE descripcionCategoria IN (@a, @b)", New CmdParameter("@a", mayor), New CmdParameter("@b", menor))
             BorrarEstudios(estudio)
             BorrarProceso(idProceso)

@@ -41,6 +41,7 @@ Public Class Etapas4a6PaginasTests
         Private ReadOnly idEscenario, idAmenaza, idEstudioEscenario, idArea, idEstudioArea As Integer
 
         Private ReadOnly idProceso As Integer
+        Private idOtroControl As Integer
 
         ''' <summary>The study is made on its own screen (with the administrator as its user); what stages 1 to 3 leave
         ''' is then written as their screens store it.</summary>
@@ -70,6 +71,13 @@ Public Class Etapas4a6PaginasTests
             IdControl = Insertar("INSERT INTO Control (descripcionControl, detalleControl, idClase, idTipo, idEmpresa, idEfectividadControl) VALUES (@n, 'Revision mensual', 3, 1, 1, 2)", New CmdParameter("@n", Control))
         End Sub
 
+        ''' <summary>A second control of the company (made after the fixture's, so listed after it); returns its name.</summary>
+        Public Function OtroControl() As String
+            Dim nombre As String = Unico("Control E4")
+            idOtroControl = Insertar("INSERT INTO Control (descripcionControl, detalleControl, idClase, idTipo, idEmpresa, idEfectividadControl) VALUES (@n, 'Revision semanal', 3, 1, 1, 2)", New CmdParameter("@n", nombre))
+            Return nombre
+        End Function
+
         Public Sub Dispose() Implements IDisposable.Dispose
             Const Acciones As String = "SELECT idAccionTratamiento FROM AccionTratamiento WHERE idPlanMejoramientoAmenaza IN (SELECT idPlanMejoramientoAmenaza FROM PlanMejoramientoAmenaza WHERE idEstudioAmenaza = @id)"
             Borrar("DELETE FROM AlertaFuncionario WHERE idAlerta IN (SELECT idAlerta FROM Alerta WHERE idAccionTratamiento IN (" & Acciones & "))", IdEstudioAmenaza)
@@ -85,6 +93,8 @@ Public Class Etapas4a6PaginasTests
             Borrar("DELETE FROM EstudioArea WHERE idEstudio = @id", IdEstudio)
             Borrar("DELETE FROM AmenazaControl WHERE idControl = @id", IdControl)
             Borrar("DELETE FROM Control WHERE idControl = @id", IdControl)
+            Borrar("DELETE FROM AmenazaControl WHERE idControl = @id", idOtroControl)
+            Borrar("DELETE FROM Control WHERE idControl = @id", idOtroControl)
             Borrar("DELETE FROM PlanMejoramientoGeneral WHERE idEstudio = @id", IdEstudio)
             Borrar("DELETE FROM EstudioAmenazaAlternativa WHERE idEstudioAmenaza = @id", IdEstudioAmenaza)
             Borrar("DELETE FROM EstudioAmenazaEscenario WHERE idEstudioAmenaza = @id", IdEstudioAmenaza)
@@ -128,6 +138,13 @@ Public Class Etapas4a6PaginasTests
             Dim escenarios As String = navegador.Obtener("SistemaGestionRiesgos/ListarAmenazasPorEscenario.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio)
             Dim amenazas As String = Pulsar(navegador, escenarios, EnFila(escenarios, estudio.Escenario, "lnkVer"))
             Assert.Contains("lnkEvaluar", EnFila(amenazas, estudio.Amenaza, "lnkEvaluar"))
+
+            ' With a second control chosen for the threat, unticking the first takes it out of the study.
+            Dim otro As String = estudio.OtroControl()
+            Dim ambos As String = MarcarControles(navegador, navegador.Obtener("SistemaGestionRiesgos/IdentificarControlesNecesarios.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio), estudio.Control, otro)
+            Assert.Contains(Exito, ambos)
+            Assert.Contains(Exito, MarcarControles(navegador, ambos, otro))
+            Assert.Equal(0L, Contar("SELECT COUNT(*) FROM EstudioControl WHERE idEstudio = @e AND idControl = @c", New CmdParameter("@e", estudio.IdEstudio), New CmdParameter("@c", estudio.IdControl)))
         End Using
     End Sub
 
@@ -140,6 +157,7 @@ Public Class Etapas4a6PaginasTests
         Using estudio As New EstudioEtapa4(navegador)
             Dim frecuencia As String = Unico("Mensual")
             Dim idFrecuencia As Integer = Insertar("INSERT INTO FrecuenciaAplicacionControl (idEmpresa, valorFrecuencia, nombreFrecuencia) VALUES (1, 3, @n)", New CmdParameter("@n", frecuencia))
+            Dim areaSinAmenazas As New CmdParameter("@n", Unico("Area E4"))
             Try
                 Assert.Contains(Exito, MarcarControl(navegador, navegador.Obtener("SistemaGestionRiesgos/IdentificarControlesNecesarios.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio), estudio))
                 ' The stage's button of step 4.2 opens the list of threats per scenario.
@@ -167,6 +185,12 @@ Public Class Etapas4a6PaginasTests
                 Dim distribucion As String = navegador.Obtener("SistemaGestionRiesgos/VerDistribucionDeControlesEnAreasOrganizacionales.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio)
                 Assert.Contains("<td>" & estudio.Area & "</td>", distribucion)
                 Assert.Contains("<td>" & estudio.Control & "</td>", distribucion)
+                ' A second area placed in the scenario, where none of its threats lies, leaves the distribution as it was.
+                Ejecutar("INSERT INTO AreaOrganizacional (idEmpresa, nombreArea, descripcionArea) VALUES (1, @n, @n)", areaSinAmenazas)
+                Ejecutar("INSERT INTO EstudioArea (idArea, idEstudio) SELECT idArea, @e FROM AreaOrganizacional WHERE nombreArea = @n", areaSinAmenazas, New CmdParameter("@e", estudio.IdEstudio))
+                Ejecutar("INSERT INTO EscenarioArea (idEstudioEscenario, idEstudioArea, idProteccionEmpresa) SELECT ee.idEstudioEscenario, ea.idEstudioArea, 3 FROM EstudioEscenario ee, EstudioArea ea, AreaOrganizacional a WHERE ee.idEstudio = @e AND ea.idEstudio = @e AND a.idArea = ea.idArea AND a.nombreArea = @n",
+                         areaSinAmenazas, New CmdParameter("@e", estudio.IdEstudio))
+                Assert.Contains("<td>" & estudio.Area & "</td>", navegador.Obtener("SistemaGestionRiesgos/VerDistribucionDeControlesEnAreasOrganizacionales.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio))
 
                 ' Likewise for a control objective of the scenario that the threat touches.
                 Dim objetivo As String = Unico("Objetivo E4")
@@ -177,8 +201,21 @@ Public Class Etapas4a6PaginasTests
                 Dim objetivos As String = navegador.Obtener("SistemaGestionRiesgos/DistribucionDeControlesEnObjetivos.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio)
                 Assert.Contains("<td>" & objetivo & "</td>", objetivos)
                 Assert.Contains("<td>" & estudio.Control & "</td>", objetivos)
+                ' Two more objectives, the first touching no threat: the second still gets the protection of its threat.
+                Dim e As New CmdParameter("@e", estudio.IdEstudio)
+                Dim sinAmenaza As New CmdParameter("@a", Unico("Objetivo E4")), conAmenaza As New CmdParameter("@b", Unico("Objetivo E4"))
+                Ejecutar("INSERT INTO ObjetivoControl (descripcionObjetivo, detalleObjetivo, idEmpresa) VALUES (@a, @a, 1), (@b, @b, 1)", sinAmenaza, conAmenaza)
+                Ejecutar("INSERT INTO EscenarioObjetivo (idEscenario, idObjetivo) SELECT ee.idEscenario, o.idObjetivo FROM EstudioEscenario ee, ObjetivoControl o WHERE ee.idEstudio = @e AND o.descripcionObjetivo IN (@a, @b)", e, sinAmenaza, conAmenaza)
+                Ejecutar("INSERT INTO EscenarioObjetivoEstudio (idEscenarioObjetivo, idEstudioEscenario) SELECT eo.idEscenarioObjetivo, ee.idEstudioEscenario FROM EstudioEscenario ee, EscenarioObjetivo eo, ObjetivoControl o WHERE ee.idEstudio = @e AND eo.idObjetivo = o.idObjetivo AND o.descripcionObjetivo IN (@a, @b)", e, sinAmenaza, conAmenaza)
+                Const Segundo As String = " EscenarioObjetivoEstudio eoe, EscenarioObjetivo eo, ObjetivoControl o WHERE eoe.idEscenarioObjetivo = eo.idEscenarioObjetivo AND eo.idObjetivo = o.idObjetivo AND o.descripcionObjetivo = @b"
+                Ejecutar("INSERT INTO EstudioAmenazaObjetivo (idEstudioAmenazaEscenario, idEscenarioObjetivoEstudio) SELECT eae.idEstudioAmenazaEscenario, eoe.idEscenarioObjetivoEstudio FROM EstudioAmenazaEscenario eae," & Segundo & " AND eae.idEstudioAmenaza = @m",
+                         conAmenaza, New CmdParameter("@m", estudio.IdEstudioAmenaza))
+                navegador.Obtener("SistemaGestionRiesgos/DistribucionDeControlesEnObjetivos.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio)
+                Assert.Equal(1L, Contar("SELECT COUNT(*) FROM" & Segundo & " AND eoe.idProteccionEmpresa IS NOT NULL", conAmenaza))
             Finally
                 Borrar("DELETE FROM EscenarioArea WHERE idEstudioArea IN (SELECT idEstudioArea FROM EstudioArea WHERE idEstudio = @id)", estudio.IdEstudio)
+                Ejecutar("DELETE FROM EstudioArea WHERE idArea IN (SELECT idArea FROM AreaOrganizacional WHERE nombreArea = @n)", areaSinAmenazas)
+                Ejecutar("DELETE FROM AreaOrganizacional WHERE nombreArea = @n", areaSinAmenazas)
                 Borrar("DELETE FROM EstudioAmenazaObjetivo WHERE idEscenarioObjetivoEstudio IN (SELECT idEscenarioObjetivoEstudio FROM EscenarioObjetivoEstudio WHERE idEstudioEscenario IN (SELECT idEstudioEscenario FROM EstudioEscenario WHERE idEstudio = @id))", estudio.IdEstudio)
                 Borrar("DELETE FROM EscenarioObjetivoEstudio WHERE idEstudioEscenario IN (SELECT idEstudioEscenario FROM EstudioEscenario WHERE idEstudio = @id)", estudio.IdEstudio)
                 Borrar("DELETE FROM ObjetivoControl WHERE idObjetivo IN (SELECT eo.idObjetivo FROM EscenarioObjetivo eo, EstudioEscenario ee WHERE eo.idEscenario = ee.idEscenario AND ee.idEstudio = @id)", estudio.IdEstudio)
@@ -359,6 +396,9 @@ Public Class Etapas4a6PaginasTests
         Using estudio As New EstudioEtapa4(navegador)
             Using etapaDos As New EtapaDosEvaluada(estudio)
                 Assert.Contains(Exito, MarcarControl(navegador, navegador.Obtener("SistemaGestionRiesgos/IdentificarControlesNecesarios.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio), estudio))
+                ' A second control, listed after the first, is identified for the threat too.
+                Dim otro As String = estudio.OtroControl()
+                Assert.Contains(Exito, MarcarControles(navegador, navegador.Obtener("SistemaGestionRiesgos/IdentificarControlesNecesarios.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio), estudio.Control, otro))
                 ' Step 4.2 as it leaves the study: the company has the control identified for the threat.
                 Ejecutar("UPDATE EstudioAmenazaControl SET seleccion = @s WHERE idEstudioAmenaza = @a", New CmdParameter("@s", True), New CmdParameter("@a", estudio.IdEstudioAmenaza))
                 Dim consulta As String = "?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio
@@ -368,7 +408,12 @@ Public Class Etapas4a6PaginasTests
                 Assert.Contains(Exito, navegador.Enviar(Actual(navegador), evaluar, New Dictionary(Of String, String) From {{P & "drpFrecuencia", "2"}, {criterio, "2"}, {P & "btnGuardar", "Guardar"}}))
 
                 Dim amenazas As String = navegador.Obtener("SistemaGestionRiesgos/VerAmenazasAnalisisCostoBeneficio.aspx" & consulta)
+                ' With only the last control's cost entered, the threat is not finished yet.
                 Dim costos As String = Pulsar(navegador, amenazas, EnFila(amenazas, estudio.Amenaza, "lnkVerControles"))
+                costos = Pulsar(navegador, costos, EnFila(costos, otro, "lnkVerControles"))
+                amenazas = Boton(navegador, Boton(navegador, costos, "btnGuardar", "txtAdquisicion", "1"), "btnVolver")
+                Assert.Matches("(?s)>" & Regex.Escape(estudio.Amenaza) & "</td>(?:(?!</tr>).)*>En estudio<", amenazas)
+                costos = Pulsar(navegador, amenazas, EnFila(amenazas, estudio.Amenaza, "lnkVerControles"))
                 costos = Pulsar(navegador, costos, EnFila(costos, estudio.Control, "lnkVerControles"))
                 amenazas = Boton(navegador, Boton(navegador, costos, "btnGuardar", "txtAdquisicion", "5"), "btnVolver")
 
@@ -393,9 +438,18 @@ Public Class Etapas4a6PaginasTests
 
     ''' <summary>Checks the study's control in the grid of IdentificarControlesNecesarios and saves.</summary>
     Private Shared Function MarcarControl(ByVal navegador As SitioTests.Navegador, ByVal pagina As String, ByVal estudio As EstudioEtapa4) As String
-        Dim fila As Match = Regex.Match(pagina, "name=""([^""]*\$chkControl)""(?:(?!</tr>).)*>" & Regex.Escape(estudio.Control) & "<", RegexOptions.Singleline)
-        Assert.True(fila.Success, "No row of the control")
-        Return navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {{fila.Groups(1).Value, "on"}, {P & "btnGuardar", "Guardar"}})
+        Return MarcarControles(navegador, pagina, estudio.Control)
+    End Function
+
+    ''' <summary>Checks the named controls (and no other) in the grid of IdentificarControlesNecesarios and saves.</summary>
+    Private Shared Function MarcarControles(ByVal navegador As SitioTests.Navegador, ByVal pagina As String, ByVal ParamArray controles() As String) As String
+        Dim campos As New Dictionary(Of String, String) From {{P & "btnGuardar", "Guardar"}}
+        For Each control As String In controles
+            Dim fila As Match = Regex.Match(pagina, "name=""([^""]*\$chkControl)""(?:(?!</tr>).)*>" & Regex.Escape(control) & "<", RegexOptions.Singleline)
+            Assert.True(fila.Success, "No row of the control")
+            campos(fila.Groups(1).Value) = "on"
+        Next
+        Return navegador.Enviar(Actual(navegador), pagina, campos)
     End Function
 
     ''' <summary>The control identified for the study gets its specification (point, responsible post, date and

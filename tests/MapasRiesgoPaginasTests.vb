@@ -276,8 +276,12 @@ Public Class MapasRiesgoPaginasTests
             Assert.Contains(datos.Amenaza & " a</td>", amenazas)
             Dim una As String = Boton(navegador, amenazas, "btnAsignarAmenaza", Casilla(amenazas, "chkSeleccionarAmenaza"), "on")
             Assert.Contains("La relación se guardó correctamente.", una)
-            Assert.Equal(1L, Contar("SELECT COUNT(*) FROM EstudioAmenazaObjetivo eao JOIN EstudioAmenazaEscenario eae ON eae.idEstudioAmenazaEscenario = eao.idEstudioAmenazaEscenario " &
-                                    "JOIN EstudioEscenario ee ON ee.idEstudioEscenario = eae.idEstudioEscenario WHERE ee.idEstudio = @e", e))
+            Const Asignadas As String = "SELECT COUNT(*) FROM EstudioAmenazaObjetivo eao JOIN EstudioAmenazaEscenario eae ON eae.idEstudioAmenazaEscenario = eao.idEstudioAmenazaEscenario " &
+                                        "JOIN EstudioEscenario ee ON ee.idEstudioEscenario = eae.idEstudioEscenario WHERE ee.idEstudio = @e"
+            Assert.Equal(1L, Contar(Asignadas, e))
+            ' Unassigning with no assigned threat ticked says so and keeps the assignment.
+            Assert.Contains("No hay elementos seleccionados.", Boton(navegador, una, "btnDesasignarAmenaza"))
+            Assert.Equal(1L, Contar(Asignadas, e))
 
             ' With no threat of the study selected, the page shows the study with no scenario to choose.
             Ejecutar("UPDATE EstudioAmenaza SET seleccion = false WHERE idEstudio = @e", e)

@@ -312,7 +312,8 @@ Public Class REROPaginasTests
         Dim idCategoria As Integer = CInt(Escalar("INSERT INTO CategoriaRiesgo (idEmpresa, descripcionCategoria, detalleCategoria) VALUES (1, @n, 'Fraude'); SELECT SCOPE_IDENTITY()", New CmdParameter("@n", Unico("Categoria"))))
         Dim idProceso As Integer = CInt(Escalar("INSERT INTO ProcesoEmpresa (idEmpresa, descripcionProceso) VALUES (1, @n); SELECT SCOPE_IDENTITY()", New CmdParameter("@n", Unico("Proceso"))))
         Dim idAmenaza As Integer = CInt(Escalar("INSERT INTO Amenaza (idEmpresa, descripcionAmenaza) VALUES (1, @n); SELECT SCOPE_IDENTITY()", New CmdParameter("@n", Unico("Amenaza"))))
-        Ejecutar("INSERT INTO RiesgoAmenaza (idAmenaza, idCategoriaRiesgo) VALUES (@a, @c)", New CmdParameter("@a", idAmenaza), New CmdParameter("@c", idCategoria))
+        Dim idOtra As Integer = CInt(Escalar("INSERT INTO Amenaza (idEmpresa, descripcionAmenaza) VALUES (1, @n); SELECT SCOPE_IDENTITY()", New CmdParameter("@n", Unico("T3 Amenaza"))))
+        Ejecutar("INSERT INTO RiesgoAmenaza (idAmenaza, idCategoriaRiesgo) VALUES (@a, @c), (@o, @c)", New CmdParameter("@a", idAmenaza), New CmdParameter("@o", idOtra), New CmdParameter("@c", idCategoria))
         Dim idControl As Integer = CInt(Escalar("INSERT INTO Control (idEmpresa, descripcionControl) VALUES (1, @n); SELECT SCOPE_IDENTITY()", New CmdParameter("@n", control)))
         Ejecutar("INSERT INTO AmenazaControl (idAmenaza, idControl) VALUES (@a, @c)", New CmdParameter("@a", idAmenaza), New CmdParameter("@c", idControl))
         Dim id As Integer = CInt(Escalar("INSERT INTO EventoOperativo (idEmpresa, descripcionEvento, idCategoriaRiesgo, idProcesoEmpresa, cuantiaMonedaLegal) VALUES (1, @n, @c, @p, 100); SELECT SCOPE_IDENTITY()",
@@ -353,16 +354,26 @@ Public Class REROPaginasTests
             Dim sinNombre As String = navegador.Enviar(Actual(navegador), edicion, campos)
             Assert.Contains("Escriba el nombre del control.", sinNombre)
             campos(P & "txtControl") = nuevo
-            Assert.Contains("La información se guardó correctamente.", navegador.Enviar(Actual(navegador), sinNombre, campos))
+            Dim creado As String = navegador.Enviar(Actual(navegador), sinNombre, campos)
+            Assert.Contains("La información se guardó correctamente.", creado)
             Assert.Equal(1, Contar("SELECT COUNT(*) FROM Control c JOIN EventoControl ec ON ec.idControl = c.idControl WHERE c.descripcionControl = @n AND ec.idEventoOperativo = @id AND c.idEmpresa = 1",
                                    New CmdParameter("@n", nuevo), New CmdParameter("@id", id)))
+
+            ' Replacing the event's threat marks the new one as occurred and clears the replaced one, which no other event holds.
+            Assert.True(CBool(Escalar("SELECT eventoOperativo FROM Amenaza WHERE idAmenaza = @a", New CmdParameter("@a", idAmenaza))))
+            amenazas = Boton(navegador, Boton(navegador, Boton(navegador, creado, "btnVolver"), "btnVolver"), "btnSeleccionarAmenaza")
+            Assert.Contains("La información se guardó correctamente.", navegador.Enviar(Actual(navegador), amenazas, New Dictionary(Of String, String) From {
+                {"rbtSeleccionAmenaza", CStr(idOtra)}, {P & "btnAceptar", "Guardar"}}))
+            Assert.Equal(idOtra, CInt(Escalar("SELECT idAmenaza FROM EventoOperativo WHERE idEventoOperativo = @id", New CmdParameter("@id", id))))
+            Assert.True(CBool(Escalar("SELECT eventoOperativo FROM Amenaza WHERE idAmenaza = @a", New CmdParameter("@a", idOtra))))
+            Assert.False(CBool(Escalar("SELECT eventoOperativo FROM Amenaza WHERE idAmenaza = @a", New CmdParameter("@a", idAmenaza))))
         Finally
             Ejecutar("DELETE FROM AmenazaControl WHERE idAmenaza = @a", New CmdParameter("@a", idAmenaza))
             Ejecutar("DELETE FROM EventoControl WHERE idEventoOperativo = @id", New CmdParameter("@id", id))
             Ejecutar("DELETE FROM Control WHERE descripcionControl IN (@c, @n)", New CmdParameter("@c", control), New CmdParameter("@n", nuevo))
             Ejecutar("DELETE FROM EventoOperativo WHERE idEventoOperativo = @id", New CmdParameter("@id", id))
-            Ejecutar("DELETE FROM RiesgoAmenaza WHERE idAmenaza = @a", New CmdParameter("@a", idAmenaza))
-            Ejecutar("DELETE FROM Amenaza WHERE idAmenaza = @a", New CmdParameter("@a", idAmenaza))
+            Ejecutar("DELETE FROM RiesgoAmenaza WHERE idAmenaza IN (@a, @o)", New CmdParameter("@a", idAmenaza), New CmdParameter("@o", idOtra))
+            Ejecutar("DELETE FROM Amenaza WHERE idAmenaza IN (@a, @o)", New CmdParameter("@a", idAmenaza), New CmdParameter("@o", idOtra))
             Ejecutar("DELETE FROM ProcesoEmpresa WHERE idProcesoEmpresa = @p", New CmdParameter("@p", idProceso))
             Ejecutar("DELETE FROM CategoriaRiesgo WHERE idCategoriaRiesgo = @c", New CmdParameter("@c", idCategoria))
         End Try

@@ -89,6 +89,8 @@ Public Class ReportesEtapasPaginasTests
             Dim pagina As String = Boton(navegador, lista, "btnReporte", "drpReportes", "2")
             Assert.EndsWith("/Reportes/Etapa2/ReporteDocumentacionAmenazas.aspx", navegador.Direccion.AbsolutePath)
             Assert.Matches("<td>" & estudio.Amenaza & "</td>(?:(?!</tr>).)*<td>Agentes generadores</td><td>\d+</td><td>" & estudio.Agente & "</td>", pagina)
+            ' With no threat selected yet, the areas-versus-categories matrix of stage 3 opens with no threat to show.
+            Assert.Contains("No hay amenazas para mostrar", navegador.Obtener("SistemaGestionRiesgos/VerMatrizAreasVsRiesgos.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio))
         End Using
     End Sub
 
@@ -219,6 +221,22 @@ Public Class ReportesEtapasPaginasTests
                 Dim fila As String = System.Text.RegularExpressions.Regex.Match(pagina, "<tr>(?:(?!</tr>).)*<td>" & estudio.Amenaza & "</td>(?:(?!</tr>).)*</tr>", System.Text.RegularExpressions.RegexOptions.Singleline).Value
                 Assert.Contains("<td>Alto</td>", fila)
                 Assert.Contains("<td>" & estudio.Area & "</td>", fila)
+
+                ' A scenario of the study that holds no threat: its report, opened from the scenario list, shows no threat.
+                Dim escenario As String = Unico("T3 Escenario reporte")
+                Dim idEscenario As Integer = Insertar("INSERT INTO Escenario (idEmpresa, descripcionEscenario) VALUES (1, @n)", New CmdParameter("@n", escenario))
+                Dim idEstudioEscenario As Integer = Insertar("INSERT INTO EstudioEscenario (idEscenario, idEstudio) VALUES (@s, @e)", New CmdParameter("@s", idEscenario), New CmdParameter("@e", estudio.IdEstudio))
+                Try
+                    Dim navegador As SitioTests.Navegador = Ingresar()
+                    Dim lista As String = navegador.Obtener("SistemaGestionRiesgos/ListarElementosReporteRI.aspx?VistaReporte=3&IdEmpresa=1&IdEstudio=" & estudio.IdEstudio)
+                    Dim vacio As String = Boton(navegador, Pulsar(navegador, lista, EnFila(lista, escenario, "lnkVerReporte")), "btnReporte")
+                    Assert.EndsWith("/Reportes/Etapa2/ReporteRiesgoInherentePorCategoriaRiesgo.aspx", navegador.Direccion.AbsolutePath)
+                    Assert.Contains("IdEstudioRelacionado=" & idEstudioEscenario, navegador.Direccion.Query)
+                    Assert.DoesNotContain(estudio.Amenaza, vacio)
+                Finally
+                    Borrar("DELETE FROM EstudioEscenario WHERE idEstudioEscenario = @id", idEstudioEscenario)
+                    Borrar("DELETE FROM Escenario WHERE idEscenario = @id", idEscenario)
+                End Try
             Finally
                 Borrar("DELETE FROM RiesgoAmenazaEstudio WHERE idRiesgoAmenaza = @id", idRiesgoAmenaza)
                 Borrar("DELETE FROM RiesgoAmenaza WHERE idRiesgoAmenaza = @id", idRiesgoAmenaza)
