@@ -235,14 +235,12 @@ Partial Public Class ReporteCantidadCuantiaPerdidasZonaGeografica_Resumen
         Dim colors2() As System.Drawing.Color = {System.Drawing.Color.MediumAquamarine, System.Drawing.Color.Chocolate, System.Drawing.Color.MediumPurple, System.Drawing.Color.Red, System.Drawing.Color.FloralWhite, System.Drawing.Color.DeepSkyBlue, System.Drawing.Color.Orchid, System.Drawing.Color.MediumOrchid, System.Drawing.Color.LightSeaGreen}
 
         For Each item As Telerik.Reporting.Charting.ChartSeriesItem In serie.Items
-            If i <= 8 Then
-                item.Appearance.FillStyle.MainColor = colors1(i)
-                item.Appearance.FillStyle.SecondColor = colors2(i)
-
-            Else
+            If i > 8 Then
                 i = 0
             End If
-            i = (i + 1) Mod colors1.Length
+            item.Appearance.FillStyle.MainColor = colors1(i)
+            item.Appearance.FillStyle.SecondColor = colors2(i)
+            i += 1
         Next
 
         Me.Chart1.PlotArea.XAxis.AutoScale = False
@@ -293,14 +291,12 @@ Partial Public Class ReporteCantidadCuantiaPerdidasZonaGeografica_Resumen
         Dim colors2() As System.Drawing.Color = {System.Drawing.Color.MediumSeaGreen, System.Drawing.Color.DodgerBlue, System.Drawing.Color.Orchid, System.Drawing.Color.Gold, System.Drawing.Color.Aquamarine, System.Drawing.Color.LightGray, System.Drawing.Color.Crimson, System.Drawing.Color.CadetBlue, System.Drawing.Color.LightSeaGreen}
 
         For Each item As Telerik.Reporting.Charting.ChartSeriesItem In serie.Items
-            If i <= 8 Then
-                item.Appearance.FillStyle.MainColor = colors1(i)
-                item.Appearance.FillStyle.SecondColor = colors2(i)
-
-            Else
+            If i > 8 Then
                 i = 0
             End If
-            i = (i + 1) Mod colors1.Length
+            item.Appearance.FillStyle.MainColor = colors1(i)
+            item.Appearance.FillStyle.SecondColor = colors2(i)
+            i += 1
         Next
 
         Me.Chart2.PlotArea.XAxis.AutoScale = False

@@ -803,14 +803,11 @@ Public Class ReporteExpoRiesgoPorTipoArea
         Dim iColores As Integer = 0
         For Each item As Telerik.Reporting.Charting.ChartSeriesItem In s.Items
             'Los colores se van cambiando
-            If iColores <= 8 Then
-                item.Appearance.FillStyle.MainColor = Colores(iColores)
-                item.Appearance.FillStyle.SecondColor = Colores2(iColores)
-            Else
+            If iColores > 8 Then
                 iColores = 0
-                item.Appearance.FillStyle.MainColor = Colores(iColores)
-                item.Appearance.FillStyle.SecondColor = Colores2(iColores)
             End If
+            item.Appearance.FillStyle.MainColor = Colores(iColores)
+            item.Appearance.FillStyle.SecondColor = Colores2(iColores)
             'Aumentando el contador para cambiar los colores
             iColores = iColores + 1
         Next
@@ -907,14 +904,11 @@ Public Class ReporteExpoRiesgoPorTipoArea
         Dim iColores As Integer = 0
         For Each item As Telerik.Reporting.Charting.ChartSeriesItem In s.Items
             'Los colores se van cambiando
-            If iColores <= 8 Then
-                item.Appearance.FillStyle.MainColor = Colores(iColores)
-                item.Appearance.FillStyle.SecondColor = Colores2(iColores)
-            Else
+            If iColores > 8 Then
                 iColores = 0
-                item.Appearance.FillStyle.MainColor = Colores(iColores)
-                item.Appearance.FillStyle.SecondColor = Colores2(iColores)
             End If
+            item.Appearance.FillStyle.MainColor = Colores(iColores)
+            item.Appearance.FillStyle.SecondColor = Colores2(iColores)
             'Aumentando el contador para cambiar los colores
             iColores = iColores + 1
         Next

@@ -432,14 +432,11 @@ Partial Public Class ReporteExpoRiesgoReqPorArea
         For Each cItem As Telerik.Reporting.Charting.ChartSeriesItem In auxMonitoreoSerie.Items
             ' idx is at most 8 here, so both colour arrays need at least nine entries and must
             ' stay the same length.
-            If idx <= 8 Then
-                cItem.Appearance.FillStyle.MainColor = colores0(idx)
-                cItem.Appearance.FillStyle.SecondColor = colores1(idx)
-            Else
+            If idx > 8 Then
                 idx = 0
-                cItem.Appearance.FillStyle.MainColor = colores0(idx)
-                cItem.Appearance.FillStyle.SecondColor = colores1(idx)
             End If
+            cItem.Appearance.FillStyle.MainColor = colores0(idx)
+            cItem.Appearance.FillStyle.SecondColor = colores1(idx)
             idx += 1
         Next
 

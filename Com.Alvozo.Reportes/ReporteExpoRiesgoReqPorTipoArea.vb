@@ -459,14 +459,11 @@ Partial Public Class ReporteExpoRiesgoReqPorTipoArea
         For Each itemColor As ChartSeriesItem In objSeries.Items
             ' 8 is the last index of both colour arrays. When contador2 reaches 9 it resets, so the
             ' tenth bar takes colores(0) again.
-            If (contador2 <= 8) Then
-                itemColor.Appearance.FillStyle.MainColor = colores(contador2)
-                itemColor.Appearance.FillStyle.SecondColor = colores2(contador2)
-            Else
+            If contador2 > 8 Then
                 contador2 = 0
-                itemColor.Appearance.FillStyle.MainColor = colores(contador2)
-                itemColor.Appearance.FillStyle.SecondColor = colores2(contador2)
             End If
+            itemColor.Appearance.FillStyle.MainColor = colores(contador2)
+            itemColor.Appearance.FillStyle.SecondColor = colores2(contador2)
             contador2 = contador2 + 1
         Next
 

@@ -64,8 +64,6 @@ Partial Public Class ReporteGraficaConsolidadoGralRRCategoriaProceso
     ''' process shows both bars side by side.
     ''' </summary>
     Private Sub Chart1_NeedDataSource(ByVal sender As Object, ByVal e As System.EventArgs) Handles Chart1.NeedDataSource
-        Chart1.Series.Clear()
-        Chart1.PlotArea.XAxis.Clear()
 
         Chart1.Legend.Appearance.Position.AlignedPosition = Styles.AlignedPositions.TopRight
 

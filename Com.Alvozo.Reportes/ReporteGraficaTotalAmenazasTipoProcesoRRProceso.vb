@@ -69,7 +69,6 @@ Public Class ReporteGraficaTotalAmenazasTipoProcesoRRProceso
 #End Region
 
     Private Sub Chart1_NeedDataSource(ByVal sender As Object, ByVal e As System.EventArgs) Handles Chart1.NeedDataSource
-        Me.Chart1.Series.Clear()
 
         Me.Chart1.Legend.Appearance.Position.AlignedPosition = CType(512, Styles.AlignedPositions)
         Me.Chart1.Legend.Visible = False
