@@ -381,35 +381,11 @@ Public Class GestorAlcanceDeControles
     ''' </summary>
     Public Sub ActualizarEstadoParaAnalisisCostoBeneficioDeControlesPorEstudio(ByVal idEstudio As Integer)
         Dim dataBase As IDataBase = DirectCast(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
-        Dim daoEA As IDaoEstudioAmenaza = DirectCast(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoEstudioAmenaza), IDaoEstudioAmenaza)
-        Dim daoEAC As IDaoEstudioAmenazaControl = DirectCast(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoEstudioAmenazaControl), IDaoEstudioAmenazaControl)
         Dim gestorEAC As GestorEstudioAmenazaControl = GestorEstudioAmenazaControl.getInstance()
         Try
             dataBase.BeginTran()
-            Dim dsComplicado As DsEstudioAmenazaControl
-            'traer amenazas de un estudio
-            Dim dsAmenazas = daoEA.ConsultarAmenazasParaAnalisisCostoBeneficio(idEstudio)
-            For Each rowAmenaza As DsEstudioAmenaza.TblEstudioAmenazaRow In dsAmenazas.TblEstudioAmenaza
-                Dim idEstudioAmenaza As Integer = rowAmenaza.idEstudioAmenaza
-                'para cada amenaza verificar si está terminada
-                dsComplicado = gestorEAC.ConsultarControlesSeleccionadosPorIdEstudioAmenaza(idEstudioAmenaza)
-
-                For Each rowControles As DsEstudioAmenazaControl.TblEstudioAmenazaControlRow In dsComplicado.TblEstudioAmenazaControl
-                    Dim idEstudioAmenazaControl As Integer = rowControles.idEstudioAmenazaControl
-                    Dim dsTotalControl = daoEAC.ConsultarCostoTotalDeControl(idEstudioAmenazaControl)
-                    ' The first selected control without a cost total leaves rowAmenaza.terminado
-                    ' False and ends the loop. A threat with no selected controls keeps the
-                    ' terminado value the DAO returned. Row 0 must exist in the cost result, or
-                    ' indexing throws and the whole transaction rolls back.
-                    If (Not dsTotalControl.TblEstudioAmenazaControl(0).IscostoTotControlNull) Then
-                        rowAmenaza.terminado = True
-                    Else
-                        rowAmenaza.terminado = False
-                        Exit For
-                    End If
-                Next
-
-            Next
+            'traer amenazas de un estudio, cada una marcada terminada o no según el costo de sus controles
+            Dim dsAmenazas As DsEstudioAmenaza = GestorEstudioAmenaza.getInstance().ConsultarAmenazasParaAnalisisCostoBeneficio(idEstudio)
 
             'verificar si todas las amenazas estan terminadas
 

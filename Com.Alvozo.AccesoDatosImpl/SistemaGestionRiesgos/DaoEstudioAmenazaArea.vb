@@ -382,7 +382,6 @@ Namespace SistemaGestionRiesgos
             ' The update applies to every EstudioArea row that matches both area and study, and
             ' only the inherent risk level is changed.
             Dim SqlActualizar As String
-            Dim idActualizado As Integer
 
             'se construye sentencia SQL de actualizacion
             SqlActualizar = "UPDATE EstudioArea " + _
@@ -396,15 +395,11 @@ Namespace SistemaGestionRiesgos
             args(1) = New CmdParameter("@idArea", fila.idArea)
             args(2) = New CmdParameter("@idEstudio", fila.idEstudio)
 
-            'se ejecuta el comando y se obtiene el id del registro actualizado
+            'se ejecuta el comando
             db.ExecuteCommand(SqlActualizar, CommandType.Text, args)
-            idActualizado = fila.idEstudio
-
-            'se actualiza en entidad el id generado
-            fila.idEstudio = idActualizado
 
             'se retorna el identificador del registro actualizado
-            Return idActualizado
+            Return fila.idEstudio
         End Function
 
         ''' <summary>

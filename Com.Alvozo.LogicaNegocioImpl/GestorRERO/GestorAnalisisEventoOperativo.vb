@@ -121,7 +121,6 @@ Namespace GestorRERO
                 db.BeginTran()
 
                 Dim idAmenaza As Integer = amenaza.TblAnalisisEventoOperativo(0).idAmenaza
-                Dim eventoActivo As Boolean = True
 
                 Dim idEventoOperativo As Integer = amenaza.TblAnalisisEventoOperativo(0).idEventoOperativo
                 Dim dtEvento As DsAnalisisEventoOperativo = daoAnalisisEventoOperativo.ConsultarDatosDeAmenazaRelacionadaConEvento(idEventoOperativo)
@@ -156,7 +155,7 @@ Namespace GestorRERO
                 ' idAmenaza gets an occurrence flag on every call, written True since it is now
                 ' linked. For example, if the event held threat 5 and threat 7 is saved, 7 is
                 ' written True, and 5 is written False when no other event holds it.
-                daoAnalisisAmenaza.ActualizarOcurrenciaEventoOperativo(idAmenaza, eventoActivo, db)
+                daoAnalisisAmenaza.ActualizarOcurrenciaEventoOperativo(idAmenaza, True, db)
 
 
                 Dim idCategoriaAmenaza As Integer = amenaza.TblAnalisisEventoOperativo(0).idCategoriaRiesgo

@@ -187,8 +187,8 @@ Namespace GestorSGR
 
                     Dim dsTablaSegundaFila As DsTablasEliminacionCascada = daoEstudio.ConsultarTablasEliminacionCascada(filaTablaPrimeraFila.nombreTabla, db)
 
-                    ' A first-level table that has no listed dependents is deleted directly by
-                    ' columna and the criterion.
+                    ' A first-level table's listed dependents are cleared first; the table itself is
+                    ' then deleted by columna and the criterion.
                     If dsTablaSegundaFila.TblTablasEliminacionCascada.Count > 0 Then
 
                         For Each filaTablaSegundaFila As DsTablasEliminacionCascada.TblTablasEliminacionCascadaRow In dsTablaSegundaFila.TblTablasEliminacionCascada
@@ -243,11 +243,8 @@ Namespace GestorSGR
 
                         Next
 
-                        daoEstudio.EliminacionEnCascada(filaTablaPrimeraFila.nombreTabla, columna, criterioEliminacion, db)
-
-                    Else
-                        daoEstudio.EliminacionEnCascada(filaTablaPrimeraFila.nombreTabla, columna, criterioEliminacion, db)
                     End If
+                    daoEstudio.EliminacionEnCascada(filaTablaPrimeraFila.nombreTabla, columna, criterioEliminacion, db)
 
                 Next
                 ' The root table goes last, after its dependents are cleared.

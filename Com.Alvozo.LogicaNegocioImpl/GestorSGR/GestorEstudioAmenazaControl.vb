@@ -362,33 +362,15 @@ Public Class GestorEstudioAmenazaControl
         Dim daoEstudioAmenazaControl As IDaoEstudioAmenazaControl = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoEstudioAmenazaControl), IDaoEstudioAmenazaControl)
         Dim datosEstudioAmenazaControl As DsEstudioAmenazaControl
         Dim costoTotal As Decimal
-        Dim costoControl2, costoControl1, costoNuevo As Decimal
         Dim esMenor As Boolean
-        Dim registro As Integer = 0
         datosEstudioAmenazaControl = daoEstudioAmenazaControl.ConsultarControlesSeleccionadosPorIdEstudioAmenaza(idEstudioAmenaza, db)
         ' costoTotal ends as the sum of every row. For example, costs 100, 200 and 300 leave 600, and
         ' no rows leave 0. The candidate costo is then added on top.
         For Each control As DsEstudioAmenazaControl.TblEstudioAmenazaControlRow In datosEstudioAmenazaControl.TblEstudioAmenazaControl
-            Dim indice As Integer = registro - 1
-            costoControl2 = datosEstudioAmenazaControl.TblEstudioAmenazaControl(registro).costoTotControl
-            If registro = 0 Then
-                costoControl1 = 0
-                costoTotal = costoControl2 + costoControl1
-            Else
-                costoControl1 = datosEstudioAmenazaControl.TblEstudioAmenazaControl(indice).costoTotControl
-            End If
-
-            costoNuevo = costoTotal
-            If Not registro = 0 Then
-                costoTotal = costoTotal + costoControl2
-            Else
-                costoTotal = costoNuevo
-            End If
-            registro = registro + 1
+            costoTotal = costoTotal + control.costoTotControl
         Next
-        costoNuevo = costoTotal + costo
 
-        esMenor = validarRelacionPorcentajeActivos(idEstudioAmenaza, costoNuevo, db)
+        esMenor = validarRelacionPorcentajeActivos(idEstudioAmenaza, costoTotal + costo, db)
         Return esMenor
     End Function
 
