@@ -446,22 +446,8 @@ Public Class AnalisisEventoOperativo
     End Sub
 
     Protected Sub gvListaVulnerabilidades_PageIndexChanging(sender As Object, e As GridViewPageEventArgs) Handles gvListaVulnerabilidades.PageIndexChanging
-        Dim servicioRERO As IRero = DirectCast(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.Rero), IRero)
-
-        Dim eventoVulnerabilidad As DsEventoVulnerabilidad
-        If ConsultarSiProcesoTieneEstudio() Then
-            eventoVulnerabilidad = servicioRERO.ConsultarVulnerabilidadesRelacionadasConAmenazaAndEvento(CInt(lblIdAmenaza.Text), CInt(lblIdEstudio.Text), idEventoOperativo)
-            If eventoVulnerabilidad.TblEventoVulnerabilidad.Count <= 0 Then
-                eventoVulnerabilidad = servicioRERO.ConsultarVulnerabilidadesRelacionadosConEvento(idEventoOperativo)
-            End If
-        Else
-            eventoVulnerabilidad = servicioRERO.ConsultarVulnerabilidadesRelacionadosConEvento(idEventoOperativo)
-        End If
-
         gvListaVulnerabilidades.PageIndex = e.NewPageIndex
-
-        gvListaVulnerabilidades.DataSource = eventoVulnerabilidad
-        gvListaVulnerabilidades.DataBind()
+        CargarVulnerabilidadesRelacionadasConEvento(idEventoOperativo)
     End Sub
 
     Protected Sub gvListaControles_RowDataBound(sender As Object, e As GridViewRowEventArgs) Handles gvListaControles.RowDataBound

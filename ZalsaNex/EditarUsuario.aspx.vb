@@ -30,9 +30,9 @@ Public Class EditarUsuario
             If Not IsNothing(Request.Params("IdUsuario")) Then
                 idUsuario = CInt(Request.Item("IdUsuario"))
                 'Si es actualizacion de datos
-                CargarUsuario(idUsuario)
+                Dim dtwUsuario As DsUsuario = CargarUsuario(idUsuario)
                 MostrarElementosPerfil(CType(drpPerfil.SelectedValue, Integer))
-                SeleccionarAreaUsuario(idUsuario)
+                SeleccionarAreaUsuario(dtwUsuario)
             End If
 
             lblIdEmpresa.Text = idEmpresa
@@ -76,10 +76,7 @@ Public Class EditarUsuario
     End Sub
 
 
-    Private Sub SeleccionarAreaUsuario(ByVal IdUsuario As Integer)
-
-        Dim servicio As Configuracion.IConfiguracionEmpresa = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa), IConfiguracionEmpresa)
-        Dim dtwUsuario As DsUsuario = servicio.ConsultarUsuarioPoridUsuario(IdUsuario)
+    Private Sub SeleccionarAreaUsuario(ByVal dtwUsuario As DsUsuario)
 
         Try
             If dtwUsuario.TblUsuario(0).idArea > 0 Then
@@ -285,7 +282,7 @@ Public Class EditarUsuario
         tblDatosUsuario.FindControl("trRepitaPassword").Visible = True
     End Sub
 
-    Private Sub CargarUsuario(ByVal IdUsuario As Integer)
+    Private Function CargarUsuario(ByVal IdUsuario As Integer) As DsUsuario
 
         Dim servicio As Configuracion.IConfiguracionEmpresa = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa), IConfiguracionEmpresa)
         Dim dtwUsuario As DsUsuario = servicio.ConsultarUsuarioPoridUsuario(IdUsuario)
@@ -345,7 +342,8 @@ Public Class EditarUsuario
             rdoNo.Checked = True
         End If
 
-    End Sub
+        Return dtwUsuario
+    End Function
 
     Protected Sub btnAceptar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnAceptar.Click
 

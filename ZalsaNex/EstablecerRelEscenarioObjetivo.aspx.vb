@@ -112,12 +112,8 @@ Public Class EstablecerRelEscenarioObjetivo
 
                 If idEstudioEscenario <> Nothing Then
                     Response.Redirect("EstablecerRelEscenarioObjetivo.aspx?IdEstudioEscenario=" & idEstudioEscenario & "&IdEmpresa=" & idEmpresa & "&Exito=" & ExitoInsercion & "&IdEstudio=" & Me.lblIdEstudio.Text)
-                ElseIf Me.lblIdEstudio.Text <> "" Then
-                    If Me.lblIdEstudio.Text <> "0" Then
-                        Response.Redirect("EstablecerRelEscenarioObjetivo.aspx?IdEmpresa=" & idEmpresa & "&IdEscenario=" & idEscenario & "&IdEstudio=" & idEstudio & "&Exito=" & ExitoInsercion & "&IdEstudio=" & Me.lblIdEstudio.Text)
-                    Else
-                        Response.Redirect("EstablecerRelEscenarioObjetivo.aspx?IdEscenario=" & idEscenario & "&IdEmpresa=" & idEmpresa & "&Exito=" & ExitoInsercion & "&IdEstudio=" & Me.lblIdEstudio.Text)
-                    End If
+                ElseIf Me.lblIdEstudio.Text <> "" AndAlso Me.lblIdEstudio.Text <> "0" Then
+                    Response.Redirect("EstablecerRelEscenarioObjetivo.aspx?IdEmpresa=" & idEmpresa & "&IdEscenario=" & idEscenario & "&IdEstudio=" & idEstudio & "&Exito=" & ExitoInsercion & "&IdEstudio=" & Me.lblIdEstudio.Text)
                 Else
                     Response.Redirect("EstablecerRelEscenarioObjetivo.aspx?IdEscenario=" & idEscenario & "&IdEmpresa=" & idEmpresa & "&Exito=" & ExitoInsercion & "&IdEstudio=" & Me.lblIdEstudio.Text)
                 End If

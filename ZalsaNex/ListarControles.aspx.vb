@@ -209,7 +209,6 @@ Public Class ListarControles
     Protected Sub btnBuscar_Click(sender As Object, e As EventArgs) Handles btnBuscar.Click
 
         Dim servicio = CType(Com.Alvozo.LogicaNegocio.LocalizadorServicios.ObtenerServicio(Com.Alvozo.LogicaNegocio.LocalizadorServicios.ConfiguracionElementoSGR), IConfiguracionElementoSGR)
-        Dim idEmpresa As Integer = Me.idEmpresa
         Dim elementos As DsControl
 
         If rblCriterio.SelectedValue = "codigo" Then

@@ -441,21 +441,10 @@ Public Class VerAnalisisEventoOperativoPorBusqueda
     End Sub
 
     Protected Sub gvListaControles_PageIndexChanging(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewPageEventArgs) Handles gvListaControles.PageIndexChanging
-        Dim servicioRero As IRero = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.Rero)
-        Dim dsControles As DsEventoControl = Nothing
-
-        ' Paging rebinds with the same queries that first filled the grid, using
+        ' Paging rebinds through the loader that first filled the grid, using
         ' idEventoOperativoConsulta restored in Page_Load from lblIdEventoOperativoConsulta.
-        If ConsultarSiProcesoTieneEstudio() Then
-            dsControles = servicioRero.ConsultarControlesRelacionadosConAmenazaAndEvento(CType(Me.lblIdAmenaza.Text, Integer), CType(Me.lblIdEstudio.Text, Integer), idEventoOperativoConsulta)
-        End If
-        If dsControles Is Nothing OrElse dsControles.Tables(0).Rows.Count.Equals(0) Then
-            dsControles = servicioRero.ConsultarControlesRelacionadosConEvento(idEventoOperativoConsulta)
-        End If
-
         Me.gvListaControles.PageIndex = e.NewPageIndex
-        Me.gvListaControles.DataSource = dsControles
-        Me.gvListaControles.DataBind()
+        CargarControlesRelacionadosConEvento(idEventoOperativoConsulta)
 
     End Sub
 
@@ -476,21 +465,10 @@ Public Class VerAnalisisEventoOperativoPorBusqueda
     End Sub
 
     Protected Sub gvListaVulnerabilidades_PageIndexChanging(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewPageEventArgs) Handles gvListaVulnerabilidades.PageIndexChanging
-        Dim servicioRero As IRero = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.Rero)
-        Dim dsVulnerabilidades As DsEventoVulnerabilidad = Nothing
-
-        ' Paging rebinds with the same queries that first filled the grid, using
+        ' Paging rebinds through the loader that first filled the grid, using
         ' idEventoOperativoConsulta restored in Page_Load from lblIdEventoOperativoConsulta.
-        If ConsultarSiProcesoTieneEstudio() Then
-            dsVulnerabilidades = servicioRero.ConsultarVulnerabilidadesRelacionadasConAmenazaAndEvento(CType(Me.lblIdAmenaza.Text, Integer), CType(Me.lblIdEstudio.Text, Integer), idEventoOperativoConsulta)
-        End If
-        If dsVulnerabilidades Is Nothing OrElse dsVulnerabilidades.TblEventoVulnerabilidad.Count = 0 Then
-            dsVulnerabilidades = servicioRero.ConsultarVulnerabilidadesRelacionadosConEvento(idEventoOperativoConsulta)
-        End If
-
         Me.gvListaVulnerabilidades.PageIndex = e.NewPageIndex
-        Me.gvListaVulnerabilidades.DataSource = dsVulnerabilidades
-        Me.gvListaVulnerabilidades.DataBind()
+        CargarVulnerabilidadesRelacionadasConEvento(idEventoOperativoConsulta)
 
     End Sub
 
