@@ -241,8 +241,7 @@ Public Class EstudiosRiesgoPaginasTests
             Assert.Equal(18L, Contar("SELECT SUM(total) FROM Calificacion WHERE idEstudio = @e", New CmdParameter("@e", idEstudio)))
             Assert.Equal(1, CInt(Escalar("SELECT ec.posicionCategoria FROM EstudioCategoria ec, CategoriaRiesgo c WHERE ec.idEstudio = @e AND c.idCategoriaRiesgo = ec.idCategoriaRiesgo AND c.descripcionCategoria = @n",
                                          New CmdParameter("@e", idEstudio), New CmdParameter("@n", mayor))))
-            Assert.Equal(CInt(EstadoPosible.Terminado), CInt(Escalar("SELECT h.codigoEstado FROM ME_InstanciaHistorico h, ME_Estado s WHERE h.idInstancia = @e AND h.idProceso = 1 AND s.idEstado = h.idEstadoActual AND s.nombre = 'PriorizarClasesRiesgo'",
-                                                                  New CmdParameter("@e", idEstudio))))
+            Assert.Equal(CInt(EstadoPosible.Terminado), EstadoDe(idEstudio, "PriorizarClasesRiesgo"))
 
             ' A Delphi evaluation saved later reopens a later finished step, as a Churchman save does.
             Terminar(idEstudio, "AsignarAmenzasARiesgos")
@@ -252,8 +251,7 @@ Public Class EstudiosRiesgoPaginasTests
             Dim cajas As List(Of String) = (From m As Match In Regex.Matches(delphy, "name=""ctl00\$ContenidoPrincipal\$(gvDelphy\$ctl\d+\$ctl\d+)""") Select m.Groups(1).Value).ToList()
             Assert.Equal(2, cajas.Count)
             Assert.Contains(Exito, Boton(navegador, delphy, "btnCalcularDatos", "txtNumeroParticipantes", "3", cajas(0), "2", cajas(1), "1"))
-            Assert.Equal(CInt(EstadoPosible.Pendiente), CInt(Escalar("SELECT h.codigoEstado FROM ME_InstanciaHistorico h, ME_Estado s WHERE h.idInstancia = @e AND h.idProceso = 1 AND s.idEstado = h.idEstadoActual AND s.nombre = 'AsignarAmenzasARiesgos'",
-                                                                 New CmdParameter("@e", idEstudio))))
+            Assert.Equal(CInt(EstadoPosible.Pendiente), EstadoDe(idEstudio, "AsignarAmenzasARiesgos"))
         Finally
             Ejecutar("DELETE FROM Delphy WHERE idEstudio IN (SELECT idEstudio FROM Estudio WHERE nombreEstudio = @n)", New CmdParameter("@n", estudio))
             Ejecutar("DELETE FROM Calificacion WHERE idEstudio IN (SELECT idEstudio FROM Estudio WHERE nombreEstudio = @n)", New CmdParameter("@n", estudio))

@@ -416,11 +416,6 @@ Public Class MapasRiesgoPaginasTests
         Assert.Contains("La información se guardó correctamente.", Boton(navegador, alternativas, "btnGuardarAlternativa", "chkAlternativa$0", primera.Groups(1).Value))
     End Sub
 
-    Private Shared Function EstadoDe(ByVal idEstudio As Integer, ByVal estado As String) As Integer
-        Return CInt(Escalar("SELECT ih.codigoEstado FROM ME_InstanciaHistorico ih JOIN ME_Estado e ON e.idEstado = ih.idEstadoActual " &
-                            "WHERE ih.idProceso = 1 AND ih.idInstancia = @i AND e.nombre = @n", New CmdParameter("@i", idEstudio), New CmdParameter("@n", estado)))
-    End Function
-
     ''' <summary>The page and query a step button posts to.</summary>
     Private Shared Function Destino(ByVal pagina As String, ByVal boton_ As String) As String
         Dim enlace As Match = Regex.Match(pagina, "<a id=""[^""]*" & boton_ & "_lnkUrlDestino""[^>]*&quot;,&quot;&quot;,&quot;([^&]+\.aspx\?[^&]*(?:&amp;[^&]*)*)&quot;")

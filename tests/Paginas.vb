@@ -109,4 +109,10 @@ Friend Module Paginas
         End Try
     End Sub
 
+    ''' <summary>The state code the study's step holds in the state machine's history.</summary>
+    Friend Function EstadoDe(ByVal idEstudio As Integer, ByVal estado As String) As Integer
+        Return CInt(Escalar("SELECT ih.codigoEstado FROM ME_InstanciaHistorico ih JOIN ME_Estado e ON e.idEstado = ih.idEstadoActual " &
+                            "WHERE ih.idProceso = 1 AND ih.idInstancia = @i AND e.nombre = @n", New CmdParameter("@i", idEstudio), New CmdParameter("@n", estado)))
+    End Function
+
 End Module

@@ -177,7 +177,8 @@ Public Class ReportesEtapasPaginasTests
     <Fact>
     Public Sub Etapa2RiesgoInherentePorDependenciaCuentaLaAmenazaDelArea()
         Using estudio As New EstudioEtapa4()
-            Dim pagina As String = Ingresar().Obtener("Reportes/Etapa2/ReporteAmenazaDependencia.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio)
+            Dim navegador As SitioTests.Navegador = Ingresar()
+            Dim pagina As String = navegador.Obtener("Reportes/Etapa2/ReporteAmenazaDependencia.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio)
             Dim fila As String = System.Text.RegularExpressions.Regex.Match(pagina, "<tr>(?:(?!</tr>).)*" & estudio.Area & "(?:(?!</tr>).)*</tr>", System.Text.RegularExpressions.RegexOptions.Singleline).Value
             ' One threat in the area, of inherent risk 4 (Alto), 100 % of the area's threats.
             Assert.Contains("<td>" & estudio.Area & "</td><td></td><td></td><td>1</td><td>4</td><td>100</td>", fila)
@@ -189,7 +190,7 @@ Public Class ReportesEtapasPaginasTests
                 Ejecutar("INSERT INTO EstudioArea (idArea, idEstudio) SELECT idArea, @e FROM AreaOrganizacional WHERE descripcionArea = @n", otras, New CmdParameter("@e", estudio.IdEstudio))
                 Ejecutar("INSERT INTO EstudioAmenazaArea (idEstudioAmenaza, idEstudioArea) SELECT ea.idEstudioAmenaza, es.idEstudioArea FROM EstudioAmenaza ea, EstudioArea es, AreaOrganizacional ao " &
                          "WHERE ea.idEstudio = @e AND es.idEstudio = @e AND ao.idArea = es.idArea AND ao.descripcionArea = @n", otras, New CmdParameter("@e", estudio.IdEstudio))
-                pagina = Ingresar().Obtener("Reportes/Etapa2/ReporteAmenazaDependencia.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio)
+                pagina = navegador.Obtener("Reportes/Etapa2/ReporteAmenazaDependencia.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio)
                 Assert.Contains("<td>" & estudio.Area & "</td><td></td><td></td><td>1</td><td>4</td><td>33,33</td>", pagina)
             Finally
                 Ejecutar("DELETE FROM AreaOrganizacional WHERE descripcionArea = @n", otras)
@@ -216,7 +217,8 @@ Public Class ReportesEtapasPaginasTests
             Dim idRiesgoAmenaza As Integer = Insertar("INSERT INTO RiesgoAmenaza (idAmenaza, idCategoriaRiesgo) SELECT ea.idAmenaza, ec.idCategoriaRiesgo FROM EstudioAmenaza ea, EstudioCategoria ec WHERE ea.idEstudio = @s AND ec.idEstudio = @s", s)
             Insertar("INSERT INTO RiesgoAmenazaEstudio (idRiesgoAmenaza, idEstudioCategoria) SELECT @r, idEstudioCategoria FROM EstudioCategoria WHERE idEstudio = @s", New CmdParameter("@r", idRiesgoAmenaza), s)
             Try
-                Dim pagina As String = Ingresar().Obtener("Reportes/Etapa2/ReporteRiesgoInherentePorCategoriaRiesgo.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio &
+                Dim navegador As SitioTests.Navegador = Ingresar()
+                Dim pagina As String = navegador.Obtener("Reportes/Etapa2/ReporteRiesgoInherentePorCategoriaRiesgo.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio &
                                                           "&IdEstudioRelacionado=" & idEstudioArea & "&VistaReporte=2")
                 Dim fila As String = System.Text.RegularExpressions.Regex.Match(pagina, "<tr>(?:(?!</tr>).)*<td>" & estudio.Amenaza & "</td>(?:(?!</tr>).)*</tr>", System.Text.RegularExpressions.RegexOptions.Singleline).Value
                 Assert.Contains("<td>Alto</td>", fila)
@@ -227,7 +229,6 @@ Public Class ReportesEtapasPaginasTests
                 Dim idEscenario As Integer = Insertar("INSERT INTO Escenario (idEmpresa, descripcionEscenario) VALUES (1, @n)", New CmdParameter("@n", escenario))
                 Dim idEstudioEscenario As Integer = Insertar("INSERT INTO EstudioEscenario (idEscenario, idEstudio) VALUES (@s, @e)", New CmdParameter("@s", idEscenario), New CmdParameter("@e", estudio.IdEstudio))
                 Try
-                    Dim navegador As SitioTests.Navegador = Ingresar()
                     Dim lista As String = navegador.Obtener("SistemaGestionRiesgos/ListarElementosReporteRI.aspx?VistaReporte=3&IdEmpresa=1&IdEstudio=" & estudio.IdEstudio)
                     Dim vacio As String = Boton(navegador, Pulsar(navegador, lista, EnFila(lista, escenario, "lnkVerReporte")), "btnReporte")
                     Assert.EndsWith("/Reportes/Etapa2/ReporteRiesgoInherentePorCategoriaRiesgo.aspx", navegador.Direccion.AbsolutePath)
