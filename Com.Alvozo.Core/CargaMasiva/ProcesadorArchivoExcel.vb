@@ -16,13 +16,13 @@ Public Class ProcesadorArchivoExcel
         Dim cnn As New OleDbConnection
         ' PathRaiz and pathArchivo are joined with no separator, so PathRaiz must end with one.
         ' HDR=YES uses the first row as column names. IMEX=1 reads mixed-type columns as text.
-        Dim ss = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & table.Ctx.PathRaiz & pathArchivo & _
+        Dim cadenaConexion = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & table.Ctx.PathRaiz & pathArchivo & _
                 ";Extended Properties=""Excel 8.0;HDR=YES;IMEX=1;"""
 
         ds = New DataSet
 
         Try
-            cnn.ConnectionString = ss
+            cnn.ConnectionString = cadenaConexion
             cnn.Open()
             Dim cmd As New OleDbCommand
             'Los nombres de hoja de Excel no admiten "]", se quita para no cerrar el identificador

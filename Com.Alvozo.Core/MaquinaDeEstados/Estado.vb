@@ -246,13 +246,13 @@ Namespace MaquinaDeEstados
                 Me.Padre.PonerTerminado(idInstancia, db)
                 Me.Padre.PonerPadreTerminadoSiEsteNoTieneSiguiente(idInstancia, db)
             ElseIf Not IsNothing(Me.Padre) And Me.Opcional = False Then
-                Dim estadoiippa As Estado = Me.Siguiente
+                Dim estadoSiguiente As Estado = Me.Siguiente
                 Dim encontroObligatorio As Boolean = False
-                While Not IsNothing(estadoiippa) And encontroObligatorio = False
-                    If estadoiippa.Opcional = False Then
+                While Not IsNothing(estadoSiguiente) And encontroObligatorio = False
+                    If estadoSiguiente.Opcional = False Then
                         encontroObligatorio = True
                     End If
-                    estadoiippa = estadoiippa.Siguiente
+                    estadoSiguiente = estadoSiguiente.Siguiente
                 End While
                 If encontroObligatorio = False Then
                     Me.Padre.PonerTerminado(idInstancia, db)

@@ -21,15 +21,15 @@ Namespace Seguridad.Dao
             "FROM HistorialBackup " & _
             "LEFT JOIN Usuario ON Usuario.idUsuario = HistorialBackup.idUsuario" & _
             " WHERE idBackup=ISNULL(@idBackup,idBackup) "
-            Dim dsCuerpoaValidar As New DataSet
+            Dim dsHistorialBackup As New DataSet
             ReDim params(0)
             If idBackup = "" Then
                 params(0) = New CmdParameter("@idBackup", DBNull.Value)
             Else
                 params(0) = New CmdParameter("@idBackup", idBackup)
             End If
-            db.ExecuteQuery(dsCuerpoaValidar, sql, CommandType.Text, params)
-            Return dsCuerpoaValidar
+            db.ExecuteQuery(dsHistorialBackup, sql, CommandType.Text, params)
+            Return dsHistorialBackup
         End Function
 
         ''' <summary>
