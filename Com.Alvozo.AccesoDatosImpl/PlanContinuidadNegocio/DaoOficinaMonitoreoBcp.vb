@@ -66,7 +66,7 @@ Namespace PlanContinuidadNegocio
 
         Public Function ConsultarAreasOficinasSeleccionadasParaMonitoreo(ByVal idMonitoreoBcp As Integer) As DsOficinaMonitoreoBcp Implements IDaoOficinaMonitoreoBcp.ConsultarAreasOficinasSeleccionadasParaMonitoreo
 
-            Dim dbPrueba As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
             ' Only rounds with anterior = 0 are returned; a flagged round gives an empty table.
             ' ISNULL makes an unset print selection read as 0, so the typed row never holds DBNull
             ' there.
@@ -82,7 +82,7 @@ Namespace PlanContinuidadNegocio
 
             Dim paramms(0) As CmdParameter
             paramms(0) = New CmdParameter("@idMonitoreoBcp", idMonitoreoBcp)
-            dbPrueba.ExecuteQuery(ds, sql, CommandType.Text, paramms)
+            db.ExecuteQuery(ds, sql, CommandType.Text, paramms)
 
             dsOficinaMonitoreo.TblOficinaMonitoreoBcp.Merge(ds.Tables(0))
 
@@ -92,7 +92,7 @@ Namespace PlanContinuidadNegocio
 
         Public Sub ActualizarSeleccionImprimirOficinaAreaPorMonitoreo(ByVal idOficina As Integer, ByVal seleccionImprimir As Boolean) Implements IDaoOficinaMonitoreoBcp.ActualizarSeleccionImprimirOficinaAreaPorMonitoreo
 
-            Dim dbPrueba As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
 
             Dim sql As String = "UPDATE OficinaMonitoreoBcp " & _
                                 "SET seleccionImprimir = @seleccionImprimir " & _
@@ -102,7 +102,7 @@ Namespace PlanContinuidadNegocio
             parametros(0) = New CmdParameter("@seleccionImprimir", seleccionImprimir)
             parametros(1) = New CmdParameter("@idOficina", idOficina)
 
-            dbPrueba.ExecuteCommand(sql, CommandType.Text, parametros)
+            db.ExecuteCommand(sql, CommandType.Text, parametros)
 
         End Sub
 
@@ -151,7 +151,7 @@ Namespace PlanContinuidadNegocio
 
         Public Function ObtenerPEdeOficinaMonitoreoBcp(idOficina As Integer) As DsOficinaMonitoreoBcp Implements IDaoOficinaMonitoreoBcp.ObtenerPEdeOficinaMonitoreoBcp
 
-            Dim dbPrueba As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
             ' AVG runs over every ActividadOficina row of the office, with no filter by round, and
             ' SQL AVG skips NULLs. The value is converted to float so the mean keeps its fraction:
             ' 50, 75 and 80 give 68.33, where an integer AVG would give 68. An office with no
@@ -167,7 +167,7 @@ Namespace PlanContinuidadNegocio
 
             Dim paramms(0) As CmdParameter
             paramms(0) = New CmdParameter("@idOficina", idOficina)
-            dbPrueba.ExecuteQuery(ds, sql, CommandType.Text, paramms)
+            db.ExecuteQuery(ds, sql, CommandType.Text, paramms)
 
             dsOficinaMonitoreo.TblOficinaMonitoreoBcp.Merge(ds.Tables(0))
 
@@ -201,7 +201,7 @@ Namespace PlanContinuidadNegocio
 
         Public Function ConsultarOficinasSeleccionadasParaMonitoreoPorArea(idArea As Integer) As DsOficinaMonitoreoBcp Implements IDaoOficinaMonitoreoBcp.ConsultarOficinasSeleccionadasParaMonitoreoPorArea
 
-            Dim dbPrueba As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
             ' The round is not a parameter: rows from any round with anterior = 0 are returned for
             ' the area.
             Dim sql As String = "SELECT om.idOficinaMonitoreoBcp, ao.idEmpresa, " &
@@ -218,7 +218,7 @@ Namespace PlanContinuidadNegocio
 
             Dim paramms(0) As CmdParameter
             paramms(0) = New CmdParameter("@idArea", idArea)
-            dbPrueba.ExecuteQuery(ds, sql, CommandType.Text, paramms)
+            db.ExecuteQuery(ds, sql, CommandType.Text, paramms)
 
             dsOficinaMonitoreo.TblOficinaMonitoreoBcp.Merge(ds.Tables(0))
 
@@ -228,7 +228,7 @@ Namespace PlanContinuidadNegocio
 
         Public Function ConsultarProteccionExtenteDeOficinasEnMonitoreoActual(idArea As Integer, idMonitoreoBcp As Integer) As DsOficinaMonitoreoBcp Implements IDaoOficinaMonitoreoBcp.ConsultarProteccionExtenteDeOficinasEnMonitoreoActual
 
-            Dim dbPrueba As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
 
             'Se modificó la consulta para añadir el dato de la creadora (Cambio 20160519)
             Dim sql As String = "SELECT o.idOficina, o.nombreOficina, o.creadaPorUsuario, " &
@@ -256,7 +256,7 @@ Namespace PlanContinuidadNegocio
             Dim paramms(1) As CmdParameter
             paramms(0) = New CmdParameter("@idArea", idArea)
             paramms(1) = New CmdParameter("@idMonitoreoBcp", idMonitoreoBcp)
-            dbPrueba.ExecuteQuery(ds, sql, CommandType.Text, paramms)
+            db.ExecuteQuery(ds, sql, CommandType.Text, paramms)
 
             dsOficinaMonitoreo.TblOficinaMonitoreoBcp.Merge(ds.Tables(0))
 
@@ -267,7 +267,7 @@ Namespace PlanContinuidadNegocio
 
         Public Function ContarNumeroDeActividadesAsociadasPorOficina(idOficina As Integer, idMonitoreoBcp As Integer) As Integer Implements IDaoOficinaMonitoreoBcp.ContarNumeroDeActividadesAsociadasPorOficina
 
-            Dim dbPrueba As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
             ' This counts joined rows, not distinct activities: an activity linked to an area that
             ' the office has in this round counts once per matching OficinaMonitoreoBcp row, so an
             ' office listed under two areas that share an activity counts it twice. Only
@@ -287,14 +287,14 @@ Namespace PlanContinuidadNegocio
             parans(1) = New CmdParameter("@idMonitoreoBcp", idMonitoreoBcp)
 
             ' The count comes back from ExecuteScalar as an object and is converted here.
-            Dim actividadesAsociadas As Integer = CType(dbPrueba.ExecuteScalar(sql, CommandType.Text, parans), Integer)
+            Dim actividadesAsociadas As Integer = CType(db.ExecuteScalar(sql, CommandType.Text, parans), Integer)
             Return actividadesAsociadas
 
         End Function
 
         Public Function ConsultarNumeroDeCategoriasAsociadasPorOficina(idOficina As Integer, idMonitoreoBcp As Integer) As DsOficinaMonitoreoBcp Implements IDaoOficinaMonitoreoBcp.ConsultarNumeroDeCategoriasAsociadasPorOficina
 
-            Dim dbPrueba As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
             ' Returns distinct category ids rather than a count, so the caller counts the rows.
             ' Unlike the activity count, this join does not require an ActividadMonitoreoBcp row,
             ' so categories reached through activities not monitored in the round are included.
@@ -315,7 +315,7 @@ Namespace PlanContinuidadNegocio
             Dim paramms(1) As CmdParameter
             paramms(0) = New CmdParameter("@idOficina", idOficina)
             paramms(1) = New CmdParameter("@idMonitoreoBcp", idMonitoreoBcp)
-            dbPrueba.ExecuteQuery(ds, sql, CommandType.Text, paramms)
+            db.ExecuteQuery(ds, sql, CommandType.Text, paramms)
 
             dsOficinaMonitoreo.TblOficinaMonitoreoBcp.Merge(ds.Tables(0))
 
@@ -326,7 +326,7 @@ Namespace PlanContinuidadNegocio
 
         Public Function ConsultarProteccionExtenteDeActividadesPorOficinaEnMonitoreoActual(idOficina As Integer, idMonitoreoBcp As Integer) As DsOficinaMonitoreoBcp Implements IDaoOficinaMonitoreoBcp.ConsultarProteccionExtenteDeActividadesPorOficinaEnMonitoreoActual
 
-            Dim dbPrueba As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
             ' Rows come from activities of the office's areas that have an ActividadMonitoreoBcp
             ' row in the same round; an activity without a protection selection in
             ' ActividadMonitoreoBcp is left out by the inner joins. The same activity can appear
@@ -366,7 +366,7 @@ Namespace PlanContinuidadNegocio
             Dim paramms(1) As CmdParameter
             paramms(0) = New CmdParameter("@idOficina", idOficina)
             paramms(1) = New CmdParameter("@idMonitoreoBcp", idMonitoreoBcp)
-            dbPrueba.ExecuteQuery(ds, sql, CommandType.Text, paramms)
+            db.ExecuteQuery(ds, sql, CommandType.Text, paramms)
 
             ' The merge target is the office table, so these activity columns must exist in its
             ' schema or are added by Merge.
@@ -376,7 +376,7 @@ Namespace PlanContinuidadNegocio
 
         Public Function ConsultarRequerimientosAsociadosActividadPorOficina(idActividadCritica As Integer, idOficina As Integer, ByVal idMonitoreoBcp As Integer) As DsRequerimientoBcp Implements IDaoOficinaMonitoreoBcp.ConsultarRequerimientosAsociadosActividadPorOficina
 
-            Dim dbPrueba As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
             ' The office, round and activity must all match, and the activity must have an
             ' ActividadMonitoreoBcp row in that round, or the list is empty.
             Dim sql As String = "SELECT r.idRequerimientoBcp, r.descripcionRequerimiento " & _
@@ -402,7 +402,7 @@ Namespace PlanContinuidadNegocio
             paramms(0) = New CmdParameter("@idOficina", idOficina)
             paramms(1) = New CmdParameter("@idMonitoreoBcp", idMonitoreoBcp)
             paramms(2) = New CmdParameter("@idActividadCritica", idActividadCritica)
-            dbPrueba.ExecuteQuery(ds, sql, CommandType.Text, paramms)
+            db.ExecuteQuery(ds, sql, CommandType.Text, paramms)
 
             dsRequerimiento.TblRequerimientoBcp.Merge(ds.Tables(0))
             Return dsRequerimiento
@@ -412,7 +412,7 @@ Namespace PlanContinuidadNegocio
 
         Public Function ConsultarProteccionExtenteDeCategoriasPorOficinaEnMonitoreoActual(idOficina As Integer, idMonitoreoBcp As Integer) As DsOficinaMonitoreoBcp Implements IDaoOficinaMonitoreoBcp.ConsultarProteccionExtenteDeCategoriasPorOficinaEnMonitoreoActual
 
-            Dim dbPrueba As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
             ' DISTINCT collapses the duplicates made when one category is reached through several
             ' activities or requirements. Only categories with a CategoriaMonitoreoBcp row in the
             ' round that points to a protection catalog entry are returned.
@@ -451,7 +451,7 @@ Namespace PlanContinuidadNegocio
             Dim paramms(1) As CmdParameter
             paramms(0) = New CmdParameter("@idOficina", idOficina)
             paramms(1) = New CmdParameter("@idMonitoreoBcp", idMonitoreoBcp)
-            dbPrueba.ExecuteQuery(ds, sql, CommandType.Text, paramms)
+            db.ExecuteQuery(ds, sql, CommandType.Text, paramms)
 
             dsOficinaMonitoreo.TblOficinaMonitoreoBcp.Merge(ds.Tables(0))
             Return dsOficinaMonitoreo
@@ -460,7 +460,7 @@ Namespace PlanContinuidadNegocio
 
         Public Function ConsultarRequerimientosAsociadosCategoriaPorOficina(idCategoriaBcp As Integer, idOficina As Integer, ByVal idMonitoreoBcp As Integer) As DsRequerimientoBcp Implements IDaoOficinaMonitoreoBcp.ConsultarRequerimientosAsociadosCategoriaPorOficina
 
-            Dim dbPrueba As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
             ' DISTINCT removes the repeats produced when one requirement is reached through
             ' several activities or areas of the office.
             Dim sql As String = "SELECT DISTINCT r.idRequerimientoBcp, r.descripcionRequerimiento " & _
@@ -490,7 +490,7 @@ Namespace PlanContinuidadNegocio
             paramms(0) = New CmdParameter("@idOficina", idOficina)
             paramms(1) = New CmdParameter("@idMonitoreoBcp", idMonitoreoBcp)
             paramms(2) = New CmdParameter("@idCategoriaBcp", idCategoriaBcp)
-            dbPrueba.ExecuteQuery(ds, sql, CommandType.Text, paramms)
+            db.ExecuteQuery(ds, sql, CommandType.Text, paramms)
 
             dsRequerimiento.TblRequerimientoBcp.Merge(ds.Tables(0))
             Return dsRequerimiento
@@ -500,7 +500,7 @@ Namespace PlanContinuidadNegocio
 
         Public Function ContarCategoriaAndOficinaEnOficinaCategoriaBcp(idCategoriaBcp As Integer, idOficinaMonitoreoBcp As Integer) As Integer Implements IDaoOficinaMonitoreoBcp.ContarCategoriaAndOficinaEnOficinaCategoriaBcp
 
-            Dim dbPrueba As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
             ' Keyed by the same pair of columns as the WHERE clause of
             ' ActualizarRelacionOficinaCategoria, so 0 means that update would touch no row and
             ' GuardarRelacionOficinaCategoria is the one that adds it. Count(*) always returns one
@@ -513,7 +513,7 @@ Namespace PlanContinuidadNegocio
             parans(0) = New CmdParameter("@idCategoriaBcp", idCategoriaBcp)
             parans(1) = New CmdParameter("@idOficinaMonitoreoBcp", idOficinaMonitoreoBcp)
 
-            Dim resultadoValidacion As Integer = CType(dbPrueba.ExecuteScalar(sql, CommandType.Text, parans), Integer)
+            Dim resultadoValidacion As Integer = CType(db.ExecuteScalar(sql, CommandType.Text, parans), Integer)
             Return resultadoValidacion
 
         End Function
@@ -569,7 +569,7 @@ Namespace PlanContinuidadNegocio
         End Sub
 
         Public Function ObtenerTotalCumplimientoDeOficinasPorCategoria(idCategoriaBcp As Integer, idMonitoreoBcp As Integer) As Decimal Implements IDaoOficinaMonitoreoBcp.ObtenerTotalCumplimientoDeOficinasPorCategoria
-            Dim dbPrueba As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
             ' SUM over no matching rows yields NULL in SQL, not 0. The round is matched through
             ' OficinaMonitoreoBcp, so the total covers every office and area row of that round for
             ' the category.
@@ -581,7 +581,7 @@ Namespace PlanContinuidadNegocio
 
             ' The scalar is converted to Decimal; a NULL sum from a category with no rows in
             ' the round is returned as 0.
-            Dim resultado As Object = dbPrueba.ExecuteScalar(sql, CommandType.Text, parans)
+            Dim resultado As Object = db.ExecuteScalar(sql, CommandType.Text, parans)
             Dim totalByMonitoreo As Decimal = If(resultado Is Nothing OrElse IsDBNull(resultado), 0D, CType(resultado, Decimal))
             Return totalByMonitoreo
         End Function
