@@ -354,13 +354,13 @@ Public Class DaoCategoriaMonitoreo
               "AND n.idDescripcion = dn.idDescripcion ORDER BY ao.idArea"
 
         Dim ds As New DsCategoriaMonitoreoBcp()
-        Dim dsAreas = New DataSet()
+        Dim dsActividades = New DataSet()
 
-        db.ExecuteQuery(dsAreas, sql, CommandType.Text, _
+        db.ExecuteQuery(dsActividades, sql, CommandType.Text, _
                         New CmdParameter("@idCategoriaBcp", idCategoriaBcp), _
                         New CmdParameter("@idMonitoreoBcp", idMonitoreoBcp))
 
-        ds.TblCategoriaMonitoreoBcp.Merge(dsAreas.Tables(0))
+        ds.TblCategoriaMonitoreoBcp.Merge(dsActividades.Tables(0))
 
         Return ds
     End Function

@@ -290,16 +290,16 @@ Namespace SistemaGestionRiesgos
                         "AND rpe.idRango = eam.idRango " & _
                     "GROUP BY rpe.idRango, rpe.valorInicial, rpe.valorFinal"
 
-            Dim dsEstudioAmenazaEscenario As New DsRangoPerdidaAmenazas
+            Dim dsRangoPerdidaAmenazas As New DsRangoPerdidaAmenazas
             Dim ds As New DataSet
             Dim prm(2) As AccesoDatos.CmdParameter
             prm(0) = New Com.Alvozo.AccesoDatos.CmdParameter("@idEstudio", idEstudio)
             prm(1) = New Com.Alvozo.AccesoDatos.CmdParameter("@idEscenario", idEscenario)
             prm(2) = New Com.Alvozo.AccesoDatos.CmdParameter("@idNivel", idNivel)
             db.ExecuteQuery(ds, sSQL, System.Data.CommandType.Text, prm)
-            dsEstudioAmenazaEscenario.TblRangoPerdidaAmenazas.Merge(ds.Tables(0))
+            dsRangoPerdidaAmenazas.TblRangoPerdidaAmenazas.Merge(ds.Tables(0))
 
-            Return dsEstudioAmenazaEscenario
+            Return dsRangoPerdidaAmenazas
         End Function
 
         ''' <summary>
