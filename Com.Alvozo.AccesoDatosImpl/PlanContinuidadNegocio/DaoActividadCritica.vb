@@ -20,18 +20,18 @@ Public Class DaoActividadCritica
               "WHERE idEmpresa = @idEmpresa "
 
         Dim ds As New DsActividadCritica
-        Dim reader As New DataSet
+        Dim dsTemp As New DataSet
 
         ' Dim paramList(n) declares an upper bound, so the array holds n+1 parameters. Adding a
         ' parameter means raising the bound.
         Dim paramList(0) As CmdParameter
         paramList(0) = New CmdParameter("@idEmpresa", idEmpresa)
 
-        db.ExecuteQuery(reader, sql, CommandType.Text, paramList)
+        db.ExecuteQuery(dsTemp, sql, CommandType.Text, paramList)
         ' Merge copies the rows of the first result table into the typed table. With the default
         ' settings, any selected column the typed schema lacks is added. When nothing matches, the
         ' typed table is returned empty, not Nothing.
-        ds.TblActividadCritica.Merge(reader.Tables(0))
+        ds.TblActividadCritica.Merge(dsTemp.Tables(0))
 
         Return ds
     End Function
@@ -47,14 +47,14 @@ Public Class DaoActividadCritica
               "AND idActividadCritica = @idActividadCritica " 
 
         Dim ds As New DsActividadCritica
-        Dim reader As New DataSet
+        Dim dsTemp As New DataSet
 
         Dim paramList(1) As CmdParameter
         paramList(0) = New CmdParameter("@idEmpresa", idEmpresa)
         paramList(1) = New CmdParameter("@idActividadCritica", idActividadCritica)
 
-        db.ExecuteQuery(reader, sql, CommandType.Text, paramList)
-        ds.TblActividadCritica.Merge(reader.Tables(0))
+        db.ExecuteQuery(dsTemp, sql, CommandType.Text, paramList)
+        ds.TblActividadCritica.Merge(dsTemp.Tables(0))
 
         Return ds
     End Function
@@ -69,7 +69,7 @@ Public Class DaoActividadCritica
               "AND descripcionActividad like @descripcionActividad "
 
         Dim ds As New DsActividadCritica
-        Dim reader As New DataSet
+        Dim dsTemp As New DataSet
 
         Dim paramList(1) As CmdParameter
         paramList(0) = New CmdParameter("@idEmpresa", idEmpresa)
@@ -78,8 +78,8 @@ Public Class DaoActividadCritica
         ' giving %%, which matches every non-null description of the company.
         paramList(1) = New CmdParameter("@descripcionActividad", "%" + descripcionActividad + "%")
 
-        db.ExecuteQuery(reader, sql, CommandType.Text, paramList)
-        ds.TblActividadCritica.Merge(reader.Tables(0))
+        db.ExecuteQuery(dsTemp, sql, CommandType.Text, paramList)
+        ds.TblActividadCritica.Merge(dsTemp.Tables(0))
 
         Return ds
     End Function
@@ -95,13 +95,13 @@ Public Class DaoActividadCritica
               "WHERE idActividadCritica = @idActividadCritica "
 
         Dim ds As New DsActividadCritica
-        Dim reader As New DataSet
+        Dim dsTemp As New DataSet
 
         Dim paramList(0) As CmdParameter
         paramList(0) = New CmdParameter("@idActividadCritica", idActividadCritica)
 
-        db.ExecuteQuery(reader, sql, CommandType.Text, paramList)
-        ds.TblActividadCritica.Merge(reader.Tables(0))
+        db.ExecuteQuery(dsTemp, sql, CommandType.Text, paramList)
+        ds.TblActividadCritica.Merge(dsTemp.Tables(0))
 
         Return ds
     End Function
@@ -119,14 +119,14 @@ Public Class DaoActividadCritica
 
 
         Dim ds As New DsActividadCritica
-        Dim reader As New DataSet
+        Dim dsTemp As New DataSet
 
         Dim paramList(1) As CmdParameter
         paramList(0) = New CmdParameter("@idEmpresa", idEmpresa)
         paramList(1) = New CmdParameter("@descripcionActividad", descripcionActividad)
 
-        db.ExecuteQuery(reader, sql, CommandType.Text, paramList)
-        ds.TblActividadCritica.Merge(reader.Tables(0))
+        db.ExecuteQuery(dsTemp, sql, CommandType.Text, paramList)
+        ds.TblActividadCritica.Merge(dsTemp.Tables(0))
 
         Return ds
     End Function
@@ -227,13 +227,13 @@ Public Class DaoActividadCritica
               "AND ao.idEmpresa = ac.idEmpresa " + _
               "ORDER BY ao.idArea"
         Dim ds As New DsActividadArea
-        Dim reader As New DataSet
+        Dim dsTemp As New DataSet
 
         Dim paramList(0) As CmdParameter
         paramList(0) = New CmdParameter("@idActividadCritica", idActividadCritica)
 
-        db.ExecuteQuery(reader, sql, CommandType.Text, paramList)
-        ds.TblActividadArea.Merge(reader.Tables(0))
+        db.ExecuteQuery(dsTemp, sql, CommandType.Text, paramList)
+        ds.TblActividadArea.Merge(dsTemp.Tables(0))
 
         Return ds
 
@@ -255,14 +255,14 @@ Public Class DaoActividadCritica
                 "ORDER BY ao.idArea"
 
         Dim ds As New DsAreaOrganizacional
-        Dim reader As New DataSet
+        Dim dsTemp As New DataSet
 
         Dim paramList(1) As CmdParameter
         paramList(0) = New CmdParameter("@idEmpresa", idEmpresa)
         paramList(1) = New CmdParameter("@idActividadCritica", idActividadCritica)
 
-        db.ExecuteQuery(reader, sql, CommandType.Text, paramList)
-        ds.TblAreaOrganizacional.Merge(reader.Tables(0))
+        db.ExecuteQuery(dsTemp, sql, CommandType.Text, paramList)
+        ds.TblAreaOrganizacional.Merge(dsTemp.Tables(0))
 
         Return ds
     End Function
@@ -315,13 +315,13 @@ Public Class DaoActividadCritica
         "ORDER BY ac.idActividadCritica, ao.idArea"
        
         Dim ds As New DsActividadArea
-        Dim reader As New DataSet
+        Dim dsTemp As New DataSet
 
         Dim paramList(0) As CmdParameter
         paramList(0) = New CmdParameter("@idEmpresa", IdEmpresa)
        
-        db.ExecuteQuery(reader, sql, CommandType.Text, paramList)
-        ds.TblActividadArea.Merge(reader.Tables(0))
+        db.ExecuteQuery(dsTemp, sql, CommandType.Text, paramList)
+        ds.TblActividadArea.Merge(dsTemp.Tables(0))
 
         Return ds
 
@@ -339,13 +339,13 @@ Public Class DaoActividadCritica
               "AND ar.idRequerimientoBcp = r.idRequerimientoBcp " + _
               "ORDER BY r.idRequerimientoBcp"
         Dim ds As New DsRequerimientoBcp
-        Dim reader As New DataSet
+        Dim dsTemp As New DataSet
 
         Dim paramList(0) As CmdParameter
         paramList(0) = New CmdParameter("@idActividadCritica", idActividadCritica)
 
-        db.ExecuteQuery(reader, sql, CommandType.Text, paramList)
-        ds.TblRequerimientoBcp.Merge(reader.Tables(0))
+        db.ExecuteQuery(dsTemp, sql, CommandType.Text, paramList)
+        ds.TblRequerimientoBcp.Merge(dsTemp.Tables(0))
 
         Return ds
 
@@ -378,14 +378,14 @@ Public Class DaoActividadCritica
               "AND ar.idActividadCritica = @idActividadCritica) " + _
               "ORDER BY r.idRequerimientoBcp"
         Dim ds As New DsRequerimientoBcp
-        Dim reader As New DataSet
+        Dim dsTemp As New DataSet
 
         Dim paramList(1) As CmdParameter
         paramList(0) = New CmdParameter("@idEmpresa", idEmpresa)
         paramList(1) = New CmdParameter("@idActividadCritica", idActividadCritica)
 
-        db.ExecuteQuery(reader, sql, CommandType.Text, paramList)
-        ds.TblRequerimientoBcp.Merge(reader.Tables(0))
+        db.ExecuteQuery(dsTemp, sql, CommandType.Text, paramList)
+        ds.TblRequerimientoBcp.Merge(dsTemp.Tables(0))
 
         Return ds
     End Function
@@ -420,13 +420,13 @@ Public Class DaoActividadCritica
         "AND ar.idActividadCritica = ac.idActividadCritica " + _
         "ORDER BY ac.idActividadCritica, rb.idRequerimientoBcp"
         Dim ds As New DsActividadRequerimiento
-        Dim reader As New DataSet
+        Dim dsTemp As New DataSet
 
         Dim paramList(0) As CmdParameter
         paramList(0) = New CmdParameter("@idEmpresa", IdEmpresa)
 
-        db.ExecuteQuery(reader, sql, CommandType.Text, paramList)
-        ds.TblActividadRequerimiento.Merge(reader.Tables(0))
+        db.ExecuteQuery(dsTemp, sql, CommandType.Text, paramList)
+        ds.TblActividadRequerimiento.Merge(dsTemp.Tables(0))
 
         Return ds
 
@@ -445,14 +445,14 @@ Public Class DaoActividadCritica
               " AND p.idActividadCritica = a.idActividadCritica"
 
         Dim ds As New DsActividadCritica
-        Dim reader As New DataSet
+        Dim dsTemp As New DataSet
 
         Dim paramList(0) As CmdParameter
         paramList(0) = New CmdParameter("@idPlanMejoramientoBcp", idPlanMejoramientoBcp)
 
-        db.ExecuteQuery(reader, sql, CommandType.Text, paramList)
+        db.ExecuteQuery(dsTemp, sql, CommandType.Text, paramList)
 
-        ds.TblActividadCritica.Merge(reader.Tables(0))
+        ds.TblActividadCritica.Merge(dsTemp.Tables(0))
 
         Return ds
 
