@@ -62,9 +62,9 @@ Namespace ContenedorDatos
             Try
                 Select Case tipoDato
                     Case Estructura.Campo.TiposDeDatos.TAnsiString
-                        Return Convert.ToString(valor)
+                        Return valor
                     Case Estructura.Campo.TiposDeDatos.TAnsiStringFixedLength
-                        Return Convert.ToString(valor)
+                        Return valor
                     Case Estructura.Campo.TiposDeDatos.TBinary
                         ' Binary, currency, Guid and time types are not parsed and yield Nothing.
                         Return Nothing
@@ -133,9 +133,9 @@ Namespace ContenedorDatos
                             Return Convert.ToDouble(valor, numberInfo)
                         End Try
                     Case Estructura.Campo.TiposDeDatos.TString
-                        Return Convert.ToString(valor)
+                        Return valor
                     Case Estructura.Campo.TiposDeDatos.TStringFixedLength
-                        Return Convert.ToString(valor)
+                        Return valor
                     Case Estructura.Campo.TiposDeDatos.TTime
                         Return Nothing
                     Case Estructura.Campo.TiposDeDatos.TUInt16
