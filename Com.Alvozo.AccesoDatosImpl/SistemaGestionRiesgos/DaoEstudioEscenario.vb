@@ -18,7 +18,7 @@ Public Class DaoEstudioEscenario
 	Function ConsultarEstudioEscenarioPoridEscenarioAndidEstudio(ByVal idEscenario As Integer, ByVal idEstudio As Integer) As DsEstudioEscenario Implements IDaoEstudioEscenario.ConsultarEstudioEscenarioPoridEscenarioAndidEstudio
 		Dim ObjDb As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
 		Dim StrQuery As String
-		Dim ObjDataAdapter As New DsEstudioEscenario
+		Dim ObjResultado As New DsEstudioEscenario
 		Dim ObjDataset As New DataSet
 
 		StrQuery = "SELECT * FROM EstudioEscenario WHERE idEscenario = @idEscenario " & _
@@ -35,8 +35,8 @@ Public Class DaoEstudioEscenario
 		' Merge matches columns by name. The SELECT column names and aliases must therefore match
 		' the typed table's columns, or the values land in extra columns the typed rows do not
 		' expose. Tables(0) assumes ExecuteQuery filled at least one table.
-		ObjDataAdapter.TblEstudioEscenario.Merge(ObjDataset.Tables(0))
-		Return ObjDataAdapter
+		ObjResultado.TblEstudioEscenario.Merge(ObjDataset.Tables(0))
+		Return ObjResultado
 	End Function
 
 	Public Sub EliminarRelacionEscenarioProceso(ByVal dsEscenarioEstudio As DsEstudioEscenario, ByVal db As IDataBase) Implements IDaoEstudioEscenario.EliminarRelacionEscenarioProceso
@@ -109,7 +109,7 @@ Public Class DaoEstudioEscenario
 	Function ConsultarEscenariosPorIdEstudio(ByVal idEstudio As Integer) As DsEstudioEscenario Implements IDaoEstudioEscenario.ConsultarEscenariosPorIdEstudio
 		Dim ObjDb As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
 		Dim StrQuery As String
-		Dim ObjDataAdapter As New DsEstudioEscenario
+		Dim ObjResultado As New DsEstudioEscenario
 		Dim ObjDataset As New DataSet
 
 		' ISNULL turns a missing opinion into a single space, so reading opiniondisenador from the
@@ -125,14 +125,14 @@ Public Class DaoEstudioEscenario
 
 		ObjDb.ExecuteQuery(ObjDataset, StrQuery, CommandType.Text, ArrParameters)
 
-		ObjDataAdapter.TblEstudioEscenario.Merge(ObjDataset.Tables(0))
-		Return ObjDataAdapter
+		ObjResultado.TblEstudioEscenario.Merge(ObjDataset.Tables(0))
+		Return ObjResultado
 	End Function
 
 	Function ConsultarAmenazasPorIdEstudioEscenario(ByVal idEstudioEscenario As Integer) As DsEstudioAmenaza Implements IDaoEstudioEscenario.ConsultarAmenazasPorIdEstudioEscenario
 		Dim ObjDb As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
 		Dim StrQuery As String
-		Dim ObjDataAdapter As New DsEstudioAmenaza
+		Dim ObjResultado As New DsEstudioAmenaza
 		Dim ObjDataset As New DataSet
 
         ' The Criticidad join keeps a threat only when its stored idRiesgoInherente equals the
@@ -197,8 +197,8 @@ Public Class DaoEstudioEscenario
 
 		ObjDb.ExecuteQuery(ObjDataset, StrQuery, CommandType.Text, ArrParameters)
 
-		ObjDataAdapter.TblEstudioAmenaza.Merge(ObjDataset.Tables(0))
-		Return ObjDataAdapter
+		ObjResultado.TblEstudioAmenaza.Merge(ObjDataset.Tables(0))
+		Return ObjResultado
 	End Function
 
 	Function ConsultarAmenazasPorIdEstudioEscenarioAndValorProbabilidadAndValorImpacto( _
@@ -207,7 +207,7 @@ Public Class DaoEstudioEscenario
 
 		Dim ObjDb As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
 		Dim StrQuery As String
-		Dim ObjDataAdapter As New DsEstudioAmenaza
+		Dim ObjResultado As New DsEstudioAmenaza
 		Dim ObjDataset As New DataSet
 
         ' Returns the threats of one scenario that fall in one cell of the probability and impact
@@ -254,14 +254,14 @@ Public Class DaoEstudioEscenario
 
 		ObjDb.ExecuteQuery(ObjDataset, StrQuery, CommandType.Text, ArrParameters)
 
-		ObjDataAdapter.TblEstudioAmenaza.Merge(ObjDataset.Tables(0))
-		Return ObjDataAdapter
+		ObjResultado.TblEstudioAmenaza.Merge(ObjDataset.Tables(0))
+		Return ObjResultado
 	End Function
 
 	Public Function ConsultarEstudioEscenarioPorIdEstudioEscenario(ByVal idEstudioEscenario As Integer) As DsEstudioEscenario Implements IDaoEstudioEscenario.ConsultarEstudioEscenarioPorIdEstudioEscenario
 		Dim ObjDb As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
 		Dim StrQuery As String
-		Dim ObjDataAdapter As New DsEstudioEscenario
+		Dim ObjResultado As New DsEstudioEscenario
 		Dim ObjDataset As New DataSet
 
         ' Returns the link row with all its columns, plus the scenario description and company. An
@@ -274,8 +274,8 @@ Public Class DaoEstudioEscenario
 
 		ObjDb.ExecuteQuery(ObjDataset, StrQuery, CommandType.Text, ArrParameters)
 
-		ObjDataAdapter.TblEstudioEscenario.Merge(ObjDataset.Tables(0))
-		Return ObjDataAdapter
+		ObjResultado.TblEstudioEscenario.Merge(ObjDataset.Tables(0))
+		Return ObjResultado
 	End Function
 
 #End Region
@@ -350,7 +350,7 @@ Public Class DaoEstudioEscenario
 
 	Function ConsultarPorcentajesProteccionExistenteAndRiesgoResidualMonitoreoPorEscenario(ByVal idEstudioEscenario As Integer) As DsEstudioEscenario Implements IDaoEstudioEscenario.ConsultarPorcentajesProteccionExistenteAndRiesgoResidualMonitoreoPorEscenario
 		Dim ObjDb As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
-		Dim ObjDataAdapter As New DsEstudioEscenario
+		Dim ObjResultado As New DsEstudioEscenario
 		Dim ObjDataset As New DataSet
 		Dim strQuery As String
 
@@ -375,8 +375,8 @@ Public Class DaoEstudioEscenario
 
         ObjDb.ExecuteQuery(ObjDataset, strQuery, CommandType.Text, ArrParameters)
 
-        ObjDataAdapter.TblEstudioEscenario.Merge(ObjDataset.Tables(0))
-        Return ObjDataAdapter
+        ObjResultado.TblEstudioEscenario.Merge(ObjDataset.Tables(0))
+        Return ObjResultado
     End Function
 #End Region
 
@@ -385,7 +385,7 @@ Public Class DaoEstudioEscenario
     Function ConsultarHistoricoPorIdEstudioEscenario(ByVal idEmpresa As Int32, ByVal idEstudio As Integer, ByVal idEstudioEscenario As Integer, ByVal tipoMonitoreo As Integer) As DsHistoricoMonitoreo Implements IDaoEstudioEscenario.ConsultarHistoricoPorIdEstudioEscenario
         Dim ObjDb As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
         Dim StrQuery As String
-        Dim ObjDataAdapter As New DsHistoricoMonitoreo
+        Dim ObjResultado As New DsHistoricoMonitoreo
         Dim ObjDataset As New DataSet
 
         ' Returns at most five monitoring rounds of the given type, newest first by
@@ -460,8 +460,8 @@ Public Class DaoEstudioEscenario
 
         ObjDb.ExecuteQuery(ObjDataset, StrQuery, CommandType.Text, ArrParameters)
 
-        ObjDataAdapter.TblHistoricoMonitoreo.Merge(ObjDataset.Tables(0))
-        Return ObjDataAdapter
+        ObjResultado.TblHistoricoMonitoreo.Merge(ObjDataset.Tables(0))
+        Return ObjResultado
     End Function
 
 #End Region
@@ -474,7 +474,7 @@ Public Class DaoEstudioEscenario
     ''' </summary>
     Public Function ConsultarEscenarioEnEstudioEscenarioMonitoreo(ByVal idEstudioEscenario As Integer, ByVal idMonitoreo As Integer, ByVal db As IDataBase) As DsEstudioEscenario Implements IDaoEstudioEscenario.ConsultarEscenarioEnEstudioEscenarioMonitoreo
         Dim StrQuery As String
-        Dim ObjDataAdapter As New DsEstudioEscenario
+        Dim ObjResultado As New DsEstudioEscenario
         Dim ObjDataset As New DataSet
 
         StrQuery = "SELECT * FROM EstudioEscenarioMonitoreo WHERE " & _
@@ -487,8 +487,8 @@ Public Class DaoEstudioEscenario
 
         db.ExecuteQuery(ObjDataset, StrQuery, CommandType.Text, ArrParameters)
 
-        ObjDataAdapter.TblEstudioEscenario.Merge(ObjDataset.Tables(0))
-        Return ObjDataAdapter
+        ObjResultado.TblEstudioEscenario.Merge(ObjDataset.Tables(0))
+        Return ObjResultado
     End Function
 
     ''' <summary>
@@ -549,7 +549,7 @@ Public Class DaoEstudioEscenario
     Function ConsultarEscenariosAsociadosAreasDeMonitoreoActual(ByVal idEstudio As Integer) As DsEstudioEscenario Implements IDaoEstudioEscenario.ConsultarEscenariosAsociadosAreasDeMonitoreoActual
         Dim ObjDb As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
         Dim StrQuery As String
-        Dim ObjDataAdapter As New DsEstudioEscenario
+        Dim ObjResultado As New DsEstudioEscenario
         Dim ObjDataset As New DataSet
 
         ' DISTINCT collapses the many area and office rows per scenario into one. A scenario
@@ -571,14 +571,14 @@ Public Class DaoEstudioEscenario
 
         ObjDb.ExecuteQuery(ObjDataset, StrQuery, CommandType.Text, ArrParameters)
 
-        ObjDataAdapter.TblEstudioEscenario.Merge(ObjDataset.Tables(0))
-        Return ObjDataAdapter
+        ObjResultado.TblEstudioEscenario.Merge(ObjDataset.Tables(0))
+        Return ObjResultado
     End Function
 
     Function ConsultarDatosDeEscenariosDeMonitoreoActual(ByVal idEstudio As Integer) As DsEstudioEscenario Implements IDaoEstudioEscenario.ConsultarDatosDeEscenariosDeMonitoreoActual
         Dim ObjDb As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
         Dim StrQuery As String
-        Dim ObjDataAdapter As New DsEstudioEscenario
+        Dim ObjResultado As New DsEstudioEscenario
         Dim ObjDataset As New DataSet
 
         ' Lists only scenarios reached through threats with tieneControl = 1 and a non-null
@@ -610,14 +610,14 @@ Public Class DaoEstudioEscenario
 
         ObjDb.ExecuteQuery(ObjDataset, StrQuery, CommandType.Text, ArrParameters)
 
-        ObjDataAdapter.TblEstudioEscenario.Merge(ObjDataset.Tables(0))
-        Return ObjDataAdapter
+        ObjResultado.TblEstudioEscenario.Merge(ObjDataset.Tables(0))
+        Return ObjResultado
     End Function
 
     Function ReporteProteccionExistenteRiesgoResidualEscenariosDeMonitoreoActual(ByVal idEstudio As Integer) As DsEstudioEscenario Implements IDaoEstudioEscenario.ReporteProteccionExistenteRiesgoResidualEscenariosDeMonitoreoActual
         Dim ObjDb As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
         Dim StrQuery As String
-        Dim ObjDataAdapter As New DsEstudioEscenario
+        Dim ObjResultado As New DsEstudioEscenario
         Dim ObjDataset As New DataSet
 
         ' The inner join on ee.idProteccionEmpresaMonitoreo drops scenarios with no assigned
@@ -656,8 +656,8 @@ Public Class DaoEstudioEscenario
 
         ObjDb.ExecuteQuery(ObjDataset, StrQuery, CommandType.Text, ArrParameters)
 
-        ObjDataAdapter.TblEstudioEscenario.Merge(ObjDataset.Tables(0))
-        Return ObjDataAdapter
+        ObjResultado.TblEstudioEscenario.Merge(ObjDataset.Tables(0))
+        Return ObjResultado
     End Function
 
 
@@ -681,7 +681,7 @@ Public Class DaoEstudioEscenario
     Function ConsultarEscenariosPorIdEstudioQuePasanDeEtapaTresEnAdelante(ByVal idEstudio As Integer) As DsEstudioEscenario Implements IDaoEstudioEscenario.ConsultarEscenariosPorIdEstudioQuePasanDeEtapaTresEnAdelante
         Dim ObjDb As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
         Dim StrQuery As String
-        Dim ObjDataAdapter As New DsEstudioEscenario
+        Dim ObjResultado As New DsEstudioEscenario
         Dim ObjDataset As New DataSet
 
         ' LTrim(Str(...)) strips the right-justified padding Str adds. Example: 7 becomes '
@@ -703,8 +703,8 @@ Public Class DaoEstudioEscenario
 
         ObjDb.ExecuteQuery(ObjDataset, StrQuery, CommandType.Text, ArrParameters)
 
-        ObjDataAdapter.TblEstudioEscenario.Merge(ObjDataset.Tables(0))
-        Return ObjDataAdapter
+        ObjResultado.TblEstudioEscenario.Merge(ObjDataset.Tables(0))
+        Return ObjResultado
     End Function
 
 #End Region
@@ -714,7 +714,7 @@ Public Class DaoEstudioEscenario
     Function ConsultarDatosDeEscenariosDeAuditoriaCumplControlesActual(ByVal idEstudio As Integer) As DsEstudioEscenario Implements IDaoEstudioEscenario.ConsultarDatosDeEscenariosDeAuditoriaCumplControlesActual
         Dim ObjDb As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
         Dim StrQuery As String
-        Dim ObjDataAdapter As New DsEstudioEscenario
+        Dim ObjResultado As New DsEstudioEscenario
         Dim ObjDataset As New DataSet
 
         ' The audit columns are aliased to the monitoring column names, so the same typed
@@ -744,13 +744,13 @@ Public Class DaoEstudioEscenario
 
         ObjDb.ExecuteQuery(ObjDataset, StrQuery, CommandType.Text, ArrParameters)
 
-        ObjDataAdapter.TblEstudioEscenario.Merge(ObjDataset.Tables(0))
-        Return ObjDataAdapter
+        ObjResultado.TblEstudioEscenario.Merge(ObjDataset.Tables(0))
+        Return ObjResultado
     End Function
 
     Function ConsultarPorcentajesProteccionExistenteAndRiesgoResidualAuditoriaCumplControlesPorEscenario(ByVal idEstudioEscenario As Integer) As DsEstudioEscenario Implements IDaoEstudioEscenario.ConsultarPorcentajesProteccionExistenteAndRiesgoResidualAuditoriaCumplControlesPorEscenario
         Dim ObjDb As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
-        Dim ObjDataAdapter As New DsEstudioEscenario
+        Dim ObjResultado As New DsEstudioEscenario
         Dim ObjDataset As New DataSet
         Dim strQuery As String
 
@@ -775,8 +775,8 @@ Public Class DaoEstudioEscenario
 
         ObjDb.ExecuteQuery(ObjDataset, strQuery, CommandType.Text, ArrParameters)
 
-        ObjDataAdapter.TblEstudioEscenario.Merge(ObjDataset.Tables(0))
-        Return ObjDataAdapter
+        ObjResultado.TblEstudioEscenario.Merge(ObjDataset.Tables(0))
+        Return ObjResultado
 
     End Function
     ''' <summary>
@@ -806,7 +806,7 @@ Public Class DaoEstudioEscenario
     ''' </summary>
     Public Function ConsultarEscenarioEnEstudioEscenarioAuditoria(ByVal idEstudioEscenario As Integer, ByVal idPlanAuditoria As Integer, ByVal db As IDataBase) As DsEstudioEscenario Implements IDaoEstudioEscenario.ConsultarEscenarioEnEstudioEscenarioAuditoria
         Dim StrQuery As String
-        Dim ObjDataAdapter As New DsEstudioEscenario
+        Dim ObjResultado As New DsEstudioEscenario
         Dim ObjDataset As New DataSet
 
         StrQuery = "SELECT * FROM EstudioEscenarioAuditoria WHERE " & _
@@ -819,8 +819,8 @@ Public Class DaoEstudioEscenario
 
         db.ExecuteQuery(ObjDataset, StrQuery, CommandType.Text, ArrParameters)
 
-        ObjDataAdapter.TblEstudioEscenario.Merge(ObjDataset.Tables(0))
-        Return ObjDataAdapter
+        ObjResultado.TblEstudioEscenario.Merge(ObjDataset.Tables(0))
+        Return ObjResultado
     End Function
 
 
