@@ -6,7 +6,7 @@ Imports Com.Alvozo.AccesoDatos.ConfiguracionElementoSGR
 Imports Com.Alvozo.AccesoDatos.SistemaGestionRiesgos
 Imports Com.Alvozo.LogicaNegocio
 
-''' <summary>The SQL Server stand-in, the DataBase class, the schema and its procedures and functions, through the DAOs of 002 as Spring hands them out.</summary>
+''' <summary>The SQL Server stand-in, the DataBase class, the schema and its procedures and functions, through the DAOs of Com.Alvozo.AccesoDatosImpl as Spring hands them out.</summary>
 <Collection("BaseDeDatos")> ' these write and read rows of company 1: one at a time
 Public Class BaseDatosTests
 

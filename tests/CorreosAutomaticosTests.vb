@@ -5,7 +5,7 @@ Imports System.Net.Sockets
 Imports Com.Alvozo.AccesoDatos
 Imports Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa
 
-''' <summary>The daily mail job (007): today's alerts are mailed once to each employee's addresses.</summary>
+''' <summary>The daily mail job (GestorCorreosAutomaticos): today's alerts are mailed once to each employee's addresses.</summary>
 <Collection("BaseDeDatos")>
 Public Class CorreosAutomaticosTests
 

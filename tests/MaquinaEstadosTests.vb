@@ -1,7 +1,7 @@
 Imports Com.Alvozo.AccesoDatos
 Imports Com.Alvozo.Core.MaquinaDeEstados
 
-''' <summary>The state machine of 008, loaded from the seeded ME_Proceso / ME_Estado rows as Global.asax loads it.</summary>
+''' <summary>The state machine of Com.Alvozo.Core, loaded from the seeded ME_Proceso / ME_Estado rows as Global.asax loads it.</summary>
 <Collection("BaseDeDatos")>
 Public Class MaquinaEstadosTests
 

@@ -3,7 +3,7 @@ Imports System.Linq
 Imports Com.Alvozo.LogicaNegocio
 Imports Com.Alvozo.LogicaNegocio.Configuracion
 
-''' <summary>The reports of 004 as their pages run them: the page sets the report's Id* properties, the viewer processes it.</summary>
+''' <summary>The reports of Com.Alvozo.Reportes as their pages run them: the page sets the report's Id* properties, the viewer processes it.</summary>
 <Collection("BaseDeDatos")>
 Public Class ReportesTests
 

@@ -2,7 +2,7 @@ Imports System.Linq
 Imports Com.Alvozo.LogicaNegocio
 Imports Com.Alvozo.LogicaNegocio.Configuracion
 
-''' <summary>The catalogue services of 009 over the DAOs of 002 and the DataBase of 001/002, as Spring joins them.</summary>
+''' <summary>The catalogue services of Com.Alvozo.LogicaNegocioImpl over the DAOs and the DataBase of Com.Alvozo.AccesoDatosImpl, as Spring joins them.</summary>
 <Collection("BaseDeDatos")>
 Public Class ServiciosTests
 
@@ -48,7 +48,7 @@ Public Class ServiciosTests
         Servicio().GuardarAmenaza(primera)
         Try
             Dim ex As ExceptionLogicaNegocio = Assert.Throws(Of ExceptionLogicaNegocio)(Sub() Servicio().GuardarAmenaza(NuevaAmenaza(nombre, Guid.NewGuid().ToString("N").Substring(0, 8))))
-            ' The text of DescripcionErrores.AmenazaExistePorConsultarAmenazaPoridEmpresaAnddescripcionAmenaza (009's .resx).
+            ' The text of DescripcionErrores.AmenazaExistePorConsultarAmenazaPoridEmpresaAnddescripcionAmenaza (the .resx of Com.Alvozo.LogicaNegocioImpl).
             Assert.Equal("Ya existe amenaza con el valor " & nombre & ".", CType(ex.getListaErrores()(0), ErrorLogicaNegocio).Descripcion)
             Assert.Equal(1, Servicio().BuscarAmenazaPorDescripcion(1, nombre).TblAmenaza.Count)
         Finally
