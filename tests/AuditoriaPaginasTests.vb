@@ -118,7 +118,7 @@ Public Class AuditoriaPaginasTests
     End Function
 
     <Fact>
-    Public Sub W67_AbreLaAuditoriaDesdeLosPasosYLlegaALaEjecucion()
+    Public Sub AbreLaAuditoriaDesdeLosPasosYLlegaALaEjecucion()
         Dim idEmpresa As Integer = NuevaEmpresa()
         Try
             Dim navegador As SitioTests.Navegador = Ingresar()
@@ -145,7 +145,7 @@ Public Class AuditoriaPaginasTests
     End Sub
 
     <Fact>
-    Public Sub W68_PlaneaLaAuditoriaConObjetivoActividadesAuditorYCronograma()
+    Public Sub PlaneaLaAuditoriaConObjetivoActividadesAuditorYCronograma()
         Dim idEmpresa As Integer = NuevaEmpresa()
         Try
             Dim navegador As SitioTests.Navegador = Ingresar()
@@ -206,7 +206,7 @@ Public Class AuditoriaPaginasTests
     End Sub
 
     <Fact>
-    Public Sub W69_MantieneCapitulosYNormasDeLaAuditoria()
+    Public Sub MantieneCapitulosYNormasDeLaAuditoria()
         Dim idEmpresa As Integer = NuevaEmpresa()
         Try
             Dim navegador As SitioTests.Navegador = Ingresar()
@@ -258,7 +258,7 @@ Public Class AuditoriaPaginasTests
     End Sub
 
     <Fact>
-    Public Sub W71_GeneraYRespondeLaGuiaDeCumplimientoDeNormas()
+    Public Sub GeneraYRespondeLaGuiaDeCumplimientoDeNormas()
         Dim idEmpresa As Integer = NuevaEmpresa()
         Try
             Dim e As New CmdParameter("@e", idEmpresa)
@@ -428,7 +428,7 @@ Public Class AuditoriaPaginasTests
     End Function
 
     <Fact>
-    Public Sub W70_GeneraYRespondeLaGuiaDeCumplimientoDeControlesConSuMotivo()
+    Public Sub GeneraYRespondeLaGuiaDeCumplimientoDeControlesConSuMotivo()
         Dim idEmpresa As Integer = NuevaEmpresa()
         Try
             Dim estudio As Dictionary(Of String, Object) = CrearEstudio(idEmpresa)
@@ -503,7 +503,7 @@ Public Class AuditoriaPaginasTests
     End Sub
 
     <Fact>
-    Public Sub W72_HallazgosDeLaAmenazaIncumplidaSeCreanEditanAnalizanYValidan()
+    Public Sub HallazgosDeLaAmenazaIncumplidaSeCreanEditanAnalizanYValidan()
         Dim idEmpresa As Integer = NuevaEmpresa()
         Try
             Dim estudio As Dictionary(Of String, Object) = CrearEstudio(idEmpresa)
@@ -572,7 +572,7 @@ Public Class AuditoriaPaginasTests
     End Sub
 
     <Fact>
-    Public Sub W72_DosAmenazasIncumplidasDeLaOficinaMuestranSusDosHallazgosEnLaPrimeraVisita()
+    Public Sub DosAmenazasIncumplidasDeLaOficinaMuestranSusDosHallazgosEnLaPrimeraVisita()
         Dim idEmpresa As Integer = NuevaEmpresa()
         Try
             Dim estudio As Dictionary(Of String, Object) = CrearEstudio(idEmpresa)
@@ -652,7 +652,7 @@ Public Class AuditoriaPaginasTests
     End Function
 
     <Fact>
-    Public Sub W73_HallazgosDelCapituloIncumplidoSeCreanEditanAnalizanYValidan()
+    Public Sub HallazgosDelCapituloIncumplidoSeCreanEditanAnalizanYValidan()
         Dim idEmpresa As Integer = NuevaEmpresa()
         Try
             Dim estudio As Dictionary(Of String, Object) = CrearEstudio(idEmpresa)
@@ -720,7 +720,7 @@ Public Class AuditoriaPaginasTests
     End Sub
 
     <Fact>
-    Public Sub W74_ResultadosPorcentajesEInformeDeLaAuditoria()
+    Public Sub ResultadosPorcentajesEInformeDeLaAuditoria()
         Dim idEmpresa As Integer = NuevaEmpresa()
         Try
             Dim estudio As Dictionary(Of String, Object) = CrearEstudio(idEmpresa)
@@ -783,7 +783,7 @@ Public Class AuditoriaPaginasTests
     End Sub
 
     <Fact>
-    Public Sub W95_ReportesDeLaAuditoriaMuestranSusFilas()
+    Public Sub ReportesDeLaAuditoriaMuestranSusFilas()
         Dim idEmpresa As Integer = NuevaEmpresa()
         Try
             Dim estudio As Dictionary(Of String, Object) = CrearEstudio(idEmpresa)
@@ -846,7 +846,7 @@ Public Class AuditoriaPaginasTests
     End Sub
 
     <Fact>
-    Public Sub W75_PlanDeTratamientoDelIncumplimientoDeControles()
+    Public Sub PlanDeTratamientoDelIncumplimientoDeControles()
         Dim idEmpresa As Integer = NuevaEmpresa()
         Try
             Dim estudio As Dictionary(Of String, Object) = CrearEstudio(idEmpresa)
@@ -956,7 +956,7 @@ Public Class AuditoriaPaginasTests
     End Sub
 
     <Fact>
-    Public Sub W76_PlanDeMejoramientoDelIncumplimientoDeNormas()
+    Public Sub PlanDeMejoramientoDelIncumplimientoDeNormas()
         Dim idEmpresa As Integer = NuevaEmpresa()
         Try
             Dim estudio As Dictionary(Of String, Object) = CrearEstudio(idEmpresa)
@@ -1065,7 +1065,7 @@ Public Class AuditoriaPaginasTests
     End Sub
 
     <Fact>
-    Public Sub W8_PistasDeUnEstudioMuestranLosCambiosDeSusAreasYLaFechaFuturaSeRechaza()
+    Public Sub PistasDeUnEstudioMuestranLosCambiosDeSusAreasYLaFechaFuturaSeRechaza()
         Dim idEmpresa As Integer = NuevaEmpresa()
         Try
             Dim estudio As String = Unico("Estudio pistas")
