@@ -1,5 +1,6 @@
 Imports System.Text.RegularExpressions
 Imports Com.Alvozo.AccesoDatos
+Imports Com.Alvozo.Core.MaquinaDeEstados
 
 ''' <summary>
 ''' The business-continuity (BCP) pages of the running site, as the administrator uses them. Each test that writes works
@@ -498,7 +499,7 @@ Public Class BCPPaginasTests
             Dim estado As String = "SELECT codigoEstado FROM ME_InstanciaHistorico WHERE idInstancia = @e AND idEstadoActual = 115"
 
             ' One office of two answered: the step stays in study; the last one finishes it.
-            For Each oficina As Integer() In {({idOficina, 2}), ({CInt(Escalar("SELECT idOficina FROM Oficina WHERE idArea = @a", New CmdParameter("@a", idOtra))), 3})}
+            For Each oficina As Integer() In {({idOficina, CInt(EstadoPosible.EnEstudio)}), ({CInt(Escalar("SELECT idOficina FROM Oficina WHERE idArea = @a", New CmdParameter("@a", idOtra))), CInt(EstadoPosible.Terminado)})}
                 pagina = navegador.Obtener("BCP/ResponderGuiaBcp.aspx?IdOficina=" & oficina(0) & "&IdMonitoreoBcp=" & idMonitoreo)
                 pagina = Pulsar(navegador, pagina, EnFila(pagina, "Actividad", "lnkResponder"))
                 Dim respuesta As String = Regex.Match(pagina, "name=""([^""]*\$drpRespuestasMonitoreo)""").Groups(1).Value
@@ -944,7 +945,7 @@ Public Class BCPPaginasTests
             For Each paso As String In {"bapAccionesMonitAnterior", "bapDefinicionPlan", "bapPlanearSeguimiento", "bapEjecutarSeguimiento"}
                 pagina = Boton(navegador, Seguir(navegador, pagina, paso), "btnVolver")
             Next
-            Assert.Equal(3, CInt(Escalar("SELECT codigoEstado FROM ME_InstanciaHistorico WHERE idInstancia = @e AND idEstadoActual = 111", New CmdParameter("@e", idEmpresa))))
+            Assert.Equal(CInt(EstadoPosible.Terminado), CInt(Escalar("SELECT codigoEstado FROM ME_InstanciaHistorico WHERE idInstancia = @e AND idEstadoActual = 111", New CmdParameter("@e", idEmpresa))))
         Finally
             BorrarEmpresa(idEmpresa)
         End Try

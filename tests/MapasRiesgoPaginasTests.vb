@@ -1,5 +1,6 @@
 Imports System.Text.RegularExpressions
 Imports Com.Alvozo.AccesoDatos
+Imports Com.Alvozo.Core.MaquinaDeEstados
 
 ''' <summary>
 ''' The stage 2 inherent-risk profile and report pages and the stage 3 risk-map pages of the running site, on a study
@@ -29,7 +30,7 @@ Public Class MapasRiesgoPaginasTests
             Dim categorias As String = navegador.Obtener(Carpeta & Destino(seleccion, "bapCategoria"))
             Assert.EndsWith("/PerfilRICategoriaRiesgo.aspx", navegador.Direccion.AbsolutePath)
             Assert.Matches(">" & datos.Categoria & "</td><td>2</td><td>4</td><td>Alto</td>", categorias)
-            Assert.Equal(3, EstadoDe(datos.Id, "CategoriaRiesgoPRI"))
+            Assert.Equal(CInt(EstadoPosible.Terminado), EstadoDe(datos.Id, "CategoriaRiesgoPRI"))
             seleccion = navegador.Obtener(Carpeta & "SeleccionarPerfilRI.aspx?IdEmpresa=1&IdEstudio=" & datos.Id)
             Assert.Matches("bapCategoria_lblEstadoActividad""[^>]*>Terminada<", seleccion)
             Assert.True(Habilitada(seleccion, "bapArea"))
@@ -131,7 +132,7 @@ Public Class MapasRiesgoPaginasTests
         Try
             TerminarEtapaDos(navegador, datos)
             For Each paso As String In {"ReportesRiesgoInherente", "CategoriaRiesgoPRI", "DependenciaPRI", "EscenarioPRI", "RiesgoInherenteAgente", "PerfilRiesgoInherente"}
-                Assert.True(3 = EstadoDe(datos.Id, paso), paso)
+                Assert.True(EstadoPosible.Terminado = EstadoDe(datos.Id, paso), paso)
             Next
             Dim menu As String = navegador.Obtener(Carpeta & "ValorarRiesgosPotenciales.aspx?IdEmpresa=1&IdEstudio=" & datos.Id)
             Assert.Matches("bapPerfilRiesgoInherente_lblEstadoActividad""[^>]*>Terminada<", menu)
@@ -167,9 +168,9 @@ Public Class MapasRiesgoPaginasTests
                     paso = navegador.Obtener(Carpeta & Destino(paso, "bapEscenariosDependencias"))
                 End If
                 Assert.Contains(datos.Nombre, paso)
-                Assert.True(3 = EstadoDe(datos.Id, estados(i)), estados(i))
+                Assert.True(EstadoPosible.Terminado = EstadoDe(datos.Id, estados(i)), estados(i))
             Next
-            Assert.Equal(3, EstadoDe(datos.Id, "MatricesDeRiesgo"))
+            Assert.Equal(CInt(EstadoPosible.Terminado), EstadoDe(datos.Id, "MatricesDeRiesgo"))
 
             Dim mapa_ As String = navegador.Obtener(Carpeta & "ElaborarMapaDeRiesgos.aspx?IdEmpresa=1&IdEstudio=" & datos.Id)
             Dim escenarios As String = navegador.Obtener(Carpeta & Destino(mapa_, "bapObjetivosControlEscenarios"))
@@ -191,12 +192,12 @@ Public Class MapasRiesgoPaginasTests
             Dim relacionadas As String = Boton(navegador, amenazas, "btnAsignarAmenaza", campos.ToArray())
             Assert.Contains("La relación se guardó correctamente.", relacionadas)
             Assert.Contains(objetivo, Boton(navegador, relacionadas, "btnVolver"))
-            Assert.Equal(3, EstadoDe(datos.Id, "EstablecerRelacionObjetivosControlConAmenazas"))
+            Assert.Equal(CInt(EstadoPosible.Terminado), EstadoDe(datos.Id, "EstablecerRelacionObjetivosControlConAmenazas"))
 
             Dim tablero As String = navegador.Obtener(Carpeta & "PaginaSGR.aspx?IdEmpresa=1&IdEstudio=" & datos.Id)
             Assert.Matches("bapElaborarMapaDeRiesgos_lblEstadoActividad""[^>]*>Terminada<", tablero)
             ' The first step of stage 4 is opened.
-            Assert.Equal(1, EstadoDe(datos.Id, "IdentificarControlesNecesarios"))
+            Assert.Equal(CInt(EstadoPosible.Pendiente), EstadoDe(datos.Id, "IdentificarControlesNecesarios"))
             Assert.True(Habilitada(tablero, "bapSeleccionControlesNecesarios"))
             Dim etapaCuatro As String = navegador.Obtener(Carpeta & "SeleccionControlesNecesarios.aspx?IdEmpresa=1&IdEstudio=" & datos.Id)
             Assert.True(Habilitada(etapaCuatro, "bapIdentificarControlesNecesarios"))
@@ -223,7 +224,7 @@ Public Class MapasRiesgoPaginasTests
             Assert.EndsWith("/DocumentarMatrizEscenariosVsAreas.aspx", navegador.Direccion.AbsolutePath)
             Assert.Contains(datos.Area & "</th>", matriz)
             Assert.Contains(datos.Escenario & "</td>", matriz)
-            Assert.Equal(3, EstadoDe(datos.Id, "MatrizEscenariosVsAreasOrganizacionales"))
+            Assert.Equal(CInt(EstadoPosible.Terminado), EstadoDe(datos.Id, "MatrizEscenariosVsAreasOrganizacionales"))
             Dim celda As Match = Regex.Match(matriz, "&quot;(DocumentarOcurrenciaEscenarioArea\.aspx\?[^&]*&amp;[^&]*)&quot;")
             Assert.True(celda.Success, "No cell to document")
 
