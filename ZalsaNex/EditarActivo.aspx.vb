@@ -98,25 +98,25 @@ Public Class EditarActivo
             Return
         End If
         'Instanciamos el data set correspondiente al activo
-        Dim dsEstudio As DsActivoImpactado
-        dsEstudio = New DsActivoImpactado()
+        Dim dsActivo As DsActivoImpactado
+        dsActivo = New DsActivoImpactado()
         'Adicionamos una fila
-        dsEstudio.TblActivoImpactado.AddTblActivoImpactadoRow(dsEstudio.TblActivoImpactado.NewTblActivoImpactadoRow())
+        dsActivo.TblActivoImpactado.AddTblActivoImpactadoRow(dsActivo.TblActivoImpactado.NewTblActivoImpactadoRow())
         If Not lblIdActivo.Text = "" Then
-            dsEstudio.TblActivoImpactado(0).idActivo = lblIdActivo.Text
+            dsActivo.TblActivoImpactado(0).idActivo = lblIdActivo.Text
         Else
-            dsEstudio.TblActivoImpactado(0).idActivo = 0
+            dsActivo.TblActivoImpactado(0).idActivo = 0
         End If
-        dsEstudio.TblActivoImpactado(0).idEmpresa = lblIdEmpresa.Text
-        dsEstudio.TblActivoImpactado(0).descripcionActivo = txtDescripcionActivo.Text
-        dsEstudio.TblActivoImpactado(0).valorActivo = txtValor.Text
+        dsActivo.TblActivoImpactado(0).idEmpresa = lblIdEmpresa.Text
+        dsActivo.TblActivoImpactado(0).descripcionActivo = txtDescripcionActivo.Text
+        dsActivo.TblActivoImpactado(0).valorActivo = txtValor.Text
 
         Dim LNElementoSGR As IConfiguracionElementoSGR
         LNElementoSGR = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionElementoSGR)
         Try
 
 
-            LNElementoSGR.GuardarActivo(dsEstudio)
+            LNElementoSGR.GuardarActivo(dsActivo)
             lblExito.Text = String.Format(GetGlobalResourceObject("Idioma", "lblExito"))
             lblExito.Visible = True
 

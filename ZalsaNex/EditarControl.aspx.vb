@@ -329,28 +329,28 @@ Public Class EditarControl
         End If
     End Sub
     Private Sub CargarControl(ByVal idControlConsulta As Integer)
-        Dim dsEstudioAMENAZAEscenario As LogicaNegocio.DsControl
+        Dim dsControl As LogicaNegocio.DsControl
         Dim service As LogicaNegocio.Configuracion.IConfiguracionElementoSGR
 
         service = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionElementoSGR), LogicaNegocio.Configuracion.IConfiguracionElementoSGR)
-        dsEstudioAMENAZAEscenario = service.ConsultarControles(idControlConsulta)
-        Me.txtControl.Text = dsEstudioAMENAZAEscenario.TblControl(0).descripcionControl
-        If dsEstudioAMENAZAEscenario.TblControl(0).IsdetalleControlNull Then
+        dsControl = service.ConsultarControles(idControlConsulta)
+        Me.txtControl.Text = dsControl.TblControl(0).descripcionControl
+        If dsControl.TblControl(0).IsdetalleControlNull Then
             Me.txtDetalleControl.Text = ""
         End If
-        If Not dsEstudioAMENAZAEscenario.TblControl(0).IsdetalleControlNull Then
-            Me.txtDetalleControl.Text = dsEstudioAMENAZAEscenario.TblControl(0).detalleControl
+        If Not dsControl.TblControl(0).IsdetalleControlNull Then
+            Me.txtDetalleControl.Text = dsControl.TblControl(0).detalleControl
         End If
-        If dsEstudioAMENAZAEscenario.TblControl(0).IscodigoNull Then
+        If dsControl.TblControl(0).IscodigoNull Then
             Me.txtCodigo.Text = ""
         End If
-        If Not dsEstudioAMENAZAEscenario.TblControl(0).IscodigoNull Then
-            Me.txtCodigo.Text = dsEstudioAMENAZAEscenario.TblControl(0).codigo
+        If Not dsControl.TblControl(0).IscodigoNull Then
+            Me.txtCodigo.Text = dsControl.TblControl(0).codigo
         End If
 
-        Me.drpClaseControl.SelectedValue = CType(dsEstudioAMENAZAEscenario.TblControl(0).idClase, String)
-        Me.drpEfectividadControl.SelectedValue = CType(dsEstudioAMENAZAEscenario.TblControl(0).idEfectividadControl, String)
-        Me.drpTipoControl.SelectedValue = CType(dsEstudioAMENAZAEscenario.TblControl(0).idTipo, String)
+        Me.drpClaseControl.SelectedValue = CType(dsControl.TblControl(0).idClase, String)
+        Me.drpEfectividadControl.SelectedValue = CType(dsControl.TblControl(0).idEfectividadControl, String)
+        Me.drpTipoControl.SelectedValue = CType(dsControl.TblControl(0).idTipo, String)
 
     End Sub
     Protected Sub btnAdicionarOtroControl_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnAdicionarOtroControl.Click

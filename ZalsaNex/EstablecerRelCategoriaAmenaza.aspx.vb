@@ -236,11 +236,11 @@ Public Class EstablecerRelCategoriaAmenaza
             Return
         End If
 
-        Dim dsRiesgo As DsAmenaza
-        dsRiesgo = IConfiguracionElementoSGR.ConsultarAmenazas(idEmpresa)
+        Dim dsAmenaza As DsAmenaza
+        dsAmenaza = IConfiguracionElementoSGR.ConsultarAmenazas(idEmpresa)
 
         gvListaAmenaza.PageIndex = e.NewPageIndex
-        gvListaAmenaza.DataSource = dsRiesgo
+        gvListaAmenaza.DataSource = dsAmenaza
         gvListaAmenaza.DataBind()
     End Sub
 

@@ -199,11 +199,11 @@ Public Class GuiasAutoaseguramiento
 
     Private Function ConsultarMonitoreoActual(ByVal idEstudio) As Integer
         Dim ISistemaGestionRiesgosEtapaSiete As ISistemaGestionRiesgosEtapaSiete
-        Dim dsEstudio As DsMonitoreo
+        Dim dsMonitoreo As DsMonitoreo
 
         ISistemaGestionRiesgosEtapaSiete = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaSiete)
-        dsEstudio = ISistemaGestionRiesgosEtapaSiete.CargarMonitoreoActual(idEstudio)
-        idMonitoreo = dsEstudio.TblMonitoreo.Item(0).idMonitoreo
+        dsMonitoreo = ISistemaGestionRiesgosEtapaSiete.CargarMonitoreoActual(idEstudio)
+        idMonitoreo = dsMonitoreo.TblMonitoreo.Item(0).idMonitoreo
         lblIdMonitoreo.Text = idMonitoreo
         Return idMonitoreo
     End Function
@@ -374,12 +374,12 @@ Public Class GuiasAutoaseguramiento
 
     Private Sub ObtenerNombresDeEstudioYEmpresa(ByVal idEstudio As Integer)
         Dim ISistemaGestionRiesgosEtapaUno As ISistemaGestionRiesgosEtapaUno
-        Dim dsEmpresa As DsEstudio
+        Dim dsEstudio As DsEstudio
         ISistemaGestionRiesgosEtapaUno = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaUno)
-        dsEmpresa = ISistemaGestionRiesgosEtapaUno.CargarEstudio(idEstudio)
-        lblNombreEstudio.Text = dsEmpresa.TblEstudio.Item(0).nombreEstudio
-        lblNombreEmpresa.Text = dsEmpresa.TblEstudio.Item(0).nombreEmpresa
-        If dsEmpresa.TblEstudio.Item(0).terminado = False Then
+        dsEstudio = ISistemaGestionRiesgosEtapaUno.CargarEstudio(idEstudio)
+        lblNombreEstudio.Text = dsEstudio.TblEstudio.Item(0).nombreEstudio
+        lblNombreEmpresa.Text = dsEstudio.TblEstudio.Item(0).nombreEmpresa
+        If dsEstudio.TblEstudio.Item(0).terminado = False Then
             actualizarEstado = True
         End If
         ViewState("actualizarEstado") = actualizarEstado
