@@ -128,10 +128,10 @@ Partial Public Class LocalizarAmenazasEnMatrices
 
     Protected Sub obtenerNombreEmpresaAndEstudio(ByVal idEstudio As Integer)
         Dim dsEst As Com.Alvozo.LogicaNegocio.DsEstudio
-        Dim daoAuditoria As Com.Alvozo.LogicaNegocio.SistemaGestionRiesgos.ISistemaGestionRiesgosEtapaUno
+        Dim servicioEtapaUno As Com.Alvozo.LogicaNegocio.SistemaGestionRiesgos.ISistemaGestionRiesgosEtapaUno
 
-        daoAuditoria = Com.Alvozo.LogicaNegocio.LocalizadorServicios.ObtenerServicio(Com.Alvozo.LogicaNegocio.LocalizadorServicios.SistemaGestionRiesgosEtapaUno)
-        dsEst = daoAuditoria.CargarEstudio(idEstudio)
+        servicioEtapaUno = Com.Alvozo.LogicaNegocio.LocalizadorServicios.ObtenerServicio(Com.Alvozo.LogicaNegocio.LocalizadorServicios.SistemaGestionRiesgosEtapaUno)
+        dsEst = servicioEtapaUno.CargarEstudio(idEstudio)
         ' Item(0) throws if CargarEstudio returns no rows for the study.
         Me.lblNombreEstudio.Text = dsEst.TblEstudio.Item(0).nombreEstudio
         Me.lblNombreEmpresa.Text = dsEst.TblEstudio.Item(0).nombreEmpresa

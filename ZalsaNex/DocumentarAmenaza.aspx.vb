@@ -350,7 +350,7 @@ Public Class DocumentarAmenaza
             End If
         End If
         'Rango Perdida
-        Dim DaoFrecuencia As New AccesoDatosImpl.ConfiguracionElementoSGR.DaoRangoPerdida
+        Dim DaoRangoPerdida As New AccesoDatosImpl.ConfiguracionElementoSGR.DaoRangoPerdida
         Dim todosTienenCriterio As Boolean = True
         For Each drow As GridViewRow In gvTipoImpacto.Rows
             If drow.Cells(0).Text = "1" Then
@@ -365,13 +365,13 @@ Public Class DocumentarAmenaza
             For Each drow As GridViewRow In gvTipoImpacto.Rows
                 cri = CType(drow.FindControl("drpCriterio"), DropDownList).SelectedValue
                 If cri <> "" Then
-                    DaoFrecuencia.BorrarCriterioImpactoAmenzaEstudio(CInt(drow.Cells(0).Text), idEstudioAmenaza, "A")
-                    DaoFrecuencia.InsertarCriterioImpactoAmenazaEstudio(CInt(cri), idEstudioAmenaza, "A", 0, 0)
+                    DaoRangoPerdida.BorrarCriterioImpactoAmenzaEstudio(CInt(drow.Cells(0).Text), idEstudioAmenaza, "A")
+                    DaoRangoPerdida.InsertarCriterioImpactoAmenazaEstudio(CInt(cri), idEstudioAmenaza, "A", 0, 0)
                 End If
             Next
-            Dim ds = DaoFrecuencia.RangoMayorImpacto(idEmpresa, idEstudioAmenaza, "A")
+            Dim ds = DaoRangoPerdida.RangoMayorImpacto(idEmpresa, idEstudioAmenaza, "A")
             DsEstudioAmenaza.TblEstudioAmenaza(0).idRango = ds.Tables(0).Rows(0)("RangoElegido")
-            DaoFrecuencia.ActualizarRangoSeleccionado(idEstudioAmenaza, CInt(ds.Tables(0).Rows(0)("idRango")), CInt(ds.Tables(0).Rows(0)("RangoElegido")), CInt(ds.Tables(0).Rows(0)("valorImpacto")), "A")
+            DaoRangoPerdida.ActualizarRangoSeleccionado(idEstudioAmenaza, CInt(ds.Tables(0).Rows(0)("idRango")), CInt(ds.Tables(0).Rows(0)("RangoElegido")), CInt(ds.Tables(0).Rows(0)("valorImpacto")), "A")
         End If
         dsEstudioAmenazaArea = GuardarAreas()
         dsEstudioAmenazaEscenario = GuardarEscenarios()

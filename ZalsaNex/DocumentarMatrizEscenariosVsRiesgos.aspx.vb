@@ -58,20 +58,20 @@ Public Class DocumentarMatrizEscenariosVsRiesgos
         ''Construír Cabeceras
 
         Dim table As New DataTable()
-        Dim tip1 As Type = System.Type.[GetType]("System.Int32")
-        Dim tip2 As Type = System.Type.[GetType]("System.String")
+        Dim tipoEntero As Type = System.Type.[GetType]("System.Int32")
+        Dim tipoCadena As Type = System.Type.[GetType]("System.String")
 
         Dim colCE As String = " "
         Dim colDescEscenario As String = "  "
-        table.Columns.Add("idEstudioEscenario", tip1)
-        table.Columns.Add(colCE, tip1)
-        table.Columns.Add(colDescEscenario, tip2)
+        table.Columns.Add("idEstudioEscenario", tipoEntero)
+        table.Columns.Add(colCE, tipoEntero)
+        table.Columns.Add(colDescEscenario, tipoCadena)
 
         Dim pos As Integer = 0
         For Each rowCategoria As DsEstudioCategoria.TblEstudioCategoriaRow _
         In dsEstudioCategoria.TblEstudioCategoria
 
-            table.Columns.Add(rowCategoria.idCategoriaRiesgo & " " & rowCategoria.descripcionCategoria, tip2)
+            table.Columns.Add(rowCategoria.idCategoriaRiesgo & " " & rowCategoria.descripcionCategoria, tipoCadena)
 
         Next
 

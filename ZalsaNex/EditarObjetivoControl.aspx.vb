@@ -107,11 +107,11 @@ Public Class EditarObjetivoControl
     ''' </summary>
     Protected Sub cargarModelos()
 
-        Dim configuracionEmpresa As IConfiguracionElementoSGR = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionElementoSGR), IConfiguracionElementoSGR)
+        Dim configuracionElementoSGR As IConfiguracionElementoSGR = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionElementoSGR), IConfiguracionElementoSGR)
         Dim dsModelos As DsModelo
 
 
-        dsModelos = configuracionEmpresa.ConsultarModelos()
+        dsModelos = configuracionElementoSGR.ConsultarModelos()
         drpModelo.DataSource = dsModelos
         drpModelo.DataTextField = dsModelos.TblModelo.descripcionModeloColumn.ColumnName
         drpModelo.DataValueField = dsModelos.TblModelo.idModeloColumn.ColumnName
