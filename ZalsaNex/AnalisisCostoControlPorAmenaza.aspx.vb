@@ -116,7 +116,7 @@ Public Class AnalisisCostoControlPorAmenaza
 
             ' The test is strictly greater than. With assets worth 50000, a total of 5000 gives no
             ' warning and 5000.01 does.
-            If (CType(costoTotal, Decimal) > costoPermitido) Then
+            If (costoTotal > costoPermitido) Then
                 'Debe modificar la Solución para que quede de acuerdo con los controles asignados a la      amenaza
                 Me.lblMensCostoControles.Text = GetLocalResourceObject("lblCostoTotalExcedeValorActivos")
                 Me.lblMensCostoControles.Visible = True
@@ -218,7 +218,7 @@ Public Class AnalisisCostoControlPorAmenaza
         datosControl.TblEstudioAmenazaControl(0).costoInstalacion = costoInstalacion
         datosControl.TblEstudioAmenazaControl(0).costoMantenimiento = costoMantenimiento
         datosControl.TblEstudioAmenazaControl(0).costoOperacional = costoOperacional
-        datosControl.TblEstudioAmenazaControl(0).costoTotControl = CType(costoTotal, Decimal)
+        datosControl.TblEstudioAmenazaControl(0).costoTotControl = costoTotal
 
         Dim servicioControl As ISistemaGestionRiesgosEtapaCinco
         servicioControl = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaCinco)

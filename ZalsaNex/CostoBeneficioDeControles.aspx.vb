@@ -345,7 +345,7 @@ Public Class CostoBeneficioDeControles
 
         ' Calculando la p&eacute;rdida simple antes de aplicar los controles.
         If txtFactorAC.Text <> "" Then
-            perdidaSimpleAC = CDec(CDec(valorTotalActivo) * factorExposicionAC)
+            perdidaSimpleAC = valorTotalActivo * factorExposicionAC
 
             'Se verifica si el factor de exposicion esta entre el rango.
             If lblValorInicialAC.Text > (CDbl(perdidaSimpleAC)) Or (CDbl(perdidaSimpleAC)) > lblValorFinalAC.Text Then
@@ -370,12 +370,12 @@ Public Class CostoBeneficioDeControles
         End If
         lblPerdidaSACD.Text = perdidaSimpleAC
         ' Calculando la perdida Anual antes controles.
-        perdidaAnualAC = CDec(perdidaSimpleAC * numeroVecesAC)
+        perdidaAnualAC = perdidaSimpleAC * numeroVecesAC
         lblPerdidaAACD.Text = perdidaAnualAC
 
 
         If txtFactorDC.Text <> "" Then
-            perdidaSimpleDC = CDec(CDec(valorTotalActivo) * factorExposicionDC)
+            perdidaSimpleDC = valorTotalActivo * factorExposicionDC
 
             'Se verifica si el factor de exposicion esta entre el rango.
             If lblValorInicialDC.Text > (CDbl(perdidaSimpleDC)) Or (CDbl(perdidaSimpleDC)) > lblValorFinalDC.Text Then
@@ -403,11 +403,11 @@ Public Class CostoBeneficioDeControles
         'Calculando la p&eacute;rdida Simple despues de los controles.
 
         ' Calculando la perdida Anual despues controles.
-        perdidaAnualDC = CDec(perdidaSimpleDC * numeroVecesDC)
+        perdidaAnualDC = perdidaSimpleDC * numeroVecesDC
         lblPerdidaADCD.Text = perdidaAnualDC
 
         'Calculando el beneficio a la seguridad.
-        beneficioSeguridad = CDec(perdidaAnualAC - perdidaAnualDC - costoControles)
+        beneficioSeguridad = perdidaAnualAC - perdidaAnualDC - costoControles
         lblBeneficioSeguridadD.Text = beneficioSeguridad
 
         ' The button is hidden before saving; guardarAnalisis shows it again if the save fails.

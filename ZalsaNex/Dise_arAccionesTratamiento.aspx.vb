@@ -254,8 +254,8 @@ Partial Public Class DiseñarAccionesTratamiento
                 btnAdicionarAT.Visible = False
                 lblNoAccionTratamiento.Visible = False
 
-                dataSet = sgrEtapaDos.ConsultarEstudioAmenazaPoridEstudioAmenaza(CInt(idEstudioAmenaza))
-                lblDatosAmenaza.Text = GetGlobalResourceObject("Idioma", "lblAmenaza") & ":  " & CStr(dataSet.TblEstudioAmenaza.Item(0).idAmenaza) & "-" & CStr(dataSet.TblEstudioAmenaza.Item(0).descripcionAmenaza)
+                dataSet = sgrEtapaDos.ConsultarEstudioAmenazaPoridEstudioAmenaza(idEstudioAmenaza)
+                lblDatosAmenaza.Text = GetGlobalResourceObject("Idioma", "lblAmenaza") & ":  " & CStr(dataSet.TblEstudioAmenaza.Item(0).idAmenaza) & "-" & dataSet.TblEstudioAmenaza.Item(0).descripcionAmenaza
                 lblDatosAmenaza.Visible = True
 
 
@@ -313,7 +313,7 @@ Partial Public Class DiseñarAccionesTratamiento
                     btnAdicionarAT.Visible = True
                 End If
                 dataSet = sgrEtapaDos.ConsultarEstudioAmenazaPoridEstudioAmenaza(idEstudioAmenaza)
-                lblDatosAmenaza.Text = GetGlobalResourceObject("Idioma", "lblAmenaza") & ":  " & CStr(dataSet.TblEstudioAmenaza.Item(0).idAmenaza) & "-" & CStr(dataSet.TblEstudioAmenaza.Item(0).descripcionAmenaza)
+                lblDatosAmenaza.Text = GetGlobalResourceObject("Idioma", "lblAmenaza") & ":  " & CStr(dataSet.TblEstudioAmenaza.Item(0).idAmenaza) & "-" & dataSet.TblEstudioAmenaza.Item(0).descripcionAmenaza
                 lblDatosAmenaza.Visible = True
                 gvListaEscenarios.Visible = False
             End If

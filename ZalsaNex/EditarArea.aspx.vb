@@ -279,7 +279,7 @@ Public Class EditarArea
     End Sub
 
     Protected Sub rblTieneOficinas_SelectedIndexChanged(sender As Object, e As System.EventArgs) Handles rblTieneOficinas.SelectedIndexChanged
-        If CBool(CType(Me.rblTieneOficinas.SelectedValue, [Boolean])) Then
+        If CType(Me.rblTieneOficinas.SelectedValue, [Boolean]) Then
             Me.trZona.Visible = True
             Me.rfvSeleccionZona.Enabled = True
         Else

@@ -64,7 +64,7 @@ Public Class EditarProbabilidadImpacto
         gvProbabilidad.Columns(1).HeaderText = CStr(Me.GetGlobalResourceObject("Idioma", "lblProbabilidad") & Me.GetGlobalResourceObject("Idioma", "lblAsterisco"))
         gvProbabilidad.DataBind()
 
-        Dim dsImpacto As DsImpacto = configuracionProcedimiento.ConsultarImpactoDescendiente(CInt(idEmpresa))
+        Dim dsImpacto As DsImpacto = configuracionProcedimiento.ConsultarImpactoDescendiente(idEmpresa)
         Me.gvImpacto.DataSource = dsImpacto.TblImpacto
         gvImpacto.Columns(1).HeaderText = CStr(Me.GetGlobalResourceObject("Idioma", "lblImpacto") & Me.GetGlobalResourceObject("Idioma", "lblAsterisco"))
         gvImpacto.DataBind()

@@ -70,7 +70,7 @@ Partial Class IdentificarControlesNecesarios
                 End If
 
                 'Manejar estados del paso 4.1
-                ManejarEstadosIdentificarControlesNecesarios(CInt(idEstudio))
+                ManejarEstadosIdentificarControlesNecesarios(idEstudio)
             End If
 
             If Not IsNothing(Request("IdEstudioAmenaza")) Then

@@ -88,7 +88,7 @@ Public Class InactivarEventosRiesgoOperativo
         Dim interfazEventosRERO As IRero
         Dim manejadorConfiguracion As IConfiguracionEmpresa
         Dim sesionUsuario As Sesion = CType(Session(WebCambios.DATOS_SESION), Sesion)
-        Dim idUsuario As Integer = CType(sesionUsuario, Sesion).IdUsuario
+        Dim idUsuario As Integer = sesionUsuario.IdUsuario
         dsEventoOperativo = New DsEventoOperativo()
         filaTabla = 0
         For Each gvRow In gvListaEventos.Rows
