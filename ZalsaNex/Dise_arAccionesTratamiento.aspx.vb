@@ -153,7 +153,7 @@ Partial Public Class DiseñarAccionesTratamiento
                     If tipoPlan = 4 Then
                         Dim accionesTratamiento As String = CType(GetGlobalResourceObject("Idioma", "lblAccionesAsociadas") & GetGlobalResourceObject("Idioma", "lblAsterisco"), String)
                         .Columns(6).HeaderText = accionesTratamiento
-                    ElseIf tipoPlan = 7 Then
+                    ElseIf tipoPlan = Enumerados.TipoPlan.PlanMitigacionRiesgos Then
                         Dim accionesTratamiento As String = CType(GetGlobalResourceObject("Idioma", "lblAccionesMejoramiento") & GetGlobalResourceObject("Idioma", "lblAsterisco"), String)
                         .Columns(6).HeaderText = accionesTratamiento
 

@@ -124,7 +124,7 @@ Public Partial Class EditarAccionTratamiento
         Dim sistemaGestionRiesgosEtapaUno As ISistemaGestionRiesgosEtapaUno = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaUno), ISistemaGestionRiesgosEtapaUno)
         Dim dsEstudio As DsEstudio = sistemaGestionRiesgosEtapaUno.CargarEstudio(idEstudio)
         lblIdEmpresa.Text = dsEstudio.TblEstudio(0).idEmpresa
-        If tipoPlan = 7 Then
+        If tipoPlan = Enumerados.TipoPlan.PlanMitigacionRiesgos Then
             lblIdMonitoreoActual.Text = dsEstudio.TblEstudio(0).idMonitoreoActual
         End If
         Return lblIdEmpresa.Text

@@ -40,7 +40,7 @@ Public Class ElaborarMapaDeRiesgos
             dataBase.BeginTran()
             Dim estado As EstadoPosible
             estado = ProcesadorMaquinaDeEstados.ObtenerEstadoInstancia(idEstudio, "MetodologiaSistemaGestionDeRiesgos", "EtapasMetodologiaGestionRiesgos", dataBase)
-            If estado = 0 Then
+            If estado = EstadoPosible.Indefinido Then
                 'Se establece el estado de Etapas de metodología del sistema de gestión de riesgos, ya que debido a los cambios realizados en la primera página del sistema, esta página ya no la muestra, siendo entonces esta la primera página de la etapa de elaboracion de mapa de riesgos que se muestra y donde se debe de establecer el estado apropiado al estudio
                 ProcesadorMaquinaDeEstados.ActualizarEstadoInstancia(idEstudio, "MetodologiaSistemaGestionDeRiesgos", "EtapasMetodologiaGestionRiesgos", EstadoPosible.Disponible, dataBase)
             End If
