@@ -235,12 +235,12 @@ Public Class ConsolidadoPerfilDeRiesgoInherenteRangosPerdida
                 gvRangoPerdida.HeaderRow.Cells(3).ForeColor = Drawing.Color.Black
         End Select
         ' The chart report gets the same ids as the grid so that both show the same selection.
-        Dim report1 As ReporteGraficaPerfilRIPorRangoPerdida = CType(rvReportePerfilRIPorRangosPerdida.Report, ReporteGraficaPerfilRIPorRangoPerdida)
-        report1.IdTipoProceso = idTipoProceso
-        report1.IdNivel = idNivel
-        report1.IdEstudio = idEstudio
-        report1.IdCategoria = idCategoria
-        report1.IdArea = idArea
+        Dim reporte As ReporteGraficaPerfilRIPorRangoPerdida = CType(rvReportePerfilRIPorRangosPerdida.Report, ReporteGraficaPerfilRIPorRangoPerdida)
+        reporte.IdTipoProceso = idTipoProceso
+        reporte.IdNivel = idNivel
+        reporte.IdEstudio = idEstudio
+        reporte.IdCategoria = idCategoria
+        reporte.IdArea = idArea
 
     End Sub
 #End Region

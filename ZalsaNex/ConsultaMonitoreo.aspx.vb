@@ -83,9 +83,9 @@ Partial Public Class ConsultaMonitoreo
             gvAccionesTratamiento.DataSource = ds
             gvAccionesTratamiento.DataBind()
             gvAccionesTratamiento.Visible = True
-            Dim ds1 As DsMonitoreo = daoMonitoreo.ConsultarMonitoreoPorIdMonitoreo(idMonitoreo)
+            Dim dsMonitoreo As DsMonitoreo = daoMonitoreo.ConsultarMonitoreoPorIdMonitoreo(idMonitoreo)
             Dim fecha As String
-            fecha = Format(ds1.TblMonitoreo(0).fechaMonitoreo, "dd MMM yyyy")
+            fecha = Format(dsMonitoreo.TblMonitoreo(0).fechaMonitoreo, "dd MMM yyyy")
             lblDatosMonitoreo.Text = CType(GetGlobalResourceObject("Idioma", "lblMonitoreo"), String) + ": " + Str(idMonitoreo) + " de " + fecha
             lblDatosMonitoreo.Visible = True
         Else

@@ -796,9 +796,9 @@ Public Class DocumentarAmenaza
     Private Sub gvTipoImpacto_RowDataBound(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewRowEventArgs) Handles gvTipoImpacto.RowDataBound
         Dim DaoTipoImpacto As New AccesoDatosImpl.ConfiguracionEmpresa.DaoTipoImpacto
         If e.Row.RowType = DataControlRowType.DataRow Then
-            Dim Tabla2 As DataTable
-            Tabla2 = DaoTipoImpacto.CriterioEnRangoPerdida(idEmpresa, e.Row.Cells(0).Text).Tables(0)
-            CType(e.Row.Cells(2).FindControl("drpCriterio"), DropDownList).DataSource = Tabla2
+            Dim tablaCriterio As DataTable
+            tablaCriterio = DaoTipoImpacto.CriterioEnRangoPerdida(idEmpresa, e.Row.Cells(0).Text).Tables(0)
+            CType(e.Row.Cells(2).FindControl("drpCriterio"), DropDownList).DataSource = tablaCriterio
             CType(e.Row.Cells(2).FindControl("drpCriterio"), DropDownList).DataTextField = "descripcion"
             CType(e.Row.Cells(2).FindControl("drpCriterio"), DropDownList).DataValueField = "idRango"
             CType(e.Row.Cells(2).FindControl("drpCriterio"), DropDownList).DataBind()

@@ -68,21 +68,21 @@ Public Class EvaluarAmenazasDespuesDeControles
         gvListaAmenaza.DataBind()
 
         Dim contador As Integer = lista.TblEstudioAmenaza.Count
-        Dim contador2 As Integer = 0
+        Dim contadorTerminadas As Integer = 0
 
         For Each row As DsEstudioAmenaza.TblEstudioAmenazaRow In lista.TblEstudioAmenaza.Rows
             If row.terminado Then
-                contador2 = contador2 + 1
+                contadorTerminadas = contadorTerminadas + 1
             End If
         Next
         Dim miSesion As Sesion = CType(Session.Item(WebCambios.DATOS_SESION), Sesion)
         If miSesion.IdPerfil <> 6 And _
             actualizarEstado = True Then
-            If contador2 = contador Then
+            If contadorTerminadas = contador Then
                 lnkVerReporteCategoria.Visible = True
                 lnkVerReporteGeneral.Visible = True
                 objSGR.ActualizarEstadoEvaluarAmenazasDDControles(idEstudio, 3)
-            ElseIf contador2 > 0 Then
+            ElseIf contadorTerminadas > 0 Then
                 objSGR.ActualizarEstadoEvaluarAmenazasDDControles(idEstudio, 2)
             End If
         Else

@@ -94,8 +94,8 @@ Partial Public Class GenerarGuiasCumplimiento
     Private Sub CargarAreasorganizacionales(ByVal idEmpresa As Integer)
 
         Dim dsAreaOrganizacional As DsAreaOrganizacional
-        Dim servicio2 As IPlanContinuidadNegocio = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.PlanContinuidadNegocio)
-        dsAreaOrganizacional = servicio2.ConsultarAreasConTipoAreaAsociadaPorEmpresa(idEmpresa)
+        Dim planContinuidadNegocio As IPlanContinuidadNegocio = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.PlanContinuidadNegocio)
+        dsAreaOrganizacional = planContinuidadNegocio.ConsultarAreasConTipoAreaAsociadaPorEmpresa(idEmpresa)
 
         drpAreas.DataSource = dsAreaOrganizacional
         drpAreas.DataTextField = dsAreaOrganizacional.TblAreaOrganizacional.nombreAreaColumn.ColumnName

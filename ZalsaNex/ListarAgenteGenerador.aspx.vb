@@ -192,15 +192,15 @@ Public Class ListarAgenteGenerador
                 ViewState("CriterioBusqueda") = "codigo"
                 ViewState("TextoBusqueda") = idAgente
 
-                Dim resultadoBusqueda2 As DsAgenteGenerador = configuracionElemento.BuscarAgentePorIdentificador(idAgente, idEmpresa)
+                Dim resultadoBusqueda As DsAgenteGenerador = configuracionElemento.BuscarAgentePorIdentificador(idAgente, idEmpresa)
 
 
-                If resultadoBusqueda2.Tables(0).Rows.Count <= 0 Then
+                If resultadoBusqueda.Tables(0).Rows.Count <= 0 Then
                     gvListaAgentes.Visible = False
                     lblNoAgente.Text = String.Format(GetGlobalResourceObject("Idioma", "lblNoExiste"))
                     lblNoAgente.Visible = True
                 Else
-                    gvListaAgentes.DataSource = resultadoBusqueda2
+                    gvListaAgentes.DataSource = resultadoBusqueda
                     gvListaAgentes.DataBind()
                     gvListaAgentes.Visible = True
                     lblNoAgente.Visible = False
