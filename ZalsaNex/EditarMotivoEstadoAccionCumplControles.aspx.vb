@@ -130,8 +130,8 @@ Public Class EditarMotivoEstadoAccionCumplControles
     Private Sub CargarAccionTratamiento(ByVal idAccionTratamiento As Integer)
         Dim dsAccTra As DsAccionTratamiento
 
-        Dim srvAccTraEtapa3 As ISistemaGestionRiesgosEtapaCuatro = CType(Com.Alvozo.LogicaNegocio.LocalizadorServicios.ObtenerServicio(Com.Alvozo.LogicaNegocio.LocalizadorServicios.SistemaGestionRiesgosEtapaCuatro), ISistemaGestionRiesgosEtapaCuatro)
-        dsAccTra = srvAccTraEtapa3.CargarAccionTratamiento(idAccionTratamiento)
+        Dim srvAccTraEtapa4 As ISistemaGestionRiesgosEtapaCuatro = CType(Com.Alvozo.LogicaNegocio.LocalizadorServicios.ObtenerServicio(Com.Alvozo.LogicaNegocio.LocalizadorServicios.SistemaGestionRiesgosEtapaCuatro), ISistemaGestionRiesgosEtapaCuatro)
+        dsAccTra = srvAccTraEtapa4.CargarAccionTratamiento(idAccionTratamiento)
         lblAccionTratamiento.Text = GetGlobalResourceObject("Idioma", "lblAccionMejoramiento") & " " & idAccionTratamiento & ": "
         lblDescripcionAccionTratamiento.Text = dsAccTra.TblAccionTratamiento(0).descripcionAccion
     End Sub

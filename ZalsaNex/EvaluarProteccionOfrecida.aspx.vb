@@ -113,8 +113,8 @@ Public Class EvaluarProteccionOfrecida
     ''' <param name="idEstudioAmenaza">Identificador de la amenaza</param>
     Protected Sub LlenarListaControles(ByVal idEstudioAmenaza As Integer)
         Dim logicaNegocio As ISistemaGestionRiesgosEtapaCuatro = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaCuatro)
-        Dim logicaNegocio2 As ISistemaGestionRiesgosEtapaTres = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaTres)
-        Dim dsEstudioEscenario As DsEstudioEscenario = logicaNegocio2.ConsultarEstudioEscenarioPorIdEstudioEscenario(idEstudioEscenario)
+        Dim logicaNegocioEtapaTres As ISistemaGestionRiesgosEtapaTres = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaTres)
+        Dim dsEstudioEscenario As DsEstudioEscenario = logicaNegocioEtapaTres.ConsultarEstudioEscenarioPorIdEstudioEscenario(idEstudioEscenario)
         lblIdEscenario.Text = dsEstudioEscenario.TblEstudioEscenario(0).idEscenario
         Dim dsControlEscenarioAmenaza As DsEstudioEscenarioAmenazaControl = logicaNegocio.ConsultarControlesEscenarioPorIdEstudioAmenaza(idEstudioAmenaza, lblIdEscenario.Text)
         If dsControlEscenarioAmenaza.TblEstudioEscenarioAmenazaControl.Count = "0" Then
