@@ -149,12 +149,12 @@ Partial Public Class ReporteGraficaPEPorActividad2doNivel
                 Dim d As String() = Split(r.nombreArea, " ")
                 Dim i As Integer
 
-                Dim NHans As String
+                Dim palabraCorta As String
 
                 For i = 0 To d.Length - 1
                     If d(i) <> "" AndAlso i < 4 AndAlso d(i).Count > 4 Then
-                        NHans = d(i).Remove(4)
-                        b = b & " " & NHans
+                        palabraCorta = d(i).Remove(4)
+                        b = b & " " & palabraCorta
                     End If
                 Next
 
@@ -190,13 +190,13 @@ Partial Public Class ReporteGraficaPEPorActividad2doNivel
                 Dim d As String() = Split(r.descripcionCategoria, " ")
                 Dim i As Integer
 
-                Dim NHans As String
+                Dim palabraCorta As String
 
 
                 For i = 0 To d.Length - 1
                     If d(i) <> "" AndAlso i < 4 AndAlso d(i).Count > 4 Then
-                        NHans = d(i).Remove(4)
-                        b = b & " " & NHans
+                        palabraCorta = d(i).Remove(4)
+                        b = b & " " & palabraCorta
                     End If
                 Next
 

@@ -230,20 +230,20 @@ Public Class ReporteGraficaPEPorCategoria
             ''Agregar categorias partidas      
             Dim cad As String = ""
             Dim cadena As String = fila.descripcionCategoria
-            Dim pru As String()
+            Dim palabras As String()
             Dim tmp As String
 
             ' The label keeps only words at split positions 0 to 3 that are longer than 4
             ' characters, each cut to 4 characters and preceded by a space. For example,
             ' "Tecnologia de la Informacion" becomes " Tecn Info". Empty tokens from double spaces
             ' still use up a position, and a name made only of short words gives an empty label.
-            pru = Split(cadena, " ")
-            For a As Integer = 0 To pru.Length - 1
+            palabras = Split(cadena, " ")
+            For a As Integer = 0 To palabras.Length - 1
 
-                If pru(a) <> "" Then
+                If palabras(a) <> "" Then
                     If a < 4 Then
-                        If pru(a).Count > 4 Then
-                            tmp = pru(a).Remove(4)
+                        If palabras(a).Count > 4 Then
+                            tmp = palabras(a).Remove(4)
                             cad += " " & tmp
                         End If
                     End If

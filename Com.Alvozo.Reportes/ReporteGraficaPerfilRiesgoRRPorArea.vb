@@ -110,8 +110,8 @@ Partial Public Class ReporteGraficaPerfilRiesgoRRPorArea
             listadoAreas = Split(fila.nombreArea, " ")
             For b As Integer = 0 To listadoAreas.Length - 1
                 If (listadoAreas(b) <> "" And b < 4 And listadoAreas(b).Count > 4) Then
-                    Dim algo1 As String = listadoAreas(b).Remove(4)
-                    nuevoString = nuevoString & " " & algo1
+                    Dim palabraCorta As String = listadoAreas(b).Remove(4)
+                    nuevoString = nuevoString & " " & palabraCorta
                 End If
             Next b
             ' Every row adds one axis item and one item to each series, so index x refers to the

@@ -86,7 +86,7 @@ Partial Public Class ReportePEPorCategoriaAndActividad
     Private Sub Chart1_NeedDataSource(ByVal sender As Object, ByVal e As System.EventArgs) Handles Chart1.NeedDataSource
         Dim proteccionExistenteESPAVS As Telerik.Reporting.Charting.ChartSeries
         Dim riesgoResidual As Telerik.Reporting.Charting.ChartSeries
-        Dim dendo, m As String
+        Dim etiqueta, m As String
         Dim i, cont As Integer
         Chart1.Legend.Appearance.Position.AlignedPosition = Telerik.Reporting.Charting.Styles.AlignedPositions.Bottom
         Chart1.Legend.Visible = False
@@ -108,12 +108,12 @@ Partial Public Class ReportePEPorCategoriaAndActividad
         'entendibles y se optaria por mostrarlas en el exterior (Outside End)
         proteccionExistenteESPAVS.Appearance.LabelAppearance.LabelLocation = Telerik.Reporting.Charting.Styles.StyleSeriesItemLabel.ItemLabelLocation.OutsideEnd
 
-        Dim mnyNEW As LogicaNegocio.BCP.IMonitoreoBcp = LogicaNegocio.LocalizadorServicios.ObtenerServicio(LogicaNegocio.LocalizadorServicios.MonitoreoBcp)
+        Dim servicioMonitoreoBcp As LogicaNegocio.BCP.IMonitoreoBcp = LogicaNegocio.LocalizadorServicios.ObtenerServicio(LogicaNegocio.LocalizadorServicios.MonitoreoBcp)
         i = 0
         Dim item As LogicaNegocio.DsCategoriaMonitoreoBcp.TblCategoriaMonitoreoBcpRow
         ' Reads the backing fields, not ReportParameters. Parameters must be set through the
         ' properties for the chart to use them.
-        Dim newDs As LogicaNegocio.DsCategoriaMonitoreoBcp = mnyNEW.ConsultarProteccionExtenteDeActividadesPorCategoriaEnMonitoreoActual(IdCategoriaBcp, IdMonitoreoBcp)
+        Dim newDs As LogicaNegocio.DsCategoriaMonitoreoBcp = servicioMonitoreoBcp.ConsultarProteccionExtenteDeActividadesPorCategoriaEnMonitoreoActual(IdCategoriaBcp, IdMonitoreoBcp)
         For Each item In newDs.TblCategoriaMonitoreoBcp
             proteccionExistenteESPAVS.AddItem(Convert.ToDouble(item.porcentajePE))
             ' Colour bands for protection: below 40 is red, 40 up to but not 80 is yellow, 80
@@ -142,17 +142,17 @@ Partial Public Class ReportePEPorCategoriaAndActividad
             ' The axis label keeps only words longer than four characters among the first four
             ' split positions, each cut to four characters. Example: "Gestion de nomina semanal"
             ' gives " Gest nomi sema". Short words are dropped, and the label starts with a space.
-            dendo = ""
+            etiqueta = ""
             m = item.descripcionActividad
-            Dim autsuba() As String
-            autsuba = Split(m, " ")
+            Dim palabras() As String
+            palabras = Split(m, " ")
             ' cont counts empty entries left by repeated spaces, so they use up some of the first
             ' four positions.
-            For cont = 0 To autsuba.Length - 1
-                If autsuba(cont) <> "" Then
-                    If cont < 4 AndAlso autsuba(cont).Count > 4 Then
-                        Dim letrita As String = autsuba(cont).Remove(4)
-                        dendo = dendo + " " + letrita
+            For cont = 0 To palabras.Length - 1
+                If palabras(cont) <> "" Then
+                    If cont < 4 AndAlso palabras(cont).Count > 4 Then
+                        Dim letrita As String = palabras(cont).Remove(4)
+                        etiqueta = etiqueta + " " + letrita
                     End If
 
                 End If
@@ -160,7 +160,7 @@ Partial Public Class ReportePEPorCategoriaAndActividad
 
             ' One axis label per row, in the same order as the bars, so labels and bars line up by
             ' index.
-            Chart1.PlotArea.XAxis.AddItem(dendo)
+            Chart1.PlotArea.XAxis.AddItem(etiqueta)
 
         Next
 

@@ -219,7 +219,7 @@ Partial Public Class ReportePEPorCategoriaAndArea
             ' only words longer than four characters are kept, cut to four. For example, "Centro
             ' de Datos Principal" becomes " Cent Dato Prin". An area whose words are all short
             ' gets an empty label.
-            Dim newvariable As String = ""
+            Dim etiqueta As String = ""
             Dim origen As String = value.nombreArea
             Dim splitarray As String() = Split(origen, " ")
             Dim i As Integer
@@ -230,13 +230,13 @@ Partial Public Class ReportePEPorCategoriaAndArea
                     If i < 4 Then
                         If System.Linq.Enumerable.Count(Of Char)(splitarray(i)) > 4 Then
                             Dim newString As String = splitarray(i).Remove(4)
-                            newvariable = newvariable + " " + newString
+                            etiqueta = etiqueta + " " + newString
                         End If
                     End If
                 End If
             Next
             ' One label is added per row, in the same order as the bars.
-            Chart1.PlotArea.XAxis.AddItem(newvariable)
+            Chart1.PlotArea.XAxis.AddItem(etiqueta)
 
         Next
         Chart1.Series.Add(series)
