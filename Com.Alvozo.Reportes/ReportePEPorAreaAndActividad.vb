@@ -117,7 +117,7 @@ Partial Public Class ReportePEPorAreaAndActividad
             Dim NombreCorto As String
             Dim Palabra As String
             Dim NombreCorto2 As String
-            Dim imanedc As Integer
+            Dim indice As Integer
 
             Dim servicioMoni As IMonitoreoBcp = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.MonitoreoBcp)
             Dim contador As Integer = 0
@@ -154,12 +154,11 @@ Partial Public Class ReportePEPorAreaAndActividad
                 NombreCorto = ""
                 Palabra = areaMonitBcp.descripcionActividad
                 Dim arreglo3() As String = Split(Palabra, " ")
-                Dim imanedc2 As Integer = 0
-                For imanedc = imanedc2 To arreglo3.Length - 1
-                    If arreglo3(imanedc) <> "" Then
-                        If imanedc < 4 Then
-                            If arreglo3(imanedc).Count > 4 Then
-                                NombreCorto2 = arreglo3(imanedc).Remove(4)
+                For indice = 0 To arreglo3.Length - 1
+                    If arreglo3(indice) <> "" Then
+                        If indice < 4 Then
+                            If arreglo3(indice).Count > 4 Then
+                                NombreCorto2 = arreglo3(indice).Remove(4)
                                 NombreCorto = NombreCorto + " " + NombreCorto2
                             End If
                         End If
