@@ -56,8 +56,8 @@ Partial Public Class ReportePerfileriesgoInherentePorArea
     ''' </summary>
     Public Shared Function NombreEmpresaActual(ByVal IdEmpresa As Integer) As String
         Dim servicioEmpresa As Configuracion.IConfiguracionEmpresa = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa), Configuracion.IConfiguracionEmpresa)
-        Dim env As DsEmpresa = servicioEmpresa.CargarEmpresa(IdEmpresa)
-        Return env.tblEmpresa(0).nombreEmpresa
+        Dim dsEmpresa As DsEmpresa = servicioEmpresa.CargarEmpresa(IdEmpresa)
+        Return dsEmpresa.tblEmpresa(0).nombreEmpresa
 
     End Function
 
@@ -83,12 +83,12 @@ Partial Public Class ReportePerfileriesgoInherentePorArea
     ''' </summary>
     Public Shared Function NombreEstudioActual(ByVal IdEstudio As Integer) As String
 
-        Dim env As DsEstudio
+        Dim dsEstudio As DsEstudio
         Dim servicioEstudio As SistemaGestionRiesgos.ISistemaGestionRiesgosEtapaUno = _
             CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaUno), SistemaGestionRiesgos.ISistemaGestionRiesgosEtapaUno)
 
-        env = servicioEstudio.CargarEstudio(IdEstudio)
-        Return env.TblEstudio(0).nombreEstudio
+        dsEstudio = servicioEstudio.CargarEstudio(IdEstudio)
+        Return dsEstudio.TblEstudio(0).nombreEstudio
     End Function
 
     Public Shared Function ReportePerfilRiesgosInherentePorArea() As String
@@ -151,9 +151,9 @@ Partial Public Class ReportePerfileriesgoInherentePorArea
         ' One column and one axis label are added per row in the same order, so column i is
         ' labelled with that row's idArea. The height is the threat count, not the inherent-risk
         ' value.
-        For Each env As DsEstudioAmenazaArea.TblEstudioAmenazaAreaRow In valoresExposicion.TblEstudioAmenazaArea
-            colArea.AddItem(CType(env.totalAmenazas, Double))
-            Me.Chart1.PlotArea.XAxis.AddItem(CStr(env.idArea))
+        For Each fila As DsEstudioAmenazaArea.TblEstudioAmenazaAreaRow In valoresExposicion.TblEstudioAmenazaArea
+            colArea.AddItem(CType(fila.totalAmenazas, Double))
+            Me.Chart1.PlotArea.XAxis.AddItem(CStr(fila.idArea))
         Next
 
         ' With AutoScale off, the axis shows the idArea items added above instead of a numeric
@@ -181,7 +181,7 @@ Partial Public Class ReportePerfileriesgoInherentePorArea
         Dim servicioSgr As SistemaGestionRiesgos.ISistemaGestionRiesgosEtapaDos = _
       CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaDos), SistemaGestionRiesgos.ISistemaGestionRiesgosEtapaDos)
 
-        Dim tAs As DsEstudioAmenazaArea = servicioSgr.ConsultarRiesgoInherentePorAreaOrganizacional(IdEstudio)
+        Dim valoresExposicion As DsEstudioAmenazaArea = servicioSgr.ConsultarRiesgoInherentePorAreaOrganizacional(IdEstudio)
 
         Dim objectReport As Telerik.Reporting.Processing.Report = CType(sender, Telerik.Reporting.Processing.Report)
 
@@ -189,16 +189,16 @@ Partial Public Class ReportePerfileriesgoInherentePorArea
         ' name so Fields.idArea, Fields.RInherente and the others resolve.
         Dim table As New System.Data.DataTable("Table")
         '' This is one way for merging the data to a DataTable  
-        table.Merge(tAs.TblEstudioAmenazaArea)
+        table.Merge(valoresExposicion.TblEstudioAmenazaArea)
 
         objectReport.DataMember = "Table"
         objectReport.DataSource = table
 
         Dim servicioEmpresa As Configuracion.IConfiguracionEmpresa = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa), Configuracion.IConfiguracionEmpresa)
         ' Needs at least one company row for the logo, or the render fails.
-        Dim env As DsEmpresa = servicioEmpresa.CargarEmpresa(IdEmpresa)
+        Dim dsEmpresa As DsEmpresa = servicioEmpresa.CargarEmpresa(IdEmpresa)
 
-        Me.picLogo.Value = env.tblEmpresa(0).logo
+        Me.picLogo.Value = dsEmpresa.tblEmpresa(0).logo
 
     End Sub
 
