@@ -274,15 +274,15 @@ Public Class ReporteMatrizCategoriasVsAgentes
         Dim processingReport As Telerik.Reporting.Processing.Report
         Dim table As New DataTable
         Dim intType As Type = System.Type.GetType("System.Int32")
-        Dim stpe As Type = System.Type.GetType("System.String")
+        Dim stringType As Type = System.Type.GetType("System.String")
         table.Columns.Add("idAgente", intType)
-        table.Columns.Add("nombreAgente", stpe)
+        table.Columns.Add("nombreAgente", stringType)
 
         Dim columnIndex As Integer = 0
         For Each rowCategoria As DsCategoriaRiesgo.TblCategoriaRiesgoRow In ds.TblCategoriaRiesgo
             ' The name "categoria" plus the id must match the "=Fields.categoria" expression set
             ' for the cell below.
-            table.Columns.Add("categoria" & rowCategoria.idCategoriaRiesgo, stpe)
+            table.Columns.Add("categoria" & rowCategoria.idCategoriaRiesgo, stringType)
 
             ' Text boxes added by an earlier run of this event on the same definition are kept.
             ' columnIndex only advances when new boxes are created.

@@ -71,8 +71,8 @@ Partial Public Class ReportePEPorActividadAndArea
     ''' result, so an unknown company id throws instead of returning an empty name.
     ''' </summary>
     Public Shared Function NombreEmpresaActual(ByVal IdEmpresa As Integer)
-        Dim Cluster As Configuracion.IConfiguracionEmpresa = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa), Configuracion.IConfiguracionEmpresa)
-        Dim Empresa As DsEmpresa = Cluster.CargarEmpresa(IdEmpresa)
+        Dim configuracionEmpresa As Configuracion.IConfiguracionEmpresa = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa), Configuracion.IConfiguracionEmpresa)
+        Dim Empresa As DsEmpresa = configuracionEmpresa.CargarEmpresa(IdEmpresa)
         Return Empresa.tblEmpresa(0).nombreEmpresa
     End Function
 

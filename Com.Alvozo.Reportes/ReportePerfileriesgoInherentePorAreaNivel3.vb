@@ -166,8 +166,8 @@ Partial Public Class ReportePerfileriesgoInherentePorAreaNivel3
         series.Appearance.FillStyle.MainColor = System.Drawing.Color.Cyan
         series.Appearance.FillStyle.SecondColor = System.Drawing.Color.DarkCyan
 
-        Dim servprompreev2 As ISistemaGestionRiesgosEtapaDos = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaDos)
-        Dim dsRangoPerdidaEtapa2 As DsRangoPerdidaEstudio = servprompreev2.ConsultarDistribucionAmenazasEnRangosDePerdidaPorArea(IdEstudio, IdArea, IdNivel)
+        Dim servicioSgr As ISistemaGestionRiesgosEtapaDos = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaDos)
+        Dim dsRangoPerdidaEtapa2 As DsRangoPerdidaEstudio = servicioSgr.ConsultarDistribucionAmenazasEnRangosDePerdidaPorArea(IdEstudio, IdArea, IdNivel)
         Dim maximo As Integer = 0
         For Each rangoPerdida As DsRangoPerdidaEstudio.TblRangoPerdidaEstudioRow In dsRangoPerdidaEtapa2.TblRangoPerdidaEstudio
             ' A null count is plotted as 0 so every range still gets one bar, and bars stay paired

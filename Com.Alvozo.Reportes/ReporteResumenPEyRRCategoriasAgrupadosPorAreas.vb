@@ -163,7 +163,7 @@ Partial Public Class ReporteResumenPEyRRCategoriasAgrupadosPorAreas
 #Region "Funcion ObtenerValorProteccion()"
     Public Shared Function ObtenerValorProteccion(ByVal idEstudio As Integer, ByVal idArea As Integer) As String
         Dim daoIdProteccion As IDaoEstudioAmenazaControl = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoEstudioAmenazaControl)
-        Dim dbaise As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+        Dim dataBase As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
         Return daoIdProteccion.ObtenerValorProteccionAreaCategoria(idEstudio, idArea).ToString()
     End Function
 #End Region
@@ -171,7 +171,7 @@ Partial Public Class ReporteResumenPEyRRCategoriasAgrupadosPorAreas
 #Region "Funcion ObtenerProteccion(): Utiliza el id de proteccion existente y riesgo residual para obtener la descripcion de proteccion existente"
     Public Shared Function ObtenerProteccion(ByVal idEstudio As Integer, ByVal idArea As Integer, ByVal IdEmpresa As Integer) As String
         Dim daoIdProteccion As IDaoEstudioAmenazaControl = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoEstudioAmenazaControl)
-        Dim dbaise As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+        Dim dataBase As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
         ' The same area value picks both this description and the one in ObtenerRiesgoResidual, so
         ' each area footer runs both queries twice.
         Dim idProteccion As Integer = daoIdProteccion.ObtenerValorProteccionAreaCategoria(idEstudio, idArea)
@@ -185,7 +185,7 @@ Partial Public Class ReporteResumenPEyRRCategoriasAgrupadosPorAreas
 #Region "Funcion ObtenerRiesgoResidual():Utiliza el id de proteccion existente y riesgo residual para obtener la descripcion del riesgo residual"
     Public Shared Function ObtenerRiesgoResidual(ByVal idEstudio As Integer, ByVal idArea As Integer, ByVal IdEmpresa As Integer) As String
         Dim daoIdProteccion As IDaoEstudioAmenazaControl = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoEstudioAmenazaControl)
-        Dim dbaise As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+        Dim dataBase As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
         Dim idProteccion As Integer = daoIdProteccion.ObtenerValorProteccionAreaCategoria(idEstudio, idArea)
         Dim daoProteccion As IDaoProteccionExistenteRiesgoResidual = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoProteccionExistenteRiesgoResidual)
         Dim protRiesgo As DsProteccionRiesgo = daoProteccion.ConsultarDatosDeProteccion(IdEmpresa, idProteccion)
@@ -204,7 +204,7 @@ Partial Public Class ReporteResumenPEyRRCategoriasAgrupadosPorAreas
         Dim daoReporte As IDaoEstudioAmenazaControl = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoEstudioAmenazaControl)
 
         Dim processingReport = CType(sender, Telerik.Reporting.Processing.Report)
-        Dim dbaise As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+        Dim dataBase As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
 
         Dim tabla2 As New DataTable("Table")
 

@@ -71,12 +71,12 @@ Partial Public Class ReporteTortaIncumplimientosPorAreaOrganizacional
         Chart1.Legend.Appearance.Position.AlignedPosition = Telerik.Reporting.Charting.Styles.AlignedPositions.TopLeft
         Chart1.Legend.Visible = False
         Dim colores As System.Drawing.Color()
-        Dim asd As New Telerik.Reporting.Charting.ChartSeries
+        Dim serie As New Telerik.Reporting.Charting.ChartSeries
         ' Clearing first keeps slices from piling up if the chart asks for data more than once.
         Chart1.Series.Clear()
         Chart1.PlotArea.XAxis.Clear()
-        asd.Name = "Riesgos"
-        asd.Type = Telerik.Reporting.Charting.ChartSeriesType.Pie
+        serie.Name = "Riesgos"
+        serie.Type = Telerik.Reporting.Charting.ChartSeriesType.Pie
 
         Dim ctrl As ISistemaGestionRiesgosEtapaSiete = _
                         CType(LocalizadorServicios.ObtenerServicio( _
@@ -94,14 +94,14 @@ Partial Public Class ReporteTortaIncumplimientosPorAreaOrganizacional
         For Each drNormaEsta As DsMotivoIncumplimiento.TblMotivoIncumplimientoRow In ds2.TblMotivoIncumplimiento
             valorPresencia = ctrl.ConsultarNumeroVecesPresecenciaMotivoIncEnOficina(drTablaNormal.idEstudioOficina, drNormaEsta.idMotivoIncumplimiento)
             ' Every reason gets a slice, even with a count of zero, labelled by its id.
-            asd.AddItem(valorPresencia, drNormaEsta.idMotivoIncumplimiento)
+            serie.AddItem(valorPresencia, drNormaEsta.idMotivoIncumplimiento)
         Next
 
-        asd.Appearance.TextAppearance.TextProperties.Color = Color.Black
+        serie.Appearance.TextAppearance.TextProperties.Color = Color.Black
 
         Dim j As Integer = 0
         colores = {Color.Purple, Color.SteelBlue, Color.Aqua, Color.Yellow, Color.Navy, Color.Green, Color.Blue, Color.Red, Color.Cyan}
-        For Each serieItem As Telerik.Reporting.Charting.ChartSeriesItem In asd.Items
+        For Each serieItem As Telerik.Reporting.Charting.ChartSeriesItem In serie.Items
             ' The palette holds nine colours, indexes 0 to 8, so the index wraps after 8 and the
             ' tenth slice reuses Purple. Adding a colour means raising this bound.
             If (j > 8) Then
@@ -112,7 +112,7 @@ Partial Public Class ReporteTortaIncumplimientosPorAreaOrganizacional
             j = j + 1
         Next
 
-        Chart1.Series.Add(asd)
+        Chart1.Series.Add(serie)
 
 
     End Sub
