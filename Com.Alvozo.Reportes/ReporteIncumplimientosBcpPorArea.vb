@@ -188,7 +188,7 @@ Partial Public Class ReporteIncumplimientosBcpPorArea
                 Next
                 ' One axis label is added for each bar, in the same order, so label n sits under
                 ' bar n.
-                Me.Chart1.PlotArea.XAxis.AddItem(CStr(etiqueta))
+                Me.Chart1.PlotArea.XAxis.AddItem(etiqueta)
             Else
                 etiqueta = ""
                 oficinaArea = oficinaMonitoreoBcp.nombreArea
@@ -210,7 +210,7 @@ Partial Public Class ReporteIncumplimientosBcpPorArea
 
                     End If
                 Next
-                Me.Chart1.PlotArea.XAxis.AddItem(CStr(etiqueta))
+                Me.Chart1.PlotArea.XAxis.AddItem(etiqueta)
 
             End If
 
