@@ -66,18 +66,18 @@ Partial Public Class ReporteGraficaPEPorOficina
         Chart1.Legend.Appearance.Position.AlignedPosition = ContentAlignment.BottomCenter
         Chart1.Legend.Visible = False
 
-        Dim ItemNueva As New ChartSeries()
+        Dim serie As New ChartSeries()
 
         ' Clearing first keeps bars and axis labels from piling up if the data source is requested
         ' again.
         Chart1.Series.Clear()
         Chart1.PlotArea.XAxis.Clear()
 
-        ItemNueva.Type = ChartSeriesType.Bar
+        serie.Type = ChartSeriesType.Bar
 
-        ItemNueva.Appearance.LabelAppearance.Position.AlignedPosition = ContentAlignment.MiddleCenter
-        ItemNueva.Appearance.TextAppearance.TextProperties.Color = Color.Black
-        ItemNueva.Appearance.LabelAppearance.LabelLocation = StyleSeriesItemLabel.ItemLabelLocation.Auto
+        serie.Appearance.LabelAppearance.Position.AlignedPosition = ContentAlignment.MiddleCenter
+        serie.Appearance.TextAppearance.TextProperties.Color = Color.Black
+        serie.Appearance.LabelAppearance.LabelLocation = StyleSeriesItemLabel.ItemLabelLocation.Auto
 
         Dim monitoreoBcp As IMonitoreoBcp = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.MonitoreoBcp)
 
@@ -90,26 +90,26 @@ Partial Public Class ReporteGraficaPEPorOficina
         For Each oficina As DsOficinaMonitoreoBcp.TblOficinaMonitoreoBcpRow In ds.TblOficinaMonitoreoBcp
 
 
-            ItemNueva.AddItem(Convert.ToDouble(oficina.porcentajePE))
+            serie.AddItem(Convert.ToDouble(oficina.porcentajePE))
 
             ' Bands: below 40 is red, 40 to under 80 is yellow, and 80 to 100.01 is green. A value
             ' such as 39.5 is red because the first test wins.
             If Convert.ToDouble(oficina.porcentajePE) < 40 Then
-                ItemNueva(i).Appearance.FillStyle.MainColor = Color.Red
-                ItemNueva(i).Appearance.FillStyle.SecondColor = Color.DarkRed
-                ItemNueva.Appearance.TextAppearance.TextProperties.Color = Color.Black
+                serie(i).Appearance.FillStyle.MainColor = Color.Red
+                serie(i).Appearance.FillStyle.SecondColor = Color.DarkRed
+                serie.Appearance.TextAppearance.TextProperties.Color = Color.Black
                 i = i + 1
 
             ElseIf Convert.ToDouble(oficina.porcentajePE) > 39 And Convert.ToDouble(oficina.porcentajePE) < 80 Then
-                ItemNueva(i).Appearance.FillStyle.MainColor = Color.Yellow
-                ItemNueva(i).Appearance.FillStyle.SecondColor = Color.Gold
-                ItemNueva.Appearance.TextAppearance.TextProperties.Color = Color.Black
+                serie(i).Appearance.FillStyle.MainColor = Color.Yellow
+                serie(i).Appearance.FillStyle.SecondColor = Color.Gold
+                serie.Appearance.TextAppearance.TextProperties.Color = Color.Black
                 i = i + 1
 
             ElseIf Convert.ToDouble(oficina.porcentajePE) > 79 And Convert.ToDouble(oficina.porcentajePE) < 100.01 Then
-                ItemNueva(i).Appearance.FillStyle.MainColor = Color.LightGreen
-                ItemNueva(i).Appearance.FillStyle.SecondColor = Color.Green
-                ItemNueva.Appearance.TextAppearance.TextProperties.Color = Color.Black
+                serie(i).Appearance.FillStyle.MainColor = Color.LightGreen
+                serie(i).Appearance.FillStyle.SecondColor = Color.Green
+                serie.Appearance.TextAppearance.TextProperties.Color = Color.Black
                 i = i + 1
 
 
@@ -143,25 +143,25 @@ Partial Public Class ReporteGraficaPEPorOficina
 
         Next
 
-        Me.Chart1.Series.Add(ItemNueva)
+        Me.Chart1.Series.Add(serie)
 
-        ItemNueva = New ChartSeries()
-
-
-        ItemNueva.Type = Charting.ChartSeriesType.Bar
-        ItemNueva.Appearance.FillStyle.MainColor = Color.Snow
-        ItemNueva.Appearance.FillStyle.SecondColor = Color.AliceBlue
+        serie = New ChartSeries()
 
 
-        ItemNueva.Appearance.LabelAppearance.Position.AlignedPosition = ContentAlignment.MiddleCenter
-        ItemNueva.Appearance.TextAppearance.TextProperties.Color = Color.Black
-        ItemNueva.Appearance.LabelAppearance.LabelLocation = StyleSeriesItemLabel.ItemLabelLocation.Auto
+        serie.Type = Charting.ChartSeriesType.Bar
+        serie.Appearance.FillStyle.MainColor = Color.Snow
+        serie.Appearance.FillStyle.SecondColor = Color.AliceBlue
+
+
+        serie.Appearance.LabelAppearance.Position.AlignedPosition = ContentAlignment.MiddleCenter
+        serie.Appearance.TextAppearance.TextProperties.Color = Color.Black
+        serie.Appearance.LabelAppearance.LabelLocation = StyleSeriesItemLabel.ItemLabelLocation.Auto
 
         ' Reads the same rows in the same order as the first series, so each second bar pairs with
         ' its office label.
         For Each oficina As DsOficinaMonitoreoBcp.TblOficinaMonitoreoBcpRow In ds.TblOficinaMonitoreoBcp
 
-            ItemNueva.AddItem(Convert.ToDouble(oficina.porcentajeRR))
+            serie.AddItem(Convert.ToDouble(oficina.porcentajeRR))
         Next
 
 
@@ -175,7 +175,7 @@ Partial Public Class ReporteGraficaPEPorOficina
         Chart1.PlotArea.XAxis.Visible = Charting.Styles.ChartAxisVisibility.True
         Chart1.PlotArea.XAxis.Appearance.TextAppearance.TextProperties.Color = Color.Black
 
-        Me.Chart1.Series.Add(ItemNueva)
+        Me.Chart1.Series.Add(serie)
 
     End Sub
 

@@ -54,10 +54,10 @@ Partial Public Class ReporteGraficaRiesgoInherentePorAgente
         Amenazas.Appearance.TextAppearance.TextProperties.Color = Color.Black
         Amenazas.Appearance.LabelAppearance.LabelLocation = Telerik.Reporting.Charting.Styles.StyleSeriesItemLabel.ItemLabelLocation.Inside
 
-        Dim RiegoArea As ISistemaGestionRiesgosEtapaDos = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaDos), ISistemaGestionRiesgosEtapaDos)
+        Dim servicioSgr As ISistemaGestionRiesgosEtapaDos = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaDos), ISistemaGestionRiesgosEtapaDos)
         ' IdEstudio must be set before rendering, because it is 0 until then. If the study has no
         ' rows, an empty series is added and the designer's empty-series message shows.
-        Dim ds As DsEstudioAmenazaAgente = RiegoArea.ConsultarRiesgoInherentePorAgenteGenerador(IdEstudio)
+        Dim ds As DsEstudioAmenazaAgente = servicioSgr.ConsultarRiesgoInherentePorAgenteGenerador(IdEstudio)
         Chart1.Series.Clear()
         Chart1.PlotArea.XAxis.Clear()
 

@@ -147,11 +147,11 @@ Partial Public Class ReportePEPorArea
             Dim control As Integer
             Dim areaName As String = ""
             Dim str As String = rowArea.nombreArea
-            Dim Matrices() As String = Split(str, " ")
-            For control = 0 To Matrices.Length - 1
-                If Matrices(control) <> "" AndAlso control < 4 Then
-                    If Linq.Enumerable.Count(Of Char)(Matrices(control)) > 4 Then
-                        Dim str2 As String = Matrices(control).Remove(4)
+            Dim palabras() As String = Split(str, " ")
+            For control = 0 To palabras.Length - 1
+                If palabras(control) <> "" AndAlso control < 4 Then
+                    If Linq.Enumerable.Count(Of Char)(palabras(control)) > 4 Then
+                        Dim str2 As String = palabras(control).Remove(4)
                         areaName = areaName & " " & str2
                     End If
                 End If

@@ -265,8 +265,8 @@ Public Class ReportePerfilRIPorProceso
 
             Dim x As Integer
             Dim palabra2 As String
-            Dim sw As String
-            sw = ""
+            Dim etiqueta As String
+            etiqueta = ""
             nombreEstudio = dr.nombreEstudio
             palabras = Split(nombreEstudio, " ")
 
@@ -279,13 +279,13 @@ Public Class ReportePerfilRIPorProceso
                 If (palabras(x) <> "" AndAlso x < 4) Then
                     If (palabras(x).Count > 4) Then
                         palabra2 = palabras(x).Remove(4)
-                        sw = sw & " " & palabra2
+                        etiqueta = etiqueta & " " & palabra2
                     End If
 
                 End If
             Next
 
-            Me.Chart1.PlotArea.XAxis.AddItem(sw)
+            Me.Chart1.PlotArea.XAxis.AddItem(etiqueta)
             serieMuyAlto.AddItem(CDbl(dr.totalAmenazasMuyAlto))
             serieMuyAlto.Items(indice).Appearance.FillStyle.MainColor = Color.Red
             serieMuyAlto.Items(indice).Appearance.FillStyle.SecondColor = Color.DarkRed
