@@ -110,14 +110,14 @@ Partial Public Class ReporteIncumplimientosBcpPorArea
         Me.Chart1.PlotArea.XAxis.Clear()
         serieProteccion.Name = My.Resources.Idioma.ProteccionExistente
         serieProteccion.Type = CType(2, Telerik.Reporting.Charting.ChartSeriesType)
-        Dim servicioConfiguracionBcp As Global.Com.Alvozo.LogicaNegocio.BCP.IMonitoreoBcp = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.MonitoreoBcp)
+        Dim servicioMonitoreoBcp As Global.Com.Alvozo.LogicaNegocio.BCP.IMonitoreoBcp = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.MonitoreoBcp)
         'traer el total de incumplimientos de cada oficina mediante el conteo de cada motivo de incumplimiento
-        Dim dsMotivoIncumplimientoBcp As Global.Com.Alvozo.LogicaNegocio.DsMotivoIncumplimientoBcp = servicioConfiguracionBcp.ConsultarMotivosIncumplimientoReqBcpPorIdMonitoreo(Me.IdMonitoreoBcp)
+        Dim dsMotivoIncumplimientoBcp As Global.Com.Alvozo.LogicaNegocio.DsMotivoIncumplimientoBcp = servicioMonitoreoBcp.ConsultarMotivosIncumplimientoReqBcpPorIdMonitoreo(Me.IdMonitoreoBcp)
         Dim dsOficinaMonitoreoBcp As Global.Com.Alvozo.LogicaNegocio.DsOficinaMonitoreoBcp
 
         Dim cantidad As Integer
 
-        dsOficinaMonitoreoBcp = servicioConfiguracionBcp.ConsultarAreasOficinasSeleccionadasParaMonitoreo(Me.IdMonitoreoBcp)
+        dsOficinaMonitoreoBcp = servicioMonitoreoBcp.ConsultarAreasOficinasSeleccionadasParaMonitoreo(Me.IdMonitoreoBcp)
         Dim numFila As Integer = 0
         Dim contador As Integer
         Dim proteccion As Decimal
@@ -135,7 +135,7 @@ Partial Public Class ReporteIncumplimientosBcpPorArea
         For Each oficinaMonitoreoBcp As Global.Com.Alvozo.LogicaNegocio.DsOficinaMonitoreoBcp.TblOficinaMonitoreoBcpRow In dsOficinaMonitoreoBcp.TblOficinaMonitoreoBcp
             suma = 0
             For Each motivoIncumplimientoBcp As Global.Com.Alvozo.LogicaNegocio.DsMotivoIncumplimientoBcp.TblMotivoIncumplimientoBcpRow In dsMotivoIncumplimientoBcp.TblMotivoIncumplimientoBcp
-                cantidad = servicioConfiguracionBcp.ConsultarNumVecesDeMotivoIncumplimientoPorOficina(oficinaMonitoreoBcp.idOficina, motivoIncumplimientoBcp.idMotivoIncumplimientoBcp)
+                cantidad = servicioMonitoreoBcp.ConsultarNumVecesDeMotivoIncumplimientoPorOficina(oficinaMonitoreoBcp.idOficina, motivoIncumplimientoBcp.idMotivoIncumplimientoBcp)
                 suma = suma + cantidad
             Next
 
@@ -261,9 +261,9 @@ Partial Public Class ReporteIncumplimientosBcpPorArea
     Private Sub ReporteIncumplimientosBcpPorArea_NeedDataSource(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.NeedDataSource
         'traer el total de incumplimientos de cada oficina mediante el conteo de cada motivo de incumplimiento
 
-        Dim servicioConfiguracionBcp As Global.Com.Alvozo.LogicaNegocio.BCP.IMonitoreoBcp = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.MonitoreoBcp)
-        Dim dsMotivoIncumplimientoBcp As Global.Com.Alvozo.LogicaNegocio.DsMotivoIncumplimientoBcp = servicioConfiguracionBcp.ConsultarMotivosIncumplimientoReqBcpPorIdMonitoreo(Me.IdMonitoreoBcp)
-        Dim dsOficinaMonitoreoBcp As Global.Com.Alvozo.LogicaNegocio.DsOficinaMonitoreoBcp = servicioConfiguracionBcp.ConsultarAreasOficinasSeleccionadasParaMonitoreo(Me.IdMonitoreoBcp)
+        Dim servicioMonitoreoBcp As Global.Com.Alvozo.LogicaNegocio.BCP.IMonitoreoBcp = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.MonitoreoBcp)
+        Dim dsMotivoIncumplimientoBcp As Global.Com.Alvozo.LogicaNegocio.DsMotivoIncumplimientoBcp = servicioMonitoreoBcp.ConsultarMotivosIncumplimientoReqBcpPorIdMonitoreo(Me.IdMonitoreoBcp)
+        Dim dsOficinaMonitoreoBcp As Global.Com.Alvozo.LogicaNegocio.DsOficinaMonitoreoBcp = servicioMonitoreoBcp.ConsultarAreasOficinasSeleccionadasParaMonitoreo(Me.IdMonitoreoBcp)
 
         Dim cantidad As Integer
         Dim total As Integer
@@ -363,7 +363,7 @@ Partial Public Class ReporteIncumplimientosBcpPorArea
             For columnaCount = 4 To tblReporteIncumplimientosBcpPorArea.Columns.Count - 2
                 ' Item 0 is idOficina, the first column added. This is the same office id the
                 ' chart uses for its counts.
-                cantidad = servicioConfiguracionBcp.ConsultarNumVecesDeMotivoIncumplimientoPorOficina(fila.Item(0), dsMotivoIncumplimientoBcp.TblMotivoIncumplimientoBcp(columnaCount - 4).idMotivoIncumplimientoBcp)
+                cantidad = servicioMonitoreoBcp.ConsultarNumVecesDeMotivoIncumplimientoPorOficina(fila.Item(0), dsMotivoIncumplimientoBcp.TblMotivoIncumplimientoBcp(columnaCount - 4).idMotivoIncumplimientoBcp)
                 fila.Item(tblReporteIncumplimientosBcpPorArea.Columns.Item(columnaCount)) = cantidad
                 total = total + cantidad
             Next

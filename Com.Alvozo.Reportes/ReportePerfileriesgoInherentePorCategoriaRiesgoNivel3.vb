@@ -105,9 +105,9 @@ Partial Public Class ReportePerfileriesgoInherentePorCategoriaRiesgoNivel3
     ''' </summary>
     ''' <param name="IdEstudio">Id del estudio</param>
     Public Shared Function NombreEstudioActual(ByVal IdEstudio As Integer) As String
-        Dim gestorAuditoria As ISistemaGestionRiesgosEtapaUno = _
+        Dim servicioEstudio As ISistemaGestionRiesgosEtapaUno = _
               CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaUno), ISistemaGestionRiesgosEtapaUno)
-        Dim dataset As DsEstudio = gestorAuditoria.CargarEstudio(IdEstudio)
+        Dim dataset As DsEstudio = servicioEstudio.CargarEstudio(IdEstudio)
         ' Takes the first row, so an unknown study id returns no row and the call throws.
         Return dataset.TblEstudio(0).nombreEstudio
     End Function
