@@ -59,22 +59,22 @@ Partial Public Class AmenazasSinControles
     End Function 'NombreEmpresaActual
 
     Public Shared Function Pagina() As String
-        Return CType(My.Resources.Idioma.Pagina, String)
+        Return My.Resources.Idioma.Pagina
     End Function
 
 #End Region
 
 #Region "Lenguaje"
     Public Shared Function NombreEmpresa() As String
-        Return CType(My.Resources.Idioma.NombreEmpresaShort, String)
+        Return My.Resources.Idioma.NombreEmpresaShort
     End Function
 
     Public Shared Function NombreEstudio() As String
-        Return CType(My.Resources.Idioma.NombreEstudio, String)
+        Return My.Resources.Idioma.NombreEstudio
     End Function
 
     Public Shared Function NombreEstudioCompleto() As String
-        Return CType(My.Resources.Idioma.NombreEstudioCompleto, String)
+        Return My.Resources.Idioma.NombreEstudioCompleto
     End Function
 
 #End Region
@@ -109,44 +109,44 @@ Partial Public Class AmenazasSinControles
 
 #Region "Títulos"
     Public Shared Function ReporteProteccionExistentePorEscenarioYAmenaza() As String
-        Return CType(My.Resources.Idioma.ReportePEEscenarioAmenazaSinControl, String)
+        Return My.Resources.Idioma.ReportePEEscenarioAmenazaSinControl
     End Function
 
     Public Shared Function Escenario() As String
-        Return CType(My.Resources.Idioma.Escenario, String)
+        Return My.Resources.Idioma.Escenario
     End Function
     Public Shared Function Amenaza() As String
-        Return CType(My.Resources.Idioma.Amenaza, String)
+        Return My.Resources.Idioma.Amenaza
     End Function
     Public Shared Function Control() As String
-        Return CType(My.Resources.Idioma.Control, String)
+        Return My.Resources.Idioma.Control
     End Function
     Public Shared Function RiesgoInherente() As String
-        Return CType(My.Resources.Idioma.RiesgoInherente, String)
+        Return My.Resources.Idioma.RiesgoInherente
     End Function
     Public Shared Function RiesgoDespuesDeControles() As String
-        Return CType(My.Resources.Idioma.RiesgoDespuesDeControles, String)
+        Return My.Resources.Idioma.RiesgoDespuesDeControles
     End Function
     Public Shared Function ProteccionExistente() As String
-        Return CType(My.Resources.Idioma.ProteccionExistente, String)
+        Return My.Resources.Idioma.ProteccionExistente
     End Function
     Public Shared Function RiesgoResidual() As String
-        Return CType(My.Resources.Idioma.RiesgoResidual, String)
+        Return My.Resources.Idioma.RiesgoResidual
     End Function
     Public Shared Function PromedioPorClaseControl() As String
-        Return CType(My.Resources.Idioma.PromedioPorClaseControl, String)
+        Return My.Resources.Idioma.PromedioPorClaseControl
     End Function
     Public Shared Function CumpleLaMezcla() As String
-        Return CType(My.Resources.Idioma.CumpleLaMezcla, String)
+        Return My.Resources.Idioma.CumpleLaMezcla
     End Function
     ''' <summary>
     ''' Shows criterio1 as the localized yes or no text.
     ''' </summary>
     Public Shared Function CumpleMezcla(ByVal criterio As Boolean) As String
         If (criterio = True) Then
-            Return CType(My.Resources.Idioma.Si, String)
+            Return My.Resources.Idioma.Si
         Else
-            Return CType(My.Resources.Idioma.No, String)
+            Return My.Resources.Idioma.No
         End If
     End Function
     ''' <summary>
@@ -154,20 +154,20 @@ Partial Public Class AmenazasSinControles
     ''' </summary>
     Public Shared Function CostoBen(ByVal criterio As Boolean) As String
         If (criterio = True) Then
-            Return CType(My.Resources.Idioma.Razonable, String)
+            Return My.Resources.Idioma.Razonable
         Else
-            Return CType(My.Resources.Idioma.NoRazonable, String)
+            Return My.Resources.Idioma.NoRazonable
         End If
     End Function
     Public Shared Function CostoBeneficio() As String
-        Return CType(My.Resources.Idioma.CostoBeneficio, String)
+        Return My.Resources.Idioma.CostoBeneficio
     End Function
 
     Public Shared Function Tipo() As String
-        Return CType(My.Resources.Idioma.Tipo, String)
+        Return My.Resources.Idioma.Tipo
     End Function
     Public Shared Function Clase() As String
-        Return CType(My.Resources.Idioma.Clase, String)
+        Return My.Resources.Idioma.Clase
     End Function
 #End Region
 
@@ -197,7 +197,7 @@ Partial Public Class AmenazasSinControles
     ''' the word.
     ''' </summary>
     Public Shared Function de() As String
-        Return " " + CStr(My.Resources.Idioma.de) + " "
+        Return " " + My.Resources.Idioma.de + " "
     End Function
 
     ''' <summary>
