@@ -59,11 +59,11 @@ Partial Public Class ReporteAmenazaControl
     End Function
 
     Public Shared Function NombreEmpresaActual(ByVal IdEmpresa As Integer)
-        Dim Serd As Com.Alvozo.LogicaNegocio.Configuracion.IConfiguracionEmpresa
-        Serd = Com.Alvozo.LogicaNegocio.LocalizadorServicios.ObtenerServicio(com.alvozo.LogicaNegocio.LocalizadorServicios.ConfiguracionEmpresa)
+        Dim servicioEmpresa As Com.Alvozo.LogicaNegocio.Configuracion.IConfiguracionEmpresa
+        servicioEmpresa = Com.Alvozo.LogicaNegocio.LocalizadorServicios.ObtenerServicio(com.alvozo.LogicaNegocio.LocalizadorServicios.ConfiguracionEmpresa)
         Dim Tabla As DsEmpresa
 
-        Tabla = Serd.CargarEmpresa(IdEmpresa)
+        Tabla = servicioEmpresa.CargarEmpresa(IdEmpresa)
         ' Expects a company row for the id; with none, index 0 throws.
         Return Tabla.tblEmpresa(0).nombreEmpresa
     End Function

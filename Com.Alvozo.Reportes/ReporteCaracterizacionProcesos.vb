@@ -804,7 +804,7 @@ Public Class ReporteCaracterizacionProcesos
     ''' </summary>
     Private Sub ReporteCaracterizacionProcesos_NeedDataSource(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.NeedDataSource
         '1. Creamos los DAO
-        Dim barridoServicio As IDaoCaracterizacion = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoCaracterizacion)
+        Dim daoCaracterizacion As IDaoCaracterizacion = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoCaracterizacion)
         Dim dataBase As IDataBase
         Dim servicioConfiguracion As IConfiguracionEmpresa
 
@@ -819,7 +819,7 @@ Public Class ReporteCaracterizacionProcesos
 
 
         '2. Instanciar lista de reportes
-        Dim datoCaracterizacion As DataSet = barridoServicio.ConsultaReporteCaracterizacionProceso(Me.IdEstudio)
+        Dim datoCaracterizacion As DataSet = daoCaracterizacion.ConsultaReporteCaracterizacionProceso(Me.IdEstudio)
 
         '3. Mezclar Resultados
         resultDataTable.Merge(datoCaracterizacion.Tables(0))

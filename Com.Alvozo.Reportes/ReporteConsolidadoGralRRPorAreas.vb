@@ -154,7 +154,7 @@ Partial Public Class ReporteConsolidadoGralRRPorAreas
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub ReporteConsolidadoGralRRPorAreas_NeedDataSource(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.NeedDataSource
-        Dim REF As IConsolidadoRiesgoResidual = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConsolidadoRiesgoResidual)
+        Dim servicioConsolidado As IConsolidadoRiesgoResidual = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConsolidadoRiesgoResidual)
         Dim AreasColectadas As DsAreaOrganizacional
         Dim tabla As DataTable
         ' The data goes on the processing instance passed as sender, not on the report definition.
@@ -164,9 +164,9 @@ Partial Public Class ReporteConsolidadoGralRRPorAreas
         ' The data source and both charts each run this same query branch; they must stay
         ' identical or the table rows and chart bars will describe different areas.
         If IdTipoMacroproceso <> 0 Then
-            AreasColectadas = REF.ConsultarConsolidadoRiesgoResidualPorTipoProcesoPorArea(IdEmpresa, IdTipoMacroproceso)
+            AreasColectadas = servicioConsolidado.ConsultarConsolidadoRiesgoResidualPorTipoProcesoPorArea(IdEmpresa, IdTipoMacroproceso)
         Else
-            AreasColectadas = REF.ConsultarConsolidadoRiesgoResidualGeneralPorArea(IdEmpresa)
+            AreasColectadas = servicioConsolidado.ConsultarConsolidadoRiesgoResidualGeneralPorArea(IdEmpresa)
         End If
 
         ' Merge copies the rows into a table named "Table", which is the name DataMember must
@@ -201,14 +201,14 @@ Partial Public Class ReporteConsolidadoGralRRPorAreas
 
         Dim areas As String
 
-        Dim REF As IConsolidadoRiesgoResidual = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConsolidadoRiesgoResidual)
+        Dim servicioConsolidado As IConsolidadoRiesgoResidual = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConsolidadoRiesgoResidual)
 
         Dim AreasColectadas As DsAreaOrganizacional
 
         If IdTipoMacroproceso <> 0 Then
-            AreasColectadas = REF.ConsultarConsolidadoRiesgoResidualPorTipoProcesoPorArea(IdEmpresa, IdTipoMacroproceso)
+            AreasColectadas = servicioConsolidado.ConsultarConsolidadoRiesgoResidualPorTipoProcesoPorArea(IdEmpresa, IdTipoMacroproceso)
         Else
-            AreasColectadas = REF.ConsultarConsolidadoRiesgoResidualGeneralPorArea(IdEmpresa)
+            AreasColectadas = servicioConsolidado.ConsultarConsolidadoRiesgoResidualGeneralPorArea(IdEmpresa)
         End If
 
         Dim nombreCompleto As String
@@ -333,14 +333,14 @@ Partial Public Class ReporteConsolidadoGralRRPorAreas
 
         Dim areas As String
 
-        Dim REF As IConsolidadoRiesgoResidual = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConsolidadoRiesgoResidual)
+        Dim servicioConsolidado As IConsolidadoRiesgoResidual = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConsolidadoRiesgoResidual)
 
         Dim AreasColectadas As DsAreaOrganizacional
 
         If IdTipoMacroproceso <> 0 Then
-            AreasColectadas = REF.ConsultarConsolidadoRiesgoResidualPorTipoProcesoPorArea(IdEmpresa, IdTipoMacroproceso)
+            AreasColectadas = servicioConsolidado.ConsultarConsolidadoRiesgoResidualPorTipoProcesoPorArea(IdEmpresa, IdTipoMacroproceso)
         Else
-            AreasColectadas = REF.ConsultarConsolidadoRiesgoResidualGeneralPorArea(IdEmpresa)
+            AreasColectadas = servicioConsolidado.ConsultarConsolidadoRiesgoResidualGeneralPorArea(IdEmpresa)
         End If
 
         Dim nombreCompleto As String

@@ -122,11 +122,11 @@ Partial Public Class ReporteCumplNormasPorOficina
         csCumpl.Appearance.LabelAppearance.Position.AlignedPosition = Styles.AlignedPositions.Top
         csCumpl.Appearance.TextAppearance.TextProperties.Color = Color.Black
         csCumpl.Appearance.LabelAppearance.LabelLocation = Styles.StyleSeriesItemLabel.ItemLabelLocation.Auto
-        Dim RH As IAuditoriaSGR = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.AuditoriaSGR)
-        Dim dtRH As DsOficinaAuditoria = RH.ConsultarPorcentajeCumplimientoNormasPorOficinas(IdPlanAuditoria, IdArea)
+        Dim servicioAuditoria As IAuditoriaSGR = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.AuditoriaSGR)
+        Dim dsOficinas As DsOficinaAuditoria = servicioAuditoria.ConsultarPorcentajeCumplimientoNormasPorOficinas(IdPlanAuditoria, IdArea)
 
         ' Bars and axis labels are added in the same row order, so label i names bar i.
-        For Each renglon As DsOficinaAuditoria.TblOficinaAuditoriaRow In dtRH.TblOficinaAuditoria
+        For Each renglon As DsOficinaAuditoria.TblOficinaAuditoriaRow In dsOficinas.TblOficinaAuditoria
             ' The bar height is the value converted to Double; the original value is used as the
             ' bar's label.
             csCumpl.AddItem(Convert.ToDouble(renglon.proteccionExistenteAuditoria), renglon.proteccionExistenteAuditoria)

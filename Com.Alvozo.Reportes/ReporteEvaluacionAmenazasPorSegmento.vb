@@ -381,8 +381,8 @@ Public Class ReporteEvaluacionAmenazasPorSegmento
     Public Shared Function NombreEstudioActual(ByVal IdEstudio As Integer)
 
         Dim resultado As DsEstudio
-        Dim serVrvSeguridad As ISistemaGestionRiesgosEtapaUno = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaUno)
-        resultado = serVrvSeguridad.CargarEstudio(IdEstudio)
+        Dim servicioEtapaUno As ISistemaGestionRiesgosEtapaUno = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaUno)
+        resultado = servicioEtapaUno.CargarEstudio(IdEstudio)
         ' Only the first row is read; an unknown study makes this throw.
         Return resultado.TblEstudio(0).nombreEstudio
     End Function

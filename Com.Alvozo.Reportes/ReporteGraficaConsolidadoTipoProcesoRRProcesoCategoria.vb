@@ -48,9 +48,9 @@ Partial Public Class ReporteGraficaConsolidadoTipoProcesoRRProcesoCategoria
         serie.Appearance.TextAppearance.TextProperties.Color = Color.Black
         serie.Appearance.LabelAppearance.LabelLocation = CType(0, Telerik.Reporting.Charting.Styles.StyleSeriesItemLabel.ItemLabelLocation)
         Dim abc As String
-        Dim objjs As ConsolidadoRiesgo.IConsolidadoRiesgoResidual = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConsolidadoRiesgoResidual)
+        Dim servicioConsolidado As ConsolidadoRiesgo.IConsolidadoRiesgoResidual = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConsolidadoRiesgoResidual)
 
-        Dim datos As DsRiesgoAmenazaEstudio = objjs.ConsultarConsolidadoRiesgoResidualPorTipoProcesoPorProcesoAndCategoria(DatosConsulta)
+        Dim datos As DsRiesgoAmenazaEstudio = servicioConsolidado.ConsultarConsolidadoRiesgoResidualPorTipoProcesoPorProcesoAndCategoria(DatosConsulta)
 
         Dim contador_serie1 As Integer = 0
 
