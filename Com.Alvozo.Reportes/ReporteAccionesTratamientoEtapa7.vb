@@ -122,14 +122,14 @@ Partial Public Class ReporteAccionesTratamientoEtapa7
         Dim db As AccesoDatos.IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
         ' The table name must match the DataMember set below. Groups and text boxes read
         ' idEscenario, idAmenaza, descripcionAccion and the other fields from these rows.
-        Dim dtfake As New DataTable("Table")
+        Dim tabla As New DataTable("Table")
 
         ' IdEstudio and IdPlanMejoramientoGeneral are read from the properties here, so both must
         ' be set before rendering.
-        dtfake.Merge(dao.ReporteAccionesMejoramiento(IdEstudio, Me.IdPlanMejoramientoGeneral).Tables(0))
+        tabla.Merge(dao.ReporteAccionesMejoramiento(IdEstudio, Me.IdPlanMejoramientoGeneral).Tables(0))
 
         processingReport.DataMember = "Table"
-        processingReport.DataSource = dtfake
+        processingReport.DataSource = tabla
 
 
         Dim configEmpresa As LogicaNegocio.Configuracion.IConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)

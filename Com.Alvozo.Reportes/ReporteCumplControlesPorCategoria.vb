@@ -144,7 +144,7 @@ Partial Public Class ReporteCumplControlesPorCategoria
 
             ' Split the text at every blank space.
             Dim strWordsSplit() As String = Split(strDescri, " ")
-            Dim estudia As String
+            Dim abreviatura As String
 
             ' Empty pieces from repeated spaces still count toward the four-word limit. For
             ' example, "Seguridad de la Informacion" gives " Segu Info". The label always starts
@@ -155,8 +155,8 @@ Partial Public Class ReporteCumplControlesPorCategoria
                 If strWordsSplit(j) <> "" Then
                     If j < 4 Then
                         If strWordsSplit(j).Count > 4 Then
-                            estudia = strWordsSplit(j).Remove(4)
-                            Cadena = Cadena + " " + estudia
+                            abreviatura = strWordsSplit(j).Remove(4)
+                            Cadena = Cadena + " " + abreviatura
                         End If
                     End If
                 End If

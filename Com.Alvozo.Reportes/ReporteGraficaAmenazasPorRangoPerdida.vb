@@ -62,8 +62,8 @@ Partial Public Class ReporteGraficaAmenazasPorRangoPerdida
         Dim daoEstudioAmenaza As DaoEstudioAmenaza
         Dim x As Integer
         Dim dsCriticidad As DsCriticidad
-        Dim articulosEncontrados As Integer
-        Dim totalArticulos As Integer
+        Dim amenazasEncontradas As Integer
+        Dim totalAmenazas As Integer
         Dim dsRangoPerdida As DsRangoPerdida
         Dim sistemaGestionRiesgosEtapaSiete As ISistemaGestionRiesgosEtapaSiete
         sistemaGestionRiesgosEtapaSiete = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaSiete)
@@ -101,17 +101,17 @@ Partial Public Class ReporteGraficaAmenazasPorRangoPerdida
             tFila = dtGrafico.NewRow
             tFila("idRango") = tRangoPerdida.idRango
             tFila("valorInicial_valorFinal") = tRangoPerdida.valorInicial_valorFinal
-            totalArticulos = 0
+            totalAmenazas = 0
             ' Counts run over the level columns only, skipping idRango, the label and "total".
             ' With 7 columns, x runs 2 to 5 and level x-2 runs 0 to 3.
             For x = 2 To dtGrafico.Columns.Count - 2
                 ' tFila(0) is the idRango just set on this row.
-                articulosEncontrados = daoEstudioAmenaza.CantidadAmenazasPorRangoYNivel(IdEstudio, CInt(tFila(0)), dsCriticidad.TblCriticidad(x - 2).idNivel).TblEstudioAmenaza.Count
+                amenazasEncontradas = daoEstudioAmenaza.CantidadAmenazasPorRangoYNivel(IdEstudio, CInt(tFila(0)), dsCriticidad.TblCriticidad(x - 2).idNivel).TblEstudioAmenaza.Count
                 ' Level and total columns are String typed, so counts are stored as text.
-                tFila(x) = articulosEncontrados
-                totalArticulos = totalArticulos + articulosEncontrados
+                tFila(x) = amenazasEncontradas
+                totalAmenazas = totalAmenazas + amenazasEncontradas
             Next
-            tFila("total") = totalArticulos
+            tFila("total") = totalAmenazas
             dtGrafico.Rows.Add(tFila)
         Next
         Return dtGrafico

@@ -73,11 +73,11 @@ Partial Public Class ReporteGraficaConsolidadoGeneralRIPorAreas
             Dim areaOrg As String
 
             areaOrg = ""
-            Dim prueba As String = dr.nombreArea
+            Dim nombreArea As String = dr.nombreArea
             ' Only words longer than four characters among the first four tokens are kept,
             ' each cut to four. For example, "Direccion de Recursos Humanos" becomes " Dire
             ' Recu Huma", with a leading space.
-            Dim sPalabras = Split(prueba)
+            Dim sPalabras = Split(nombreArea)
             For j = 0 To sPalabras.Length - 1
                 If sPalabras(j) <> "" Then
                     If System.Linq.Enumerable.Count(sPalabras(j)) > 4 Then

@@ -47,7 +47,7 @@ Partial Public Class ReporteGraficaConsolidadoTipoProcesoRRProcesoCategoria
         serie.Appearance.LabelAppearance.Position.AlignedPosition = Telerik.Reporting.Charting.Styles.AlignedPositions.Center
         serie.Appearance.TextAppearance.TextProperties.Color = Color.Black
         serie.Appearance.LabelAppearance.LabelLocation = CType(0, Telerik.Reporting.Charting.Styles.StyleSeriesItemLabel.ItemLabelLocation)
-        Dim abc As String
+        Dim etiqueta As String
         Dim servicioConsolidado As ConsolidadoRiesgo.IConsolidadoRiesgoResidual = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConsolidadoRiesgoResidual)
 
         Dim datos As DsRiesgoAmenazaEstudio = servicioConsolidado.ConsultarConsolidadoRiesgoResidualPorTipoProcesoPorProcesoAndCategoria(DatosConsulta)
@@ -79,7 +79,7 @@ Partial Public Class ReporteGraficaConsolidadoTipoProcesoRRProcesoCategoria
                 serie.Appearance.TextAppearance.TextProperties.Color = Color.Black
                 contador_serie1 += 1
             End If
-            abc = ""
+            etiqueta = ""
             Dim arreglo() As String
             Dim cadena As String = row_categoria.descripcionCategoria
             arreglo = Split(cadena, " ")
@@ -92,12 +92,12 @@ Partial Public Class ReporteGraficaConsolidadoTipoProcesoRRProcesoCategoria
                     If i < 4 Then
                         If arreglo(i).Count > 4 Then
                             Dim x As String = arreglo(i).Remove(4)
-                            abc = abc + " " + x
+                            etiqueta = etiqueta + " " + x
                         End If
                     End If
                 End If
             Next
-            Chart1.PlotArea.XAxis.AddItem(abc)
+            Chart1.PlotArea.XAxis.AddItem(etiqueta)
         Next
 
         Chart1.Series.Add(serie)
