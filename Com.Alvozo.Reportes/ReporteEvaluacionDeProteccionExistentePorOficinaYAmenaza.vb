@@ -333,8 +333,7 @@ Partial Public Class ReporteEvaluacionDeProteccionExistentePorOficinaYAmenaza
     Private Sub TextBox27_ItemDataBound(sender As Object, e As EventArgs) Handles TextBox27.ItemDataBound
         Dim PE As String
 
-        Dim ss = DirectCast(sender, Processing.TextBox).Value
-        PE = CType((ss), String)
+        PE = CType(DirectCast(sender, Processing.TextBox).Value, String)
         CType(sender, Processing.TextBox).Value = My.Resources.Idioma.PE + ": " + PE + " %"
     End Sub
 
@@ -344,8 +343,7 @@ Partial Public Class ReporteEvaluacionDeProteccionExistentePorOficinaYAmenaza
     Private Sub TextBox29_ItemDataBound(sender As Object, e As EventArgs) Handles TextBox29.ItemDataBound
         Dim RR As String
 
-        Dim ss = DirectCast(sender, Processing.TextBox).Value
-        RR = CType((ss), String)
+        RR = CType(DirectCast(sender, Processing.TextBox).Value, String)
         CType(sender, Processing.TextBox).Value = My.Resources.Idioma.RR + ": " + RR + " %"
     End Sub
 
