@@ -36,9 +36,9 @@ Partial Public Class ReporteAmenazaControl
         ' The sender is the processing instance, so the data source is set on it rather than on
         ' this definition.
         Dim report As Telerik.Reporting.Processing.Report = DirectCast(sender, Telerik.Reporting.Processing.Report)
-        Dim Ser As Com.Alvozo.AccesoDatos.ConfiguracionElementoSGR.IDaoAmenazaControl = Com.Alvozo.AccesoDatos.LocalizadorAccesoDatos.ObtenerServicio(Com.Alvozo.AccesoDatos.LocalizadorAccesoDatos.DaoAmenazaControl)
+        Dim daoAmenazaControl As Com.Alvozo.AccesoDatos.ConfiguracionElementoSGR.IDaoAmenazaControl = Com.Alvozo.AccesoDatos.LocalizadorAccesoDatos.ObtenerServicio(Com.Alvozo.AccesoDatos.LocalizadorAccesoDatos.DaoAmenazaControl)
         Dim newTable As New DataTable("Table")
-        Dim tabla As DataTable = Ser.ConsultarAmenazaControlPoridEmpresa(Me.IdEmpresa).TblAmenazaControl
+        Dim tabla As DataTable = daoAmenazaControl.ConsultarAmenazaControlPoridEmpresa(Me.IdEmpresa).TblAmenazaControl
         newTable.Merge(tabla)
         ' Must match the name given to newTable above.
         report.DataMember = "Table"

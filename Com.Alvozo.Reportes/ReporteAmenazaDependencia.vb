@@ -88,9 +88,9 @@ Public Class ReporteAmenazaDependencia
     ''' <param name="IdEstudio">identificador del estudio</param>
     ''' <returns>nombre del estudio</returns>
     Public Shared Function NombreEstudioActual(ByVal IdEstudio As Integer)
-        Dim ACAImpl As Com.Alvozo.LogicaNegocio.SistemaGestionRiesgos.ISistemaGestionRiesgosEtapaUno
-        ACAImpl = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaUno)
-        Dim resultado As DsEstudio = ACAImpl.CargarEstudio(IdEstudio)
+        Dim servicioEtapaUno As Com.Alvozo.LogicaNegocio.SistemaGestionRiesgos.ISistemaGestionRiesgosEtapaUno
+        servicioEtapaUno = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaUno)
+        Dim resultado As DsEstudio = servicioEtapaUno.CargarEstudio(IdEstudio)
         Return resultado.TblEstudio(0).nombreEstudio
     End Function
 
@@ -135,13 +135,13 @@ Public Class ReporteAmenazaDependencia
     ''' </summary>
     ''' <returns>el dateset lleno</returns>
     Private Function LlenarDatos() As DsEstudioAmenazaArea
-        Dim ACAImpl As LogicaNegocio.SistemaGestionRiesgos.ISistemaGestionRiesgosEtapaDos
-        ACAImpl = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaDos)
+        Dim servicioEtapaDos As LogicaNegocio.SistemaGestionRiesgos.ISistemaGestionRiesgosEtapaDos
+        servicioEtapaDos = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaDos)
 
         Dim resultado As DsEstudioAmenazaArea
         ' This reads the IdEstudio property, not Parameters.IdEstudio, so callers must set the
         ' property or the query runs with 0.
-        resultado = ACAImpl.ConsultarRiesgoInherentePorAreaOrganizacional(IdEstudio)
+        resultado = servicioEtapaDos.ConsultarRiesgoInherentePorAreaOrganizacional(IdEstudio)
 
         ' This is an Integer sum, so a total above Integer.MaxValue throws an OverflowException.
         Dim totAmenazas As Integer = 0

@@ -92,7 +92,7 @@ Partial Public Class ReporteCumplControlesPorCategoria
         CType(Me.Chart1.Legend.Appearance, Telerik.Reporting.Charting.Styles.LayoutStyle).Position.AlignedPosition = Telerik.Reporting.Charting.Styles.AlignedPositions.Center
 
         Me.Chart1.Legend.Visible = False
-        Dim categorias As LogicaNegocio.AuditoriaSGR.IAuditoriaSGR
+        Dim servicioAuditoria As LogicaNegocio.AuditoriaSGR.IAuditoriaSGR
         Dim estudioCategorias As LogicaNegocio.DsEstudioCategoria
 
         Dim serie As New Telerik.Reporting.Charting.ChartSeries
@@ -107,9 +107,9 @@ Partial Public Class ReporteCumplControlesPorCategoria
 
         serie.Appearance.LabelAppearance.LabelLocation = Telerik.Reporting.Charting.Styles.StyleSeriesItemLabel.ItemLabelLocation.Top
 
-        categorias = CType(LogicaNegocio.LocalizadorServicios.ObtenerServicio(LogicaNegocio.LocalizadorServicios.AuditoriaSGR), LogicaNegocio.AuditoriaSGR.IAuditoriaSGR)
+        servicioAuditoria = CType(LogicaNegocio.LocalizadorServicios.ObtenerServicio(LogicaNegocio.LocalizadorServicios.AuditoriaSGR), LogicaNegocio.AuditoriaSGR.IAuditoriaSGR)
         ' The chart queries its own data, separately from the detail rows, using the same plan id.
-        estudioCategorias = categorias.ConsultarPorcentajeCumplimientoControlesPorCategorias(IdPlanAuditoria)
+        estudioCategorias = servicioAuditoria.ConsultarPorcentajeCumplimientoControlesPorCategorias(IdPlanAuditoria)
 
         Dim i As Integer = 0
         Dim j As Integer
@@ -193,11 +193,11 @@ Partial Public Class ReporteCumplControlesPorCategoria
     End Sub
 
     Private Sub ReporteCumplControlesPorCategoria_NeedDataSource(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.NeedDataSource
-        Dim categorias As LogicaNegocio.AuditoriaSGR.IAuditoriaSGR
+        Dim servicioAuditoria As LogicaNegocio.AuditoriaSGR.IAuditoriaSGR
         Dim estudioCategorias As LogicaNegocio.DsEstudioCategoria
 
-        categorias = CType(LogicaNegocio.LocalizadorServicios.ObtenerServicio(LogicaNegocio.LocalizadorServicios.AuditoriaSGR), LogicaNegocio.AuditoriaSGR.IAuditoriaSGR)
-        estudioCategorias = categorias.ConsultarPorcentajeCumplimientoControlesPorCategorias(Me.IdPlanAuditoria)
+        servicioAuditoria = CType(LogicaNegocio.LocalizadorServicios.ObtenerServicio(LogicaNegocio.LocalizadorServicios.AuditoriaSGR), LogicaNegocio.AuditoriaSGR.IAuditoriaSGR)
+        estudioCategorias = servicioAuditoria.ConsultarPorcentajeCumplimientoControlesPorCategorias(Me.IdPlanAuditoria)
 
         ' The data source must be set on the processing report passed as sender, not on this
         ' definition.

@@ -89,8 +89,8 @@ Partial Public Class ReporteCumplNormasPorAreas
         serie.Appearance.LabelAppearance.Position.AlignedPosition = CType(32, Telerik.Reporting.Charting.Styles.AlignedPositions)
         serie.Appearance.TextAppearance.TextProperties.Color = Color.Black
         serie.Appearance.LabelAppearance.LabelLocation = Telerik.Reporting.Charting.Styles.StyleSeriesItemLabel.ItemLabelLocation.Auto
-        Dim modelDatabase As IAuditoriaSGR = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.AuditoriaSGR)
-        Dim CumplimientoPorArea As DsAreaAuditoria = modelDatabase.ConsultarPorcentajeCumplimientoNormasPorAreas(Me.IdPlanAuditoria)
+        Dim servicioAuditoria As IAuditoriaSGR = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.AuditoriaSGR)
+        Dim CumplimientoPorArea As DsAreaAuditoria = servicioAuditoria.ConsultarPorcentajeCumplimientoNormasPorAreas(Me.IdPlanAuditoria)
 
         For Each Citem As DsAreaAuditoria.TblAreaAuditoriaRow In CumplimientoPorArea.TblAreaAuditoria
             ' The bar height and its label text both come from proteccionExistenteAuditoria.
@@ -153,11 +153,11 @@ Partial Public Class ReporteCumplNormasPorAreas
     End Sub
 
     Private Sub ReporteCumplNormasPorAreas_NeedDataSource(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.NeedDataSource
-        Dim modelDatabase As IAuditoriaSGR = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.AuditoriaSGR)
+        Dim servicioAuditoria As IAuditoriaSGR = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.AuditoriaSGR)
         Dim CumplimientoPorArea As DsAreaAuditoria
         ' This is the same query the chart runs, so the detail rows and the bars come from
         ' separate calls.
-        CumplimientoPorArea = modelDatabase.ConsultarPorcentajeCumplimientoNormasPorAreas(Me.IdPlanAuditoria)
+        CumplimientoPorArea = servicioAuditoria.ConsultarPorcentajeCumplimientoNormasPorAreas(Me.IdPlanAuditoria)
         Dim report As Telerik.Reporting.Processing.Report = DirectCast(sender, Telerik.Reporting.Processing.Report)
         Dim dt As System.Data.DataTable = New System.Data.DataTable("Table")
         ' The copied table is named "Table" to match the DataMember set on the next line.

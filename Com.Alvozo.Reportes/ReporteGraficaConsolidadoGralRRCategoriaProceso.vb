@@ -91,9 +91,9 @@ Partial Public Class ReporteGraficaConsolidadoGralRRCategoriaProceso
         serie.Appearance.LabelAppearance.LabelLocation = Styles.StyleSeriesItemLabel.ItemLabelLocation.Outside
 
 
-        Dim ReporteGrafica As IConsolidadoRiesgoResidual
-        ReporteGrafica = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConsolidadoRiesgoResidual)
-        Dim dsMapaRiesgo As Com.Alvozo.LogicaNegocio.DsRiesgoAmenazaEstudio = ReporteGrafica.ConsultarConsolidadoRiesgoResidualGeneralPorCategoriaAndProceso(IdEmpresa, IdCategoriaRiesgo)
+        Dim servicioConsolidado As IConsolidadoRiesgoResidual
+        servicioConsolidado = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConsolidadoRiesgoResidual)
+        Dim dsMapaRiesgo As Com.Alvozo.LogicaNegocio.DsRiesgoAmenazaEstudio = servicioConsolidado.ConsultarConsolidadoRiesgoResidualGeneralPorCategoriaAndProceso(IdEmpresa, IdCategoriaRiesgo)
 
         ' This local is the index of the next item to colour in serie, and is separate from the
         ' Shared function PE.

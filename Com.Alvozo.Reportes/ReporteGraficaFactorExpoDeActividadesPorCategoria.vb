@@ -67,12 +67,12 @@ Partial Public Class ReporteGraficaFactorExpoDeActividadesPorCategoria
         serie.Appearance.TextAppearance.TextProperties.Color = System.Drawing.Color.Black
         serie.Appearance.LabelAppearance.LabelLocation = Telerik.Reporting.Charting.Styles.StyleSeriesItemLabel.ItemLabelLocation.Auto
 
-        Dim eventoDao As IDaoActividadMonitoreo = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoActividadMonitoreo)
+        Dim daoActividadMonitoreo As IDaoActividadMonitoreo = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoActividadMonitoreo)
         Dim desActividad As String
         Dim splitString() As String
         Dim dsActividadMonitoreo As LogicaNegocio.DsActividadMonitoreo
         ' The query uses the IdMonitoreoBcp property, not a report parameter.
-        dsActividadMonitoreo = eventoDao.ConsultarFactorExpoDeActividades(IdMonitoreoBcp)
+        dsActividadMonitoreo = daoActividadMonitoreo.ConsultarFactorExpoDeActividades(IdMonitoreoBcp)
 
         For Each actividadesMonitoreo As LogicaNegocio.DsActividadMonitoreo.TblActividadMonitoreoRow In dsActividadMonitoreo.TblActividadMonitoreo
             ' One bar and one axis label are added per row in the same order, so label n stays
