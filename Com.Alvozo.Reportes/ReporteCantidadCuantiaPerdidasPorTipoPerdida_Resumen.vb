@@ -43,8 +43,8 @@ Partial Public Class ReporteCantidadCuantiaPerdidasPorTipoPerdida_Resumen
     ''' </summary>
     Public Shared Function NombreEmpresaActual(ByVal IdEmpresa As Integer)
         Dim servicioConfiguracion As IConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
-        Dim logo As DsEmpresa = servicioConfiguracion.CargarEmpresa(IdEmpresa)
-        Return logo.tblEmpresa(0).nombreEmpresa
+        Dim dsEmpresa As DsEmpresa = servicioConfiguracion.CargarEmpresa(IdEmpresa)
+        Return dsEmpresa.tblEmpresa(0).nombreEmpresa
     End Function
 
     ''' <summary>

@@ -49,8 +49,8 @@ Partial Public Class ReporteCuantificacionAlcanceControlesEscenarioRiesgo
     ''' </summary>
     Public Shared Function NombreEmpresaActual(ByVal IdEmpresa As Integer)
         Dim empresa As Alvozo.LogicaNegocio.Configuracion.IConfiguracionEmpresa = LogicaNegocio.LocalizadorServicios.ObtenerServicio(LogicaNegocio.LocalizadorServicios.ConfiguracionEmpresa)
-        Dim actividades As LogicaNegocio.DsEmpresa = empresa.CargarEmpresa(IdEmpresa)
-        Return actividades.tblEmpresa(0).nombreEmpresa
+        Dim dsEmpresa As LogicaNegocio.DsEmpresa = empresa.CargarEmpresa(IdEmpresa)
+        Return dsEmpresa.tblEmpresa(0).nombreEmpresa
     End Function
 #End Region
 
@@ -100,9 +100,9 @@ Partial Public Class ReporteCuantificacionAlcanceControlesEscenarioRiesgo
 #Region "NombreEstudioActual"
 
     Public Shared Function NombreEstudioActual(ByVal IdEstudio As Integer)
-        Dim interfazOrdingConfig As Com.Alvozo.LogicaNegocio.SistemaGestionRiesgos.ISistemaGestionRiesgosEtapaUno = LogicaNegocio.LocalizadorServicios.ObtenerServicio(LogicaNegocio.LocalizadorServicios.SistemaGestionRiesgosEtapaUno)
+        Dim servicioEtapaUno As Com.Alvozo.LogicaNegocio.SistemaGestionRiesgos.ISistemaGestionRiesgosEtapaUno = LogicaNegocio.LocalizadorServicios.ObtenerServicio(LogicaNegocio.LocalizadorServicios.SistemaGestionRiesgosEtapaUno)
         Dim estudio As LogicaNegocio.DsEstudio
-        estudio = interfazOrdingConfig.CargarEstudio(IdEstudio)
+        estudio = servicioEtapaUno.CargarEstudio(IdEstudio)
         Return estudio.TblEstudio(0).nombreEstudio
     End Function
 #End Region

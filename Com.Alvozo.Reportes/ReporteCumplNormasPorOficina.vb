@@ -183,15 +183,15 @@ Partial Public Class ReporteCumplNormasPorOficina
     End Sub
 
     Private Sub ReporteCumplNormasPorOficina_NeedDataSource(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.NeedDataSource
-        Dim Riesgos As IAuditoriaSGR = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.AuditoriaSGR)
-        Dim dsRiesgos As DsOficinaAuditoria = Riesgos.ConsultarPorcentajeCumplimientoNormasPorOficinas(IdPlanAuditoria, IdArea)
+        Dim servicioAuditoria As IAuditoriaSGR = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.AuditoriaSGR)
+        Dim dsOficinas As DsOficinaAuditoria = servicioAuditoria.ConsultarPorcentajeCumplimientoNormasPorOficinas(IdPlanAuditoria, IdArea)
         ' The data is set on the processing report passed as sender, not on this definition.
         Dim processingReport = CType(sender, Telerik.Reporting.Processing.Report)
         Dim dt1 As New DataTable("Table")
         ' The table is named "Table" to match DataMember. The detail text boxes bind to its
         ' columns riesgoResidual, proteccionExistente, nombreOficina, idOficina and
         ' proteccionExistenteAuditoria.
-        dt1.Merge(dsRiesgos.TblOficinaAuditoria)
+        dt1.Merge(dsOficinas.TblOficinaAuditoria)
         processingReport.DataMember = "Table"
         processingReport.DataSource = dt1
     End Sub

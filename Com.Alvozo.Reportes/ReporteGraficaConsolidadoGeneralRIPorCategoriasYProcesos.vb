@@ -228,17 +228,17 @@ Public Class ReporteGraficaConsolidadoGeneralRIPorCategoriasYProcesos
         Dim consultor As IConsolidadoRiesgoInherente
         consultor = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConsolidadoRiesgoInherente)
 
-        Dim logicaNegocio As DsEstudio
+        Dim dsConsolidado As DsEstudio
 
         ' A process type of zero means no process filter, so only the general query by category is
         ' used.
         If Me.IdTipoProceso <> 0 Then
-            logicaNegocio = consultor.ConsultarConsolidadoTipoProcesoDeRiesgoInherentePorCategoriaYProceso(Me.IdCategoriaRiesgo, Me.IdTipoProceso)
+            dsConsolidado = consultor.ConsultarConsolidadoTipoProcesoDeRiesgoInherentePorCategoriaYProceso(Me.IdCategoriaRiesgo, Me.IdTipoProceso)
         Else
-            logicaNegocio = consultor.ConsultarConsolidadoGeneralDeRiesgoInherentePorCategoriaYProceso(Me.IdCategoriaRiesgo)
+            dsConsolidado = consultor.ConsultarConsolidadoGeneralDeRiesgoInherentePorCategoriaYProceso(Me.IdCategoriaRiesgo)
         End If
 
-        For Each fila As DsEstudio.TblEstudioRow In logicaNegocio.TblEstudio.Rows
+        For Each fila As DsEstudio.TblEstudioRow In dsConsolidado.TblEstudio.Rows
 
             chartSerie.AddItem(fila.valorRiesgoInherente)
 

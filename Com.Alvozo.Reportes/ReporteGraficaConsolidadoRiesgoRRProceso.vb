@@ -203,12 +203,12 @@ Public Class ReporteGraficaConsolidadoRiesgoRRProceso
 
 		_svc = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConsolidadoRiesgoResidual)
 
-		Dim dsDatosUsuario As DsEstudio
-		dsDatosUsuario = _svc.ConsultarConsolidadoRiesgoResidualGeneralPorProceso(IdEmpresa)
+		Dim dsConsolidado As DsEstudio
+		dsConsolidado = _svc.ConsultarConsolidadoRiesgoResidualGeneralPorProceso(IdEmpresa)
 		Dim conta As Integer = 0
 		Dim sNombreCortado As String
 		Dim nombre() As String
-		For Each fila As DsEstudio.TblEstudioRow In dsDatosUsuario.TblEstudio
+		For Each fila As DsEstudio.TblEstudioRow In dsConsolidado.TblEstudio
 			'DATOS DE LA PRIMER SERIE
 			seriesItem.AddItem(fila.porcentajePE)
 
@@ -267,7 +267,7 @@ Public Class ReporteGraficaConsolidadoRiesgoRRProceso
 		seriesItem.Appearance.TextAppearance.TextProperties.Color = Color.Black
 		seriesItem.Appearance.LabelAppearance.LabelLocation = Telerik.Reporting.Charting.Styles.StyleSeriesItemLabel.ItemLabelLocation.Auto
 		' Reads the same table in the same order, so each RR value pairs with its PE value.
-		For Each fila As DsEstudio.TblEstudioRow In dsDatosUsuario.TblEstudio
+		For Each fila As DsEstudio.TblEstudioRow In dsConsolidado.TblEstudio
 			seriesItem.AddItem(fila.porcentajeRR)
 		Next
 
