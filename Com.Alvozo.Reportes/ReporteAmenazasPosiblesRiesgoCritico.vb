@@ -184,7 +184,7 @@ Partial Public Class ReporteAmenazasPosiblesRiesgoCritico
     Private Sub ReporteAmenazasPosiblesRiesgoCritico_NeedDataSource(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.NeedDataSource
         ' The study is read from the IdEstudio property, so setting only the report parameter does
         ' not change which rows load.
-        Dim ClsAceso As AccesoDatos.SistemaGestionRiesgos.IDaoEstudioAmenaza = AccesoDatos.LocalizadorAccesoDatos.ObtenerServicio(AccesoDatos.LocalizadorAccesoDatos.DaoEstudioAmenaza)
+        Dim daoEstudioAmenaza As AccesoDatos.SistemaGestionRiesgos.IDaoEstudioAmenaza = AccesoDatos.LocalizadorAccesoDatos.ObtenerServicio(AccesoDatos.LocalizadorAccesoDatos.DaoEstudioAmenaza)
 
         ' Data is bound to this processing instance, so each render gets its own table. The
         ' definition's DataSource stays Nothing, so the event fires again next time.
@@ -196,7 +196,7 @@ Partial Public Class ReporteAmenazasPosiblesRiesgoCritico
         Dim dt As New DataTable("Table")
 
         'Obtener tabla de la consulta
-        dt.Merge(ClsAceso.ReporteAmenazasPorRiesgoCritico(Me.IdEstudio).Tables(0))
+        dt.Merge(daoEstudioAmenaza.ReporteAmenazasPorRiesgoCritico(Me.IdEstudio).Tables(0))
 
         ' Rows are grouped by idCategoriaRiesgo in Group1, so the query must return that column.
         processingReport.DataMember = "Table"
