@@ -231,7 +231,7 @@ Partial Public Class ReporteConsolidadoGeneralRiesgoInherenteProcesosYCategorias
                 Index = Index + 1
             End If
             Dim nuevaDesc = ""
-            Dim comple As String
+            Dim abreviatura As String
             Dim descripcion As String = categ.descripcionCategoria
             Dim words As String() = Split(descripcion, " ")
             Dim ind As Integer
@@ -248,8 +248,8 @@ Partial Public Class ReporteConsolidadoGeneralRiesgoInherenteProcesosYCategorias
                 Else
                     If ind < 4 Then
                         If words(ind).Count > 4 Then
-                            comple = words(ind).Remove(4)
-                            nuevaDesc = nuevaDesc + " " + comple
+                            abreviatura = words(ind).Remove(4)
+                            nuevaDesc = nuevaDesc + " " + abreviatura
                         End If
 
                     End If
@@ -307,7 +307,7 @@ Partial Public Class ReporteConsolidadoGeneralRiesgoInherenteProcesosYCategorias
             ' colouring by risk level.
             serie.AddItem(categ.TotalAmenazas)
             Dim nuevaDesc = ""
-            Dim comple As String
+            Dim abreviatura As String
             Dim descripcion As String = categ.descripcionCategoria
             Dim words As String() = Split(descripcion, " ")
             Dim ind As Integer
@@ -320,8 +320,8 @@ Partial Public Class ReporteConsolidadoGeneralRiesgoInherenteProcesosYCategorias
                 Else
                     If ind < 4 Then
                         If words(ind).Count > 4 Then
-                            comple = words(ind).Remove(4)
-                            nuevaDesc = nuevaDesc + " " + comple
+                            abreviatura = words(ind).Remove(4)
+                            nuevaDesc = nuevaDesc + " " + abreviatura
                         End If
 
                     End If

@@ -225,8 +225,8 @@ Partial Public Class ReporteConsolidadoGralRRPorProcesos
                             ' first four. For example, "Gestion de compras internas" becomes "
                             ' Gest comp inte", with a leading space.
                             If Words(counter).Count > 4 Then
-                                Dim vv As String = Words(counter).Remove(4)
-                                shortName = shortName + " " + vv
+                                Dim abreviatura As String = Words(counter).Remove(4)
+                                shortName = shortName + " " + abreviatura
                             End If
                         End If
                     End If
@@ -319,8 +319,8 @@ Partial Public Class ReporteConsolidadoGralRRPorProcesos
                         If Words(counter) <> "" Then
                             If counter < 4 Then
                                 If Words(counter).Count > 4 Then
-                                    Dim vv As String = Words(counter).Remove(4)
-                                    shortName = shortName + " " + vv
+                                    Dim abreviatura As String = Words(counter).Remove(4)
+                                    shortName = shortName + " " + abreviatura
                                 End If
                             End If
                         End If

@@ -85,7 +85,7 @@ Partial Public Class ReporteGraficaConsolidadoGeneralRIPorProcesosYCategorias
             End If
 
             Dim auxCategoria As String = ""
-            Dim auxnc As String
+            Dim abreviatura As String
             Dim auxDesCat As String = row.descripcionCategoria
             Dim words As String() = Split(auxDesCat)
 
@@ -97,8 +97,8 @@ Partial Public Class ReporteGraficaConsolidadoGeneralRIPorProcesosYCategorias
                 If words(j) <> "" Then
                     If j < 4 Then
                         If words(j).Count() > 4 Then
-                            auxnc = words(j).Remove(4)
-                            auxCategoria = auxCategoria & " " & auxnc
+                            abreviatura = words(j).Remove(4)
+                            auxCategoria = auxCategoria & " " & abreviatura
 
                         End If
                     End If

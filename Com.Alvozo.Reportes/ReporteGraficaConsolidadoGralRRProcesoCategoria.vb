@@ -95,8 +95,8 @@ Partial Public Class ReporteGraficaConsolidadoGralRRProcesoCategoria
                     ' than four characters. Empty pieces from double spaces still use up an index.
                     ' For example, "Control de Acceso Fisico" becomes " Cont Acce Fisi".
                     If (a < 4 AndAlso porcion(a).Count > 4) Then
-                        Dim eq As String = porcion(a).Remove(4)
-                        str = str + " " + eq
+                        Dim abreviatura As String = porcion(a).Remove(4)
+                        str = str + " " + abreviatura
                     End If
                 End If
             Next

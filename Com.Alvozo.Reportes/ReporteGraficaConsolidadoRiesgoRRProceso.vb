@@ -179,7 +179,7 @@ Public Class ReporteGraficaConsolidadoRiesgoRRProceso
 
 	Private Sub Chart1_NeedDataSource(ByVal sender As Object, ByVal e As System.EventArgs) Handles Chart1.NeedDataSource
 		' send query to database here and add data points to chart
-		Dim cve As String
+		Dim abreviatura As String
 
 		Me.Chart1.Legend.Appearance.Position.AlignedPosition = Telerik.Reporting.Charting.Styles.AlignedPositions.Bottom
 		Me.Chart1.Legend.Visible = False
@@ -242,8 +242,8 @@ Public Class ReporteGraficaConsolidadoRiesgoRRProceso
 				If nombre(i) <> "" Then
 					If i < 4 Then
 						If nombre(i).Count() > 4 Then
-							cve = nombre(i).Remove(4)
-							sNombreCortado = sNombreCortado + " " + cve
+							abreviatura = nombre(i).Remove(4)
+							sNombreCortado = sNombreCortado + " " + abreviatura
 						End If
 					End If
 				End If

@@ -121,8 +121,8 @@ Partial Public Class ReporteGraficaExpoRiesgoDeRequerimientosPorActividad
                 If words(i) <> "" Then
                     If i < 4 Then
                         If words(i).Count > 4 Then
-                            Dim I10 As String = words(i).Remove(4)
-                            ConcatenarCadena = ConcatenarCadena + " " + I10
+                            Dim abreviatura As String = words(i).Remove(4)
+                            ConcatenarCadena = ConcatenarCadena + " " + abreviatura
                         End If
                     End If
                 End If
