@@ -160,10 +160,10 @@ Partial Public Class MenuGuiasAutoaseguramiento
 
     Private Sub ObtenerNombresDeEstudioYEmpresa(ByVal idEstudio As Integer)
         Dim dsEst As DsEstudio
-        Dim daoAuditoria As Com.Alvozo.LogicaNegocio.SistemaGestionRiesgos.ISistemaGestionRiesgosEtapaUno
+        Dim servicioEtapaUno As Com.Alvozo.LogicaNegocio.SistemaGestionRiesgos.ISistemaGestionRiesgosEtapaUno
 
-        daoAuditoria = Com.Alvozo.LogicaNegocio.LocalizadorServicios.ObtenerServicio(Com.Alvozo.LogicaNegocio.LocalizadorServicios.SistemaGestionRiesgosEtapaUno)
-        dsEst = daoAuditoria.CargarEstudio(idEstudio)
+        servicioEtapaUno = Com.Alvozo.LogicaNegocio.LocalizadorServicios.ObtenerServicio(Com.Alvozo.LogicaNegocio.LocalizadorServicios.SistemaGestionRiesgosEtapaUno)
+        dsEst = servicioEtapaUno.CargarEstudio(idEstudio)
         Me.lblNombreEstudio.Text = dsEst.TblEstudio.Item(0).nombreEstudio
         ' Item(0) throws if the study has no row.
         Me.lblNombreEmpresa.Text = dsEst.TblEstudio.Item(0).nombreEmpresa

@@ -46,8 +46,8 @@ Public Class PerfilRIEscenarioNivelTres
 
     Protected Sub obtenerNombreEmpresaAndEstudio(ByVal idEstudio As Integer)
         Dim dsEstudio As LogicaNegocio.DsEstudio
-        Dim sistemaGestionRiegosEtapaTres As LogicaNegocio.SistemaGestionRiesgos.ISistemaGestionRiesgosEtapaUno = LogicaNegocio.LocalizadorServicios.ObtenerServicio(LogicaNegocio.LocalizadorServicios.SistemaGestionRiesgosEtapaUno)
-        dsEstudio = sistemaGestionRiegosEtapaTres.CargarEstudio(idEstudio)
+        Dim sistemaGestionRiesgosEtapaUno As LogicaNegocio.SistemaGestionRiesgos.ISistemaGestionRiesgosEtapaUno = LogicaNegocio.LocalizadorServicios.ObtenerServicio(LogicaNegocio.LocalizadorServicios.SistemaGestionRiesgosEtapaUno)
+        dsEstudio = sistemaGestionRiesgosEtapaUno.CargarEstudio(idEstudio)
         lblNombreEstudio.Text = dsEstudio.TblEstudio(0).nombreEstudio
         lblNombreEmpresa.Text = dsEstudio.TblEstudio(0).nombreEmpresa
     End Sub

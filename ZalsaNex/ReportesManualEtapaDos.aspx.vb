@@ -38,10 +38,10 @@ Public Class ReportesManualEtapaDos
 
     Protected Sub obtenerNombreEmpresaAndEstudio(ByVal idEstudio As Integer)
         Dim dsEstudio As Com.Alvozo.LogicaNegocio.DsEstudio
-        Dim empresaAdmin As Com.Alvozo.LogicaNegocio.SistemaGestionRiesgos.ISistemaGestionRiesgosEtapaUno = _
+        Dim servicioEtapaUno As Com.Alvozo.LogicaNegocio.SistemaGestionRiesgos.ISistemaGestionRiesgosEtapaUno = _
         CType(Com.Alvozo.LogicaNegocio.LocalizadorServicios.ObtenerServicio(Com.Alvozo.LogicaNegocio.LocalizadorServicios.SistemaGestionRiesgosEtapaUno), Com.Alvozo.LogicaNegocio.SistemaGestionRiesgos.ISistemaGestionRiesgosEtapaUno)
 
-        dsEstudio = empresaAdmin.CargarEstudio(idEstudio)
+        dsEstudio = servicioEtapaUno.CargarEstudio(idEstudio)
         ' Expects at least one row. The first row supplies both the study and company names.
         Me.lblNombreEstudio.Text = dsEstudio.TblEstudio(0).nombreEstudio
         Me.lblNombreEmpresa.Text = dsEstudio.TblEstudio(0).nombreEmpresa

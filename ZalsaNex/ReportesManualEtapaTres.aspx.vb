@@ -32,9 +32,9 @@ Public Class ReportesManualEtapaTres
         End If
     End Sub
     Protected Sub obtenerNombreEmpresaAndEstudio(ByVal idEstudio As Integer)
-        Dim sisFact As Com.Alvozo.LogicaNegocio.SistemaGestionRiesgos.ISistemaGestionRiesgosEtapaUno
-        sisFact = Com.Alvozo.LogicaNegocio.LocalizadorServicios.ObtenerServicio(Com.Alvozo.LogicaNegocio.LocalizadorServicios.SistemaGestionRiesgosEtapaUno)
-        Dim ds As Com.Alvozo.LogicaNegocio.DsEstudio = sisFact.CargarEstudio(idEstudio)
+        Dim servicioEtapaUno As Com.Alvozo.LogicaNegocio.SistemaGestionRiesgos.ISistemaGestionRiesgosEtapaUno
+        servicioEtapaUno = Com.Alvozo.LogicaNegocio.LocalizadorServicios.ObtenerServicio(Com.Alvozo.LogicaNegocio.LocalizadorServicios.SistemaGestionRiesgosEtapaUno)
+        Dim ds As Com.Alvozo.LogicaNegocio.DsEstudio = servicioEtapaUno.CargarEstudio(idEstudio)
         ' Only the first row is read, so CargarEstudio is expected to return at least one row for
         ' this id.
         lblNombreEstudio.Text = ds.TblEstudio(0).nombreEstudio

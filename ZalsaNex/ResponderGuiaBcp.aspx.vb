@@ -179,8 +179,8 @@ Partial Public Class ResponderGuiaBcp
     End Sub
 
     Protected Sub gvRequerimientosRespuesta_RowDataBound(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewRowEventArgs) Handles gvRequerimientosRespuesta.RowDataBound
-        Dim servicioConfEmpresa As IConfiguracionElementoSGR
-        servicioConfEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionElementoSGR)
+        Dim servicioConfElementoSGR As IConfiguracionElementoSGR
+        servicioConfElementoSGR = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionElementoSGR)
         If e.Row.RowType = DataControlRowType.DataRow Then
             Dim lblPregunta As Label = e.Row.FindControl("lblPregunta")
             Dim lblIdRequerimientoBcp As Label = e.Row.FindControl("lblIdRequerimientoBcp")
@@ -193,7 +193,7 @@ Partial Public Class ResponderGuiaBcp
 
 
             Dim dsRespuesta As DsRespuesta
-            dsRespuesta = servicioConfEmpresa.ConsultarRespuesta(idEmpresa)
+            dsRespuesta = servicioConfElementoSGR.ConsultarRespuesta(idEmpresa)
             drpRespuestasMonitoreo.DataSource = dsRespuesta
             drpRespuestasMonitoreo.DataValueField = dsRespuesta.TblRespuesta.idRespuestaEmpresaColumn.ColumnName
             drpRespuestasMonitoreo.DataTextField = dsRespuesta.TblRespuesta.descripcionColumn.ColumnName
@@ -223,10 +223,10 @@ Partial Public Class ResponderGuiaBcp
         End If
         Dim idRespuestaEmpresa As Integer = CInt(drpRespuestasMonitoreo.SelectedValue)
 
-        Dim servicioConfEmpresa As IConfiguracionElementoSGR
-        servicioConfEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionElementoSGR)
+        Dim servicioConfElementoSGR As IConfiguracionElementoSGR
+        servicioConfElementoSGR = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionElementoSGR)
         Dim dsRespuesta As DsRespuesta
-        dsRespuesta = servicioConfEmpresa.ConsultarRespuestaPorIdRespuestaEmpresa(idRespuestaEmpresa)
+        dsRespuesta = servicioConfElementoSGR.ConsultarRespuestaPorIdRespuestaEmpresa(idRespuestaEmpresa)
 
         If dsRespuesta.TblRespuesta(0).valorRespuesta <> 5 Then
             Response.Redirect("SeleccionarMotIncumplimientoBcp.aspx" & "?IdGuia=" & lblIdGuia.Text & "&IdRespuestaEmpresa=" & idRespuestaEmpresa & "&txtComentario=" & Server.UrlEncode(txtComentario.Text))

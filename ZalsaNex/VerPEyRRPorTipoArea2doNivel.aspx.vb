@@ -79,9 +79,9 @@ Public Class VerPEyRRPorTipoArea2doNivel
     End Function
 
     Protected Sub consultarActividadesPorTipoArea(ByVal idTipoArea As Integer, ByVal idMonitoreo As Integer)
-        Dim configuracionLN As LogicaNegocio.BCP.IMonitoreoBcp = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.MonitoreoBcp)
+        Dim servicioMonitoreoBcp As LogicaNegocio.BCP.IMonitoreoBcp = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.MonitoreoBcp)
         Dim ActividadTipoArea As LogicaNegocio.DsTipoAreaMonitoreo
-        ActividadTipoArea = configuracionLN.ConsultarProteccionExtenteDeActividadesPorTipoAreaEnMonitoreoActual(idTipoArea, CType(lblIdMonitoreoBcp.Text, Integer))
+        ActividadTipoArea = servicioMonitoreoBcp.ConsultarProteccionExtenteDeActividadesPorTipoAreaEnMonitoreoActual(idTipoArea, CType(lblIdMonitoreoBcp.Text, Integer))
 
         gvProtExistenteActividad.DataSource = ActividadTipoArea
         gvProtExistenteActividad.DataBind()
@@ -117,9 +117,9 @@ Public Class VerPEyRRPorTipoArea2doNivel
     End Sub
 
     Protected Sub consultarCategoriasPorTipoArea(ByVal idTipoArea As Integer, ByVal idMonitoreo As Integer)
-        Dim configuracionLN As LogicaNegocio.BCP.IMonitoreoBcp = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.MonitoreoBcp)
+        Dim servicioMonitoreoBcp As LogicaNegocio.BCP.IMonitoreoBcp = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.MonitoreoBcp)
         Dim CategoriaTipoArea As LogicaNegocio.DsTipoAreaMonitoreo
-        CategoriaTipoArea = configuracionLN.ConsultarProteccionExtenteDeCategoriasPorTipoAreaEnMonitoreoActual(idTipoArea, CType(lblIdMonitoreoBcp.Text, Integer))
+        CategoriaTipoArea = servicioMonitoreoBcp.ConsultarProteccionExtenteDeCategoriasPorTipoAreaEnMonitoreoActual(idTipoArea, CType(lblIdMonitoreoBcp.Text, Integer))
 
         gvProtExistenteCategoria.DataSource = CategoriaTipoArea
         gvProtExistenteCategoria.DataBind()
