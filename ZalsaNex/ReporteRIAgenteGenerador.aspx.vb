@@ -91,12 +91,12 @@ Public Class ReporteRIAgenteGenerador
     Private Sub gvPerfilRIAgente_RowDataBound(ByVal sender As Object, ByVal e As GridViewRowEventArgs) Handles gvPerfilRIAgente.RowDataBound
         If e.Row.RowType = DataControlRowType.Header Then
             Dim ces As IConfiguracionElementoSGR = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionElementoSGR)
-            Dim cn As DsRiesgoInherente
-            cn = ces.ConsultarRiesgoInherente(Me.idEmpresa)
-            e.Row.Cells(5).Text = cn.TblRiesgoInherente.Rows(0)("descripcion")
-            e.Row.Cells(6).Text = cn.TblRiesgoInherente.Rows(1)("descripcion")
-            e.Row.Cells(7).Text = cn.TblRiesgoInherente.Rows(2)("descripcion")
-            e.Row.Cells(8).Text = cn.TblRiesgoInherente.Rows(3)("descripcion")
+            Dim dsRiesgoInherente As DsRiesgoInherente
+            dsRiesgoInherente = ces.ConsultarRiesgoInherente(Me.idEmpresa)
+            e.Row.Cells(5).Text = dsRiesgoInherente.TblRiesgoInherente.Rows(0)("descripcion")
+            e.Row.Cells(6).Text = dsRiesgoInherente.TblRiesgoInherente.Rows(1)("descripcion")
+            e.Row.Cells(7).Text = dsRiesgoInherente.TblRiesgoInherente.Rows(2)("descripcion")
+            e.Row.Cells(8).Text = dsRiesgoInherente.TblRiesgoInherente.Rows(3)("descripcion")
         End If
     End Sub
 End Class

@@ -194,7 +194,7 @@ Public Class VerExpoRiesgoReqActividad
         Dim fila2 As System.Web.UI.WebControls.GridViewRow
         Dim j As Integer
         Dim celda As System.Web.UI.WebControls.TableCell
-        Dim turno As Integer
+        Dim rankingCategoria As Integer
         Dim iterador As Integer
         Dim campoVacio As Integer
         Dim textboxVacio As TextBox
@@ -324,7 +324,7 @@ Public Class VerExpoRiesgoReqActividad
                         txtTotal.ReadOnly = True
                         txtTotal.Font.Size = 10
                         iterador = 0
-                        turno = 0
+                        rankingCategoria = 0
                         j = 0
                         For Each fila22 As System.Web.UI.WebControls.GridViewRow In gvMatriz.Rows
 
@@ -395,13 +395,13 @@ Public Class VerExpoRiesgoReqActividad
                                         idCategoria = dsCat.TblCategoriaBcp(iterador - 2).idCategoriaBcp
                                         ' The category ranking is an integer from the service,
                                         ' shown as is.
-                                        turno = servicioMonitoreoBcp.ObtenerRankingExpoRiesgoDeCategoriaPorReqDeActividad(idCategoria, idMonitoreoBcp, idActividadCritica)
-                                        textboxVacio.Text = turno
+                                        rankingCategoria = servicioMonitoreoBcp.ObtenerRankingExpoRiesgoDeCategoriaPorReqDeActividad(idCategoria, idMonitoreoBcp, idActividadCritica)
+                                        textboxVacio.Text = rankingCategoria
                                         celda = fila2.Cells(iterador)
                                         celda.Controls.Add(textboxVacio)
 
                                         ValorsiNoHayVariableEnLaTabla = textboxVacio.Text
-                                        celda.Text = Convert.ToString(turno)
+                                        celda.Text = Convert.ToString(rankingCategoria)
                                     Next
 
                                 End If
