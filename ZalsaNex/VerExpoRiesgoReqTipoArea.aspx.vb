@@ -262,7 +262,7 @@ Public Class VerExpoRiesgoReqTipoArea
                 rw.Cells(1).Width = 300
 
 
-                Dim red As TableCell
+                Dim celda As TableCell
 
                 Dim totalExpoRiesgoReqDeCategoria As Decimal = 0
 
@@ -271,14 +271,14 @@ Public Class VerExpoRiesgoReqTipoArea
                     ' An empty value in column 0 renders as "&nbsp;", so this branch handles
                     ' requirement rows and the Else branch handles the summary rows.
                     If rw.Cells(0).Text <> "&nbsp;" Then
-                        red = rw.Cells(i)
+                        celda = rw.Cells(i)
 
                         Dim txt As New System.Web.UI.WebControls.TextBox
 
                         txt.Width = 45
                         txt.Height = 17
                         txt.TextMode = TextBoxMode.SingleLine
-                        red.Controls.Add(txt)
+                        celda.Controls.Add(txt)
 
                         'es diferente de vacio por que son los que contiene el id del requerimiento
                         'a diferencia de las que no estan vacios "&nbsp;"
@@ -292,7 +292,7 @@ Public Class VerExpoRiesgoReqTipoArea
                         ' when the columns were added.
                         lbl.Text = CStr(dsCategoria.tblCategoriaBcp(i - 2).idCategoriaBcp)
                         lbl.Visible = False
-                        red.Controls.Add(lbl)
+                        celda.Controls.Add(lbl)
 
                         ' 8. Llamada a la capa logica para obtener
                         'la exposicion a riesgo de los requerimientos asociados a la categoria y el tipo de area que le corresponda
@@ -322,7 +322,7 @@ Public Class VerExpoRiesgoReqTipoArea
                         txtTotal.Text = CStr(Math.Round(totalExpoRiesgoReqDeCategoria, 2))
                         ' Setting TableCell.Text clears the controls added to the cell, so the
                         ' cell renders the value as plain text.
-                        red.Text = Convert.ToString(valorExpoRiesgo)
+                        celda.Text = Convert.ToString(valorExpoRiesgo)
 
                         'Se llena los datos de las sumatorias y otramos en el data table y en la matriz solo cuando recorrido ha concluido
 
@@ -468,12 +468,12 @@ Public Class VerExpoRiesgoReqTipoArea
                                         totalExpoRiesgoReqPorTipoAreaParaCadaCategoria = monitoreoBcp.ObtenerTotalExpoRiesgoDeCategoriaPorReqDeTipoArea(categoriaBase, idMonitoreoBcp, idTipoArea)
 
                                         txtRenglon.Text = CStr(totalExpoRiesgoReqPorTipoAreaParaCadaCategoria)
-                                        red = rw.Cells(contadorDeTotales)
+                                        celda = rw.Cells(contadorDeTotales)
 
-                                        red.Controls.Add(txtRenglon)
+                                        celda.Controls.Add(txtRenglon)
                                         NombreColumDos = txtRenglon.Text
 
-                                        red.Text = Convert.ToString(totalExpoRiesgoReqPorTipoAreaParaCadaCategoria)
+                                        celda.Text = Convert.ToString(totalExpoRiesgoReqPorTipoAreaParaCadaCategoria)
 
                                     Next
 
@@ -503,11 +503,11 @@ Public Class VerExpoRiesgoReqTipoArea
                                         porcentajeExpoRiesgoReqPorTipoAreaParaCadaCategoria = monitoreoBcp.ObtenerPonderacionExpoRiesgoDeCategoriaPorReqDeTipoArea(categoriaBase, idMonitoreoBcp, idTipoArea)
 
                                         txtRenglon.Text = CStr(porcentajeExpoRiesgoReqPorTipoAreaParaCadaCategoria)
-                                        red = rw.Cells(contadorDePonderaciones)
+                                        celda = rw.Cells(contadorDePonderaciones)
 
-                                        red.Controls.Add(txtRenglon)
+                                        celda.Controls.Add(txtRenglon)
                                         NombreColumDos = txtRenglon.Text
-                                        red.Text = Convert.ToString(porcentajeExpoRiesgoReqPorTipoAreaParaCadaCategoria) + "%"
+                                        celda.Text = Convert.ToString(porcentajeExpoRiesgoReqPorTipoAreaParaCadaCategoria) + "%"
 
                                     Next
 
@@ -535,11 +535,11 @@ Public Class VerExpoRiesgoReqTipoArea
                                         Dim rankingExpoRiesgoReqTipoAreaParaCadaCategoria As Integer = monitoreoBcp.ObtenerRankingExpoRiesgoDeCategoriaPorReqDeTipoArea(categoriaBase, idMonitoreoBcp, idTipoArea)
 
                                         txtRenglon.Text = CStr(rankingExpoRiesgoReqTipoAreaParaCadaCategoria)
-                                        red = rw.Cells(contadorDeTotales)
+                                        celda = rw.Cells(contadorDeTotales)
 
-                                        red.Controls.Add(txtRenglon)
+                                        celda.Controls.Add(txtRenglon)
                                         NombreColumDos = txtRenglon.Text
-                                        red.Text = Convert.ToString(rankingExpoRiesgoReqTipoAreaParaCadaCategoria)
+                                        celda.Text = Convert.ToString(rankingExpoRiesgoReqTipoAreaParaCadaCategoria)
 
                                     Next
 
