@@ -105,18 +105,18 @@ Public Class VerExpoRiesgoArea
             dataAreas.Columns.Add(categoria.idCategoriaRiesgo & " " & categoria.descripcionCategoria, tipoString)
         Next
 
-        Dim testColSumatoria As Integer
-        testColSumatoria = datosCategoriasSeleccionadas.TblCategoriaBcp.Count + 2
+        Dim numeroColumnaSumatoria As Integer
+        numeroColumnaSumatoria = datosCategoriasSeleccionadas.TblCategoriaBcp.Count + 2
 
         dataAreas.Columns.Add()
 
-        Dim testColPorcentajeExpoRiego As Integer
-        testColPorcentajeExpoRiego = datosCategoriasSeleccionadas.TblCategoriaBcp.Count + 3
+        Dim numeroColumnaPorcentajeExpoRiesgo As Integer
+        numeroColumnaPorcentajeExpoRiesgo = datosCategoriasSeleccionadas.TblCategoriaBcp.Count + 3
 
         dataAreas.Columns.Add()
 
-        Dim testColRankingExpoRiego As Integer
-        testColRankingExpoRiego = datosCategoriasSeleccionadas.TblCategoriaBcp.Count + 4
+        Dim numeroColumnaRankingExpoRiesgo As Integer
+        numeroColumnaRankingExpoRiesgo = datosCategoriasSeleccionadas.TblCategoriaBcp.Count + 4
 
         dataAreas.Columns.Add()
 
@@ -157,14 +157,14 @@ Public Class VerExpoRiesgoArea
         gvMatriz.HeaderRow.Cells(0).Visible = True
         gvMatriz.HeaderRow.Cells(1).Visible = True
 
-        gvMatriz.HeaderRow.Cells(testColSumatoria).Text = String.Format(CStr(GetGlobalResourceObject("Idioma", "lblSumatoria")))
-        gvMatriz.HeaderRow.Cells(testColSumatoria).Visible = True
+        gvMatriz.HeaderRow.Cells(numeroColumnaSumatoria).Text = String.Format(CStr(GetGlobalResourceObject("Idioma", "lblSumatoria")))
+        gvMatriz.HeaderRow.Cells(numeroColumnaSumatoria).Visible = True
 
-        gvMatriz.HeaderRow.Cells(testColPorcentajeExpoRiego).Text = String.Format(CStr(GetGlobalResourceObject("Idioma", "lblPorcentajeExpoRiesgoArea")))
-        gvMatriz.HeaderRow.Cells(testColPorcentajeExpoRiego).Visible = True
+        gvMatriz.HeaderRow.Cells(numeroColumnaPorcentajeExpoRiesgo).Text = String.Format(CStr(GetGlobalResourceObject("Idioma", "lblPorcentajeExpoRiesgoArea")))
+        gvMatriz.HeaderRow.Cells(numeroColumnaPorcentajeExpoRiesgo).Visible = True
 
-        gvMatriz.HeaderRow.Cells(testColRankingExpoRiego).Text = String.Format(CStr(GetGlobalResourceObject("Idioma", "lblRankingExpoRiesgo")))
-        gvMatriz.HeaderRow.Cells(testColRankingExpoRiego).Visible = True
+        gvMatriz.HeaderRow.Cells(numeroColumnaRankingExpoRiesgo).Text = String.Format(CStr(GetGlobalResourceObject("Idioma", "lblRankingExpoRiesgo")))
+        gvMatriz.HeaderRow.Cells(numeroColumnaRankingExpoRiesgo).Visible = True
 
         ' Pintar columnas 
 
