@@ -470,8 +470,8 @@ Public Class MetodoChurmanAckoff
                     dsCalificacionChurman.TblCalificacion(idx).idImpacto = idxIdImpactoTemp
                     dsCalificacionChurman.TblCalificacion(idx).valorImpacto = idxValorImpactoTemp
                     dsCalificacionChurman.TblCalificacion(idx).numeroVoto = valor
-                    dsCalificacionChurman.TblCalificacion(idx).idEstudio = CInt(idEstudio)
-                    dsCalificacionChurman.TblCalificacion(idx).idEmpresa = CInt(idEmpresa)
+                    dsCalificacionChurman.TblCalificacion(idx).idEstudio = idEstudio
+                    dsCalificacionChurman.TblCalificacion(idx).idEmpresa = idEmpresa
 
                     idx = idx + 1
                 Next

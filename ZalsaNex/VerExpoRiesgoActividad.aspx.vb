@@ -208,7 +208,7 @@ Public Class VerExpoRiesgoActividad
                         txtCelda.Font.Size = 10
                         txtCelda2 = New TextBox
                         txtCelda2.Text = Math.Round(sumaFilas, 2)
-                        _cell.Text = Convert.ToString(valor)
+                        _cell.Text = valor
 
                         If columnaNumero = r.Cells.Count - 4 Then
 

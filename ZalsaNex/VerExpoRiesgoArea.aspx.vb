@@ -222,7 +222,7 @@ Public Class VerExpoRiesgoArea
                         Dim temp1 As New TextBox
                         temp1.Text = System.Math.Round(sumatoriaRes, 2)
 
-                        celdaControl.Text = Convert.ToString(dataValor)
+                        celdaControl.Text = dataValor
 
                         'Pintar Columna Sumatoria
                         If (inc1 = filaGrilla.Cells.Count - 4) Then

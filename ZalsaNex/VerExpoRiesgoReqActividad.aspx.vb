@@ -245,7 +245,7 @@ Public Class VerExpoRiesgoReqActividad
                         ' The total is the sum of values already rounded to 2 places. For example,
                         ' 1.234 and 2.346 give 1.23 + 2.35 = 3.58.
                         txtTotal.Text = Math.Round(decValorTotalCatxReq, 2)
-                        celda.Text = Convert.ToString(totalExpoRiesgObtenido)
+                        celda.Text = totalExpoRiesgObtenido
 
                         ' Only after the last category column is the row total complete, so the
                         ' three right-hand cells are filled here.

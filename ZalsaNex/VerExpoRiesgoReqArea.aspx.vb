@@ -259,7 +259,7 @@ Public Class VerExpoRiesgoReqArea
                         de2.Font.Size = 10
                         de02 = New TextBox
                         de02.Text = Math.Round(sumatoriaLinea, 2)
-                        objCelda02.Text = Convert.ToString(ExpoRiesgo)
+                        objCelda02.Text = ExpoRiesgo
 
                         ' Reached once per requirement row, at its last category column, when
                         ' sumatoriaLinea holds the whole row's total.

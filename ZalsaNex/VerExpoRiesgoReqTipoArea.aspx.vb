@@ -322,7 +322,7 @@ Public Class VerExpoRiesgoReqTipoArea
                         txtTotal.Text = CStr(Math.Round(totalExpoRiesgoReqDeCategoria, 2))
                         ' Setting TableCell.Text clears the controls added to the cell, so the
                         ' cell renders the value as plain text.
-                        celda.Text = Convert.ToString(valorExpoRiesgo)
+                        celda.Text = valorExpoRiesgo
 
                         'Se llena los datos de las sumatorias y otramos en el data table y en la matriz solo cuando recorrido ha concluido
 

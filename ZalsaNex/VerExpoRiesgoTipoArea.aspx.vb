@@ -193,7 +193,7 @@ Public Class VerExpoRiesgoTipoArea
 
                         Dim textBoxPorcentajeExpoRiesgoTipoArea As New WebControls.TextBox
                         textBoxPorcentajeExpoRiesgoTipoArea.Text = Math.Round(valorExpoRiesgoTipoArea, 2)
-                        celda.Text = Convert.ToString(valorExpoRiesgo)
+                        celda.Text = valorExpoRiesgo
 
                         If columna = fila.Cells.Count - 4 Then
                             'Agregar fila nueva para almacenar el resultado de cada tipo de area
@@ -208,7 +208,7 @@ Public Class VerExpoRiesgoTipoArea
                             tblMatriz.Rows.Add(filaValorExpoRiesgoTipoArea)
                             celda = fila.Cells(numeroColumnaValorExpoRiesgoTipoArea)
                             celda.Controls.Add(textBoxPorcentajeExpoRiesgoTipoArea)
-                            control = Convert.ToString(textBoxPorcentajeExpoRiesgoTipoArea.Text)
+                            control = textBoxPorcentajeExpoRiesgoTipoArea.Text
                             celda.Text = Convert.ToString(valorExpoRiesgoTipoArea)
                         End If
 
@@ -226,7 +226,7 @@ Public Class VerExpoRiesgoTipoArea
                             tblMatriz.Rows.Add(filaPorcentajeExpoRiesgoTipoArea)
                             celda = fila.Cells(numeroColumnaPorcentajeExpoRiesgoTipoArea)
                             celda.Controls.Add(textBoxPorcentajeExpoRiesgoTipoArea)
-                            control = Convert.ToString(textBoxPorcentajeExpoRiesgoTipoArea.Text)
+                            control = textBoxPorcentajeExpoRiesgoTipoArea.Text
                             celda.Text = Convert.ToString(PonderacionExpoRiesgoPorTipo) & "%"
                         End If
 
@@ -244,7 +244,7 @@ Public Class VerExpoRiesgoTipoArea
                             tblMatriz.Rows.Add(filaPorcentajeExpoRiesgoTipoArea)
                             celda = fila.Cells(numeroColumnaRankingExpoRiesgoTipoArea)
                             celda.Controls.Add(textBoxPorcentajeExpoRiesgoTipoArea)
-                            control = Convert.ToString(textBoxPorcentajeExpoRiesgoTipoArea.Text)
+                            control = textBoxPorcentajeExpoRiesgoTipoArea.Text
                             celda.Text = Convert.ToString(rankingExpoRiesgoPorTipo)
                         End If
                     Else
@@ -279,7 +279,7 @@ Public Class VerExpoRiesgoTipoArea
                                         textBoxValorSumatoria.Text = totalExpoRiesgo
                                         celda = fila.Cells(columna1)
                                         celda.Controls.Add(textBoxValorSumatoria)
-                                        control = Convert.ToString(textBoxValorSumatoria.Text)
+                                        control = textBoxValorSumatoria.Text
                                         celda.Text = Convert.ToString(totalExpoRiesgo)
                                     Next
                                 End If
@@ -300,7 +300,7 @@ Public Class VerExpoRiesgoTipoArea
                                         textBoxValorSumatoria.Text = totalExpoRiesgo
                                         celda = fila.Cells(columna2)
                                         celda.Controls.Add(textBoxValorSumatoria)
-                                        control = Convert.ToString(textBoxValorSumatoria.Text)
+                                        control = textBoxValorSumatoria.Text
 
                                         celda.Text = Convert.ToString(totalExpoRiesgo) & "%"
                                     Next
@@ -323,7 +323,7 @@ Public Class VerExpoRiesgoTipoArea
                                         textBoxValorSumatoria.Text = rankingPorCategoriaAsociadaATipoArea
                                         celda = fila.Cells(columna1)
                                         celda.Controls.Add(textBoxValorSumatoria)
-                                        control = Convert.ToString(textBoxValorSumatoria.Text)
+                                        control = textBoxValorSumatoria.Text
                                         celda.Text = Convert.ToString(rankingPorCategoriaAsociadaATipoArea)
 
                                     Next
