@@ -140,13 +140,13 @@ Public Class PasosPlanTratamientoSGR
                 Dim valorProteccion As Integer
                 valorProteccion = consultarValorProteccion.TblEstudioAmenaza(0).valorProteccion
                 nuevoPlanAmenaza.TblPlanMejoramientoAmenaza.AddTblPlanMejoramientoAmenazaRow(nuevoPlanAmenaza.TblPlanMejoramientoAmenaza.NewTblPlanMejoramientoAmenazaRow())
-                If existeAgent.idPlanMejoramientoAmenaza <> 0 And Not valorProteccion = 1 Then
+                If existeAgent.idPlanMejoramientoAmenaza <> 0 And Not valorProteccion = Enumerados.ValorProteccion.DentroDeLoAceptable Then
                     nuevoPlanAmenaza.TblPlanMejoramientoAmenaza(i).pertenece = True
-                ElseIf existeAgent.idPlanMejoramientoAmenaza = 0 And Not valorProteccion = 1 Then
+                ElseIf existeAgent.idPlanMejoramientoAmenaza = 0 And Not valorProteccion = Enumerados.ValorProteccion.DentroDeLoAceptable Then
                     nuevoPlanAmenaza.TblPlanMejoramientoAmenaza(i).pertenece = True
-                ElseIf existeAgent.idPlanMejoramientoAmenaza <> 0 And valorProteccion = 1 Then
+                ElseIf existeAgent.idPlanMejoramientoAmenaza <> 0 And valorProteccion = Enumerados.ValorProteccion.DentroDeLoAceptable Then
                     nuevoPlanAmenaza.TblPlanMejoramientoAmenaza(i).pertenece = False
-                ElseIf existeAgent.idPlanMejoramientoAmenaza = 0 And valorProteccion = 1 Then
+                ElseIf existeAgent.idPlanMejoramientoAmenaza = 0 And valorProteccion = Enumerados.ValorProteccion.DentroDeLoAceptable Then
                     nuevoPlanAmenaza.TblPlanMejoramientoAmenaza(i).pertenece = False
                 End If
                 nuevoPlanAmenaza.TblPlanMejoramientoAmenaza(i).idPlanMejoramientoGeneral = CInt(idPlanMejoramientoGeneral)

@@ -315,7 +315,7 @@ Partial Public Class PlanearSeguimientoAccionTratamiento
 
             If tipoPlan = 4 Then
                 Response.Redirect("../Reportes/Etapa4/ReportePlaneacionDelSeguimiento.aspx?IdEmpresa=" & idEmpresa & "&IdEstudio=" & idEstudio & "&IdPlanMejoramientoGeneral=" & idPlanMejoramientoGeneral)
-            ElseIf tipoPlan = 7 Then
+            ElseIf tipoPlan = Enumerados.TipoPlan.PlanMitigacionRiesgos Then
                 Response.Redirect("../Reportes/Etapa7/ReportePlaneacionDelSeguimiento.aspx?IdEmpresa=" & idEmpresa & "&IdEstudio=" & idEstudio & "&IdPlanMejoramientoGeneral=" & idPlanMejoramientoGeneral & "&IdMonitoreo=" & lblIdMonitoreo.Text)
             End If
 

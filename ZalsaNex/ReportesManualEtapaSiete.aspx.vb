@@ -34,9 +34,9 @@ Partial Public Class ReportesManualEtapaSiete
                 ' Runs only when IdEstudio is given. It fills the study and company names and
                 ' lblIdMonitoreo, which the non-compliance link later reads.
                 obtenerNombreEmpresaAndEstudio(idEstudio)
-                ' The 7 passed as plan type is the same value sent as TipoPlan in the history
+                ' The plan type passed here is the same value sent as TipoPlan in the history
                 ' links.
-                lblIdPlanMejoramientoGeneral.Text = ConsultarIdentificadorPlanMejoramientoGeneral(idEstudio, 7)
+                lblIdPlanMejoramientoGeneral.Text = ConsultarIdentificadorPlanMejoramientoGeneral(idEstudio, Enumerados.TipoPlan.PlanMitigacionRiesgos)
             End If
             ' Stores the raw query value, so an absent parameter leaves the label empty and the
             ' restore below keeps the ID at 0.
@@ -105,16 +105,16 @@ Partial Public Class ReportesManualEtapaSiete
     Protected Sub lnkUrlReporteHistoricoPorArea_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lnkUrlReporteHistoricoPorArea.Click
         ' History reports receive only the study and the view code. The codes are not in link
         ' order: area 2, office 4, scenario 3, category 1.
-        Response.Redirect("SeleccionElementoParaVerReporte.aspx?IdEstudio=" & idEstudio & "&VistaReporte=" & 2 & "&TipoPlan=" & 7)
+        Response.Redirect("SeleccionElementoParaVerReporte.aspx?IdEstudio=" & idEstudio & "&VistaReporte=" & 2 & "&TipoPlan=" & Enumerados.TipoPlan.PlanMitigacionRiesgos)
     End Sub
     Protected Sub lnkUrlReporteHistoricoPorOficina_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lnkUrlReporteHistoricoPorOficina.Click
-        Response.Redirect("SeleccionElementoParaVerReporte.aspx?IdEstudio=" & idEstudio & "&VistaReporte=" & 4 & "&TipoPlan=" & 7)
+        Response.Redirect("SeleccionElementoParaVerReporte.aspx?IdEstudio=" & idEstudio & "&VistaReporte=" & 4 & "&TipoPlan=" & Enumerados.TipoPlan.PlanMitigacionRiesgos)
     End Sub
     Protected Sub lnkUrlReporteHistoricoPorEscenario_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lnkUrlReporteHistoricoPorEscenario.Click
-        Response.Redirect("SeleccionElementoParaVerReporte.aspx?IdEstudio=" & idEstudio & "&VistaReporte=" & 3 & "&TipoPlan=" & 7)
+        Response.Redirect("SeleccionElementoParaVerReporte.aspx?IdEstudio=" & idEstudio & "&VistaReporte=" & 3 & "&TipoPlan=" & Enumerados.TipoPlan.PlanMitigacionRiesgos)
     End Sub
     Protected Sub lnkUrlReporteHistoricoPorCategoria_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lnkUrlReporteHistoricoPorCategoria.Click
-        Response.Redirect("SeleccionElementoParaVerReporte.aspx?IdEstudio=" & idEstudio & "&VistaReporte=" & 1 & "&TipoPlan=" & 7)
+        Response.Redirect("SeleccionElementoParaVerReporte.aspx?IdEstudio=" & idEstudio & "&VistaReporte=" & 1 & "&TipoPlan=" & Enumerados.TipoPlan.PlanMitigacionRiesgos)
     End Sub
     Protected Sub lnkUrlAccionesMejoramiento_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lnkUrlAccionesMejoramiento.Click
         ' The plan ID is 0 when the page was first opened without IdEstudio.
