@@ -135,7 +135,7 @@ Public Class MonitoreoDeRiesgos
         objDs.TblMonitoreo(0).idEstudio = idEstudio
 
         objDs.TblMonitoreo(0).fechaMonitoreo = dtFechaSeleccionada
-        objDs.TblMonitoreo(0).tipoMonitoreo = 7 'Por Pagina Web = 7.
+        objDs.TblMonitoreo(0).tipoMonitoreo = TipoMontoreo.PlanDeImplementacion 'Por Pagina Web = 7.
         objDs.TblMonitoreo(0).estadoMonitoreo = 1 'Abierto=1
 
         Try

@@ -41,8 +41,8 @@ Public Class SeleccionarPerfilRI
             db.BeginTran()
 
             Dim estadoEvaluacionInstanciaRIA As EstadoPosible = ProcesadorMaquinaDeEstados.ObtenerEstadoInstancia(idEstudio, "MetodologiaSistemaGestionDeRiesgos", "EtapasMetodologiaGestionRiesgos", db)
-            If (estadoEvaluacionInstanciaRIA = 0) Then
-                ProcesadorMaquinaDeEstados.ActualizarEstadoInstancia(idEstudio, "MetodologiaSistemaGestionDeRiesgos", "EtapasMetodologiaGestionRiesgos", 1, db)
+            If (estadoEvaluacionInstanciaRIA = EstadoPosible.Indefinido) Then
+                ProcesadorMaquinaDeEstados.ActualizarEstadoInstancia(idEstudio, "MetodologiaSistemaGestionDeRiesgos", "EtapasMetodologiaGestionRiesgos", EstadoPosible.Disponible, db)
             End If
 
             Dim estadoEvaluacionInstanciaBCP, estadoEvaluacionInstanciaSegmento As EstadoPosible
@@ -57,28 +57,28 @@ Public Class SeleccionarPerfilRI
             estadoEvaluacionInstanciaDependencia = ProcesadorMaquinaDeEstados.ObtenerEstadoInstancia(idEstudio, "MetodologiaSistemaGestionDeRiesgos", "DependenciaPRI", db)
             bapArea.FijarEstado("DependenciaPRI", estadoEvaluacionInstanciaDependencia, estadoInstancia)
 
-            If estadoEvaluacionInstanciaBCP <> 3 Then
+            If estadoEvaluacionInstanciaBCP <> EstadoPosible.Terminado Then
                 bapArea.Habilitar(False)
             End If
 
             estadoEvaluacionInstanciaEscenario = ProcesadorMaquinaDeEstados.ObtenerEstadoInstancia(idEstudio, "MetodologiaSistemaGestionDeRiesgos", "EscenarioPRI", db)
             bapEscenario.FijarEstado("EscenarioPRI", estadoEvaluacionInstanciaEscenario, estadoInstancia)
 
-            If estadoEvaluacionInstanciaDependencia <> 3 Then
+            If estadoEvaluacionInstanciaDependencia <> EstadoPosible.Terminado Then
                 bapEscenario.Habilitar(False)
             End If
 
             estadoEvaluacionInstanciaPerfil = ProcesadorMaquinaDeEstados.ObtenerEstadoInstancia(idEstudio, "MetodologiaSistemaGestionDeRiesgos", "RiesgoInherenteAgente", db)
             bapAgente.FijarEstado("RiesgoInherenteAgente", estadoEvaluacionInstanciaPerfil, estadoInstancia)
 
-            If estadoEvaluacionInstanciaEscenario <> 3 Then
+            If estadoEvaluacionInstanciaEscenario <> EstadoPosible.Terminado Then
                 bapAgente.Habilitar(False)
             End If
 
             estadoEvaluacionInstanciaSegmento = ProcesadorMaquinaDeEstados.ObtenerEstadoInstancia(idEstudio, "MetodologiaSistemaGestionDeRiesgos", "Segmento", db)
             bapSegmento.FijarEstado("Segmento", estadoEvaluacionInstanciaSegmento, estadoInstancia)
 
-            If estadoEvaluacionInstanciaPerfil <> 3 Then
+            If estadoEvaluacionInstanciaPerfil <> EstadoPosible.Terminado Then
                 bapSegmento.Habilitar(False)
             End If
             db.CommitTran()
