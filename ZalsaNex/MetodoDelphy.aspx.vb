@@ -220,9 +220,9 @@ Public Class MetodoDelphy
 
     Protected Sub gvRiesgos_RowDataBound(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewRowEventArgs) Handles gvRiesgos.RowDataBound
         If e.Row.RowType = DataControlRowType.DataRow Then
-            Dim lblIdEstudioCategoria As Label = CType(e.Row.FindControl("lblContadorRiesgo"), Label)
+            Dim lblContadorRiesgo As Label = CType(e.Row.FindControl("lblContadorRiesgo"), Label)
 
-            lblIdEstudioCategoria.Text = GetLocalResourceObject("strRiesgo") & " " & (e.Row.RowIndex + 1)
+            lblContadorRiesgo.Text = GetLocalResourceObject("strRiesgo") & " " & (e.Row.RowIndex + 1)
         End If
     End Sub
 

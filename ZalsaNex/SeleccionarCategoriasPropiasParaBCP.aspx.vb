@@ -50,23 +50,23 @@ Public Class SeleccionarCategoriasPropiasParaBCP
         Dim ds As New DsCategoriaBcp
         Dim chkCategoria As CheckBox
         Dim index As Integer
-        Dim gvioCategoria As Label
-        Dim gvioCategoriaBcp As Label
+        Dim lblIdCategoriaRiesgo As Label
+        Dim lblIdCategoriaBcp As Label
         Dim row As GridViewRow
         For Each row In gvListaCategorias.Rows()
             If (row.RowType = DataControlRowType.DataRow) Then
                 chkCategoria = CType(row.FindControl("chkCategoria"), CheckBox)
-                gvioCategoria = CType(row.FindControl("lblIdCategoriaRiesgo"), Label)
-                gvioCategoriaBcp = CType(row.FindControl("lblIdCategoriaBcp"), Label)
+                lblIdCategoriaRiesgo = CType(row.FindControl("lblIdCategoriaRiesgo"), Label)
+                lblIdCategoriaBcp = CType(row.FindControl("lblIdCategoriaBcp"), Label)
                 ' A row is saved if it is checked now or is already stored, meaning
                 ' lblIdCategoriaBcp is not "0". A stored category that is unchecked is saved with
                 ' seleccionCategoria False rather than left out. Unchecked categories that were
                 ' never stored are skipped.
-                If chkCategoria.Checked Or gvioCategoriaBcp.Text <> "0" Then
+                If chkCategoria.Checked Or lblIdCategoriaBcp.Text <> "0" Then
                     ' index counts only the added rows, so Item(index) is the row just added. For
                     ' example, if grid rows 1 and 3 qualify, they become table rows 0 and 1.
                     ds.TblCategoriaBcp.AddTblCategoriaBcpRow(ds.TblCategoriaBcp.NewTblCategoriaBcpRow)
-                    ds.TblCategoriaBcp.Item(index).idCategoriaRiesgo = CInt(gvioCategoria.Text)
+                    ds.TblCategoriaBcp.Item(index).idCategoriaRiesgo = CInt(lblIdCategoriaRiesgo.Text)
                     ds.TblCategoriaBcp.Item(index).seleccionCategoria = chkCategoria.Checked
                     ds.TblCategoriaBcp.Item(index).idEmpresa = idEmpresa
                     index = index + 1
@@ -92,10 +92,10 @@ Public Class SeleccionarCategoriasPropiasParaBCP
     Protected Sub gvListaCategorias_RowDataBound(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewRowEventArgs) Handles gvListaCategorias.RowDataBound
         If (e.Row.RowType = DataControlRowType.DataRow) Then
             Dim chkCategoria = CType(e.Row.FindControl("chkCategoria"), CheckBox)
-            Dim gvioCategoriaBcp As Label = CType(e.Row.FindControl("lblIdCategoriaBcp"), Label)
+            Dim lblIdCategoriaBcp As Label = CType(e.Row.FindControl("lblIdCategoriaBcp"), Label)
             ' A nonzero lblIdCategoriaBcp means the category is already linked to the plan, so its
             ' box starts checked.
-            If gvioCategoriaBcp.Text <> "0" Then
+            If lblIdCategoriaBcp.Text <> "0" Then
                 chkCategoria.Checked = True
             End If
         End If

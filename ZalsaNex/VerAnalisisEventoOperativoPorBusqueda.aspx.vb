@@ -430,12 +430,12 @@ Public Class VerAnalisisEventoOperativoPorBusqueda
     ''' <remarks> por defecto vienen todos chequeados los que posee en LBRY_EVENTO_CONTROL, estan son las relaciones existentes entre estos dos conceptos.</remarks>
     Protected Sub gvListaControles_RowDataBound(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewRowEventArgs) Handles gvListaControles.RowDataBound
         If e.Row.RowType = DataControlRowType.DataRow Then
-            Dim chkTotal As CheckBox = CType(e.Row.FindControl("chkControl"), CheckBox)
+            Dim chkControl As CheckBox = CType(e.Row.FindControl("chkControl"), CheckBox)
             Dim lblIdEventoControl As Label = CType(e.Row.FindControl("lblIdEventoControl"), Label)
             ' A control is checked unless its link id is "0". The vulnerabilities grid uses an
             ' empty string as its marker instead.
             If Not lblIdEventoControl.Text = "0" Then
-                chkTotal.Checked = True
+                chkControl.Checked = True
             End If
         End If
     End Sub

@@ -328,10 +328,10 @@ Public Class VerHistoricoMonitoreoExpoRiesgo
 
     Protected Sub gvMonitoreos_RowDataBound(sender As Object, e As System.Web.UI.WebControls.GridViewRowEventArgs) Handles gvMonitoreos.RowDataBound
         If (e.Row.RowType = DataControlRowType.DataRow) Then
-            Dim lblIdHistoricoMonitoreoBcpExpoRiesgo As Label = e.Row.FindControl("lblFechaMonitoreoPresentacion")
+            Dim lblFechaVisualizar As Label = e.Row.FindControl("lblFechaMonitoreoPresentacion")
             Dim lblFechaMonitoreoArchivo As Label
             lblFechaMonitoreoArchivo = e.Row.FindControl("lblFechaMonitoreo")
-            lblIdHistoricoMonitoreoBcpExpoRiesgo.Text = WebCambios.ObtenerFechaComoCadenaSinHora(lblFechaMonitoreoArchivo.Text)
+            lblFechaVisualizar.Text = WebCambios.ObtenerFechaComoCadenaSinHora(lblFechaMonitoreoArchivo.Text)
         End If
     End Sub
 
