@@ -78,10 +78,10 @@ Public Class PerfilRICategoriaRiesgoNivelCuatro
         dataSetEstudio = servicioEtapaUno.CargarEstudio(idEstudio)
 
         'Se obtiene la descripcion del estudio
-        lblNombreEstudio.Text = CStr(dataSetEstudio.TblEstudio(0).nombreEstudio)
+        lblNombreEstudio.Text = dataSetEstudio.TblEstudio(0).nombreEstudio
 
         'Se obtiene la descripcion de la empresa
-        lblNombreEmpresa.Text = CStr(dataSetEstudio.TblEstudio(0).nombreEmpresa)
+        lblNombreEmpresa.Text = dataSetEstudio.TblEstudio(0).nombreEmpresa
 
     End Sub
 
