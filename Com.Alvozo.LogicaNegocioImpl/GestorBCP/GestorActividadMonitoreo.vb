@@ -251,7 +251,7 @@ Public Class GestorActividadMonitoreo
             End If
 
             'Se calcula cada requerimiento que afecta a la categoria
-            dblExpoRiesgoPorRequerimiento = Convert.ToDecimal(dblPesoCatEnReqConvertidoAPorcentaje) * promedioValorRta
+            dblExpoRiesgoPorRequerimiento = dblPesoCatEnReqConvertidoAPorcentaje * promedioValorRta
 
             'Se suma el peso asignado a los requerimientos para determinar el porcentaje de afectacion de los requerimientos calculados
             'para determinar el valor de exposicion de riesgo de la actividad, desde el punto de vista de las categorias
@@ -532,7 +532,7 @@ Public Class GestorActividadMonitoreo
             End If
 
             'Se calcula cada requerimiento que afecta a la actividad
-            dblExpoRiesgoPorRequerimiento = Convert.ToDecimal(dblPesoCatEnReqConvertidoAPorcentaje) * promedioValorRta
+            dblExpoRiesgoPorRequerimiento = dblPesoCatEnReqConvertidoAPorcentaje * promedioValorRta
 
             'Para almacenar todos los requerimientos calculados con los respectivos pesos y que en total van a determinar
             'el valor de exposicion de riesgo de una actividad por categoria

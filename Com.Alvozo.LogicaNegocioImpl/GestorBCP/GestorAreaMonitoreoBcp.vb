@@ -314,7 +314,7 @@ Namespace GestorBCP
 
                 ' Example: weight 0.25 times average answer 3.2 gives 0.8. With a second
                 ' requirement worth 1.5, the category total for the area is 2.3.
-                peso = Convert.ToDecimal(pesoCategoria) * valorRta
+                peso = pesoCategoria * valorRta
                 valorotal = valorotal + peso
 
             Next
@@ -751,7 +751,7 @@ Namespace GestorBCP
 
                 ' Example: weight 0.4 times average answer 2.5 gives 1.0 for this requirement in
                 ' this category.
-                valorPeso = Convert.ToDecimal(pesoCategoria) * valorRta
+                valorPeso = pesoCategoria * valorRta
                 valorTotal = valorTotal + valorPeso
 
                 ' A row is appended on each pass, but row 0 is the one filled and saved. Each save

@@ -540,7 +540,7 @@ Namespace GestorBCP
                 ' Example: weight 30 and average answer 4 give 0.3 * 4 = 1.2. The factor is the
                 ' sum over all requirements of the category, and it stays 0 when none are
                 ' returned.
-                impactoRequerimientoEnCategoria = Convert.ToDecimal(pesoRequerimiento) * promedioRtaReq
+                impactoRequerimientoEnCategoria = pesoRequerimiento * promedioRtaReq
                 factorExposicionCategoria = factorExposicionCategoria + impactoRequerimientoEnCategoria
             Next
             dsFactoresExposicionRiesgo.TblCategoriaMonitoreoBcp.AddTblCategoriaMonitoreoBcpRow(dsFactoresExposicionRiesgo.TblCategoriaMonitoreoBcp.NewTblCategoriaMonitoreoBcpRow)

@@ -358,7 +358,7 @@ Namespace GestorBCP
                 Else
                     pesoCategoria = dsReqCategoriaPesoMonitoreo.TblRequerimientoCategoria(0).pesoCategoria / 100
                 End If
-                valorExpoRiesgo = Convert.ToDecimal(pesoCategoria) * valorRtaTotal
+                valorExpoRiesgo = pesoCategoria * valorRtaTotal
                 valorTotalFactorRiesgoPorTipoArea += valorExpoRiesgo
             Next
             dsResultado.TblTipoAreaMonitoreo.AddTblTipoAreaMonitoreoRow(dsResultado.TblTipoAreaMonitoreo.NewTblTipoAreaMonitoreoRow)
@@ -476,7 +476,7 @@ Namespace GestorBCP
                 Else
                     pesoCategoria = dsReqCategoriaPesoMonitoreo.TblRequerimientoCategoria(0).pesoCategoria / 100
                 End If
-                valorExpoRiesgo = Convert.ToDecimal(pesoCategoria) * valorRtaTotal
+                valorExpoRiesgo = pesoCategoria * valorRtaTotal
                 ' Each requirement appends a row, but only row 0 is filled and saved. The returned
                 ' set carries the last requirement's values in row 0, and the rows after it are
                 ' left as created.
