@@ -58,8 +58,8 @@ Namespace GestorBCP
             Dim daoRequerimiento As IDaoRequerimientoBcp
             daoRequerimiento = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoRequerimientoBcp)
 
-            Dim daoCategoria As IDaoProteccionExistenteRiesgoResidual
-            daoCategoria = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoProteccionExistenteRiesgoResidual)
+            Dim daoProteccionCategoria As IDaoProteccionExistenteRiesgoResidual
+            daoProteccionCategoria = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoProteccionExistenteRiesgoResidual)
 
             Dim dbExecutor As IDataBase
             dbExecutor = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
@@ -599,8 +599,8 @@ Namespace GestorBCP
             Dim daoCategoriaMonitoreo As IDaoCategoriaMonitoreo
             daoCategoriaMonitoreo = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoCategoriaMonitoreo)
 
-            Dim daoCategoriaBcp As IDaoProteccionExistenteRiesgoResidual
-            daoCategoriaBcp = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoProteccionExistenteRiesgoResidual)
+            Dim daoProteccionCategoria As IDaoProteccionExistenteRiesgoResidual
+            daoProteccionCategoria = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoProteccionExistenteRiesgoResidual)
 
             Dim dbExecutor As IDataBase
             dbExecutor = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
@@ -628,7 +628,7 @@ Namespace GestorBCP
                     ' rolls back every category.
                     porcentajeProteccion = Convert.ToDecimal(dsProteccionExistente.TblCategoriaMonitoreoBcp(0).proteccionExistente)
                     porcentajeRiesgo = 100 - porcentajeProteccion
-                    dsProteccion = daoCategoriaBcp.ConsultarIdProteccionEmpresaPorPorcentajePE(porcentajeProteccion, idEmpresa)
+                    dsProteccion = daoProteccionCategoria.ConsultarIdProteccionEmpresaPorPorcentajePE(porcentajeProteccion, idEmpresa)
                     idProteccion = dsProteccion.TblProtExistenteRiesgoResidual(0).idProteccionEmpresa
 
                     Dim dsCategoriaMonitoreo As DsCategoriaMonitoreoBcp

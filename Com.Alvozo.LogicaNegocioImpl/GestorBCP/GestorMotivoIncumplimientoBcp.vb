@@ -115,7 +115,7 @@ Public Class GestorMotivoIncumplimientoBcp
     ''' </summary>
     Public Sub GuardarMotivoIncBcp(motivo As DsMotivoIncumplimientoBcp)
         Dim daoMotivoIncumplimiento As IDaoMotivoIncumplimientoBcp = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoMotivoIncumplimientoBcp)
-        Dim daoResultante As Integer
+        Dim resultado As Integer
         Dim adminBaseDatos As IDataBase
 
         Dim dsResultado As DsMotivoIncumplimientoBcp = daoMotivoIncumplimiento.ConsultarMotivoIncPorDescripcionAndIdMonitoreo(motivo.TblMotivoIncumplimientoBcp.Item(0).motivo, motivo.TblMotivoIncumplimientoBcp.Item(0).idMonitoreoBcp)
@@ -133,7 +133,7 @@ Public Class GestorMotivoIncumplimientoBcp
         adminBaseDatos = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
         Try
             adminBaseDatos.BeginTran()
-            daoResultante = daoMotivoIncumplimiento.GuardarMotivoIncBcp(motivo.TblMotivoIncumplimientoBcp.Item(0), adminBaseDatos)
+            resultado = daoMotivoIncumplimiento.GuardarMotivoIncBcp(motivo.TblMotivoIncumplimientoBcp.Item(0), adminBaseDatos)
             adminBaseDatos.CommitTran()
         Catch ex As Exception
             adminBaseDatos.RollbackTran()
