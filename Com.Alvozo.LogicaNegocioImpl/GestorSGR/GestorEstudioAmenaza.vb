@@ -565,7 +565,7 @@ Namespace GestorSGR
 			Dim daoEstudioAmenaza As IDaoEstudioAmenaza
 			Dim daoEstudioAmenazaControl As IDaoEstudioAmenazaControl
 			Dim daoEstudioEscenarioControl As IDaoEstudioEscenarioAmenazaControl
-			Dim gestorEstudioAmenazaControl As GestorEstudioControl
+			Dim gestorEstudioControl As GestorEstudioControl
 
 			daoEstudioAmenazaEscenario = LocalizadorAccesoDatos.ObtenerServicio( _
 			  LocalizadorAccesoDatos.DaoEstudioAmenazaEscenario)
@@ -576,7 +576,7 @@ Namespace GestorSGR
 			daoEstudioEscenarioControl = LocalizadorAccesoDatos.ObtenerServicio( _
 			  LocalizadorAccesoDatos.DaoEstudioEscenarioAmenazaControl)
 
-			gestorEstudioAmenazaControl = GestorEstudioControl.getInstance()
+			gestorEstudioControl = GestorEstudioControl.getInstance()
 
 			Dim gestorEstudioGeneral As GestorEstudio
 			gestorEstudioGeneral = GestorEstudio.getInstance()
@@ -1408,7 +1408,7 @@ Namespace GestorSGR
 			Dim daoAmenazaControl As IDaoEstudioAmenazaControl = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoEstudioAmenazaControl)
 			Dim dsAmenaza As DsEstudioAmenaza
 			Dim dsControl As DsEstudioAmenazaControl
-			Dim gestorEstudioControl As GestorEstudioAmenazaControl = GestorEstudioAmenazaControl.getInstance()
+			Dim gestorEstudioAmenazaControl As GestorEstudioAmenazaControl = GestorEstudioAmenazaControl.getInstance()
 
 			dsAmenaza = daoAmenaza.ConsultarAmenazasParaAnalisisCostoBeneficio(idEstudio)
 			Dim idEstudioAmenaza As Integer
@@ -1416,7 +1416,7 @@ Namespace GestorSGR
 			Dim idEstudioAmenazaControl As Integer
 			For Each rowEstudioAmenaza As DsEstudioAmenaza.TblEstudioAmenazaRow In dsAmenaza.TblEstudioAmenaza
 				idEstudioAmenaza = rowEstudioAmenaza.idEstudioAmenaza
-				dsControl = gestorEstudioControl.ConsultarControlesSeleccionadosPorIdEstudioAmenaza(idEstudioAmenaza)
+				dsControl = gestorEstudioAmenazaControl.ConsultarControlesSeleccionadosPorIdEstudioAmenaza(idEstudioAmenaza)
 				For Each rowControl As DsEstudioAmenazaControl.TblEstudioAmenazaControlRow In dsControl.TblEstudioAmenazaControl
 					idEstudioAmenazaControl = rowControl.idEstudioAmenazaControl
 					dsCostoControl = daoAmenazaControl.ConsultarCostoTotalDeControl(idEstudioAmenazaControl)
