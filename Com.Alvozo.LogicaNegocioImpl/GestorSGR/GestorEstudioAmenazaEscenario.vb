@@ -438,13 +438,12 @@ Namespace GestorSGR
         ''' <returns>Grilla con los datos</returns>
         Public Function ConsultarAmenazasPorEscenarioConSeleccion(ByVal idEstudioEscenario As Integer) As DsEstudioAmenazaEscenario
 
-            Dim daoEstudioAmenazaEscenario0 As IDaoEstudioAmenazaEscenario = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoEstudioAmenazaEscenario)
             Dim daoEstudioAmenazaEscenario As IDaoEstudioAmenazaEscenario = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoEstudioAmenazaEscenario)
-            Dim dsEstudioAmenazaEscenario As DsEstudioAmenazaEscenario = daoEstudioAmenazaEscenario0.ConsultarAmenazasPorEscenarioConSeleccionPorIdEstudioEscenario(idEstudioEscenario)
+            Dim dsEstudioAmenazaEscenario As DsEstudioAmenazaEscenario = daoEstudioAmenazaEscenario.ConsultarAmenazasPorEscenarioConSeleccionPorIdEstudioEscenario(idEstudioEscenario)
 
             ' agregar el contador, para la cantidad de registros
             ' agregar la columna , esta tiene que tener 2 valores verdadero o falso
-            Dim retornoProteccion As String = CType("", String)
+            Dim retornoProteccion As String = ""
             Dim idEstudioAmenaza As Integer
             Dim numeroDeProteccion As Integer
             Dim resultadoDeProteccion As Integer = 0
