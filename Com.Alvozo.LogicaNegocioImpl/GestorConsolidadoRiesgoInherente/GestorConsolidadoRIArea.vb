@@ -357,7 +357,7 @@ Namespace GestorConsolidadoRiesgoInherente
             ' Passing 0 as idTipoProceso selects the general threat list for the area.
             Dim amenazas As DsEstudioAmenaza = ObtenerAmenazasSinRepertirAsociadasAunNivelDeRiesgoPorArea(idArea, idNivel, 0)
             Dim daoRangoPerdida As IDaoRangoPerdida = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoRangoPerdida)
-            Dim rangosPerdida As DsRangoPerdida = daoRangoPerdida.ConsultarRangoPerdidasPoridEmpresa(idEmpresa, 1)
+            Dim rangosPerdida As DsRangoPerdida = daoRangoPerdida.ConsultarRangoPerdidasPoridEmpresa(idEmpresa, Enumeracion.EnumTipoRangoPerdida.Final)
             Dim rangosPerdidaEstudio As DsRangoPerdidaEstudio = New DsRangoPerdidaEstudio
             Dim count As Integer
             ' Every configured range gets an output row, with a count of 0 when no threat falls in
@@ -434,7 +434,7 @@ Namespace GestorConsolidadoRiesgoInherente
             ' general method.
             Dim amenazas As DsEstudioAmenaza = ObtenerAmenazasSinRepertirAsociadasAunNivelDeRiesgoPorArea(idArea, idNivel, idTipoProceso)
             Dim daoRangoPerdida As IDaoRangoPerdida = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoRangoPerdida)
-            Dim rangosPerdida As DsRangoPerdida = daoRangoPerdida.ConsultarRangoPerdidasPoridEmpresa(idEmpresa, 1)
+            Dim rangosPerdida As DsRangoPerdida = daoRangoPerdida.ConsultarRangoPerdidasPoridEmpresa(idEmpresa, Enumeracion.EnumTipoRangoPerdida.Final)
             Dim rangosPerdidaEstudio As DsRangoPerdidaEstudio = New DsRangoPerdidaEstudio
             Dim count As Integer
             For Each rango As DsRangoPerdida.TblRangoPerdidaRow In rangosPerdida.TblRangoPerdida

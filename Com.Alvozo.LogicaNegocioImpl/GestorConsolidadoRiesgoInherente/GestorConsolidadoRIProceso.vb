@@ -191,7 +191,7 @@ Public Class GestorConsolidadoRIProceso
 
 
         Dim daoRangoPerdida As AccesoDatos.ConfiguracionElementoSGR.IDaoRangoPerdida = AccesoDatos.LocalizadorAccesoDatos.ObtenerServicio(AccesoDatos.LocalizadorAccesoDatos.DaoRangoPerdida)
-        Dim dsRangoPerdida As DsRangoPerdida = daoRangoPerdida.ConsultarRangoPerdidasPoridEmpresa(idEmpresa, 1)
+        Dim dsRangoPerdida As DsRangoPerdida = daoRangoPerdida.ConsultarRangoPerdidasPoridEmpresa(idEmpresa, Enumeracion.EnumTipoRangoPerdida.Final)
 
         Dim daoRIConfiguracion As AccesoDatos.ConfiguracionElementoSGR.IDaoRiesgoInherente = AccesoDatos.LocalizadorAccesoDatos.ObtenerServicio(AccesoDatos.LocalizadorAccesoDatos.DaoRiesgoInherente)
         Dim dsAmenaza As DsEstudioAmenaza = daoRIConfiguracion.ConsultarAmenazasConNivelDeRiesgoPorIdEstudio(idEstudio, idNivel)
