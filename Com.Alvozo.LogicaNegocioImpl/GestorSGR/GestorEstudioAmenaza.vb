@@ -146,8 +146,8 @@ Namespace GestorSGR
 				Dim dsRangoPerdida As DsRangoPerdida
 				' The range for this check comes from ImpactoEconomicoSeleccionado for the company
 				' and the threat, not from the idRango on the row.
-				Dim m As Integer = dao.ImpactoEconomicoSeleccionado(estudioAmenaza.TblEstudioAmenaza(0).idEmpresa, estudioAmenaza.TblEstudioAmenaza(0).idEstudioAmenaza)
-				dsRangoPerdida = gestorRangoPerdida.CargarRango(m)
+				Dim idRangoSeleccionado As Integer = dao.ImpactoEconomicoSeleccionado(estudioAmenaza.TblEstudioAmenaza(0).idEmpresa, estudioAmenaza.TblEstudioAmenaza(0).idEstudioAmenaza)
+				dsRangoPerdida = gestorRangoPerdida.CargarRango(idRangoSeleccionado)
 				' The range's valorInicial is multiplied by 1,000,000 before the comparison, and
 				' the asset total must be strictly above it. For example, a valorInicial of 5
 				' gives a floor of 5,000,000: a total of exactly 5,000,000 is rejected and
