@@ -33,7 +33,7 @@ Namespace GestorConfiguracion
             Dim daoImpacto As IDaoImpacto = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoImpacto)
 
             Dim probabilidadConsultada As DsProbabilidad
-            Dim consultarImpacto As DsImpacto
+            Dim impactoConsultado As DsImpacto
 
             Dim f As Integer = 0
             For Each itemProbabilidad As DsProbabilidad.tblProbabilidadRow In dsProbabilidad.tblProbabilidad
@@ -56,11 +56,11 @@ Namespace GestorConfiguracion
 
             Dim g As Integer = 0
             For Each itemImpacto As DsImpacto.TblImpactoRow In dsImpacto.TblImpacto
-                consultarImpacto = daoImpacto.ConsultarImpactoPordescripcionImpactoAndidEmpresa(dsImpacto.TblImpacto(g).idEmpresa, dsImpacto.TblImpacto(g).texto)
-                If consultarImpacto.TblImpacto.Count > 0 Then
+                impactoConsultado = daoImpacto.ConsultarImpactoPordescripcionImpactoAndidEmpresa(dsImpacto.TblImpacto(g).idEmpresa, dsImpacto.TblImpacto(g).texto)
+                If impactoConsultado.TblImpacto.Count > 0 Then
                     ' A match with the same idImpactoEmpresa is the row being edited; any other id
                     ' means the text is already taken.
-                    If consultarImpacto.TblImpacto(0).idImpactoEmpresa <> itemImpacto.idImpactoEmpresa Then
+                    If impactoConsultado.TblImpacto(0).idImpactoEmpresa <> itemImpacto.idImpactoEmpresa Then
                         Dim excepcionLogicaNegocio As New ExceptionLogicaNegocio()
                         Dim errorLN As New ErrorLogicaNegocio()
                         errorLN.Descripcion = String.Format(My.Resources.DescripcionErrores.ErrorImpactoRepetido, dsImpacto.TblImpacto(g).texto)
