@@ -42,7 +42,7 @@ Public Class GestorPriorizaCategoria
             Dim idestudio As Integer = calificacion.TblCalificacion(0).idEstudio
             ' The state is set to 2 at the start and 3 at the end, both inside the transaction, so
             ' a rollback leaves the study's state as it was.
-            ProcesadorMaquinaDeEstados.ActualizarEstadoInstancia(idestudio, "MetodologiaSistemaGestionDeRiesgos", "PriorizarClasesRiesgo", 2, db)
+            ProcesadorMaquinaDeEstados.ActualizarEstadoInstancia(idestudio, "MetodologiaSistemaGestionDeRiesgos", "PriorizarClasesRiesgo", EstadoPosible.EnEstudio, db)
             ' Earlier Churchman ratings are deleted first, so that saving again replaces them
             ' instead of adding to them.
             daoPriorizaCategoria.EliminarCalificacionChurman(calificacion, db)
@@ -57,7 +57,7 @@ Public Class GestorPriorizaCategoria
                 ActualizarCampoEvaluacionDelphy(idestudio, False, db)
             Next
 
-            ProcesadorMaquinaDeEstados.ActualizarEstadoInstancia(idestudio, "MetodologiaSistemaGestionDeRiesgos", "PriorizarClasesRiesgo", 3, db)
+            ProcesadorMaquinaDeEstados.ActualizarEstadoInstancia(idestudio, "MetodologiaSistemaGestionDeRiesgos", "PriorizarClasesRiesgo", EstadoPosible.Terminado, db)
 
             db.CommitTran()
 
@@ -208,7 +208,7 @@ Public Class GestorPriorizaCategoria
             ' At least one Delphi row is required; its study drives the state changes, the ranges
             ' and the flag.
             Dim idestudio As Integer = delphy.TblDelphy(0).idEstudio
-            ProcesadorMaquinaDeEstados.ActualizarEstadoInstancia(idestudio, "MetodologiaSistemaGestionDeRiesgos", "PriorizarClasesRiesgo", 2, db)
+            ProcesadorMaquinaDeEstados.ActualizarEstadoInstancia(idestudio, "MetodologiaSistemaGestionDeRiesgos", "PriorizarClasesRiesgo", EstadoPosible.EnEstudio, db)
 
             daoPriorizaCategoria.GuardarDelphy(delphy, db)
             ' The ranges must be rebuilt before the categories are placed, because placement reads
@@ -217,7 +217,7 @@ Public Class GestorPriorizaCategoria
             UbicarCategoriaEnRangoImpacto(delphy, db)
             ActualizarCampoEvaluacionDelphy(idestudio, True, db)
 
-            ProcesadorMaquinaDeEstados.ActualizarEstadoInstancia(idestudio, "MetodologiaSistemaGestionDeRiesgos", "PriorizarClasesRiesgo", 3, db)
+            ProcesadorMaquinaDeEstados.ActualizarEstadoInstancia(idestudio, "MetodologiaSistemaGestionDeRiesgos", "PriorizarClasesRiesgo", EstadoPosible.Terminado, db)
 
             db.CommitTran()
             procesoDao = New DaoProceso
