@@ -880,6 +880,11 @@ Public Class Etapas4a6PaginasTests
                 Dim sape As String = navegador.Obtener("SistemaGestionRiesgos/VerSAPE.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio)
                 Assert.Matches("<option[^>]*>\d+   Categoria E4", sape)
                 Assert.Matches("<td>" & Regex.Escape(estudio.Amenaza) & "</td><td>" & Regex.Escape(estudio.Escenario) & "</td>", sape)
+                ' The listing behind the SAPE report per threat gives protection 3 of company 1 its own residual-risk text.
+                Dim filaPEyRR As DataRow = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoEstudioAmenaza), SistemaGestionRiesgos.IDaoEstudioAmenaza) _
+                    .ConsultarAmenazasPEyRRPorEstudio(estudio.IdEstudio, 0, 0).Tables(0).Rows(0)
+                Assert.Equal("3 - Media", filaPEyRR("ProteccionExistente"))
+                Assert.Equal("3 - Medio", filaPEyRR("RiesgoResidual"))
 
                 ' The stage's reports (step 4.9) open the existing protection per scenario and threat.
                 Dim reportes As String = navegador.Obtener("SistemaGestionRiesgos/CRG3.aspx?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio)
