@@ -149,6 +149,31 @@ Public Class EstudiosRiesgoPaginasTests
         End Try
     End Sub
 
+    ''' <summary>A process study lists its own process scenarios, marked only by its own links: one linked by another study alone is unmarked.</summary>
+    <Fact>
+    Public Sub EtapaUnoDeUnProcesoNoMarcaElEscenarioQueSoloOtroEstudioEnlaza()
+        Dim navegador As SitioTests.Navegador = Ingresar()
+        Dim estudio As String = Unico("Estudio PR")
+        Dim escenario As String = Unico("Escenario PR")
+        Dim idProceso As Integer = CrearProceso(Unico("Proceso PR"))
+        Try
+            Dim idEstudio As Integer = CrearEstudio(navegador, estudio, idProceso, "4")
+            Dim idOtro As Integer = CrearEstudio(navegador, estudio & " otro", idProceso, "4")
+            Ejecutar("INSERT INTO Escenario (idEmpresa, descripcionEscenario, idTipoEscenario, idEstudio) VALUES (@e, @n, 4, @s)", New CmdParameter("@e", Empresa), New CmdParameter("@n", escenario), New CmdParameter("@s", idEstudio))
+            Ejecutar("INSERT INTO EstudioEscenario (idEscenario, idEstudio) SELECT idEscenario, @o FROM Escenario WHERE descripcionEscenario = @n", New CmdParameter("@o", idOtro), New CmdParameter("@n", escenario))
+
+            Dim parteA As String = navegador.Obtener("SistemaGestionRiesgos/CaracterizacionProcesoA.aspx?IdEmpresa=" & Empresa & "&IdEstudio=" & idEstudio)
+            Dim fila As String = Regex.Match(parteA, "<tr[^>]*>(?:(?!</tr>).)*" & Regex.Escape(escenario) & "</td>", RegexOptions.Singleline).Value
+            Assert.Contains("chkEscenario", fila)
+            Assert.DoesNotContain("checked", fila)
+        Finally
+            Ejecutar("DELETE FROM EstudioEscenario WHERE idEscenario IN (SELECT idEscenario FROM Escenario WHERE descripcionEscenario = @n)", New CmdParameter("@n", escenario))
+            Ejecutar("DELETE FROM Escenario WHERE descripcionEscenario = @n", New CmdParameter("@n", escenario))
+            BorrarEstudios(estudio)
+            BorrarProceso(idProceso)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub FichaTecnicaSeAbreTrasCaracterizarLaAplicacionYMuestraLoGuardado()
         Dim navegador As SitioTests.Navegador = Ingresar()

@@ -15,17 +15,16 @@ Public Class DaoCaracterizacion
 #Region "Consultas"
     ''' <summary>
     ''' Returns scenarios of one company and scenario type, optionally restricted to one study.
-    ''' idEstudioEscenario is 0 when the scenario has no link row.
+    ''' idEstudioEscenario is 0 when the scenario has no link row for the study.
     ''' </summary>
     Public Function ConsultarEscenarioPoridEstudio(ByVal idEstudio As Integer, ByVal idTipoEscenario As Integer, ByVal idEmpresa As Integer) As Com.Alvozo.LogicaNegocio.DsEstudioEscenario Implements Com.Alvozo.AccesoDatos.SistemaGestionRiesgos.IDaoCaracterizacion.ConsultarEscenarioPoridEstudio
         Dim db As IDataBase = CType(AccesoDatos.LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
         Dim sql As String
         ' Passing 0 for idEstudio turns off the study filter, because the clause "0 = @idEstudio"
         ' then holds for every row. Any other value keeps only scenarios whose own idEstudio
-        ' matches. The outer join is on idEscenario alone, so idEstudioEscenario can come from any
-        ' study's link row. It falls back to 0 only when no link row exists for that scenario at
-        ' all.
-        sql = "SELECT e.idEscenario, e.descripcionEscenario, ISNULL(ee.idEstudioEscenario,0) AS idEstudioEscenario FROM Escenario e LEFT OUTER JOIN EstudioEscenario ee ON ee.idEscenario = e.idEscenario WHERE e.idEmpresa = @idEmpresa AND e.idTipoEscenario = @idTipoEscenario AND (e.idEstudio = @idEstudio OR 0 =  @idEstudio)ORDER BY e.idEscenario"
+        ' matches. The outer join takes only the link row of that study, so idEstudioEscenario is 0
+        ' when the scenario has no link row for it.
+        sql = "SELECT e.idEscenario, e.descripcionEscenario, ISNULL(ee.idEstudioEscenario,0) AS idEstudioEscenario FROM Escenario e LEFT OUTER JOIN EstudioEscenario ee ON ee.idEscenario = e.idEscenario AND ee.idEstudio=@idEstudio WHERE e.idEmpresa = @idEmpresa AND e.idTipoEscenario = @idTipoEscenario AND (e.idEstudio = @idEstudio OR 0 =  @idEstudio)ORDER BY e.idEscenario"
         Dim dsEstudioEscenario As DsEstudioEscenario = New DsEstudioEscenario
         Dim ds As System.Data.DataSet = New System.Data.DataSet
         Dim cmdParameters(2) As AccesoDatos.CmdParameter
