@@ -280,12 +280,12 @@ Public Class EditarArea
 
     Protected Sub rblTieneOficinas_SelectedIndexChanged(sender As Object, e As System.EventArgs) Handles rblTieneOficinas.SelectedIndexChanged
         If CType(Me.rblTieneOficinas.SelectedValue, [Boolean]) Then
-            Me.trZona.Visible = True
-            Me.rfvSeleccionZona.Enabled = True
+            Me.trZona.Visible = False
+            Me.rfvSeleccionZona.Enabled = False
         Else
             If Me.lblIdArea.Text = "" Then
-                Me.trZona.Visible = False
-                Me.rfvSeleccionZona.Enabled = False
+                Me.trZona.Visible = True
+                Me.rfvSeleccionZona.Enabled = True
             End If
         End If
     End Sub

@@ -259,7 +259,7 @@ Public Class AdministracionPaginasTests
         Dim area As String = Unico("Area")
         Try
             Dim guardada As String = Boton(navegador, navegador.Obtener("Configuracion/EditarArea.aspx?IdEmpresa=" & Empresa), "btnAgregarArea",
-                                           "rblTipoArea", "True", "txtNombreArea", area, "txtDescripcionArea", area, "rblTieneOficinas", "False")
+                                           "rblTipoArea", "True", "txtNombreArea", area, "txtDescripcionArea", area, "rblTieneOficinas", "True")
             Assert.Contains(Exito, guardada)
             Dim idUsuario As Integer = CInt(Escalar("SELECT idUsuario FROM Usuario WHERE login = @l", New CmdParameter("@l", "admin")))
             Dim pistasPorUsuario As Func(Of String, String) =

@@ -81,6 +81,27 @@ Public Class ConfiguracionEmpresaPaginasTests
     End Sub
 
     <Fact>
+    Public Sub AreaSinOficinasGuardaLaZonaDeSuOficina()
+        Dim navegador As SitioTests.Navegador = Ingresar()
+        Dim area As String = Unico("Area")
+        Dim idZona As Integer = CrearZona(Unico("Zona B"))
+        Try
+            ' "No offices" asks for the zone of the office the area gets; the zone chosen is that office's.
+            Dim pagina As String = navegador.Obtener("Configuracion/EditarArea.aspx?IdEmpresa=" & Empresa)
+            pagina = navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {
+                {"__EVENTTARGET", P & "rblTieneOficinas$1"}, {"__EVENTARGUMENT", ""}, {P & "rblTieneOficinas", "False"}})
+            Assert.Contains("name=""" & P & "drpZona""", pagina)
+            Assert.Contains(Exito, Boton(navegador, pagina, "btnAgregarArea", "rblTipoArea", "True", "txtNombreArea", area,
+                                         "txtDescripcionArea", "Área de prueba", "rblTieneOficinas", "False", "drpZona", CStr(idZona)))
+            Assert.Equal(idZona, CInt(Escalar("SELECT o.idZona FROM Oficina o JOIN AreaOrganizacional a ON a.idArea = o.idArea WHERE a.nombreArea = @n", New CmdParameter("@n", area))))
+        Finally
+            Ejecutar("DELETE FROM Oficina WHERE idArea IN (SELECT idArea FROM AreaOrganizacional WHERE nombreArea = @n)", New CmdParameter("@n", area))
+            Ejecutar("DELETE FROM AreaOrganizacional WHERE nombreArea = @n", New CmdParameter("@n", area))
+            Ejecutar("DELETE FROM ZonaGeografica WHERE idZona = @z", New CmdParameter("@z", idZona))
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub CargoSeCreaEditaYElimina()
         Dim navegador As SitioTests.Navegador = Ingresar()
         Dim cargo As String = Unico("Cargo")
