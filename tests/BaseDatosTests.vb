@@ -175,6 +175,21 @@ Public Class BaseDatosTests
         Assert.Equal(0, daoAmenaza.ConsultarAmenazaPoridEmpresaAnddescripcionAmenaza(1, nombre).TblAmenaza.Count)
     End Sub
 
+    <Fact>
+    Public Sub AsignarUnAreaAUnProcesoDevuelveElIdDeLaFilaNueva()
+        Dim registro As New DsAreaDependencia
+        Dim fila As DsAreaDependencia.TblRelacionProcesoAreaRow = registro.TblRelacionProcesoArea.AddTblRelacionProcesoAreaRow(1, 1, Unico("S"), 1)
+        Dim db As IDataBase = NuevaBase()
+        Try
+            db.BeginTran()
+            Dim id As Integer = New Com.Alvozo.AccesoDatosImpl.Nomina.DaoAreaDependencia().AsignarAreaProceso(fila, db)
+            Assert.Equal(fila.CODSUBPROCESO, CStr(db.ExecuteScalar("SELECT codSubproceso FROM RelacionProcesoArea WHERE idRelacionProcesoArea = @id", CommandType.Text, New CmdParameter("@id", id))))
+            db.RollbackTran()
+        Finally
+            db.Close()
+        End Try
+    End Sub
+
     ' These four merge CONVERT(Float, ...) AS porcentajePE into the Decimal column of DsEstudioAmenaza, which fails on
     ' SQL Server as well (DataType mismatch); no page calls them.
     Private Shared ReadOnly Excluidas As String() = {

@@ -67,16 +67,14 @@ Namespace Nomina
         Public Function AsignarAreaProceso(ByVal dsRegistro As LogicaNegocio.DsAreaDependencia.TblRelacionProcesoAreaRow, ByVal db As AccesoDatos.IDataBase) As Integer Implements AccesoDatos.Nomina.IDaoAreaDependencia.AsignarAreaProceso
             ' Each call inserts one relation row; whether inserting the same company, process,
             ' subprocess and area twice fails depends on constraints on RelacionProcesoArea.
-            Dim sql As String = "INSERT INTO dbo.RelacionProcesoArea (idEmpresa, idProceso, codSubproceso, idAreaDependencia) VALUES (@idEmpresa, @idProceso, @codSubproceso, @idAreaDependencia)"
+            Dim sql As String = "INSERT INTO dbo.RelacionProcesoArea (idEmpresa, idProceso, codSubproceso, idAreaDependencia) VALUES (@idEmpresa, @idProceso, @codSubproceso, @idAreaDependencia); SELECT SCOPE_IDENTITY()"
             Dim parametros(3) As CmdParameter
             parametros(0) = New CmdParameter("@idEmpresa", dsRegistro.idEmpresa)
             parametros(1) = New CmdParameter("@idProceso", dsRegistro.IDPROCESO)
             parametros(2) = New CmdParameter("@codSubproceso", dsRegistro.CODSUBPROCESO)
             parametros(3) = New CmdParameter("@idAreaDependencia", dsRegistro.IDAREADEPENDENCIA)
 
-            db.ExecuteCommand(sql, CommandType.Text, parametros)
-
-            Return True
+            Return CInt(db.ExecuteScalar(sql, CommandType.Text, parametros))
 
         End Function
         ''' <summary>
