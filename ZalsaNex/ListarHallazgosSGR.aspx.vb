@@ -61,6 +61,7 @@ Public Class ListarHallazgosSGR
         Else
             'no hay registros
             gvHallazgos.Visible = False
+            lblIdEstudioOficinaAuditoria.Text = auditoriaSGRLN.ConsultarDatosAmenazaPorIdEstudioAmenazaAuditoria(idEstudioAmenazaAuditoria).TblEstudioAmenazaOficina.Item(0).idEstudioOficinaAuditoria
         End If
     End Sub
 

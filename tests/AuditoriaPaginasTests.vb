@@ -795,6 +795,12 @@ Public Class AuditoriaPaginasTests
             ResponderGuiaControles(navegador, idEmpresa, idPlan, motivo, "Nunca")
             Dim consulta As String = "?IdEmpresa=" & idEmpresa & "&IdPlanAuditoria=" & idPlan
 
+            ' The threat's findings before any is raised: Volver leads back to the office's threats.
+            Dim idAmenazaAuditoria As Object = Escalar("SELECT idEstudioAmenazaAuditoria FROM EstudioAmenazaOficinaAuditoria WHERE idEstudioAmenaza = @m", New CmdParameter("@m", estudio("idEstudioAmenaza")))
+            Dim amenazas As String = Boton(navegador, navegador.Obtener("AuditoriaSGR/ListarHallazgosSGR.aspx?IdEstudioAmenazaAuditoria=" & CStr(idAmenazaAuditoria) & "&IdEmpresa=" & idEmpresa), "btnVolver")
+            Assert.Equal("/AuditoriaSGR/VerCumplimientoControlesPorAmenaza.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains(CStr(estudio("amenaza")), amenazas)
+
             ' The findings of the audited offices, from the list of offices.
             Dim pagina As String = Boton(navegador, navegador.Obtener("AuditoriaSGR/ListarOficinasDeAuditoriaSGR.aspx" & consulta), "btnReporte")
             Assert.Equal("/Reportes/AuditoriaSGR/ReporteHallazgosAuditoriaSGR.aspx", navegador.Direccion.AbsolutePath)
