@@ -156,7 +156,7 @@ Public Class VerPEyRRPorArea2doNivel
                 Dim LN As BCP.IMonitoreoBcp
                 LN = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.MonitoreoBcp)
                 Dim ds As DsRequerimientoBcp
-                ds = LN.ConsultarRequerimientosAsociadosActividadAndAreaEnMonitoreoActual(idCategoria, idArea, lblIdMonitoreoBcp.Text)
+                ds = LN.ConsultarRequerimientosAsociadosACategoriaAndAreaEnMonitoreoActual(idCategoria, idArea, lblIdMonitoreoBcp.Text)
                 If ds.TblRequerimientoBcp.Count > 0 Then
                     gvRequerimiento.DataSource = ds
                     gvRequerimiento.DataBind()

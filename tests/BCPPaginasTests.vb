@@ -811,6 +811,8 @@ Public Class BCPPaginasTests
     Public Sub PEyRRDeUnAreaSeAbrePorSusCategorias()
         Dim idEmpresa As Integer = NuevaEmpresa()
         Try
+            ' An activity outside the area first, so that the area's activity and its category differ in id.
+            Escalar("INSERT INTO ActividadCritica (descripcionActividad, idEmpresa, detalleActividad) VALUES ('Otra', @e, 'd')", New CmdParameter("@e", idEmpresa))
             Dim area As String = ConfiguracionBcp(idEmpresa)
             Dim e As New CmdParameter("@e", idEmpresa)
             Dim idArea As Integer = CInt(Escalar("SELECT idArea FROM AreaOrganizacional WHERE idEmpresa = @e", e))
@@ -825,6 +827,8 @@ Public Class BCPPaginasTests
             Dim pagina As String = navegador.Obtener("BCP/VerPEyRRPorArea2doNivel.aspx?IdEmpresa=" & idEmpresa & "&IdArea=" & idArea & "&Pagina=2")
             Assert.Contains(categoria, pagina)
             Assert.Equal(1, Regex.Matches(pagina, Regex.Escape(categoria)).Count)
+            Dim requerimiento As String = CStr(Escalar("SELECT descripcionRequerimiento FROM RequerimientoBcp WHERE idEmpresa = @e", e))
+            Assert.Contains(requerimiento, Pulsar(navegador, pagina, EnFila(pagina, categoria, "lnkVer")))
             pagina = Boton(navegador, pagina, "btnReporte")
             Assert.Equal("/Reportes/BCP/ReportePEPorAreaAndCategoria.aspx", navegador.Direccion.AbsolutePath)
             Assert.Contains(categoria, pagina)

@@ -31,7 +31,7 @@
             <asp:BoundField DataField="protExistente" HeaderText="Protección existente" />
             <asp:BoundField DataField="porcentajeRR" HeaderText="% riesgo residual" DataFormatString="{0:N2}" />
             <asp:BoundField DataField="riesResidual" HeaderText="Riesgo residual" />
-            <asp:TemplateField><ItemTemplate><asp:Label ID="lblColor" runat="server" Text='<%# Eval("colorNivel") %>' Style="display:none" /><asp:LinkButton ID="lnkVer" runat="server" CommandName="VER" CommandArgument='<%# Eval("idCategoriaRiesgo") %>' Text="Ver requerimientos" /></ItemTemplate></asp:TemplateField>
+            <asp:TemplateField><ItemTemplate><asp:Label ID="lblColor" runat="server" Text='<%# Eval("colorNivel") %>' Style="display:none" /><asp:LinkButton ID="lnkVer" runat="server" CommandName="VER" CommandArgument='<%# Eval("idCategoriaBcp") %>' Text="Ver requerimientos" /></ItemTemplate></asp:TemplateField>
         </Columns>
     </asp:GridView>
     <asp:GridView ID="gvRequerimiento" runat="server" Visible="false" AutoGenerateColumns="true" CssClass="grilla" />
