@@ -117,7 +117,7 @@ Public Partial Class VerPorcentajeCumplNormasPorArea
     End Sub
 
     Protected Sub btnReporte_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnReporte.Click
-        Response.Redirect("../Reportes/AuditoriaSGR/ReporteCumplControlesPorAreas.aspx" + "?IdEmpresa=" & idEmpresa & "&IdPlanAuditoria=" & idPlanAuditoria)
+        Response.Redirect("../Reportes/AuditoriaSGR/ReporteCumplNormasPorAreas.aspx" + "?IdEmpresa=" & idEmpresa & "&IdPlanAuditoria=" & idPlanAuditoria)
     End Sub
 
     Protected Sub gvHallazgos_PageIndexChanging(sender As Object, e As System.Web.UI.WebControls.GridViewPageEventArgs) Handles gvHallazgos.PageIndexChanging

@@ -777,6 +777,9 @@ Public Class AuditoriaPaginasTests
             pagina = Pulsar(navegador, pagina, "lnkSiguiente")
             Assert.Equal("/AuditoriaSGR/InformeAuditoriaCumplNormasParteB.aspx", navegador.Direccion.AbsolutePath)
             Assert.Contains(capitulo, pagina)
+            pagina = Boton(navegador, navegador.Obtener("AuditoriaSGR/VerPorcentajeCumplNormasPorArea.aspx?IdEmpresa=" & idEmpresa & "&IdPlanAuditoria=" & idPlan), "btnReporte")
+            Assert.Equal("/Reportes/AuditoriaSGR/ReporteCumplNormasPorAreas.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Contains(area, pagina)
         Finally
             BorrarEmpresa(idEmpresa)
         End Try
