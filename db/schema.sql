@@ -1063,7 +1063,7 @@ CREATE TABLE ExpoRiesgoRequerimientoEnTipoArea (
     idRequerimientoBcp integer,
     idTipoArea integer,
     idMonitoreoBcp integer,
-    sumatoriaExpoRiesgo integer,
+    sumatoriaExpoRiesgo numeric(18,2),
     ponderacionExpoRiesgo numeric(18,2),
     posicionRequerimiento integer
 );

@@ -473,6 +473,11 @@ Public Class BCPPaginasTests
             pagina = Boton(navegador, navegador.Obtener("BCP/VerExpoRiesgoArea.aspx?IdEmpresa=" & idEmpresa), "btnReporte")
             Assert.Equal("/Reportes/BCP/ReporteExpoRiesgoPorArea.aspx", navegador.Direccion.AbsolutePath)
             Assert.Equal(3, Regex.Matches(pagina, "<tr><td></td><td></td><td>[^<]+</td>").Count)
+            ' Weighed 50, the requirement's exposure per type of area is half the answer's value 5, fraction kept.
+            Dim e As New CmdParameter("@e", idEmpresa)
+            Escalar("UPDATE RequerimientoCategoria SET pesoCategoria = 50 WHERE idRequerimientoBcp IN (SELECT idRequerimientoBcp FROM RequerimientoBcp WHERE idEmpresa = @e)", e)
+            navegador.Obtener("BCP/VerExpoRiesgoReqTipoArea.aspx?IdEmpresa=" & idEmpresa & "&IdTipoArea=" & CInt(Escalar("SELECT idTipoArea FROM TipoArea WHERE idEmpresa = @e", e)))
+            Assert.Equal(2.5D, CDec(Escalar("SELECT sumatoriaExpoRiesgo FROM ExpoRiesgoRequerimientoEnTipoArea WHERE idMonitoreoBcp = @m", New CmdParameter("@m", idMonitoreo))))
         Finally
             BorrarEmpresa(idEmpresa)
         End Try

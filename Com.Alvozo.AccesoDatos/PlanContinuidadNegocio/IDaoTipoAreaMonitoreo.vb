@@ -382,16 +382,12 @@ Public Interface IDaoTipoAreaMonitoreo
                                                         ByVal idRequerimientoBcp As Integer) As Integer
 
     'GUARDAR EXPOSICION DE RIESGOS DEL PLAN por REQUERIMIENTO para un AREA
-    Sub GuardarExposicionRiesgosDelPlanPorRequerimientoAsociadoATipoArea(ByVal sumatoriaExpoRiesgo As Integer, _
+    Sub GuardarExposicionRiesgosDelPlanPorRequerimientoAsociadoATipoArea(ByVal sumatoriaExpoRiesgo As Decimal, _
                                   ByVal idRequerimientoBcp As Integer, _
                                   ByVal idMonitoreoBcp As Integer, _
                                   ByVal idTipoArea As Integer)
 
-    ''' <summary>
-    ''' The sum is Integer while the requirement totals are Decimal. An implicit conversion rounds
-    ''' to even: 2.5 becomes 2 and 3.5 becomes 4.
-    ''' </summary>
-    Sub ActualizarExposicionRiesgosDelPlanPorRequerimientoAsociadoATipoArea(ByVal sumatoriaExpoRiesgo As Integer, _
+    Sub ActualizarExposicionRiesgosDelPlanPorRequerimientoAsociadoATipoArea(ByVal sumatoriaExpoRiesgo As Decimal, _
                           ByVal idRequerimientoBcp As Integer, _
                           ByVal idMonitoreoBcp As Integer, _
                           ByVal idTipoArea As Integer)

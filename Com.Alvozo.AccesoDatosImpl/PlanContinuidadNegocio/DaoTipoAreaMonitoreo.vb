@@ -868,12 +868,7 @@ Public Class DaoTipoAreaMonitoreo
         Return db.ExecuteScalar(sql, CommandType.Text, parameters)
     End Function
 
-    ''' <summary>
-    ''' The total is an Integer, so any fraction of a Decimal sum is lost before it reaches the
-    ''' column. A Decimal converted implicitly is rounded half to even, so 2.5 becomes 2 and 3.5
-    ''' becomes 4.
-    ''' </summary>
-    Public Sub GuardarExposicionRiesgosDelPlanPorRequerimientoAsociadoATipoArea(ByVal sumatoriaExpoRiesgo As Integer, ByVal idRequerimientoBcp As Integer, ByVal idMonitoreoBcp As Integer, ByVal idTipoArea As Integer) Implements AccesoDatos.PlanContinuidadNegocio.IDaoTipoAreaMonitoreo.GuardarExposicionRiesgosDelPlanPorRequerimientoAsociadoATipoArea
+    Public Sub GuardarExposicionRiesgosDelPlanPorRequerimientoAsociadoATipoArea(ByVal sumatoriaExpoRiesgo As Decimal, ByVal idRequerimientoBcp As Integer, ByVal idMonitoreoBcp As Integer, ByVal idTipoArea As Integer) Implements AccesoDatos.PlanContinuidadNegocio.IDaoTipoAreaMonitoreo.GuardarExposicionRiesgosDelPlanPorRequerimientoAsociadoATipoArea
         Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
         Dim sql As String = "INSERT INTO ExpoRiesgoRequerimientoEnTipoArea (" &
                                 "	idTipoArea," &
@@ -895,10 +890,7 @@ Public Class DaoTipoAreaMonitoreo
         db.ExecuteCommand(sql, CommandType.Text, parameters)
     End Sub
 
-    ''' <summary>
-    ''' The updated total goes through the same Integer narrowing as the insert above.
-    ''' </summary>
-    Public Sub ActualizarExposicionRiesgosDelPlanPorRequerimientoAsociadoATipoArea(ByVal sumatoriaExpoRiesgo As Integer, ByVal idRequerimientoBcp As Integer, ByVal idMonitoreoBcp As Integer, ByVal idTipoArea As Integer) Implements AccesoDatos.PlanContinuidadNegocio.IDaoTipoAreaMonitoreo.ActualizarExposicionRiesgosDelPlanPorRequerimientoAsociadoATipoArea
+    Public Sub ActualizarExposicionRiesgosDelPlanPorRequerimientoAsociadoATipoArea(ByVal sumatoriaExpoRiesgo As Decimal, ByVal idRequerimientoBcp As Integer, ByVal idMonitoreoBcp As Integer, ByVal idTipoArea As Integer) Implements AccesoDatos.PlanContinuidadNegocio.IDaoTipoAreaMonitoreo.ActualizarExposicionRiesgosDelPlanPorRequerimientoAsociadoATipoArea
         Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
         Dim sql As String = "UPDATE ExpoRiesgoRequerimientoEnTipoArea SET sumatoriaExpoRiesgo = @sumatoriaExpoRiesgo WHERE idTipoArea = @idTipoArea AND idMonitoreoBcp = @idMonitoreoBcp AND idRequerimientoBcp = @idRequerimientoBcp"
         Dim parameters() As CmdParameter

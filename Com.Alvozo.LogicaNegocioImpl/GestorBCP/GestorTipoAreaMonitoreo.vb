@@ -547,7 +547,7 @@ Namespace GestorBCP
         End Sub
 
         ''' <summary>
-        ''' For one area type, consolidates exposure by requirement: a whole-number total per
+        ''' For one area type, consolidates exposure by requirement: a total per
         ''' requirement, its percentage of the sum of all requirements, and a rank.
         ''' </summary>
         Protected Sub CalcularConsolidadoExpoARiesgoDeRequerimientosPorTipoAreas(ByVal idEmpresa As Integer, ByVal idMonitoreoBcp As Integer, ByVal idTipoArea As Integer)
@@ -566,12 +566,9 @@ Namespace GestorBCP
                 ' Insert when the requirement has no exposure row for this area type and
                 ' monitoring, otherwise update.
                 If existeReqMonitoreo = 0 Then
-                    ' CInt rounds the stored exposure to a whole number, with halves going to the
-                    ' even neighbour: 2.5 becomes 2, 3.5 becomes 4 and 2.6 becomes 3. The running
-                    ' total above keeps the unrounded Decimal.
-                    daoTipoAreaMonitoreo.GuardarExposicionRiesgosDelPlanPorRequerimientoAsociadoATipoArea(CInt(totalFactorExpoRiesgo), row.idRequerimientoBcp, idMonitoreoBcp, idTipoArea)
+                    daoTipoAreaMonitoreo.GuardarExposicionRiesgosDelPlanPorRequerimientoAsociadoATipoArea(totalFactorExpoRiesgo, row.idRequerimientoBcp, idMonitoreoBcp, idTipoArea)
                 Else
-                    daoTipoAreaMonitoreo.ActualizarExposicionRiesgosDelPlanPorRequerimientoAsociadoATipoArea(CInt(totalFactorExpoRiesgo), row.idRequerimientoBcp, idMonitoreoBcp, idTipoArea)
+                    daoTipoAreaMonitoreo.ActualizarExposicionRiesgosDelPlanPorRequerimientoAsociadoATipoArea(totalFactorExpoRiesgo, row.idRequerimientoBcp, idMonitoreoBcp, idTipoArea)
                 End If
             Next
             'PONDERACION(TOTAL FACTOR EXPO RIESGO DE REQ SEL / totalFactoresExpoRiesgo * 100)
