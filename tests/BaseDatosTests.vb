@@ -106,7 +106,7 @@ Public Class BaseDatosTests
             Assert.Equal(1, Contar("EstudioAmenazaControl", "idEstudioEscenario", estudio.IdEstudioEscenario))
 
             ' SP_EliminarEstudioEscenario, called by name with CommandType.StoredProcedure.
-            daoEstudioEscenario.EliminarEstudioEscenarioCascada(estudio.IdEstudioEscenario)
+            daoEstudioEscenario.EliminarEstudioEscenarioCascada(estudio.IdEstudioEscenario, NuevaBase())
 
             Assert.Equal(0, Contar("EstudioEscenario", "idEstudioEscenario", estudio.IdEstudioEscenario))
             Assert.Equal(0, Contar("EstudioAmenazaEscenario", "idEstudioEscenario", estudio.IdEstudioEscenario))

@@ -88,10 +88,11 @@ Namespace SistemaGestionRiesgos
         Function ReporteProteccionExistenteRiesgoResidualEscenariosDeMonitoreoActual(ByVal idEstudio As Integer) As DsEstudioEscenario
 
         ''' <summary>
-        ''' Takes no IDataBase. The user id is the second Integer.
+        ''' Runs on the db passed in. The user id is the second Integer.
         ''' </summary>
         Sub ActualizarUsuarioPorIdEstudioEscenario(ByVal idEstudioEscenario As Integer, _
-                                                   ByVal idUsuario As Integer)
+                                                   ByVal idUsuario As Integer, _
+                                                   ByVal db As IDataBase)
 
         Function ConsultarEscenariosPorIdEstudioQuePasanDeEtapaTresEnAdelante(ByVal idEstudio As Integer) As DsEstudioEscenario
 
@@ -122,7 +123,7 @@ Namespace SistemaGestionRiesgos
 
 #End Region
 
-    Sub EliminarEstudioEscenarioCascada(ByVal idEstudioEscenario As Integer)
+    Sub EliminarEstudioEscenarioCascada(ByVal idEstudioEscenario As Integer, ByVal db As IDataBase)
 
     End Interface
 

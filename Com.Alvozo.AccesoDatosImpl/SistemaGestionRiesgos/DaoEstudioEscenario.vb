@@ -92,18 +92,17 @@ Public Class DaoEstudioEscenario
 	End Sub
 
 	''' <summary>
-	''' Deletion is left to the stored procedure. It runs on the locator's connection, not on one
-	''' passed by a caller.
+	''' Deletion is left to the stored procedure. It runs on the caller's connection, in its
+	''' transaction.
 	''' </summary>
-	Sub EliminarEstudioEscenarioCascada(ByVal idEstudioEscenario As Integer) Implements IDaoEstudioEscenario.EliminarEstudioEscenarioCascada
-		Dim ObjDb As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+	Sub EliminarEstudioEscenarioCascada(ByVal idEstudioEscenario As Integer, ByVal db As IDataBase) Implements IDaoEstudioEscenario.EliminarEstudioEscenarioCascada
 		Dim strQuery As String
 
 		strQuery = "SP_EliminarEstudioEscenario"
 
 		Dim ArrParameters() As CmdParameter = New CmdParameter(0) {New CmdParameter("@idEstudioEscenario", idEstudioEscenario)}
 
-		ObjDb.ExecuteNonQuery(strQuery, CommandType.StoredProcedure, ArrParameters)
+		db.ExecuteNonQuery(strQuery, CommandType.StoredProcedure, ArrParameters)
 	End Sub
 
 	Function ConsultarEscenariosPorIdEstudio(ByVal idEstudio As Integer) As DsEstudioEscenario Implements IDaoEstudioEscenario.ConsultarEscenariosPorIdEstudio
@@ -664,8 +663,7 @@ Public Class DaoEstudioEscenario
     ''' <summary>
     ''' Reassigns the user of one scenario-study link. An unknown id updates nothing.
     ''' </summary>
-    Sub ActualizarUsuarioPorIdEstudioEscenario(ByVal idEstudioEscenario As Integer, ByVal idUsuario As Integer) Implements IDaoEstudioEscenario.ActualizarUsuarioPorIdEstudioEscenario
-        Dim ObjDb As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+    Sub ActualizarUsuarioPorIdEstudioEscenario(ByVal idEstudioEscenario As Integer, ByVal idUsuario As Integer, ByVal db As IDataBase) Implements IDaoEstudioEscenario.ActualizarUsuarioPorIdEstudioEscenario
         Dim StrQuery As String
 
 
@@ -674,7 +672,7 @@ Public Class DaoEstudioEscenario
         Dim ArrParameters() As CmdParameter = New CmdParameter(1) _
         {New CmdParameter("@idEstudioEscenario", idEstudioEscenario), New CmdParameter("@idUsuario", idUsuario)}
 
-        ObjDb.ExecuteCommand(StrQuery, CommandType.Text, ArrParameters)
+        db.ExecuteCommand(StrQuery, CommandType.Text, ArrParameters)
 
     End Sub
 

@@ -201,10 +201,10 @@ Public Class GestorCaracterizacion
             ElseIf Not tblEstudioEscenarioRow.seleccionado AndAlso Not tblEstudioEscenarioRow.idEstudioEscenario = 0 Then
                 ' The row's user is written to the relation while the record still exists, before
                 ' the cascade delete below removes it.
-                daoEstudioEscenario.ActualizarUsuarioPorIdEstudioEscenario(tblEstudioEscenarioRow.idEstudioEscenario, tblEstudioEscenarioRow.idUsuario)
+                daoEstudioEscenario.ActualizarUsuarioPorIdEstudioEscenario(tblEstudioEscenarioRow.idEstudioEscenario, tblEstudioEscenarioRow.idUsuario, db)
                 'se hace a pie ya que la eliminacion en cascada no tiene el id del campo en la tabla de mas
                 Dim accesoImpl As New Com.Alvozo.AccesoDatosImpl.SistemaGestionRiesgos.DaoEstudioEscenario
-                accesoImpl.EliminarEstudioEscenarioCascada(tblEstudioEscenarioRow.idEstudioEscenario)
+                accesoImpl.EliminarEstudioEscenarioCascada(tblEstudioEscenarioRow.idEstudioEscenario, db)
 
             End If
         Next
