@@ -59,7 +59,7 @@ Namespace SistemaGestionRiesgos
         Function ConsultarDatosCategoriasDeMonitoreoActual(ByVal idEstudio As Integer) As DsEstudioCategoria
         Function ReporteProteccionExistenteRiesgoResidualCategoriasDeMonitoreoActual(ByVal idEstudio As Integer) As DsEstudioCategoria
         Function ConsultaRangosDeEvaluacion(ByVal idEstudio As Integer) As DsDelphy
-        Sub ActualizacionDeUsuarioPorIdEstudioCategoria(ByVal idEstudioCategoria As Integer, ByVal idUsuario As Integer)
+        Sub ActualizacionDeUsuarioPorIdEstudioCategoria(ByVal idEstudioCategoria As Integer, ByVal idUsuario As Integer, ByVal db As IDataBase)
         Function ConsultarCategoriasParaSeleccionDeCriticasSinPriorizacion(ByVal idEstudio As Integer) As DsEstudioCategoria
         Function ConsultarCategoriasCriticasPorEstudioQuepasanDeEtapaTresEnAdelante(ByVal idEstudio As Integer) As DsEstudioCategoria
         Function ConsultarCategoriasCriticasPorEstudioConAmenazasSeleccionadas(ByVal idEstudio As Integer) As DsEstudioCategoria
@@ -77,7 +77,7 @@ Namespace SistemaGestionRiesgos
         Function ConsultarHallazgosCumplControlesPorCategoria(ByVal idEstudioCategoria As Integer) As DsHallazgoCumplimientoControl
     Function ReporteCategoriaRiesgoSelecionada(ByVal idEstudio As Integer) As DataSet
 
-    Sub EliminarEstudioCategoria(ByVal idEstudio As Integer, ByVal idEstudioCategoria As Integer, ByVal Etapa As String)
+    Sub EliminarEstudioCategoria(ByVal idEstudio As Integer, ByVal idEstudioCategoria As Integer, ByVal Etapa As String, ByVal db As IDataBase)
 
     End Interface
 End Namespace

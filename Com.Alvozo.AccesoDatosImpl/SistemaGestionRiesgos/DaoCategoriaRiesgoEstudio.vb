@@ -31,11 +31,10 @@ Public Class DaoCategoriaRiesgoEstudio
     End Function
 
     ''' <summary>
-    ''' Deletion is delegated to SP_EliminarEstudioCategoria together with Etapa. What else it
-    ''' removes is decided by the procedure.
+    ''' Deletion is delegated to SP_EliminarEstudioCategoria together with Etapa, on the caller's
+    ''' db. What else it removes is decided by the procedure.
     ''' </summary>
-    Public Sub EliminarEstudioCategoria(ByVal idEstudio As Integer, ByVal idEstudioCategoria As Integer, ByVal Etapa As String) Implements AccesoDatos.SistemaGestionRiesgos.IDaoCategoriaRiesgoEstudio.EliminarEstudioCategoria
-        Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+    Public Sub EliminarEstudioCategoria(ByVal idEstudio As Integer, ByVal idEstudioCategoria As Integer, ByVal Etapa As String, ByVal db As AccesoDatos.IDataBase) Implements AccesoDatos.SistemaGestionRiesgos.IDaoCategoriaRiesgoEstudio.EliminarEstudioCategoria
         Dim storeProcedure As String = "SP_EliminarEstudioCategoria"
         Dim cmdParams(2) As CmdParameter
         cmdParams(0) = New CmdParameter("@idEstudio", idEstudio)
@@ -775,10 +774,9 @@ Public Class DaoCategoriaRiesgoEstudio
     End Function
 
     ''' <summary>
-    ''' Replaces the user recorded on the category row.
+    ''' Replaces the user recorded on the category row, on the caller's db.
     ''' </summary>
-    Public Sub ActualizacionDeUsuarioPorIdEstudioCategoria(ByVal idEstudioCategoria As Integer, ByVal idUsuario As Integer) Implements AccesoDatos.SistemaGestionRiesgos.IDaoCategoriaRiesgoEstudio.ActualizacionDeUsuarioPorIdEstudioCategoria
-        Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+    Public Sub ActualizacionDeUsuarioPorIdEstudioCategoria(ByVal idEstudioCategoria As Integer, ByVal idUsuario As Integer, ByVal db As AccesoDatos.IDataBase) Implements AccesoDatos.SistemaGestionRiesgos.IDaoCategoriaRiesgoEstudio.ActualizacionDeUsuarioPorIdEstudioCategoria
         Dim sel As String = "UPDATE EstudioCategoria SET idUsuario = @idUsuario " +
                             "WHERE idEstudioCategoria = @idEstudioCategoria"
         Dim cmdParams(1) As CmdParameter

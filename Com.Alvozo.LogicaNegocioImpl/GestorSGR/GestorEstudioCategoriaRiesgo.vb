@@ -94,11 +94,11 @@ Public Class GestorEstudioCategoriaRiesgo
                 ElseIf (rowEstudioCategoria.seleccionado = False) Then
                     If (rowEstudioCategoria.idEstudioCategoria <> 0) Then
                         'registrar el usuario que elimino la categoria del estudio
-                        daoEstudioCategoria.ActualizacionDeUsuarioPorIdEstudioCategoria(rowEstudioCategoria.idEstudioCategoria, rowEstudioCategoria.idUsuario)
+                        daoEstudioCategoria.ActualizacionDeUsuarioPorIdEstudioCategoria(rowEstudioCategoria.idEstudioCategoria, rowEstudioCategoria.idUsuario, dataBase)
 
                         'eliminar la categoria del estudio  y todo lo asociado a la misma
                         Dim daoCategoria As New DaoCategoriaRiesgoEstudio()
-                        daoCategoria.EliminarEstudioCategoria(idEstudio, rowEstudioCategoria.idEstudioCategoria, "2.1")
+                        daoCategoria.EliminarEstudioCategoria(idEstudio, rowEstudioCategoria.idEstudioCategoria, "2.1", dataBase)
 
                     End If
                 End If
@@ -268,7 +268,7 @@ Public Class GestorEstudioCategoriaRiesgo
                 ' A row with seleccionCategoria False first loses what the later stages built on it
                 ' (stage 2.3 keeps the category itself) and is then passed to ActualizarEstudioCategoria.
                 If (rowEstudioCategoria.seleccionCategoria = False) Then
-                    daoCategoria.EliminarEstudioCategoria(idEstudio, rowEstudioCategoria.idEstudioCategoria, "2.3")
+                    daoCategoria.EliminarEstudioCategoria(idEstudio, rowEstudioCategoria.idEstudioCategoria, "2.3", dataBase)
                 End If
                 daoEstudioCategoria.ActualizarEstudioCategoria(rowEstudioCategoria, dataBase)
             Next
