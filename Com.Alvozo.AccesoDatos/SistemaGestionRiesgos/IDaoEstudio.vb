@@ -53,7 +53,7 @@ Namespace SistemaGestionRiesgos
         Sub ActualizarEstudioTerminado(ByVal idEstudio As Integer, ByVal terminado As Boolean, ByVal db As IDataBase)
 
 
-    Sub EliminarAmenazaCategoriaCascada(ByVal idEstudioAmenaza As Integer)
+    Sub EliminarAmenazaCategoriaCascada(ByVal idEstudioAmenaza As Integer, ByVal db As IDataBase)
 
     Sub ActualizarCampoEvaluacionDelphy(ByVal idEstudio As Integer)
 

@@ -112,7 +112,7 @@ Public Interface IDaoEstudioAmenaza
     Function ReporteAmenazaSegmento(ByVal idEstudio As Integer) As DataSet
 
     Function ConsultarSiAmenazaTieneControl(ByVal idEstudioAmenaza As Integer) As DsEstudioAmenaza
-    Sub ActualizarUsuarioDeEstudioAmenaza(ByVal idEstudioAmenaza As Integer, ByVal idUsuario As Integer)
+    Sub ActualizarUsuarioDeEstudioAmenaza(ByVal idEstudioAmenaza As Integer, ByVal idUsuario As Integer, ByVal db As IDataBase)
 
     Function ConsultarAmenazasParaAnalisisCostoBeneficio(ByVal idEstudio As Integer) As DsEstudioAmenaza
     Function ConsultarCostoControlesAndValorActivosPorAmenaza(ByVal idEstudioAmenaza As Integer) As DsEstudioAmenaza

@@ -343,10 +343,8 @@ Public Class DaoEstudio
         Return dsEstudio
     End Function
 
-    Public Sub EliminarAmenazaCategoriaCascada(ByVal idEstudioAmenaza As Integer) Implements Com.Alvozo.AccesoDatos.SistemaGestionRiesgos.IDaoEstudio.EliminarAmenazaCategoriaCascada
-        Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
-
-        ' The stored procedure runs with its own IDataBase, separate from any db the caller holds.
+    Public Sub EliminarAmenazaCategoriaCascada(ByVal idEstudioAmenaza As Integer, ByVal db As Com.Alvozo.AccesoDatos.IDataBase) Implements Com.Alvozo.AccesoDatos.SistemaGestionRiesgos.IDaoEstudio.EliminarAmenazaCategoriaCascada
+        ' The stored procedure runs on the caller's db, in its transaction.
         Dim sql As String = "SP_EliminarAmenazaCategoria"
         Dim params(0) As CmdParameter
         params(0) = New CmdParameter("@idEstudioAmenaza", idEstudioAmenaza)

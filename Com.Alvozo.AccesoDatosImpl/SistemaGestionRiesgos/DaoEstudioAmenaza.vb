@@ -1176,11 +1176,9 @@ Namespace SistemaGestionRiesgos
         End Function
 
         ''' <summary>
-        ''' Uses its own IDataBase, so it does not take part in a caller's db.
+        ''' Runs on the caller's db, in its transaction.
         ''' </summary>
-        Public Sub ActualizarUsuarioDeEstudioAmenaza(ByVal idEstudioAmenaza As Integer, ByVal idUsuario As Integer) Implements IDaoEstudioAmenaza.ActualizarUsuarioDeEstudioAmenaza
-            Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
-
+        Public Sub ActualizarUsuarioDeEstudioAmenaza(ByVal idEstudioAmenaza As Integer, ByVal idUsuario As Integer, ByVal db As IDataBase) Implements IDaoEstudioAmenaza.ActualizarUsuarioDeEstudioAmenaza
             Dim sql As String = "UPDATE EstudioAmenaza SET idUsuario = @idUsuario WHERE idEstudioAmenaza = @idEstudioAmenaza"
 
             Dim params(1) As CmdParameter

@@ -184,9 +184,9 @@ Public Class GestorEstudioRiesgoAmenaza
                         Dim idEstudioAmenaza As Integer = datosEstudioAmenaza.TblEstudioAmenaza(0).idEstudioAmenaza
                         ' The study-threat's user is updated before the cascade removes its
                         ' category data.
-                        daoEstudioAmenaza.ActualizarUsuarioDeEstudioAmenaza(idEstudioAmenaza, idUsuario)
+                        daoEstudioAmenaza.ActualizarUsuarioDeEstudioAmenaza(idEstudioAmenaza, idUsuario, dataBase)
                         Dim daoEstudios As New AccesoDatosImpl.SistemaGestionRiesgos.DaoEstudio
-                        daoEstudios.EliminarAmenazaCategoriaCascada(idEstudioAmenaza)
+                        daoEstudios.EliminarAmenazaCategoriaCascada(idEstudioAmenaza, dataBase)
                     End If
                 End If
 
