@@ -101,10 +101,11 @@ Namespace GestorSGR
                         End If
                     ElseIf rowPlanMejoramientoAmenaza.pertenece = False AndAlso resultadoConsulta.TblPlanMejoramientoAmenaza.Count = 1 Then
                         idPlanMejoraminetoAmenaza = resultadoConsulta.TblPlanMejoramientoAmenaza(0).idPlanMejoramientoAmenaza
-                        ' Treatment actions are deleted before the plan row they belong to.
+                        ' Treatment actions are deleted before the plan row they belong to, in the
+                        ' same transaction.
                         tieneAccionTratamiento = ConsultarExistenciaAccionesTratamiento(idPlanMejoraminetoAmenaza)
                         If tieneAccionTratamiento Then
-                            daoAccion.EliminarAccionTratamientoPorIdPlanMejoramientoAmenaza(idPlanMejoraminetoAmenaza)
+                            daoAccion.EliminarAccionTratamientoPorIdPlanMejoramientoAmenaza(idPlanMejoraminetoAmenaza, db)
                         End If
                         daoPlanManeoRiesgo.EliminarPlanMejoramientoAmenaza(rowPlanMejoramientoAmenaza, db)
                     End If
