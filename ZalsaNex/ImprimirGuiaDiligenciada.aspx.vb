@@ -193,7 +193,8 @@ Public Class ImprimirGuiaDiligenciada
             manejadorServicios.ActualizarSeleccionImprimirDeEstudioOficina(dsEstudioOficina)
             ConsultarAreasOficinas(idMonitoreo)
         Catch ex As ExceptionLogicaNegocio
-
+            ucErroresLN.Visible = True
+            ucErroresLN.llenarErrores(ex)
         End Try
     End Sub
 
@@ -210,6 +211,7 @@ Public Class ImprimirGuiaDiligenciada
 
         'Se guarda la selección que hizo el usuario de reporte a imprimir de cada oficina.
         GuardarSeleccionImprimir()
+        If ucErroresLN.Visible Then Exit Sub
 
         manejadorServicios.GenerarReporteGuias(idEstudio)
 
@@ -240,7 +242,8 @@ Public Class ImprimirGuiaDiligenciada
             manejadorServicios.ActualizarSeleccionImprimirDeEstudioOficina(dsEstudioOficina)
 
         Catch ex As ExceptionLogicaNegocio
-
+            ucErroresLN.Visible = True
+            ucErroresLN.llenarErrores(ex)
         End Try
     End Sub
 

@@ -145,6 +145,7 @@ Public Class SeleccionRiesgosCriticos
     Protected Sub btnGuardar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnGuardar.Click
 
         GuardarCategoriasCriticas()
+        If ucErroresLN.Visible Then Exit Sub
         lblExito.Text = String.Format(GetGlobalResourceObject("Idioma", "lblExito"))
         lblExito.Visible = True
         btnGuardar.Visible = False
