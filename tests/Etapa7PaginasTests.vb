@@ -405,6 +405,9 @@ Public Class Etapa7PaginasTests
             ' The control is seldom carried out (answer value 1 of 5), so the threat needs an improvement action.
             ResponderGuiaCompleta(navegador, estudio.Id, datos, 1)
             navegador.Obtener("SistemaGestionRiesgos/PlanMitigacionRiesgos.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id)
+            ' Defining the weaknesses' impact lists the threat with its monitoring protection (4) by the protection's own text.
+            Dim impacto As String = navegador.Obtener("SistemaGestionRiesgos/DefinirImpactoDebilidadesAmenaza.aspx?IdEmpresa=1&IdEstudio=" & estudio.Id & "&TipoPlan=7")
+            Assert.Matches(datos.Amenaza & "</span></td><td>[^<]*</td><td>[^<]*</td><td>4 - Baja</td>", impacto)
             ' Stage 4 chose "avoid" (the company's first alternative) as the threat's treatment alternative.
             Ejecutar("INSERT INTO EstudioAmenazaAlternativa (idAlternativa, idEstudioAmenaza) SELECT 1, idEstudioAmenaza FROM EstudioAmenaza WHERE idEstudio = @e",
                      New CmdParameter("@e", estudio.Id))
