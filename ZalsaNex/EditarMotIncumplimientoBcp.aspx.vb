@@ -125,7 +125,7 @@ Public Class EditarMotIncumplimientoBcp
     End Sub
 
     Protected Sub btnAdicionarOtraMotivo_Click(sender As Object, e As EventArgs) Handles btnAdicionarOtroMotivo.Click
-        Response.Redirect("EditarMotIncumplimientoBcp.aspx?IdGuia=" + CStr(idGuia) + "&IdRespuestaEmpresa=" + CStr(idRespuestaEmpresa))
+        Response.Redirect("EditarMotIncumplimientoBcp.aspx?IdGuia=" + CStr(idGuia) + "&IdRespuestaEmpresa=" + CStr(idRespuestaEmpresa) + "&txtComentario=" + Server.UrlEncode(Request("txtComentario")))
     End Sub
 
     Protected Sub btnCancelar_Click(sender As Object, e As EventArgs) Handles btnCancelar.Click
@@ -133,6 +133,6 @@ Public Class EditarMotIncumplimientoBcp
     End Sub
 
     Protected Sub btnVolver_Click(sender As Object, e As EventArgs) Handles btnVolver.Click
-        Response.Redirect("SeleccionarMotIncumplimientoBcp.aspx?IdGuia=" + CStr(idGuia) + "&IdRespuestaEmpresa=" + CStr(idRespuestaEmpresa))
+        Response.Redirect("SeleccionarMotIncumplimientoBcp.aspx?IdGuia=" + CStr(idGuia) + "&IdRespuestaEmpresa=" + CStr(idRespuestaEmpresa) + "&txtComentario=" + Server.UrlEncode(Request("txtComentario")))
     End Sub
 End Class

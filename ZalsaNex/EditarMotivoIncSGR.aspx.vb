@@ -131,7 +131,7 @@ Public Class EditarMotivoIncSGR
     End Sub
 
     Protected Sub btnAdicionarOtraMotivo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAdicionarOtroMotivo.Click
-        Response.Redirect("EditarMotivoIncSGR.aspx?IdGuia=" & idGuia & "&IdRespuestaEmpresa=" & idRespuestaEmpresa & "&Opcion=" & opcion)
+        Response.Redirect("EditarMotivoIncSGR.aspx?IdGuia=" & idGuia & "&IdRespuestaEmpresa=" & idRespuestaEmpresa & "&Opcion=" & opcion & "&txtComentario=" & Server.UrlEncode(Request("txtComentario")))
     End Sub
 
     Protected Sub btnCancelar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCancelar.Click
@@ -139,7 +139,7 @@ Public Class EditarMotivoIncSGR
     End Sub
 
     Protected Sub btnVolver_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnVolver.Click
-        Response.Redirect("SeleccionarMotIncumplimientoSGR.aspx?IdGuia=" & idGuia & "&IdRespuestaEmpresa=" & idRespuestaEmpresa & "&Opcion=" & opcion)
+        Response.Redirect("SeleccionarMotIncumplimientoSGR.aspx?IdGuia=" & idGuia & "&IdRespuestaEmpresa=" & idRespuestaEmpresa & "&Opcion=" & opcion & "&txtComentario=" & Server.UrlEncode(Request("txtComentario")))
     End Sub
 
     Private Sub CargarDatosGuia(ByVal idGuia As Integer)

@@ -104,7 +104,7 @@ Public Class EditarMotivoIncumplimiento
 
     'Se redirecciona para adicionar otra causa
     Protected Sub btnAdicionarOtraMotivo_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnAdicionarOtroMotivo.Click
-        Response.Redirect("EditarMotivoIncumplimiento.aspx?" & "IdGuia=" & idGuia & "&" & "IdRespuestaEmpresa=" & idRespuestaEmpresa)
+        Response.Redirect("EditarMotivoIncumplimiento.aspx?" & "IdGuia=" & idGuia & "&" & "IdRespuestaEmpresa=" & idRespuestaEmpresa & "&txtComentario=" & Server.UrlEncode(Request("txtComentario")))
     End Sub
 
     'Se redirecciona cuando se presiona el boton cancelar
@@ -114,7 +114,7 @@ Public Class EditarMotivoIncumplimiento
 
     'Se redirecciona para volver a la pantalla de seleccionar motivo
     Protected Sub btnVolver_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnVolver.Click
-        Response.Redirect("SeleccionarMotivoIncumplimiento.aspx?" & "IdGuia=" & idGuia & "&" & "IdRespuestaEmpresa=" & idRespuestaEmpresa)
+        Response.Redirect("SeleccionarMotivoIncumplimiento.aspx?" & "IdGuia=" & idGuia & "&" & "IdRespuestaEmpresa=" & idRespuestaEmpresa & "&txtComentario=" & Server.UrlEncode(Request("txtComentario")))
     End Sub
 
     'Cargamos el identificador del monitoreo

@@ -158,7 +158,7 @@ Public Class SeleccionarMotIncumplimientoBcp
             If e.CommandName = "EDITAR" Then
 
                 idMotivoIncBcp = CInt(e.CommandArgument)
-                Response.Redirect("EditarMotIncumplimientoBcp.aspx?IdMotivoIncumplimiento=" + CStr(idMotivoIncBcp) + "&IdGuia=" + CStr(idGuia) + "&IdRespuestaEmpresa=" + CStr(idRespuestaEmpresa))
+                Response.Redirect("EditarMotIncumplimientoBcp.aspx?IdMotivoIncumplimiento=" + CStr(idMotivoIncBcp) + "&IdGuia=" + CStr(idGuia) + "&IdRespuestaEmpresa=" + CStr(idRespuestaEmpresa) + "&txtComentario=" + Server.UrlEncode(comentario))
 
             ElseIf e.CommandName = "ELIMINAR" Then
 
@@ -200,7 +200,7 @@ Public Class SeleccionarMotIncumplimientoBcp
     End Sub
 
     Protected Sub btnAgregar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAgregar.Click
-        Response.Redirect("EditarMotIncumplimientoBcp.aspx?" + "&IdGuia=" + CStr(idGuia) + "&IdRespuestaEmpresa=" + CStr(idRespuestaEmpresa))
+        Response.Redirect("EditarMotIncumplimientoBcp.aspx?" + "&IdGuia=" + CStr(idGuia) + "&IdRespuestaEmpresa=" + CStr(idRespuestaEmpresa) + "&txtComentario=" + Server.UrlEncode(comentario))
     End Sub
 
     Protected Sub btnVolver_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnVolver.Click

@@ -189,7 +189,7 @@ Partial Public Class SeleccionarMotIncumplimientoSGR
             If e.CommandName = "EDITAR" Then
                 ' CommandArgument carries the reason id.
                 idMotivoIncumplimientoSgr = e.CommandArgument
-                Response.Redirect("EditarMotivoIncSGR.aspx?IdMotivoIncumplimientoSgr=" & idMotivoIncumplimientoSgr & "&IdGuia=" & idGuia & "&IdRespuestaEmpresa=" & idRespuestaEmpresa & "&Opcion=" & opcion)
+                Response.Redirect("EditarMotivoIncSGR.aspx?IdMotivoIncumplimientoSgr=" & idMotivoIncumplimientoSgr & "&IdGuia=" & idGuia & "&IdRespuestaEmpresa=" & idRespuestaEmpresa & "&Opcion=" & opcion & "&txtComentario=" & Server.UrlEncode(comentario))
             ElseIf e.CommandName = "ELIMINAR" Then
                 idMotivoIncumplimientoSgr = e.CommandArgument
                 Dim servicio As IAuditoriaSGR
@@ -208,7 +208,7 @@ Partial Public Class SeleccionarMotIncumplimientoSGR
 
     Protected Sub btnAgregar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAgregar.Click
         ' No IdMotivoIncumplimientoSgr is passed, so the edit page is opened to add a new reason.
-        Response.Redirect("EditarMotivoIncSGR.aspx?" & "&IdGuia=" & idGuia & "&IdRespuestaEmpresa=" & idRespuestaEmpresa & "&Opcion=" & opcion)
+        Response.Redirect("EditarMotivoIncSGR.aspx?" & "&IdGuia=" & idGuia & "&IdRespuestaEmpresa=" & idRespuestaEmpresa & "&Opcion=" & opcion & "&txtComentario=" & Server.UrlEncode(comentario))
     End Sub
 
     Protected Sub btnVolver_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnVolver.Click

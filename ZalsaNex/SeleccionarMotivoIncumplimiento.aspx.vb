@@ -111,7 +111,7 @@ Public Class SeleccionarMotivoIncumplimiento
         Try
             If (e.CommandName = "EDITAR") Then
                 Dim idMotivoIncumplimiento As Integer = e.CommandArgument
-                Response.Redirect("EditarMotivoIncumplimiento.aspx?idMotivoIncumplimiento=" & idMotivoIncumplimiento & "&IdGuia=" & idGuia & "&IdRespuestaEmpresa=" & idRespuestaEmpresa)
+                Response.Redirect("EditarMotivoIncumplimiento.aspx?idMotivoIncumplimiento=" & idMotivoIncumplimiento & "&IdGuia=" & idGuia & "&IdRespuestaEmpresa=" & idRespuestaEmpresa & "&txtComentario=" & Server.UrlEncode(comentario))
             ElseIf (e.CommandName = "ELIMINAR") Then
                 Dim idMotivoIncumplimiento As Integer = e.CommandArgument
                 logicaNegocio = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaSiete), ISistemaGestionRiesgosEtapaSiete)
@@ -128,7 +128,7 @@ Public Class SeleccionarMotivoIncumplimiento
 
 #Region "BOTONES"
     Protected Sub btnAgregar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAgregar.Click
-        Response.Redirect("EditarMotivoIncumplimiento.aspx?&IdGuia=" & idGuia & "&IdRespuestaEmpresa=" & idRespuestaEmpresa)
+        Response.Redirect("EditarMotivoIncumplimiento.aspx?&IdGuia=" & idGuia & "&IdRespuestaEmpresa=" & idRespuestaEmpresa & "&txtComentario=" & Server.UrlEncode(comentario))
     End Sub
 
     Protected Sub btnVolver_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnVolver.Click

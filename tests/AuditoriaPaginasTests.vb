@@ -319,10 +319,15 @@ Public Class AuditoriaPaginasTests
             ' The answer taken back to the blank entry leaves the norm on the page.
             pagina = navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {{"__EVENTTARGET", lista}, {"__EVENTARGUMENT", ""}, {lista, ""}})
             Assert.Equal("/AuditoriaSGR/ResponderGuiaCumplimientoNormas.aspx", navegador.Direccion.AbsolutePath)
-            ' Another answer short of "always" with a comment holding "&": with its reason chosen, the whole comment is stored.
+            ' Another answer short of "always" with a comment holding "&": with reasons added (one after another) and one edited, and its reason
+            ' chosen, the whole comment is stored.
             Dim parcial As String = Regex.Match(pagina, "<option[^>]*value=""(\d+)"">Se cumple parcialmente<").Groups(1).Value
             pagina = navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {
                 {"__EVENTTARGET", lista}, {"__EVENTARGUMENT", ""}, {lista, parcial}, {Campos(pagina, "$txtComentario")(0), "Luz & agua"}})
+            Dim otro As String = Unico("Motivo")
+            pagina = Boton(navegador, Boton(navegador, Boton(navegador, pagina, "btnAgregar"), "btnAgregarMotivo", "txtDescripcionMotivo", otro), "btnAdicionarOtroMotivo")
+            pagina = Boton(navegador, Boton(navegador, pagina, "btnAgregarMotivo", "txtDescripcionMotivo", Unico("Motivo")), "btnVolver")
+            pagina = Boton(navegador, Boton(navegador, Paginas.Pulsar(navegador, pagina, EnFila(pagina, otro, "lnkEditar")), "btnAgregarMotivo", "txtDescripcionMotivo", otro), "btnVolver")
             pagina = navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {{P & "btnVolver", "Guardar y volver"}, {Campos(pagina, "$chkMotivo")(0), "on"}})
             Assert.Equal("Luz & agua", CStr(Escalar("SELECT comentario FROM GuiaCumplimientoNorma WHERE idPlanAuditoria = @p", planActual)))
 

@@ -419,11 +419,14 @@ Public Class BCPPaginasTests
             Assert.Equal(CInt(noSeCumple), CInt(Escalar("SELECT idRespuestaEmpresa FROM GuiaCumplimientoRequerimiento WHERE idMonitoreoBcp = @m", monitoreo)))
             Assert.Equal(1L, CLng(Escalar("SELECT COUNT(*) FROM OficinaMotivoIncumplimientoBcp WHERE idMonitoreoBcp = @m AND idOficina = @o", monitoreo, New CmdParameter("@o", idOficina))))
 
-            ' A comment typed with another unmet answer is kept when a reason is deleted before leaving.
+            ' A comment typed with another unmet answer is kept when a reason is deleted, added (and another after it) or edited before leaving.
             Dim parcial As String = Regex.Match(pagina, "<option value=""(\d+)"">Se cumple parcialmente</option>").Groups(1).Value
             Dim comentario As String = Regex.Match(pagina, "name=""([^""]*\$txtComentario)""").Groups(1).Value
             pagina = navegador.Enviar(Actual(navegador), pagina, New Dictionary(Of String, String) From {{"__EVENTTARGET", respuesta}, {"__EVENTARGUMENT", ""}, {respuesta, parcial}, {comentario, "Revisar"}})
             pagina = Pulsar(navegador, pagina, EnFila(pagina, "Sin personal", "lnkEliminar"))
+            pagina = Boton(navegador, Boton(navegador, Boton(navegador, pagina, "btnAgregar"), "btnAgregarMotivo", "txtDescripcionMotivo", Unico("Sin equipo")), "btnAdicionarOtroMotivo")
+            pagina = Boton(navegador, Boton(navegador, pagina, "btnAgregarMotivo", "txtDescripcionMotivo", Unico("Sin sede")), "btnVolver")
+            pagina = Boton(navegador, Boton(navegador, Pulsar(navegador, pagina, EnFila(pagina, "Sin sede", "lnkEditar")), "btnAgregarMotivo", "txtDescripcionMotivo", Unico("Sin sede")), "btnVolver")
             Boton(navegador, pagina, "btnVolver", EnFila(pagina, motivo, "chkMotivo"), "on")
             Assert.Equal("Revisar", CStr(Escalar("SELECT comentario FROM GuiaCumplimientoRequerimiento WHERE idMonitoreoBcp = @m", monitoreo)))
 

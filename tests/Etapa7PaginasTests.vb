@@ -207,7 +207,7 @@ Public Class Etapa7PaginasTests
             Dim respuesta As String = Regex.Match(preguntas, "name=""([^""]*drpRespuestasMonitoreo)""").Groups(1).Value
             Dim pocoCumplida As String = CStr(Escalar("SELECT re.idRespuestaEmpresa FROM RespuestaEmpresa re JOIN Respuesta r ON r.idRespuesta = re.idRespuesta WHERE re.idEmpresa = 1 AND r.valorRespuesta = 1"))
             Dim motivos As String = navegador.Enviar(Actual(navegador), preguntas, New Dictionary(Of String, String) From {
-                {"__EVENTTARGET", respuesta}, {"__EVENTARGUMENT", ""}, {respuesta, pocoCumplida}})
+                {"__EVENTTARGET", respuesta}, {"__EVENTARGUMENT", ""}, {respuesta, pocoCumplida}, {Regex.Match(preguntas, "name=""([^""]*txtComentario)""").Groups(1).Value, "Revisar"}})
             Assert.EndsWith("/SistemaGestionRiesgos/SeleccionarMotivoIncumplimiento.aspx", navegador.Direccion.AbsolutePath)
 
             ' An answer short of full compliance needs a reason: going back with none is refused.
@@ -218,9 +218,14 @@ Public Class Etapa7PaginasTests
             Assert.Contains("La información se guardó correctamente.", Boton(navegador, edicion, "btnAgregarMotivo", "txtDescripcionMotivo", motivo))
             motivos = Boton(navegador, navegador.Obtener(Actual(navegador)), "btnVolver")
             Assert.Contains(motivo, motivos)
-            Dim marca As String = Regex.Match(motivos, "name=""ctl00\$ContenidoPrincipal\$(gvListaMotivos\$ctl\d+\$chkMotivo)""").Groups(1).Value
+            ' The comment typed with the answer comes back from editing a reason and adding another, and is stored.
+            motivos = Boton(navegador, Boton(navegador, Pulsar(navegador, motivos, EnFila(motivos, motivo, "lnkEditar")), "btnAgregarMotivo", "txtDescripcionMotivo", motivo), "btnAdicionarOtroMotivo")
+            motivos = Boton(navegador, Boton(navegador, motivos, "btnAgregarMotivo", "txtDescripcionMotivo", Unico("Motivo E7")), "btnVolver")
+            Dim marca As String = EnFila(motivos, motivo, "lnkEditar").Replace(P, "").Replace("lnkEditar", "chkMotivo")
             guia = Boton(navegador, motivos, "btnVolver", marca, "on")
             Assert.EndsWith("/SistemaGestionRiesgos/ResponderGuia.aspx", navegador.Direccion.AbsolutePath)
+            Assert.Equal("Revisar", CStr(Escalar("SELECT g.comentario FROM GuiaAutoaseguramientoControl g JOIN EstudioOficina eo ON eo.idEstudioOficina = g.idEstudioOficina WHERE eo.idEstudio = @e",
+                                                 New CmdParameter("@e", estudio.Id))))
             Dim volverDos As String = Regex.Match(guia, "name=""([^""]*btnVolverDos)""").Groups(1).Value
             guia = navegador.Enviar(Actual(navegador), guia, New Dictionary(Of String, String) From {{volverDos, "Guardar"}, {respuesta, pocoCumplida}})
             Assert.Matches(datos.Amenaza & "</td><td>\s*<span[^>]*>Si</span>", guia)
