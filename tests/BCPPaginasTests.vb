@@ -472,6 +472,11 @@ Public Class BCPPaginasTests
             Assert.Contains(tipo, pagina)
             Assert.Matches("100[.,]00%", pagina)
             Assert.Contains(tipo, navegador.Obtener("Reportes/BCP/ReporteExpoRiesgoPorTipoArea.aspx?IdEmpresa=" & idEmpresa & "&IdMonitoreoBcp=" & idMonitoreo))
+            ' Once the risk model has changed, the ranking by category still sums the exposure per type of area.
+            Escalar("UPDATE ModRiesgo SET seleccionBcpAnterior = true, seleccionBcp = NULL WHERE idEmpresa = @e", New CmdParameter("@e", idEmpresa))
+            Dim servicio As Com.Alvozo.LogicaNegocio.BCP.IMonitoreoBcp = CType(Com.Alvozo.LogicaNegocio.LocalizadorServicios.ObtenerServicio(Com.Alvozo.LogicaNegocio.LocalizadorServicios.MonitoreoBcp), Com.Alvozo.LogicaNegocio.BCP.IMonitoreoBcp)
+            Assert.Equal(1, servicio.ConsultarRankingExpoRiesgoPorCategoria(idEmpresa, idMonitoreo).TblCategoriaMonitoreoBcp.Count)
+            Escalar("UPDATE ModRiesgo SET seleccionBcpAnterior = NULL, seleccionBcp = true WHERE idEmpresa = @e", New CmdParameter("@e", idEmpresa))
             ' The report by area closes with the one category's total, weighting and ranking.
             pagina = Boton(navegador, navegador.Obtener("BCP/VerExpoRiesgoArea.aspx?IdEmpresa=" & idEmpresa), "btnReporte")
             Assert.Equal("/Reportes/BCP/ReporteExpoRiesgoPorArea.aspx", navegador.Direccion.AbsolutePath)

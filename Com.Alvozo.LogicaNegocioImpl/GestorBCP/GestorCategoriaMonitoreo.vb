@@ -463,7 +463,7 @@ Namespace GestorBCP
             Dim dsCategoriaMonitoreo As DsCategoriaMonitoreoBcp
 
             If dsModRiesgo.TblModRiesgo.Count > 0 Then
-                dsCategoriaMonitoreo = daoCategoria.ConsultarRankingExpoRiesgoPorCategoriaVistaPorAreaConCambioCategoria(idEmpresa, idMonitoreoBcp)
+                dsCategoriaMonitoreo = daoCategoria.ConsultarRankingExpoRiesgoPorCategoriaConcambioModelo(idEmpresa, idMonitoreoBcp)
             Else
                 dsCategoriaMonitoreo = daoCategoria.ConsultarRankingExpoRiesgoPorCategoria(idEmpresa, idMonitoreoBcp)
             End If
