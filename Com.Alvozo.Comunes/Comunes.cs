@@ -133,6 +133,9 @@ namespace Com.Alvozo.Comunes.Email
 		public EmailSender()
 		{
 		}
+
+		//Informa el fin de cada envío asincrónico hecho con un cliente que crea esta clase: e.UserState es el userToken y e.Error el error, si lo hubo
+		public event System.Net.Mail.SendCompletedEventHandler OnEnvioEmailCompleted;
 		
 		public void EnviarMail(System.Net.Mail.SmtpClient smtpHost, System.Net.Mail.MailMessage mimeMessage)
 		{
@@ -205,6 +208,7 @@ namespace Com.Alvozo.Comunes.Email
 		private void EnviarAsync(string smtpHost, System.Net.Mail.MailMessage mimeMessage, object userToken)
 		{
 			var client = new System.Net.Mail.SmtpClient(smtpHost);
+			client.SendCompleted += (sender, e) => OnEnvioEmailCompleted?.Invoke(sender, e);
 			EnviarAsync(client, mimeMessage, userToken);
 		}
 		
@@ -221,6 +225,7 @@ namespace Com.Alvozo.Comunes.Email
 			client.Credentials = new System.Net.NetworkCredential(desde, contrasena);
 			client.Port = Convert.ToInt32(puerto);
 			client.Host = servidor;
+			client.SendCompleted += (sender, e) => OnEnvioEmailCompleted?.Invoke(sender, e);
 			EnviarAsync(client, mimeMessage, userToken);
 		}
 		

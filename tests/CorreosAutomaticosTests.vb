@@ -65,6 +65,26 @@ Public Class CorreosAutomaticosTests
         End Try
     End Sub
 
+    ''' <summary>An asynchronous send on a client that the sender creates itself tells its end and its token through OnEnvioEmailCompleted:
+    ''' the job's sender (Comunes) when the mail server refuses the connection, Core's when no mail server is configured.</summary>
+    <Fact>
+    Public Sub EnvioAsincronicoInformaSuErrorConSuToken()
+        Dim informes As New Collections.Concurrent.BlockingCollection(Of ComponentModel.AsyncCompletedEventArgs)
+        Dim informe As ComponentModel.AsyncCompletedEventArgs = Nothing
+        Dim comunes As New Com.Alvozo.Comunes.Email.EmailSender()
+        AddHandler comunes.OnEnvioEmailCompleted, Sub(s, e) informes.Add(e)
+        comunes.EnviarMailAsync("127.0.0.1", CStr(PuertoLibre()), "clave", "riesgos@empresa.test", "ana@empresa.test", "Alerta", "Alerta", True, Nothing, Nothing, "alerta 1")
+        Assert.True(informes.TryTake(informe, 60000))
+        Assert.Equal("alerta 1", informe.UserState)
+        Assert.NotNull(informe.Error)
+        Dim core As New Com.Alvozo.Core.Email.EmailSender()
+        AddHandler core.OnEnvioEmailCompleted, Sub(s, e) informes.Add(e)
+        core.EnviarMail(New Net.Mail.MailMessage("riesgos@empresa.test", "ana@empresa.test", "Alerta", "Alerta"), "alerta 2")
+        Assert.True(informes.TryTake(informe, 60000))
+        Assert.Equal("alerta 2", informe.UserState)
+        Assert.NotNull(informe.Error)
+    End Sub
+
     Private Shared Function Insertar(ByVal db As IDataBase, ByVal sql As String, ByVal ParamArray parametros() As CmdParameter) As Integer
         Return CInt(db.ExecuteScalar(sql, CommandType.Text, parametros))
     End Function

@@ -5,6 +5,11 @@ Namespace Email
     ''' </summary>
     Public Class EmailSender
         ''' <summary>
+        ''' Informa el fin de cada envío asincrónico hecho con un SmtpClient que crea esta clase: e.UserState es el userToken y e.Error el error, si lo hubo
+        ''' </summary>
+        Public Event OnEnvioEmailCompleted As Net.Mail.SendCompletedEventHandler
+
+        ''' <summary>
         ''' Este método sirve para enviar mail de forma sincrónica con un objeto MailMessage ya definido
         ''' y completo (con attachments, de y para ya definidos, etc) 
         ''' </summary>
@@ -191,6 +196,7 @@ Namespace Email
                                ByVal mimeMessage As Net.Mail.MailMessage, _
                                ByVal userToken As Object)
             Dim smtp As New Net.Mail.SmtpClient(smtpHost)
+            AddHandler smtp.SendCompleted, Sub(sender, e) RaiseEvent OnEnvioEmailCompleted(sender, e)
 
             EnviarAsync(smtp, mimeMessage, userToken)
         End Sub
@@ -220,6 +226,7 @@ Namespace Email
             ' A new client per message, configured from system.net mailSettings. With no host
             ' configured, the send throws InvalidOperationException.
             Dim smtp As New Net.Mail.SmtpClient()
+            AddHandler smtp.SendCompleted, Sub(sender, e) RaiseEvent OnEnvioEmailCompleted(sender, e)
 
             EnviarAsync(smtp, mimeMessage, userToken)
         End Sub
