@@ -659,6 +659,20 @@ Public Class Etapas4a6PaginasTests
         End Using
     End Sub
 
+    ''' <summary>With the threat's protection adequate, the plan holds no threat: its follow-up planning has nothing
+    ''' left to plan, so the step is done.</summary>
+    <Fact>
+    Public Sub PlaneacionDelSeguimientoDeUnPlanSinAmenazasQuedaTerminada()
+        Dim navegador As SitioTests.Navegador = Ingresar()
+        Using estudio As New EstudioEtapa4(navegador)
+            Ejecutar("UPDATE EstudioAmenazaEscenario SET idProteccionEmpresa = 1 WHERE idEstudioAmenaza = @a", New CmdParameter("@a", estudio.IdEstudioAmenaza))
+            Dim consulta As String = "?IdEmpresa=1&IdEstudio=" & estudio.IdEstudio & "&TipoPlan=4"
+            navegador.Obtener("SistemaGestionRiesgos/PlanManejoRiesgoResidual.aspx" & consulta)
+            navegador.Obtener("SistemaGestionRiesgos/PlanearSeguimientoAccionTratamiento.aspx" & consulta)
+            Assert.Equal(CInt(EstadoPosible.Terminado), EstadoDe(estudio.IdEstudio, "PlaneacionSeguimiento"))
+        End Using
+    End Sub
+
     ''' <summary>From the dashboard, stages 4 to 6 are walked by their step buttons alone, each enabled once the
     ''' step before it is done (with input at each step), up to the monitoring of stage 7.</summary>
     <Fact>

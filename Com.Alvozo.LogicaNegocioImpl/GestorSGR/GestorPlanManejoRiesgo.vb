@@ -291,9 +291,9 @@ Namespace GestorSGR
             ' The flag starts True and turns False at the first incomplete threat. It stays True
             ' only when all threats are complete.
             terminadoAmenaza = True
-            ' Row 0 supplies the study id, so the query must return at least one threat. There is
-            ' no other lookup of the study id in this method.
-            Dim idEstudio As Integer = dsAmenazasConsutlado.TblEstudioAmenaza(0).idEstudio
+            ' Row 0 supplies the study id; with no threats it is looked up from the plan itself,
+            ' and the empty set counts as complete.
+            Dim idEstudio As Integer = If(dsAmenazasConsutlado.TblEstudioAmenaza.Count > 0, dsAmenazasConsutlado.TblEstudioAmenaza(0).idEstudio, daoAccion.ConsultarIdEstudioPorIdPlanMejoramientoGeneral(idPlanMejoramientoGeneral, db))
             For Each row As DsEstudioAmenaza.TblEstudioAmenazaRow In dsAmenazasDestinoConsultado.TblEstudioAmenaza
                 If row.terminado = False Then
                     terminadoAmenaza = False
