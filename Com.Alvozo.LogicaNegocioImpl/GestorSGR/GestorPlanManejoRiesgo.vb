@@ -59,6 +59,7 @@ Namespace GestorSGR
                 db.CommitTran()
             Catch ex As Exception
                 db.RollbackTran()
+                Throw ex
             Finally
                 db.Close()
             End Try
@@ -113,6 +114,7 @@ Namespace GestorSGR
                 db.CommitTran()
             Catch ex As Exception
                 db.RollbackTran()
+                Throw ex
             Finally
                 db.Close()
             End Try
@@ -629,6 +631,7 @@ Namespace GestorSGR
                 db.CommitTran()
             Catch ex As Exception
                 db.RollbackTran()
+                Throw ex
             Finally
                 db.Close()
             End Try
