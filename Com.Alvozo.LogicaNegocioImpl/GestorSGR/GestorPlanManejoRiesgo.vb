@@ -715,7 +715,7 @@ Namespace GestorSGR
                     db.CommitTran()
                 Catch ex As Exception
                     db.RollbackTran()
-
+                    Throw ex
                 Finally
                     db.Close()
 
