@@ -80,6 +80,9 @@ Public Class EditarAccionMejoramiento
             lblIdMonitoreoBcp.Text = dsMonitoreoBcp.TblMonitoreoBcp(0).idMonitoreoBcp
         End If
 
+        If lblIdMonitoreoBcp.Text = "" Then
+            Return 0
+        End If
         Return lblIdMonitoreoBcp.Text
 
     End Function

@@ -106,6 +106,9 @@ Partial Class PlanMejoramientoBcp
             lblIdMonitoreoBcp.Text = dsMonitoreo.TblMonitoreoBcp(0).idMonitoreoBcp
         End If
 
+        If lblIdMonitoreoBcp.Text = "" Then
+            Return 0
+        End If
         Return lblIdMonitoreoBcp.Text
 
     End Function

@@ -599,6 +599,11 @@ Public Class BCPPaginasTests
         Dim idEmpresa As Integer = NuevaEmpresa()
         Try
             Dim navegador As SitioTests.Navegador = Ingresar()
+            ' Before the company's first monitoring, the plan's page and the action's page open on no monitoring.
+            For Each paso As String In {"PlanMejoramientoBcp", "EditarAccionMejoramiento"}
+                navegador.Obtener("BCP/" & paso & ".aspx?IdEmpresa=" & idEmpresa)
+                Assert.Equal("/BCP/" & paso & ".aspx", navegador.Direccion.AbsolutePath)
+            Next
             Dim idMonitoreo As Integer = AbrirMonitoreo(navegador, idEmpresa)
             Dim pagina As String = navegador.Obtener("BCP/PlanMejoramientoBcp.aspx?IdEmpresa=" & idEmpresa)
             For Each paso As String In {"VerAccionesMejMonitoreoAnterior", "ListarActividadesQueRequierenPlanMejoramiento1", "ListarActividadesParaPlaneacionSeguimiento", "EjecutarSeguimientoBcp"}
