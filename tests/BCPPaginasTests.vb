@@ -486,6 +486,9 @@ Public Class BCPPaginasTests
             Escalar("UPDATE RequerimientoCategoria SET pesoCategoria = 50 WHERE idRequerimientoBcp IN (SELECT idRequerimientoBcp FROM RequerimientoBcp WHERE idEmpresa = @e)", e)
             navegador.Obtener("BCP/VerExpoRiesgoReqTipoArea.aspx?IdEmpresa=" & idEmpresa & "&IdTipoArea=" & CInt(Escalar("SELECT idTipoArea FROM TipoArea WHERE idEmpresa = @e", e)))
             Assert.Equal(2.5D, CDec(Escalar("SELECT sumatoriaExpoRiesgo FROM ExpoRiesgoRequerimientoEnTipoArea WHERE idMonitoreoBcp = @m", New CmdParameter("@m", idMonitoreo))))
+            ' So is the activity's total exposure, which ranks the activities.
+            navegador.Obtener("BCP/VerExpoRiesgoActividad.aspx?IdEmpresa=" & idEmpresa)
+            Assert.Equal(2.5D, CDec(Escalar("SELECT valorExpoRiesgo FROM ActividadMonitoreoBcp WHERE idMonitoreoBcp = @m", New CmdParameter("@m", idMonitoreo))))
         Finally
             BorrarEmpresa(idEmpresa)
         End Try

@@ -43,12 +43,7 @@ Public Interface IDaoActividadMonitoreo
     Sub GuardarFactorExpoRiesgoDeActividadAndCategoria(ByVal factoresExposicionRiesgo As Com.Alvozo.LogicaNegocio.DsActividadMonitoreo.TblActividadMonitoreoRow)
     Sub ActualizarFactorExpoRiesgoDeActividadAndCategoria(ByVal factoresExposicionRiesgo As Com.Alvozo.LogicaNegocio.DsActividadMonitoreo.TblActividadMonitoreoRow)
     Function ObtenerTotalExpoRiesgoPorActividad(ByVal idActividadCritica As Integer, ByVal idMonitoreoBcp As Integer) As Decimal
-    ''' <summary>
-    ''' valorExpoRiesgo is an Integer here, while the total above is Decimal and the area
-    ''' counterpart saves a Decimal. VB's CInt rounds half to even, so 2.5 becomes 2 and 3.5 becomes
-    ''' 4.
-    ''' </summary>
-    Sub GuardarTotalFactorExpoRiesgoPorActividad(ByVal idActividadCritica As Integer, ByVal idMonitoreoBcp As Integer, ByVal valorExpoRiesgo As Integer)
+    Sub GuardarTotalFactorExpoRiesgoPorActividad(ByVal idActividadCritica As Integer, ByVal idMonitoreoBcp As Integer, ByVal valorExpoRiesgo As Decimal)
     Function ConsultarRankingExpoRiesgoPorActividadEnMonitoreoActual(ByVal idMonitoreoBcp As Integer) As DsActividadMonitoreo
     Function ConsultarFactorExpoDeActividades(ByVal IdMonitoreoBcp As Integer) As DsActividadMonitoreo
 

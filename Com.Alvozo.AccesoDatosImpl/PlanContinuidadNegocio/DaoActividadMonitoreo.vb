@@ -697,11 +697,9 @@ Public Class DaoActividadMonitoreo
     End Function
 
     ''' <summary>
-    ''' This writes the same column and key as ActualizarExposicionRiesgosDelPlanPorActividad. The
-    ''' value arrives here as Integer, while that method takes a Decimal, so any fraction is already
-    ''' gone before this SQL runs.
+    ''' This writes the same column and key as ActualizarExposicionRiesgosDelPlanPorActividad.
     ''' </summary>
-    Public Sub GuardarTotalFactorExpoRiesgoPorActividad(ByVal idActividadCritica As Integer, ByVal idMonitoreoBcp As Integer, ByVal valorExpoRiesgo As Integer) Implements IDaoActividadMonitoreo.GuardarTotalFactorExpoRiesgoPorActividad
+    Public Sub GuardarTotalFactorExpoRiesgoPorActividad(ByVal idActividadCritica As Integer, ByVal idMonitoreoBcp As Integer, ByVal valorExpoRiesgo As Decimal) Implements IDaoActividadMonitoreo.GuardarTotalFactorExpoRiesgoPorActividad
         Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
 
         Dim sql As String = "UPDATE ActividadMonitoreoBcp" & _

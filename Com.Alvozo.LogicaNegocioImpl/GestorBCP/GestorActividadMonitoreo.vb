@@ -284,10 +284,7 @@ Public Class GestorActividadMonitoreo
     Public Sub GuardarValorTotalExpoRiesgoPorActividad(ByVal idActividadCritica As Integer, ByVal idMonitoreoBcp As Integer)
         Dim dao As IDaoActividadMonitoreo = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoActividadMonitoreo)
         Dim expoRiesgoActividad As Decimal = dao.ObtenerTotalExpoRiesgoPorActividad(idActividadCritica, idMonitoreoBcp)
-        ' Convert.ToInt32 rounds to the nearest integer, with midpoints going to the even
-        ' neighbour. So 12.5 is stored as 12 and 13.5 as 14, and the fraction is lost. A total
-        ' outside the Int32 range throws OverflowException.
-        dao.GuardarTotalFactorExpoRiesgoPorActividad(idActividadCritica, idMonitoreoBcp, Convert.ToInt32(expoRiesgoActividad))
+        dao.GuardarTotalFactorExpoRiesgoPorActividad(idActividadCritica, idMonitoreoBcp, expoRiesgoActividad)
     End Sub
     '17 Consulta el ranking de la exposicion a riesgo calculada en el presente monitoreo en bcp
     Public Function ConsultarRankingExpoRiesgoPorActividadEnMonitoreoActual(ByVal idMonitoreoBcp As Integer) As DsActividadMonitoreo
@@ -434,7 +431,7 @@ Public Class GestorActividadMonitoreo
             dao.ActualizarExposicionRiesgosDelPlanPorActividad(totalExpoRiesgoACategoria, drActividades.idActividadCritica, idMonitoreoBcp)
 
             'Se guarda  la sumatoria de la exposicion a riesgo de la actividad
-            dao.GuardarTotalFactorExpoRiesgoPorActividad(drActividades.idActividadCritica, idMonitoreoBcp, Convert.ToInt32(totalExpoRiesgoACategoria))
+            dao.GuardarTotalFactorExpoRiesgoPorActividad(drActividades.idActividadCritica, idMonitoreoBcp, totalExpoRiesgoACategoria)
         Next
         Dim totalExpoRiesgoOtraVariable As Decimal
         Dim ponderacionExpoRiesgoActividad As Decimal
